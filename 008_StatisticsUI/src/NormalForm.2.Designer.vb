@@ -1,0 +1,56 @@
+Partial Class NormalForm
+    Inherits ProcItemForm.ProcItemForm
+
+    Friend WithEvents tsbNormal As FZ_CustomControl.TabSwitchButtons
+    Friend WithEvents tcNormal As System.Windows.Forms.TabControl
+    Friend WithEvents tabMenu1 As System.Windows.Forms.TabPage
+    Friend WithEvents tabMenu2 As System.Windows.Forms.TabPage
+    Friend WithEvents btnOK As FZ_CustomControl.ImageButton
+    Friend WithEvents btnCancel As FZ_CustomControl.ImageButton
+    Friend WithEvents tabMenu4 As System.Windows.Forms.TabPage
+    Friend WithEvents grpTotalJudge As FZ_CustomControl.GroupPanel
+    Friend WithEvents rdoUndo As FZ_CustomControl.RadioButtonEx
+    Friend WithEvents rdoDo As FZ_CustomControl.RadioButtonEx
+    Friend WithEvents grpJudgeArea As FZ_CustomControl.GroupPanel
+    Friend WithEvents imgMain As FZ_CustomControl.SetupImageWindow
+    Friend WithEvents grpCalcTiming As FZ_CustomControl.GroupPanel
+    Friend WithEvents rdoOnlyOne As FZ_CustomControl.RadioButtonEx
+    Friend WithEvents rdoAllways As FZ_CustomControl.RadioButtonEx
+    Friend WithEvents grpSaveDataNum As FZ_CustomControl.GroupPanel
+    Friend WithEvents vscMaxData As FZ_CustomControl.ValueSetControl
+    Friend WithEvents ValueSetControl1 As FZ_CustomControl.ValueSetControl
+    Friend WithEvents grpDispAreaSetting As FZ_CustomControl.GroupPanel
+    Friend WithEvents btnSizeUp As FZ_CustomControl.ImageButton
+    Friend WithEvents btnMoveUp As FZ_CustomControl.ImageButton
+    Friend WithEvents btnGlaphAuto As FZ_CustomControl.ImageButton
+    Friend WithEvents btnSizeDown As FZ_CustomControl.ImageButton
+    Friend WithEvents btnMoveDown As FZ_CustomControl.ImageButton
+    Friend WithEvents numButton As FZ_CustomControl.NumericBox
+    Friend WithEvents lblMoveVolume As FZ_CustomControl.LabelEx
+    Friend WithEvents lblZoom As FZ_CustomControl.LabelEx
+    Friend WithEvents lblMove As FZ_CustomControl.LabelEx
+    Friend WithEvents btnWarningLowL As FZ_CustomControl.ImageButton
+    Friend WithEvents btnWarningLowR As FZ_CustomControl.ImageButton
+    Friend WithEvents sldWarningMin As FZ_CustomControl.SliderSet
+    Friend WithEvents btnWarningUpL As FZ_CustomControl.ImageButton
+    Friend WithEvents btnWarningUpR As FZ_CustomControl.ImageButton
+    Friend WithEvents sldWarningMax As FZ_CustomControl.SliderSet
+    Friend WithEvents limJudgeArea As FZ_CustomControl.LimitBox
+    Friend WithEvents limGraphArea As FZ_CustomControl.LimitBox
+    Friend WithEvents btnAreaDwnL As FZ_CustomControl.ImageButton
+    Friend WithEvents btnAreaDwnR As FZ_CustomControl.ImageButton
+    Friend WithEvents sldAreaMin As FZ_CustomControl.SliderSet
+    Friend WithEvents btnAreaUpL As FZ_CustomControl.ImageButton
+    Friend WithEvents btnAreaUpR As FZ_CustomControl.ImageButton
+    Friend WithEvents sldAreaMax As FZ_CustomControl.SliderSet
+    Friend WithEvents timGlaphMax As System.Windows.Forms.Timer
+    Friend WithEvents btnDataAuto As FZ_CustomControl.ImageButton
+    Friend WithEvents lblmsg As FZ_CustomControl.LabelEx
+    Friend WithEvents grpMeasureData As FZ_CustomControl.GroupPanel
+    Friend WithEvents lblResultDataNum As FZ_CustomControl.LabelEx
+    Friend WithEvents lblMin As FZ_CustomControl.LabelEx
+    Friend WithEvents lblMax As FZ_CustomControl.LabelEx
+    Friend WithEvents lblTitleResultDataNum As FZ_CustomControl.LabelEx
+    Friend WithEvents lblTitleMin As FZ_CustomControl.LabelEx
+    Friend WithEvents lblTitleMax As FZ_CustomControl.LabelEx
+End Class

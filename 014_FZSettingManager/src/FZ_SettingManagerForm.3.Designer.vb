@@ -1,0 +1,4 @@
+Partial Class FZ_SettingManagerForm
+    Inherits FZ_PanDAForm.FZ_PanDAForm
+
+End Class

@@ -1,0 +1,64 @@
+Partial Class NormalForm
+    Inherits ProcItemForm.ProcItemForm
+
+    Friend WithEvents cmbOriginPoint As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents cmbPoint As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents grppnlFigureSetI As FZ_CustomControl.GroupPanel
+    Friend WithEvents grppnlImageSetI As FZ_CustomControl.GroupPanel
+    Friend WithEvents grppnlFigureSetC As FZ_CustomControl.GroupPanel
+    Friend WithEvents grppnlImageSetC As FZ_CustomControl.GroupPanel
+    Friend WithEvents btnAreaSet As FZ_CustomControl.ImageButton
+    Friend WithEvents lblAreaComment2 As FZ_CustomControl.LabelEx
+    Friend WithEvents lblAreaComment1 As FZ_CustomControl.LabelEx
+    Friend WithEvents lblIrisDensity As FZ_CustomControl.LabelEx
+    Friend WithEvents lblAdjustArea As FZ_CustomControl.LabelEx
+    Friend WithEvents btnSampling As FZ_CustomControl.ImageButton
+    Friend WithEvents btnModel As FZ_CustomControl.ImageButton
+    Friend WithEvents btnRegion As FZ_CustomControl.ImageButton
+    Friend WithEvents TimerCamParaCheck As System.Windows.Forms.Timer
+    Friend WithEvents lbcLineBright As CameraImageSupport.LineBrightControl
+    Friend WithEvents lblDensityComment2 As FZ_CustomControl.LabelEx
+    Friend WithEvents grpTransferImage As FZ_CustomControl.GroupPanel
+    Friend WithEvents chkTransferImg0 As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents chkTransferImg3 As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents chkTransferImg2 As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents chkTransferImg1 As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents lblGainWarnMsg As FZ_CustomControl.LabelEx
+    Friend WithEvents ckGainSetting As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents tcNormal As System.Windows.Forms.TabControl
+    Friend WithEvents tabpageCamera As System.Windows.Forms.TabPage
+    Friend WithEvents tsbNormal As FZ_CustomControl.TabSwitchButtons
+    Friend WithEvents chkTransferImg4 As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents chkTransferImg7 As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents chkTransferImg6 As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents chkTransferImg5 As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents grpCameraModelSet As FZ_CustomControl.GroupPanel
+    Friend WithEvents lblCameraModelSelectWarnMsg As FZ_CustomControl.LabelEx
+    Friend WithEvents ctlCameraModelSelect7 As CameraImageSupport.CameraModelSelectBox
+    Friend WithEvents ctlCameraModelSelect6 As CameraImageSupport.CameraModelSelectBox
+    Friend WithEvents ctlCameraModelSelect5 As CameraImageSupport.CameraModelSelectBox
+    Friend WithEvents ctlCameraModelSelect4 As CameraImageSupport.CameraModelSelectBox
+    Friend WithEvents ctlCameraModelSelect3 As CameraImageSupport.CameraModelSelectBox
+    Friend WithEvents ctlCameraModelSelect2 As CameraImageSupport.CameraModelSelectBox
+    Friend WithEvents ctlCameraModelSelect1 As CameraImageSupport.CameraModelSelectBox
+    Friend WithEvents ctlCameraModelSelect0 As CameraImageSupport.CameraModelSelectBox
+    Friend WithEvents lblCommentCameraModelSet As FZ_CustomControl.LabelEx
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cmbCameraNo7 As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents lblCameraNo7 As FZ_CustomControl.LabelEx
+    Friend WithEvents cmbCameraNo6 As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents lblCameraNo6 As FZ_CustomControl.LabelEx
+    Friend WithEvents cmbCameraNo5 As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents lblCameraNo5 As FZ_CustomControl.LabelEx
+    Friend WithEvents cmbCameraNo4 As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents lblCameraNo4 As FZ_CustomControl.LabelEx
+    Friend WithEvents cmbCameraNo3 As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents lblCameraNo3 As FZ_CustomControl.LabelEx
+    Friend WithEvents cmbCameraNo2 As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents lblCameraNo2 As FZ_CustomControl.LabelEx
+    Friend WithEvents cmbCameraNo1 As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents lblCameraNo1 As FZ_CustomControl.LabelEx
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents tmrCalibCursor As System.Windows.Forms.Timer
+
+End Class

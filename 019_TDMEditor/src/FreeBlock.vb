@@ -1,0 +1,37 @@
+''' <summary>
+''' Its block is closed by the item matched by the "FreeBlockEnd" filter.
+''' </summary>
+Friend Class FreeBlock
+    Inherits Item
+    Public Sub New(ByVal flowItem As FZ_CustomControl.UnitFlowItem)
+        MyBase.New(flowItem)
+    End Sub
+    Protected Overrides ReadOnly Property BlockEndIdentFilter() As String
+        Get
+            Return "FreeBlockEnd"
+        End Get
+    End Property
+End Class
+
+''' <summary>
+''' The closing marker cannot be moved or configured on its own.
+''' </summary>
+Friend Class FreeBlockEnd
+    Inherits Item
+    Public Sub New(ByVal flowItem As FZ_CustomControl.UnitFlowItem)
+        MyBase.New(flowItem)
+    End Sub
+
+    Public Overrides ReadOnly Property CanMove() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public Overrides ReadOnly Property CanSetting() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class NormalForm
+    Inherits ProcItemForm.ProcItemForm
+
+    Friend WithEvents tcNormal As System.Windows.Forms.TabControl
+    Friend WithEvents rdoAnnotFill As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoAnnotEdit As System.Windows.Forms.RadioButton
+    Friend WithEvents lblAnntClassName As FZ_CustomControl.LabelEx
+    Friend WithEvents chkDispScoreImage As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents valDefKindThresh As FZ_CustomControl.ValueSetControl
+    Friend WithEvents lblDefKindThresh As FZ_CustomControl.LabelEx
+    Friend WithEvents panelWindParam As System.Windows.Forms.Panel
+    Friend WithEvents panelDetailParam As System.Windows.Forms.Panel
+    Friend WithEvents panelWin As System.Windows.Forms.Panel
+    Friend WithEvents btnUndo As FZ_CustomControl.ImageButton
+    Friend WithEvents skAnnotDefKindName As FZ_CustomControl.SoftKeyboard
+    Friend WithEvents btnCheckFiles As FZ_CustomControl.ImageButton
+    Friend WithEvents comboNgTrainMode As System.Windows.Forms.ComboBox
+    Friend WithEvents PanelBasicSetting As System.Windows.Forms.Panel
+    Friend WithEvents chkTrainFrmUI As FZ_CustomControl.CheckBoxEx
+    Friend WithEvents listLoggingImages As System.Windows.Forms.ListBox
+    Friend WithEvents btnLogImg2OK As FZ_CustomControl.ImageButton
+    Friend WithEvents btnLogImg2NG As FZ_CustomControl.ImageButton
+    Friend WithEvents grpLoggingImage As FZ_CustomControl.GroupPanel
+    Friend WithEvents rdoLoggingFiles As FZ_CustomControl.RadioButtonEx
+    Friend WithEvents rdoLoggingImages As FZ_CustomControl.RadioButtonEx
+    Friend WithEvents cmbReduction As System.Windows.Forms.ComboBox
+    Friend WithEvents btnDispResult As FZ_CustomControl.ImageButton
+    Friend WithEvents BtnActiveLearn As FZ_CustomControl.ImageButton
+    Friend WithEvents txtGuidance As FZ_CustomControl.TextBoxEx
+    Friend WithEvents btnAnnotFinish As FZ_CustomControl.ImageButton
+    Friend WithEvents btnLogImgFinish As FZ_CustomControl.ImageButton
+    Friend WithEvents btnCancel As FZ_CustomControl.ImageButton
+    Friend WithEvents btnOK As FZ_CustomControl.ImageButton
+    Friend WithEvents grpOKImages As FZ_CustomControl.GroupPanel
+    Friend WithEvents btnDelOKImg As FZ_CustomControl.ImageButton
+    Friend WithEvents btnToNG As FZ_CustomControl.ImageButton
+    Friend WithEvents ListViewOKImages As System.Windows.Forms.ListView
+    Friend WithEvents okColHead As System.Windows.Forms.ColumnHeader
+    Friend WithEvents okColTrainTest As System.Windows.Forms.ColumnHeader
+    Friend WithEvents okColFilename As System.Windows.Forms.ColumnHeader
+    Friend WithEvents okColScore As System.Windows.Forms.ColumnHeader
+    Friend WithEvents okColDefs As System.Windows.Forms.ColumnHeader
+    Friend WithEvents okColPredDefs As System.Windows.Forms.ColumnHeader
+    Friend WithEvents grpNGImages As FZ_CustomControl.GroupPanel
+    Friend WithEvents btmDelNGimg As FZ_CustomControl.ImageButton
+    Friend WithEvents btnToOK As FZ_CustomControl.ImageButton
+    Friend WithEvents ListViewNGImages As System.Windows.Forms.ListView
+    Friend WithEvents ngColHead As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ngColTraintest As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ngColFilename As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ngColMaxScore As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ngColNgScore As System.Windows.Forms.ColumnHeader
+End Class

@@ -1,0 +1,4 @@
+Partial Class CustomDesignForm
+    Inherits FZ_PanDAForm.FZ_PanDAForm
+
+End Class

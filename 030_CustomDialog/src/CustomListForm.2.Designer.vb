@@ -1,0 +1,65 @@
+Partial Class CustomListForm
+    Inherits FZ_PanDAForm.FZ_PanDAForm
+
+    Friend WithEvents btnPreview As FZ_CustomControl.ImageButton
+    Friend WithEvents picPreview As FZ_CustomControl.ImagePanel
+    Friend WithEvents grpDialogList As FZ_CustomControl.GroupPanel
+    Friend WithEvents btnEdit As FZ_CustomControl.ImageButton
+    Friend WithEvents btnDelete As FZ_CustomControl.ImageButton
+    Friend WithEvents btnPaste As FZ_CustomControl.ImageButton
+    Friend WithEvents btnCopy As FZ_CustomControl.ImageButton
+    Friend WithEvents btnAdd As FZ_CustomControl.ImageButton
+    Friend WithEvents listDialog As System.Windows.Forms.ListView
+    Friend WithEvents clmDialogID As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmDialogTitle As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmDialogKind As System.Windows.Forms.ColumnHeader
+    Friend WithEvents grpProperty As FZ_CustomControl.GroupPanel
+    Friend WithEvents cmbDisplayTargetUnitNo As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents cmbDisplayTargetSceneNo As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents lblDialogKindName As FZ_CustomControl.LabelEx
+    Friend WithEvents numScatteringBTargetDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents numScatteringGTargetDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents numScatteringRTargetDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents numColorBTargetDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents numColorGTargetDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents numColorRTargetDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents numDialogHeight As FZ_CustomControl.NumericBox
+    Friend WithEvents lblDialogHeight As FZ_CustomControl.LabelEx
+    Friend WithEvents numDialogWidth As FZ_CustomControl.NumericBox
+    Friend WithEvents lblDialogWidth As FZ_CustomControl.LabelEx
+    Friend WithEvents numTargetPositionYDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents lblTargetPositionYDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents numTargetPositionXDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents lblTargetPositionXDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblSettingTargetFigureNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblDisplayTargetUnitNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblDisplayTargetSceneNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblDialogKind As FZ_CustomControl.LabelEx
+    Friend WithEvents skbDialogTitle As FZ_CustomControl.SoftKeyboard
+    Friend WithEvents lblDialogTitle As FZ_CustomControl.LabelEx
+    Friend WithEvents skbDialogID As FZ_CustomControl.SoftKeyboard
+    Friend WithEvents lblDialogID As FZ_CustomControl.LabelEx
+    Friend WithEvents lblScatteringBTargetDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblScatteringGTargetDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblScatteringRTargetDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblColorBTargetDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblColorGTargetDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblColorRTargetDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents btnCancel As FZ_CustomControl.ImageButton
+    Friend WithEvents btnOK As FZ_CustomControl.ImageButton
+    Friend WithEvents lblBinUpperDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblBinReverseDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents lblBinLowerDataNo As FZ_CustomControl.LabelEx
+    Friend WithEvents numBinReverseDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents numBinLowerDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents numBinUpperDataNo As FZ_CustomControl.NumericBox
+    Friend WithEvents cmbSettingTargetFigureNo As FZ_CustomControl.ComboBoxEx
+    Friend WithEvents btnBinReverseDataNo As FZ_CustomControl.ImageButton
+    Friend WithEvents btnBinLowerDataNo As FZ_CustomControl.ImageButton
+    Friend WithEvents btnBinUpperDataNo As FZ_CustomControl.ImageButton
+    Friend WithEvents btnScatteringBTargetDataNo As FZ_CustomControl.ImageButton
+    Friend WithEvents btnScatteringGTargetDataNo As FZ_CustomControl.ImageButton
+    Friend WithEvents btnScatteringRTargetDataNo As FZ_CustomControl.ImageButton
+    Friend WithEvents btnColorBTargetDataNo As FZ_CustomControl.ImageButton
+
+End Class
