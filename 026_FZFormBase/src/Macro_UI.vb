@@ -107,7 +107,7 @@ Public Class Macro_UI
         Macro_SetDialogId(hMacro_UI, dialogId)
 
         ' create the dialog data
-        If (dialogId <> "") AndAlso (CreateDialogData(dialogId) = FBError.success) Then
+        If (dialogId <> "") AndAlso (FZ_FormBase.CreateDialogData(dialogId) = FBError.success) Then
             ' Stored only after CreateDialogData succeeds, so Dispose deletes only dialog data
             ' this instance created.
             Me.dialogId = dialogId
@@ -123,7 +123,7 @@ Public Class Macro_UI
 
     Public Sub Dispose() Implements System.IDisposable.Dispose
         If dialogId <> "" Then
-            DeleteDialogData(dialogId)
+            FZ_FormBase.DeleteDialogData(dialogId)
             dialogId = ""
         End If
         ' Zeroing the handle makes a second Dispose a no-op.

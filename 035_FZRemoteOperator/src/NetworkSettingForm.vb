@@ -58,9 +58,9 @@ Public Class NetworkSettingForm
     ''' If the operation is successful, the <see cref="DialogResult" /> is set to DialogResult.OK, and the form is closed.
     ''' </remarks>
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
-        Dim newIPAddress = txtIpAddress(1)
-        Dim newSubnetMask = txtSubnetMask(0)
-        Dim newDefaultGateway = txtDefaultGateway(2)
+        Dim newIPAddress = txtIpAddress.IPAddress(1)
+        Dim newSubnetMask = txtSubnetMask.IPAddress(0)
+        Dim newDefaultGateway = txtDefaultGateway.IPAddress(2)
         ' This runs on the UI thread and blocks it until the helper exits.
         Dim ret = ExecSearchRemoteFZSetIP(targetControllerIpAddress, newIPAddress, newSubnetMask, newDefaultGateway)
         ' On failure the form stays open so the values can be corrected.
