@@ -5,6 +5,7 @@ set -e
 cd "$(dirname "$0")"
 if [ -f stubs/Makefile ]; then make -s -C stubs; fi
 dotnet build Build.slnx -nologo -v q -clp:ErrorsOnly
+if [ -f stubs/Makefile ]; then make -s -C stubs configs; fi
 if [ "$1" = test ]; then
     mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" bin/*.Tests.dll -noshadow -noappdomain -parallel none -nocolor
 fi

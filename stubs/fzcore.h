@@ -1,0 +1,43 @@
+/* Internal interface between the source files of the controller stand-in libFZ-VBSupport.so
+ * (fzcore.c, fzscene.c, fzfiles.c, fzsecurity.c). Not a stand-in itself. */
+#ifndef FZCORE_H
+#define FZCORE_H
+#include "fzcommon.h"
+
+/* One lock for the whole controller state; GUARD holds it until the entry point returns. */
+int fz_lock(void);
+void fz_unlock(int *unused);
+#define GUARD __attribute__((cleanup(fz_unlock))) int guard_ = fz_lock()
+
+/* The data root (setting FZ_DATA_ROOT, default <bin>/../data/), with its trailing '/'. A change
+ * of the setting drops the state held in memory, which is then read again from the new root. */
+const char *data_root(void);
+char *root_file(const char *name);
+/* A caller's file name: "" gives def in the data root; a relative name is under the data root. */
+char *data_file(const char *name, const char *def);
+char *fz_path(int kind);
+
+/* Results the data calls share. */
+enum { FZ_OK = 0, FZ_NOTFOUND = 1, FZ_ERROR = -1 };
+
+/* Hands a UTF-8 string to a two-step getter (_..._0): malloc'd UTF-16, freed by _..._1. */
+int give_u16(const char *s, void **commData);
+
+/* State held in memory, loaded from the data root on first use. */
+ini_t *sysdata(void);
+ini_t *model(void);
+int model_save(const char *file);
+int model_load(const char *file);
+void model_reset(void);
+void security_reset(void);
+int current_scene(void);
+int current_group(void);
+int scene_measure(void);
+int unit_count(int sceneNo);
+const char *unit_item(int sceneNo, int unitNo);
+const char *unit_title(int sceneNo, int unitNo);
+int unit_disabled(int sceneNo, int unitNo);
+long image_log_count(void);
+void image_log_add(const char *file);
+
+#endif
