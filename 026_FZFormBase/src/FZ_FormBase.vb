@@ -533,6 +533,32 @@ Public Class FZ_FormBase
         osMinorVersion
         osBitNumber
         MaxCameraCount = 100
+        MaxHdrCameraNum = 101
+        炉内機能使用有無 = 102
+        SYSINFO_AUTOEXECMODE = 103
+        DISPLAY_MODE = 104
+        HasFileSystem = 105
+        GetIntermittenMeasuringMode = 106
+        CameraMake = CameraType
+        カメラ種別 = CameraType
+        Info_OSType = OsType
+        OS = OsType
+        DisplayLocat = OsType
+        SI_LICENSEKIND = OsType
+        Hardware = HardwareID
+        DeviceType = ControllerModel
+        DISPLAY_DEVICE_TYPE = ControllerModel
+        DetailError = ControllerModel
+        PlayAppType = ControllerModel
+        VirtualErr = ControllerModel
+        EmulationMode = ControllerModel
+        SK_OPERATIONMODE = ControllerModel
+        SIM_READ = ControllerModel
+        REMOTE_OPERATION = ControllerModel
+        SYSIF_DISKTYPE = ControllerModel
+        MajorVersion = ControllerModel
+        kindOfUnitType = ControllerModel
+        FZ_100808_SPC_G3 = ControllerModel
     End Enum
 
     Public Enum CameraInfoKind As Integer
@@ -544,6 +570,11 @@ Public Class FZ_FormBase
         ResolutionY
         LightType = 100
         LenzType
+        Compose = 102
+        Kind = CameraType
+        CI_Type = CameraType
+        ChipHeight = ResolutionY
+        ComposeCameraType = LightType
     End Enum
 
     Public Enum FzPathKind As Integer
@@ -553,16 +584,98 @@ Public Class FZ_FormBase
         SettingDataRoot
         CoreRAPath = 10
         SceneGroupData = 10000
+        CF = DataStorage
+        AppServer = SettingData
+        DfSettingDataPath = SettingData
+        FP_Scene = SettingData
+        FzProgramPath = SettingData
+        Scene = SettingData
+        ScenePath = SettingData
+        Setting = SettingData
+        CustomAppBase = CoreRAPath
+        ABSOLUTE_PATH = Root
+        AbsolutePath = Root
+        Any = Root
+        App_Data = Root
+        AppDir = Root
+        BasicSetting_DialogGallery = Root
+        cfg = Root
+        ComDataPath = Root
+        CommonData = Root
+        CONFIG = Root
+        CUSTOM = Root
+        CustomDialog = Root
+        Data = Root
+        DataDirectory = Root
+        DEFAULT_PATH = Root
+        DefaultWorkDir = Root
+        Dialog = Root
+        DIALOG_TEMPLATE_GALLERY = Root
+        DialogMacro = Root
+        DictionaryData = Root
+        DRAM = Root
+        EXEDIR = Root
+        FP_Data = Root
+        Fz = Root
+        FZ_PATH = Root
+        FZ_PATH_EXTERNAL = Root
+        FZ_PATH_ITEMDEFINITION = Root
+        FZ_PATH_RECIPE = Root
+        FZ_PRIV = Root
+        FzBasePath = Root
+        FzMainPath = Root
+        FZPATH_DEFAULT = Root
+        FzPathData = Root
+        FzProject = Root
+        Image = Root
+        IMAGE_DIR = Root
+        ImagePath = Root
+        Images = Root
+        InstallDir = Root
+        InstallPath = Root
+        Log = Root
+        MacroProgramPath = Root
+        MLIB = Root
+        ParaData = Root
+        Picture = Root
+        PP_DIR = Root
+        Program = Root
+        projopt_ = Root
+        R0 = Root
+        RAMDISK = Root
+        rappath_fztemp = Root
+        Remote = Root
+        RootDir = Root
+        ScalesScene = Root
+        SevScene = Root
+        STD_PATH = Root
+        TempData = Root
+        User_DialogFiles = Root
+        User_RAMDisk = Root
+        UserDialogGallery = Root
+        VarFolder = Root
+        Work = Root
     End Enum
 
     Public Enum ImageLogInfoKind As Integer
         ImageLogMaxCount
         ImageLogCount
+        Count = ImageLogCount
+        LogImages = ImageLogCount
+        LogImageNum = ImageLogCount
+        LOGGING_FILE = ImageLogCount
+        IMGLOGINFO_IMGNUM = ImageLogCount
+        LGNUM_LATEST_IMAGE_DATA = ImageLogCount
+        EXECUTE_MEASURE_IMAGE = ImageLogCount
+        InfoTotalSaveCount = ImageLogCount
+        diScopeLogging = ImageLogCount
     End Enum
 
     Public Enum TimeKind As Integer
         SystemTime
         LocalTime
+        Now = LocalTime
+        TK_REALTIME = LocalTime
     End Enum
 
     Public Enum OperatingMode As Integer
@@ -570,6 +683,27 @@ Public Class FZ_FormBase
         SingleLineFast
         MultiLineRandom
         NonstopOperation
+        Alone = Standard
+        NoneMode = Standard
+        IDMode = Standard
+        PRODUCTION = Standard
+        RemoteInterface_EDIT = SingleLineFast
+        RemoteInterface_VIEW = MultiLineRandom
+        ExpertMode = MultiLineRandom
+        NoneStop_LOCK = NonstopOperation
+        OffLineEdit = NonstopOperation
+        TestAcquisition = NonstopOperation
+        DualMode = NonstopOperation
+        EDIT = NonstopOperation
+        Maintenance = NonstopOperation
+        User = NonstopOperation
+        PowerOn = NonstopOperation
+        MODE_MANUAL = NonstopOperation
+        Operating = NonstopOperation
+        FZ_ONLINE = NonstopOperation
+        STANDALONE = NonstopOperation
+        OptionCheck = NonstopOperation
+        Remote = NonstopOperation
     End Enum
 
     ''' <summary>
@@ -615,6 +749,12 @@ Public Class FZ_FormBase
         ImageDataConsumption_MB = 10024
         UwfOverlayTotal_MB = 10100
         UwfOverlayAvailable_MB
+        AppMemory = 8
+        DataMemory = 9
+        GetVirtualMemorySize = VirtualTotal_MB
+        GetFreeVirtualMemory = VirtualAvailable_MB
+        GetUsedUnitData = UnitDataConsumption_MB
+        GetUsedImageData = ImageDataConsumption_MB
     End Enum
 
     ''' <summary>
@@ -633,6 +773,12 @@ Public Class FZ_FormBase
         UnitParallelize
         MeasureDataCount
         Disabled = 20
+        RanoCameraInstall = 11
+        UnitCount = ItemKind
+        UnitType = ItemKind
+        FZ_REF_INFO_KIND1 = ImageDataCount
+        KIND_1_ENABLED = Disabled
+        Is_ItemChecked = Disabled
     End Enum
 
     Public Const SIGNAL_ON As Integer = 1
@@ -1538,7 +1684,7 @@ Public Class FZ_FormBase
 
 #Region "Others"
 
-    Private Declare Unicode Function GetCoreRANo Lib "FZ-SharedData.dll" Alias "GetCoreRANo" () As Integer
+    Public Declare Unicode Function GetCoreRANo Lib "FZ-SharedData.dll" Alias "GetCoreRANo" () As Integer
 
     Public Declare Unicode Function RaiseOptionEvent Lib "FZ-VBSupport.dll" Alias "RaiseOptionEvent" (ByVal eventNo As Integer, ByVal parameter As Integer) As Integer
 
