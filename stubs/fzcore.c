@@ -14,6 +14,7 @@
 #include <string.h>
 #include <strings.h>
 #include <sys/sysinfo.h>
+#include <sys/utsname.h>
 #include <sys/wait.h>
 #include <time.h>
 #include <unistd.h>
@@ -368,12 +369,24 @@ API int _GetLanguageString1(void *commData) { return release(commData); }
 
 API int GetOperatingMode2(void) { return 0; }
 
+/* A controller (not the PC simulator) with no camera connected, on this machine. Kinds as
+ * FZ_FormBase.SystemInfoKind numbers them. */
 API int GetSystemInfo2(int kind)
 {
+    struct utsname un;
+    int major = 0, minor = 0;
+    if (uname(&un) == 0) sscanf(un.release, "%d.%d", &major, &minor);
     switch (kind) {
-    case 2: return (int)(sysconf(_SC_PHYS_PAGES) / 1024 * sysconf(_SC_PAGESIZE) / 1024);
-    case 22: return (int)sizeof(void *) * 8;
-    default: return 0;
+    case 2: return (int)(sysconf(_SC_PHYS_PAGES) / 1024 * sysconf(_SC_PAGESIZE) / 1024); /* SystemMemorySize, MB */
+    case 4: return 0;       /* ControllerModel (DeviceType, PlayAppType, ...): a controller, not -1 (PC) */
+    case 5: return 0;       /* CameraType: digital */
+    case 6: return 1;       /* OsType: the controller's own, not 0 (a PC) */
+    case 20: return major;  /* osMajorVersion */
+    case 21: return minor;  /* osMinorVersion */
+    case 22: return (int)sizeof(void *) * 8; /* osBitNumber */
+    case 103: return -1;    /* SYSINFO_AUTOEXECMODE: none */
+    case 105: return 1;     /* HasFileSystem */
+    default: return 0;      /* no camera (MaxCameraCount, MaxHdrCameraNum), versions, options off */
     }
 }
 
