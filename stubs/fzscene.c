@@ -492,7 +492,7 @@ API int GetUnitTitleAndItemIdentEx2(void *data) { low_free(data); return FZ_OK; 
 
 /* ---- figures and models: @figure<n> = comma-separated integers ---- */
 
-#define FIGURE_INTS 16384
+#define FIGURE_INTS 65536
 #define UNSET 0x7A5A3C1E
 
 API void *SetUnitFigure0(int *commDataOffset)
