@@ -16,6 +16,8 @@ Public Class UnitDataListView
         SETORGET
         MACROREFVALUE
         CUSTOMDIALOG
+        ' the user dialog's data picker names its search so
+        AFTER_UNIT = CUSTOMDIALOG
     End Enum
 
     Private _searchType As SEARCH_TYPE = SEARCH_TYPE.NONE   ' データ検索方法

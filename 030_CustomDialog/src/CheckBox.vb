@@ -89,7 +89,7 @@ Public Class CheckBox
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function SetData() As Boolean
-        Dim linkinfo As GUIDataLinkInfo = Me.CreateLinkInfo(DataIndex.Main)
+        Dim linkinfo As DataLinkInfo = Me.CreateLinkInfo(DataIndex.Main)
         ' Writes the control's Value, not the Checked flag, to the main link.
         Return SetDoubleValue(linkinfo, CDbl(CheckBoxEx.Value))
     End Function
@@ -100,7 +100,7 @@ Public Class CheckBox
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function GetData() As Boolean
-        Dim linkinfo As GUIDataLinkInfo = Me.CreateLinkInfo(DataIndex.Main)
+        Dim linkinfo As DataLinkInfo = Me.CreateLinkInfo(DataIndex.Main)
         Dim valu As Double = GetDoubleValue(linkinfo)
         ' Only exactly 0 or 1 change the check box. Any other value, such as 2 or 0.5, leaves the
         ' current state as it is, and the method still returns True.

@@ -61,7 +61,7 @@ Partial Public Class ClassificationModelForm
 
         m_dialogID = dialogId
         'まず現在のシーン番号を取得しておく
-        m_initialCurrentScnNo = FZ_PanDAForm.GetSceneNo()
+        m_initialCurrentScnNo = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo()
 
         'XMLファイルのパスが指定されている場合、インポート可否を判断する
         Dim sceneNo As Integer
@@ -76,9 +76,9 @@ Partial Public Class ClassificationModelForm
                     ' A bare file name, with no backslash, is looked up in DialogGallery under the
                     ' standard path.
                     If (importFilePath.IndexOf("\") = -1) Then   'PanDAダイアログから選択された場合
-                        filePath = IO.Path.Combine(IO.Path.Combine(FZ_FormBase.GetFzPath(FZ_FormBase.FzPathKind.STD_PATH), "DialogGallery"), importFilePath)
+                        filePath = IO.Path.Combine(IO.Path.Combine(FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.STD_PATH), "DialogGallery"), importFilePath)
                     Else    'ダイアログギャラリーから選択された場合
-                        filePath = IO.Path.Combine(FZ_FormBase.GetFzPath(SELECTMODEL_DIVISION), importFilePath)
+                        filePath = IO.Path.Combine(FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.AbsolutePath), importFilePath)
                     End If
                     Dim serializerSource As Serializer = New Serializer(filePath, "CustomDialog", True) 'ボタン配置を追加したいSerializerをnewする
                     Me.Serializer.ImportElements(serializerSource, "Dialog_ExportedDialog", Me.Serializer, "Dialog_" & dialogId)
@@ -116,7 +116,7 @@ Partial Public Class ClassificationModelForm
         Me.InitializeComponent()
 
         'まず現在のシーン番号を取得しておく
-        m_initialCurrentScnNo = FZ_PanDAForm.GetSceneNo()
+        m_initialCurrentScnNo = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo()
 
         'XMLファイルのパスが存在しない場合はデフォルト（New直後）の状態とする
         '(二通り：*パーツ登録ダイアログを新規に作成した場合　、*FigureList格納先のDialosgGalleryを開いた場合 )
@@ -138,7 +138,7 @@ Partial Public Class ClassificationModelForm
         Me.lblDialogKindName.Text = Common.GetDialogKindName(DIALOG_TYPE.ClassificationModel)
         'シーンNoの取得、表示(初期化)
         If sceneNo < 0 Then
-            m_sceneNo = FZ_PanDAForm.GetSceneNo()
+            m_sceneNo = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo()
         Else
             m_sceneNo = sceneNo
         End If
@@ -147,7 +147,7 @@ Partial Public Class ClassificationModelForm
         ' construction.
         If m_sceneNo <> m_initialCurrentScnNo AndAlso m_sceneNo >= 0 Then
             '初期アクティブシーンと指定したシーンが異なるならば、切り替える
-            FZ_PanDAForm.ChangeScene(m_sceneNo)
+            FZ_PanDAForm.FZ_PanDAForm.ChangeScene(m_sceneNo)
         End If
 
         'ユニットＮｏの取得、表示（初期化）
@@ -184,7 +184,7 @@ Partial Public Class ClassificationModelForm
     ''' 　パーツ登録ダイアログは表示位置情報を記憶しない。（常に、座標 [0,0]で表示する)<br/>
     ''' 　パーツ登録ダイアログから呼び出された関連ダイアログはパーツ登録ダイアログと同一のシーケンスで開かれる為、必ずしも [0,0]で表示されないため、ルーチンを記述する。
     ''' </remarks>
-    Public Sub ResizeDialog() Implements ICustomForm.ResizeDialog
+    Public Sub ResizeDialog()
         ' The stored position is used only if it fits on screen. Otherwise the form keeps its
         ' current location.
         If Common.IsInScreen(New Point(LocationX, LocationY), Me.Size) Then
@@ -369,7 +369,7 @@ Partial Public Class ClassificationModelForm
         SetProperty("DialogResult", 1)
         ' Only a modeless dialog starts a measurement on OK.
         If Me.DialogType = CustomDialog.DialogType.Modeless Then
-            FZ_PanDAForm.MeasureStart()
+            FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
         End If
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK

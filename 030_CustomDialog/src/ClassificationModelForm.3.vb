@@ -43,7 +43,7 @@ Partial Public Class ClassificationModelForm
         If Not flag Then
             figsetTarget.FigureKind = kind
             figsetTarget.SetFigureData(buf)
-            MessageDialog.Show(Me, message, GetText("ErrorTitle"), IsTopMost(Me.Handle))
+            FZ_CustomControl.MessageDialog.Show(Me, message, GetText("ErrorTitle"), IsTopMost(Me.Handle))
         End If
     End Sub
     '追加、削除、位置移動を行うとチェックを掛ける

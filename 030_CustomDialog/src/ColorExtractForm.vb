@@ -236,7 +236,7 @@ Partial Public Class ColorExtractForm
 
         If Not CheckUnitExist(m_sceneNo, m_unitNo, unitIdent) Then
             ' ユニットの存在チェック
-            MessageDialog.Show(Me, _
+            FZ_CustomControl.MessageDialog.Show(Me, _
                              GetText("ErrorProcItem"), _
                              GetText("ErrorTitle"), _
                              IsTopMost(Me.Handle))
@@ -478,7 +478,7 @@ Partial Public Class ColorExtractForm
                     colorSet.GB = CInt(CLng(extractGreenValue) And 255L)
 
                 ElseIf setDiagnosisCode = RetCode.SYSERR_OPENFILE Then
-                    MessageDialog.Show(GetText("Message6"), GetText("ErrorTitle"), MessageBoxButtons.OK)
+                    FZ_CustomControl.MessageDialog.Show(GetText("Message6"), GetText("ErrorTitle"), MessageBoxButtons.OK)
                 End If
             End If
         End If
@@ -823,7 +823,7 @@ Partial Public Class ColorExtractForm
     ''' プロパティ
     ''' </summary>
     ''' <remarks></remarks>
-    Public Shadows Property CustomDialogResult() As Integer Implements ICustomForm.DialogResult
+    Public Shadows Property CustomDialogResult() As Integer Implements ICustomForm.CustomDialogResult
         Get
             Return m_dialogResult
         End Get

@@ -82,8 +82,8 @@ Module Common
     Private Const WS_EX_TOPMOST As Integer = &H8
 #End Region
 #Region "コントロールの枠表示関連処理"
-    Private hLine(2) As Label
-    Private vLine(2) As Label
+    Private hLine(2) As System.Windows.Forms.Label
+    Private vLine(2) As System.Windows.Forms.Label
     Private _ShowRect As Boolean = False
     Private _container As System.Windows.Forms.Control = Nothing
 #End Region
@@ -605,10 +605,10 @@ Module Common
         ' those use the labels and container set here. Each edge is a 1-pixel Label with a
         ' RosyBrown background.
         _container = Container
-        hLine(0) = New Label
-        hLine(1) = New Label
-        vLine(0) = New Label
-        vLine(1) = New Label
+        hLine(0) = New System.Windows.Forms.Label
+        hLine(1) = New System.Windows.Forms.Label
+        vLine(0) = New System.Windows.Forms.Label
+        vLine(1) = New System.Windows.Forms.Label
 
         hLine(0).Size = New Size(0, 1)
         hLine(1).Size = New Size(0, 1)

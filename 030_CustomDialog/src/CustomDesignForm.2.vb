@@ -752,7 +752,7 @@ Partial Public Class CustomDesignForm
             ' Without Ctrl or Shift, only the clicked part stays selected and Focused. Parts are
             ' matched by Name, so names must be unique on a page. lvIndex advances for every
             ' control, which keeps it aligned with the list rows.
-            For Each cntrl As Control In TabControl.TabPages(selectedTabIndex).Controls
+            For Each cntrl As System.Windows.Forms.Control In TabControl.TabPages(selectedTabIndex).Controls
                 ' Only controls whose direct base type is FormParts_Base are updated. A control
                 ' that derives from it through another class is skipped here but still counts for
                 ' lvIndex.
@@ -805,7 +805,7 @@ Partial Public Class CustomDesignForm
             ' TabPage情報
             Serializer.SetValue(fullCate & tabPage.Name, "Name", GetType(String), tabPage.Name)
             Serializer.SetValue(fullCate & tabPage.Name, "Size", GetType(Size), tabPage.Size)
-            For Each Control As Control In tabPage.Controls
+            For Each Control As System.Windows.Forms.Control In tabPage.Controls
                 If Not TypeOf Control Is FormParts_Base Then
                     Continue For
                 End If

@@ -47,7 +47,6 @@ Partial Public Class CustomDesignForm
     ''' </summary>
     Private intDialogMode As Integer = -1 '表示モード'
 
-    Public Property EditMode As MODE
 
 #End Region
 

@@ -306,7 +306,7 @@ Public Class CustomForm
         If Me.DataSetMode = DataSetMode.MeasureStop Then
             Dim ret As RetCode = MeasureStop(0)
             If ret <> RetCode.NORMAL Then
-                MessageDialog.Show(Me, GetText("MessageMeasureStop"), GetText("ErrorTitle"), Common.IsTopMost(Me.Handle))
+                FZ_CustomControl.MessageDialog.Show(Me, GetText("MessageMeasureStop"), GetText("ErrorTitle"), Common.IsTopMost(Me.Handle))
                 Return
             End If
         End If
@@ -337,7 +337,7 @@ Public Class CustomForm
         Next
         If errCnt > 0 Then
             message &= GetText("SettingFailed")
-            MessageDialog.Show(Me, message, GetText("DialogPreview"), Common.IsTopMost(Me.Handle))
+            FZ_CustomControl.MessageDialog.Show(Me, message, GetText("DialogPreview"), Common.IsTopMost(Me.Handle))
         End If
 
         '計測条件変更時計測再開
@@ -444,7 +444,7 @@ Public Class CustomForm
                 If Me.DataSetMode = DataSetMode.MeasureStop Then
                     Dim ret As RetCode = MeasureStop(0)
                     If ret <> RetCode.NORMAL Then
-                        MessageDialog.Show(Me, GetText("MessageMeasureStop"), GetText("ErrorTitle"), Common.IsTopMost(Me.Handle))
+                        FZ_CustomControl.MessageDialog.Show(Me, GetText("MessageMeasureStop"), GetText("ErrorTitle"), Common.IsTopMost(Me.Handle))
                         Return
                     End If
                 End If
@@ -829,7 +829,7 @@ Public Class CustomForm
     Private Function IsExistsDialogID(ByVal dialogId As String) As Boolean
 
         If Me.Serializer.ElementExist("Dialog_" & dialogId) = False Then
-            MessageDialog.Show(Me, GetText("ErrorDialog1") & vbCrLf & GetText("ErrorDialog2"), GetText("ErrorTitle"), Common.IsTopMost(Me.Handle))
+            FZ_CustomControl.MessageDialog.Show(Me, GetText("ErrorDialog1") & vbCrLf & GetText("ErrorDialog2"), GetText("ErrorTitle"), Common.IsTopMost(Me.Handle))
             Return False
         End If
 
@@ -845,7 +845,7 @@ Public Class CustomForm
                 dialogPath = System.IO.Path.Combine(FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.MLIB), dialogFile)
             End If
             If (FZ_FormBase.FZ_FormBase.IsExistFile(dialogPath) = 0) Then
-                MessageDialog.Show(Me, GetText("ErrorDialog3").Replace(";", vbCrLf), GetText("ErrorTitle"), Common.IsTopMost(Me.Handle))
+                FZ_CustomControl.MessageDialog.Show(Me, GetText("ErrorDialog3").Replace(";", vbCrLf), GetText("ErrorTitle"), Common.IsTopMost(Me.Handle))
 
                 FZ_FormBase.FZ_FormBase.SetDialogData(dialogId, "DialogResult", -1)
                 Return False
@@ -955,7 +955,7 @@ Public Class CustomForm
     End Sub
 
 
-    Public ReadOnly Property [Error]() As Boolean
+    Public ReadOnly Property [Error]() As Boolean Implements ICustomForm.Error
         Get
             Return m_errFlag
         End Get
@@ -1043,7 +1043,7 @@ Public Class CustomForm
     ''' <summary>
     ''' 外部ダイアログデータ反映(プロパティ名「DialogResult」)
     ''' </summary>
-    Public Property CustomDialogResult() As Integer Implements ICustomForm.DialogResult
+    Public Property CustomDialogResult() As Integer Implements ICustomForm.CustomDialogResult
         Get
             Return m_dialogResult
         End Get
@@ -1052,7 +1052,7 @@ Public Class CustomForm
         End Set
     End Property
 
-    Public Sub SetResizeMode(ByVal value As Boolean) Implements ICustomForm.SetResizeMode
+    Public Sub SetResizeMode(ByVal value As Boolean)
         ' The outer size is restored after the border style change.
         Dim backupSize As Size = Me.Size
         If (value) Then

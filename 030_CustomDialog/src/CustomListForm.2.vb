@@ -57,7 +57,7 @@ Partial Public Class CustomListForm
             'エラーメッセージを出して終了
             Dim title As String = Me.GetText("ErrorTitle")
             Dim msg As String = Me.GetText("ErrorMemory")
-            MessageDialog.Show(msg, title)
+            FZ_CustomControl.MessageDialog.Show(msg, title)
             ' err_Flag records the failure. The constructor stops here, and the rest of its setup
             ' is skipped.
             err_Flag = True
@@ -121,7 +121,7 @@ Partial Public Class CustomListForm
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         If flagDataChanged Then
             ' Confirmation is asked only when something has changed.
-            If MessageDialog.Show(Me.GetText("DialogIfExit"), _
+            If FZ_CustomControl.MessageDialog.Show(Me.GetText("DialogIfExit"), _
                 Me.GetText("DialogList"), MessageBoxButtons.OKCancel) <> Windows.Forms.DialogResult.OK Then
                 Return
             End If
@@ -326,7 +326,7 @@ Partial Public Class CustomListForm
                 Catch ex As Exception
                     Dim Title As String = Me.GetText("ErrorTitle")
                     Dim Msg As String = Me.GetText("SaveErrorAccess1") + "" + vbCrLf + Me.GetText("SaveErrorAccess2")
-                    MessageDialog.Show(Msg, Title)
+                    FZ_CustomControl.MessageDialog.Show(Msg, Title)
                     Return
                 End Try
             End If

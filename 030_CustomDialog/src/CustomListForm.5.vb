@@ -386,7 +386,7 @@ Partial Public Class CustomListForm
 
             ' The extension check is case-sensitive, so ".DLD" is rejected.
             If Not FileName.EndsWith(".dld") Then
-                MessageDialog.Show(Me, GetText("ErrorXML2"), GetText("ErrorTitle"), False)
+                FZ_CustomControl.MessageDialog.Show(Me, GetText("ErrorXML2"), GetText("ErrorTitle"), False)
                 Return
             End If
 
@@ -395,12 +395,12 @@ Partial Public Class CustomListForm
                 ' reads it again by name.
                 Dim newSerializer As Serializer = New Serializer(FileName, "CustomDialog", True)
                 If newSerializer.errFlag Then
-                    MessageDialog.Show(Me, GetText("ErrorXML2"), GetText("ErrorTitle"), False)
+                    FZ_CustomControl.MessageDialog.Show(Me, GetText("ErrorXML2"), GetText("ErrorTitle"), False)
                     Return
                 End If
                 AddSingleXmlDialogProc(FileName, DIALOG_VERSION.DIALOG_VERSION100, 0)
             Catch ex As Exception
-                MessageDialog.Show(Me, GetText("ErrorXML2"), GetText("ErrorTitle"), False)
+                FZ_CustomControl.MessageDialog.Show(Me, GetText("ErrorXML2"), GetText("ErrorTitle"), False)
                 Return
             End Try
 
@@ -451,7 +451,7 @@ Partial Public Class CustomListForm
                     Dim tt As String = GetText("ErrorTitle")
                     Dim err As String = GetText("SaveErrorAccess1") & vbCrLf & _
                        GetText("SaveErrorAccess2")
-                    MessageDialog.Show(err, tt)
+                    FZ_CustomControl.MessageDialog.Show(err, tt)
                     Return
                 End Try
             Else

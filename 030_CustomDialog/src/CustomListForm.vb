@@ -79,7 +79,7 @@ Partial Public Class CustomListForm
     Dim flagDataChanged As Boolean
 
     'InspectListXMLファイル内に、設定を一時保存するフォルダ名
-    Private tempFolder As String
+    Private tempFolder As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.User_RAMDisk) & "RAMDisk\temp\"
 
     'コピーされたダイアログのビットMAPを格納(ボタンのイメージング用)
     Private tempBMP As System.Drawing.Bitmap

@@ -28,7 +28,7 @@ Public Class DataSetControl
         End If
 
         ' The handle must be open before SetMessageText, which looks up every caption through it.
-        m_hnd = FZ_FormBase.OpenTextData("CustomDialog", 0)
+        m_hnd = FZ_FormBase.FZ_FormBase.OpenTextData("CustomDialog", 0)
 
         ' DropDownList stops typed values that are not in the list.
         cmbDataType.DropDownStyle = ComboBoxStyle.DropDownList
@@ -44,7 +44,7 @@ Public Class DataSetControl
     ''' </summary>
     ''' <param name="ident">識別名</param>
     Private Function GetText(ByVal ident As String) As String
-        Return FZ_FormBase.GetText(m_hnd, ident)
+        Return FZ_FormBase.FZ_FormBase.GetText(m_hnd, ident)
 
     End Function
 

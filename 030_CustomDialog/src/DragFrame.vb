@@ -12,8 +12,8 @@ Public Class DragFrame
     ''' Frame edges: index 0 is the top (hLine) or left (vLine) edge, index 1 the bottom or
     ''' right edge. Each edge is a one-pixel Label placed on the container.
     ''' </summary>
-    Private hLine(2) As Label
-    Private vLine(2) As Label
+    Private hLine(2) As System.Windows.Forms.Label
+    Private vLine(2) As System.Windows.Forms.Label
     ''' <summary>
     ''' True while the edges are shown. It lets ShowFrame raise and reveal them only once per
     ''' drag, and lets HideFrame skip its work when they are already hidden.
@@ -39,10 +39,10 @@ Public Class DragFrame
         ' The container keeps the labels once they are added. This class only moves, resizes,
         ' shows and hides them.
         _container = Container
-        hLine(0) = New Label
-        hLine(1) = New Label
-        vLine(0) = New Label
-        vLine(1) = New Label
+        hLine(0) = New System.Windows.Forms.Label
+        hLine(1) = New System.Windows.Forms.Label
+        vLine(0) = New System.Windows.Forms.Label
+        vLine(1) = New System.Windows.Forms.Label
 
         ' Thickness is fixed at one pixel here. The length along the other axis is set by each
         ' ShowFrame call.
@@ -315,7 +315,7 @@ Public Class NumericBoxFixed
 End Class
 
 Public Class PictureBoxFixed
-    Inherits PictureBox
+    Inherits System.Windows.Forms.PictureBox
 
     Public Shadows ReadOnly Property DataBindings() As ControlBindingsCollection
         Get

@@ -109,7 +109,7 @@ Public Class ItemSettingForm
                 ' The first non-numeric data number aborts the confirm, leaving itemList and
                 ' dataNoList unchanged.
                 If Not IsNumeric(listValue.Items(i).Text) Then
-                    MessageDialog.Show(Me, subForm.GetText("ItemDataError"), subForm.GetText("ItemSetting"), False)
+                    FZ_CustomControl.MessageDialog.Show(Me, subForm.GetText("ItemDataError"), subForm.GetText("ItemSetting"), False)
                     Exit Sub
                 End If
                 itemStr += listDisplayer.Items(i).Text
@@ -127,7 +127,7 @@ Public Class ItemSettingForm
             Me.DialogResult = DialogResult.OK
             Me.Close()
         Else
-            MessageDialog.Show(Me, subForm.GetText("ItemNumError"), subForm.GetText("ItemSetting"), False)
+            FZ_CustomControl.MessageDialog.Show(Me, subForm.GetText("ItemNumError"), subForm.GetText("ItemSetting"), False)
         End If
     End Sub
 
@@ -199,7 +199,7 @@ Public Class ItemSettingForm
         ' Empty text is let through because it deletes the selected row. Non-numeric text is
         ' rejected before the list changes, and the keyboard keeps its text.
         If Not txtDataNo.TextString = "" And Not IsNumeric(txtDataNo.TextString) Then
-            MessageDialog.Show(Me, subForm.GetText("ItemDataError"), subForm.GetText("ItemSetting"), False)
+            FZ_CustomControl.MessageDialog.Show(Me, subForm.GetText("ItemDataError"), subForm.GetText("ItemSetting"), False)
             Exit Sub
         End If
         If listValue.SelectedIndices.Count() Then

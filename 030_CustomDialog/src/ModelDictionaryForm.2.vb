@@ -152,7 +152,7 @@ Partial Public Class ModelDictionaryForm
 
         ' On a missing unit the error is shown and err_Flag set, but the form is still built.
         If CheckUnitExist(m_sceneNo, m_unitNo, "ModelDictionary") = False Then
-            MessageDialog.Show(Me, GetText("ErrorProcItem"), GetText("ErrorTitle"), CBool(IsTopMost(Me.Handle)))
+            FZ_CustomControl.MessageDialog.Show(Me, GetText("ErrorProcItem"), GetText("ErrorTitle"), CBool(IsTopMost(Me.Handle)))
             err_Flag = True
             Return
         End If

@@ -275,7 +275,7 @@ Partial Public Class ModelDictionaryForm : Inherits ProcItemForm.ProcItemForm : 
 
     If check = True Then
       ' 置換が行われた場合は、警告メッセージを表示する
-      MessageDialog.Show(Me, _
+      FZ_CustomControl.MessageDialog.Show(Me, _
                          GetText("err_string0"), _
                          GetText("pnlString"), _
                          IsTopMost(Me.Handle))
@@ -513,7 +513,7 @@ Partial Public Class ModelDictionaryForm : Inherits ProcItemForm.ProcItemForm : 
     If isSame = False Then
       figsetTarget.FigureKind = kind
       figsetTarget.SetFigureData(checkfig)
-      MessageDialog.Show(Me, _
+      FZ_CustomControl.MessageDialog.Show(Me, _
                          message, _
                          GetText("ErrorTitle"), _
                          IsTopMost(Me.Handle))

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On 
 Imports FZ_FormBase
-Imports FZ_PanDAForm
+Imports FZ_PanDAForm.FZ_PanDAForm
 Imports FZ_CustomControl
 Imports UnitDataControl
 Imports VariableManager

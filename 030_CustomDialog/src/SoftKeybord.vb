@@ -262,7 +262,7 @@ Partial Public Class SoftKeybord
                 ' 300-character string keeps its first 255 characters.
                 Case "Value"
                     'value:String
-                    value = Left(CType(value, String), Me.SoftKeyboard1.MaxLength)
+                    value = Strings.Left(CType(value, String), Me.SoftKeyboard1.MaxLength)
                     Me.SoftKeyboard1.TextString = CType(value, String)
 
                 Case "DataType1"

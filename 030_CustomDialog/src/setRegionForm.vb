@@ -197,7 +197,7 @@ Public Class SetRegionForm
         If (Not CheckUnitExist(m_sceneNo, m_unitNo, unitIdent)) Then
             ' err_Flag is set after the message box. The message is shown even when the caller
             ' goes on to check Error.
-            MessageDialog.Show(Me, GetText("ErrorProcItem"), GetText("ErrorTitle"), IsTopMost(Me.Handle))
+            FZ_CustomControl.MessageDialog.Show(Me, GetText("ErrorProcItem"), GetText("ErrorTitle"), IsTopMost(Me.Handle))
             err_Flag = True
             Exit Sub
         End If
@@ -345,7 +345,7 @@ Public Class SetRegionForm
         If Not Rtn Then
             figsetTarget.FigureKind = figKind       '図形の整合が取れていない場合にはRegionの設定に合わせる。
             figsetTarget.SetFigureData(oldfigure)
-            MessageDialog.Show(Me, message, GetText("ErrorTitle"), IsTopMost(Me.Handle))
+            FZ_CustomControl.MessageDialog.Show(Me, message, GetText("ErrorTitle"), IsTopMost(Me.Handle))
         End If
     End Sub
 #End Region
