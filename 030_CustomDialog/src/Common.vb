@@ -831,7 +831,7 @@ Module Common
     Public Function GetSceneTitleWithNo(ByVal sceneNo As Integer) As String
         Dim title As String
         '****************************************************
-        Dim textData As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(TITLE, 0)
+        Dim textData As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(Common.TITLE, 0)
         title = FZ_FormBase.FZ_FormBase.GetText(textData, "CurrentScene")
         FZ_FormBase.FZ_FormBase.CloseTextData(textData)
         ' A negative scene number returns the localized "CurrentScene" text. Otherwise the result

@@ -369,6 +369,9 @@ Partial Public Class CustomListForm
     ''' is absent.
     ''' </summary>
     Private Sub InitControl(Optional ByVal LoadMode As Boolean = False)
+        ' From here on the handlers take the user's changes; the list's first selection shows its
+        ' dialog's properties.
+        slctFlg = True
         If LoadMode Then
             cmbSelectedDialog.Items.Clear()
         End If
