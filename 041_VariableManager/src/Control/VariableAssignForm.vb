@@ -135,6 +135,7 @@ Namespace Control
             lblElement.SetBounds(6, 7, 60, 18)
             txtElement.SetBounds(70, 4, 80, 20)
             lblAssign.SetBounds(160, 7, 340, 18)
+            lblAssign.UseMnemonic = False
             pnlBottom.Controls.AddRange(New System.Windows.Forms.Control() {lblElement, txtElement, lblAssign})
             tsButtons.Dock = DockStyle.Bottom
             tsButtons.GripStyle = ToolStripGripStyle.Hidden

@@ -18,7 +18,8 @@ Namespace Control
             txtVariable.Dock = DockStyle.Fill
             btnSelect.Text = "..."
             btnSelect.Dock = DockStyle.Right
-            btnSelect.Width = 26
+            btnSelect.Width = 30
+            btnSelect.Font = New Font(FontFamily.GenericSansSerif, 6.0!)
             Me.Controls.Add(txtVariable)
             Me.Controls.Add(btnSelect)
             Me.Size = New Size(160, 20)
