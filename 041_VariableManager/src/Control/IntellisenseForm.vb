@@ -74,6 +74,7 @@ Namespace Control
             lblDescription.Dock = DockStyle.Bottom
             lblDescription.Height = 36
             lblDescription.BorderStyle = BorderStyle.FixedSingle
+            lblDescription.UseMnemonic = False
             Me.Controls.Add(lstWords)
             Me.Controls.Add(lblDescription)
             Me.FormBorderStyle = FormBorderStyle.None
