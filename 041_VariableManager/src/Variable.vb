@@ -176,7 +176,7 @@ Public Class Variable
         Return m_api.ScopeIdent & "." & DataText(elem)
     End Function
 
-    ''' <summary>The CSV line of the definition (ident, size, comment) as the host keeps it.</summary>
+    ''' <summary>The CSV entry of the definition (ident,size,comment) as the host keeps it.</summary>
     Friend Function DefinitionText() As String
         Return CsvText.Join(New String() {m_ident, m_size.ToString(), m_comment})
     End Function

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The variables defined in one scope. The definitions are kept in the scope's own data under
-''' "VariableList", one CSV line (ident, size, comment) each, so they go with the scene or the
-''' system settings. The values are the scope's data named by the idents.
+''' "VariableList", one CSV entry (ident,size,comment) each, separated by ";", so they go with the
+''' scene or the system settings. The values are the scope's data named by the idents.
 ''' </summary>
 Public Class VariableManager
 
@@ -33,8 +33,8 @@ Public Class VariableManager
             Dim list As New List(Of Variable)
             Dim text As String = ""
             If m_api.GetData(LIST_IDENT, text) <> 0 Then Return list.ToArray()
-            For Each line As String In Split(text, vbLf)
-                Dim f() As String = CsvText.Split(line.TrimEnd(vbCr))
+            For Each entry As String In CsvText.SplitEntries(text)
+                Dim f() As String = CsvText.Split(entry)
                 If f.Length = 0 OrElse f(0).Trim() = "" Then Continue For
                 Dim size As Integer = 0
                 If f.Length > 1 AndAlso IsNumeric(f(1)) Then size = CInt(f(1))
@@ -108,7 +108,7 @@ Public Class VariableManager
             For Each var As Variable In defs
                 lines.Add(var.DefinitionText())
             Next
-            If m_api.SetData(LIST_IDENT, String.Join(vbLf, lines.ToArray())) <> 0 Then Return False
+            If m_api.SetData(LIST_IDENT, String.Join(";", lines.ToArray())) <> 0 Then Return False
             For Each v() As String In values
                 If m_api.SetData(v(0), v(1)) <> 0 Then Return False
             Next
@@ -126,19 +126,36 @@ Public Class VariableManager
 
 End Class
 
-''' <summary>Fields of one CSV line: comma separated, quoted when they hold a comma or a quote.</summary>
+''' <summary>Fields of one CSV line: comma separated, quoted when they hold a separator or a quote.</summary>
 Friend Class CsvText
 
     Public Shared Function Join(ByVal fields() As String) As String
         Dim parts As New List(Of String)
         For Each f As String In fields
             f = If(f, "")
-            If f.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            If f.IndexOfAny(New Char() {","c, ";"c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
                 f = """" & f.Replace("""", """""") & """"
             End If
             parts.Add(f)
         Next
         Return String.Join(",", parts.ToArray())
+    End Function
+
+    ''' <summary>The ";"-separated entries of a text, quotes kept; a ";" inside quotes stays in its entry.</summary>
+    Public Shared Function SplitEntries(ByVal text As String) As String()
+        Dim entries As New List(Of String)
+        Dim start As Integer = 0
+        Dim quoted As Boolean = False
+        For i As Integer = 0 To text.Length - 1
+            If text(i) = """"c Then
+                quoted = Not quoted
+            ElseIf text(i) = ";"c AndAlso Not quoted Then
+                entries.Add(text.Substring(start, i - start))
+                start = i + 1
+            End If
+        Next
+        entries.Add(text.Substring(start))
+        Return entries.ToArray()
     End Function
 
     Public Shared Function Split(ByVal line As String) As String()
