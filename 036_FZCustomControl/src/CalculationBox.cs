@@ -1,8 +1,8 @@
+using FZ_ToolXP = FZ_CustomControl;
 using System;
 using System.Drawing;
 using System.ComponentModel;
 using System.Windows.Forms;
-using FZ_DefineXP;
 
 namespace FZ_CustomControl
 {

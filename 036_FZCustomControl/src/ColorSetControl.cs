@@ -6,7 +6,6 @@ using System.Drawing.Drawing2D;
 
 
 using FZ_FormBase;
-using XP_PanDA;
 
 namespace FZ_CustomControl
 {

@@ -33,7 +33,18 @@ namespace FZ_CustomControl
     public enum ARRAYSTYLE
     {
         Horizontal,
-        Vertical
+        Vertical,
+        // Names the designers use: side by side ...
+        ADJUST_STOP = Horizontal, ARRAY_1D = Horizontal, ARRAY_AND = Horizontal, ARRAY_OR = Horizontal,
+        BIT = Horizontal, Coincide = Horizontal, DECIMAL = Horizontal, DEFAULT = Horizontal,
+        FREE = Horizontal, Frequent = Horizontal, LEFT = Horizontal, LINEAR = Horizontal,
+        LinearUpDown = Horizontal, MAN = Horizontal, Measurement = Horizontal, MINUS_PLUS = Horizontal,
+        MODE_NUMUPDOWN = Horizontal, NONE = Horizontal, NORMAL = Horizontal, NOTSUPPORT = Horizontal,
+        OFF = Horizontal, Rare = Horizontal, RIGHT_TOP = Horizontal, ROW_NUM_WIDTH = Horizontal,
+        S = Horizontal, SYSTEM = Horizontal, Up = Horizontal, Value = Horizontal, XY = Horizontal, Z = Horizontal,
+        // ... and one above the other.
+        Down = Vertical, ENCODER = Vertical, ON = Vertical, RIGHT = Vertical, RIGHT_BOTTOM = Vertical,
+        VerticalArrayStyle = Vertical
     }
 
     public struct BOX
@@ -47,7 +58,21 @@ namespace FZ_CustomControl
     public enum ButtonStyle
     {
         Push,
-        DropDown
+        DropDown,
+        // Names the designers use for a push button.
+        Blue = Push, BorderButton = Push, BUTTON = Push, Button_Normal = Push, ButtonCard = Push,
+        ButtonStandard = Push, ButtonStyle1 = Push, Change = Push, ChccButtonStyle = Push, COMMAND = Push,
+        Confirm = Push, Custom = Push, Default = Push, DefaultStyle = Push, down = Push, first = Push,
+        FIX = Push, Flat = Push, FlatStyle = Push, Gloss = Push, GroupHead = Push, IMAGE = Push,
+        IMAGE_STYLE = Push, ImageButton = Push, ImageChange = Push, ImageEnable = Push, ImageLeft = Push,
+        ImageOnly = Push, InitialValue = Push, Latch = Push, M_CLASSIC = Push, Momentary = Push,
+        NONE = Push, NORMAL = Push, NORMAL_STYLE = Push, NORMAL_TYPE = Push, NORMALBUTTON = Push,
+        ON_OFF_BUTTON = Push, ONOFF = Push, OnOffSwitch = Push, PLASTIC = Push, Play = Push,
+        PUSH_BUTTON_STYLE = Push, PushButton = Push, PUSHMOMENT = Push, RAISED = Push,
+        RectangularButton = Push, SEQIMAGE = Push, SINGLECLICK_SWITCH = Push, Small = Push,
+        SquareButton = Push, Standard = Push, StandardButton = Push, StateButton = Push,
+        SwitchButton = Push, teLarge = Push, Textbutton = Push, TextStyle = Push, Toggle = Push,
+        TriState = Push, TypeA = Push, TypeNormal = Push
     }
 
     public struct CIRCLE
@@ -68,7 +93,8 @@ namespace FZ_CustomControl
     public enum ColorMode
     {
         RGB,
-        HSV
+        HSV,
+        ADAPTIVE
     }
 
     public struct CROSS
@@ -83,13 +109,32 @@ namespace FZ_CustomControl
         UnitData,
         SceneData,
         SystemData,
-        UnitData_unset
+        UnitData_unset,
+        // Names the designers use for a control bound to no data ...
+        _NODATA = None, ALPHANUMERIC = None, ANALOG = None, AREA_UNDEFINED = None, ASCII = None,
+        Base = None, BOOL_TYPE = None, BRESULT = None, C_NUM = None, CHAR = None, DATA_BIT = None,
+        DATA_BITNORMAL = None, DATA_NONE = None, DATA_STRING = None, DataNone = None, DefaultType = None,
+        DINT = None, DOUBLE = None, DOUBLEVALUE = None, DT_DOUBLE = None, DT_NONE = None,
+        DT_UNDEFINE = None, DTYPE_BOOL = None, ELEMENT = None, EnumData = None, Figure = None,
+        Int32 = None, intData = None, IntegerType = None, INTHREE = None, INVALUE = None, LOCAL = None,
+        LONG_TYPE = None, LOT = None, NO_SET = None, NO_USE = None, NON = None, Normal = None,
+        NOTDATA = None, Nothing = None, NULL = None, NUM_STATE = None, NUMERIC = None, Numerical = None,
+        OPERATION = None, Read = None, REGISTER = None, SHORT_1 = None, String = None,
+        SYSTEM_ALM_COM = None, TYPE_BIN_16 = None, TYPE_BYTE = None, TYPE_DIGIT = None,
+        TYPE_DOUBLE = None, TYPE_GENERAL = None, Undefined = None, unknown = None, Word = None,
+        YHDOUBLEVAL = None, YHSTR = None,
+        // ... and for a control bound to an item of its unit.
+        BIT = UnitData, BITDATA = UnitData, BOOL = UnitData, CHAR_1 = UnitData, DT_LONG = UnitData,
+        DwordHex = UnitData, FLOAT = UnitData, I2 = UnitData, INT = UnitData, INTEGER = UnitData,
+        K_LONG = UnitData, REAL = UnitData, SHORT_8 = UnitData, STAGE = UnitData, SUB = UnitData,
+        TYPE_DWORD = UnitData, TYPE_INTEGER = UnitData, TYPE_STRING = UnitData, VALUE = UnitData
     }
 
     public enum DRAW_MODE
     {
         OR,
-        NOT
+        NOT,
+        DM_OR = OR, DM_NOT = NOT, DRAW_WIDTH = OR, FIXED = OR, LINE = OR
     }
 
     /// <summary>
@@ -109,7 +154,8 @@ namespace FZ_CustomControl
     {
         Center,
         Stretch,
-        Tile
+        Tile,
+        IMAGE = Center, Normal = Center, DRAWMODE_RESIZE = Stretch, FillPlus = Stretch, Strech = Stretch
     }
 
     public struct ELLIPSE
@@ -137,7 +183,17 @@ namespace FZ_CustomControl
         CIRCLEW = 64,
         ARC     = 128,
         ARCW    = 256,
-        POLYGON = 512
+        POLYGON = 512,
+        FIG_MATCHING_GRID_LINE = 1024,
+        FIG_CF_CROSS_LINE = 2048,
+        FIG_CF_ENLARGE_CROSS_LINE = 4096,
+        FIG_CF_CIRCLE = 8192,
+        // The same kinds under the names other parts use.
+        FIG_UNDEFINED = NOTHING, FT_NOTHING = NOTHING, FIG_CROSS_LINE = CROSS, FT_CROSS = CROSS,
+        FIG_LINE = LINE, FT_LINE = LINE, FT_LINEW = LINEW, FIG_BOX = BOX, FT_BOX = BOX,
+        FT_RECTANGLE = BOX, FIG_OVAL = ELLIPSE, FT_ELLIPSE = ELLIPSE, FIG_CIRCLE = CIRCLE,
+        FT_CIRCLE = CIRCLE, FT_CIRCLEW = CIRCLEW, FT_ARC = ARC, FT_ARCW = ARCW, FIG_POLYGON = POLYGON,
+        FT_POLYGON = POLYGON, RECTANGLE4 = POLYGON
     }
 
     public enum FigEditMode
@@ -146,7 +202,13 @@ namespace FZ_CustomControl
         /// EDIT is 1 and VIEW is 0, so a default value of this type is VIEW.
         /// </summary>
         EDIT = 1,
-        VIEW = 0
+        VIEW = 0,
+        /// <summary>Editing the numbers of a figure (not on the image).</summary>
+        EditDetail = 2,
+        // The same modes under the names other parts use.
+        NONEDIT = VIEW, Non = VIEW, NOT_EDIT = VIEW, FigureNon = VIEW, fig_hidden = VIEW,
+        EditFigure = EDIT, Regist = EDIT, Selecting = EDIT, EditClick = EDIT, EDIT_MODE_ORIGINAL = EDIT,
+        modeImage = EDIT
     }        
 
     internal struct FolderIconImage
@@ -255,6 +317,9 @@ namespace FZ_CustomControl
         BottomLeft,
         BottomCenter,
         BottomRight,
+        ALIGN_LEFT_TOP = TopLeft, ALIGN_CENTER_TOP = TopCenter, CENTER = TopCenter,
+        ALIGN_RIGHT_TOP = TopRight, ALIGN_LEFT_BOTTOM = BottomLeft, ALIGN_CENTER_BOTTOM = BottomCenter,
+        ALIGN_RIGHT_BOTTOM = BottomRight
     }
 
     [Flags]
@@ -266,5 +331,60 @@ namespace FZ_CustomControl
         TreeViewDisable = 8,
         IconButtonDisable = 16,
         NGUnitSearchEnabled = 32
+    }
+
+    /// <summary>How FigureSetControl makes a circle.</summary>
+    public enum CIRCLEMODE
+    {
+        /// <summary>A circle by centre and radius.</summary>
+        NORMAL = 0,
+        /// <summary>An arc.</summary>
+        Arc = 1,
+        /// <summary>A circle with a width (a ring).</summary>
+        TOLERANCE_NORMAL = 2,
+        /// <summary>Any of them.</summary>
+        AnyCircle = 3,
+        CENTER_RADIUS = NORMAL
+    }
+
+    public enum CircleState
+    {
+        RIM = CIRCLEMODE.TOLERANCE_NORMAL
+    }
+
+    /// <summary>The kinds of figure FigureSetControl offers (the FIG_TYPE bits).</summary>
+    [Flags]
+    public enum FIGUREKIND
+    {
+        POINT = FIG_TYPE.CROSS,
+        LINE = FIG_TYPE.LINE,
+        LINEW = FIG_TYPE.LINEW,
+        BOX = FIG_TYPE.BOX,
+        ELLIPSE = FIG_TYPE.ELLIPSE,
+        Circle = FIG_TYPE.CIRCLE,
+        CIRCLEW = FIG_TYPE.CIRCLEW,
+        ARC = FIG_TYPE.ARC,
+        ARCW = FIG_TYPE.ARCW,
+        POLYGON = FIG_TYPE.POLYGON,
+        /// <summary>The region figures: box, ellipse, ring and polygon.</summary>
+        REGION = BOX | ELLIPSE | CIRCLEW | POLYGON,
+        All = 1023
+    }
+
+    [Flags]
+    public enum FigureKindFlags
+    {
+        All = FIGUREKIND.All
+    }
+
+    /// <summary>The bit of the host's operation-disabled flags that locks the jump to the parameter list.</summary>
+    internal enum OPERATION
+    {
+        DISABLED_PARAM_REFER = 4
+    }
+
+    internal enum DISABLE_KIND
+    {
+        EXT = OPERATION.DISABLED_PARAM_REFER
     }
 }

@@ -613,7 +613,7 @@ namespace FZ_CustomControl
                 {
                     // .BFZ and .JFZ names are checked as directories and every other name as a
                     // file. In both cases the path is resolved under the registered-image path.
-                    if (FZ_FormBase.FZ_FormBase.IsExistDirectory(Path.Combine(SharedClass.GetRegisteredImagePath(), skFile.TextString)) == 0)
+                    if (FormBaseApi.IsExistDirectory(Path.Combine(SharedClass.GetRegisteredImagePath(), skFile.TextString)) == 0)
                     {
                         MessageDialog.Show(ControlBase.GetControlText("FILEEX_FILENAMEERR"), ControlBase.GetControlText("MBOX_ERROR"));
                         return;
@@ -621,7 +621,7 @@ namespace FZ_CustomControl
                 }
                 else
                 {
-                    if (FZ_FormBase.FZ_FormBase.IsExistFile(Path.Combine(SharedClass.GetRegisteredImagePath(), skFile.TextString)) == 0)
+                    if (FormBaseApi.IsExistFile(Path.Combine(SharedClass.GetRegisteredImagePath(), skFile.TextString)) == 0)
                     {
                         MessageDialog.Show(ControlBase.GetControlText("FILEEX_FILENAMEERR"), ControlBase.GetControlText("MBOX_ERROR"));
                         return;
@@ -637,7 +637,7 @@ namespace FZ_CustomControl
                 // is pressed in open mode.
                 if (Path.GetExtension(skFile.TextString).ToUpper() == ".BFZ" || Path.GetExtension(skFile.TextString).ToUpper() == ".JFZ")
                 {
-                    if (FZ_FormBase.FZ_FormBase.IsExistDirectory(Path.Combine(AbsolutePath, skFile.TextString)) == 0)
+                    if (FormBaseApi.IsExistDirectory(Path.Combine(AbsolutePath, skFile.TextString)) == 0)
                     {
                         MessageDialog.Show(ControlBase.GetControlText("FILEEX_FILENAMEERR"), ControlBase.GetControlText("MBOX_ERROR"));
                         return;
@@ -645,7 +645,7 @@ namespace FZ_CustomControl
                 }
                 else
                 {
-                    if (FZ_FormBase.FZ_FormBase.IsExistFile(Path.Combine(AbsolutePath, skFile.TextString)) == 0)
+                    if (FormBaseApi.IsExistFile(Path.Combine(AbsolutePath, skFile.TextString)) == 0)
                     {
                         MessageDialog.Show(ControlBase.GetControlText("FILEEX_FILENAMEERR"), ControlBase.GetControlText("MBOX_ERROR"));
                         return;
@@ -894,7 +894,7 @@ namespace FZ_CustomControl
                     {
                         new_name = keyboard.TextString;
                         // An existing target name is refused before anything is renamed.
-                        if (FZ_FormBase.FZ_FormBase.IsExistDirectory(FileControl.AddYenMark(current_folder) + new_name) != 0)
+                        if (FormBaseApi.IsExistDirectory(FileControl.AddYenMark(current_folder) + new_name) != 0)
                         {
                             MessageDialog.Show(ControlBase.GetControlText("FLDEX_RENAMEERR"), ControlBase.GetControlText("FILEEX_RENAME"));
                             return;
@@ -908,7 +908,7 @@ namespace FZ_CustomControl
                     else
                     {
                         new_name = keyboard.TextString + ext;
-                        if (FZ_FormBase.FZ_FormBase.IsExistFile(FileControl.AddYenMark(current_folder) + new_name) != 0)
+                        if (FormBaseApi.IsExistFile(FileControl.AddYenMark(current_folder) + new_name) != 0)
                         {
                             MessageDialog.Show(ControlBase.GetControlText("FILEEX_RENAMEERR"), ControlBase.GetControlText("FILEEX_RENAME"));
                             return;
@@ -923,7 +923,7 @@ namespace FZ_CustomControl
                     // Otherwise the list is left as it was.
                     if (isDir)
                     {
-                        if (FZ_FormBase.FZ_FormBase.IsExistDirectory(FileControl.AddYenMark(current_folder) + new_name) != 0)
+                        if (FormBaseApi.IsExistDirectory(FileControl.AddYenMark(current_folder) + new_name) != 0)
                         {
                             listFile.Items[listFile.SelectedIndices[0]].Text = new_name;
                             listFile.Items[listFile.SelectedIndices[0]].Tag = FileControl.AddYenMark(current_folder) + new_name;
@@ -933,14 +933,14 @@ namespace FZ_CustomControl
                     }
                     else
                     {
-                        if (FZ_FormBase.FZ_FormBase.IsExistFile(FileControl.AddYenMark(current_folder) + new_name) != 0)
+                        if (FormBaseApi.IsExistFile(FileControl.AddYenMark(current_folder) + new_name) != 0)
                         {
                             listFile.Items[listFile.SelectedIndices[0]].Text = new_name;
                             listFile.Items[listFile.SelectedIndices[0]].Tag = FileControl.AddYenMark(current_folder) + new_name;
                             skFile.TextString = new_name;
                             btnPaste.Enabled = false;
                         }
-                        else if (FZ_FormBase.FZ_FormBase.IsExistDirectory(FileControl.AddYenMark(current_folder) + new_name) != 0)
+                        else if (FormBaseApi.IsExistDirectory(FileControl.AddYenMark(current_folder) + new_name) != 0)
                         {
                             // When the new name resolves to a folder, the tree is also read again.
                             listFile.Items[listFile.SelectedIndices[0]].Text = new_name;
@@ -1258,7 +1258,7 @@ namespace FZ_CustomControl
                                 }
                             }
                         }
-                        else if (FZ_FormBase.FZ_FormBase.IsExistDirectory(code_str) != 0)
+                        else if (FormBaseApi.IsExistDirectory(code_str) != 0)
                         {
                             TreeNode support;
                             if (string.IsNullOrEmpty(path_str))

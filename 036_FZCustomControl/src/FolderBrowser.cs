@@ -8,7 +8,7 @@ namespace FZ_CustomControl
 	/// <summary>
 	/// FolderBrowser與LabelEx工控顯示控件之綜合的編輯控件
 	/// </summary>
-	public class FolderBrowser : ControlBase
+	public partial class FolderBrowser : ControlBase
 	{
 		#region FolderBrowserによる相対パス登録のサポートパス用フィールド
 		private string[] supportfolders;
@@ -16,7 +16,7 @@ namespace FZ_CustomControl
 
 		#region 内部変数
 		bool connect_select;
-		int pathTypesToDisplay;
+		PathTypes pathTypesToDisplay;
 		#endregion
 
 		#region 変化した 事件
@@ -190,7 +190,7 @@ namespace FZ_CustomControl
 		/// <summary>
 		/// プロパティー：表示するパスのタイプ
 		/// </summary>
-		public int PathTypesToDisplay
+		public PathTypes PathTypesToDisplay
 		{
 			get { return pathTypesToDisplay; }
 			set { pathTypesToDisplay = value; }

@@ -315,7 +315,7 @@ namespace FZ_CustomControl
             string checkName = name == null ? "" : name;
             // When a name is given and already has access, OK is returned without showing the
             // dialog.
-            if( checkName != "" && CheckAccessControl( checkName ) != 0 )
+            if( checkName != "" && FormBaseApi.CheckAccessControl( checkName ) != 0 )
             {
                 return DialogResult.OK;
             }
@@ -358,7 +358,7 @@ namespace FZ_CustomControl
                 return;
             }
             if( !noCheck ){
-                int ret = UserLogin( txtUser.Text, txtPass.Text );
+                int ret = FormBaseApi.UserLogin( txtUser.Text, txtPass.Text );
 				switch( ret )
                 {
                     // Each failure returns before DialogResult is set, so the dialog stays open
@@ -375,7 +375,7 @@ namespace FZ_CustomControl
                         lblError.Visible = true;
                         string newpass = txtPass.Text;
                         //パスワード変更ウィンドウ
-                        if( PasswordChangeDialog.Show( txtUser.Text, ref newpass ) == DialogResult.OK && UserLogin( txtUser.Text, newpass ) == 0 )
+                        if( PasswordChangeDialog.Show( txtUser.Text, ref newpass ) == DialogResult.OK && FormBaseApi.UserLogin( txtUser.Text, newpass ) == 0 )
                         {
                             txtPass.Text = newpass;
                             lblError.Visible = false;
@@ -386,7 +386,7 @@ namespace FZ_CustomControl
                         return;
                     default:
                         //アクセス権のない人がログインした場合はエラーにする
-                        if( name!="" && CheckAccessControl( name ) == 0 )
+                        if( name!="" && FormBaseApi.CheckAccessControl( name ) == 0 )
                         {
                             lblError.Text = msgLoginError2;
                             lblError.Visible = true;

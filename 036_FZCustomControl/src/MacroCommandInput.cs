@@ -2,7 +2,6 @@ using System;
 using System.Drawing;
 using System.Windows.Forms;
 using FZ_FormBase;
-using FtGlobal;
 
 namespace FZ_CustomControl
 {

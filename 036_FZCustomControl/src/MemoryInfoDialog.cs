@@ -219,13 +219,13 @@ namespace FZ_CustomControl
 			this.chdVirtualMemory = new System.Windows.Forms.ColumnHeader();
 			this.chdUnitDataUsed = new System.Windows.Forms.ColumnHeader();
 			this.chdImageDataUsed = new System.Windows.Forms.ColumnHeader();
-			this.lblUnitImageTotalLabel = new FZ_FormBase.LabelEx();
-			this.lblUnitImageTotal = new FZ_FormBase.LabelEx();
+			this.lblUnitImageTotalLabel = new FZ_CustomControl.LabelEx();
+			this.lblUnitImageTotal = new FZ_CustomControl.LabelEx();
 			this.btnClose = new FZ_CustomControl.ImageButton();
-			this.lblPhysicalMemoryTitle = new FZ_FormBase.LabelEx();
-			this.lblPhysicalMemory = new FZ_FormBase.LabelEx();
-			this.lblAppProcessCount = new FZ_FormBase.LabelEx();
-			this.lblAppProcessCountLabel = new FZ_FormBase.LabelEx();
+			this.lblPhysicalMemoryTitle = new FZ_CustomControl.LabelEx();
+			this.lblPhysicalMemory = new FZ_CustomControl.LabelEx();
+			this.lblAppProcessCount = new FZ_CustomControl.LabelEx();
+			this.lblAppProcessCountLabel = new FZ_CustomControl.LabelEx();
 			this.SuspendLayout();
 			// 
 			// lvwMemoryInfo

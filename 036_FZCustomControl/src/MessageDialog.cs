@@ -447,6 +447,18 @@ namespace FZ_CustomControl
 			return ret;
 		}
 
+		/// <summary>
+		/// An OK message in the middle of the screen, with no owner (the caller's window may be hidden).
+		/// </summary>
+		public static DialogResult ShowCenterScreen(string message, string title, bool topmost)
+		{
+			using (MessageDialog dlg = new MessageDialog(message, title, MessageBoxButtons.OK, false))
+			{
+				dlg.StartPosition = FormStartPosition.CenterScreen;
+				return ControlBase._ShowDialog(dlg, null, topmost);
+			}
+		}
+
 		//---------------------------------------------------
 
 		/// <summary>

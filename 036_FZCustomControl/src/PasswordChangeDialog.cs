@@ -165,7 +165,7 @@ namespace FZ_CustomControl
 			}
 			// The stored old password authenticates the change. The field is replaced only after
 			// the account store returns 0, so Show hands back the new password only on success.
-			if (SetUserAccount(username, password, username, -1, txtPass.Text) == 0)
+			if (FormBaseApi.SetUserAccount(username, password, username, -1, txtPass.Text) == 0)
 			{
 				password = txtPass.Text;
 				this.DialogResult = System.Windows.Forms.DialogResult.OK;

@@ -1,4 +1,5 @@
-namespace PelvoRa
+using PelvoRa = FZ_CustomControl;
+namespace FZ_CustomControl
 {
     partial class ZoomBrowser
     {

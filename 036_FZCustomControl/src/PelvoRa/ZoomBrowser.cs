@@ -5,7 +5,7 @@ using System.Linq;
 using System.Windows.Forms;
 using System.Runtime.InteropServices;
 
-namespace PelvoRa
+namespace FZ_CustomControl
 {
     public partial class ZoomBrowser : ControlBase
     {
