@@ -52,7 +52,6 @@ Public Class FZ_PanDAForm
     Private Const SCENE_DESCRIPTION As String = "sceneDescription"
     Private Const SCENE_GROUP_TITLE As String = "sceneGroupTitle"
 
-    Public Declare Unicode Function GetCoreRANo Lib "FZ-SharedData.dll" Alias "GetCoreRANo" () As Integer
     Public Declare Unicode Function SetCurrentCoreRA Lib "FZ-SharedData.dll" Alias "SetCurrentCoreRA" (ByVal coreRANo As Integer) As Integer
     Public Declare Unicode Function GetCoreRACount Lib "FZ-SharedData.dll" Alias "GetCoreRACount" () As Integer
 
@@ -83,6 +82,18 @@ Public Class FZ_PanDAForm
 #End Region
 
 #Region "Scenes and scene groups"
+    Private Shared m_LocalCoreRAPath As String = String.Empty
+
+    ''' <summary>The folder of this controller line's own programs and their files (looked up once).</summary>
+    Public Shared ReadOnly Property LocalCoreRAPath() As String
+        Get
+            If m_LocalCoreRAPath = String.Empty Then
+                m_LocalCoreRAPath = GetFzPath(FzPathKind.CustomAppBase)
+            End If
+            Return m_LocalCoreRAPath
+        End Get
+    End Property
+
     ''' <summary>Switches the current scene; on success the subscribed forms get SceneChange, then MeasureInit.</summary>
     Public Shared Function ChangeScene(ByVal sceneNo As Integer) As Integer
         Dim ret As Integer = _ChangeScene(sceneNo)
