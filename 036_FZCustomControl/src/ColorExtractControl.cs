@@ -479,6 +479,17 @@ namespace FZ_CustomControl {
 			}
 		}
 
+		// 色選択範囲をまとめて設定 (sets the whole H/S/V range at once)
+		public void SetHSV(int lH, int uH, int lS, int uS, int lV, int uV) {
+			H_Low = lH;
+			H_Upp = uH;
+			S_Low = lS;
+			S_Upp = uS;
+			V_Low = lV;
+			V_Upp = uV;
+			Invalidate();
+		}
+
 		// H 上限データIdent
 		public string DataIdent_HUpp {
 			set {

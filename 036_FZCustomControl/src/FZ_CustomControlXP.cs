@@ -206,7 +206,7 @@ namespace FZ_CustomControl
         /// <summary>Editing the numbers of a figure (not on the image).</summary>
         EditDetail = 2,
         // The same modes under the names other parts use.
-        NONEDIT = VIEW, Non = VIEW, NOT_EDIT = VIEW, FigureNon = VIEW, fig_hidden = VIEW,
+        NONEDIT = VIEW, Non = VIEW, None = VIEW, NOT_EDIT = VIEW, FigureNon = VIEW, fig_hidden = VIEW,
         EditFigure = EDIT, Regist = EDIT, Selecting = EDIT, EditClick = EDIT, EDIT_MODE_ORIGINAL = EDIT,
         modeImage = EDIT
     }        

@@ -6,7 +6,7 @@ using FZ_FormBase;
 namespace FZ_CustomControl
 {
     // 描画する図形のクラス
-    public class Figure
+    public partial class Figure
     {
         // パラメータ
         private const int HandleSize = 20;                  // 頂点ハンドルの数
