@@ -1,0 +1,68 @@
+Imports System.Drawing
+Imports FZ_CustomControl
+
+Public Class ControlTests
+    <Fact>
+    Public Sub ValueSetControlKeepsAValueWithinItsBoundsAndClampsOneOutside()
+        Dim vs As New ValueSetControl()
+        vs.MinValue = 0
+        vs.MaxValue = 10
+        Using Host(vs)
+            vs.Value = 5
+            Assert.Equal(5.0, vs.Value)
+            vs.Value = 20
+            Assert.Equal(10.0, vs.Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NumericBoxTakesATypedValueWithinItsBoundsAndRefusesOneOutside()
+        Dim nb As New NumericBox()
+        nb.MinValue = 0
+        nb.MaxValue = 10
+        Dim changes As Integer = 0
+        AddHandler nb.ValueChanged, Sub() changes += 1
+        Using Host(nb)
+            Dim box As TextBox = nb.Controls.OfType(Of TextBox)().First()
+            box.Text = "7"
+            PressKey(box, Keys.Enter)
+            Assert.Equal(7.0, nb.Value)
+            Assert.Equal(1, changes)
+
+            box.Text = "70"
+            PressKey(box, Keys.Enter)
+            Assert.Equal(7.0, nb.Value)
+            Assert.Equal("7", box.Text)
+            Assert.Equal(Color.Red, nb.BackColor)
+            Assert.Equal(1, changes)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SoftKeyboardGivesTheTypedTextAndTellsOfTheChange()
+        Dim sk As New SoftKeyboard()
+        Dim changes As Integer = 0
+        AddHandler sk.ValueChanged, Sub() changes += 1
+        Using form As Form = Host(sk)
+            Find(Of TextBox)(sk, "CharacterBox").Text = "abc"
+            form.ValidateChildren()
+            Assert.Equal("abc", sk.TextString)
+            Assert.Equal(1, changes)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImageButtonClickOpensItsDropDownMenu()
+        Dim menu As New ContextMenu()
+        menu.MenuItems.Add("item")
+        Dim opened As Boolean = False
+        AddHandler menu.Popup, Sub() opened = True
+        Dim btn As New ImageButton()
+        btn.ButtonStyle = ButtonStyle.DropDown
+        btn.DropDownMenu = menu
+        Using Host(btn)
+            Click(btn)
+        End Using
+        Assert.True(opened)
+    End Sub
+End Class
