@@ -53,16 +53,17 @@ Public Class ControlTests
 
     <Fact>
     Public Sub ImageButtonClickOpensItsDropDownMenu()
+        ' An empty menu: the menu opens (Popup) and closes again at once.
         Dim menu As New ContextMenu()
-        menu.MenuItems.Add("item")
         Dim opened As Boolean = False
         AddHandler menu.Popup, Sub() opened = True
         Dim btn As New ImageButton()
         btn.ButtonStyle = ButtonStyle.DropDown
         btn.DropDownMenu = menu
-        Using Host(btn)
+        Using form As Form = Host(btn)
             Click(btn)
+            Assert.True(opened)
+            Assert.Same(form, menu.SourceControl)
         End Using
-        Assert.True(opened)
     End Sub
 End Class
