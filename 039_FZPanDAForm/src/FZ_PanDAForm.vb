@@ -47,10 +47,11 @@ Public Class FZ_PanDAForm
     End Enum
 
 #Region "Host"
-    Private Const SCENE_TITLE As String = "sceneTitle"
-    Private Const SCENE_MAKER As String = "sceneMaker"
-    Private Const SCENE_DESCRIPTION As String = "sceneDescription"
-    Private Const SCENE_GROUP_TITLE As String = "sceneGroupTitle"
+    ' Scene and scene-group data that hold a scene's title, maker and description and a group's title.
+    Private Const SCENE_TITLE As String = "title"
+    Private Const SCENE_MAKER As String = "maker"
+    Private Const SCENE_DESCRIPTION As String = "description"
+    Private Const SCENE_GROUP_TITLE As String = "title"
 
     Public Declare Unicode Function SetCurrentCoreRA Lib "FZ-SharedData.dll" Alias "SetCurrentCoreRA" (ByVal coreRANo As Integer) As Integer
     Public Declare Unicode Function GetCoreRACount Lib "FZ-SharedData.dll" Alias "GetCoreRACount" () As Integer
@@ -76,6 +77,9 @@ Public Class FZ_PanDAForm
     Public Declare Unicode Function LoadSystemData Lib "FZ-VBSupport.dll" Alias "LoadSystemData" (ByVal fileName As String) As Integer
     Public Declare Unicode Function SaveBackupData Lib "FZ-VBSupport.dll" Alias "SaveBackupData" (ByVal fileName As String) As Integer
     Public Declare Unicode Function LoadBackupData Lib "FZ-VBSupport.dll" Alias "LoadBackupData" (ByVal fileName As String) As Integer
+    Public Declare Unicode Function IsRemoteOperation Lib "FZ-VBSupport.dll" Alias "IsRemoteOperation" () As Integer
+    Public Declare Unicode Function SaveData Lib "FZ-VBSupport.dll" Alias "SaveData" () As Integer
+    Private Declare Unicode Function _ClearMeasureData Lib "FZ-VBSupport.dll" Alias "ClearMeasureData" () As Integer
     Public Declare Unicode Function ClearSettingData Lib "FZ-VBSupport.dll" Alias "ClearSettingData" () As Integer
     Public Declare Unicode Function SystemReset Lib "FZ-VBSupport.dll" Alias "SystemReset" () As Integer
     Public Declare Unicode Function DisableUnit Lib "FZ-VBSupport.dll" Alias "DisableUnit" (ByVal unitNo As Integer, ByVal disabled As Integer) As Integer
@@ -188,13 +192,6 @@ Public Class FZ_PanDAForm
         Return SaveSystemData("")
     End Function
 
-    ''' <summary>Stores the system data and the current scene group in the controller's own storage.</summary>
-    Public Shared Function SaveData() As Integer
-        Dim ret As Integer = SaveSystemData()
-        If ret <> 0 Then Return ret
-        Return SaveSceneGroup()
-    End Function
-
     ''' <summary>SaveData in the shape of a SaveProgressForm step.</summary>
     Public Shared Function SaveAllData(ByVal count As Integer) As Boolean
         Return SaveData() = 0
@@ -293,34 +290,30 @@ Public Class FZ_PanDAForm
         Return ret
     End Function
 
-    ''' <summary>Runs every enabled unit of the current scene in order, then MeasureOut when output is on.</summary>
+    ''' <summary>
+    ''' The host measures the current scene (unit -1: all its enabled units), then outputs the
+    ''' results when output is on. times gets each enabled unit with the span of the measurement.
+    ''' </summary>
     Private Shared Function RunMeasure(ByVal output As Boolean, ByRef times As Integer()) As Integer
-        Dim ret As Integer = 0
-        Dim count As Integer = GetUnitCount()
+        Dim clock As Stopwatch = Stopwatch.StartNew()
+        Dim ret As Integer = ExecuteMeasureProc(-1)
+        Dim span As Integer = CInt(clock.ElapsedMilliseconds)
+        If ret = 0 AndAlso output Then ret = ExecuteMeasureOut(-1)
         Dim info As New List(Of Integer)
         info.Add(0)
-        Dim clock As Stopwatch = Stopwatch.StartNew()
-        For unitNo As Integer = 0 To count - 1
+        For unitNo As Integer = 0 To GetUnitCount() - 1
             If GetUnitInfo(unitNo, UnitInfoKind.Disabled) <> 0 Then Continue For
-            Dim start As Integer = CInt(clock.ElapsedMilliseconds)
-            Dim res As Integer = ExecuteMeasureProc(unitNo)
-            If res <> 0 AndAlso ret = 0 Then ret = res
-            info.AddRange(New Integer() {unitNo, 0, start, CInt(clock.ElapsedMilliseconds)})
+            info.AddRange(New Integer() {unitNo, 0, 0, span})
             info(0) += 1
         Next
-        If output Then
-            For unitNo As Integer = 0 To count - 1
-                If GetUnitInfo(unitNo, UnitInfoKind.Disabled) = 0 Then ExecuteMeasureOut(unitNo)
-            Next
-        End If
         times = info.ToArray()
         PanDAEventHub.Dispatch(Of MeasureDisp)(Sub(s) s.Raise())
         Return ret
     End Function
 
-    ''' <summary>Clears the measurement counts and image log, then sends MeasureInit.</summary>
+    ''' <summary>Clears the measurement results, then sends MeasureInit.</summary>
     Public Shared Function ClearMeasureData() As Integer
-        Dim ret As Integer = ClearImageLogCount()
+        Dim ret As Integer = _ClearMeasureData()
         PanDAEventHub.Dispatch(Of MeasureInit)(Sub(s) s.Raise())
         Return ret
     End Function
@@ -404,11 +397,6 @@ Public Class FZ_PanDAForm
         Dim ret As Integer = FZ_FormBase.FZ_FormBase.RaiseOptionEvent(eventNo, parameter)
         PanDAEventHub.Dispatch(Of OptionEvent)(Sub(s) s.Raise(eventNo, parameter), True)
         Return ret
-    End Function
-
-    ''' <summary>This program runs on the controller itself: 0 (local).</summary>
-    Public Shared Function IsRemoteOperation() As Integer
-        Return 0
     End Function
 
     ''' <summary>The controller is this machine.</summary>
