@@ -36,8 +36,17 @@ Public Class FZPanDAFormTests
     <Fact>
     Public Sub AMeasureIsShownOnceAndTheTotalJudgeFollowsTheUnits()
         Using shell As New ShellWindow()
+            ' A unit is NG while one of its numbers lies above its upper limit.
+            FZ_FormBase.FZ_FormBase.SetUnitData(0, "level", 80.0)
+            FZ_FormBase.FZ_FormBase.SetUnitData(0, "upperlevel", 50.0)
             Assert.Equal(0, Measure(MeasureWait.NoWait))
             Assert.Equal(1, shell.displays)
+            Assert.Equal(-1, FZ_FormBase.FZ_FormBase.GetTotalJudge())
+
+            FZ_FormBase.FZ_FormBase.SetUnitData(0, "upperlevel", 100.0)
+            Measure(MeasureWait.NoWait)
+            Assert.Equal(2, shell.displays)
+            Assert.Equal(1, FZ_FormBase.FZ_FormBase.GetTotalJudge())
         End Using
     End Sub
 
@@ -45,6 +54,9 @@ Public Class FZPanDAFormTests
     Public Sub ChangeSceneTellsTheShellAndMakesTheSceneCurrent()
         Dim before As Integer = GetSceneNo()
         Dim target As Integer = If(before = 0, 1, 0)
+        Dim file As String = Path.Combine(Path.GetTempPath(), "bases-copy.scn")
+        SaveScene(before, file)
+        LoadScene(target, file)
         Using shell As New ShellWindow()
             Assert.Equal(0, ChangeScene(target))
             Assert.Equal(1, shell.sceneChanges)
@@ -52,6 +64,7 @@ Public Class FZPanDAFormTests
             Assert.Equal(target, GetSceneNo())
         End Using
         ChangeScene(before)
+        IO.File.Delete(file)
     End Sub
 
     <Fact>

@@ -47,9 +47,11 @@ Public Class ProcItemFormTests
     <Fact>
     Public Sub AHostedFormTakesItsUnitFromThePageShowsItsValuesAndPassesLocksUp()
         FZ_FormBase.FZ_FormBase.SetUnitData(1, "timeout", 400.0)
-        Using page As New HostPage(), form As New SettingForm()
+        Using dialog As New Form(), page As New HostPage(), form As New SettingForm()
             form.TopLevel = False
             page.Controls.Add(form)
+            dialog.Controls.Add(page)
+            dialog.Show()
             form.Show()
 
             Assert.Equal(1, form.unitNo)
