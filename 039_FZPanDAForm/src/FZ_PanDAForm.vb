@@ -63,9 +63,7 @@ Public Class FZ_PanDAForm
     Public Declare Unicode Function GetSceneGroupCount Lib "FZ-VBSupport.dll" Alias "GetSceneGroupCount" () As Integer
     Private Declare Unicode Function _ChangeSceneGroup Lib "FZ-VBSupport.dll" Alias "ChangeSceneGroup" (ByVal sceneGroupNo As Integer) As Integer
 
-    Public Declare Unicode Function CopyScene Lib "FZ-VBSupport.dll" Alias "CopyScene" (ByVal srcSceneNo As Integer, ByVal destSceneNo As Integer) As Integer
     Public Declare Unicode Function ClearScene Lib "FZ-VBSupport.dll" Alias "ClearScene" (ByVal sceneNo As Integer) As Integer
-    Public Declare Unicode Function CopySceneGroup Lib "FZ-VBSupport.dll" Alias "CopySceneGroup" (ByVal srcSceneGroupNo As Integer, ByVal destSceneGroupNo As Integer) As Integer
     Public Declare Unicode Function ClearSceneGroup Lib "FZ-VBSupport.dll" Alias "ClearSceneGroup" (ByVal sceneGroupNo As Integer) As Integer
 
     ' An empty file name stands for the controller's own storage.
@@ -183,6 +181,30 @@ Public Class FZ_PanDAForm
             list.Items.Add(If(title = "", "", String.Format("{0}.{1}", sceneGroupNo, title)))
         Next
     End Sub
+
+    ''' <summary>Copies a scene of the current group: the host saves it to a work file and loads that into destSceneNo.</summary>
+    Public Shared Function CopyScene(ByVal srcSceneNo As Integer, ByVal destSceneNo As Integer) As Integer
+        Dim work As String = IO.Path.GetTempFileName()
+        Try
+            Dim ret As Integer = SaveScene(srcSceneNo, work)
+            If ret = 0 Then ret = LoadScene(destSceneNo, work)
+            Return ret
+        Finally
+            IO.File.Delete(work)
+        End Try
+    End Function
+
+    ''' <summary>Copies a scene group the same way.</summary>
+    Public Shared Function CopySceneGroup(ByVal srcSceneGroupNo As Integer, ByVal destSceneGroupNo As Integer) As Integer
+        Dim work As String = IO.Path.GetTempFileName()
+        Try
+            Dim ret As Integer = SaveSceneGroup(srcSceneGroupNo, work)
+            If ret = 0 Then ret = LoadSceneGroup(destSceneGroupNo, work)
+            Return ret
+        Finally
+            IO.File.Delete(work)
+        End Try
+    End Function
 
     Public Shared Function SaveSceneGroup() As Integer
         Return SaveSceneGroup(GetSceneGroupNo(), "")

@@ -54,9 +54,7 @@ Public Class FZPanDAFormTests
     Public Sub ChangeSceneTellsTheShellAndMakesTheSceneCurrent()
         Dim before As Integer = GetSceneNo()
         Dim target As Integer = If(before = 0, 1, 0)
-        Dim file As String = Path.Combine(Path.GetTempPath(), "bases-copy.scn")
-        SaveScene(before, file)
-        LoadScene(target, file)
+        Assert.Equal(0, CopyScene(before, target))
         Using shell As New ShellWindow()
             Assert.Equal(0, ChangeScene(target))
             Assert.Equal(1, shell.sceneChanges)
@@ -64,7 +62,6 @@ Public Class FZPanDAFormTests
             Assert.Equal(target, GetSceneNo())
         End Using
         ChangeScene(before)
-        IO.File.Delete(file)
     End Sub
 
     <Fact>
