@@ -19,6 +19,8 @@ API const wchar16 *GetCoreRAPath(void)
 }
 
 API int GetCoreRANo(void) { return current_core; }
+/* One controller is connected. */
+API int GetCoreRACount(void) { return 1; }
 API int SetCurrentCoreRA(int coreRANo) { (void)coreRANo; current_core = 0; return 0; }
 API int SetCoreRATopWindow(int coreRANo, void *hWnd) { (void)coreRANo; top_window = hWnd; return 0; }
 

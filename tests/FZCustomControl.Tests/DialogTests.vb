@@ -46,6 +46,7 @@ Public Class DialogTests
                 fe.ExSupportFolder = New String() {"data"}
                 fe.SelectedFolder = root & "data"
                 fe.Filter = "All files (*.*)|*.*"
+                fe.FilterIndex = 0
                 fe.ModeOpen = True
                 Dim names As String() = Nothing
                 OnDialog(Of FileExplorer)(Sub(d)
