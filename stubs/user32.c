@@ -25,6 +25,11 @@ API int IsWindow(void *hWnd) { return hWnd != NULL; }
 API int IsWindowEnabled(void *hWnd) { (void)hWnd; return 1; }
 API int GetWindowLong(void *hWnd, int index) { (void)hWnd; (void)index; return 0; }
 API intptr_t SetWindowLong(void *hWnd, int index, intptr_t value) { (void)hWnd; (void)index; (void)value; return 0; }
+/* The 64-bit window procedure slot: no window is subclassed here, so there is no old procedure. */
+API intptr_t GetWindowLongPtr(void *hWnd, int index) { (void)hWnd; (void)index; return 0; }
+API intptr_t SetWindowLongPtr(void *hWnd, int index, intptr_t value) { (void)hWnd; (void)index; (void)value; return 0; }
+API void *SetCapture(void *hWnd) { (void)hWnd; return NULL; }
+API int ReleaseCapture(void) { return 1; }
 API int CallWindowProc(void *proc, void *hWnd, unsigned int msg, uintptr_t wParam, intptr_t lParam) { (void)proc; (void)hWnd; (void)msg; (void)wParam; (void)lParam; return 0; }
 API int HideCaret(void *hWnd) { (void)hWnd; return 1; }
 API void *GetDesktopWindow(void) { return NULL; }

@@ -66,4 +66,27 @@ Public Class ControlTests
             Assert.Same(form, menu.SourceControl)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub FigureSetControlKeepsAnAddedFigureInItsFigureData()
+        Dim fs As New FigureSetControl()
+        fs.FigureKind = FIGUREKIND.BOX
+        fs.FigureMax = 2
+        Dim changes As Integer = 0
+        AddHandler fs.FigureChanged, Sub() changes += 1
+        Using Host(fs)
+            Click(Field(Of FlowLayoutPanel)(fs, "pnlKinds").Controls(0))
+            fs.SwitchEditMode()
+        End Using
+        Assert.Equal(1, changes)
+        Dim data() As Integer = Nothing
+        fs.GetFigureData(data)
+
+        Dim other As New FigureSetControl()
+        other.SetFigureData(data)
+        Dim again() As Integer = Nothing
+        other.GetFigureData(again)
+        Assert.Equal(1, other.FigCount)
+        Assert.Equal(data, again)
+    End Sub
 End Class
