@@ -665,7 +665,7 @@ namespace FZ_CustomControl
             ArrayList SoftName = new ArrayList();
             ArrayList ImageName = new ArrayList();
 
-            defPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\dummy.bmp";
+            defPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon/dummy.bmp";
             imglist.Images.Add(new Bitmap(defPngPath));
             imglist_NG.Images.Add(new Bitmap(defPngPath));
 
@@ -694,8 +694,8 @@ namespace FZ_CustomControl
                         }
 
 
-                        OkPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\OK\\" + name + ".png";
-                        NgPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\NG\\" + name + ".png";
+                        OkPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon/OK/" + name + ".png";
+                        NgPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon/NG/" + name + ".png";
 
                         if (System.IO.File.Exists(OkPngPath))
                         {
@@ -760,9 +760,9 @@ namespace FZ_CustomControl
                 {
                     string name = (string)ImageName[i];
                     string defunit = (string)SoftName[i];
-                    OkPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\OK\\" + name + ".png";
-                    NgPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\NG\\" + name + ".png";
-                    defPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\dummy.bmp";
+                    OkPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon/OK/" + name + ".png";
+                    NgPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon/NG/" + name + ".png";
+                    defPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon/dummy.bmp";
 
 
 
