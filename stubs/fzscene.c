@@ -665,6 +665,62 @@ API int ClearMeasureData(void)
     return FZ_OK;
 }
 
+/* ---- clearing and resetting the settings ---- */
+
+/* A cleared scene or scene group holds no unit and no data. */
+API int ClearScene(int sceneNo)
+{
+    GUARD;
+    char *sec = scene_sec(sceneNo);
+    ini_del_sections(model(), sec);
+    free(sec);
+    return FZ_OK;
+}
+
+API int ClearSceneGroup(int sceneGroupNo)
+{
+    GUARD;
+    char *sec = group_sec(sceneGroupNo);
+    ini_del_sections(model(), sec);
+    free(sec);
+    return FZ_OK;
+}
+
+/* The settings go back to the ones shipped beside the stand-in, with no system data; what was
+ * saved stays until the next save. */
+API int ClearSettingData(void)
+{
+    GUARD;
+    model_reset();
+    char *f = xprintf("%sSceneModel.ini", app_dir());
+    scene_model = ini_load(f, 1);
+    free(f);
+    ini_del_sections(sysdata(), "");
+    return FZ_OK;
+}
+
+int LoadSystemData(const char *fileName);
+
+/* A restart of the controller: the saved settings are read again. */
+API int SystemReset(void)
+{
+    GUARD;
+    model_reset();
+    LoadSystemData("");
+    return FZ_OK;
+}
+
+/* Kept where GetUnitInfo(unit, 20) and the unit lists report it. */
+API int DisableUnit(int unitNo, int disabled)
+{
+    GUARD;
+    char *sec = unit_sec(-1, unitNo);
+    if (!sec) return FZ_NOTFOUND;
+    ini_set(model(), sec, "@info20", disabled ? "1" : "0");
+    free(sec);
+    return FZ_OK;
+}
+
 API int GetUnitJudge(int unitNo)
 {
     GUARD;
