@@ -1,0 +1,233 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports CustomDialog
+Imports FZ_FormBase.FZ_FormBase
+
+''' <summary>
+''' The user dialog program's jobs through its own code: the start arguments, the list editor's file
+''' read by the runtime, a part's data link and a button's action on the unit data. Each test has its
+''' own data root (the controller stand-in's FZ_DATA_ROOT), where CustomDialog.xml lives.
+''' </summary>
+Public Class CustomDialogTests
+    Implements IDisposable
+
+    Private ReadOnly m_root As String
+    Private ReadOnly m_oldRoot As String
+
+    Public Sub New()
+        m_oldRoot = Environment.GetEnvironmentVariable("FZ_DATA_ROOT")
+        m_root = Path.Combine(Path.GetTempPath(), "cdlg-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(m_root)
+        Environment.SetEnvironmentVariable("FZ_DATA_ROOT", m_root)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("FZ_DATA_ROOT", m_oldRoot)
+        Directory.Delete(m_root, True)
+    End Sub
+
+    Private ReadOnly Property XmlPath As String
+        Get
+            Return GetFzPath(FzPathKind.Config) & "CustomDialog.xml"
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' A kind-0 dialog as the designer lays it out: a number part linked to unit 0's datum cameraNo
+    ''' and a button with the given action and DialogResult value.
+    ''' </summary>
+    Private Sub WriteDialog(ByVal id As String, ByVal action As Integer, ByVal resultValue As Integer)
+        Dim s As New Serializer("CustomDialog", False)
+        s.SetValue("DialogSetting.DialogList", "DialogCount", GetType(Integer), 1)
+        s.SetValue("DialogSetting.DialogList", "Dialog0", GetType(String), "Dialog_" & id)
+        Dim dialog As String = "Dialog_" & id
+        s.SetValue(dialog, "DialogID", GetType(String), id)
+        s.SetValue(dialog, "DialogKind", GetType(Integer), 0)
+        s.SetValue(dialog, "DialogTitle", GetType(String), "Test " & id)
+        s.SetValue(dialog, "DisplayTargetSceneNo", GetType(Integer), -1)
+        Dim page As String = dialog & ".Panel1.TabControl.DialogNormal"
+        s.SetValue(dialog & ".Panel1.TabControl", "Size", GetType(Size), New Size(400, 300))
+        s.SetValue(page, "Name", GetType(String), "DialogNormal")
+        s.SetValue(page & ".Num", "TypeName", GetType(String), "CustomDialog.NumericBox")
+        s.SetValue(page & ".Num", "Location", GetType(Point), New Point(10, 10))
+        s.SetValue(page & ".Num", "DataType1", GetType(Integer), 1)
+        s.SetValue(page & ".Num", "UnitNo1", GetType(String), "0")
+        s.SetValue(page & ".Num", "DataIdent1", GetType(String), "cameraNo")
+        s.SetValue(page & ".Btn", "TypeName", GetType(String), "CustomDialog.ImageButton")
+        s.SetValue(page & ".Btn", "Location", GetType(Point), New Point(10, 100))
+        s.SetValue(page & ".Btn", "ActionMode", GetType(Integer), action)
+        s.SetValue(page & ".Btn", "DialogResultValue", GetType(Integer), resultValue)
+        s.Save(XmlPath)
+    End Sub
+
+    ''' <summary>Runs the program's Main; each form it shows is handed to onForm, which closes it.</summary>
+    Private Shared Sub RunProgram(ByVal onForm As Action(Of Form), ByVal ParamArray args() As String)
+        Dim seen As New HashSet(Of Form)
+        Using timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                        If f.Visible AndAlso seen.Add(f) Then onForm(f)
+                    Next
+                End Sub
+            timer.Start()
+            GetType(CustomForm).Assembly.EntryPoint.Invoke(Nothing, New Object() {args})
+        End Using
+    End Sub
+
+    Private Shared Function Invoke(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Dim t As Type = target.GetType()
+        While t.GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly) Is Nothing
+            t = t.BaseType
+        End While
+        Return t.GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly).Invoke(target, args)
+    End Function
+
+    <Fact>
+    Public Sub DialogStartShowsTheNamedDialogInTheModesTheArgumentsGive()
+        WriteDialog("T1", 1, 0)
+        Dim shown As New List(Of ICustomForm)
+        ' A gallery file that does not exist leaves the program on CustomDialog.xml.
+        RunProgram(Sub(f)
+                       If TypeOf f Is ICustomForm Then shown.Add(DirectCast(f, ICustomForm))
+                       f.Close()
+                   End Sub, "DialogStart", "ID=T1", "Modeless", "NoMeasureStop", "GallaryFilePath=" & Path.Combine(m_root, "none.xml"))
+        Assert.Single(shown)
+        Assert.Equal("Test T1", shown(0).DialogTitle)
+        Assert.Equal(DialogType.Modeless, shown(0).DialogType)
+        Assert.Equal(DataSetMode.NoMeasureStop, shown(0).DataSetMode)
+
+        ' Without the mode arguments the dialog is modal and pauses measurement while it applies.
+        ' The words are found in any case; modeless alone pauses measurement while it applies.
+        shown.Clear()
+        RunProgram(Sub(f)
+                       If TypeOf f Is ICustomForm Then shown.Add(DirectCast(f, ICustomForm))
+                       f.Close()
+                   End Sub, "dialogstart", "id=T1", "MODELESS")
+        Assert.Equal(DialogType.Modeless, shown.Single().DialogType)
+        Assert.Equal(DataSetMode.MeasureStop, shown.Single().DataSetMode)
+
+        ' Without them the dialog is modal.
+        shown.Clear()
+        RunProgram(Sub(f)
+                       If TypeOf f Is ICustomForm Then shown.Add(DirectCast(f, ICustomForm))
+                       f.Close()
+                   End Sub, "DialogStart", "ID=T1")
+        Assert.Equal(DialogType.Modal, shown.Single().DialogType)
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownIdEndsWithTheErrorMessageAndNoDialog()
+        WriteDialog("T2", 1, 0)
+        Dim shown As New List(Of Form)
+        RunProgram(Sub(f)
+                       shown.Add(f)
+                       f.Close()
+                   End Sub, "DialogStart", "ID=Missing")
+        Assert.IsType(Of MessageDialog)(shown.Single())
+    End Sub
+
+    <Fact>
+    Public Sub TheListEditorsSavedDialogIsTheOneTheRuntimeOpens()
+        Using editor As New CustomListForm()
+            editor.Show()
+            ' A kind-0 dialog added as SelectDialog's first kind gives it, then OK.
+            editor.dialogKindIndex = 0
+            Assert.True(CBool(Invoke(editor, "DialogAddProc", 0, Nothing)))
+            Invoke(editor, "RefreshList", False)
+            Invoke(editor, "btnOK_Click", editor, EventArgs.Empty)
+        End Using
+        Assert.True(File.Exists(XmlPath))
+
+        ' The runtime builds the dialog the editor wrote: its element, title and page size.
+        Dim shown As New List(Of String)
+        RunProgram(Sub(f)
+                       shown.Add(String.Format("{0} {1} {2}", f.Name, DirectCast(f, ICustomForm).DialogTitle, f.Controls.Find("TabControl", True).Single().Size))
+                       f.Close()
+                   End Sub, "DialogStart", "ID=Dialog0")
+        Assert.Equal("Dialog_Dialog0 DialogNormal {Width=1024, Height=768}", shown.Single())
+    End Sub
+
+    <Fact>
+    Public Sub APartShowsItsLinkedUnitDatumToTheDialogsCallers()
+        WriteDialog("T3", 1, 0)
+        SetUnitData(0, "cameraNo", 5.0)
+        Using dialog As New CustomForm(XmlPath, "T3", False)
+            dialog.Show()
+            Dim value As Object = Nothing
+            GetDialogData("T3", "Num.Value", value)
+            Assert.Equal(5.0, CDbl(value))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheOkButtonWritesThePartsToTheUnitAndItsResultToTheDialogData()
+        WriteDialog("T4", ACTION.FormOK, 7)
+        SetUnitData(0, "cameraNo", 1.0)
+        ' A caller's value for the part, taken when the dialog is made.
+        SetDialogData("T4", "Num.Value", 3.0)
+        Using dialog As New CustomForm(XmlPath, "T4", False)
+            dialog.Show()
+            Dim button As Control = dialog.Controls.Find("Btn", True).Single()
+            Invoke(dialog, "imageButtonClick", button, EventArgs.Empty)
+            Assert.False(dialog.Visible)
+        End Using
+        Dim datum As Double
+        GetUnitData(0, "cameraNo", datum)
+        Assert.Equal(3.0, datum)
+        Dim result As Object = Nothing
+        GetDialogData("T4", "DialogResult", result)
+        Assert.Equal(7, CInt(result))
+    End Sub
+
+    <Fact>
+    Public Sub AnExportedDialogIsImportedAsANewDialogOfTheSameKind()
+        Using editor As New CustomListForm()
+            editor.Show()
+            editor.dialogKindIndex = DIALOG_TYPE.PositionSet
+            Invoke(editor, "DialogAddProc", 0, Nothing)
+            Invoke(editor, "RefreshList", False)
+            ' Export the dialog alone (.dld), then import it back.
+            Dim dld As String = Path.Combine(m_root, "one.dld")
+            Dim working As Serializer = DirectCast(editor.GetType().GetField("Serializer", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(editor), Serializer)
+            working.SaveSingle(dld, "CustomDialog", "Dialog_Dialog0")
+            Assert.True(editor.AddSingleXmlDialogProc(dld, DIALOG_VERSION.DIALOG_VERSION100, Nothing))
+            Invoke(editor, "RefreshList", False)
+            Invoke(editor, "btnOK_Click", editor, EventArgs.Empty)
+        End Using
+        Dim saved As New Serializer(XmlPath, "CustomDialog", False)
+        Dim count As Integer, kind As Integer, target As Integer
+        saved.GetValue("DialogSetting.DialogList", "DialogCount", GetType(Integer), count)
+        saved.GetValue("Dialog_Dialog1", "DialogKind", GetType(Integer), kind)
+        saved.GetValue("Dialog_Dialog1", "TargetPositionXDataNo", GetType(Integer), target)
+        Assert.Equal(2, count)
+        Assert.Equal(DIALOG_TYPE.PositionSet, CType(kind, DIALOG_TYPE))
+        Assert.Equal(-1, target)
+    End Sub
+
+    <Fact>
+    Public Sub ADesignerPartMovesAndResizesByItsStripsAndHandles()
+        Using page As New Form(), part As New NumericBox()
+            page.Controls.Add(part)
+            page.Show()
+            ' The designer's drag frame lives on the page.
+            GetType(CustomForm).Assembly.GetType("CustomDialog.Common").GetMethod("MakeFrame").Invoke(Nothing, New Object() {page})
+            part.Location = New Point(100, 100)
+            part.EditMode = MODE.Selected
+            Dim strip As Control = part.Controls.Find("pnlResizeTopBase", True).Single()
+            Invoke(part, "pnlLock_MouseDown", strip, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            Invoke(part, "pnlLock_MouseMove", strip, New MouseEventArgs(MouseButtons.Left, 0, 25, 45, 0))
+            Invoke(part, "panel_mouseUp", strip, New MouseEventArgs(MouseButtons.Left, 1, 25, 45, 0))
+            Assert.Equal(New Point(120, 140), part.Location)
+
+            Dim size As Size = part.Size
+            Dim handle As Control = part.Controls.Find("pnlResizeRightBottom", True).Single()
+            Invoke(part, "pnlResizeRightBottom_MouseDown", handle, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+            Invoke(part, "pnlResizeRightBottom_MouseMove", handle, New MouseEventArgs(MouseButtons.Left, 0, 32, 12, 0))
+            Invoke(part, "pnlResizeRightBottom_MouseUp", handle, New MouseEventArgs(MouseButtons.Left, 1, 32, 12, 0))
+            Assert.Equal(New Size(size.Width + 30, size.Height + 10), part.Size)
+            Assert.Equal(New Point(120, 140), part.Location)
+        End Using
+    End Sub
+
+End Class
