@@ -230,4 +230,31 @@ Public Class CustomDialogTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub APositionDialogOpensOnItsUnitAndWritesTheDataItNames()
+        Dim s As New Serializer("CustomDialog", False)
+        s.SetValue("Dialog_P", "DialogKind", GetType(Integer), DIALOG_TYPE.PositionSet)
+        s.SetValue("Dialog_P", "DisplayTargetSceneNo", GetType(Integer), -1)
+        s.SetValue("Dialog_P", "DisplayTargetUnitNo", GetType(Integer), 0)
+        s.SetValue("Dialog_P", "DisplayTargetUnitIdent", GetType(String), GetUnitItemIdent(0))
+        s.SetValue("Dialog_P", "TargetPositionXDataNo", GetType(Integer), 1)
+        s.SetValue("Dialog_P", "TargetPositionYDataNo", GetType(Integer), 0)
+        s.Save(XmlPath)
+        SetUnitData(0, 1, 12.0)
+        Using dialog As New SetPositionForm(XmlPath, "P")
+            dialog.Show()
+            Dim position As Object = dialog.GetType().GetProperty("stdSetPos", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)
+            ' It shows the unit's X, and closing writes the position set there.
+            Assert.Equal(12.0, CDbl(CallByName(position, "PositionX", CallType.Get)))
+            CallByName(position, "PositionX", CallType.Let, 56.0)
+            Invoke(dialog, "btnClose_Click", dialog, EventArgs.Empty)
+        End Using
+        Dim x As Double
+        GetUnitData(0, 1, x)
+        Assert.Equal(56.0, x)
+        Dim result As Object = Nothing
+        GetDialogData("P", "DialogResult", result)
+        Assert.Equal(1, CInt(result))
+    End Sub
+
 End Class
