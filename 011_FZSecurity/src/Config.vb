@@ -4,11 +4,6 @@ Public Module Config
     Friend loginUserName As String = ""
     Friend loginPassword As String = ""
 
-    ''' <summary>Answer of CheckAccessControl: 0 when the logged-in user may not use the name.</summary>
-    Public Enum CheckAccessControlResult
-        NG = 0
-    End Enum
-
     '========================================================
     '  PASSWORD入力規約
     '========================================================

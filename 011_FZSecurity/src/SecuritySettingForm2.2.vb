@@ -25,6 +25,16 @@ Partial Public Class SecuritySettingForm2
 
 #Region "変数定義"
     Private _previewGroup As Integer = 0
+    Public Enum FOLDERNAME
+        Root
+        RAMDisk
+        USBDisk
+    End Enum
+    Private Enum ApplicationPanDAMode
+        UNKNOWN
+        FZ
+        FJ
+    End Enum
     Private pandaMode As ApplicationPanDAMode = ApplicationPanDAMode.UNKNOWN
 #End Region
 
