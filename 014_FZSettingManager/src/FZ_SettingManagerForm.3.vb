@@ -819,6 +819,9 @@ Partial Public Class FZ_SettingManagerForm
         ' Only CRLF pairs become "/n", keeping the comment on one INI line. For example, "a" CRLF
         ' "b" is stored as "a/nb".
         str = Replace(comment, vbCrLf, "/n")
+        ' Replace gives Nothing for an empty comment, which the file marks "(null)" (Mono's call
+        ' can't take a Nothing string).
+        If str Is Nothing Then str = "(null)"
         If Program.SetProfileDataEx(ctlPath, PRARAMETER, PROINFO_COMMENT, str, m_isRemote) Then
             Return -1
         End If

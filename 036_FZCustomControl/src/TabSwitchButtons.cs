@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Drawing;
+using System.Linq;
 using System.Windows.Forms;
 
 namespace FZ_CustomControl
@@ -57,6 +58,10 @@ namespace FZ_CustomControl
             if (tabControl == null)
                 return;
             int x = 0;
+            // pages tagged "HIDDEN" are taken out of the tab control
+            foreach (TabPage page in new List<TabPage>(tabControl.TabPages.Cast<TabPage>()))
+                if ("HIDDEN".Equals(page.Tag))
+                    tabControl.TabPages.Remove(page);
             foreach (TabPage page in tabControl.TabPages)
             {
                 if ("NODISP".Equals(page.Tag))
@@ -82,12 +87,18 @@ namespace FZ_CustomControl
             foreach (ImageButton b in buttons)
             {
                 bool on = tabControl != null && tabControl.SelectedTab == b.Tag;
-                b.ImageEnabledON = imageOn;
-                b.ImageEnabledOFF = on ? imageOn : imageOff;
-                b.ImageDisabled = imageDisabled;
+                // each button gets its own copies: an ImageButton disposes the image it replaces
+                b.ImageEnabledON = Copy(imageOn);
+                b.ImageEnabledOFF = Copy(on ? imageOn : imageOff);
+                b.ImageDisabled = Copy(imageDisabled);
                 b.Enabled = Enabled;
                 b.Invalidate();
             }
+        }
+
+        static Image Copy(Image image)
+        {
+            return image == null ? null : (Image)image.Clone();
         }
 
         void button_Click(object sender, EventArgs e)
