@@ -4,7 +4,8 @@
  * (bit g lets user group g in; 0 or no rule lets everyone in); [Parameters] ident=value.
  * While no account exists, security is not set up: every login and every request is accepted,
  * as user group 0. Once an account exists, a login needs its name and password, and the
- * account calls need the name and password of a group-0 account. */
+ * account calls need the name and password of a group-0 account. A password policy set through
+ * passwordPolicy is kept by its parts; SetUserAccount refuses a password that breaks it (-2). */
 #define _GNU_SOURCE
 #include "fzcore.h"
 #include <stdio.h>
@@ -83,11 +84,28 @@ API int GetUserLoginInfo(wchar16 *userName)
     return login_group;
 }
 
+/* -2 when a password breaks the policy: shorter than passwordMinimumLength, or (passwordFormat 1)
+ * without both letters and digits. */
+static int policy(const char *password)
+{
+    const char *len = ini_get(store(), "Parameters", "passwordMinimumLength");
+    const char *format = ini_get(store(), "Parameters", "passwordFormat");
+    int letters = 0, digits = 0;
+    for (const char *c = password; *c; c++) {
+        if ((*c >= 'a' && *c <= 'z') || (*c >= 'A' && *c <= 'Z')) letters = 1;
+        if (*c >= '0' && *c <= '9') digits = 1;
+    }
+    if (len && atoi(len) > 0 && (int)strlen(password) < atoi(len)) return -2;
+    if (format && atoi(format) == 1 && !(letters && digits)) return -2;
+    return FZ_OK;
+}
+
 API int SetUserAccount(const char *_userName, const char *_password, const char *userName, int userGroupNo, const char *password)
 {
     GUARD;
     if (!admin(_userName, _password)) return FZ_ERROR;
     if (!userName || !*userName || userGroupNo < 0) return FZ_ERROR;
+    if (policy(password ? password : "")) return -2;
     char *v = xprintf("%d,%s", userGroupNo, password ? password : "");
     ini_set(store(), "Accounts", userName, v);
     free(v);
@@ -193,6 +211,16 @@ API int SetSecurityParameter(const char *_userName, const char *_password, const
     GUARD;
     if (!admin(_userName, _password)) return FZ_ERROR;
     ini_set(store(), "Parameters", dataIdent ? dataIdent : "", data);
+    /* "passwordPolicy" is "length,format,days" (-1: off); each part is kept under its own name */
+    if (dataIdent && strcmp(dataIdent, "passwordPolicy") == 0 && data) {
+        const char *names[3] = { "passwordMinimumLength", "passwordFormat", "passwordValidDays" };
+        const char *p = data;
+        for (int i = 0; i < 3 && p; i++, p = strchr(p, ',') ? strchr(p, ',') + 1 : NULL) {
+            char *part = xprintf("%d", atoi(p));
+            ini_set(store(), "Parameters", names[i], part);
+            free(part);
+        }
+    }
     return save();
 }
 
