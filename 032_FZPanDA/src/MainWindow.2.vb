@@ -599,7 +599,7 @@ Partial Public Class MainWindow
 	''' Disabling the timer first makes this run once per lock. ErrorMask stays True for the
 	''' whole lock, which suppresses the layout-change runout and the close notification.
 	''' </summary>
-	Private Sub TimerLockApp_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TimerLockApp_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLockApp.Tick
 
 		Dim isRemote As String
 

@@ -7,10 +7,6 @@ Partial Public Class MainWindow
 
     Inherits FZ_PanDAForm.FZ_PanDAForm
 
-    Private Declare Unicode Function RaiseOptionEvent2 Lib "FZ-VBSupport2.dll" Alias "RaiseOptionEvent" (ByVal coreRANo As Integer, _
-                                        ByVal eventNo As Integer, _
-                                        ByVal parameter As Integer) As Integer
-
     'MainWindow用
 
     'なぜかドンドンたまるためIf文を追加

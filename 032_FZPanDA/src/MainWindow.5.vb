@@ -246,7 +246,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub MeasureToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MeasureToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasureToolStripMenuItem.Click
         If Not Security.CheckAccessFunction("\\Measure") Then
             Return
         End If

@@ -87,12 +87,6 @@ Partial Public Class MainWindow
     '**************************************************************************
     '    ウィンドウプロシージャの中でメッセージの送受信をする
     '************************************************************************
-    Private Declare Auto Function FindWindow Lib "user32.dll" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
-
-    Public Declare Auto Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal wMsg As Integer, _
-                        ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-
-    Private Const HTBORDER As Integer = &H12
     Private movableform As Boolean = True
 
     Private Function LoadFile(ByVal LoadFileName As String) As Boolean
@@ -429,10 +423,6 @@ Partial Public Class MainWindow
         End If
     End Function
 
-    Private Declare Function SetWindowPos_XP Lib "user32.dll" Alias "SetWindowPos" (ByVal hWnd As IntPtr, _
-        ByVal hWndInsertAfter As IntPtr, ByVal X As Integer, ByVal Y As Integer, _
-        ByVal cx As Integer, ByVal cy As Integer, ByVal uFlags As UInteger) As Boolean
-
     Public Shared Function SetWindowPos(ByVal hWnd As IntPtr, _
         ByVal hWndInsertAfter As IntPtr, ByVal X As Integer, ByVal Y As Integer, _
         ByVal cx As Integer, ByVal cy As Integer, ByVal uFlags As UInteger) As Boolean
@@ -453,7 +443,7 @@ Partial Public Class MainWindow
         Return lineNo '"の更新中..." - アナウンス用メッセージの何番目のリモートであるのかを取得
     End Function
 
-    Private Sub TimerCloseApp_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerCloseApp_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerCloseApp.Tick
         Me.Close()
     End Sub
 

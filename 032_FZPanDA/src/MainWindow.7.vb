@@ -76,7 +76,7 @@ Partial Public Class MainWindow
                 CheckUwfOverlayAvailable()
             ElseIf MeasureStop() Then
                 'Stop is failed
-                Dim _data As IntPtr = OpenTextData("FZ-PanDA")
+                Dim _data As IntPtr = OpenTextData("FZ-PanDA", 0)
                 MessageDialog.Show(GetText(_data, "RemoteEdit"))
                 ' Releases the handle from OpenTextData; keep it before the early Return.
                 CloseTextData(_data)
@@ -178,14 +178,6 @@ Partial Public Class MainWindow
 #End Region
 
 #Region "Macro program extension functions"
-
-    Private Structure ErrorInfo
-        Dim ErrorKind As FZ_PanDAForm.ErrorProc.ErrorKind
-        Dim Message As String
-        Dim Title As String
-        Dim Buttons As MessageBoxButtons
-        Dim DisplayStatus As String
-    End Structure
 
     Public Function Macro_LoadProgram(ByVal fileName As String) As Integer
         Dim path As String = System.IO.Path.Combine(GetFzPath(FzPathKind.InstallPath), "MacroProgram\" & fileName)

@@ -59,7 +59,7 @@ Public Class CameraSettingIEEE1394DetailForm
             Catch exp As Exception
             End Try
         Catch ex As Exception
-            ShowMsg(GetText("ErrorTitle"), GetText("ErrorMemory1") & vbCrLf & GetText("ErrorMemory2"), ConfirmForm.ConfirmForm.BUTTON_TYPE.OK)
+            ShowMsg(GetText("ErrorTitle"), GetText("ErrorMemory1") & vbCrLf & GetText("ErrorMemory2"), ConfirmForm.BUTTON_TYPE.OK)
         End Try
     End Sub
 #End Region

@@ -96,6 +96,7 @@ Public Class FZ_SharedClass
         Root
         RAMDisk
         USBDisk
+        SAVEIMAGE
     End Enum
 
 #End Region
@@ -390,6 +391,8 @@ Public Class FZ_SharedClass
                 Return rootpath & "RAMDisk\"
             Case FOLDERNAME.USBDisk
                 Return rootpath & "USBDisk\"
+            Case FOLDERNAME.SAVEIMAGE
+                Return SetTerminateBackslash(FZ_FormBase.FZ_FormBase.GetAbsolutePath(GetSystemDataStr("Logging", "imageLoggingDirectory", "")))
             Case Else
                 Return ""
         End Select
@@ -759,7 +762,7 @@ Public Class FZ_SharedClass
                 menu &= "," & p(3)
             End If
             Try
-                ccmenu.MenuItems.Insert(index, MakeAdinMenuItem(menu))
+                ccmenu.MenuItems.Add(index, MakeAdinMenuItem(menu))
             Catch
 
             End Try

@@ -1,0 +1,57 @@
+''' <summary>
+''' Layout window with buttons for commands of the main window's menu. Its setting reads
+''' "width$height$count", then per button a tab and the name of the menu item it runs, e.g.
+''' "256$30$1" &amp; vbTab &amp; "LayoutChangeToolStripMenuItem". A button shows its item's text
+''' and is enabled with it.
+''' </summary>
+Public Class ToolWindow
+    Inherits FZ_PanDA_MDIBase
+
+    Private ReadOnly pnlButtons As New FlowLayoutPanel()
+
+    Public Sub New()
+        MyBase.New()
+        pnlButtons.Name = "pnlButtons"
+        pnlButtons.Dock = DockStyle.Fill
+        pnlButtons.Margin = New Padding(0)
+        Me.Controls.Add(pnlButtons)
+    End Sub
+
+    Public Shared Shadows ReadOnly Property DefaultSetting() As String
+        Get
+            Return "150$38$4" & vbTab & "MeasureToolStripMenuItem" & vbTab & "ScnChangeToolStripMenuItem" _
+                & vbTab & "LayoutChangeToolStripMenuItem" & vbTab & "BeginLayoutManagerToolStripMenuItem"
+        End Get
+    End Property
+
+    Public Overrides Sub LayoutChangeProc()
+        pnlButtons.Controls.Clear()
+        Dim main As MainWindow = TryCast(Me.MdiParent, MainWindow)
+        Dim fields As String() = Me.SettingData.Split(ControlChars.Tab)
+        Dim size As String() = fields(0).Split("$"c)
+        If main Is Nothing OrElse size.Length < 3 Then Return
+        For i As Integer = 1 To Math.Min(CInt(size(2)), fields.Length - 1)
+            Dim found As ToolStripItem() = main.MenuStripMain.Items.Find(fields(i), True)
+            If found.Length = 0 Then Continue For
+            Dim item As ToolStripItem = found(0)
+            Dim button As New Button()
+            button.Name = fields(i)
+            button.Size = New Size(CInt(size(0)), CInt(size(1)))
+            button.Margin = New Padding(0)
+            button.Text = item.Text
+            button.Enabled = item.Enabled
+            AddHandler button.Click, Sub(sender, e) item.PerformClick()
+            pnlButtons.Controls.Add(button)
+        Next
+    End Sub
+
+    Public Overrides Sub MeasureInitProc()
+        Dim main As MainWindow = TryCast(Me.MdiParent, MainWindow)
+        If main Is Nothing Then Return
+        For Each button As Control In pnlButtons.Controls
+            Dim found As ToolStripItem() = main.MenuStripMain.Items.Find(button.Name, True)
+            If found.Length > 0 Then button.Enabled = found(0).Enabled
+        Next
+    End Sub
+
+End Class
