@@ -16,19 +16,6 @@ Partial Public Class SecuritySettingForm2
         ToolBox = 8
     End Enum
 
-    Enum FOLDERNAME
-        Root = 0
-        RAMDisk = 1
-        USBDisk = 2
-    End Enum
-
-    Private Enum ApplicationPanDAMode
-
-        FJ = 1
-        FZ = 2
-        UNKNOWN = -1
-    End Enum
-
     ''' <summary>
     ''' Flags, where All = 7 is UserList Or AccessControl Or EtcSetting.
     ''' </summary>

@@ -117,7 +117,7 @@ Partial Public Class MainWindow
                 Execute2(LoadFileName, "")
             ElseIf ext = ".zip" Then
                 Try
-                    Using zip As ZipFile = ZipFile.Read(LoadFileName, System.Text.Encoding.GetEncoding(932))
+                    Using zip As ZipFile = ZipFile.Read(LoadFileName, New ReadOptions() With {.Encoding = System.Text.Encoding.GetEncoding(932)})
                         Dim extractPath As String = Path.GetTempPath() & "FZ-DEMO"
                         Dim exePath As String = extractPath & "\FZ-Demo.exe"
                         Dim subExePath As String = extractPath & "\" & Path.GetFileNameWithoutExtension(LoadFileName) & "\FZ-Demo.exe"

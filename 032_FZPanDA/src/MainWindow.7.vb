@@ -1,4 +1,4 @@
-Imports FZ_SharedClass
+Imports FZ_PanDASupport.FZ_SharedClass
 Imports FZ_SharedClass.SharedData
 Imports FZ_FormBase.FZ_FormBase
 Imports FZ_PanDAForm.FZ_PanDAForm

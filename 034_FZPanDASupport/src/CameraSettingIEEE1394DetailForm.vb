@@ -54,7 +54,7 @@ Public Class CameraSettingIEEE1394DetailForm
             End If
         Catch ex As OutOfMemoryException
             Try
-                ExceptionOutOfMemory(ex)
+                FZ_CustomControl.SharedClass.ExceptionOutOfMemory(ex)
                 Me.Close()
             Catch exp As Exception
             End Try

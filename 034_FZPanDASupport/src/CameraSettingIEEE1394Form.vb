@@ -26,7 +26,7 @@ Public Class CameraSettingIEEE1394Form
 			' A nested Try keeps any failure while reporting low memory from escaping the Load
 			' handler.
 			Try
-				ExceptionOutOfMemory(ex, True)
+				FZ_CustomControl.SharedClass.ExceptionOutOfMemory(ex, True)
 				Me.Close()
 			Catch ex2 As System.Exception
 			End Try

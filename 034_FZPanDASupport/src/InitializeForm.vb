@@ -11,7 +11,7 @@ Public Class InitializeForm
             ' Only out-of-memory is handled; it is reported, the form closes, and any failure
             ' while doing so is swallowed.
             Try
-                ExceptionOutOfMemory(ex, True)
+                FZ_CustomControl.SharedClass.ExceptionOutOfMemory(ex, True)
                 Me.Close()
             Catch ex2 As Exception
                 'nop

@@ -21,7 +21,7 @@ Public Class LoggingSettingForm
             ' The inner Try keeps a failure while reporting or closing from escaping the Load
             ' handler.
             Try
-                ExceptionOutOfMemory(ex, True)
+                FZ_CustomControl.SharedClass.ExceptionOutOfMemory(ex, True)
                 Me.Close()
             Catch
 
@@ -52,7 +52,7 @@ Public Class LoggingSettingForm
         Try
             Me.Close()
         Catch ex As OutOfMemoryException
-            ExceptionOutOfMemory(ex)
+            FZ_CustomControl.SharedClass.ExceptionOutOfMemory(ex)
             Exit Sub
         End Try
 
