@@ -1,0 +1,102 @@
+Imports FZ_PanDA
+
+''' <summary>
+''' The main program's jobs, through its main window as the start makes it: the default layout,
+''' a measurement from the measure command, a scene change and a host error.
+''' </summary>
+Public Class ShellTests
+
+    ''' <summary>Opens the main window as the program's start does, runs body on it and closes it.</summary>
+    Private Shared Sub WithMainWindow(ByVal body As Action(Of MainWindow))
+        Dim main As New MainWindow()
+        Try
+            main.Show()
+            Application.DoEvents()
+            body(main)
+        Finally
+            main.Close()
+            main.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function Window(ByVal main As MainWindow, ByVal name As String) As FZ_PanDA_MDIBase
+        Return CType(main.LayoutPanels(name), FZ_PanDA_MDIBase)
+    End Function
+
+    Private Shared Function Shown(ByVal window As Control, ByVal name As String) As String
+        Return window.Controls.Find(name, True)(0).Text
+    End Function
+
+    <Fact>
+    Public Sub StartShowsTheDefaultLayoutsWindows()
+        WithMainWindow(
+            Sub(main)
+                Dim visible As New List(Of String)
+                For Each window As Control In main.LayoutPanels
+                    If window.Visible Then visible.Add(window.GetType().FullName)
+                Next
+                Assert.Equal({"FZ_PanDA.FlowWindow", "FZ_PanDA.ImageContainerWindow", "FZ_PanDA.InformationWindow",
+                              "FZ_PanDA.JudgeWindow", "FZ_PanDA.MeasureWindow", "FZ_PanDA.TextWindow", "FZ_PanDA.ToolWindow"},
+                             visible.OrderBy(Function(n) n).ToArray())
+                Assert.Equal(0, main.GetLayoutNo)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MeasureCommandShowsTheJudgeAndTheMeasureTime()
+        WithMainWindow(
+            Sub(main)
+                FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
+                Dim judge As FZ_PanDA_MDIBase = Window(main, "JudgeWindow")
+                Assert.Equal("--", Shown(judge, "lblJudge"))
+                main.MainMenuStrip.Items.Find("MeasureToolStripMenuItem", True)(0).PerformClick()
+                Dim expected As String = If(FZ_FormBase.FZ_FormBase.GetTotalJudge() = 1, "OK", "NG")
+                Assert.Equal(expected, Shown(judge, "lblJudge"))
+                Dim measure As FZ_PanDA_MDIBase = Window(main, "MeasureWindow")
+                Assert.Equal("1", Shown(measure, "lblCount"))
+                Assert.Equal(FZ_FormBase.FZ_FormBase.GetMeasureTime() & " ms", Shown(measure, "lblTime"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SceneChangeShowsInTheInformationWindow()
+        WithMainWindow(
+            Sub(main)
+                Dim information As FZ_PanDA_MDIBase = Window(main, "InformationWindow")
+                Dim target As Integer = If(FZ_PanDAForm.FZ_PanDAForm.GetSceneNo() = 1, 0, 1)
+                Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.ChangeScene(target))
+                Assert.StartsWith(String.Format("Scene {0}.", target), Shown(information, "lblScene"))
+                FZ_PanDAForm.FZ_PanDAForm.ChangeScene(0)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HostErrorReachesTheErrorDisplayAsItsKindSays()
+        Dim kind As FZ_PanDAForm.ErrorProc.ErrorKind = FZ_PanDAForm.ErrorProc.ErrorKind.ErrorSwitchGroupExec
+        Dim key As String = "ErrorKind" & CInt(kind).ToString("00000")
+        Dim setting As String = ""
+        FZ_FormBase.FZ_FormBase.GetSystemData("ErrorProc", key, setting)
+        Try
+            ' Layout 8 (shared by local and remote operation) holds an error window and shows no dialog.
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "initialLayoutNo", "8")
+            For Each display As String In {"1,0", "1,2"}
+                FZ_FormBase.FZ_FormBase.SetSystemData("ErrorProc", key, display)
+                WithMainWindow(
+                    Sub(main)
+                        Dim errors As ListBox = CType(Window(main, "ErrorWindow").Controls.Find("lstError", True)(0), ListBox)
+                        Assert.NotEqual(0, FZ_PanDAForm.FZ_PanDAForm.ChangeSceneGroup(FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupCount() + 10))
+                        If display = "1,0" Then
+                            Assert.Equal(0, errors.Items.Count)
+                        Else
+                            Assert.Equal(1, errors.Items.Count)
+                            Assert.EndsWith(kind.ToString(), errors.Items(0).ToString())
+                        End If
+                    End Sub)
+            Next
+        Finally
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "initialLayoutNo", "0")
+            FZ_FormBase.FZ_FormBase.SetSystemData("ErrorProc", key, setting)
+        End Try
+    End Sub
+
+End Class
