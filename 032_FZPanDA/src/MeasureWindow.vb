@@ -18,6 +18,7 @@ Public Class MeasureWindow
             lbl.Dock = DockStyle.Top
             lbl.Height = 40
             lbl.TextAlign = ContentAlignment.MiddleRight
+            lbl.Padding = New Padding(0, 0, 8, 0)
             lbl.Font = New Font(FontFamily.GenericSansSerif, 16.0!, FontStyle.Bold)
             lbl.ForeColor = Color.White
             Me.Controls.Add(lbl)

@@ -31,9 +31,8 @@ Public Class ToolWindow
         Dim size As String() = fields(0).Split("$"c)
         If main Is Nothing OrElse size.Length < 3 Then Return
         For i As Integer = 1 To Math.Min(CInt(size(2)), fields.Length - 1)
-            Dim found As ToolStripItem() = main.MenuStripMain.Items.Find(fields(i), True)
-            If found.Length = 0 Then Continue For
-            Dim item As ToolStripItem = found(0)
+            Dim item As ToolStripItem = FindItem(main.MenuStripMain.Items, fields(i))
+            If item Is Nothing Then Continue For
             Dim button As New Button()
             button.Name = fields(i)
             button.Size = New Size(CInt(size(0)), CInt(size(1)))
@@ -49,9 +48,22 @@ Public Class ToolWindow
         Dim main As MainWindow = TryCast(Me.MdiParent, MainWindow)
         If main Is Nothing Then Return
         For Each button As Control In pnlButtons.Controls
-            Dim found As ToolStripItem() = main.MenuStripMain.Items.Find(button.Name, True)
-            If found.Length > 0 Then button.Enabled = found(0).Enabled
+            Dim item As ToolStripItem = FindItem(main.MenuStripMain.Items, button.Name)
+            If item IsNot Nothing Then button.Enabled = item.Enabled
         Next
     End Sub
+
+    ''' <summary>The menu item of that name, in the menus and their submenus.</summary>
+    Private Shared Function FindItem(ByVal items As ToolStripItemCollection, ByVal name As String) As ToolStripItem
+        For Each item As ToolStripItem In items
+            If item.Name = name Then Return item
+            Dim menu As ToolStripDropDownItem = TryCast(item, ToolStripDropDownItem)
+            If menu IsNot Nothing Then
+                Dim found As ToolStripItem = FindItem(menu.DropDownItems, name)
+                If found IsNot Nothing Then Return found
+            End If
+        Next
+        Return Nothing
+    End Function
 
 End Class

@@ -48,26 +48,34 @@ Public Class ShellTests
             Sub(main)
                 FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
                 Dim judge As FZ_PanDA_MDIBase = Window(main, "JudgeWindow")
-                Assert.Equal("--", Shown(judge, "lblJudge"))
-                main.MainMenuStrip.Items.Find("MeasureToolStripMenuItem", True)(0).PerformClick()
-                Dim expected As String = If(FZ_FormBase.FZ_FormBase.GetTotalJudge() = 1, "OK", "NG")
-                Assert.Equal(expected, Shown(judge, "lblJudge"))
                 Dim measure As FZ_PanDA_MDIBase = Window(main, "MeasureWindow")
-                Assert.Equal("1", Shown(measure, "lblCount"))
+                Dim command As ToolStripItem = CType(main.MainMenuStrip.Items("ToolToolStripMenuItem"), ToolStripMenuItem).DropDownItems("MeasureToolStripMenuItem")
+                Assert.Equal("--", Shown(judge, "lblJudge"))
+                ' Unit 0 is NG while its level lies above its upper limit.
+                FZ_FormBase.FZ_FormBase.SetUnitData(0, "level", 80.0)
+                FZ_FormBase.FZ_FormBase.SetUnitData(0, "upperlevel", 50.0)
+                command.PerformClick()
+                Assert.Equal("NG", Shown(judge, "lblJudge"))
+                FZ_FormBase.FZ_FormBase.SetUnitData(0, "upperlevel", 100.0)
+                command.PerformClick()
+                Assert.Equal("OK", Shown(judge, "lblJudge"))
+                Assert.Equal("2", Shown(measure, "lblCount"))
                 Assert.Equal(FZ_FormBase.FZ_FormBase.GetMeasureTime() & " ms", Shown(measure, "lblTime"))
             End Sub)
     End Sub
 
     <Fact>
     Public Sub SceneChangeShowsInTheInformationWindow()
+        Dim before As Integer = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo()
+        Dim target As Integer = If(before = 1, 0, 1)
+        Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.CopyScene(before, target))
+        FZ_PanDAForm.FZ_PanDAForm.SetSceneTitle(target, "Other scene")
         WithMainWindow(
             Sub(main)
-                Dim information As FZ_PanDA_MDIBase = Window(main, "InformationWindow")
-                Dim target As Integer = If(FZ_PanDAForm.FZ_PanDAForm.GetSceneNo() = 1, 0, 1)
                 Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.ChangeScene(target))
-                Assert.StartsWith(String.Format("Scene {0}.", target), Shown(information, "lblScene"))
-                FZ_PanDAForm.FZ_PanDAForm.ChangeScene(0)
+                Assert.Equal(String.Format("Scene {0}.Other scene", target), Shown(Window(main, "InformationWindow"), "lblScene"))
             End Sub)
+        FZ_PanDAForm.FZ_PanDAForm.ChangeScene(before)
     End Sub
 
     <Fact>
