@@ -107,4 +107,25 @@ Public Class ShellTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ALayoutWhoseGalleryFileIsMissingShowsTheErrorLayout()
+        Try
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "initialLayoutNo", "3")
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "Layout3_Gallery", "missing.lod")
+            WithMainWindow(
+                Sub(main)
+                    Dim label As FZ_PanDA_MDIBase = Window(main, "LabelWindow")
+                    Assert.True(label.Visible)
+                    Assert.Equal("レイアウトが異常です。", Shown(label, "lblText"))
+                    Dim buttons As Control = Window(main, "ToolWindow").Controls("pnlButtons")
+                    Assert.Equal({"LayoutChangeToolStripMenuItem", "BeginLayoutManagerToolStripMenuItem"},
+                                 buttons.Controls.Cast(Of Control)().Select(Function(b) b.Name).ToArray())
+                    Assert.False(main.MainMenuStrip.Visible)
+                End Sub)
+        Finally
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "initialLayoutNo", "0")
+            LayoutSetting.ClearLayoutSettingData(3)
+        End Try
+    End Sub
+
 End Class
