@@ -13,7 +13,7 @@ Public Class InformationWindow
     Public Sub New()
         MyBase.New()
         ' The main window tells this window by My.Forms' default instance.
-        If My.Forms.m_InformationWindow Is Nothing Then My.Forms.m_InformationWindow = Me
+        If My.Forms.m_InformationWindow Is Nothing OrElse My.Forms.m_InformationWindow.IsDisposed Then My.Forms.m_InformationWindow = Me
         Me.BackColor = Color.Black
         pnlAccountInfo.Name = "pnlAccountInfo"
         pnlAccountInfo.Dock = DockStyle.Right
