@@ -1,0 +1,57 @@
+Imports FZ_PanDAForm.FZ_PanDAForm
+Imports FZ_SettingManager
+
+''' <summary>
+''' The setting manager as the system settings program starts it: "1" folder project saves the
+''' controller's stored settings into a project, "0" folder\project loads them back (the caller then
+''' resets the system). Each test works in a data root of its own.
+''' </summary>
+Public Class SettingManagerTests
+    Implements IDisposable
+
+    Private ReadOnly oldRoot As String = Environment.GetEnvironmentVariable("FZ_DATA_ROOT")
+    Private ReadOnly root As String = Path.Combine(Path.GetTempPath(), "setm" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly projects As String = Path.Combine(root, "projects")
+
+    Public Sub New()
+        Directory.CreateDirectory(projects)
+        Environment.SetEnvironmentVariable("FZ_DATA_ROOT", root)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("FZ_DATA_ROOT", oldRoot)
+        Directory.Delete(root, True)
+    End Sub
+
+    <Fact>
+    Public Sub ASavedProjectLoadsBackTheSystemDataAndScenesItHeld()
+        FZ_FormBase.FZ_FormBase.SetSystemData("Test", "value", "saved")
+        SetSceneTitle(0, "Saved scene")
+        Assert.Equal(0, SaveData())
+        Assert.Equal(0, FZ_SettingManagerForm.Main(New String() {"1", projects, "P1"}))
+        Assert.Equal("P1", FZ_SettingManagerForm.GetIniValue(Path.Combine(projects, "P1", "ProjectInfo.ini"), "parameter", "ProjectName"))
+
+        FZ_FormBase.FZ_FormBase.SetSystemData("Test", "value", "changed")
+        SetSceneTitle(0, "Changed scene")
+        Assert.Equal(0, SaveData())
+        Assert.Equal(0, FZ_SettingManagerForm.Main(New String() {"0", Path.Combine(projects, "P1")}))
+        SystemReset()
+
+        Dim value As String = ""
+        FZ_FormBase.FZ_FormBase.GetSystemData("Test", "value", value)
+        Assert.Equal("saved", value)
+        Assert.Equal("Saved scene", GetSceneTitle(0))
+    End Sub
+
+    <Fact>
+    Public Sub LoadingAFolderThatHoldsNoProjectFailsAndChangesNothing()
+        FZ_FormBase.FZ_FormBase.SetSystemData("Test", "value", "kept")
+        Assert.Equal(0, SaveData())
+        Assert.Equal(-1, FZ_SettingManagerForm.Main(New String() {"0", Path.Combine(projects, "none")}))
+        SystemReset()
+
+        Dim value As String = ""
+        FZ_FormBase.FZ_FormBase.GetSystemData("Test", "value", value)
+        Assert.Equal("kept", value)
+    End Sub
+End Class
