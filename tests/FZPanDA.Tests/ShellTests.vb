@@ -1,0 +1,131 @@
+Imports FZ_PanDA
+
+''' <summary>
+''' The main program's jobs, through its main window as the start makes it: the default layout,
+''' a measurement from the measure command, a scene change and a host error.
+''' </summary>
+Public Class ShellTests
+
+    ''' <summary>Opens the main window as the program's start does, runs body on it and closes it.</summary>
+    Private Shared Sub WithMainWindow(ByVal body As Action(Of MainWindow))
+        Dim main As New MainWindow()
+        Try
+            main.Show()
+            Application.DoEvents()
+            body(main)
+        Finally
+            main.Close()
+            main.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function Window(ByVal main As MainWindow, ByVal name As String) As FZ_PanDA_MDIBase
+        Return CType(main.LayoutPanels(name), FZ_PanDA_MDIBase)
+    End Function
+
+    Private Shared Function Shown(ByVal window As Control, ByVal name As String) As String
+        Return window.Controls.Find(name, True)(0).Text
+    End Function
+
+    <Fact>
+    Public Sub StartShowsTheDefaultLayoutsWindows()
+        WithMainWindow(
+            Sub(main)
+                Dim visible As New List(Of String)
+                For Each window As Control In main.LayoutPanels
+                    If window.Visible Then visible.Add(window.GetType().FullName)
+                Next
+                Assert.Equal({"FZ_PanDA.FlowWindow", "FZ_PanDA.ImageContainerWindow", "FZ_PanDA.InformationWindow",
+                              "FZ_PanDA.JudgeWindow", "FZ_PanDA.MeasureWindow", "FZ_PanDA.TextWindow", "FZ_PanDA.ToolWindow"},
+                             visible.OrderBy(Function(n) n).ToArray())
+                Assert.Equal(0, main.GetLayoutNo)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MeasureCommandShowsTheJudgeAndTheMeasureTime()
+        WithMainWindow(
+            Sub(main)
+                FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
+                Dim judge As FZ_PanDA_MDIBase = Window(main, "JudgeWindow")
+                Dim measure As FZ_PanDA_MDIBase = Window(main, "MeasureWindow")
+                Dim command As ToolStripItem = CType(main.MainMenuStrip.Items("ToolToolStripMenuItem"), ToolStripMenuItem).DropDownItems("MeasureToolStripMenuItem")
+                Assert.Equal("--", Shown(judge, "lblJudge"))
+                ' Unit 0 is NG while its level lies above its upper limit.
+                FZ_FormBase.FZ_FormBase.SetUnitData(0, "level", 80.0)
+                FZ_FormBase.FZ_FormBase.SetUnitData(0, "upperlevel", 50.0)
+                command.PerformClick()
+                Assert.Equal("NG", Shown(judge, "lblJudge"))
+                FZ_FormBase.FZ_FormBase.SetUnitData(0, "upperlevel", 100.0)
+                command.PerformClick()
+                Assert.Equal("OK", Shown(judge, "lblJudge"))
+                Assert.Equal("2", Shown(measure, "lblCount"))
+                Assert.Equal(FZ_FormBase.FZ_FormBase.GetMeasureTime() & " ms", Shown(measure, "lblTime"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SceneChangeShowsInTheInformationWindow()
+        Dim before As Integer = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo()
+        Dim target As Integer = If(before = 1, 0, 1)
+        Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.CopyScene(before, target))
+        FZ_PanDAForm.FZ_PanDAForm.SetSceneTitle(target, "Other scene")
+        WithMainWindow(
+            Sub(main)
+                Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.ChangeScene(target))
+                Assert.Equal(String.Format("Scene {0}.Other scene", target), Shown(Window(main, "InformationWindow"), "lblScene"))
+            End Sub)
+        FZ_PanDAForm.FZ_PanDAForm.ChangeScene(before)
+    End Sub
+
+    <Fact>
+    Public Sub HostErrorReachesTheErrorDisplayAsItsKindSays()
+        Dim kind As FZ_PanDAForm.ErrorProc.ErrorKind = FZ_PanDAForm.ErrorProc.ErrorKind.ErrorSwitchGroupExec
+        Dim key As String = "ErrorKind" & CInt(kind).ToString("00000")
+        Dim setting As String = ""
+        FZ_FormBase.FZ_FormBase.GetSystemData("ErrorProc", key, setting)
+        Try
+            ' Layout 8 (shared by local and remote operation) holds an error window and shows no dialog.
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "initialLayoutNo", "8")
+            For Each display As String In {"1,0", "1,2"}
+                FZ_FormBase.FZ_FormBase.SetSystemData("ErrorProc", key, display)
+                WithMainWindow(
+                    Sub(main)
+                        Dim errors As ListBox = CType(Window(main, "ErrorWindow").Controls.Find("lstError", True)(0), ListBox)
+                        Assert.NotEqual(0, FZ_PanDAForm.FZ_PanDAForm.ChangeSceneGroup(FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupCount() + 10))
+                        If display = "1,0" Then
+                            Assert.Equal(0, errors.Items.Count)
+                        Else
+                            Assert.Equal(1, errors.Items.Count)
+                            Assert.EndsWith(kind.ToString(), errors.Items(0).ToString())
+                        End If
+                    End Sub)
+            Next
+        Finally
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "initialLayoutNo", "0")
+            FZ_FormBase.FZ_FormBase.SetSystemData("ErrorProc", key, setting)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ALayoutWhoseGalleryFileIsMissingShowsTheErrorLayout()
+        Try
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "initialLayoutNo", "3")
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "Layout3_Gallery", "missing.lod")
+            WithMainWindow(
+                Sub(main)
+                    Dim label As FZ_PanDA_MDIBase = Window(main, "LabelWindow")
+                    Assert.True(label.Visible)
+                    Assert.Equal("レイアウトが異常です。", Shown(label, "lblText"))
+                    Dim buttons As Control = Window(main, "ToolWindow").Controls("pnlButtons")
+                    Assert.Equal({"LayoutChangeToolStripMenuItem", "BeginLayoutManagerToolStripMenuItem"},
+                                 buttons.Controls.Cast(Of Control)().Select(Function(b) b.Name).ToArray())
+                    Assert.False(main.MainMenuStrip.Visible)
+                End Sub)
+        Finally
+            FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "initialLayoutNo", "0")
+            LayoutSetting.ClearLayoutSettingData(3)
+        End Try
+    End Sub
+
+End Class
