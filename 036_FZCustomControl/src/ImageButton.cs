@@ -518,6 +518,16 @@ namespace FZ_CustomControl
 			}
 		}
 
+		// A click leaves the focus where it was, as a plain window's default handling does, so a
+		// dialog's OK can still read which control had it (Mono focuses a selectable control on click).
+		protected override void WndProc(ref Message m)
+		{
+			const int WM_LBUTTONDOWN = 0x201;
+			if (m.Msg != WM_LBUTTONDOWN || !GetStyle(ControlStyles.Selectable)) { base.WndProc(ref m); return; }
+			SetStyle(ControlStyles.Selectable, false);
+			try { base.WndProc(ref m); } finally { SetStyle(ControlStyles.Selectable, true); }
+		}
+
 		//  Event Handler
 		protected override void OnResize(  System.EventArgs e  )
 		{
