@@ -31,12 +31,12 @@ Partial Class jobEdit
         Me.lvHeaderFileSize = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.lvHeaderFileDate = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.btnDelete = New NControl.FZ_CustomThemeXP.NButton()
-        Me.btnCopy = New NControl.FZ_CustomThemeXP.NButton()
-        Me.btnRename = New NControl.FZ_CustomThemeXP.NButton()
-        Me.btnCreate = New NControl.FZ_CustomThemeXP.NButton()
-        Me.lblCurrentJob = New NControl.FZ_CustomThemeXP.NLabel()
-        Me.NToolTip1 = New NControl.FZ_CustomThemeXP.NToolTip()
+        Me.btnDelete = New FHV7AI_Common.NButton()
+        Me.btnCopy = New FHV7AI_Common.NButton()
+        Me.btnRename = New FHV7AI_Common.NButton()
+        Me.btnCreate = New FHV7AI_Common.NButton()
+        Me.lblCurrentJob = New FHV7AI_Common.NLabel()
+        Me.NToolTip1 = New FHV7AI_Common.NToolTip()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
@@ -115,7 +115,7 @@ Partial Class jobEdit
         Me.btnDelete.AutoSize = True
         Me.btnDelete.Dock = System.Windows.Forms.DockStyle.Left
         Me.btnDelete.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.btnDelete.FontSize = NControl.FZ_CustomThemeXP.NButton.FontSizeEnum.Medium
+        Me.btnDelete.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnDelete.ForeColor = System.Drawing.Color.Black
         Me.btnDelete.Image = CType(resources.GetObject("btnDelete.Image"), System.Drawing.Image)
         Me.btnDelete.Location = New System.Drawing.Point(154, 2)
@@ -133,7 +133,7 @@ Partial Class jobEdit
         Me.btnCopy.AutoSize = True
         Me.btnCopy.Dock = System.Windows.Forms.DockStyle.Left
         Me.btnCopy.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.btnCopy.FontSize = NControl.FZ_CustomThemeXP.NButton.FontSizeEnum.Medium
+        Me.btnCopy.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnCopy.ForeColor = System.Drawing.Color.Black
         Me.btnCopy.Image = CType(resources.GetObject("btnCopy.Image"), System.Drawing.Image)
         Me.btnCopy.Location = New System.Drawing.Point(102, 2)
@@ -151,7 +151,7 @@ Partial Class jobEdit
         Me.btnRename.AutoSize = True
         Me.btnRename.Dock = System.Windows.Forms.DockStyle.Left
         Me.btnRename.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.btnRename.FontSize = NControl.FZ_CustomThemeXP.NButton.FontSizeEnum.Medium
+        Me.btnRename.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnRename.ForeColor = System.Drawing.Color.Black
         Me.btnRename.Image = CType(resources.GetObject("btnRename.Image"), System.Drawing.Image)
         Me.btnRename.Location = New System.Drawing.Point(50, 2)
@@ -169,7 +169,7 @@ Partial Class jobEdit
         Me.btnCreate.AutoSize = True
         Me.btnCreate.Dock = System.Windows.Forms.DockStyle.Left
         Me.btnCreate.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.btnCreate.FontSize = NControl.FZ_CustomThemeXP.NButton.FontSizeEnum.Medium
+        Me.btnCreate.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnCreate.ForeColor = System.Drawing.Color.Black
         Me.btnCreate.Image = CType(resources.GetObject("btnCreate.Image"), System.Drawing.Image)
         Me.btnCreate.Location = New System.Drawing.Point(2, 2)
@@ -187,7 +187,7 @@ Partial Class jobEdit
         Me.lblCurrentJob.AutoSize = True
         Me.lblCurrentJob.Dock = System.Windows.Forms.DockStyle.Right
         Me.lblCurrentJob.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblCurrentJob.FontSize = NControl.FZ_CustomThemeXP.NLabel.FontSizeEnum.Small
+        Me.lblCurrentJob.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblCurrentJob.ForeColor = System.Drawing.Color.White
         Me.lblCurrentJob.Location = New System.Drawing.Point(568, 377)
         Me.lblCurrentJob.Name = "lblCurrentJob"
@@ -225,11 +225,11 @@ Partial Class jobEdit
     Friend WithEvents lvHeaderProgram As System.Windows.Forms.ColumnHeader
     Friend WithEvents lvHeaderFileSize As System.Windows.Forms.ColumnHeader
     Friend WithEvents lvHeaderFileDate As System.Windows.Forms.ColumnHeader
-    Public WithEvents btnCreate As NControl.FZ_CustomThemeXP.NButton
-    Public WithEvents btnCopy As NControl.FZ_CustomThemeXP.NButton
-    Public WithEvents btnDelete As NControl.FZ_CustomThemeXP.NButton
-    Public WithEvents btnRename As NControl.FZ_CustomThemeXP.NButton
-    Friend WithEvents lblCurrentJob As NControl.FZ_CustomThemeXP.NLabel
-    Friend WithEvents NToolTip1 As NControl.FZ_CustomThemeXP.NToolTip
+    Public WithEvents btnCreate As FHV7AI_Common.NButton
+    Public WithEvents btnCopy As FHV7AI_Common.NButton
+    Public WithEvents btnDelete As FHV7AI_Common.NButton
+    Public WithEvents btnRename As FHV7AI_Common.NButton
+    Friend WithEvents lblCurrentJob As FHV7AI_Common.NLabel
+    Friend WithEvents NToolTip1 As FHV7AI_Common.NToolTip
 
 End Class

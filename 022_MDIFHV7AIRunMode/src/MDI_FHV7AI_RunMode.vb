@@ -83,7 +83,7 @@ Public Class MDI_FHV7AI_RunMode
 
         ' A value of "1" (MAX_WINDOW) makes the image window follow the panel size instead of the
         ' fixed 720 by 540.
-        FZ_FormBase.GetSystemData("PanDA", "fixMaxWindow", flg_FixMaxWindow)
+        FZ_FormBase.FZ_FormBase.GetSystemData("PanDA", "fixMaxWindow", flg_FixMaxWindow)
 
     End Sub
 
@@ -92,7 +92,7 @@ Public Class MDI_FHV7AI_RunMode
 
         Dim setting As DataDef = StringToObj(MyBase.SettingData)
 
-        FZ_PanDAForm.SetImageWindow(0, Me.MeasureImageWindow1.Handle)
+        FZ_PanDAForm.FZ_PanDAForm.SetImageWindow(0, Me.MeasureImageWindow1.Handle)
 
     End Sub
     Protected Overrides Sub MakeSettingData()
@@ -140,7 +140,7 @@ Public Class MDI_FHV7AI_RunMode
                 Select Case parameter
                     Case 0
 
-                        FZ_PanDAForm.SetImageWindow(0, Me.MeasureImageWindow1.Handle)
+                        FZ_PanDAForm.FZ_PanDAForm.SetImageWindow(0, Me.MeasureImageWindow1.Handle)
 
 
                 End Select
@@ -185,11 +185,11 @@ Public Class MDI_FHV7AI_RunMode
             Dim window_height As Integer = pnlImageWindow.Height - IMAGE_SIZE_DIFF
 
 
-            FZ_PanDAForm.SetImageWindow(0, 16, 16, window_width, window_height, -1, dispImageSubNo, -1, 0, 0, 0, 1)
+            FZ_PanDAForm.FZ_PanDAForm.SetImageWindow(0, 16, 16, window_width, window_height, -1, dispImageSubNo, -1, 0, 0, 0, 1)
 
         Else
             ' The fixed 720 by 540 at 16,16 matches the designer bounds of MeasureImageWindow1.
-            FZ_PanDAForm.SetImageWindow(0, 16, 16, 720, 540, -1, dispImageSubNo, -1, 0, 0, 0, 1)
+            FZ_PanDAForm.FZ_PanDAForm.SetImageWindow(0, 16, 16, 720, 540, -1, dispImageSubNo, -1, 0, 0, 0, 1)
 
         End If
 
@@ -204,7 +204,7 @@ Public Class MDI_FHV7AI_RunMode
         Return ret
     End Function
     Private Sub UpdateDisplay()
-        Dim jobNo As Integer = FZ_PanDAForm.GetSceneGroupNo()
+        Dim jobNo As Integer = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupNo()
 
         Dim fullJobName As String = ""
         Dim progJobName As String = ""
@@ -212,7 +212,7 @@ Public Class MDI_FHV7AI_RunMode
         If (jobNo >= 0) Then
             ' The job title holds fields separated by ';'. Field 0 is the job name, field 1 the
             ' program key, and field 2 is checked in the Shown handler.
-            Dim jobTitles As String() = FZ_PanDAForm.GetSceneGroupTitle(jobNo).Split(";"c)
+            Dim jobTitles As String() = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupTitle(jobNo).Split(";"c)
             ' An empty name field shows the JobNameEmpty text instead.
             fullJobName = jobNo.ToString() + "." + CObj(IIf(String.IsNullOrEmpty(jobTitles(0)), Me.m_txtJobNameEmpty, jobTitles(0))).ToString()
             If (jobTitles.Length > 1) Then
@@ -229,20 +229,20 @@ Public Class MDI_FHV7AI_RunMode
             Me.lblJob.Text = jobNo.ToString() + "." + Me.GetText("Unset")
         End If
 
-        FZ_PanDAForm.SetImageWindow(0, Me.MeasureImageWindow1.Handle)
+        FZ_PanDAForm.FZ_PanDAForm.SetImageWindow(0, Me.MeasureImageWindow1.Handle)
 
         Dim tmp As String = ""
         Dim dispImageUnitNo As Integer = 0
-        FZ_FormBase.GetSceneData("DISPIMAGEUNITNO&&", tmp)
+        FZ_FormBase.FZ_FormBase.GetSceneData("DISPIMAGEUNITNO&&", tmp)
         If (IsNumeric(tmp) = True) Then
             dispImageUnitNo = CInt(tmp)
         End If
-        FZ_PanDAForm.SetDisplayUnitNo(dispImageUnitNo)
+        FZ_PanDAForm.FZ_PanDAForm.SetDisplayUnitNo(dispImageUnitNo)
 
         Me.RefreshResult()
 
         Dim displayJudgeUnitNoString As String = ""
-        FZ_FormBase.GetSceneData("DISPJUDGEUNITSNO$", displayJudgeUnitNoString)
+        FZ_FormBase.FZ_FormBase.GetSceneData("DISPJUDGEUNITSNO$", displayJudgeUnitNoString)
         ' An empty setting splits into one empty entry, which TryParseInt turns into unit 0, so
         ' one judge row is still shown. Any non-numeric entry also becomes unit 0.
         Me.m_displayJudgeUnitNo = Array.ConvertAll(Of String, Integer)(displayJudgeUnitNoString.Split(";"c), New Converter(Of String, Integer)(AddressOf TryParseInt))
@@ -274,7 +274,7 @@ Public Class MDI_FHV7AI_RunMode
 
         Dim cnt As Integer = 0
         For Each unitNo As Integer In Me.m_displayJudgeUnitNo
-            Dim title As String = FZ_FormBase.GetUnitTitle(unitNo)
+            Dim title As String = FZ_FormBase.FZ_FormBase.GetUnitTitle(unitNo)
             ' A unit titled "ProgramName" shows the program name of the current job instead.
             If (title = "ProgramName") Then
                 title = progJobName
@@ -292,7 +292,7 @@ Public Class MDI_FHV7AI_RunMode
         Dim cnt As Integer = 0
         For Each unitNo As Integer In Me.m_displayJudgeUnitNo
             ' Judge codes are 0 unmeasured, 1 OK and -1 NG. Any other value shows "Error".
-            Select Case FZ_FormBase.GetUnitJudge(unitNo)
+            Select Case FZ_FormBase.FZ_FormBase.GetUnitJudge(unitNo)
                 Case 0
                     Me.m_unitJudges(cnt).Value = Me.m_txtUnmeasured
                     Me.m_unitJudges(cnt).ValueForeColor = Color.White
@@ -318,21 +318,21 @@ Public Class MDI_FHV7AI_RunMode
         Dim numStr As String = ""
 
         ' The number of NG images in the specified scenes.
-        FZ_FormBase.GetSceneData("NG_COUNT&", numStr)
+        FZ_FormBase.FZ_FormBase.GetSceneData("NG_COUNT&", numStr)
         ngCount = 0
         If (IsNumeric(numStr)) Then
             ngCount = Convert.ToDecimal(numStr)
         End If
 
         ' The number of OK images in the specified scenes.
-        FZ_FormBase.GetSceneData("OK_COUNT&", numStr)
+        FZ_FormBase.FZ_FormBase.GetSceneData("OK_COUNT&", numStr)
         okCount = 0
         If (IsNumeric(numStr)) Then
             okCount = Convert.ToDecimal(numStr)
         End If
 
         ' Total number of images that measure specified scenes.
-        FZ_FormBase.GetSceneData("TOTAL_COUNT&", numStr)
+        FZ_FormBase.FZ_FormBase.GetSceneData("TOTAL_COUNT&", numStr)
         totalCount = 0
         If (IsNumeric(numStr)) Then
             totalCount = Convert.ToDecimal(numStr)
@@ -478,7 +478,7 @@ Partial Public Class MDI_FHV7AI_RunMode
     ''' <remarks></remarks>
     Public Shared Function chkSettingLen(ByVal str As String) As Boolean
         Dim mod_Name = Path.GetFileName(Reflection.Assembly.GetExecutingAssembly.Location)
-        Dim clst = GetType(MDI_FHV7AI_RunMode.MDI_FHV7AI_RunMode)
+        Dim clst = GetType(Global.MDI_FHV7AI_RunMode.MDI_FHV7AI_RunMode)
         ' Estimates the full stored setting line: the "LayoutSettingX_X=" prefix, the module file
         ' name, the namespace and the class name with one separator each, 20 more characters, and
         ' the JSON itself. The sum must stay below 1000.
@@ -497,7 +497,7 @@ Partial Public Class MDI_FHV7AI_RunMode
 
     Private Sub RefreshResult()
 
-        Dim totalJudge As Integer = FZ_FormBase.GetTotalJudge()
+        Dim totalJudge As Integer = FZ_FormBase.FZ_FormBase.GetTotalJudge()
 
         ' Unlike the unit judge, every value other than 0 and 1 is shown as NG.
         Select Case totalJudge
@@ -511,43 +511,43 @@ Partial Public Class MDI_FHV7AI_RunMode
                 Me.lblJudge.Text = "OK"
                 Me.lblJudge.ForeColor = Color.Lime
 
-                Me.lblMeasureTime.Text = Me.GetText("MeasTime") + "  " + FZ_FormBase.GetMeasureTime().ToString() + " ms"
+                Me.lblMeasureTime.Text = Me.GetText("MeasTime") + "  " + FZ_FormBase.FZ_FormBase.GetMeasureTime().ToString() + " ms"
             Case Else 'NG
                 Me.lblJudge.Text = "NG"
                 Me.lblJudge.ForeColor = Color.Red
 
-                Me.lblMeasureTime.Text = Me.GetText("MeasTime") + "  " + FZ_FormBase.GetMeasureTime().ToString() + " ms"
+                Me.lblMeasureTime.Text = Me.GetText("MeasTime") + "  " + FZ_FormBase.FZ_FormBase.GetMeasureTime().ToString() + " ms"
 
         End Select
     End Sub
 
     Private Sub MDI_FHV7AI_RunMode_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim jobNo As Integer = FZ_PanDAForm.GetSceneGroupNo()
+        Dim jobNo As Integer = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupNo()
         If (jobNo >= 0) Then
-            Dim jobTitles As String() = FZ_PanDAForm.GetSceneGroupTitle(jobNo).Split(";"c)
+            Dim jobTitles As String() = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupTitle(jobNo).Split(";"c)
             ' With no third title field, or an empty one, the adjustment tool starts at once, but
             ' only when either remote operation check is set.
             If (jobTitles.Length < 3 OrElse String.IsNullOrEmpty(jobTitles(2))) Then
-                If (FZ_PanDAForm.IsRemoteOperation() <> 0 OrElse FZ_FormBase.GetSystemInfo(FZ_FormBase.SystemInfoKind.REMOTE_OPERATION) = -1) Then
+                If (FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() <> 0 OrElse FZ_FormBase.FZ_FormBase.GetSystemInfo(FZ_FormBase.FZ_FormBase.SystemInfoKind.REMOTE_OPERATION) = -1) Then
 
                     ' MODE& is 1 only while the adjustment tool runs and is set back to 0 when it
                     ' returns.
-                    FZ_FormBase.SetSystemData("Macro_SY", "MODE&", "1")
+                    FZ_FormBase.FZ_FormBase.SetSystemData("Macro_SY", "MODE&", "1")
                     ' Exit code 100 from the tool closes the whole application. Any other code
                     ' goes on to clear the error signal, the measure data and the three counters.
-                    If (FZ_FormBase.Execute(Path.Combine(FZ_FormBase.GetCoreRAPath(), "FHV7AI_AdjustMode.exe"), "") = EXITCODE_RESET) Then
+                    If (FZ_FormBase.FZ_FormBase.Execute(Path.Combine(FZ_FormBase.FZ_FormBase.GetCoreRAPath(), "FHV7AI_AdjustMode.exe"), "") = EXITCODE_RESET) Then
                         Application.Exit()
                     End If
                     Me.ClearErrorSignal()
 
-                    FZ_PanDAForm.ClearMeasureData()
-                    FZ_FormBase.SetSceneData("TOTAL_COUNT&", "0")
-                    FZ_FormBase.SetSceneData("OK_COUNT&", "0")
-                    FZ_FormBase.SetSceneData("NG_COUNT&", "0")
+                    FZ_PanDAForm.FZ_PanDAForm.ClearMeasureData()
+                    FZ_FormBase.FZ_FormBase.SetSceneData("TOTAL_COUNT&", "0")
+                    FZ_FormBase.FZ_FormBase.SetSceneData("OK_COUNT&", "0")
+                    FZ_FormBase.FZ_FormBase.SetSceneData("NG_COUNT&", "0")
 
                     Me.MeasureImageWindow1.Invalidate()
                     Me.UpdateDisplay()
-                    FZ_FormBase.SetSystemData("Macro_SY", "MODE&", "0")
+                    FZ_FormBase.FZ_FormBase.SetSystemData("Macro_SY", "MODE&", "0")
                 End If
             End If
         End If
@@ -555,7 +555,7 @@ Partial Public Class MDI_FHV7AI_RunMode
     Private Sub btnSwitch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSwitch.Click
         ' Measurement stays stopped while the dialog is open and is restarted below whether or not
         ' the job changed.
-        FZ_PanDAForm.MeasureStop()
+        FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
         Dim dialog As FHV7AI_Common.NDialog = New FHV7AI_Common.NDialog()
         dialog.btnOKVisible = True
         dialog.btnAbortVisible = False
@@ -570,19 +570,19 @@ Partial Public Class MDI_FHV7AI_RunMode
         dialog.pnlMain.Controls.Add(jobList)
         jobList.Dock = DockStyle.Fill
         jobList.Theme = Me.ThemeComponent1
-        jobList.SelectedJobNo = FZ_PanDAForm.GetSceneGroupNo()
+        jobList.SelectedJobNo = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupNo()
         jobList.UpdateJobInfo()
 
         dialog.Theme = Me.ThemeComponent1
         ' The switch runs only when OK is pressed and a different job is chosen.
-        If (dialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK AndAlso FZ_PanDAForm.GetSceneGroupNo() <> jobList.SelectedJobNo) Then
+        If (dialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK AndAlso FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupNo() <> jobList.SelectedJobNo) Then
 
             Using progress As FHV7AI_Common.ProgressForm = New FHV7AI_Common.ProgressForm(Me.BackgroundWorker1, jobList.SelectedJobNo)
                 progress.Tag = Me.GetText("JobSwitchInProgress")
                 progress.ShowDialog(Me)
             End Using
         End If
-        FZ_PanDAForm.MeasureStart()
+        FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
     End Sub
 
 
@@ -591,14 +591,14 @@ Partial Public Class MDI_FHV7AI_RunMode
     ''' is saved after the change.
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        FZ_PanDAForm.ChangeSceneGroup(CInt(e.Argument), 0)
-        FZ_PanDAForm.SaveData()
+        FZ_PanDAForm.FZ_PanDAForm.ChangeSceneGroup(CInt(e.Argument), 0)
+        FZ_PanDAForm.FZ_PanDAForm.SaveData()
     End Sub
 
     Private Sub btnAdjust_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdjust.Click
 
         Dim security As String = ""
-        FZ_FormBase.GetSystemData("macro_sy", "SECURITY_SETTING&&", security)
+        FZ_FormBase.FZ_FormBase.GetSystemData("macro_sy", "SECURITY_SETTING&&", security)
         ' SECURITY_SETTING&& must read as an integer, because CInt throws on an empty or
         ' non-numeric value. Any value above 0 requires a password.
         If (CInt(security) > 0) Then
@@ -633,34 +633,34 @@ Partial Public Class MDI_FHV7AI_RunMode
         End If
 
 
-        FZ_FormBase.SetSystemData("Macro_SY", "MODE&", "1")
+        FZ_FormBase.FZ_FormBase.SetSystemData("Macro_SY", "MODE&", "1")
         ' Measure output is held at 0 while the tool runs and set back to 1 after it returns.
-        FZ_PanDAForm.SetMeasureOut(0)
-        If (FZ_FormBase.Execute(Path.Combine(FZ_FormBase.GetCoreRAPath(), "FHV7AI_AdjustMode.exe"), "") = EXITCODE_RESET) Then
+        FZ_PanDAForm.FZ_PanDAForm.SetMeasureOut(0)
+        If (FZ_FormBase.FZ_FormBase.Execute(Path.Combine(FZ_FormBase.FZ_FormBase.GetCoreRAPath(), "FHV7AI_AdjustMode.exe"), "") = EXITCODE_RESET) Then
             Application.Exit()
         End If
         Me.ApplyUnlinkedJobSettings()
-        FZ_PanDAForm.SetMeasureOut(1)
+        FZ_PanDAForm.FZ_PanDAForm.SetMeasureOut(1)
         Me.ClearErrorSignal()
 
-        FZ_PanDAForm.ClearMeasureData()
-        FZ_FormBase.SetSceneData("TOTAL_COUNT&", "0")
-        FZ_FormBase.SetSceneData("OK_COUNT&", "0")
-        FZ_FormBase.SetSceneData("NG_COUNT&", "0")
+        FZ_PanDAForm.FZ_PanDAForm.ClearMeasureData()
+        FZ_FormBase.FZ_FormBase.SetSceneData("TOTAL_COUNT&", "0")
+        FZ_FormBase.FZ_FormBase.SetSceneData("OK_COUNT&", "0")
+        FZ_FormBase.FZ_FormBase.SetSceneData("NG_COUNT&", "0")
 
         Me.MeasureImageWindow1.Invalidate()
         Me.UpdateDisplay()
-        FZ_FormBase.SetSystemData("Macro_SY", "MODE&", "0")
+        FZ_FormBase.FZ_FormBase.SetSystemData("Macro_SY", "MODE&", "0")
 
         ' Logs out the user the password check logged in, so the next adjustment asks for the
         ' password again.
-        FZ_FormBase.UserLogout()
+        FZ_FormBase.FZ_FormBase.UserLogout()
 
     End Sub
     Private Sub CheckPasswordByEnterKey(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim p As FHV7AI_Common.PasswordControl = CType(sender, FHV7AI_Common.PasswordControl)
 
-        Dim tmp As Integer = FZ_FormBase.UserLogin("User", p.PasswordText)
+        Dim tmp As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
         If (tmp <> 0) Then
 
             e.Cancel = True
@@ -679,7 +679,7 @@ Partial Public Class MDI_FHV7AI_RunMode
         For Each ctrl In d.pnlMain.Controls
             If (TypeOf ctrl Is FHV7AI_Common.PasswordControl) Then
                 Dim p As FHV7AI_Common.PasswordControl = CType(ctrl, FHV7AI_Common.PasswordControl)
-                Dim tmp As Integer = FZ_FormBase.UserLogin("User", p.PasswordText)
+                Dim tmp As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
                 If (tmp <> 0) Then
                     p.PasswordText = ""
                     p.DispError = True
@@ -695,19 +695,19 @@ Partial Public Class MDI_FHV7AI_RunMode
 
         Dim handshake As String = ""
         Dim ioIdent As String = ""
-        FZ_FormBase.GetSystemData("macro_sy", "COMMSET_REQ_HANDSHAKE&&", handshake)
-        FZ_FormBase.GetSystemData("IoModule", "ioIdent3", ioIdent)
+        FZ_FormBase.FZ_FormBase.GetSystemData("macro_sy", "COMMSET_REQ_HANDSHAKE&&", handshake)
+        FZ_FormBase.FZ_FormBase.GetSystemData("IoModule", "ioIdent3", ioIdent)
         If handshake = "1" Then
             ' A handshake request of 1 writes 0 to the I/O module and a request of 2 writes 1. The
             ' request is then reset to 0 and saved, so it is applied once.
-            FZ_FormBase.SetSystemData(ioIdent, "handshake", "0")
-            FZ_FormBase.SetSystemData("macro_sy", "COMMSET_REQ_HANDSHAKE&&", "0")
-            FZ_PanDAForm.SaveSystemData()
+            FZ_FormBase.FZ_FormBase.SetSystemData(ioIdent, "handshake", "0")
+            FZ_FormBase.FZ_FormBase.SetSystemData("macro_sy", "COMMSET_REQ_HANDSHAKE&&", "0")
+            FZ_PanDAForm.FZ_PanDAForm.SaveSystemData()
 
         ElseIf handshake = "2" Then
-            FZ_FormBase.SetSystemData(ioIdent, "handshake", "1")
-            FZ_FormBase.SetSystemData("macro_sy", "COMMSET_REQ_HANDSHAKE&&", "0")
-            FZ_PanDAForm.SaveSystemData()
+            FZ_FormBase.FZ_FormBase.SetSystemData(ioIdent, "handshake", "1")
+            FZ_FormBase.FZ_FormBase.SetSystemData("macro_sy", "COMMSET_REQ_HANDSHAKE&&", "0")
+            FZ_PanDAForm.FZ_PanDAForm.SaveSystemData()
         End If
 
         Dim dispImageSubNo As Integer = Me.GetDispSubNo()
@@ -721,10 +721,10 @@ Partial Public Class MDI_FHV7AI_RunMode
 
             ' In the maximized case this places the window at 20,20, whereas SceneChangeProc uses
             ' 16,16.
-            FZ_PanDAForm.SetImageWindow(0, 20, 20, window_width, window_height, -1, dispImageSubNo, -1, 0, 0, 0, 1)
+            FZ_PanDAForm.FZ_PanDAForm.SetImageWindow(0, 20, 20, window_width, window_height, -1, dispImageSubNo, -1, 0, 0, 0, 1)
 
         Else
-            FZ_PanDAForm.SetImageWindow(0, 16, 16, 720, 540, -1, dispImageSubNo, -1, 0, 0, 0, 1)
+            FZ_PanDAForm.FZ_PanDAForm.SetImageWindow(0, 16, 16, 720, 540, -1, dispImageSubNo, -1, 0, 0, 0, 1)
 
         End If
 
@@ -735,7 +735,7 @@ Partial Public Class MDI_FHV7AI_RunMode
     Private Sub btnResetStatistics_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnResetStatistics.Click
 
         Dim security As String = ""
-        FZ_FormBase.GetSystemData("macro_sy", "SECURITY_SETTING&&", security)
+        FZ_FormBase.FZ_FormBase.GetSystemData("macro_sy", "SECURITY_SETTING&&", security)
         If (CInt(security) > 0) Then
 
             Using dialog As FHV7AI_Common.NDialog = New FHV7AI_Common.NDialog()
@@ -765,27 +765,27 @@ Partial Public Class MDI_FHV7AI_RunMode
 
         ' The logout comes before the confirmation, so the password is asked again next time
         ' whether or not the reset is confirmed.
-        FZ_FormBase.UserLogout()
+        FZ_FormBase.FZ_FormBase.UserLogout()
 
         If (FHV7AI_MessageBox.Show(Me, Me.m_txtResetDialogTitle, Me.m_txtResetDialogText, FHV7AI_MessageBox.Buttons.OK Or FHV7AI_MessageBox.Buttons.Cancel, Me.ThemeComponent1, Nothing) = Windows.Forms.DialogResult.OK) Then
             ' The three counters are zeroed while measurement is stopped, and the display is then
             ' refreshed from them.
-            FZ_PanDAForm.MeasureStop()
-            FZ_FormBase.SetSceneData("TOTAL_COUNT&", "0")
-            FZ_FormBase.SetSceneData("OK_COUNT&", "0")
-            FZ_FormBase.SetSceneData("NG_COUNT&", "0")
-            FZ_PanDAForm.MeasureStart()
+            FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
+            FZ_FormBase.FZ_FormBase.SetSceneData("TOTAL_COUNT&", "0")
+            FZ_FormBase.FZ_FormBase.SetSceneData("OK_COUNT&", "0")
+            FZ_FormBase.FZ_FormBase.SetSceneData("NG_COUNT&", "0")
+            FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
 
             Me.UpdateStatistics()
         End If
     End Sub
 
     Private Sub ApplyUnlinkedJobSettings()
-        Dim jobNo As Integer = FZ_PanDAForm.GetSceneGroupNo()
+        Dim jobNo As Integer = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupNo()
         ' Path.Combine takes only two arguments in .NET 3.5, hence the nesting. Job 3 gives
         ' E:\LOGGING\3\RUN.
         Dim runModeLoggingDir As String = Path.Combine(Path.Combine(Path.Combine(DIR_ROOT, DIR_LOGGING), jobNo.ToString()), DIR_RUN)
-        FZ_FormBase.SetSystemData(IDENT_LOGGING, IDENT_LOGGINGDIRECTORY, runModeLoggingDir)
+        FZ_FormBase.FZ_FormBase.SetSystemData(IDENT_LOGGING, IDENT_LOGGINGDIRECTORY, runModeLoggingDir)
     End Sub
 
     Private Function GetDispSubNo() As Integer
@@ -793,7 +793,7 @@ Partial Public Class MDI_FHV7AI_RunMode
         Dim ret As Integer = 1
 
         Dim imageSubNo As String = ""
-        FZ_FormBase.GetSceneData("DISPIMAGESUBNO&&", imageSubNo)
+        FZ_FormBase.FZ_FormBase.GetSceneData("DISPIMAGESUBNO&&", imageSubNo)
         If (IsNumeric(imageSubNo)) Then
             ret = CInt(imageSubNo)
         End If
@@ -803,6 +803,6 @@ Partial Public Class MDI_FHV7AI_RunMode
 
     Private Function ClearErrorSignal() As Integer
         Dim dummy = -1
-        Return FZ_FormBase.ErrorOut("", dummy)
+        Return FZ_FormBase.FZ_FormBase.ErrorOut("", dummy)
     End Function
 End Class

@@ -166,7 +166,7 @@ Partial Public Class SimpleDataGrid
                                             , fontSizeLine(j), fontStyleLine(j) _
                                             , alignLine(j), formatLine(j))
 
-                    DataGridView1.Rows(i).Cells(j).Value = cData.Value
+                    DataGridView1.Rows(i).Cells(j).Value = cData.CellViewString
                     DataGridView1.Rows(i).Cells(j).Style.ForeColor = cData.CellForeColor
                     ' Selection colours match the normal colours, so a selected cell looks
                     ' unchanged.
@@ -222,7 +222,7 @@ Partial Public Class SimpleDataGrid
                     ' Fixed-text cells are not rewritten. Colours are refreshed only when the cell
                     ' names a colour variable.
                     If cData.CellDataType = CellData.DataType.Variable Then
-                        DataGridView1.Rows(i).Cells(j).Value = cData.Value
+                        DataGridView1.Rows(i).Cells(j).Value = cData.CellViewString
                     End If
 
                     If cData.ForeColorVar <> "" Then

@@ -424,7 +424,7 @@ Public Class SimpleDataGrid_setting
                 d = DirectCast(src.Tag, CellData)
             End If
 
-            cell.Value = d.Value
+            cell.Value = d.CellViewString
             cell.Style.ForeColor = d.CellForeColor
             ' Selection colours are set to the cell colours, so the preview looks the same whether
             ' or not it is selected.
