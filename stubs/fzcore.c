@@ -116,13 +116,15 @@ int give_u16(const char *s, void **commData)
 
 static int release(void *commData) { free(commData); return 0; }
 
-/* ---- system data: a file in the data root, saved by the save calls ---- */
+/* ---- system data: a file in the data root, saved by the save calls; until one is saved, the
+ * defaults shipped beside the stand-in (stubs/SystemData.ini) ---- */
 
 ini_t *sysdata(void)
 {
     data_root();
     if (!sys) {
         char *f = root_file("SystemData.ini");
+        if (!is_file(f)) { free(f); f = xprintf("%sSystemData.ini", app_dir()); }
         sys = ini_load(f, 1);
         free(f);
     }
