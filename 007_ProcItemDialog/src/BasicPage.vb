@@ -39,7 +39,7 @@ Public Class BasicPage
     ''' Editing in any window wins at once. Otherwise any Error gives Error, and no windows gives
     ''' Normal. Every Content must be a ToolWindow, which AddToolWindow guarantees.
     ''' </summary>
-    Public Overrides ReadOnly Property State() As ProcItemSettingPage.SettingState
+    Public Overrides ReadOnly Property State() As SettingState
         Get
             Dim ret As SettingState = SettingState.Normal
             For Each f In m_toolWindows

@@ -64,7 +64,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' 表示する連続番号.
     ''' </summary>
-    Public Property DisplaySubNo() As String Implements IProcItemDialog.DisplaySubNo
+    Public Property DisplaySubNo() As String
         Get
             Return imgSetupImage.subNo.ToString()
         End Get
@@ -85,7 +85,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' Hides or shows the whole image tool panel, including the Through/Freeze button.
     ''' </summary>
-    Public Property ThroughEnable() As Boolean Implements IProcItemDialog.ThroughEnable
+    Public Property ThroughEnable() As Boolean
         Get
             Return Me.pnlImageTool.Visible
         End Get
@@ -108,7 +108,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' DataIdent R.
     ''' </summary>
-    Public Property DataIdentR() As String Implements IProcItemDialog.DataIdentR
+    Public Property DataIdentR() As String
         Get
             Return Me.m_dataIdentR
         End Get
@@ -119,7 +119,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' DataIdent G.
     ''' </summary>
-    Public Property DataIdentG() As String Implements IProcItemDialog.DataIdentG
+    Public Property DataIdentG() As String
         Get
             Return Me.m_dataIdentG
         End Get
@@ -130,7 +130,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' DataIdent B.
     ''' </summary>
-    Public Property DataIdentB() As String Implements IProcItemDialog.DataIdentB
+    Public Property DataIdentB() As String
         Get
             Return Me.m_dataIdentB
         End Get
@@ -140,7 +140,7 @@ Public Class ColorDialog
     End Property
 
 
-    Public Property ColorRangeSupport() As Boolean Implements IProcItemDialog.ColorRangeSupport
+    Public Property ColorRangeSupport() As Boolean
         Get
             Return colSetting.ColorRangeSupport
         End Get
@@ -153,7 +153,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' DataIdent GR.
     ''' </summary>
-    Public Property DataIdentGR() As String Implements IProcItemDialog.DataIdentGR
+    Public Property DataIdentGR() As String
         Get
             Return Me.m_dataIdentGR
         End Get
@@ -164,7 +164,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' DataIdent GG.
     ''' </summary>
-    Public Property DataIdentGG() As String Implements IProcItemDialog.DataIdentGG
+    Public Property DataIdentGG() As String
         Get
             Return Me.m_dataIdentGG
         End Get
@@ -175,7 +175,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' DataIdent GB.
     ''' </summary>
-    Public Property DataIdentGB() As String Implements IProcItemDialog.DataIdentGB
+    Public Property DataIdentGB() As String
         Get
             Return Me.m_dataIdentGB
         End Get
@@ -186,7 +186,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' DataIdent Color.
     ''' </summary>
-    Public Property DataIdentColor() As String Implements IProcItemDialog.DataIdentColor
+    Public Property DataIdentColor() As String
         Get
             Return Me.m_dataIdentColor
         End Get
@@ -197,7 +197,7 @@ Public Class ColorDialog
     ''' <summary>
     ''' DataIdent ColorG.
     ''' </summary>
-    Public Property DataIdentColorG() As String Implements IProcItemDialog.DataIdentColorG
+    Public Property DataIdentColorG() As String
         Get
             Return Me.m_dataIdentColorG
         End Get
@@ -209,7 +209,7 @@ Public Class ColorDialog
     ''' 特定色を取り出す画像部品の図形番号.
     ''' </summary>
     ''' <value>図形番号</value>
-    Public Property ColorAreaFigNo() As String Implements IProcItemDialog.ColorAreaFigNo
+    Public Property ColorAreaFigNo() As String
         Get
             Return Me.m_colorAreaFigNo.ToString()
         End Get

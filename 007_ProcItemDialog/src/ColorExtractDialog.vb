@@ -41,7 +41,7 @@ Public Class ColorExtractDialog
 	End Property
 
 	''' <summary>ダイアログタイトル用バインド</summary>
-	Public Property Title() As String
+	Public Property Title() As String Implements IProcItemDialog.Title
 		Get
 			Return Me.Text
 		End Get
@@ -249,7 +249,7 @@ Public Class ColorExtractDialog
 
 	''' <summary>保存値を設定値へ戻す（復帰）</summary>
 	''' <remarks>値</remarks>
-	Public Sub Restore() Implements ProcItemDialog.IProcItemDialog.Restore
+	Public Sub Restore()
 		' Writes back the values from the last LoadParameter; before any load all six fields are
 		' still 0 and zeros would be written.
 		FZ_FormBase.FZ_FormBase.SetUnitData(Me.unitNo, colSetting.DataIdent_HUpp, CDbl(m_UpperH))

@@ -51,7 +51,7 @@ Public Class CompatibleInputParamPage
         ' Every member that uses Presenter without a Nothing check needs this assignment, so
         ' LoadSettings must run before them. Because the field is WithEvents, assigning it also
         ' connects presenter_OnUpdate.
-        m_presenter = New CompatiblePagePresenter(unitNo, Me)
+        m_presenter = New CompatiblePagePresenter(unitNo, Me, VariableManager.VariableManager.GetSystemVariableManager(), VariableManager.VariableManager.GetSceneVariableManager(), 16, 16)
         m_presenter.ShowReadOnlyParameters = MyBase.ShowReadOnlyParameters
 
         ' In audit trail mode ShowVariable is off, and OnUpdate_AssignTable then hides both

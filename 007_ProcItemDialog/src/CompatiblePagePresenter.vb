@@ -289,6 +289,7 @@ Public Class CompatiblePagePresenter
                    ByVal scneVariables As VariableManager.VariableManager, _
                    ByVal iconWidth As Integer, ByVal iconHeight As Integer)
         m_unitNo = unitNo
+        m_unit = New Unit()
         m_view = view
         m_scneVariables = scneVariables
         m_systemVariables = systemVariables

@@ -19,7 +19,7 @@ Public Class EditableDataManager
         Dim data2 As String = ""
         Dim ret As Integer
 
-        ret = GetSceneData("editableData:" & unitNo.ToString(), data2)
+        ret = FZ_FormBase.FZ_FormBase.GetSceneData("editableData:" & unitNo.ToString(), data2)
         ' On a failed read, both flags stay False and the list stays empty, so IsReadOnly returns
         ' True for every ident.
         If ret <> 0 Then Return
@@ -147,10 +147,10 @@ Public Class EditableDataManager
     ''' </summary>
     Public Sub ApplySettings()
         If m_allEditable Then
-            SetSceneData("editableData:" & m_unitNo.ToString(), "allEditable")
+            FZ_FormBase.FZ_FormBase.SetSceneData("editableData:" & m_unitNo.ToString(), "allEditable")
             Return
         ElseIf m_allUneditable Then
-            SetSceneData("editableData:" & m_unitNo.ToString(), "allUneditable")
+            FZ_FormBase.FZ_FormBase.SetSceneData("editableData:" & m_unitNo.ToString(), "allUneditable")
             Return
         End If
 
@@ -161,7 +161,7 @@ Public Class EditableDataManager
             sb.Append(";")
         Next
 
-        SetSceneData("editableData:" & m_unitNo.ToString(), sb.ToString().TrimEnd(";"c))
+        FZ_FormBase.FZ_FormBase.SetSceneData("editableData:" & m_unitNo.ToString(), sb.ToString().TrimEnd(";"c))
     End Sub
 
 End Class

@@ -21,7 +21,7 @@ Public Class FigureDialog
     '2010/4/28↑
 
 #Region " プロパティ "
-    Public Property FigureNo() As String Implements IProcItemDialog.FigureNo
+    Public Property FigureNo() As String
         Get
             ' This is -1 until a figure number has been set.
             Return figFigureSetting.DataIdentNum_Figure.ToString()
@@ -31,7 +31,7 @@ Public Class FigureDialog
         End Set
     End Property
 
-    Public Property FigureKind() As String Implements IProcItemDialog.FigureKind
+    Public Property FigureKind() As String
         Get
             Return figFigureSetting.FigureKind.ToString()
         End Get
@@ -40,7 +40,7 @@ Public Class FigureDialog
         End Set
     End Property
 
-    Public Property FigureMax() As String Implements IProcItemDialog.FigureMax
+    Public Property FigureMax() As String
         Get
             Return figFigureSetting.FigureMax.ToString()
         End Get
@@ -48,7 +48,7 @@ Public Class FigureDialog
             figFigureSetting.FigureMax = Common.GetConvertedValueInt(UnitNo, Value, m_multiNo)
         End Set
     End Property
-    Public Property DisplaySubNo() As String Implements IProcItemDialog.DisplaySubNo
+    Public Property DisplaySubNo() As String
         Get
             Return imgSetupImage.subNo.ToString()
         End Get
@@ -80,7 +80,7 @@ Public Class FigureDialog
         End Set
     End Property
 
-    Public Property ThroughEnable() As Boolean Implements IProcItemDialog.ThroughEnable
+    Public Property ThroughEnable() As Boolean
         Get
             Return pnlImageTool.Visible
         End Get
@@ -89,7 +89,7 @@ Public Class FigureDialog
         End Set
     End Property
 
-    Public Shadows Property Title() As String
+    Public Shadows Property Title() As String Implements IProcItemDialog.Title
         Get
             Return MyBase.Text
         End Get
@@ -144,7 +144,7 @@ Public Class FigureDialog
         End Set
     End Property
 
-    Public Property ActionType() As String Implements IProcItemDialog.ActionType
+    Public Property ActionType() As String
         Get
             Return m_actionType
         End Get
@@ -153,7 +153,7 @@ Public Class FigureDialog
         End Set
     End Property
 
-    Public Property ActionIdent() As String Implements IProcItemDialog.ActionIdent
+    Public Property ActionIdent() As String
         Get
             Return m_actionIdent
         End Get
@@ -162,7 +162,7 @@ Public Class FigureDialog
         End Set
     End Property
 
-    Public Property ActionValue() As String Implements IProcItemDialog.ActionValue
+    Public Property ActionValue() As String
         Get
             Return m_actionValue
         End Get

@@ -123,7 +123,7 @@ Public Class FileDialog
     End Set
   End Property
 
-  Public Property IsQuickAccess As Boolean Implements IProcItemDialog.IsQuickAccess
+  Public Property IsQuickAccess As Boolean
     Set(value As Boolean)
       m_isQuickAccess = value
     End Set
@@ -206,7 +206,7 @@ Public Class FileDialog
     End If
 
     ''値を保存
-    FZ_FormBase.SetUnitData(m_unitNo, m_dataIdent, dirpath)
+    FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, m_dataIdent, dirpath)
   End Sub
 
   '================================================================

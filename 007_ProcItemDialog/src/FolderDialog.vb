@@ -107,7 +107,7 @@ Public Class FolderDialog
     End Set
   End Property
 
-  Public Property IsQuickAccess As Boolean Implements IProcItemDialog.IsQuickAccess
+  Public Property IsQuickAccess As Boolean
     Set(value As Boolean)
       m_isQuickAccess = value
     End Set

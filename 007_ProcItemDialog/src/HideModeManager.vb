@@ -16,7 +16,7 @@ Public Class HideModeManager
         Dim data As String = ""
         Dim ret As Integer
 
-        ret = GetSceneData("hideMode:" & unitNo.ToString(), data)
+        ret = FZ_FormBase.FZ_FormBase.GetSceneData("hideMode:" & unitNo.ToString(), data)
         ' A failed read or a non-numeric value leaves 0, meaning all flags off.
         If ret <> 0 Then Return
 
@@ -26,7 +26,7 @@ Public Class HideModeManager
     End Sub
 
     Public Sub ApplySettings()
-        SetSceneData("hideMode:" & m_unitNo.ToString(), m_hideMode.ToString())
+        FZ_FormBase.FZ_FormBase.SetSceneData("hideMode:" & m_unitNo.ToString(), m_hideMode.ToString())
     End Sub
 
     Public Sub Clear()

@@ -228,11 +228,11 @@ Partial Public Class LimitSetDialog
   Private Sub SaveParameter()
     ' Only the visible control's values are saved.
     If Me.SliderEnable Then
-      FZ_FormBase.SetUnitData(Me.unitNo, Me.m_dataIdentUppValue, Me.limSlider.UppValue)
-      FZ_FormBase.SetUnitData(Me.unitNo, Me.m_dataIdentLowValue, Me.limSlider.LowValue)
+      FZ_FormBase.FZ_FormBase.SetUnitData(Me.unitNo, Me.m_dataIdentUppValue, Me.limSlider.UppValue)
+      FZ_FormBase.FZ_FormBase.SetUnitData(Me.unitNo, Me.m_dataIdentLowValue, Me.limSlider.LowValue)
     Else
-      FZ_FormBase.SetUnitData(Me.unitNo, Me.m_dataIdentUppValue, Me.limValue.UppValue)
-      FZ_FormBase.SetUnitData(Me.unitNo, Me.m_dataIdentLowValue, Me.limValue.LowValue)
+      FZ_FormBase.FZ_FormBase.SetUnitData(Me.unitNo, Me.m_dataIdentUppValue, Me.limValue.UppValue)
+      FZ_FormBase.FZ_FormBase.SetUnitData(Me.unitNo, Me.m_dataIdentLowValue, Me.limValue.LowValue)
     End If
   End Sub
 
@@ -248,11 +248,11 @@ Partial Public Class LimitSetDialog
     Dim valU As Double = 0
     Dim valL As Double = 0
 
-    FZ_FormBase.GetUnitData(Me.unitNo, Me.m_dataIdentUppValue, valU)
+    FZ_FormBase.FZ_FormBase.GetUnitData(Me.unitNo, Me.m_dataIdentUppValue, valU)
     Me.limSlider.UppValue = valU
     Me.limValue.UppValue = valU
 
-    FZ_FormBase.GetUnitData(Me.unitNo, Me.m_dataIdentLowValue, valL)
+    FZ_FormBase.FZ_FormBase.GetUnitData(Me.unitNo, Me.m_dataIdentLowValue, valL)
     Me.limSlider.LowValue = valL
     Me.limValue.LowValue = valL
   End Sub

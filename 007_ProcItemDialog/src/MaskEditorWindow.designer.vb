@@ -50,9 +50,9 @@ Partial Class MaskEditorWindow
         Me.sldLevel = New FZ_CustomControl.SliderSet
         Me.chkInvertMask = New System.Windows.Forms.CheckBox
         Me.grpRegion = New System.Windows.Forms.GroupBox
-        Me.figRegion = New ProcItemDialog.FigureSetControl
+        Me.figRegion = New FZ_CustomControl.FigureSetControl
         Me.grpSelectArea = New System.Windows.Forms.GroupBox
-        Me.figMaskSeed = New ProcItemDialog.FigureSetControl
+        Me.figMaskSeed = New FZ_CustomControl.FigureSetControl
         Me.grpImageDisp = New System.Windows.Forms.GroupBox
         Me.lblBackColor = New System.Windows.Forms.Label
         Me.cmbBackColor = New System.Windows.Forms.ComboBox
@@ -814,14 +814,14 @@ Partial Class MaskEditorWindow
     Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents btnReagionSet As System.Windows.Forms.ToolStripButton
     Friend WithEvents grpRegion As System.Windows.Forms.GroupBox
-    Friend WithEvents figRegion As ProcItemDialog.FigureSetControl
+    Friend WithEvents figRegion As FZ_CustomControl.FigureSetControl
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents grpAdjustMask As System.Windows.Forms.GroupBox
     Friend WithEvents sldLevel As FZ_CustomControl.SliderSet
     Friend WithEvents chkInvertMask As System.Windows.Forms.CheckBox
     Friend WithEvents grpSelectArea As System.Windows.Forms.GroupBox
-    Friend WithEvents figMaskSeed As ProcItemDialog.FigureSetControl
+    Friend WithEvents figMaskSeed As FZ_CustomControl.FigureSetControl
     Friend WithEvents grpFreeHand As System.Windows.Forms.GroupBox
     Friend WithEvents rdoRemoveMask As System.Windows.Forms.RadioButton
     Friend WithEvents rdoAddMask As System.Windows.Forms.RadioButton

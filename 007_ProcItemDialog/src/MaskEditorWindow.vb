@@ -451,9 +451,9 @@ Public Class MaskEditorWindow
         ' The window shows an error state only when masking is on and the chosen mask source has
         ' no mask.
         If m_maskEnabled AndAlso Not Me.IsExitMask Then
-            Me.State = ToolWindow.SettingState.Error
+            Me.State = SettingState.Error
         Else
-            Me.State = ToolWindow.SettingState.Normal
+            Me.State = SettingState.Normal
         End If
     End Sub
 
@@ -781,7 +781,7 @@ Public Class MaskEditorWindow
 
         Dim res As Integer = FZ_FormBase.FZ_FormBase.SetUnitFigure(Me.UnitNo, FIGURE_MASK_REGION, e.FigureData)
         If res <> 0 Then
-            MessageDialog.ShowMessageDialog(Me, Common.GetText("ShowMessageDialog"), Common.GetText("ErrorTitle"), MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            VariableManager.MessageDialog.ShowMessageDialog(Me, Common.GetText("ShowMessageDialog"), Common.GetText("ErrorTitle"), MessageBoxButtons.OK, MessageBoxIcon.Hand)
             e.Result = False
             Exit Sub
         End If
@@ -862,7 +862,7 @@ Public Class MaskEditorWindow
             ' This reads the live button state, because e.Button on a move does not reliably
             ' report a held button. With no button held, the window only repaints to move the pen
             ' marker.
-            If Control.MouseButtons = Windows.Forms.MouseButtons.Left Then
+            If System.Windows.Forms.Control.MouseButtons = Windows.Forms.MouseButtons.Left Then
                 AddFreeHandMask(e.X, e.Y)
             Else
                 ImageWindow.Invalidate()
@@ -1150,7 +1150,7 @@ Public Class MaskEditorWindow
 
         Dim res As Integer = FZ_FormBase.FZ_FormBase.SetUnitFigure(Me.UnitNo, FIGURE_MASK_SEED, e.FigureData)
         If res <> 0 Then
-            MessageDialog.ShowMessageDialog(Me, Common.GetText("ShowMessageDialog"), Common.GetText("ErrorTitle"), MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            VariableManager.MessageDialog.ShowMessageDialog(Me, Common.GetText("ShowMessageDialog"), Common.GetText("ErrorTitle"), MessageBoxButtons.OK, MessageBoxIcon.Hand)
             e.Result = False
             Exit Sub
         End If

@@ -301,7 +301,7 @@ Public Class ModelWindow
 		' Reload the stored figure so the control matches the unit data, and reject the
 		' change.
 		If result <> 0 Then
-			MessageDialog.ShowMessageDialog(Me, Common.GetText("MessageErrorFigureChange"), Common.GetText("MsgboxTitle"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+			VariableManager.MessageDialog.ShowMessageDialog(Me, Common.GetText("MessageErrorFigureChange"), Common.GetText("MsgboxTitle"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 			LoadFigureData(Me.UnitNo, Me.m_figureNo)
 
 			e.Result = False

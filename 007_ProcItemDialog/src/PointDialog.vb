@@ -126,7 +126,7 @@ Public Class PointDialog
     End Property
 #End Region
 
-    Public Property Title As String
+    Public Property Title As String Implements IProcItemDialog.Title
         Get
             Return Me.Text
         End Get

@@ -22,7 +22,7 @@ Partial Class PointWindow
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.stdMain = New ProcItemDialog.StandardSet()
+        Me.stdMain = New FZ_CustomControl.StandardSet()
         Me.btnAuto = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
@@ -77,7 +77,7 @@ Partial Class PointWindow
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents stdMain As ProcItemDialog.StandardSet
+    Friend WithEvents stdMain As FZ_CustomControl.StandardSet
     Friend WithEvents btnAuto As System.Windows.Forms.Button
 
 End Class

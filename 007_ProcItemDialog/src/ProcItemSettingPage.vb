@@ -18,7 +18,7 @@ Public Class ProcItemSettingPage
     ''' Defaults to hiding read-only parameters until the dialog sets this.
     ''' </summary>
     Private m_showReadOnlyParameters As Boolean = False
-    Private m_editableParameters As EditableParameters = Nothing
+    Private m_editableParameters As EditableDataManager = Nothing
     Private m_unitNo As Integer = -1
     ''' <summary>
     ''' Stays Cancel unless a caller sets DialogResult.
@@ -31,7 +31,7 @@ Public Class ProcItemSettingPage
     ''' </summary>
     Public Overridable Sub LoadSettings(ByVal unitNo As Integer, ByVal pageInfo As XmlNodeInfo, ByVal paramDef As ParamDefinitionCollection)
         m_unitNo = unitNo
-        m_editableParameters = New EditableParameters(unitNo)
+        m_editableParameters = New EditableDataManager(unitNo)
     End Sub
 
     Public Overridable Sub ValueUpdatedProc()
@@ -134,7 +134,7 @@ Public Class ProcItemSettingPage
         End Set
     End Property
 
-    Public ReadOnly Property EditableParameters() As EditableParameters
+    Public ReadOnly Property EditableParameters() As EditableDataManager
         Get
             Return m_editableParameters
         End Get
@@ -159,7 +159,7 @@ Public Class ProcItemSettingPage
     ''' </summary>
     Public Function SetOperationDisabled(ByVal state As Integer) As Integer
         Dim ret As Integer = -1
-        Dim ctrl As Control
+        Dim ctrl As System.Windows.Forms.Control
         Dim method As System.Reflection.MethodInfo
         Dim args() As Object
 
