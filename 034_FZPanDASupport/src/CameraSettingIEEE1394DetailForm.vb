@@ -54,12 +54,12 @@ Public Class CameraSettingIEEE1394DetailForm
             End If
         Catch ex As OutOfMemoryException
             Try
-                ExceptionOutOfMemory(ex)
+                FZ_CustomControl.SharedClass.ExceptionOutOfMemory(ex)
                 Me.Close()
             Catch exp As Exception
             End Try
         Catch ex As Exception
-            ShowMsg(GetText("ErrorTitle"), GetText("ErrorMemory1") & vbCrLf & GetText("ErrorMemory2"), ConfirmForm.ConfirmForm.BUTTON_TYPE.OK)
+            ShowMsg(GetText("ErrorTitle"), GetText("ErrorMemory1") & vbCrLf & GetText("ErrorMemory2"), ConfirmForm.BUTTON_TYPE.OK)
         End Try
     End Sub
 #End Region
