@@ -16,6 +16,10 @@ Public Class UnitDataListView
         SETORGET
         MACROREFVALUE
         CUSTOMDIALOG
+        ''' <summary>The data of the custom dialogs' references (030), as CUSTOMDIALOG.</summary>
+        AFTER_UNIT = CUSTOMDIALOG
+        ''' <summary>The data of the macro's references (025), as MACROREFVALUE.</summary>
+        SearchTypeStartWith = MACROREFVALUE
     End Enum
 
     Private _searchType As SEARCH_TYPE = SEARCH_TYPE.NONE   ' データ検索方法
