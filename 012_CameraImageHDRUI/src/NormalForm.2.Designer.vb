@@ -166,7 +166,7 @@ Partial Class NormalForm
         Me.grpCameraModelSet = New FZ_CustomControl.GroupPanel
         Me.lblCameraModelSelectWarnMsg = New FZ_CustomControl.LabelEx
         Me.ctlCameraModelSelect0 = New CameraImageSupport.CameraModelSelectBox
-        Me.CameraModelSelectBox2 = New CameraImageFHV_Support.CameraModelSelectBox
+        Me.CameraModelSelectBox2 = New CameraImageSupport.CameraModelSelectBox
         Me.TabPage5.SuspendLayout()
         Me.grpDispImage.SuspendLayout()
         Me.grpCalib.SuspendLayout()
@@ -1151,7 +1151,7 @@ Partial Class NormalForm
         Me.figSetArea.DataIdentNum_Figure = 0
         Me.figSetArea.DataType = FZ_CustomControl.DATATYPE.STAGE
         Me.figSetArea.DeleteDisable = True
-        Me.figSetArea.FigureKind = FZ_CustomControl.FIGURE.ORIGIN
+        Me.figSetArea.FigureKind = FZ_CustomControl.FIGUREKIND.POINT
         Me.figSetArea.FigureMax = 1
         Me.figSetArea.Font = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Regular)
         Me.figSetArea.ImageWindow = Me.imgMain

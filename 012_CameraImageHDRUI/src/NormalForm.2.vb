@@ -14,7 +14,7 @@ Partial Public Class NormalForm
     ''' </summary>
     Private ReadOnly Property UseCameraNoMax() As Integer   'HDR機能をもったカメラユニットで使用可能な最大枚数
         Get
-            Return FZ_FormBase.GetSystemInfo(FZ_FormBase.SystemInfoKind.MaxHdrCameraNum)
+            Return FZ_FormBase.FZ_FormBase.GetSystemInfo(FZ_FormBase.FZ_FormBase.SystemInfoKind.MaxHdrCameraNum)
         End Get
     End Property
 

@@ -96,9 +96,9 @@ Partial Public Class NormalForm
             Dim itemKind() As Integer = New Integer() {4}
             SetUnitFigure(0, itemKind)
             Select Case iMachineKind
-                Case EC_CAMERAIMAGEPRODUCT.ANALOG
+                Case MachineKind.Analog
                     ctrlCameraSettingAnalog.DataLoad(iCameraNo)
-                Case EC_CAMERAIMAGEPRODUCT.IEEE1394
+                Case MachineKind.IEEE1394
                     ctrlCameraSettingIEEE1394.DataLoad(iCameraNo)
                 Case Else
                     ctrlCameraSettingDigital.HideShutterSpeed()
@@ -263,9 +263,9 @@ Partial Public Class NormalForm
         ' value is never assigned, so the function returns 0.
         _updateFlag = 1
         Select Case iMachineKind
-            Case EC_CAMERAIMAGEPRODUCT.ANALOG
+            Case MachineKind.Analog
                 ctrlCameraSettingAnalog.DataLoad(iCameraNo)
-            Case EC_CAMERAIMAGEPRODUCT.IEEE1394
+            Case MachineKind.IEEE1394
                 ctrlCameraSettingIEEE1394.DataLoad(iCameraNo)
             Case Else
                 ctrlCameraSettingDigital.HideShutterSpeed()

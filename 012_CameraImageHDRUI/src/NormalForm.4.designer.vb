@@ -3,5 +3,5 @@ Imports System.Windows.Forms
 Partial Public Class NormalForm
 	Inherits ProcItemForm.ProcItemForm
 
-    Friend WithEvents ctrlLightSettingLTMFull As FHV_LightSettingControl.FHV_LightSettingControlLTM_MultiColor
+    Friend WithEvents ctrlLightSettingLTMFull As CameraImageSupport.LightSettingControlFH
 End Class

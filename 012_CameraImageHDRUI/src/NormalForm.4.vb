@@ -89,7 +89,7 @@ Partial Public Class NormalForm
             grpLenSet3.Visible = True
         ElseIf k = 3 Then
             ' Light mode is stored per camera under "lightMode" plus the camera number.
-            lightMode = CInt(Me.get_UnitDataN("lightMode" & iCameraNo.ToString))
+            lightMode = CInt(Me.UnitDataN("lightMode" & iCameraNo.ToString))
 
             If lightMode = 0 Then    '外部光源
                 grpLenSet3.Visible = False
@@ -113,7 +113,7 @@ Partial Public Class NormalForm
             Dim sLensSet As String
             Dim sLens_LenSet As String()
 
-            sLensSet = get_UnitDataS("_lens")
+            sLensSet = UnitDataS("_lens")
             If (sLensSet <> "") Then
                 ' Only the first "/"-separated block is used, and it must have at least four
                 ' comma-separated fields. A non-"0" fourth field marks a zoom macro lens.
@@ -167,12 +167,12 @@ Partial Public Class NormalForm
             Case 0
                 ' The new mode is written before DataLoad and DispCommonParam. DispCommonParam
                 ' reads it back for the current camera.
-                Me.set_UnitDataN("lightMode" & iCameraNo, 0)
+                Me.UnitDataN("lightMode" & iCameraNo) = 0
                 For ipoint = 0 To 0
                     Me.lightTypeName(ipoint) = Me.GetOutsideLightTypeName(ipoint)
                 Next ipoint
             Case 1
-                Me.set_UnitDataN("lightMode" & iCameraNo, 1)
+                Me.UnitDataN("lightMode" & iCameraNo) = 1
                 For ipoint = 0 To 0
                     Me.lightTypeName(ipoint) = Me.GetInternalLightTypeName(ipoint)
                 Next ipoint
@@ -197,14 +197,14 @@ Partial Public Class NormalForm
         Dim iResult As Integer
         Dim ratio As Double
 
-        iResult = CInt(Me.get_UnitDataN("CheckWhiteBalance"))
+        iResult = CInt(Me.UnitDataN("CheckWhiteBalance"))
         ' The sliders are reloaded from the unit only when the state is 0, the
         ' "AutoSetPossible" state.
         If iResult = 0 Then
-            ratio = Me.get_UnitDataN("AutoWhiteBalance")
-            Me.sldRed.Measurement = Me.get_UnitDataN("whiteBalanceR")
-            Me.sldGreen.Measurement = Me.get_UnitDataN("whiteBalanceG")
-            Me.sldBlue.Measurement = Me.get_UnitDataN("whiteBalanceB")
+            ratio = Me.UnitDataN("AutoWhiteBalance")
+            Me.sldRed.Measurement = Me.UnitDataN("whiteBalanceR")
+            Me.sldGreen.Measurement = Me.UnitDataN("whiteBalanceG")
+            Me.sldBlue.Measurement = Me.UnitDataN("whiteBalanceB")
         End If
 
 
@@ -225,7 +225,7 @@ Partial Public Class NormalForm
 
         ' White balance is stored as one "R,G,B" string, for example "1.2,1,0.8".
         sMessage = sldRed.Measurement.ToString(ci) & "," & sldGreen.Measurement.ToString(ci) & "," & sldBlue.Measurement.ToString(ci)
-        Me.set_UnitDataS("whiteBalance", sMessage)
+        Me.UnitDataS("whiteBalance") = sMessage
 
         imgMain.Refresh()
         imgHistgram.Refresh()
@@ -245,7 +245,7 @@ Partial Public Class NormalForm
         Static iStatus As Integer = 1
         Dim newState As Integer
 
-        newState = CInt(Me.get_UnitDataN("CheckWhiteBalance"))
+        newState = CInt(Me.UnitDataN("CheckWhiteBalance"))
         ' The label is rewritten only when the state changes. Other values are remembered but
         ' leave the text as is.
         If iStatus <> newState Then
@@ -269,7 +269,7 @@ Partial Public Class NormalForm
     Private Sub UpdateWhiteBalanceState()
         Dim newState As Integer
 
-        newState = CInt(Me.get_UnitDataN("CheckWhiteBalance"))
+        newState = CInt(Me.UnitDataN("CheckWhiteBalance"))
         If newState = 0 Then
             Me.lblAutoSetting.Text = GetText("AutoSetPossible")
         ElseIf newState = -1 Then
@@ -297,7 +297,7 @@ Partial Public Class NormalForm
         Me.lstPointSet.Items.Clear()
         'チェックイベントより順番に
         'サンプリングNo初期化
-        Me.set_UnitDataN("samplingPointNum", 0)
+        Me.UnitDataN("samplingPointNum") = 0
 
         ' CheckedChanged fires for the button losing the check and for the one gaining it.
         ' This handler therefore runs twice per switch, and the branch follows whichever
@@ -340,7 +340,7 @@ Partial Public Class NormalForm
             tmrCalibCursor.Enabled = True
 
             ' Outside sampling mode operateSamplingNo is -1. Sampling mode sets it to 0.
-            Me.set_UnitDataN("operateSamplingNo", -1)
+            Me.UnitDataN("operateSamplingNo") = -1
 
         ElseIf rdoVal.Checked = True Then
             grpPointSet.TitleText = GetText("ValueAppointment")
@@ -365,7 +365,7 @@ Partial Public Class NormalForm
             tmrCalibCursor.Enabled = False
 
 
-            Me.set_UnitDataN("operateSamplingNo", -1)
+            Me.UnitDataN("operateSamplingNo") = -1
 
         Else
             grpPointSet.TitleText = GetText("Sampling")
@@ -389,7 +389,7 @@ Partial Public Class NormalForm
 
             tmrCalibCursor.Enabled = False
 
-            Me.set_UnitDataN("operateSamplingNo", 0)
+            Me.UnitDataN("operateSamplingNo") = 0
 
         End If
     End Sub
@@ -418,8 +418,8 @@ Partial Public Class NormalForm
             If rdoSampling.Checked = True Then
                 ' The row index is written to operateSamplingNo before DeleteSampling is read.
                 ' The same set-then-read order is used in btnEdit_Click.
-                Me.set_UnitDataN("operateSamplingNo", index)
-                dResult = Me.get_UnitDataN("DeleteSampling")
+                Me.UnitDataN("operateSamplingNo") = index
+                dResult = Me.UnitDataN("DeleteSampling")
             End If
 
             'リストより指定したインデックスを削除
@@ -673,16 +673,16 @@ Partial Public Class NormalForm
                     dResult = SampDialog.ShowDialog
                     If dResult = DialogResult.OK Then
                         'サンプリングNo更新
-                        Me.set_UnitDataN("operateSamplingNo", Me.lstPointSet.FocusedItem.Index)
+                        Me.UnitDataN("operateSamplingNo") = Me.lstPointSet.FocusedItem.Index
                         '実サンプリング点座標を設定領域戻り値より設定
-                        Me.set_UnitDataN("realPositionX", SampDialog.positionX)
-                        Me.set_UnitDataN("realPositionY", SampDialog.positionY)
+                        Me.UnitDataN("realPositionX") = SampDialog.positionX
+                        Me.UnitDataN("realPositionY") = SampDialog.positionY
 
                         ' Both columns are refreshed from values read back from the unit, not
                         ' from the dialog.
-                        Me.lstPointSet.Items.Item(index).SubItems(1).Text = "(" & Me.get_UnitDataN("samplingPositionX").ToString(ci) & "," & Me.get_UnitDataN("samplingPositionY").ToString(ci) & ")"
+                        Me.lstPointSet.Items.Item(index).SubItems(1).Text = "(" & Me.UnitDataN("samplingPositionX").ToString(ci) & "," & Me.UnitDataN("samplingPositionY").ToString(ci) & ")"
 
-                        Me.lstPointSet.Items.Item(index).SubItems(2).Text = "(" & Me.get_UnitDataN("realPositionX").ToString(ci) & "," & Me.get_UnitDataN("realPositionY").ToString(ci) & ")"
+                        Me.lstPointSet.Items.Item(index).SubItems(2).Text = "(" & Me.UnitDataN("realPositionX").ToString(ci) & "," & Me.UnitDataN("realPositionY").ToString(ci) & ")"
 
                     End If
                     SampDialog.Dispose()
@@ -718,8 +718,8 @@ Partial Public Class NormalForm
         Dim combineNum As Double
         Dim exposuretime As Double
 
-        combineNum = Me.get_UnitDataN("combineNum")
-        exposuretime = Me.get_UnitDataN("combineTime")
+        combineNum = Me.UnitDataN("combineNum")
+        exposuretime = Me.UnitDataN("combineTime")
 
         lblCombineNum.Text = combineNum.ToString()
         lblCombineTime.Text = exposuretime.ToString() & GetText("CaptureMS")
@@ -767,7 +767,7 @@ Partial Public Class NormalForm
     Private Sub UpdateCalibPara()
         Dim sText As String
         Dim sText2 As String()
-        sText = Me.get_UnitDataS("calibParameter")
+        sText = Me.UnitDataS("calibParameter")
         sText2 = Split(sText, ",")
         ' Only a reply with exactly six comma-separated fields updates the A–F labels. Any
         ' other shape leaves the previous values on screen.
@@ -781,7 +781,7 @@ Partial Public Class NormalForm
             Me.lblCalibFVal.Text = sText2(5)
         End If
 
-        sText = Me.get_UnitDataS("calibView")
+        sText = Me.UnitDataS("calibView")
         sText2 = Split(sText, ",")
         ' The view reply must have exactly two fields. Only the first is shown.
         If sText2.Length = 2 Then

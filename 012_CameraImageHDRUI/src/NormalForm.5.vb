@@ -75,7 +75,7 @@ Partial Public Class NormalForm
                 tcNormal2.TabPages(0).Controls.Add(ctrlCameraSettingIEEE1394)
                 ctrlCameraSettingIEEE1394.Location = New Point(grpSelectSet.Left, grpSelectSet.Bottom + 5)
             Case Else
-                ctrlCameraSettingDigital = New CameraImageFHV_Support.CameraSettingControlDigitalFHV
+                ctrlCameraSettingDigital = New CameraImageSupport.CameraSettingControlDigitalFH
                 tcNormal2.TabPages(0).Controls.Add(ctrlCameraSettingDigital)
                 ' The digital panel sits at a fixed point. The analog and IEEE1394 panels sit 5
                 ' pixels below grpSelectSet.
@@ -84,12 +84,12 @@ Partial Public Class NormalForm
 
         ' Both light controls take the same 341x480 area at (13,0) in grppnlImageSetC, so they
         ' overlap.
-        ctrlLightSettingLTMFull = New FHV_LightSettingControl.FHV_LightSettingControlLTM_MultiColor
+        ctrlLightSettingLTMFull = New CameraImageSupport.LightSettingControlFH
         ctrlLightSettingLTMFull.Location = New Point(13, 0)
         ctrlLightSettingLTMFull.Size = New Size(341, 480)
         grppnlImageSetC.Controls.Add(ctrlLightSettingLTMFull)
 
-        ctrlLightSettingLTMSingle = New FHV_LightSettingControl.FHV_LightSettingControlLTM_Single
+        ctrlLightSettingLTMSingle = New CameraImageSupport.LightSettingControlFH
         ctrlLightSettingLTMSingle.Location = New Point(13, 0)
         ctrlLightSettingLTMSingle.Size = New Size(341, 480)
         grppnlImageSetC.Controls.Add(ctrlLightSettingLTMSingle)
@@ -109,7 +109,7 @@ Partial Public Class NormalForm
         grpPointSet.Visible = False
 
         ' Writing -1 before switching to figure editing keeps this mode apart from point sampling.
-        Me.set_UnitDataN("operateSamplingNo", -1.0)
+        Me.UnitDataN("operateSamplingNo") = -1.0
 
         ' Samplingモードの変更①
         Me.figSetArea.DataIdentNum_Figure = 0  ' SamplingKindプロパティは不要。
@@ -125,7 +125,7 @@ Partial Public Class NormalForm
         Dim dmy As Double
 
         Dim PointNo As Double
-        PointNo = Me.get_UnitDataN("samplingPointNum")
+        PointNo = Me.UnitDataN("samplingPointNum")
         Dim dlg As Progress = New Progress
         Dim dist As Double
 
@@ -137,10 +137,10 @@ Partial Public Class NormalForm
 
         ' Reading ExecuteSampling runs the sampling while the modeless progress dialog is up.
         ' Refresh above forces it to paint before this blocking call.
-        dist = Me.get_UnitDataN("ExecuteSampling")
+        dist = Me.UnitDataN("ExecuteSampling")
         ' Sampling writes the point count read before sampling. The model and region buttons write
         ' -1 instead.
-        Me.set_UnitDataN("operateSamplingNo", PointNo)
+        Me.UnitDataN("operateSamplingNo") = PointNo
         dlg.Dispose()
 
         Dim dlgSampling As Sampling = New Sampling
@@ -148,15 +148,15 @@ Partial Public Class NormalForm
 
         If dlgSampling.ShowDialog() = DialogResult.OK Then
             ' 上記で入力された実座標を本体に再度セット
-            Me.set_UnitDataN("realPositionX", dlgSampling.positionX)
-            Me.set_UnitDataN("realPositionY", dlgSampling.positionY)
+            Me.UnitDataN("realPositionX") = dlgSampling.positionX
+            Me.UnitDataN("realPositionY") = dlgSampling.positionY
 
             ' キャリブレーションパラメータをパネル表示
             lvItem = New ListViewItem
             ' Numbers are formatted with the fixed ja-JP culture, so the decimal separator is "."
             ' whatever the OS locale, e.g. "(120.5,80.25)".
-            lvItem.SubItems.Add("(" + Me.get_UnitDataN("samplingPositionX").ToString(ci) + "," + Me.get_UnitDataN("samplingPositionY").ToString(ci) + ")")
-            lvItem.SubItems.Add("(" + Me.get_UnitDataN("realPositionX").ToString(ci) + "," + Me.get_UnitDataN("realPositionY").ToString(ci) + ")")
+            lvItem.SubItems.Add("(" + Me.UnitDataN("samplingPositionX").ToString(ci) + "," + Me.UnitDataN("samplingPositionY").ToString(ci) + ")")
+            lvItem.SubItems.Add("(" + Me.UnitDataN("realPositionX").ToString(ci) + "," + Me.UnitDataN("realPositionY").ToString(ci) + ")")
             lstPointSet.Items.Add(lvItem)
 
             ' Items are numbered from 0 by their index after Add, so the third point gets the text
@@ -167,7 +167,7 @@ Partial Public Class NormalForm
         Else
             ' Reading DeleteSampling is the step the cancel path relies on. Only the call matters
             ' here.
-            dmy = Me.get_UnitDataN("DeleteSampling")
+            dmy = Me.UnitDataN("DeleteSampling")
             lstPointSet.Focus()
             ' Sampleをキャンセル / Progress dialogもキャンセル
 
@@ -189,7 +189,7 @@ Partial Public Class NormalForm
         grpCalib.Visible = False
         grpPointSet.Visible = False
 
-        Me.set_UnitDataN("operateSamplingNo", -1.0)
+        Me.UnitDataN("operateSamplingNo") = -1.0
 
         ' Samplingモードの変更②
         Me.figSetArea.DataIdentNum_Figure = 1  ' SamplingKindプロパティは不要。

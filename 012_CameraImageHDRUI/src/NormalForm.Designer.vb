@@ -170,7 +170,7 @@ Partial Class NormalForm
     Friend WithEvents CameraType As FZ_CustomControl.LabelEx
     Friend WithEvents LabelEx8 As FZ_CustomControl.LabelEx
     Friend WithEvents LabelEx9 As FZ_CustomControl.LabelEx
-    Friend WithEvents CameraModelSelectBox2 As CameraImageFHV_Support.CameraModelSelectBox
+    Friend WithEvents CameraModelSelectBox2 As CameraImageSupport.CameraModelSelectBox
     Friend WithEvents grpLightSelect As FZ_CustomControl.GroupPanel
     Friend WithEvents cmbBoxLightMode As FZ_CustomControl.ComboBoxEx
     Friend WithEvents grppnlFigureSetF As FZ_CustomControl.GroupPanel

@@ -57,10 +57,10 @@ Partial Public Class NormalForm
     Private Const ITEM_NAME As String = "CameraImageHDR"
 
 
-    Friend WithEvents ctrlLightSettingLTMSingle As FHV_LightSettingControl.FHV_LightSettingControlLTM_Single
+    Friend WithEvents ctrlLightSettingLTMSingle As CameraImageSupport.LightSettingControlFH
     Friend WithEvents ctrLensSetting As FHV_LensSettingControl.FHV_LensSettingControl
 
-    Private ctrlCameraSettingDigital As CameraImageFHV_Support.CameraSettingControlDigitalFHV
+    Private ctrlCameraSettingDigital As CameraImageSupport.CameraSettingControlDigitalFH
     Private ctrlCameraSettingAnalog As CameraImageSupport.CameraSettingControlAnalog
     Private ctrlCameraSettingIEEE1394 As CameraImageSupport.CameraSettingControlIEEE1394
 

@@ -19,15 +19,15 @@ Partial Public Class NormalForm
 
             'Camera setting screen buttons
             Select Case Me.iMachineKind
-                Case FZ_ImageProcProject.CameraImage.DIGITAL
+                Case MachineKind.Digital
 
                     ctrlCameraSettingDigital.InitControl(Me)
 
-                Case FZ_ImageProcProject.CameraImage.ANALOG
+                Case MachineKind.Analog
 
                     ctrlCameraSettingAnalog.InitControl(Me)
 
-                Case FZ_ImageProcProject.CameraImage.IEEE1394
+                Case MachineKind.IEEE1394
 
                     ctrlCameraSettingIEEE1394.InitControl(Me)
 
@@ -278,7 +278,7 @@ Partial Public Class NormalForm
     Private Sub ckGainSetting_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckGainSetting.CheckStateChanged
         ' Only the digital settings control has a gain switch. For other camera types the checkbox
         ' does nothing.
-        If iMachineKind = CameraImage.DIGITAL Then
+        If iMachineKind = MachineKind.Digital Then
             If ckGainSetting.CheckState = CheckState.Checked Then
                 ctrlCameraSettingDigital.EnableGainSetting(True)
             Else
@@ -290,7 +290,7 @@ Partial Public Class NormalForm
     ' Change Warning Message for Camera
     '-------------------------------------------------------------------------------
     Private Sub ChangeWarnMsgForCamera()
-        If iMachineKind = CameraImage.DIGITAL Then
+        If iMachineKind = MachineKind.Digital Then
             If Common.isSqCamera(Me.iCameraNo) Then
                 ' Forcing Unchecked raises CheckStateChanged when the box was checked, which turns
                 ' gain setting off on the digital control. The box is shown only for digital
@@ -408,15 +408,15 @@ Partial Public Class NormalForm
 
             ' カメラ設定画面各コントロールにデータをロード
             Select Case Me.iMachineKind
-                Case FZ_ImageProcProject.CameraImage.DIGITAL
+                Case MachineKind.Digital
 
                     Me.ctrlCameraSettingDigital.DataLoad(Me.iCameraNo)
 
-                Case FZ_ImageProcProject.CameraImage.ANALOG
+                Case MachineKind.Analog
 
                     Me.ctrlCameraSettingAnalog.DataLoad(Me.iCameraNo)
 
-                Case FZ_ImageProcProject.CameraImage.IEEE1394
+                Case MachineKind.IEEE1394
 
                     Me.ctrlCameraSettingIEEE1394.DataLoad(Me.iCameraNo)
 
@@ -527,15 +527,15 @@ Partial Public Class NormalForm
         Me.cmbCameraNo.SelectedIndex = CInt(Me.UnitDataN("cameraNo"))
 
         Select Case Me.iMachineKind
-            Case FZ_ImageProcProject.CameraImage.DIGITAL
+            Case MachineKind.Digital
 
                 Me.ctrlCameraSettingDigital.DataLoad(Me.iCameraNo)
 
-            Case FZ_ImageProcProject.CameraImage.ANALOG
+            Case MachineKind.Analog
 
                 Me.ctrlCameraSettingAnalog.DataLoad(Me.iCameraNo)
 
-            Case FZ_ImageProcProject.CameraImage.IEEE1394
+            Case MachineKind.IEEE1394
 
                 Me.ctrlCameraSettingIEEE1394.DataLoad(Me.iCameraNo)
 
@@ -621,12 +621,12 @@ Partial Public Class NormalForm
         ' Tab 2 is always hidden for analog. IEEE1394 always hides tab 1, and hides tab 2 when the
         ' step is zero. Every other type hides tab 2 when the step is zero. When the remembered
         ' tab is hidden, selection falls back to tab 0.
-        If iMachineKind = CameraImage.ANALOG Then
+        If iMachineKind = MachineKind.Analog Then
             tcNormal2.TabPages(2).Tag = "NODISP"
             If iSelectProc = 2 Then
                 iSelectProc = 0
             End If
-        ElseIf iMachineKind = CameraImage.IEEE1394 Then
+        ElseIf iMachineKind = MachineKind.IEEE1394 Then
             tcNormal2.TabPages(1).Tag = "NODISP"
             If iSelectProc = 1 Then iSelectProc = 0
             If brightAdj = False Then

@@ -192,5 +192,5 @@ Partial Class PointSetting
     Friend WithEvents stdActual As FZ_CustomControl.StandardSet
     Friend WithEvents grpActual As FZ_CustomControl.GroupPanel
     Friend WithEvents grpPoint As FZ_CustomControl.GroupPanel
-    Friend WithEvents stdPoint As FZ_CustomControl.StandardSet
+    Public WithEvents stdPoint As FZ_CustomControl.StandardSet
 End Class

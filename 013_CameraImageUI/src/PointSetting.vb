@@ -4,13 +4,13 @@
 Public Class PointSetting
     Inherits FZ_FormBase.FZ_FormBase
 
-    Dim childForm As NormalForm
+    Dim childForm As Object
 
     ''' <summary>
     ''' Image coordinates run from 0 to MaxsizeX/MaxsizeY; actual coordinates keep the designer
     ''' range of ±99999.9999.
     ''' </summary>
-    Public Sub New(ByRef form As NormalForm, ByVal pointX As Double, ByVal pointY As Double, ByVal ActualX As Double, ByVal ActualY As Double, ByVal MaxsizeX As Double, ByVal MaxsizeY As Double)
+    Public Sub New(ByRef form As ProcItemForm.ProcItemForm, ByVal pointX As Double, ByVal pointY As Double, ByVal ActualX As Double, ByVal ActualY As Double, ByVal MaxsizeX As Double, ByVal MaxsizeY As Double)
         InitializeComponent()
         Try
             childForm = form

@@ -46,5 +46,5 @@ Partial Class Progress
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
 End Class

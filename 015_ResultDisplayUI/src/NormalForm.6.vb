@@ -19,7 +19,7 @@ Partial Public Class NormalForm
         Dim rtn As Boolean = False
         ' A negative unit number is never looked up and gives False.
         If innerUnitNo >= 0 Then
-            Dim SetName As String = get_UnitDataS("ident" & innerUnitNo.ToString)
+            Dim SetName As String = UnitDataS("ident" & innerUnitNo.ToString)
             ' Only an exact match on the unit's "ident" value gives True.
             If SetName = "DisplayCrossLine" Then
                 rtn = True
@@ -45,13 +45,13 @@ Partial Public Class NormalForm
             vallength.Enabled = False
             rdoCalib.Enabled = False
             rdoPix.Enabled = False
-            set_UnitDataN(innerUnitNo.ToString & ".dispScale", 0)
+            UnitDataN(innerUnitNo.ToString & ".dispScale") = 0
         Else
             valInterval.Enabled = True
             vallength.Enabled = True
             rdoCalib.Enabled = True
             rdoPix.Enabled = True
-            set_UnitDataN(innerUnitNo.ToString & ".dispScale", 1)
+            UnitDataN(innerUnitNo.ToString & ".dispScale") = 1
         End If
     End Sub
 
@@ -65,9 +65,9 @@ Partial Public Class NormalForm
         ' reads only rdoCalib, the last event leaves ".scaleUnit" at 0 when rdoCalib is checked
         ' and at 1 otherwise.
         If rdoCalib.Checked Then
-            set_UnitDataN(innerUnitNo.ToString & ".scaleUnit", 0)
+            UnitDataN(innerUnitNo.ToString & ".scaleUnit") = 0
         Else
-            set_UnitDataN(innerUnitNo.ToString & ".scaleUnit", 1)
+            UnitDataN(innerUnitNo.ToString & ".scaleUnit") = 1
         End If
     End Sub
 
@@ -77,7 +77,7 @@ Partial Public Class NormalForm
     '' [戻値]なし
     ''----------------------------------------------------------------------
     Private Sub valInterval_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles valInterval.ValueChanged
-        set_UnitDataN(innerUnitNo.ToString & ".scaleInterval", valInterval.Value)
+        UnitDataN(innerUnitNo.ToString & ".scaleInterval") = valInterval.Value
     End Sub
 
     ''----------------------------------------------------------------------
@@ -86,7 +86,7 @@ Partial Public Class NormalForm
     '' [戻値]なし
     ''----------------------------------------------------------------------
     Private Sub vallength_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles vallength.ValueChanged
-        set_UnitDataN(innerUnitNo.ToString & ".scaleLength", vallength.Value)
+        UnitDataN(innerUnitNo.ToString & ".scaleLength") = vallength.Value
     End Sub
 #End Region
 
@@ -99,7 +99,7 @@ Partial Public Class NormalForm
 
         ' This writes the same ".type" key that rbNumeric and rbCalculate write. On load, ".type"
         ' 0 is read as a fixed position and any other value as calculated.
-        set_UnitDataN(innerUnitNo.ToString & ".type", cmbDisplaySet.SelectedIndex)
+        UnitDataN(innerUnitNo.ToString & ".type") = cmbDisplaySet.SelectedIndex
         TypeValueChange()
 
     End Sub
@@ -138,11 +138,11 @@ Partial Public Class NormalForm
         Call UpdateImageSubNo()
         ' The title is the unit number, a dot, and the localized title, for example "3." followed
         ' by the title text.
-        pnlText.TitleText = innerUnitNo.ToString & "." & FZ_FormBase.FZ_FormBase.GetLanguageString(get_UnitDataS("title" & innerUnitNo.ToString))
+        pnlText.TitleText = innerUnitNo.ToString & "." & FZ_FormBase.FZ_FormBase.GetLanguageString(UnitDataS("title" & innerUnitNo.ToString))
 
         '表示座標の設定
-        txtValTX.Text = Format((get_UnitDataN(innerUnitNo.ToString & ".displayX")).ToString, "0.0000")
-        txtValTY.Text = Format((get_UnitDataN(innerUnitNo.ToString & ".displayY")).ToString, "0.0000")
+        txtValTX.Text = Format((UnitDataN(innerUnitNo.ToString & ".displayX")).ToString, "0.0000")
+        txtValTY.Text = Format((UnitDataN(innerUnitNo.ToString & ".displayY")).ToString, "0.0000")
 
         '表示位置の設定
         Dim numeric_value As Integer, btn_ctrl As Integer
@@ -151,27 +151,27 @@ Partial Public Class NormalForm
         Dim position_point As Point
         ' CInt rounds to the nearest even number at .5. For example, 2.5 gives 2 and 3.5 gives 4,
         ' so the fixed position can differ by one from a fractional stored value.
-        position_point.X = CInt(get_UnitDataN(innerUnitNo.ToString & ".positionX"))
-        position_point.Y = CInt(get_UnitDataN(innerUnitNo.ToString & ".positionY"))
+        position_point.X = CInt(UnitDataN(innerUnitNo.ToString & ".positionX"))
+        position_point.Y = CInt(UnitDataN(innerUnitNo.ToString & ".positionY"))
         stsPosition.Position = position_point
 
-        clbT1.CalculateStr = get_UnitDataS(innerUnitNo.ToString & ".calcPositionX")
-        clbT2.CalculateStr = get_UnitDataS(innerUnitNo.ToString & ".calcPositionY")
+        clbT1.CalculateStr = UnitDataS(innerUnitNo.ToString & ".calcPositionX")
+        clbT2.CalculateStr = UnitDataS(innerUnitNo.ToString & ".calcPositionY")
 
         clbT1.Caption = GetText("LUPosX")
         clbT2.Caption = GetText("LUPosY")
 
         '文字列の設定
-        skString.TextString = get_UnitDataS(innerUnitNo.ToString & ".setString")
-        clbValue.CalculateStr = get_UnitDataS(innerUnitNo.ToString & ".calcValue")
-        clbJudge.CalculateStr = get_UnitDataS(innerUnitNo.ToString & ".calcJudge")
-        lbJudge.LowValue = get_UnitDataN(innerUnitNo.ToString & ".judgeLow")
-        lbJudge.UppValue = get_UnitDataN(innerUnitNo.ToString & ".judgeUpp")
-        skStringOK.TextString = get_UnitDataS(innerUnitNo.ToString & ".stringOK")
-        skStringNG.TextString = get_UnitDataS(innerUnitNo.ToString & ".stringNG")
+        skString.TextString = UnitDataS(innerUnitNo.ToString & ".setString")
+        clbValue.CalculateStr = UnitDataS(innerUnitNo.ToString & ".calcValue")
+        clbJudge.CalculateStr = UnitDataS(innerUnitNo.ToString & ".calcJudge")
+        lbJudge.LowValue = UnitDataN(innerUnitNo.ToString & ".judgeLow")
+        lbJudge.UppValue = UnitDataN(innerUnitNo.ToString & ".judgeUpp")
+        skStringOK.TextString = UnitDataS(innerUnitNo.ToString & ".stringOK")
+        skStringNG.TextString = UnitDataS(innerUnitNo.ToString & ".stringNG")
 
         '日付コンボ設定
-        dateNo = CInt(get_UnitDataN(innerUnitNo.ToString & ".typeDate"))
+        dateNo = CInt(UnitDataN(innerUnitNo.ToString & ".typeDate"))
         ' Only indexes 0 to 3 are accepted, so cmbDate must hold four entries. Any other stored
         ' value shows as entry 0 but is not written back here.
         If dateNo < 0 Or dateNo > 3 Then
@@ -180,7 +180,7 @@ Partial Public Class NormalForm
         cmbDate.SelectedIndex = dateNo
 
         ' 座標設定の初期化
-        numeric_value = CInt(get_UnitDataN(innerUnitNo.ToString & ".type"))
+        numeric_value = CInt(UnitDataN(innerUnitNo.ToString & ".type"))
         ' Setting Checked also raises the radio's CheckedChanged handler when the state changes.
         ' That handler writes ".type" back and refreshes the image, so the visibility set here and
         ' in the handler must agree.
@@ -203,7 +203,7 @@ Partial Public Class NormalForm
         'テキストの初期化
         tssText.Visible = False     '2003/05/16
         '**2003/06/09 ﾃﾞﾌｫﾙﾄ値の設定
-        btn_ctrl = CInt(get_UnitDataN(innerUnitNo.ToString & ".align"))
+        btn_ctrl = CInt(UnitDataN(innerUnitNo.ToString & ".align"))
         ' These codes 0 to 5 must stay in step with the codes written in tssText_ValueChanged. A
         ' value outside them leaves TextAlign unchanged, because there is no Case Else.
         Select Case btn_ctrl
@@ -222,46 +222,46 @@ Partial Public Class NormalForm
         End Select
         ' Only an exact 1.0 counts as on. Any other stored value shows as off, and the next
         ' tssText change stores it as 0.
-        If get_UnitDataN(innerUnitNo.ToString & ".bold") = 1.0 Then
+        If UnitDataN(innerUnitNo.ToString & ".bold") = 1.0 Then
             tssText.TextBold = True
         Else
             tssText.TextBold = False
         End If
 
-        If get_UnitDataN(innerUnitNo.ToString & ".italic") = 1.0 Then
+        If UnitDataN(innerUnitNo.ToString & ".italic") = 1.0 Then
             tssText.TextItalic = True
         Else
             tssText.TextItalic = False
         End If
 
-        If get_UnitDataN(innerUnitNo.ToString & ".underline") = 1.0 Then
+        If UnitDataN(innerUnitNo.ToString & ".underline") = 1.0 Then
             tssText.TextUnderLine = True
         Else
             tssText.TextUnderLine = False
         End If
 
-        If get_UnitDataN(innerUnitNo.ToString & ".strikeout") = 1.0 Then
+        If UnitDataN(innerUnitNo.ToString & ".strikeout") = 1.0 Then
             tssText.TextStrikeOut = True
         Else
             tssText.TextStrikeOut = False
         End If
 
-        tssText.TextSize = CInt(get_UnitDataN(innerUnitNo.ToString & ".size"))
-        tssText.TextAngle = CInt(get_UnitDataN(innerUnitNo.ToString & ".angle"))
+        tssText.TextSize = CInt(UnitDataN(innerUnitNo.ToString & ".size"))
+        tssText.TextAngle = CInt(UnitDataN(innerUnitNo.ToString & ".angle"))
 
-        tssText.TextColor = CInt(get_UnitDataN(innerUnitNo.ToString & ".colorKind"))
-        tssText.ColorR = CInt(get_UnitDataN(innerUnitNo.ToString & ".colorR"))
-        tssText.ColorG = CInt(get_UnitDataN(innerUnitNo.ToString & ".colorG"))
-        tssText.ColorB = CInt(get_UnitDataN(innerUnitNo.ToString & ".colorB"))
+        tssText.TextColor = CInt(UnitDataN(innerUnitNo.ToString & ".colorKind"))
+        tssText.ColorR = CInt(UnitDataN(innerUnitNo.ToString & ".colorR"))
+        tssText.ColorG = CInt(UnitDataN(innerUnitNo.ToString & ".colorG"))
+        tssText.ColorB = CInt(UnitDataN(innerUnitNo.ToString & ".colorB"))
 
         ' **2003/06/02 色判定処理追加
-        tssText.JudgementString = get_UnitDataS(innerUnitNo.ToString & ".colorStr")
-        tssText.JudgementValue = get_UnitDataN(innerUnitNo.ToString & ".colorValue")
-        tssText.LowJudgement = get_UnitDataN(innerUnitNo.ToString & ".colorLow")
-        tssText.UppJudgement = get_UnitDataN(innerUnitNo.ToString & ".colorUpp")
+        tssText.JudgementString = UnitDataS(innerUnitNo.ToString & ".colorStr")
+        tssText.JudgementValue = UnitDataN(innerUnitNo.ToString & ".colorValue")
+        tssText.LowJudgement = UnitDataN(innerUnitNo.ToString & ".colorLow")
+        tssText.UppJudgement = UnitDataN(innerUnitNo.ToString & ".colorUpp")
 
 
-        Dig = CInt(get_UnitDataN(innerUnitNo.ToString & ".integerDigit"))
+        Dig = CInt(UnitDataN(innerUnitNo.ToString & ".integerDigit"))
         ' The stored value is a digit count starting at 1, but the combo index starts at 0. For
         ' example, 3 digits selects index 2, and cmbInteger_SelectedIndexChanged stores index + 1,
         ' so 2 is saved as 3.
@@ -277,15 +277,15 @@ Partial Public Class NormalForm
 
         ' The decimal count is used directly as the index, so 0 decimals selects the first entry.
         ' Unlike the integer digits, this is not range checked.
-        cmbSmallNumber.SelectedIndex = CInt(get_UnitDataN(innerUnitNo.ToString & ".decimalDigit"))
+        cmbSmallNumber.SelectedIndex = CInt(UnitDataN(innerUnitNo.ToString & ".decimalDigit"))
 
         '機能要素番号
-        clbProcItem.ItemNo = CInt(get_UnitDataN(innerUnitNo.ToString & ".unitNo"))
+        clbProcItem.ItemNo = CInt(UnitDataN(innerUnitNo.ToString & ".unitNo"))
 
         '文字列番号
         isInitTextData = True
         cmbStrUnit.NothingString = GetText("None")
-        cmbStrUnit.ItemNo = CInt(get_UnitDataN(innerUnitNo.ToString & ".strUnitNo"))
+        cmbStrUnit.ItemNo = CInt(UnitDataN(innerUnitNo.ToString & ".strUnitNo"))
 
         '文字列ID
         ''----------------------------------------------
@@ -295,7 +295,7 @@ Partial Public Class NormalForm
         ' was.
         For iIndex = 0 To 63
 
-            If get_UnitDataS(innerUnitNo.ToString & ".stringIdent") = stringInfo(iIndex, 1) Then
+            If UnitDataS(innerUnitNo.ToString & ".stringIdent") = stringInfo(iIndex, 1) Then
                 cmbUnitString.SelectedItem = stringInfo(iIndex, 0)
                 Exit For
             End If
@@ -305,7 +305,7 @@ Partial Public Class NormalForm
 
         '文字列範囲制限
         'チェックボックス
-        btn_ctrl = CInt(get_UnitDataN(innerUnitNo.ToString & ".strRange"))
+        btn_ctrl = CInt(UnitDataN(innerUnitNo.ToString & ".strRange"))
         If btn_ctrl = 0 Then
             chkStringCut.Checked = False
             lmtStringCut.Enabled = False
@@ -315,8 +315,8 @@ Partial Public Class NormalForm
         End If
         ' The limits are loaded even when the range check is off. The control is only disabled, so
         ' the stored limits are kept.
-        lmtStringCut.LowValue = get_UnitDataN(innerUnitNo.ToString & ".strlenLow")
-        lmtStringCut.UppValue = get_UnitDataN(innerUnitNo.ToString & ".strlenUpper")
+        lmtStringCut.LowValue = UnitDataN(innerUnitNo.ToString & ".strlenLow")
+        lmtStringCut.UppValue = UnitDataN(innerUnitNo.ToString & ".strlenUpper")
 
 
         ' This closes the isInitTextData window opened before cmbStrUnit was filled.
@@ -344,38 +344,38 @@ Partial Public Class NormalForm
 
         '枠タイトル設定
         Call UpdateImageSubNo()
-        pnlText.TitleText = innerUnitNo.ToString & "." & FZ_FormBase.FZ_FormBase.GetLanguageString(get_UnitDataS("title" & innerUnitNo.ToString))
+        pnlText.TitleText = innerUnitNo.ToString & "." & FZ_FormBase.FZ_FormBase.GetLanguageString(UnitDataS("title" & innerUnitNo.ToString))
 
         '表示座標の設定
-        txtValTX.Text = Format((get_UnitDataN(innerUnitNo.ToString & ".displayX")).ToString, "0.0000")
-        txtValTY.Text = Format((get_UnitDataN(innerUnitNo.ToString & ".displayY")).ToString, "0.0000")
+        txtValTX.Text = Format((UnitDataN(innerUnitNo.ToString & ".displayX")).ToString, "0.0000")
+        txtValTY.Text = Format((UnitDataN(innerUnitNo.ToString & ".displayY")).ToString, "0.0000")
 
         '表示位置の設定
         Dim numeric_value As Integer, btn_ctrl As Integer
         Dim Dig As Integer, dateNo As Integer
 
         Dim position_point As Point
-        position_point.X = CInt(get_UnitDataN(innerUnitNo.ToString & ".positionX"))
-        position_point.Y = CInt(get_UnitDataN(innerUnitNo.ToString & ".positionY"))
+        position_point.X = CInt(UnitDataN(innerUnitNo.ToString & ".positionX"))
+        position_point.Y = CInt(UnitDataN(innerUnitNo.ToString & ".positionY"))
         stsPosition.Position = position_point
 
-        clbT1.CalculateStr = get_UnitDataS(innerUnitNo.ToString & ".calcPositionX")
-        clbT2.CalculateStr = get_UnitDataS(innerUnitNo.ToString & ".calcPositionY")
+        clbT1.CalculateStr = UnitDataS(innerUnitNo.ToString & ".calcPositionX")
+        clbT2.CalculateStr = UnitDataS(innerUnitNo.ToString & ".calcPositionY")
 
         clbT1.Caption = GetText("LUPosX")
         clbT2.Caption = GetText("LUPosY")
 
         '文字列の設定
-        skString.TextString = get_UnitDataS(innerUnitNo.ToString & ".setString")
-        clbValue.CalculateStr = get_UnitDataS(innerUnitNo.ToString & ".calcValue")
-        clbJudge.CalculateStr = get_UnitDataS(innerUnitNo.ToString & ".calcJudge")
-        lbJudge.LowValue = get_UnitDataN(innerUnitNo.ToString & ".judgeLow")
-        lbJudge.UppValue = get_UnitDataN(innerUnitNo.ToString & ".judgeUpp")
-        skStringOK.TextString = get_UnitDataS(innerUnitNo.ToString & ".stringOK")
-        skStringNG.TextString = get_UnitDataS(innerUnitNo.ToString & ".stringNG")
+        skString.TextString = UnitDataS(innerUnitNo.ToString & ".setString")
+        clbValue.CalculateStr = UnitDataS(innerUnitNo.ToString & ".calcValue")
+        clbJudge.CalculateStr = UnitDataS(innerUnitNo.ToString & ".calcJudge")
+        lbJudge.LowValue = UnitDataN(innerUnitNo.ToString & ".judgeLow")
+        lbJudge.UppValue = UnitDataN(innerUnitNo.ToString & ".judgeUpp")
+        skStringOK.TextString = UnitDataS(innerUnitNo.ToString & ".stringOK")
+        skStringNG.TextString = UnitDataS(innerUnitNo.ToString & ".stringNG")
 
         '日付コンボ設定
-        dateNo = CInt(get_UnitDataN(innerUnitNo.ToString & ".typeDate"))
+        dateNo = CInt(UnitDataN(innerUnitNo.ToString & ".typeDate"))
         ' Only indexes 0 to 3 are accepted, so cmbDate must hold four entries. Any other stored
         ' value shows as entry 0 but is not written back here.
         If dateNo < 0 Or dateNo > 3 Then
@@ -384,7 +384,7 @@ Partial Public Class NormalForm
         cmbDate.SelectedIndex = dateNo
 
         ' 座標設定の初期化
-        numeric_value = CInt(get_UnitDataN(innerUnitNo.ToString & ".type"))
+        numeric_value = CInt(UnitDataN(innerUnitNo.ToString & ".type"))
         ' Unlike LoadPanelText, this sets no control visibility. The position controls change only
         ' through the radio handlers, and those run only when Checked actually changes, so an
         ' unchanged mode leaves visibility as it was.
@@ -395,7 +395,7 @@ Partial Public Class NormalForm
         End If
 
         'テキストの初期化
-        btn_ctrl = CInt(get_UnitDataN(innerUnitNo.ToString & ".align"))
+        btn_ctrl = CInt(UnitDataN(innerUnitNo.ToString & ".align"))
         ' These codes 0 to 5 must stay in step with the codes written in tssText_ValueChanged. A
         ' value outside them leaves TextAlign unchanged, because there is no Case Else.
         Select Case btn_ctrl
@@ -414,45 +414,45 @@ Partial Public Class NormalForm
         End Select
         ' Only an exact 1.0 counts as on. Any other stored value shows as off, and the next
         ' tssText change stores it as 0.
-        If get_UnitDataN(innerUnitNo.ToString & ".bold") = 1.0 Then
+        If UnitDataN(innerUnitNo.ToString & ".bold") = 1.0 Then
             tssText.TextBold = True
         Else
             tssText.TextBold = False
         End If
 
-        If get_UnitDataN(innerUnitNo.ToString & ".italic") = 1.0 Then
+        If UnitDataN(innerUnitNo.ToString & ".italic") = 1.0 Then
             tssText.TextItalic = True
         Else
             tssText.TextItalic = False
         End If
 
-        If get_UnitDataN(innerUnitNo.ToString & ".underline") = 1.0 Then
+        If UnitDataN(innerUnitNo.ToString & ".underline") = 1.0 Then
             tssText.TextUnderLine = True
         Else
             tssText.TextUnderLine = False
         End If
 
-        If get_UnitDataN(innerUnitNo.ToString & ".strikeout") = 1.0 Then
+        If UnitDataN(innerUnitNo.ToString & ".strikeout") = 1.0 Then
             tssText.TextStrikeOut = True
         Else
             tssText.TextStrikeOut = False
         End If
 
-        tssText.TextSize = CInt(get_UnitDataN(innerUnitNo.ToString & ".size"))
-        tssText.TextAngle = CInt(get_UnitDataN(innerUnitNo.ToString & ".angle"))
+        tssText.TextSize = CInt(UnitDataN(innerUnitNo.ToString & ".size"))
+        tssText.TextAngle = CInt(UnitDataN(innerUnitNo.ToString & ".angle"))
 
-        tssText.TextColor = CInt(get_UnitDataN(innerUnitNo.ToString & ".colorKind"))
-        tssText.ColorR = CInt(get_UnitDataN(innerUnitNo.ToString & ".colorR"))
-        tssText.ColorG = CInt(get_UnitDataN(innerUnitNo.ToString & ".colorG"))
-        tssText.ColorB = CInt(get_UnitDataN(innerUnitNo.ToString & ".colorB"))
+        tssText.TextColor = CInt(UnitDataN(innerUnitNo.ToString & ".colorKind"))
+        tssText.ColorR = CInt(UnitDataN(innerUnitNo.ToString & ".colorR"))
+        tssText.ColorG = CInt(UnitDataN(innerUnitNo.ToString & ".colorG"))
+        tssText.ColorB = CInt(UnitDataN(innerUnitNo.ToString & ".colorB"))
 
         ' **2003/06/02 色判定処理追加
-        tssText.JudgementString = get_UnitDataS(innerUnitNo.ToString & ".colorStr")
-        tssText.JudgementValue = get_UnitDataN(innerUnitNo.ToString & ".colorValue")
-        tssText.LowJudgement = get_UnitDataN(innerUnitNo.ToString & ".colorLow")
-        tssText.UppJudgement = get_UnitDataN(innerUnitNo.ToString & ".colorUpp")
+        tssText.JudgementString = UnitDataS(innerUnitNo.ToString & ".colorStr")
+        tssText.JudgementValue = UnitDataN(innerUnitNo.ToString & ".colorValue")
+        tssText.LowJudgement = UnitDataN(innerUnitNo.ToString & ".colorLow")
+        tssText.UppJudgement = UnitDataN(innerUnitNo.ToString & ".colorUpp")
 
-        Dig = CInt(get_UnitDataN(innerUnitNo.ToString & ".integerDigit"))
+        Dig = CInt(UnitDataN(innerUnitNo.ToString & ".integerDigit"))
         ' The stored value is a digit count starting at 1, but the combo index starts at 0. Values
         ' above MAX_INTEGER_DIGIT go to index 9, and values below 1 go to index 0.
         If Dig >= 1 And Dig <= MAX_INTEGER_DIGIT Then
@@ -463,15 +463,15 @@ Partial Public Class NormalForm
             cmbInteger.SelectedIndex = 0
         End If
 
-        cmbSmallNumber.SelectedIndex = CInt(get_UnitDataN(innerUnitNo.ToString & ".decimalDigit"))
+        cmbSmallNumber.SelectedIndex = CInt(UnitDataN(innerUnitNo.ToString & ".decimalDigit"))
 
         '機能要素番号
-        clbProcItem.ItemNo = CInt(get_UnitDataN(innerUnitNo.ToString & ".unitNo"))
+        clbProcItem.ItemNo = CInt(UnitDataN(innerUnitNo.ToString & ".unitNo"))
 
         '文字列番号
         isInitTextData = True
         cmbStrUnit.NothingString = GetText("None")
-        cmbStrUnit.ItemNo = CInt(get_UnitDataN(innerUnitNo.ToString & ".strUnitNo"))
+        cmbStrUnit.ItemNo = CInt(UnitDataN(innerUnitNo.ToString & ".strUnitNo"))
 
         '文字列ID
         ''----------------------------------------------
@@ -481,7 +481,7 @@ Partial Public Class NormalForm
         ' was.
         For iIndex = 0 To 63
 
-            If get_UnitDataS(innerUnitNo.ToString & ".stringIdent") = stringInfo(iIndex, 1) Then
+            If UnitDataS(innerUnitNo.ToString & ".stringIdent") = stringInfo(iIndex, 1) Then
                 cmbUnitString.SelectedItem = stringInfo(iIndex, 0)
                 Exit For
             End If
@@ -491,7 +491,7 @@ Partial Public Class NormalForm
 
         '文字列範囲制限
         'チェックボックス
-        btn_ctrl = CInt(get_UnitDataN(innerUnitNo.ToString & ".strRange"))
+        btn_ctrl = CInt(UnitDataN(innerUnitNo.ToString & ".strRange"))
         If btn_ctrl = 0 Then
             chkStringCut.Checked = False
             lmtStringCut.Enabled = False
@@ -499,8 +499,8 @@ Partial Public Class NormalForm
             chkStringCut.Checked = True
             lmtStringCut.Enabled = True
         End If
-        lmtStringCut.LowValue = get_UnitDataN(innerUnitNo.ToString & ".strlenLow")
-        lmtStringCut.UppValue = get_UnitDataN(innerUnitNo.ToString & ".strlenUpper")
+        lmtStringCut.LowValue = UnitDataN(innerUnitNo.ToString & ".strlenLow")
+        lmtStringCut.UppValue = UnitDataN(innerUnitNo.ToString & ".strlenUpper")
 
 
         isInitTextData = False
@@ -521,7 +521,7 @@ Partial Public Class NormalForm
         ' While bInit is False, a selection change is shown but not stored, so values set during
         ' setup are not written back.
         If bInit = False Then Exit Sub
-        set_UnitDataN(innerUnitNo.ToString & ".integerDigit", cmbInteger.SelectedIndex + 1)
+        UnitDataN(innerUnitNo.ToString & ".integerDigit") = cmbInteger.SelectedIndex + 1
         imgMain.Refresh()
     End Sub
 
@@ -534,7 +534,7 @@ Partial Public Class NormalForm
         ' While bInit is False, a selection change is shown but not stored. The combo index is the
         ' decimal count itself, with no offset.
         If bInit = False Then Exit Sub
-        set_UnitDataN(innerUnitNo.ToString & ".decimalDigit", cmbSmallNumber.SelectedIndex)
+        UnitDataN(innerUnitNo.ToString & ".decimalDigit") = cmbSmallNumber.SelectedIndex
         imgMain.Refresh()
     End Sub
 
@@ -545,8 +545,8 @@ Partial Public Class NormalForm
     ''----------------------------------------------------------------------
     Private Sub stsPosition_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles stsPosition.ValueChanged
         ' X and Y are both stored on every change, even when only one moved.
-        set_UnitDataN(innerUnitNo.ToString & ".positionX", stsPosition.PositionX)
-        set_UnitDataN(innerUnitNo.ToString & ".positionY", stsPosition.PositionY)
+        UnitDataN(innerUnitNo.ToString & ".positionX") = stsPosition.PositionX
+        UnitDataN(innerUnitNo.ToString & ".positionY") = stsPosition.PositionY
 
         imgMain.Refresh()
     End Sub
@@ -565,7 +565,7 @@ Partial Public Class NormalForm
             txtValTY.Visible = False
             ' Mode 0 means a fixed position. The calculated-position controls are hidden, but
             ' their expressions stay stored.
-            set_UnitDataN(innerUnitNo.ToString & ".type", 0)
+            UnitDataN(innerUnitNo.ToString & ".type") = 0
             imgMain.Refresh()
         End If
     End Sub
@@ -584,7 +584,7 @@ Partial Public Class NormalForm
             txtValTY.Visible = True
             ' Mode 1 means a calculated position. The fixed-position control is hidden, but
             ' ".positionX" and ".positionY" stay stored.
-            set_UnitDataN(innerUnitNo.ToString & ".type", 1)
+            UnitDataN(innerUnitNo.ToString & ".type") = 1
             imgMain.Refresh()
         End If
     End Sub
@@ -595,11 +595,11 @@ Partial Public Class NormalForm
     '' [戻値]なし
     ''----------------------------------------------------------------------
     Private Sub clbT1_CalculateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbT1.CalculateChanged
-        set_UnitDataS(innerUnitNo.ToString & ".calcPositionX", clbT1.CalculateStr)
+        UnitDataS(innerUnitNo.ToString & ".calcPositionX") = clbT1.CalculateStr
 
         ' displayX is read after the new expression is stored, so the box shows whatever the store
         ' holds after that write. For example, 12.5 shows as "12.5000".
-        txtValTX.Text = Format(get_UnitDataN(innerUnitNo.ToString & ".displayX"), "0.0000")
+        txtValTX.Text = Format(UnitDataN(innerUnitNo.ToString & ".displayX"), "0.0000")
 
         imgMain.Refresh()
     End Sub
@@ -610,10 +610,10 @@ Partial Public Class NormalForm
     '' [戻値]なし
     ''----------------------------------------------------------------------
     Private Sub clbT2_CalculateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbT2.CalculateChanged
-        set_UnitDataS(innerUnitNo.ToString & ".calcPositionY", clbT2.CalculateStr)
+        UnitDataS(innerUnitNo.ToString & ".calcPositionY") = clbT2.CalculateStr
         ' displayY is read after the new expression is stored, so the box shows whatever the store
         ' holds after that write.
-        txtValTY.Text = Format(get_UnitDataN(innerUnitNo.ToString & ".displayY"), "0.0000")
+        txtValTY.Text = Format(UnitDataN(innerUnitNo.ToString & ".displayY"), "0.0000")
 
         imgMain.Refresh()
     End Sub
@@ -628,7 +628,7 @@ Partial Public Class NormalForm
     '' [戻値]なし
     ''----------------------------------------------------------------------
     Private Sub skString_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles skString.ValueChanged
-        set_UnitDataS(innerUnitNo.ToString & ".setString", skString.TextString)
+        UnitDataS(innerUnitNo.ToString & ".setString") = skString.TextString
 
         imgMain.Refresh()
     End Sub
@@ -639,30 +639,30 @@ Partial Public Class NormalForm
 
     Private Sub clbProcItem_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbProcItem.SelectedIndexChanged
         If bInit = False Then Exit Sub
-        set_UnitDataN(innerUnitNo.ToString & ".unitNo", clbProcItem.ItemNo)
+        UnitDataN(innerUnitNo.ToString & ".unitNo") = clbProcItem.ItemNo
         imgMain.Refresh()
     End Sub
 
     Private Sub clbJudge_CalculateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbJudge.CalculateChanged
-        set_UnitDataS(innerUnitNo.ToString & ".calcJudge", clbJudge.CalculateStr)
+        UnitDataS(innerUnitNo.ToString & ".calcJudge") = clbJudge.CalculateStr
         imgMain.Refresh()
     End Sub
 
     Private Sub clbValue_CalculateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbValue.CalculateChanged
-        set_UnitDataS(innerUnitNo.ToString & ".calcValue", clbValue.CalculateStr)
+        UnitDataS(innerUnitNo.ToString & ".calcValue") = clbValue.CalculateStr
         ' Of all the handlers here, only the value expression also sets ".updatevalue" to 1.
-        set_UnitDataN(innerUnitNo.ToString & ".updatevalue", 1)
+        UnitDataN(innerUnitNo.ToString & ".updatevalue") = 1
 
         imgMain.Refresh()
     End Sub
 
     Private Sub lbJudge_ValueChangedLow(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbJudge.ValueChangedLow
-        set_UnitDataN(innerUnitNo.ToString & ".judgeLow", lbJudge.LowValue)
+        UnitDataN(innerUnitNo.ToString & ".judgeLow") = lbJudge.LowValue
         imgMain.Refresh()
     End Sub
 
     Private Sub lbJudge_ValueChangedUpp(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbJudge.ValueChangedUpp
-        set_UnitDataN(innerUnitNo.ToString & ".judgeUpp", lbJudge.UppValue)
+        UnitDataN(innerUnitNo.ToString & ".judgeUpp") = lbJudge.UppValue
         imgMain.Refresh()
     End Sub
 
@@ -672,7 +672,7 @@ Partial Public Class NormalForm
     '' [戻値]なし
     ''----------------------------------------------------------------------
     Private Sub skStringOK_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles skStringOK.ValueChanged
-        set_UnitDataS(innerUnitNo.ToString & ".stringOK", skStringOK.TextString)
+        UnitDataS(innerUnitNo.ToString & ".stringOK") = skStringOK.TextString
         imgMain.Refresh()
     End Sub
 
@@ -682,7 +682,7 @@ Partial Public Class NormalForm
     '' [戻値]なし
     ''----------------------------------------------------------------------
     Private Sub skStringNG_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles skStringNG.ValueChanged
-        set_UnitDataS(innerUnitNo.ToString & ".stringNG", skStringNG.TextString)
+        UnitDataS(innerUnitNo.ToString & ".stringNG") = skStringNG.TextString
         imgMain.Refresh()
     End Sub
 
@@ -692,7 +692,7 @@ Partial Public Class NormalForm
     '' [戻値]なし
     ''----------------------------------------------------------------------
     Private Sub cmbDate_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDate.SelectedIndexChanged
-        set_UnitDataN(innerUnitNo.ToString & ".typeDate", cmbDate.SelectedIndex)
+        UnitDataN(innerUnitNo.ToString & ".typeDate") = cmbDate.SelectedIndex
         imgMain.Refresh()
     End Sub
 
@@ -710,65 +710,65 @@ Partial Public Class NormalForm
         ' Every style setting is written back on any change, not just the one that changed. If
         ' TextAlign matches none of the six values, ".align" keeps its old value.
         If tssText.TextAlign = TextAlign.ALIGN_LEFT_TOP Then
-            set_UnitDataN(innerUnitNo.ToString & ".align", 0)
+            UnitDataN(innerUnitNo.ToString & ".align") = 0
 
         ElseIf tssText.TextAlign = TextAlign.ALIGN_CENTER_TOP Then
-            set_UnitDataN(innerUnitNo.ToString & ".align", 1)
+            UnitDataN(innerUnitNo.ToString & ".align") = 1
 
         ElseIf tssText.TextAlign = TextAlign.ALIGN_RIGHT_TOP Then
-            set_UnitDataN(innerUnitNo.ToString & ".align", 2)
+            UnitDataN(innerUnitNo.ToString & ".align") = 2
 
         ElseIf tssText.TextAlign = TextAlign.ALIGN_LEFT_BOTTOM Then
-            set_UnitDataN(innerUnitNo.ToString & ".align", 3)
+            UnitDataN(innerUnitNo.ToString & ".align") = 3
 
         ElseIf tssText.TextAlign = TextAlign.ALIGN_CENTER_BOTTOM Then
-            set_UnitDataN(innerUnitNo.ToString & ".align", 4)
+            UnitDataN(innerUnitNo.ToString & ".align") = 4
 
         ElseIf tssText.TextAlign = TextAlign.ALIGN_RIGHT_BOTTOM Then
-            set_UnitDataN(innerUnitNo.ToString & ".align", 5)
+            UnitDataN(innerUnitNo.ToString & ".align") = 5
 
         End If
 
         If tssText.TextBold = True Then
-            set_UnitDataN(innerUnitNo.ToString & ".bold", 1)
+            UnitDataN(innerUnitNo.ToString & ".bold") = 1
         Else
-            set_UnitDataN(innerUnitNo.ToString & ".bold", 0)
+            UnitDataN(innerUnitNo.ToString & ".bold") = 0
         End If
 
         If tssText.TextItalic = True Then
-            set_UnitDataN(innerUnitNo.ToString & ".italic", 1)
+            UnitDataN(innerUnitNo.ToString & ".italic") = 1
         Else
-            set_UnitDataN(innerUnitNo.ToString & ".italic", 0)
+            UnitDataN(innerUnitNo.ToString & ".italic") = 0
         End If
 
         If tssText.TextUnderLine = True Then
-            set_UnitDataN(innerUnitNo.ToString & ".underline", 1)
+            UnitDataN(innerUnitNo.ToString & ".underline") = 1
         Else
-            set_UnitDataN(innerUnitNo.ToString & ".underline", 0)
+            UnitDataN(innerUnitNo.ToString & ".underline") = 0
         End If
 
         If tssText.TextStrikeOut = True Then
-            set_UnitDataN(innerUnitNo.ToString & ".strikeout", 1)
+            UnitDataN(innerUnitNo.ToString & ".strikeout") = 1
         Else
-            set_UnitDataN(innerUnitNo.ToString & ".strikeout", 0)
+            UnitDataN(innerUnitNo.ToString & ".strikeout") = 0
         End If
 
-        set_UnitDataN(innerUnitNo.ToString & ".size", tssText.TextSize)
-        set_UnitDataN(innerUnitNo.ToString & ".angle", tssText.TextAngle)
+        UnitDataN(innerUnitNo.ToString & ".size") = tssText.TextSize
+        UnitDataN(innerUnitNo.ToString & ".angle") = tssText.TextAngle
 
-        set_UnitDataN(innerUnitNo.ToString & ".colorKind", tssText.TextColor)
-        set_UnitDataN(innerUnitNo.ToString & ".colorR", tssText.ColorR)
-        set_UnitDataN(innerUnitNo.ToString & ".colorG", tssText.ColorG)
-        set_UnitDataN(innerUnitNo.ToString & ".colorB", tssText.ColorB)
+        UnitDataN(innerUnitNo.ToString & ".colorKind") = tssText.TextColor
+        UnitDataN(innerUnitNo.ToString & ".colorR") = tssText.ColorR
+        UnitDataN(innerUnitNo.ToString & ".colorG") = tssText.ColorG
+        UnitDataN(innerUnitNo.ToString & ".colorB") = tssText.ColorB
 
         ' **2003/06/02 色判定処理追加
-        set_UnitDataS(innerUnitNo.ToString & ".colorStr", tssText.JudgementString)
-        set_UnitDataN(innerUnitNo.ToString & ".colorLow", tssText.LowJudgement)
-        set_UnitDataN(innerUnitNo.ToString & ".colorUpp", tssText.UppJudgement)
+        UnitDataS(innerUnitNo.ToString & ".colorStr") = tssText.JudgementString
+        UnitDataN(innerUnitNo.ToString & ".colorLow") = tssText.LowJudgement
+        UnitDataN(innerUnitNo.ToString & ".colorUpp") = tssText.UppJudgement
 
         ' ".colorValue" is only read on this form, never written. The panel is refreshed from the
         ' store after the other colour fields are saved.
-        tssText.JudgementValue = get_UnitDataN(innerUnitNo.ToString & ".colorValue")
+        tssText.JudgementValue = UnitDataN(innerUnitNo.ToString & ".colorValue")
         imgMain.Refresh()
     End Sub
 

@@ -1020,12 +1020,12 @@ Partial Public Class NormalForm
         '
         Me.figsetSetting.CautionMessage = ""
         Me.figsetSetting.CautionMessageFont = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Bold)
-        Me.figsetSetting.CircleMode = FZ_CustomControl.FigureSetControl.CIRCLE_MODE.CENTER_RADIUS
+        Me.figsetSetting.CircleMode = FZ_CustomControl.CIRCLEMODE.CENTER_RADIUS
         Me.figsetSetting.DataIdent = "ResultSettingNN"
         Me.figsetSetting.DataIdentNum_Figure = -1
         Me.figsetSetting.DataType = FZ_CustomControl.DATATYPE.INTEGER
         Me.figsetSetting.DeleteDisable = True
-        Me.figsetSetting.FigureKind = FZ_CustomControl.FigureSetControl.FIGUREKIND.POINT
+        Me.figsetSetting.FigureKind = FZ_CustomControl.FIGUREKIND.POINT
         Me.figsetSetting.FigureMax = 1
         Me.figsetSetting.Font = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Regular)
         Me.figsetSetting.ImageWindow = Nothing

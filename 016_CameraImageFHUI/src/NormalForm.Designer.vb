@@ -993,7 +993,7 @@ Partial Class NormalForm
         Me.FileDialog1.Location = New System.Drawing.Point(141, 55)
         Me.FileDialog1.ModeOpen = False
         Me.FileDialog1.Name = "FileDialog1"
-        Me.FileDialog1.PathTypesToDisplay = CType(0, FNCMN.PathTypes)
+        Me.FileDialog1.PathTypesToDisplay = 0
         Me.FileDialog1.PreviewEnabled = False
         Me.FileDialog1.RefreshWindow = Nothing
         Me.FileDialog1.RootFolder = ".\"

@@ -33,8 +33,8 @@ Partial Public Class NormalForm
        Private ci As CultureInfo
        Private lightTypeName() As String
        Friend WithEvents ctrlLightSettingFH As CameraImageSupport.LightSettingControlFH
-       Friend WithEvents ctrlLightSettingMDMC As LightSettingControlFHSupplement.LightSettingControlMDMC
-       Friend WithEvents ctrlLightSettingTCC1PS As LightSettingControlFHSupplement.LightSettingControlTCC1PS
+       Friend WithEvents ctrlLightSettingMDMC As CameraImageSupport.LightSettingControlFH
+       Friend WithEvents ctrlLightSettingTCC1PS As CameraImageSupport.LightSettingControlFH
        ''' <summary>
        ''' 1 while UpdateTargetData runs; the list handlers do nothing then.
        ''' </summary>

@@ -52,14 +52,14 @@ Public Class EvalResultForm
             cmbHistType.Enabled = False
             ' No ActiveLearnProc is passed, so the history comes from the form's unit data. Type 0
             ' is the false-positive ratio.
-            DrawHistory(Me.PictureBox1, NormalForm, 0)
+            DrawHistory(Me.PictureBox1, normForm, 0)
         End If
     End Sub
     Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoLearnHistory2.CheckedChanged
         If rdoLearnHistory2.Checked Then
             cmbHistType.Enabled = False
             ' Type 1 plots classification accuracy. The designer hides this button.
-            DrawHistory(Me.PictureBox1, NormalForm, 1)
+            DrawHistory(Me.PictureBox1, normForm, 1)
         End If
     End Sub
 

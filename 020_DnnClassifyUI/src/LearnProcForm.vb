@@ -98,7 +98,7 @@ Public Class LearnProcForm
         ' extraction ends, and timer(2) is the total minus that split. Example: extraction ends at
         ' 12000 ms and training at 50000 ms, so timer(2) = 38000.
         sw.Start()
-        Graph.DrawHistory(PictureBox1, My.Forms.NormalForm, 0, Nothing)
+        Graph.DrawHistory(PictureBox1, normForm, 0, Nothing)
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FXTimer.Tick
         Try
@@ -292,11 +292,11 @@ Public Class LearnProcForm
                     End If
 
                     If phase < 3 Then
-                        Graph.DrawHistory(PictureBox1, My.Forms.NormalForm, 0, ALProc)
+                        Graph.DrawHistory(PictureBox1, normForm, 0, ALProc)
                     ElseIf phase < 4 Then
-                        Graph.DrawHistory(PictureBox1, My.Forms.NormalForm, 1, ALProc)
+                        Graph.DrawHistory(PictureBox1, normForm, 1, ALProc)
                     Else
-                        Graph.DrawHistory(PictureBox1, My.Forms.NormalForm, 2, ALProc)
+                        Graph.DrawHistory(PictureBox1, normForm, 2, ALProc)
                     End If
 
                     beforeiteration = itts

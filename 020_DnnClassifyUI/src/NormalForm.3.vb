@@ -104,10 +104,10 @@ Partial Public Class NormalForm
                         MsgBox(imageDirPath + " can't be created")
                         Return
                     End If
-                    SaveImage(listLoggingImages.SelectedIndex, imageDirPath + "\tmplate.ifz")
+                    FZ_PanDAForm.FZ_PanDAForm.SaveImage(listLoggingImages.SelectedIndex, imageDirPath + "\tmplate.ifz")
                     ' ng(100) declares 101 elements, indices 0 to 100.
                     Dim ng(100) As Integer
-                    TestMeasure(imageDirPath + "\tmplate.ifz", 1, ng)
+                    FZ_PanDAForm.FZ_PanDAForm.TestMeasure(imageDirPath + "\tmplate.ifz", 1, ng)
                     imgMain.Refresh()
                     enableBtnsLogImg(True)
                 End If
@@ -117,7 +117,7 @@ Partial Public Class NormalForm
                 ' nothing is measured.
                 Dim imgFileName As String = listLoggingImages.SelectedItem.ToString()
                 Dim ng(100) As Integer
-                TestMeasure(imageDirPath + "\\" + imgFileName, 1, ng)
+                FZ_PanDAForm.FZ_PanDAForm.TestMeasure(imageDirPath + "\\" + imgFileName, 1, ng)
                 imgMain.Refresh()
                 enableBtnsLogImg(True)
             End If
@@ -302,7 +302,7 @@ Partial Public Class NormalForm
                     imgFileName = dt.ToString("yyyy-MM-dd_HH-mm-ss-fff") + ".ifz"
 
                     exportFileName = logDirPath + "\" + imgFileName
-                    If 0 <> SaveImage(SelectedIndex, exportFileName) Then
+                    If 0 <> FZ_PanDAForm.FZ_PanDAForm.SaveImage(SelectedIndex, exportFileName) Then
                         MsgBox(exportFileName + " copy failed")
                         Return False
                     End If

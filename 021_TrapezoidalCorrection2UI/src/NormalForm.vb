@@ -58,8 +58,6 @@ Partial Public Class NormalForm : Inherits ProcItemForm.ProcItemForm
 
 #Region "SelectingForm時の処理変数 定数"
 
-    Private Const SUBNO_COMMON As Integer = 10000       ' リスト登録部品へのデータのサブ番号（共通部品用）  
-    Private Const SUBNO_OUTPUTIMG As Integer = 40000    ' 出力画像番号   
     Private _updateFlag As Integer = 0                  ' タブコントロール更新防止フラグ
     Private _noupdateFlag As Integer = 0
     Private _selectedindex As Integer = 0

@@ -8,17 +8,6 @@ Imports System.Drawing
 Partial Public Class NormalForm
     Inherits ProcItemForm.ProcItemForm
 
-    Friend WithEvents ngColNonNgScore As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ngColDefs As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ngColPredDefs As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ngColDefKindMiss As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ngColContourDist As System.Windows.Forms.ColumnHeader
-    Friend WithEvents btnDeleteImages As FZ_CustomControl.ImageButton
-    Friend WithEvents ImageFolderBrowser As FZ_CustomControl.FolderBrowser
-    Friend WithEvents btnDeleteLogImages As FZ_CustomControl.ImageButton
-    Friend WithEvents lblOKCnt As FZ_CustomControl.LabelEx
-    Friend WithEvents lblNGCnt As FZ_CustomControl.LabelEx
-    Friend WithEvents lblWin As FZ_CustomControl.LabelEx
 
 #Region "イメージリスト操作"
 

@@ -60,14 +60,14 @@ Public Class NormalForm
 
         ' These values are loaded before bInit is set, so the CheckedChanged handlers that test
         ' bInit stay inactive during loading.
-        valSplCol.Value = get_UnitDataN(valSplCol.DataIdent)
-        valSplInterval.Value = get_UnitDataN(valSplInterval.DataIdent)
-        valSplLoop.Value = get_UnitDataN(valSplLoop.DataIdent)
-        valFocus.Value = get_UnitDataN(valFocus.DataIdent)
-        valCCDPixSize.Value = get_UnitDataN(valCCDPixSize.DataIdent)
-        valPlaneHeight.Value = get_UnitDataN(valPlaneHeight.DataIdent)
+        valSplCol.Value = UnitDataN(valSplCol.DataIdent)
+        valSplInterval.Value = UnitDataN(valSplInterval.DataIdent)
+        valSplLoop.Value = UnitDataN(valSplLoop.DataIdent)
+        valFocus.Value = UnitDataN(valFocus.DataIdent)
+        valCCDPixSize.Value = UnitDataN(valCCDPixSize.DataIdent)
+        valPlaneHeight.Value = UnitDataN(valPlaneHeight.DataIdent)
         ' initFigure is written on load and on OK, but not on Cancel.
-        set_UnitDataN("initFigure", 0)
+        UnitDataN("initFigure") = 0
         RefreshSetListView()
         ' Set last. Until now StatusChanged shows no failure dialog, and the delete, edit and grid
         ' handlers exit early.
@@ -76,7 +76,7 @@ Public Class NormalForm
 
     ' OKボタン押下処理
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        set_UnitDataN("initFigure", 0)
+        UnitDataN("initFigure") = 0
         '' ダイアログボックス閉じる
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
@@ -96,7 +96,7 @@ Public Class NormalForm
         imgMain.throughDisp = Not imgMain.throughDisp
         ' Switching display discards the work data, so both lists are rebuilt from the now cleared
         ' counts.
-        set_UnitDataN("clearWork", 0)
+        UnitDataN("clearWork") = 0
         RefreshSetListView()
         ' 処理
         dispChange()
@@ -159,7 +159,7 @@ Public Class NormalForm
         Dim gwnd As Progress
         ' Read before sampling runs. The new point is then addressed at this index, for example 3
         ' when three points already exist.
-        Dim insertIndex As Integer = get_UnitDataN("inputPointNum")
+        Dim insertIndex As Integer = UnitDataN("inputPointNum")
 
         '' 処理中ダイアログ表示
         gwnd = New Progress()
@@ -169,7 +169,7 @@ Public Class NormalForm
         gwnd.Show()
         gwnd.Refresh()
 
-        set_UnitDataN("executeSampling", 0)
+        UnitDataN("executeSampling") = 0
         ' The progress window is only up while the executeSampling call runs.
         gwnd.Dispose()
 
@@ -177,8 +177,8 @@ Public Class NormalForm
         SamplingDlg = New Sampling
         SamplingDlg.Owner = Me
         If SamplingDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            set_UnitDataN("realPointX" & insertIndex, SamplingDlg.positionX)
-            set_UnitDataN("realPointY" & insertIndex, SamplingDlg.positionY)
+            UnitDataN("realPointX" & insertIndex) = SamplingDlg.positionX
+            UnitDataN("realPointY" & insertIndex) = SamplingDlg.positionY
             RefreshPointSetListView()
 
             ' リストボックスフォーカス処理
@@ -190,7 +190,7 @@ Public Class NormalForm
             End If
         Else
             ' サンプリングした点を削除
-            set_UnitDataN("deletePoint", insertIndex)
+            UnitDataN("deletePoint") = insertIndex
 
             ' リストボックスフォーカス処理
             lstPointSet.Focus()
@@ -229,10 +229,10 @@ Public Class NormalForm
         Dim imagePointY As Double = 0
         Dim realPointX As Double = 0
         Dim realPointY As Double = 0
-        imagePointX = get_UnitDataN("imagePointX" & selectedIndex)
-        imagePointY = get_UnitDataN("imagePointY" & selectedIndex)
-        realPointX = get_UnitDataN("realPointX" & selectedIndex)
-        realPointY = get_UnitDataN("realPointY" & selectedIndex)
+        imagePointX = UnitDataN("imagePointX" & selectedIndex)
+        imagePointY = UnitDataN("imagePointY" & selectedIndex)
+        realPointX = UnitDataN("realPointX" & selectedIndex)
+        realPointY = UnitDataN("realPointY" & selectedIndex)
 
         ' サンプリングダイアログ表示
         Dim SamplingDlg As Sampling = New Sampling
@@ -240,8 +240,8 @@ Public Class NormalForm
         SamplingDlg.positionX = realPointX
         SamplingDlg.positionY = realPointY
         If SamplingDlg.ShowDialog() = DialogResult.OK Then
-            set_UnitDataN("realPointX" & selectedIndex, SamplingDlg.positionX)
-            set_UnitDataN("realPointY" & selectedIndex, SamplingDlg.positionY)
+            UnitDataN("realPointX" & selectedIndex) = SamplingDlg.positionX
+            UnitDataN("realPointY" & selectedIndex) = SamplingDlg.positionY
             RefreshPointSetListView()
 
             ' リストボックスフォーカス処理
@@ -276,7 +276,7 @@ Public Class NormalForm
             ' The row is removed here, but RefreshPointSetListView rebuilds the list from unit
             ' data anyway.
             lstPointSet.Items.RemoveAt(selectedIndex)
-            set_UnitDataN("deletePoint", selectedIndex)
+            UnitDataN("deletePoint") = selectedIndex
 
             RefreshPointSetListView()
             If lstPointSet.Items.Count > 0 Then
@@ -319,7 +319,7 @@ Public Class NormalForm
             ' リストビューから選択された図形を削除
             selectedIndex = lstPlateSet.SelectedIndices(0)
             lstPlateSet.Items.RemoveAt(selectedIndex)
-            set_UnitDataN("deletePlate", selectedIndex)
+            UnitDataN("deletePlate") = selectedIndex
 
             RefreshPlateSetListView()
             If lstPlateSet.Items.Count > 0 Then
@@ -349,13 +349,13 @@ Public Class NormalForm
         ' Camera size is stored before the bInit guard, so it is written even when nothing else
         ' runs. A nonzero result from GetImageSize falls back to 640 x 480.
         If GetImageSize(0, width, height) = 0 Then
-            set_UnitDataN("cameraWidth", width)
-            set_UnitDataN("cameraHeight", height)
+            UnitDataN("cameraWidth") = width
+            UnitDataN("cameraHeight") = height
         Else
             width = 640
             height = 480
-            set_UnitDataN("cameraWidth", width)
-            set_UnitDataN("cameraHeight", height)
+            UnitDataN("cameraWidth") = width
+            UnitDataN("cameraHeight") = height
         End If
         If Not bInit Then
             Exit Sub
@@ -364,20 +364,20 @@ Public Class NormalForm
         If rdoCalibPlate.Checked Then
             ' A nonzero result means the parameter could not be built. updateFlag is reset to 0,
             ' so the status then shows that no parameter exists.
-            If get_UnitDataN("EstimationParam") <> 0 Then
+            If UnitDataN("EstimationParam") <> 0 Then
                 MessageDialog.Show(GetText("EstimationNG"), grpSetting.TitleText, MessageBoxButtons.OK)
 
-                set_UnitDataN("updateFlag", 0)
+                UnitDataN("updateFlag") = 0
                 ' ステータスメッセージ表示
                 StatusChanged()
                 Exit Sub
             End If
         Else
-            If get_UnitDataN("createParam") <> 0 Then
+            If UnitDataN("createParam") <> 0 Then
 
                 MessageDialog.Show(GetText("EstimationNG"), grpSetting.TitleText, MessageBoxButtons.OK)
 
-                set_UnitDataN("updateFlag", 0)
+                UnitDataN("updateFlag") = 0
                 ' ステータスメッセージ表示
                 StatusChanged()
                 Exit Sub
@@ -398,10 +398,10 @@ Public Class NormalForm
 
         ' A nonzero result means grid extraction failed. The list and button state are left as
         ' they were.
-        If get_UnitDataN("gridMeasure") <> 0 Then
+        If UnitDataN("gridMeasure") <> 0 Then
             MessageDialog.Show(GetText("GridNG"), grpSetting.TitleText, MessageBoxButtons.OK)
 
-            set_UnitDataN("updateFlag", 0)
+            UnitDataN("updateFlag") = 0
             ' ステータスメッセージ表示
             StatusChanged()
             Exit Sub
@@ -623,9 +623,9 @@ Public Class NormalForm
         '' スタータスコントロールの初期化
         StatusChanged()
 
-        set_UnitDataN("cameraColor", GetImageFormat(0))
+        UnitDataN("cameraColor") = GetImageFormat(0)
 
-        set_UnitDataN("throughDisp", 0)
+        UnitDataN("throughDisp") = 0
 
         ' Binds the switch buttons to the tab control at run time. The designer leaves this
         ' property as Nothing.
@@ -647,7 +647,7 @@ Public Class NormalForm
 
     ' スクリーンキャリブレーションリストビューリフレッシュ
     Private Sub RefreshPointSetListView()
-        Dim inputPointNum As Integer = get_UnitDataN("inputPointNum")
+        Dim inputPointNum As Integer = UnitDataN("inputPointNum")
 
         lstPointSet.Items.Clear()
         ' A count of 0 leaves the list empty.
@@ -655,28 +655,28 @@ Public Class NormalForm
             Dim item As ListViewItem = New ListViewItem(cnt.ToString())
             ' Image coordinates are rounded to integers with CInt. Real coordinates are shown
             ' unformatted.
-            item.SubItems.Add("(" & CInt(get_UnitDataN("imagePointX" & cnt)) & "," & CInt(get_UnitDataN("imagePointY" & cnt)) & ")")
-            item.SubItems.Add("(" & get_UnitDataN("realPointX" & cnt) & "," & get_UnitDataN("realPointY" & cnt) & ")")
+            item.SubItems.Add("(" & CInt(UnitDataN("imagePointX" & cnt)) & "," & CInt(UnitDataN("imagePointY" & cnt)) & ")")
+            item.SubItems.Add("(" & UnitDataN("realPointX" & cnt) & "," & UnitDataN("realPointY" & cnt) & ")")
             lstPointSet.Items.Add(item)
         Next
     End Sub
 
     ' プレートキャリブレーションリストビューリフレッシュ
     Private Sub RefreshPlateSetListView()
-        Dim inputPlateNum As Integer = get_UnitDataN("inputGridCount")
+        Dim inputPlateNum As Integer = UnitDataN("inputGridCount")
 
         lstPlateSet.Items.Clear()
         For cnt As Integer = 0 To inputPlateNum - 1
             Dim item As ListViewItem = New ListViewItem(cnt.ToString())
             ' One row per extracted grid, showing that grid's point count.
-            item.SubItems.Add("(" & get_UnitDataN("gridPointNum" & cnt) & ")")
+            item.SubItems.Add("(" & UnitDataN("gridPointNum" & cnt) & ")")
             lstPlateSet.Items.Add(item)
         Next
     End Sub
 
     'セット方法により画面表示を変える
     Private Sub CheckSetMethod()
-        If get_UnitDataN("settingMethod") = 0 Then
+        If UnitDataN("settingMethod") = 0 Then
             grpSetting.TitleText = GetText("DoCalibSamp")
             btnDispChange.Enabled = False
             grpSampling.Visible = True
@@ -696,7 +696,7 @@ Public Class NormalForm
 
     ' 図形登録フェーズ更新
     Private Sub CheckFase()
-        If get_UnitDataN("settingMethod") = 0 Then
+        If UnitDataN("settingMethod") = 0 Then
             CheckSamplingFase()
         Else
             CheckPlateFase()
@@ -726,7 +726,7 @@ Public Class NormalForm
         End If
 
         '必要点数セットの場合にキャリブボタン有効
-        Dim point As Integer = get_UnitDataN("inputPointNum")
+        Dim point As Integer = UnitDataN("inputPointNum")
         ' The point count here comes from unit data, not from the list view.
         If point >= 5 Then
             btnMakeCalib.Enabled = True
@@ -747,7 +747,7 @@ Public Class NormalForm
     '格子抽出サンプリング時の図形登録フェーズ更新
     Private Sub CheckPlateFase()
 
-        Dim point As Integer = get_UnitDataN("inputGridCount")
+        Dim point As Integer = UnitDataN("inputGridCount")
 
         'プレートが１つ以上検出
         If point > 0 Then
@@ -807,7 +807,7 @@ Public Class NormalForm
 
     ' ステータス色、メッセージ設定
     Private Sub StatusChanged()
-        Dim flg As Integer = get_UnitDataN("updateFlag")
+        Dim flg As Integer = UnitDataN("updateFlag")
 
         ' The max values are cleared on every call and filled only when a new parameter was
         ' created (flag 2).
@@ -826,12 +826,12 @@ Public Class NormalForm
                 lbStatusMessage.Text = GetText("CalibMsgNew")
                 '作成された場合にエリアの情報をクリアする
 
-                set_UnitDataN("clearWork", 0)
+                UnitDataN("clearWork") = 0
                 RefreshSetListView()
                 CheckFase()
 
-                lblMaxX.Text = Format(get_UnitDataN(lblMaxX.DataIdent), "0.0000")
-                lblMaxY.Text = Format(get_UnitDataN(lblMaxY.DataIdent), "0.0000")
+                lblMaxX.Text = Format(UnitDataN(lblMaxX.DataIdent), "0.0000")
+                lblMaxY.Text = Format(UnitDataN(lblMaxY.DataIdent), "0.0000")
 
                 imgMain.Refresh()
             Case -1
@@ -842,7 +842,7 @@ Public Class NormalForm
                     MessageDialog.Show(GetText("CalibMsgFailure"), GetText("MsgboxTitle"), MessageBoxButtons.OK)
                 End If
                 lbStatusMessage.Text = GetText("CalibMsgNotParam")
-                set_UnitDataN("updateFlag", 0)
+                UnitDataN("updateFlag") = 0
         End Select
     End Sub
 
@@ -881,7 +881,7 @@ Public Class NormalForm
     ' データ存在チェック
     Private Function CheckExistModelData() As Boolean
         Dim state As Double
-        state = get_UnitDataN("ModelExistState")
+        state = UnitDataN("ModelExistState")
         If state = 0 Then
             CheckExistModelData = False
         Else
@@ -896,9 +896,9 @@ Public Class NormalForm
 
         ' The same value is written as both row and col, so the grid is square. For example, 7
         ' sets 7 x 7. The control is then reloaded from row so it shows the stored value.
-        set_UnitDataN("row", valSplCol.Value)
-        set_UnitDataN("col", valSplCol.Value)
-        valSplCol.Value = get_UnitDataN("row")
+        UnitDataN("row") = valSplCol.Value
+        UnitDataN("col") = valSplCol.Value
+        valSplCol.Value = UnitDataN("row")
 
         ' ステータスメッセージ表示
         StatusChanged()
@@ -917,7 +917,7 @@ Public Class NormalForm
 
         ' Sent after subNo has been switched, so the unit rebuilds the image for the new
         ' correction setting.
-        set_UnitDataN("ImageRefresh", 0)
+        UnitDataN("ImageRefresh") = 0
 
         ' 画像更新
 
@@ -943,7 +943,7 @@ Public Class NormalForm
                 imgMain.subNo = SUBNO_COMMON
 
             Case 2
-                If get_UnitDataN("correctSetting") = 0 Then
+                If UnitDataN("correctSetting") = 0 Then
                     imgMain.subNo = SUBNO_COMMON
                 Else
                     imgMain.subNo = SUBNO_OUTPUTIMAGE
