@@ -1,0 +1,110 @@
+''' <summary>
+''' The setting form of each processing item, opened for its unit of the stand-in's scene through
+''' the unit setting dialog: it shows the unit's value, a change is the unit's after OK, and Cancel
+''' puts the unit back as it was.
+''' </summary>
+Public Class SettingFormTests
+
+    ''' <summary>Sets a value on the unit, opens its dialog twice (OK, then Cancel) changing the value each time.</summary>
+    Private Sub OkWritesCancelRestores(ByVal unitNo As Integer, ByVal ident As String, ByVal start As Double, _
+                                       ByVal shown As Func(Of Form, Double), ByVal change As Action(Of Form, Integer), ByVal changed As Double)
+        SetDatum(unitNo, ident, start)
+        Dim seen As Double = Double.NaN
+        Edit(unitNo, DialogResult.OK, Sub(f)
+                                          If shown IsNot Nothing Then seen = shown(f)
+                                          change(f, 1)
+                                      End Sub)
+        If shown IsNot Nothing Then Assert.Equal(start, seen)
+        Assert.Equal(changed, Datum(unitNo, ident))
+        Edit(unitNo, DialogResult.Cancel, Sub(f) change(f, 2))
+        Assert.Equal(changed, Datum(unitNo, ident))
+    End Sub
+
+    <Fact>
+    Public Sub CameraImageMeasuringCamera()
+        OkWritesCancelRestores(0, "cameraNo", 1, Function(f) f.GetType().GetField("iSelectCanmeraNo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), _
+                               Sub(f, n) Named(f, "cmbCameraNo").SelectedIndex = 1 + n, 2)
+    End Sub
+
+    <Fact>
+    Public Sub CameraImageHdrShutterCount()
+        OkWritesCancelRestores(1, "setShutterNum", 0, Function(f) If(Named(f, "valShutterNum").Enabled, 1, 0), _
+                               Sub(f, n) Click(Named(f, "chkShutterNum")), 1)
+    End Sub
+
+    <Fact>
+    Public Sub CameraImageFhOutputImageCamera()
+        OkWritesCancelRestores(2, "cameraNo3", 3, Function(f) Named(f, "cmbCameraNo3").SelectedIndex, _
+                               Sub(f, n) Named(f, "cmbCameraNo3").SelectedIndex = 4 + n, 5)
+    End Sub
+
+    <Fact>
+    Public Sub CameraImageFhTabShowsTheChosenCamera()
+        SetDatum(2, "zoom0", 100)
+        SetDatum(2, "zoom5", 300)
+        Dim zoom As New List(Of Double)
+        Edit(2, DialogResult.Cancel, Sub(f)
+                                         zoom.Add(Named(f, "sldZoom").Measurement)
+                                         Named(f, "tcNormal").SelectedIndex = 5
+                                         zoom.Add(Named(f, "sldZoom").Measurement)
+                                         zoom.Add(Datum(2, "cameraNo"))
+                                     End Sub)
+        Assert.Equal(New Double() {100, 300, 5}, zoom.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub MultiImagingTimeout()
+        OkWritesCancelRestores(3, "timeout", 100, Function(f) Named(f, "numTimeoutTime").Value, _
+                               Sub(f, n) TypeIn(Named(f, "numTimeoutTime"), 100 + 100 * n), 200)
+    End Sub
+
+    <Fact>
+    Public Sub TrapezoidalCorrectionReferenceDisplay()
+        OkWritesCancelRestores(4, "referenceDisp", 0, Function(f) If(Named(f, "chkRefDisp").Checked, 1, 0), _
+                               Sub(f, n) Click(Named(f, "chkRefDisp")), 1)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationSamplingLoop()
+        OkWritesCancelRestores(5, "loop", 2, Function(f) Named(f, "valSplLoop").Value, _
+                               Sub(f, n) TypeIn(Named(f, "valSplLoop"), 2 + n), 3)
+    End Sub
+
+    <Fact>
+    Public Sub DnnClassifyReduction()
+        OkWritesCancelRestores(6, "scaledImageSize", 128, Nothing, _
+                               Sub(f, n) Named(f, "cmbReduction").SelectedIndex = If(n = 1, 3, 1), 0)
+    End Sub
+
+    <Fact>
+    Public Sub DnnInspectLiteReduction()
+        OkWritesCancelRestores(7, "reduction", 8, Function(f) 8 - 4 * Named(f, "cmbReduction").SelectedIndex, _
+                               Sub(f, n) Named(f, "cmbReduction").SelectedIndex = If(n = 1, 1, 0), 4)
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsSavedDataCount()
+        OkWritesCancelRestores(8, "saveDataNum", 10, Function(f) Named(f, "vscMaxData").Value, _
+                               Sub(f, n) TypeIn(Named(f, "vscMaxData"), 10 + 10 * n), 20)
+    End Sub
+
+    <Fact>
+    Public Sub ResultDisplayScale()
+        OkWritesCancelRestores(9, "0.dispScale", 0, Function(f) If(Named(f, "chkScaleFlag").Checked, 1, 0), _
+                               Sub(f, n) Click(Named(f, "chkScaleFlag")), 1)
+    End Sub
+
+    ''' <summary>The training of both DNN items stops at the licence check, which the controller refuses (before any other check, whose message would differ).</summary>
+    <Theory>
+    <InlineData(6)>
+    <InlineData(7)>
+    Public Sub DnnTrainingIsRefusedWithoutLicence(ByVal unitNo As Integer)
+        Dim message As Func(Of String) = Nothing
+        Edit(unitNo, DialogResult.OK, Sub(f)
+                                              message = OnMessageBox()
+                                              Click(Named(f, "BtnActiveLearn"))
+                                          End Sub)
+        Assert.Equal("LICENSE ERROR", message())
+    End Sub
+
+End Class
