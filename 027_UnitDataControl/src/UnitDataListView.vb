@@ -16,7 +16,7 @@ Public Class UnitDataListView
         SETORGET
         MACROREFVALUE
         CUSTOMDIALOG
-        ''' <summary>The data of the custom dialogs' references (030), as CUSTOMDIALOG.</summary>
+        ' the user dialog's data picker names its search so
         AFTER_UNIT = CUSTOMDIALOG
         ''' <summary>The data of the macro's references (025), as MACROREFVALUE.</summary>
         SearchTypeStartWith = MACROREFVALUE
