@@ -38,6 +38,11 @@ ini_t *model(void)
         if (!is_file(f)) { free(f); f = xprintf("%sSceneModel.ini", app_dir()); }
         scene_model = ini_load(f, 1);
         free(f);
+        /* the controller starts with the start-up scene group of its system data */
+        const char *g = ini_get(sysdata(), "Configuration", "initialSceneGroupNo");
+        char *sec = xprintf("SceneGroup%d", g ? atoi(g) : 0);
+        if (g && ini_has_section(scene_model, sec)) cur_group = atoi(g);
+        free(sec);
     }
     return scene_model;
 }
@@ -124,11 +129,38 @@ API int SetSceneData2(int sceneNo, const char *ident, const char *data)
     return ok ? FZ_OK : FZ_NOTFOUND;
 }
 
+/* An element of a scene array variable, NAME(i,j,...): each index a number or a scene datum
+ * (written with or without "SC."); the element is kept as the datum NAME(i,j,...). */
+static const char *scene_array_get(const char *sec, const char *ident)
+{
+    const char *open = ident ? strchr(ident, '(') : NULL;
+    if (!open || ident[strlen(ident) - 1] != ')') return NULL;
+    char key[512], arg[256];
+    int n = snprintf(key, sizeof key, "%.*s(", (int)(open - ident), ident);
+    for (const char *p = open + 1; *p && n < (int)sizeof key - 16; ) {
+        size_t len = strcspn(p, ",)");
+        const char *a = p, *e = p + len;
+        while (a < e && isspace((unsigned char)*a)) a++;
+        while (e > a && isspace((unsigned char)e[-1])) e--;
+        snprintf(arg, sizeof arg, "%.*s", (int)(e - a), a);
+        const char *name = strncasecmp(arg, "SC.", 3) == 0 ? arg + 3 : arg;
+        double d;
+        const char *v = is_number(arg, &d) ? arg : ini_get(model(), sec, name);
+        if (!v || !is_number(v, &d)) return NULL;
+        n += snprintf(key + n, sizeof key - n, "%s%d", p == open + 1 ? "" : ",", (int)d);
+        p += len;
+        if (*p == ',') p++; else break;
+    }
+    snprintf(key + n, sizeof key - n, ")");
+    return ini_get(model(), sec, key);
+}
+
 API int _GetSceneData2_0(int sceneNo, const char *ident, void **commData)
 {
     GUARD;
     char *sec = scene_sec(sceneNo);
-    int r = give_u16(ini_get(model(), sec, ident), commData);
+    const char *v = ini_get(model(), sec, ident);
+    int r = give_u16(v ? v : scene_array_get(sec, ident), commData);
     free(sec);
     return r;
 }
@@ -376,6 +408,7 @@ static int unit_datum(int u, int no, const char *ident, const char **value)
     if (ident && is_licence(ident)) { *value = unit_count(-1) > u && u >= 0 ? "0" : NULL; return *value ? FZ_OK : FZ_NOTFOUND; }
     char *sec = unit_sec(-1, u);
     if (!sec) return FZ_NOTFOUND;
+    if (ident && (*value = ai_datum(u, ident))) { free(sec); return FZ_OK; }
     const char *key = ident ? ident : datum_key(sec, no);
     if (key && key[0] != '@') *value = ini_get(model(), sec, key);
     free(sec);

@@ -180,7 +180,7 @@ Partial Class AdjustImage
         Me.lblExposureTime.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.lblExposureTime.AutoSize = True
         Me.lblExposureTime.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblExposureTime.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Normal
+        Me.lblExposureTime.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblExposureTime.ForeColor = System.Drawing.Color.White
         Me.lblExposureTime.Location = New System.Drawing.Point(24, 618)
         Me.lblExposureTime.Margin = New System.Windows.Forms.Padding(24, 0, 3, 0)

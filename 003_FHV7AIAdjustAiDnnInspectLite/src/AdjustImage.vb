@@ -68,7 +68,7 @@ Public Class AdjustImage
         ' フィギュア取得
         Dim figureType As Integer
         Dim figureParams(0) As Integer
-        FZ_FormBase.GetUnitFigure(unCamImage, 0, figureType, figureParams)
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(unCamImage, 0, figureType, figureParams)
         Dim fig As Figure = ConvertFigureData(figureParams)
 
         ' フィギュア設定
@@ -84,7 +84,7 @@ Public Class AdjustImage
 
         ' プロパティ「明るさレベル取得
         Dim value As String = ""
-        FZ_FormBase.GetSceneData("BRIGHTLEVEL&&", value)
+        FZ_FormBase.FZ_FormBase.GetSceneData("BRIGHTLEVEL&&", value)
         ' Convert.ToInt32 throws on an empty or non-numeric value. The level is then clamped to
         ' 0..6.
         Dim level As Integer = Convert.ToInt32(value)
@@ -102,7 +102,7 @@ Public Class AdjustImage
         AddHandler SelectBrightness1.LevelChanged, AddressOf SelectBrightness1_LevelChanged
 
         ' スルーモニタモード
-        If (FZ_PanDAForm.IsRemoteOperation() = 0) Then
+        If (FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 0) Then
             SetupImageWindow1.throughDisp = False
         Else
             SetupImageWindow1.throughDisp = True
@@ -112,7 +112,7 @@ Public Class AdjustImage
         SelectBrightness1.DispCrossLine = False
 
         ' 学習後の画面遷移時にメッセージを表示する
-        FZ_FormBase.GetUnitData(unInspection, "IsTrained", value)
+        FZ_FormBase.FZ_FormBase.GetUnitData(unInspection, "IsTrained", value)
         ' The caution is shown only when IsTrained reads exactly 1.
         If (Convert.ToInt32(value) = 1) Then
             FHV7AI_MessageDialog.Show(False, False, False, True, False, Dialog_Caution, Dialog_CautionMessage1, Theme, TopLevelControl)
@@ -158,58 +158,58 @@ Public Class AdjustImage
 
     ' 言語設定読込
     Private Sub RefreshLabelText()
-        p = FZ_FormBase.OpenTextData(Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
+        p = FZ_FormBase.FZ_FormBase.OpenTextData(Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
 
         ' デフォルト設定
         Dim Guidance As String = GetTextEx(p, $"Guidance_{Me.GetType().Name()}")
-        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.Guidance, Guidance))
+        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, Guidance))
 
-        btnFocus.Text = FZ_FormBase.GetText(p, "btnFocus")
-        AdvancedSettingText = FZ_FormBase.GetText(p, "btnAdvancedSetting")
+        btnFocus.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnFocus")
+        AdvancedSettingText = FZ_FormBase.FZ_FormBase.GetText(p, "btnAdvancedSetting")
         btnAdvancedSetting.Text = AdvancedSettingText
-        ExposureTimeText = FZ_FormBase.GetText(p, "lblExposureTime")
-        AdvancedText1 = FZ_FormBase.GetText(p, "lblAdjustImageAdvanced1")
-        AdvancedText2 = FZ_FormBase.GetText(p, "lblAdjustImageAdvanced2")
-        AdvancedText3 = FZ_FormBase.GetText(p, "lblAdjustImageAdvanced3")
-        AdvancedText4 = FZ_FormBase.GetText(p, "lblAdjustImageAdvanced4")
-        AdvancedText5 = FZ_FormBase.GetText(p, "lblAdjustImageAdvanced5")
+        ExposureTimeText = FZ_FormBase.FZ_FormBase.GetText(p, "lblExposureTime")
+        AdvancedText1 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced1")
+        AdvancedText2 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced2")
+        AdvancedText3 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced3")
+        AdvancedText4 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced4")
+        AdvancedText5 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced5")
 
 
-        Dialog_ErrorTitle = FZ_FormBase.GetText(p, "Dialog_ErrorTitle")
-        Dialog_UnavailableForSimulation = FZ_FormBase.GetText(p, "Dialog_UnavailableForSimulation")
-        Dialog_Caution = FZ_FormBase.GetText(p, "Dialog_Caution")
+        Dialog_ErrorTitle = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_ErrorTitle")
+        Dialog_UnavailableForSimulation = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_UnavailableForSimulation")
+        Dialog_Caution = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_Caution")
         ' メッセージ
         Dialog_CautionMessage1 = GetTextEx(p, "Dialog_CautionMessage1")
         ' The text handle is valid only inside this method, so it is closed and cleared here.
-        FZ_FormBase.CloseTextData(p)
+        FZ_FormBase.FZ_FormBase.CloseTextData(p)
         p = Nothing
 
     End Sub
 
     Private Function GetTextEx(ByVal p As IntPtr, ByVal textIdent As String)
         ' "{crlf}" markers in the language text become line breaks.
-        Return FZ_FormBase.GetText(p, textIdent).Replace("{crlf}", vbCrLf)
+        Return FZ_FormBase.FZ_FormBase.GetText(p, textIdent).Replace("{crlf}", vbCrLf)
     End Function
 
     Private Sub SetBrightness(ByVal level As Integer)
         ' The level must be stored first, because the gain and exposure tables below are indexed
         ' by SC.BRIGHTLEVEL&&.
-        FZ_FormBase.SetSceneData("BRIGHTLEVEL&&", level)
+        FZ_FormBase.FZ_FormBase.SetSceneData("BRIGHTLEVEL&&", level)
 
         Dim value As String = ""
 
         'LMP設定１ー＞２（消灯ー＞点灯)
-        FZ_FormBase.GetSceneData("TABLE_GAIN&&(SC.LENSTYPE&&, SC.BRIGHTLEVEL&&)", value)
-        FZ_FormBase.SetUnitData(unCamImage, "gain0", Convert.ToDouble(value))
+        FZ_FormBase.FZ_FormBase.GetSceneData("TABLE_GAIN&&(SC.LENSTYPE&&, SC.BRIGHTLEVEL&&)", value)
+        FZ_FormBase.FZ_FormBase.SetUnitData(unCamImage, "gain0", Convert.ToDouble(value))
 
-        FZ_FormBase.GetSceneData("TABLE_EXPOSURE&&(SC.LENSTYPE&&, SC.BRIGHTLEVEL&&)", value)
-        FZ_FormBase.SetUnitData(unCamImage, "exposureTime0", Convert.ToDouble(value))
+        FZ_FormBase.FZ_FormBase.GetSceneData("TABLE_EXPOSURE&&(SC.LENSTYPE&&, SC.BRIGHTLEVEL&&)", value)
+        FZ_FormBase.FZ_FormBase.SetUnitData(unCamImage, "exposureTime0", Convert.ToDouble(value))
 
         '　計測（実行）
-        FZ_PanDAForm.MeasureStart()
+        FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
         ' One measurement runs so the live image shows the new gain and exposure.
-        FZ_PanDAForm.Measure(FZ_PanDAForm.MeasureWait.ContinueAcq)
-        FZ_PanDAForm.MeasureStop()
+        FZ_PanDAForm.FZ_PanDAForm.Measure(FZ_PanDAForm.FZ_PanDAForm.MeasureWait.ContinueAcq)
+        FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
         SetupImageWindow1.Refresh()
 
     End Sub
@@ -241,7 +241,7 @@ Public Class AdjustImage
 
     '-- フォーカス-----------------------------------------------------
     Private Sub btnFocus_Click(sender As Object, e As EventArgs) Handles btnFocus.Click
-        If (FZ_PanDAForm.IsRemoteOperation() = 0) Then
+        If (FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 0) Then
             FHV7AI_MessageDialog.Show(False, False, False, True, False, Dialog_ErrorTitle, Dialog_UnavailableForSimulation, Theme, TopLevelControl)
             Return
         End If
@@ -256,7 +256,7 @@ Public Class AdjustImage
         ' becomes 1. Otherwise the unit figure is cleared and status becomes 2.
         If figure.Count() = 0 Then
             ' 矩形の形状生成
-            Dim rolecont As Figure = CreateBoxAtCenter(SetupImageWindow1, FigureFunc.DrawPosition.CenterWindow)
+            Dim rolecont As Figure = CreateBoxAtCenter(SetupImageWindow1, FigureFunc.DrawPosition.CenterWindow, DRAW_MODE.DRAW_WIDTH, Color.Aqua, 3)
 
             ' 矩形の位置・大きさを設定
             params(2) = rolecont.Box.x1
@@ -266,7 +266,7 @@ Public Class AdjustImage
             params(5) = rolecont.Box.y2
 
             ' 矩形設定
-            FZ_FormBase.SetUnitFigure(winNo, 0, params)
+            FZ_FormBase.FZ_FormBase.SetUnitFigure(winNo, 0, params)
             status = 1
         Else
             ' 矩形クリア
@@ -279,14 +279,14 @@ Public Class AdjustImage
 
         ' 実行
 
-        Using f = New ProgressForm(BackgroundWorker1)
+        Using f = New ProgressForm(BackgroundWorker1, Nothing)
             f.Tag = "重たい処理"
             ' 別スレッドで処理を行うフォームを開く
             f.ShowDialog(Me)
         End Using
 
         ' センタリング実行
-        FZ_FormBase.SetSceneData("STAT_FOCUS&&", status)
+        FZ_FormBase.FZ_FormBase.SetSceneData("STAT_FOCUS&&", status)
 
         SetupImageWindow1.Invalidate()
 
@@ -294,7 +294,7 @@ Public Class AdjustImage
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 
-        FZ_FormBase.SetUnitData(unCamImage, "autoFocus0", "0")
+        FZ_FormBase.FZ_FormBase.SetUnitData(unCamImage, "autoFocus0", "0")
     End Sub
 
     Private Sub btnAdvancedSetting_Click(sender As Object, e As EventArgs) Handles btnAdvancedSetting.Click
@@ -337,7 +337,7 @@ Public Class AdjustImage
                 ' lightGain
                 Dim values As BitArray = New BitArray(4)
                 Dim value As String = ""
-                FZ_FormBase.GetUnitData(unCamImage, "internalLightGain0", value)
+                FZ_FormBase.FZ_FormBase.GetUnitData(unCamImage, "internalLightGain0", value)
 
                 ' 前提（どの照明も点灯しないバリューを取得した場合は初期状態で点灯する）
                 If (String.IsNullOrEmpty(value)) Then
@@ -358,7 +358,7 @@ Public Class AdjustImage
 
 
                 ' On Cancel nothing is written and no measurement runs.
-                If f.ShowDialog(TopLevelControl) = DialogResult.Cancel Then
+                If f.ShowDialog(TopLevelControl) = Windows.Forms.DialogResult.Cancel Then
                     Return
                 Else
                     values = ctr.LightSetting
@@ -369,12 +369,12 @@ Public Class AdjustImage
                         values.Cast(Of Boolean)().Select(Function(b) If(b, "ff", "00")).ToArray()
                     )
 
-                    FZ_FormBase.SetUnitData(unCamImage, "internalLightGain0", value)
+                    FZ_FormBase.FZ_FormBase.SetUnitData(unCamImage, "internalLightGain0", value)
 
                     ' 計測（実行）
-                    FZ_PanDAForm.MeasureStart()
-                    FZ_PanDAForm.Measure(FZ_PanDAForm.MeasureWait.ContinueAcq)
-                    FZ_PanDAForm.MeasureStop()
+                    FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
+                    FZ_PanDAForm.FZ_PanDAForm.Measure(FZ_PanDAForm.FZ_PanDAForm.MeasureWait.ContinueAcq)
+                    FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
                     SetupImageWindow1.Refresh()
                 End If
             End Using
@@ -406,7 +406,7 @@ Public Class AdjustImage
         ' マウスによる矩形指定がPCの外にはみ出した場合一度クリア
         If (FigureComponent1.Figure Is Nothing OrElse Not IsFigureWithinBounds(FigureComponent1.Figure(0), GetDisplayRectAngle(SetupImageWindow1))) Then
             figure.Clear()
-            figure.Add(CreateBoxAtCenter(SetupImageWindow1, FigureFunc.DrawPosition.CursorPosition))
+            figure.Add(CreateBoxAtCenter(SetupImageWindow1, FigureFunc.DrawPosition.CursorPosition, DRAW_MODE.DRAW_WIDTH, Color.Aqua, 3))
             FigureComponent1.Figure = figure
         End If
 

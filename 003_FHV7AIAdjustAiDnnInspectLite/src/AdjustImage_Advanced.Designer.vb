@@ -40,7 +40,7 @@ Partial Class AdjustImage_Advanced
         'NLabel1
         '
         Me.NLabel1.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.NLabel1.ForeColor = System.Drawing.Color.White
         Me.NLabel1.Location = New System.Drawing.Point(8, 111)
         Me.NLabel1.Name = "NLabel1"
@@ -55,7 +55,7 @@ Partial Class AdjustImage_Advanced
         'NLabel2
         '
         Me.NLabel2.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.NLabel2.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.NLabel2.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.NLabel2.ForeColor = System.Drawing.Color.White
         Me.NLabel2.Location = New System.Drawing.Point(368, 111)
         Me.NLabel2.Name = "NLabel2"
@@ -68,7 +68,7 @@ Partial Class AdjustImage_Advanced
         'NLabel3
         '
         Me.NLabel3.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.NLabel3.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.NLabel3.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.NLabel3.ForeColor = System.Drawing.Color.White
         Me.NLabel3.Location = New System.Drawing.Point(184, 230)
         Me.NLabel3.Name = "NLabel3"
@@ -82,7 +82,7 @@ Partial Class AdjustImage_Advanced
         'NLabel4
         '
         Me.NLabel4.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.NLabel4.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.NLabel4.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.NLabel4.ForeColor = System.Drawing.Color.White
         Me.NLabel4.Location = New System.Drawing.Point(184, 0)
         Me.NLabel4.Name = "NLabel4"
@@ -130,7 +130,7 @@ Partial Class AdjustImage_Advanced
         '
         Me.btnTop.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.btnTop.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnTop.FontSize = FHV7AI_Common.NButton.FontSizeEnum.L
+        Me.btnTop.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnTop.ForeColor = System.Drawing.Color.Black
         Me.btnTop.Location = New System.Drawing.Point(200, 31)
         Me.btnTop.Name = "btnTop"
@@ -146,7 +146,7 @@ Partial Class AdjustImage_Advanced
         '
         Me.btnBottom.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.btnBottom.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnBottom.FontSize = FHV7AI_Common.NButton.FontSizeEnum.L
+        Me.btnBottom.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnBottom.ForeColor = System.Drawing.Color.Black
         Me.btnBottom.Location = New System.Drawing.Point(200, 187)
         Me.btnBottom.Name = "btnBottom"
@@ -162,7 +162,7 @@ Partial Class AdjustImage_Advanced
         '
         Me.btnLeft.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.btnLeft.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnLeft.FontSize = FHV7AI_Common.NButton.FontSizeEnum.L
+        Me.btnLeft.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnLeft.ForeColor = System.Drawing.Color.Black
         Me.btnLeft.Location = New System.Drawing.Point(160, 70)
         Me.btnLeft.Name = "btnLeft"
@@ -178,7 +178,7 @@ Partial Class AdjustImage_Advanced
         '
         Me.btnRight.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.btnRight.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnRight.FontSize = FHV7AI_Common.NButton.FontSizeEnum.L
+        Me.btnRight.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnRight.ForeColor = System.Drawing.Color.Black
         Me.btnRight.Location = New System.Drawing.Point(320, 70)
         Me.btnRight.Name = "btnRight"
@@ -195,7 +195,7 @@ Partial Class AdjustImage_Advanced
         Me.NLabel5.AutoSize = True
         Me.NLabel5.Dock = System.Windows.Forms.DockStyle.Fill
         Me.NLabel5.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.NLabel5.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.NLabel5.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.NLabel5.ForeColor = System.Drawing.Color.White
         Me.NLabel5.Location = New System.Drawing.Point(8, 8)
         Me.NLabel5.Margin = New System.Windows.Forms.Padding(8)

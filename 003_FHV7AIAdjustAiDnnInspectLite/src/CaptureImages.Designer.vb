@@ -474,7 +474,7 @@ Partial Class CaptureImages
         ' 
         AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Controls.Add(TableLayoutPanel1)
-        MeasureState = FHV7AI_Common.MeasureState.BUSY
+        MeasureState = FHV7AI_Common.MeasureState.MeasureStart
         Name = "CaptureImages"
         Size = New System.Drawing.Size(1024, 642)
         TableLayoutPanel1.ResumeLayout(False)

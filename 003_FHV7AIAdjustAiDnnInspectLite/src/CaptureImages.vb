@@ -58,7 +58,7 @@ Public Class CaptureImages
         'Guiance(text resource data)
         Dim guidance As String
         guidance = GetTextEx(p, String.Format("Guidance_{0}", Me.GetType().Name))
-        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.Guidance, guidance))
+        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, guidance))
 
         Dialog_ErrorTitle = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_ErrorTitle")
         Dialog_UnavailableForSimulation = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_UnavailableForSimulation")

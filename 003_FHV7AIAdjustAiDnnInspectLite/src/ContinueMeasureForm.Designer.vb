@@ -33,7 +33,7 @@ Partial Class ContinueMeasureForm
         '
         Me.btnStop.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.btnStop.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.btnStop.FontSize = FHV7AI_Common.NButton.FontSizeEnum.FontSize12
+        Me.btnStop.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small
         Me.btnStop.ForeColor = System.Drawing.Color.Black
         Me.btnStop.Location = New System.Drawing.Point(27, 25)
         Me.btnStop.Name = "btnStop"

@@ -38,7 +38,7 @@ Public Class ContinueMeasureForm
     Private Sub SetMessageText()
         Dim hTextData As IntPtr = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
 
-        Me.Text = FZ_FormBase.GetText(hTextData, "ContinueMeasureForm")
+        Me.Text = FZ_FormBase.FZ_FormBase.GetText(hTextData, "ContinueMeasureForm")
         Me.btnStop.Text = GetText(hTextData, "StopContMesure")
 
         CloseTextData(hTextData)

@@ -259,7 +259,7 @@ Partial Class DrawAnnotationMask
         Me.lblGuidance.AutoSize = True
         Me.lblGuidance.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lblGuidance.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.lblGuidance.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.lblGuidance.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblGuidance.ForeColor = System.Drawing.Color.White
         Me.lblGuidance.Location = New System.Drawing.Point(3, 0)
         Me.lblGuidance.Name = "lblGuidance"

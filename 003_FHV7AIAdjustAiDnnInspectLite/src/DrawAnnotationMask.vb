@@ -146,7 +146,7 @@ Public Class DrawAnnotationMask
         btnDrawWidth40.Text = "40" + textPixel
         btnDrawWidth80.Text = "80" + textPixel
 
-        FZ_FormBase.CloseTextData(hText)
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
     End Sub
 
     ''' <summary>
@@ -291,7 +291,7 @@ Public Class DrawAnnotationMask
         Dim dResult As Double
         ' This request is sent before the first position of the stroke, so it comes ahead of any
         ' edit the stroke makes.
-        FZ_FormBase.GetUnitData(UnitNo, "backupAnnotImage", dResult)
+        FZ_FormBase.FZ_FormBase.GetUnitData(UnitNo, "backupAnnotImage", dResult)
 
         ' Positions go to the unit as the point returned by GetLawPoint, not as control
         ' coordinates.
@@ -299,7 +299,7 @@ Public Class DrawAnnotationMask
         ' A last field of -1 marks the press. For example, a press at (120,45) with width 80 sends
         ' "120,45,80,-1".
         Dim strPos As String = p.X.ToString + "," + p.Y.ToString + "," + DrawWidth.ToString + ",-1"
-        dResult = FZ_FormBase.SetUnitData(UnitNo, "editAnnotImagePos", strPos)
+        dResult = FZ_FormBase.FZ_FormBase.SetUnitData(UnitNo, "editAnnotImagePos", strPos)
 
         '映像をリフレッシュする
         SetupImageWindow1.Refresh()
@@ -322,7 +322,7 @@ Public Class DrawAnnotationMask
             Else
                 strPos = p.X.ToString + "," + p.Y.ToString + "," + DrawWidth.ToString + ",0"
             End If
-            FZ_FormBase.SetUnitData(UnitNo, "editAnnotImagePos", strPos)
+            FZ_FormBase.FZ_FormBase.SetUnitData(UnitNo, "editAnnotImagePos", strPos)
 
             '映像をリフレッシュする
             SetupImageWindow1.Refresh()
@@ -340,7 +340,7 @@ Public Class DrawAnnotationMask
         ' flag is already cleared, so no end marker is sent and nothing is saved.
         If (stateDrug = True) Then
             '描画ポジションのセット　0,-1,-1ならば描画を行わないXor演算不要
-            FZ_FormBase.SetUnitData(UnitNo, "editAnnotImagePos", "-1,-1,-1,-1")
+            FZ_FormBase.FZ_FormBase.SetUnitData(UnitNo, "editAnnotImagePos", "-1,-1,-1,-1")
             SaveEdittedAnootImg()
             stateDrug = False
         End If

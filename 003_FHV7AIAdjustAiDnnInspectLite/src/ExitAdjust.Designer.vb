@@ -46,7 +46,7 @@ Partial Class ExitAdjust
         '
         Me.NButton1.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.NButton1.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.NButton1.FontSize = FHV7AI_Common.NButton.FontSizeEnum.md
+        Me.NButton1.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.NButton1.ForeColor = System.Drawing.Color.Black
         Me.NButton1.Location = New System.Drawing.Point(383, 257)
         Me.NButton1.Margin = New System.Windows.Forms.Padding(0)
@@ -64,7 +64,7 @@ Partial Class ExitAdjust
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.Controls.Add(Me.TableLayoutPanel1)
-        Me.MeasureState = FHV7AI_Common.MeasureState.Adjust
+        Me.MeasureState = FHV7AI_Common.MeasureState.MeasureStop
         Me.Name = "ExitAdjust"
         Me.Size = New System.Drawing.Size(1024, 642)
         Me.TableLayoutPanel1.ResumeLayout(False)

@@ -31,7 +31,7 @@ Public Class ExitAdjust
 
         Dim Guidance As String
         Guidance = GetTextEx(p, String.Format("Guidance_{0}", Me.GetType.Name))
-        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.Guidance, Guidance))
+        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, Guidance))
 
         NButton1.Text = FZ_FormBase.FZ_FormBase.GetText(p, "ExitAdjust")
 

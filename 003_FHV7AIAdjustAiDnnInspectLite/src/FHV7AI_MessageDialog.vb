@@ -35,7 +35,7 @@ Public Class FHV7AI_MessageDialog
         dialog.pnlMain.Controls.Add(nlabel)
         nlabel.Dock = DockStyle.Fill
         nlabel.Theme = theme
-        nlabel.FontSize = NLabel.FontSizeEnum.BIG
+        nlabel.FontSize = NLabel.FontSizeEnum.Large
         ' "{crlf}" in msg becomes a line break. A msg of Nothing throws here.
         nlabel.Text = msg.Replace("{crlf}", vbCrLf)
         Return dialog.ShowDialog(topLevelControl)

@@ -49,7 +49,7 @@ Partial Class FigureSelector
         Me.btnRectangle.BackgroundImage = CType(resources.GetObject("btnRectangle.BackgroundImage"), System.Drawing.Image)
         Me.btnRectangle.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.btnRectangle.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnRectangle.FontSize = FHV7AI_Common.NButton.FontSizeEnum.DEFAULT
+        Me.btnRectangle.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnRectangle.ForeColor = System.Drawing.Color.Black
         Me.btnRectangle.Location = New System.Drawing.Point(4, 4)
         Me.btnRectangle.Margin = New System.Windows.Forms.Padding(4)
@@ -69,7 +69,7 @@ Partial Class FigureSelector
         Me.btnCircle.BackgroundImage = CType(resources.GetObject("btnCircle.BackgroundImage"), System.Drawing.Image)
         Me.btnCircle.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.btnCircle.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.btnCircle.FontSize = FHV7AI_Common.NButton.FontSizeEnum.BIG
+        Me.btnCircle.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnCircle.ForeColor = System.Drawing.Color.Black
         Me.btnCircle.Location = New System.Drawing.Point(60, 4)
         Me.btnCircle.Margin = New System.Windows.Forms.Padding(4)
@@ -89,7 +89,7 @@ Partial Class FigureSelector
         Me.btnPolygon.BackgroundImage = CType(resources.GetObject("btnPolygon.BackgroundImage"), System.Drawing.Image)
         Me.btnPolygon.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.btnPolygon.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.btnPolygon.FontSize = FHV7AI_Common.NButton.FontSizeEnum.BIG
+        Me.btnPolygon.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnPolygon.ForeColor = System.Drawing.Color.Black
         Me.btnPolygon.Location = New System.Drawing.Point(116, 4)
         Me.btnPolygon.Margin = New System.Windows.Forms.Padding(4)

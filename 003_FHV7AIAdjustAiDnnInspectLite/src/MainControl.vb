@@ -99,10 +99,10 @@ Public Class MainControl
     Private Sub OpenAdjustView()
         ' The new screen's MeasureState decides whether measurement is started or stopped before
         ' it opens. Any other state raises no event.
-        If (Me.m_CurrentDisp.MeasureState = MeasureState.RUNNING) Then
-            RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.DO_START_MEASURE, ""))
-        ElseIf (Me.m_CurrentDisp.MeasureState = MeasureState.STOPPING) Then
-            RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.DO_STOP_MEASURE, ""))
+        If (Me.m_CurrentDisp.MeasureState = MeasureState.MeasureStart) Then
+            RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.MeasureStart, ""))
+        ElseIf (Me.m_CurrentDisp.MeasureState = MeasureState.MeasureStop) Then
+            RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.MeasureStop, ""))
         End If
         Me.m_CurrentDisp.Open()
 

@@ -139,6 +139,15 @@ Public Class MeasureImageWindowBase
         NG_IMAGE = &H1              ' NG時に更新
     End Enum
 
+    ''' <summary>
+    ''' Image display of the window (ImageVisible): None hides it, BlueChecked (1, the default)
+    ''' shows it.
+    ''' </summary>
+    Public Enum IMAGE_VISIBLE
+        None = 0
+        BlueChecked = 1
+    End Enum
+
 #End Region
 
 #Region "メソッド"

@@ -397,7 +397,7 @@ Partial Class StandardImage
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Margin = New System.Windows.Forms.Padding(0)
-        Me.MeasureState = FHV7AI_Common.MeasureState.Active
+        Me.MeasureState = FHV7AI_Common.MeasureState.MeasureStart
         Me.Name = "StandardImage"
         Me.Size = New System.Drawing.Size(1024, 642)
         Me.TableLayoutPanel1.ResumeLayout(False)

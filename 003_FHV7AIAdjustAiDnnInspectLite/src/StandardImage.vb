@@ -87,7 +87,7 @@ Public Class StandardImage
         ' 標準画像フォルダ内のファイル名チェック (2025/9/4)
         Dim path As String = GetFirstFilePath(PathResolver.GetPath("STD"))
         ' A zero result from IsExistFile means no standard image file was found.
-        If FZ_FormBase.IsExistFile(path) = 0 Then
+        If FZ_FormBase.FZ_FormBase.IsExistFile(path) = 0 Then
             ' 標準画像ファイルが存在しない場合
             RegisteredImage(False)
             pbStandardImage.Image = Nothing
@@ -184,7 +184,7 @@ Public Class StandardImage
         Dim guidanceTextIdent As String = $"Guidance_{Me.GetType().Name}"
         Dim guidance As String = GetTextEx(p, guidanceTextIdent)
         ' The guidance text is passed to the host through CustomEvent each time the step opens.
-        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.Guidance, guidance))
+        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, guidance))
 
         MSG_DialogTitle = GetTextEx(p, "Dialog_Confirm")
         MSG_DialogMessage = GetTextEx(p, "Dialog_ClearFigure")
@@ -283,7 +283,7 @@ Public Class StandardImage
     Private Sub btnDeleteMasterImage_Click(sender As Object, e As EventArgs) Handles btnDeleteMasterImage.Click
         Dim result As DialogResult = FHV7AI_MessageDialog.Show(True, True, False, False, False, Dialog_ConfirmDelete, StandardImage_ConfirmDeleteImage.Replace("{crlf}", vbCrLf), Theme, TopLevelControl)
 
-        If result = DialogResult.Cancel Then
+        If result = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -438,7 +438,7 @@ Public Class StandardImage
                 fd.MinimizeBox = False
                 fd.MaximizeBox = False
                 fd.ControlBox = False
-                If fd.ShowDialog() = DialogResult.OK Then
+                If fd.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     _fKind = fd.SelectedFileKind
                     _fIndex = fd.SelectedFileIndex
                     _fImgNo = fd.SelectedImageNo

@@ -110,7 +110,7 @@ Partial Class StandardImage_Advanced_Sub1
         '
         Me.btnNext.Dock = System.Windows.Forms.DockStyle.Fill
         Me.btnNext.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.btnNext.FontSize = FHV7AI_Common.NButton.FontSizeEnum.N1_midium
+        Me.btnNext.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnNext.ForeColor = System.Drawing.Color.Black
         Me.btnNext.Location = New System.Drawing.Point(695, 539)
         Me.btnNext.Name = "btnNext"
@@ -141,7 +141,7 @@ Partial Class StandardImage_Advanced_Sub1
         Me.NLabel7.AutoSize = True
         Me.NLabel7.Dock = System.Windows.Forms.DockStyle.Top
         Me.NLabel7.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.NLabel7.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.N1_midium
+        Me.NLabel7.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.NLabel7.ForeColor = System.Drawing.Color.White
         Me.NLabel7.Location = New System.Drawing.Point(0, 25)
         Me.NLabel7.Margin = New System.Windows.Forms.Padding(8)
@@ -157,7 +157,7 @@ Partial Class StandardImage_Advanced_Sub1
         Me.NLabel6.AutoSize = True
         Me.NLabel6.Dock = System.Windows.Forms.DockStyle.Top
         Me.NLabel6.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.NLabel6.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.N1_midium
+        Me.NLabel6.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.NLabel6.ForeColor = System.Drawing.Color.White
         Me.NLabel6.Location = New System.Drawing.Point(0, 0)
         Me.NLabel6.Margin = New System.Windows.Forms.Padding(8)
@@ -190,7 +190,7 @@ Partial Class StandardImage_Advanced_Sub1
         '
         Me.btnModelRegist.Dock = System.Windows.Forms.DockStyle.Fill
         Me.btnModelRegist.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.btnModelRegist.FontSize = FHV7AI_Common.NButton.FontSizeEnum.N1_midium
+        Me.btnModelRegist.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnModelRegist.ForeColor = System.Drawing.Color.Black
         Me.btnModelRegist.Location = New System.Drawing.Point(3, 67)
         Me.btnModelRegist.Name = "btnModelRegist"
@@ -268,7 +268,7 @@ Partial Class StandardImage_Advanced_Sub1
         '
         Me.NLabel2.AutoSize = True
         Me.NLabel2.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel2.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.N2_min
+        Me.NLabel2.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel2.ForeColor = System.Drawing.Color.White
         Me.NLabel2.Location = New System.Drawing.Point(132, 17)
         Me.NLabel2.Name = "NLabel2"
@@ -282,7 +282,7 @@ Partial Class StandardImage_Advanced_Sub1
         '
         Me.NLabel1.AutoSize = True
         Me.NLabel1.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.N2_min
+        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel1.ForeColor = System.Drawing.Color.White
         Me.NLabel1.Location = New System.Drawing.Point(11, 17)
         Me.NLabel1.Name = "NLabel1"

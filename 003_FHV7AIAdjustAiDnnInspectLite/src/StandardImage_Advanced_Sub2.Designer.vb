@@ -63,7 +63,7 @@ Partial Class StandardImage_Advanced_Sub2
         '
         Me.btnBack.Dock = System.Windows.Forms.DockStyle.Fill
         Me.btnBack.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.btnBack.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Middle
+        Me.btnBack.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnBack.ForeColor = System.Drawing.Color.Black
         Me.btnBack.Location = New System.Drawing.Point(695, 539)
         Me.btnBack.Name = "btnBack"
@@ -138,7 +138,7 @@ Partial Class StandardImage_Advanced_Sub2
         Me.lblImageAfter.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblImageAfter.AutoSize = True
         Me.lblImageAfter.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.lblImageAfter.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Middle
+        Me.lblImageAfter.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblImageAfter.ForeColor = System.Drawing.Color.White
         Me.lblImageAfter.Location = New System.Drawing.Point(496, 21)
         Me.lblImageAfter.Margin = New System.Windows.Forms.Padding(20, 0, 3, 0)
@@ -179,7 +179,7 @@ Partial Class StandardImage_Advanced_Sub2
         Me.lblImageBefore.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblImageBefore.AutoSize = True
         Me.lblImageBefore.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.lblImageBefore.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Middle
+        Me.lblImageBefore.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblImageBefore.ForeColor = System.Drawing.Color.White
         Me.lblImageBefore.Location = New System.Drawing.Point(20, 21)
         Me.lblImageBefore.Margin = New System.Windows.Forms.Padding(20, 0, 3, 0)

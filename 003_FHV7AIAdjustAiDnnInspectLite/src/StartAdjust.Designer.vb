@@ -160,7 +160,7 @@ Partial Class StartAdjust
         '
         Me.lblAIModel.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblAIModel.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.lblAIModel.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.lblAIModel.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblAIModel.ForeColor = System.Drawing.Color.White
         Me.lblAIModel.Location = New System.Drawing.Point(0, 0)
         Me.lblAIModel.Name = "lblAIModel"
@@ -174,7 +174,7 @@ Partial Class StartAdjust
         '
         Me.lblAiTraining.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblAiTraining.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.lblAiTraining.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.L
+        Me.lblAiTraining.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblAiTraining.ForeColor = System.Drawing.Color.White
         Me.lblAiTraining.Location = New System.Drawing.Point(0, 0)
         Me.lblAiTraining.Margin = New System.Windows.Forms.Padding(8)
@@ -247,7 +247,7 @@ Partial Class StartAdjust
         '
         Me.lblPositionCorrect.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.lblPositionCorrect.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.lblPositionCorrect.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.lblPositionCorrect.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblPositionCorrect.ForeColor = System.Drawing.Color.White
         Me.lblPositionCorrect.Location = New System.Drawing.Point(0, 291)
         Me.lblPositionCorrect.Name = "lblPositionCorrect"
@@ -261,7 +261,7 @@ Partial Class StartAdjust
         '
         Me.lblMasterImage.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblMasterImage.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.lblMasterImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.L
+        Me.lblMasterImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblMasterImage.ForeColor = System.Drawing.Color.White
         Me.lblMasterImage.Location = New System.Drawing.Point(0, 0)
         Me.lblMasterImage.Margin = New System.Windows.Forms.Padding(8)
@@ -315,7 +315,7 @@ Partial Class StartAdjust
         '
         Me.lblSortedNgImage.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblSortedNgImage.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.lblSortedNgImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.lblSortedNgImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblSortedNgImage.ForeColor = System.Drawing.Color.White
         Me.lblSortedNgImage.Location = New System.Drawing.Point(0, 74)
         Me.lblSortedNgImage.Name = "lblSortedNgImage"
@@ -329,7 +329,7 @@ Partial Class StartAdjust
         '
         Me.lblSortedOkImage.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblSortedOkImage.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.lblSortedOkImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.lblSortedOkImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblSortedOkImage.ForeColor = System.Drawing.Color.White
         Me.lblSortedOkImage.Location = New System.Drawing.Point(0, 37)
         Me.lblSortedOkImage.Name = "lblSortedOkImage"
@@ -343,7 +343,7 @@ Partial Class StartAdjust
         '
         Me.lblPreSortImage.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblPreSortImage.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.lblPreSortImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.lblPreSortImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblPreSortImage.ForeColor = System.Drawing.Color.White
         Me.lblPreSortImage.Location = New System.Drawing.Point(0, 0)
         Me.lblPreSortImage.Name = "lblPreSortImage"
@@ -357,7 +357,7 @@ Partial Class StartAdjust
         '
         Me.lblTrainingImage.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblTrainingImage.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.lblTrainingImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.L
+        Me.lblTrainingImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblTrainingImage.ForeColor = System.Drawing.Color.White
         Me.lblTrainingImage.Location = New System.Drawing.Point(0, 0)
         Me.lblTrainingImage.Margin = New System.Windows.Forms.Padding(8)
@@ -410,7 +410,7 @@ Partial Class StartAdjust
         '
         Me.lblFocus.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblFocus.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.lblFocus.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.lblFocus.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblFocus.ForeColor = System.Drawing.Color.White
         Me.lblFocus.Location = New System.Drawing.Point(0, 37)
         Me.lblFocus.Name = "lblFocus"
@@ -424,7 +424,7 @@ Partial Class StartAdjust
         '
         Me.lblBrightness.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblBrightness.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.lblBrightness.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.lblBrightness.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblBrightness.ForeColor = System.Drawing.Color.White
         Me.lblBrightness.Location = New System.Drawing.Point(0, 0)
         Me.lblBrightness.Name = "lblBrightness"
@@ -438,7 +438,7 @@ Partial Class StartAdjust
         '
         Me.lblImageAdjust.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblImageAdjust.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.lblImageAdjust.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.L
+        Me.lblImageAdjust.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblImageAdjust.ForeColor = System.Drawing.Color.White
         Me.lblImageAdjust.Location = New System.Drawing.Point(0, 0)
         Me.lblImageAdjust.Margin = New System.Windows.Forms.Padding(8)
@@ -463,7 +463,7 @@ Partial Class StartAdjust
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.Controls.Add(Me.TableLayoutPanel1)
-        Me.MeasureState = FHV7AI_Common.MeasureState.Measured
+        Me.MeasureState = FHV7AI_Common.MeasureState.MeasureStop
         Me.Name = "StartAdjust"
         Me.Size = New System.Drawing.Size(1024, 641)
         Me.TableLayoutPanel1.ResumeLayout(False)

@@ -57,7 +57,7 @@ Public Class StartAdjust
         p = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
 
         Dim guide As String = GetTextEx(p, $"Guidance_{MyBase.GetType.Name}")
-        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.ChangeGuidance, guide))
+        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, guide))
 
 
         Dim countAdditionalText As String = FZ_FormBase.FZ_FormBase.GetText(p, "lblCount")

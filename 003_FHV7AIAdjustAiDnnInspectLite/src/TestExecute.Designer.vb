@@ -233,7 +233,7 @@ Partial Class TestExecute
         Me.lblTotalJudge.AutoSize = True
         Me.lblTotalJudge.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblTotalJudge.Font = New System.Drawing.Font("Meiryo UI", 48.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblTotalJudge.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.HugeX3
+        Me.lblTotalJudge.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblTotalJudge.ForeColor = System.Drawing.Color.Red
         Me.lblTotalJudge.Location = New System.Drawing.Point(4, 4)
         Me.lblTotalJudge.Margin = New System.Windows.Forms.Padding(0)
@@ -523,7 +523,7 @@ Partial Class TestExecute
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.Controls.Add(Me.TableLayoutPanel1)
-        Me.MeasureState = FHV7AI_Common.MeasureState.Ready
+        Me.MeasureState = FHV7AI_Common.MeasureState.MeasureStart
         Me.Name = "TestExecute"
         Me.Size = New System.Drawing.Size(1024, 641)
         Me.TableLayoutPanel1.ResumeLayout(False)

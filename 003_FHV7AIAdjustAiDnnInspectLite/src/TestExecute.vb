@@ -39,7 +39,7 @@ Public Class TestExecute
         p = FZ_FormBase.FZ_FormBase.OpenTextData(Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)  'To reduce memory usage, the dictionary file to be read is that of each form in respective modules.
 
         GuideTextIdent = GetTextEx(p, String.Format("Guidance_{0}", MyBase.GetType().Name))
-        RaiseEvent CustomEvent(Me, New FHV7AI_Common.CustomEventArgs(FHV7AI_Common.CustomEventType.GUIDE_TEXT, GuideTextIdent))
+        RaiseEvent CustomEvent(Me, New FHV7AI_Common.CustomEventArgs(FHV7AI_Common.CustomEventType.GuidanceMessageText, GuideTextIdent))
 
         btnMeasureLive.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnMeasureLive")
         btnMeasureFile.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnMeasureFile")
@@ -228,7 +228,7 @@ Public Class TestExecute
                 dlgFileExplorer.MaximizeBox = False
                 dlgFileExplorer.ControlBox = False
 
-                If dlgFileExplorer.ShowDialog() = DialogResult.OK Then
+                If dlgFileExplorer.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     _fKind = dlgFileExplorer.SelectedFileKind
                     _fIndex = dlgFileExplorer.SelectedFileIndex
                     _fImgNo = dlgFileExplorer.SelectedImageNo
@@ -788,7 +788,7 @@ Public Class TestExecute
                 ctrl.NLabel5.Text = TestExecuteAdvanced
                 dlg.Theme = Theme
                 Dim OutputData As Integer = 0 : FZ_FormBase.FZ_FormBase.GetSceneData("OUTPUTDATA&&", OutputData) : ctrl.OutputData = OutputData
-                If dlg.ShowDialog(TopLevelControl) = DialogResult.Cancel Then
+                If dlg.ShowDialog(TopLevelControl) = Windows.Forms.DialogResult.Cancel Then
                     Return
                 End If
 

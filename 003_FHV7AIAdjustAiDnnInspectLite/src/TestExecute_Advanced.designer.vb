@@ -64,7 +64,7 @@ Partial Class TestExecute_Advanced
         Me.NLabel5.AutoSize = True
         Me.NLabel5.Dock = System.Windows.Forms.DockStyle.Fill
         Me.NLabel5.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.NLabel5.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Normal
+        Me.NLabel5.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.NLabel5.ForeColor = System.Drawing.Color.White
         Me.NLabel5.Location = New System.Drawing.Point(8, 8)
         Me.NLabel5.Margin = New System.Windows.Forms.Padding(8)

@@ -255,7 +255,7 @@ Partial Class TrainAI
         '
         Me.btnDrawAnnotation.Dock = System.Windows.Forms.DockStyle.Top
         Me.btnDrawAnnotation.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnDrawAnnotation.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small2
+        Me.btnDrawAnnotation.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small
         Me.btnDrawAnnotation.ForeColor = System.Drawing.Color.Black
         Me.btnDrawAnnotation.Image = CType(resources.GetObject("btnDrawAnnotation.Image"), System.Drawing.Image)
         Me.btnDrawAnnotation.Location = New System.Drawing.Point(0, 0)
@@ -273,7 +273,7 @@ Partial Class TrainAI
         '
         Me.btnUndoImageNG.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.btnUndoImageNG.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnUndoImageNG.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small2
+        Me.btnUndoImageNG.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small
         Me.btnUndoImageNG.ForeColor = System.Drawing.Color.Black
         Me.btnUndoImageNG.Image = CType(resources.GetObject("btnUndoImageNG.Image"), System.Drawing.Image)
         Me.btnUndoImageNG.Location = New System.Drawing.Point(0, 74)
@@ -291,7 +291,7 @@ Partial Class TrainAI
         '
         Me.btnDeleteImageNG.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.btnDeleteImageNG.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnDeleteImageNG.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small2
+        Me.btnDeleteImageNG.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small
         Me.btnDeleteImageNG.ForeColor = System.Drawing.Color.Black
         Me.btnDeleteImageNG.Image = CType(resources.GetObject("btnDeleteImageNG.Image"), System.Drawing.Image)
         Me.btnDeleteImageNG.Location = New System.Drawing.Point(0, 126)
@@ -382,7 +382,7 @@ Partial Class TrainAI
         '
         Me.btnUndoImageOK.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.btnUndoImageOK.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnUndoImageOK.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small2
+        Me.btnUndoImageOK.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small
         Me.btnUndoImageOK.ForeColor = System.Drawing.Color.Black
         Me.btnUndoImageOK.Image = CType(resources.GetObject("btnUndoImageOK.Image"), System.Drawing.Image)
         Me.btnUndoImageOK.Location = New System.Drawing.Point(0, 74)
@@ -400,7 +400,7 @@ Partial Class TrainAI
         '
         Me.btnDeleteImageOK.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.btnDeleteImageOK.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnDeleteImageOK.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small2
+        Me.btnDeleteImageOK.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small
         Me.btnDeleteImageOK.ForeColor = System.Drawing.Color.Black
         Me.btnDeleteImageOK.Image = CType(resources.GetObject("btnDeleteImageOK.Image"), System.Drawing.Image)
         Me.btnDeleteImageOK.Location = New System.Drawing.Point(0, 126)
@@ -510,7 +510,7 @@ Partial Class TrainAI
         '
         Me.btnOpenTestMeasImage.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.btnOpenTestMeasImage.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnOpenTestMeasImage.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small2
+        Me.btnOpenTestMeasImage.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small
         Me.btnOpenTestMeasImage.ForeColor = System.Drawing.Color.Black
         Me.btnOpenTestMeasImage.Image = CType(resources.GetObject("btnOpenTestMeasImage.Image"), System.Drawing.Image)
         Me.btnOpenTestMeasImage.Location = New System.Drawing.Point(0, 34)
@@ -529,7 +529,7 @@ Partial Class TrainAI
         '
         Me.btnDeleteUncategorised.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.btnDeleteUncategorised.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.btnDeleteUncategorised.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small2
+        Me.btnDeleteUncategorised.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small
         Me.btnDeleteUncategorised.ForeColor = System.Drawing.Color.Black
         Me.btnDeleteUncategorised.Image = CType(resources.GetObject("btnDeleteUncategorised.Image"), System.Drawing.Image)
         Me.btnDeleteUncategorised.Location = New System.Drawing.Point(0, 86)
@@ -569,7 +569,7 @@ Partial Class TrainAI
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.Controls.Add(Me.TableLayoutPanel1)
-        Me.MeasureState = FHV7AI_Common.MeasureState.Unified
+        Me.MeasureState = FHV7AI_Common.MeasureState.MeasureStop
         Me.Name = "TrainAI"
         Me.Size = New System.Drawing.Size(1024, 640)
         Me.TableLayoutPanel1.ResumeLayout(False)

@@ -101,7 +101,7 @@ Public Class TrainAI
 
         ' "{crlf}" in a resource text marks a line break and is replaced before display.
         Dim guide = GetText(Language, "Guidance_TrainAI").Replace("{crlf}", vbCrLf)
-        RaiseEvent CustomEvent(Me, New FHV7AI_Common.CustomEventArgs(FHV7AI_Common.CustomEventType.SetGuidanceMessage, guide))
+        RaiseEvent CustomEvent(Me, New FHV7AI_Common.CustomEventArgs(FHV7AI_Common.CustomEventType.GuidanceMessageText, guide))
 
         tnUncategorised.Title = GetText(Language, "AiTrain_UncategorisedTitle")
         btnMoveToOK.Text = GetText(Language, "AiTrain_MoveToOK").Replace("{crlf}", vbCrLf)
@@ -935,7 +935,7 @@ Public Class TrainAI
         btnDispTrainResult.Enabled = UnitDataN(UnitNo, "IsTrained") = 1
 
         Select Case Result
-            Case TrainAIExec.TrainResult.OK
+            Case TrainAIExec.TrainResult.Success
                 DispTrainResult()
                 ' Clears the pressed look set by SetControlsState(Train).
                 btnTrainExec.State = False
@@ -978,7 +978,7 @@ Public Class TrainAI
         TrainAIExec.UnitNo = Me.UnitNo
         TrainAIExec.FolderImageTrain = Me.FolderImageTrain
         TrainAIExec.FolderTrainTemp = Me.FolderTrainTemp
-        Dim ret = TrainAIExec.StartTrain()
+        Dim ret = TrainAIExec.TrainAITest()
         e.Result = ret
     End Sub
 
