@@ -128,7 +128,7 @@ Partial Class TrainAI
         '
         Me.btnTrainExec.Dock = System.Windows.Forms.DockStyle.Fill
         Me.btnTrainExec.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.btnTrainExec.FontSize = FHV7AI_Common.NButton.FontSizeEnum.XLarge
+        Me.btnTrainExec.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnTrainExec.ForeColor = System.Drawing.Color.Black
         Me.btnTrainExec.Location = New System.Drawing.Point(200, 11)
         Me.btnTrainExec.Margin = New System.Windows.Forms.Padding(8, 11, 8, 11)
@@ -210,7 +210,7 @@ Partial Class TrainAI
         Me.btnMoveToNG.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.btnMoveToNG.Dock = System.Windows.Forms.DockStyle.Fill
         Me.btnMoveToNG.Font = New System.Drawing.Font("Meiryo UI", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.btnMoveToNG.FontSize = FHV7AI_Common.NButton.FontSizeEnum.XLargeAsscender
+        Me.btnMoveToNG.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnMoveToNG.ForeColor = System.Drawing.Color.Black
         Me.btnMoveToNG.Image = CType(resources.GetObject("btnMoveToNG.Image"), System.Drawing.Image)
         Me.btnMoveToNG.Location = New System.Drawing.Point(8, 8)
@@ -319,7 +319,7 @@ Partial Class TrainAI
         Me.btnMoveToOK.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.btnMoveToOK.Dock = System.Windows.Forms.DockStyle.Fill
         Me.btnMoveToOK.Font = New System.Drawing.Font("Meiryo UI", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.btnMoveToOK.FontSize = FHV7AI_Common.NButton.FontSizeEnum.XLargeAsscender
+        Me.btnMoveToOK.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnMoveToOK.ForeColor = System.Drawing.Color.Black
         Me.btnMoveToOK.Image = CType(resources.GetObject("btnMoveToOK.Image"), System.Drawing.Image)
         Me.btnMoveToOK.Location = New System.Drawing.Point(8, 8)
@@ -550,7 +550,7 @@ Partial Class TrainAI
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.Controls.Add(Me.TableLayoutPanel1)
-        Me.MeasureState = FHV7AI_Common.MeasureState.Continuum
+        Me.MeasureState = FHV7AI_Common.MeasureState.MeasureStop
         Me.Name = "TrainAI"
         Me.Size = New System.Drawing.Size(1024, 640)
         Me.TableLayoutPanel1.ResumeLayout(False)

@@ -84,7 +84,7 @@ Public Class TrainAI
         Dim Text As String
 
         Text = GetText(hFZText, "Guidance_TrainAI").Replace("{crlf}", vbCrLf)
-        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceChanged, Text))
+        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, Text))
 
         tnUncategorised.Title = GetText(hFZText, "AiTrain_UncategorisedTitle")
         btnMoveToOK.Text = GetText(hFZText, "AiTrain_MoveToOK").Replace("{crlf}", vbCrLf)
@@ -299,7 +299,7 @@ Public Class TrainAI
         ' A half-transparent black form covers the parent while FileExplorer is modal. It is
         ' owned by the parent so it stays above it, and it is closed once the dialog ends.
         Using overlay As New Form With {
-              .FormBorderStyle = FormBorderStyle.None,
+              .FormBorderStyle = Windows.Forms.FormBorderStyle.None,
               .ShowInTaskbar = False,
               .StartPosition = FormStartPosition.Manual,
               .BackColor = Color.Black,
@@ -346,7 +346,7 @@ Public Class TrainAI
 
                 frm.ShowRegisteredImage = False
 
-                If (frm.ShowDialog() = DialogResult.OK) Then
+                If (frm.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                     Dim Idx As Integer = frm.SelectedFileIndex
                     ' A non-negative index is saved through SaveImage under a new name: the
                     ' yyyy-MM-dd_HH-mm-ss-fff timestamp followed by "0.ifz". Otherwise the
@@ -369,7 +369,7 @@ Public Class TrainAI
                                 ndg.pnlMain.Controls.Add(lbl)
                                 lbl.Dock = DockStyle.Fill
                                 lbl.Theme = Theme
-                                lbl.FontSize = NLabel.FontSizeEnum.Normal
+                                lbl.FontSize = NLabel.FontSizeEnum.Medium
                                 lbl.Text = txtImageRegisterFail
                                 ndg.ShowDialog(FindForm())
                             End Using
@@ -395,7 +395,7 @@ Public Class TrainAI
                                 ndg.pnlMain.Controls.Add(lbl)
                                 lbl.Dock = DockStyle.Fill
                                 lbl.Theme = Theme
-                                lbl.FontSize = NLabel.FontSizeEnum.Normal
+                                lbl.FontSize = NLabel.FontSizeEnum.Medium
                                 lbl.Text = txtImageAlreadyRegistered
                                 ndg.ShowDialog(FindForm())
                             End Using
@@ -416,7 +416,7 @@ Public Class TrainAI
                                     ndg.pnlMain.Controls.Add(lbl)
                                     lbl.Dock = DockStyle.Fill
                                     lbl.Theme = Theme
-                                    lbl.FontSize = NLabel.FontSizeEnum.Normal
+                                    lbl.FontSize = NLabel.FontSizeEnum.Medium
                                     lbl.Text = txtImageRegisterFail
                                     ndg.ShowDialog(FindForm())
                                 End Using
@@ -515,7 +515,7 @@ Public Class TrainAI
                 dlg.pnlMain.Controls.Add(lbl)
                 lbl.Dock = DockStyle.Fill
                 lbl.Theme = Me.Theme
-                lbl.FontSize = NLabel.FontSizeEnum.Normal
+                lbl.FontSize = NLabel.FontSizeEnum.Medium
                 lbl.Text = txtImageNumOver
                 dlg.ShowDialog(FindForm())
             End Using
@@ -581,7 +581,7 @@ Public Class TrainAI
                 dlg.pnlMain.Controls.Add(lbl)
                 lbl.Dock = DockStyle.Fill
                 lbl.Theme = Me.Theme
-                lbl.FontSize = NLabel.FontSizeEnum.Normal
+                lbl.FontSize = NLabel.FontSizeEnum.Medium
                 lbl.Text = txtImageNumOver
                 dlg.ShowDialog(FindForm())
             End Using
@@ -635,7 +635,7 @@ Public Class TrainAI
             dlg.pnlMain.Controls.Add(lbl)
             lbl.Dock = DockStyle.Fill
             lbl.Theme = Me.Theme
-            lbl.FontSize = NLabel.FontSizeEnum.Normal
+            lbl.FontSize = NLabel.FontSizeEnum.Medium
             lbl.Text = txtMoveFailed
             dlg.ShowDialog(FindForm())
         End Using
@@ -708,7 +708,7 @@ Public Class TrainAI
                 dg.pnlMain.Controls.Add(lbl)
                 lbl.Dock = DockStyle.Fill
                 lbl.Theme = Theme
-                lbl.FontSize = NLabel.FontSizeEnum.Normal
+                lbl.FontSize = NLabel.FontSizeEnum.Medium
                 lbl.Text = txtImageDelete & vbCrLf & vbCrLf & System.IO.Path.GetFileName(TargetImagePath)
                 If dg.ShowDialog(FindForm()) <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             End Using
@@ -791,7 +791,7 @@ Public Class TrainAI
                 dlg.pnlMain.Controls.Add(lbl)
                 lbl.Dock = DockStyle.Fill
                 lbl.Theme = Me.Theme
-                lbl.FontSize = NLabel.FontSizeEnum.Normal
+                lbl.FontSize = NLabel.FontSizeEnum.Medium
                 lbl.Text = txtImageNumOver
                 dlg.ShowDialog(FindForm())
             End Using
@@ -809,7 +809,7 @@ Public Class TrainAI
                 dlg.pnlMain.Controls.Add(lbl)
                 lbl.Dock = DockStyle.Fill
                 lbl.Theme = Me.Theme
-                lbl.FontSize = NLabel.FontSizeEnum.Normal
+                lbl.FontSize = NLabel.FontSizeEnum.Medium
                 lbl.Text = txtImageNumOver
                 dlg.ShowDialog(FindForm())
             End Using
@@ -848,7 +848,7 @@ Public Class TrainAI
                     dlg.pnlMain.Controls.Add(lbl)
                     lbl.Dock = DockStyle.Fill
                     lbl.Theme = Me.Theme
-                    lbl.FontSize = NLabel.FontSizeEnum.Normal
+                    lbl.FontSize = NLabel.FontSizeEnum.Medium
                     ' Every TrainResult value has an entry, because LoadText fills the
                     ' dictionary from the whole enum.
                     lbl.Text = txtDictTrainResult(trainResult)
@@ -941,7 +941,7 @@ Public Class TrainAI
         TrainAIExec.FolderTrainTemp = FolderTrainTemp
 
         'call trainning function
-        Dim trainResult As TrainAIExec.TrainResult = TrainAIExec.Train()
+        Dim trainResult As TrainAIExec.TrainResult = TrainAIExec.TrainAI()
 
         If RemoveFile(FolderImageLabeled & "\" & "*.*") <> 0 Then
             e.Result = TrainAIExec.TrainResult.FileWriteError
@@ -1035,7 +1035,7 @@ Public Class TrainAI
             Dim lbl As New NLabel With {
                 .Dock = DockStyle.Fill,
                 .Theme = Theme,
-                .FontSize = NLabel.FontSizeEnum.Normal,
+                .FontSize = NLabel.FontSizeEnum.Medium,
                 .Text = txtHistogramGuide
             }
 

@@ -73,6 +73,13 @@ Public Class MainForm
 
     ''' <summary>The classification wizard when the job's inspection unit classifies, else the inspection wizard.</summary>
     Private Function CreateAdjust() As UserControlCommon
+        Dim unitNo As String = ""
+        FZ_FormBase.FZ_FormBase.GetSceneData("unitLabel:INSPECTION", unitNo)
+        If IsNumeric(unitNo) AndAlso FZ_FormBase.FZ_FormBase.GetUnitItemIdent(CInt(unitNo)) = CLASSIFY_ITEM Then
+            Dim classify As New FHV7AI_Adjust_DnnClassify.MainControl()
+            AddHandler classify.CustomEvent, AddressOf Adjust_CustomEvent
+            Return classify
+        End If
         Dim inspect As New FHV7AI_Adjust_AiDnnInspectLite.MainControl()
         AddHandler inspect.CustomEvent, AddressOf Adjust_CustomEvent
         Return inspect
