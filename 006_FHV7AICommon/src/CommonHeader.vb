@@ -148,7 +148,12 @@ Public Class CommonHeader
             _guideRtf = value
             ' This replaces the shown text whatever GuideText holds. Setting GuideRtf back to
             ' empty does not bring GuideText back, so assign GuideText again.
-            Me.rtGuidance.Rtf = _guideRtf
+            ' An empty value clears the box (Mono's Rtf does not take Nothing).
+            If String.IsNullOrEmpty(_guideRtf) Then
+                Me.rtGuidance.Clear()
+            Else
+                Me.rtGuidance.Rtf = _guideRtf
+            End If
         End Set
     End Property
 

@@ -103,7 +103,7 @@ Partial Class DateTimeSetting
         '
         Me.lblDateAndTimeSetting.AutoSize = True
         Me.lblDateAndTimeSetting.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.lblDateAndTimeSetting.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small_Large
+        Me.lblDateAndTimeSetting.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblDateAndTimeSetting.ForeColor = System.Drawing.Color.White
         Me.lblDateAndTimeSetting.Location = New System.Drawing.Point(3, 0)
         Me.lblDateAndTimeSetting.Name = "lblDateAndTimeSetting"

@@ -90,7 +90,7 @@ Partial Class GeneralSetting
         '
         Me.lblGeneralSetting.AutoSize = True
         Me.lblGeneralSetting.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.lblGeneralSetting.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Big
+        Me.lblGeneralSetting.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblGeneralSetting.ForeColor = System.Drawing.Color.White
         Me.lblGeneralSetting.Location = New System.Drawing.Point(3, 0)
         Me.lblGeneralSetting.Name = "lblGeneralSetting"
@@ -130,7 +130,7 @@ Partial Class GeneralSetting
         '
         Me.lblCurrentLanguage.AutoSize = True
         Me.lblCurrentLanguage.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblCurrentLanguage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Normal
+        Me.lblCurrentLanguage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblCurrentLanguage.ForeColor = System.Drawing.Color.White
         Me.lblCurrentLanguage.Location = New System.Drawing.Point(11, 16)
         Me.lblCurrentLanguage.Name = "lblCurrentLanguage"
@@ -161,7 +161,7 @@ Partial Class GeneralSetting
         '
         Me.Label19.AutoSize = True
         Me.Label19.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Normal
+        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.Label19.ForeColor = System.Drawing.Color.White
         Me.Label19.Location = New System.Drawing.Point(3, 165)
         Me.Label19.Name = "Label19"
@@ -234,7 +234,7 @@ Partial Class GeneralSetting
         Me.lblCurrentSize.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.lblCurrentSize.AutoSize = True
         Me.lblCurrentSize.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblCurrentSize.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Normal
+        Me.lblCurrentSize.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblCurrentSize.ForeColor = System.Drawing.Color.White
         Me.lblCurrentSize.Location = New System.Drawing.Point(196, 9)
         Me.lblCurrentSize.Name = "lblCurrentSize"
@@ -247,7 +247,7 @@ Partial Class GeneralSetting
         'lblMaxSize
         '
         Me.lblMaxSize.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblMaxSize.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Normal
+        Me.lblMaxSize.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblMaxSize.ForeColor = System.Drawing.Color.White
         Me.lblMaxSize.Location = New System.Drawing.Point(3, 0)
         Me.lblMaxSize.Name = "lblMaxSize"
@@ -261,7 +261,7 @@ Partial Class GeneralSetting
         '
         Me.NLabel1.AutoSize = True
         Me.NLabel1.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Normal
+        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.NLabel1.ForeColor = System.Drawing.Color.White
         Me.NLabel1.Location = New System.Drawing.Point(3, 306)
         Me.NLabel1.Name = "NLabel1"
@@ -291,7 +291,7 @@ Partial Class GeneralSetting
         Me.lblPickUpItem_Info.AutoSize = True
         Me.lblPickUpItem_Info.Dock = System.Windows.Forms.DockStyle.Top
         Me.lblPickUpItem_Info.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblPickUpItem_Info.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Normal
+        Me.lblPickUpItem_Info.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblPickUpItem_Info.ForeColor = System.Drawing.Color.White
         Me.lblPickUpItem_Info.Location = New System.Drawing.Point(3, 389)
         Me.lblPickUpItem_Info.Name = "lblPickUpItem_Info"

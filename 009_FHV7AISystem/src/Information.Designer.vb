@@ -121,7 +121,7 @@ Partial Class Information
         '
         Me.lblDateTime_Value.AutoSize = True
         Me.lblDateTime_Value.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblDateTime_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Tiny
+        Me.lblDateTime_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblDateTime_Value.ForeColor = System.Drawing.Color.White
         Me.lblDateTime_Value.Location = New System.Drawing.Point(3, 79)
         Me.lblDateTime_Value.Name = "lblDateTime_Value"
@@ -171,7 +171,7 @@ Partial Class Information
         Me.lblIPAddress_PC.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.lblIPAddress_PC.AutoSize = True
         Me.lblIPAddress_PC.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblIPAddress_PC.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Tiny
+        Me.lblIPAddress_PC.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblIPAddress_PC.ForeColor = System.Drawing.Color.White
         Me.lblIPAddress_PC.Location = New System.Drawing.Point(83, 0)
         Me.lblIPAddress_PC.Name = "lblIPAddress_PC"
@@ -186,7 +186,7 @@ Partial Class Information
         Me.lblIPAddress_Controller.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.lblIPAddress_Controller.AutoSize = True
         Me.lblIPAddress_Controller.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblIPAddress_Controller.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Tiny
+        Me.lblIPAddress_Controller.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblIPAddress_Controller.ForeColor = System.Drawing.Color.White
         Me.lblIPAddress_Controller.Location = New System.Drawing.Point(83, 20)
         Me.lblIPAddress_Controller.Name = "lblIPAddress_Controller"
@@ -201,7 +201,7 @@ Partial Class Information
         Me.lblIPAddress_PC_Value.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.lblIPAddress_PC_Value.AutoSize = True
         Me.lblIPAddress_PC_Value.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblIPAddress_PC_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Tiny
+        Me.lblIPAddress_PC_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblIPAddress_PC_Value.ForeColor = System.Drawing.Color.White
         Me.lblIPAddress_PC_Value.Location = New System.Drawing.Point(186, 0)
         Me.lblIPAddress_PC_Value.Name = "lblIPAddress_PC_Value"
@@ -216,7 +216,7 @@ Partial Class Information
         Me.lblIPAddress_Controller_Value.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.lblIPAddress_Controller_Value.AutoSize = True
         Me.lblIPAddress_Controller_Value.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblIPAddress_Controller_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Tiny
+        Me.lblIPAddress_Controller_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblIPAddress_Controller_Value.ForeColor = System.Drawing.Color.White
         Me.lblIPAddress_Controller_Value.Location = New System.Drawing.Point(186, 20)
         Me.lblIPAddress_Controller_Value.Name = "lblIPAddress_Controller_Value"
@@ -245,7 +245,7 @@ Partial Class Information
         '
         Me.lblOSVersion_Value.AutoSize = True
         Me.lblOSVersion_Value.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblOSVersion_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Tiny
+        Me.lblOSVersion_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblOSVersion_Value.ForeColor = System.Drawing.Color.White
         Me.lblOSVersion_Value.Location = New System.Drawing.Point(3, 221)
         Me.lblOSVersion_Value.Name = "lblOSVersion_Value"
@@ -303,7 +303,7 @@ Partial Class Information
         '
         Me.lblSoftwareVersion_Value.AutoSize = True
         Me.lblSoftwareVersion_Value.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblSoftwareVersion_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Tiny
+        Me.lblSoftwareVersion_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblSoftwareVersion_Value.ForeColor = System.Drawing.Color.White
         Me.lblSoftwareVersion_Value.Location = New System.Drawing.Point(3, 79)
         Me.lblSoftwareVersion_Value.Name = "lblSoftwareVersion_Value"

@@ -95,7 +95,7 @@ Partial Class LogImageTransfer
         '
         Me.lblTransferImage.AutoSize = True
         Me.lblTransferImage.Font = New System.Drawing.Font("Meiryo UI", 19.0!)
-        Me.lblTransferImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size2
+        Me.lblTransferImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblTransferImage.ForeColor = System.Drawing.Color.White
         Me.lblTransferImage.Location = New System.Drawing.Point(3, 0)
         Me.lblTransferImage.Name = "lblTransferImage"
@@ -110,7 +110,7 @@ Partial Class LogImageTransfer
         '
         Me.lblPickupTransfer.AutoSize = True
         Me.lblPickupTransfer.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.lblPickupTransfer.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size1
+        Me.lblPickupTransfer.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblPickupTransfer.ForeColor = System.Drawing.Color.White
         Me.lblPickupTransfer.Location = New System.Drawing.Point(3, 49)
         Me.lblPickupTransfer.Name = "lblPickupTransfer"
@@ -125,7 +125,7 @@ Partial Class LogImageTransfer
         '
         Me.lblPickUpItem.AutoSize = True
         Me.lblPickUpItem.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblPickUpItem.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size0
+        Me.lblPickUpItem.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblPickUpItem.ForeColor = System.Drawing.Color.White
         Me.lblPickUpItem.Location = New System.Drawing.Point(3, 89)
         Me.lblPickUpItem.Name = "lblPickUpItem"
@@ -140,7 +140,7 @@ Partial Class LogImageTransfer
         '
         Me.lblPickUpItem_Info.AutoSize = True
         Me.lblPickUpItem_Info.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblPickUpItem_Info.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size0
+        Me.lblPickUpItem_Info.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblPickUpItem_Info.ForeColor = System.Drawing.Color.White
         Me.lblPickUpItem_Info.Location = New System.Drawing.Point(3, 117)
         Me.lblPickUpItem_Info.Name = "lblPickUpItem_Info"
@@ -154,7 +154,7 @@ Partial Class LogImageTransfer
         'btnPickup
         '
         Me.btnPickup.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.btnPickup.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Size1
+        Me.btnPickup.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnPickup.ForeColor = System.Drawing.Color.Black
         Me.btnPickup.Location = New System.Drawing.Point(80, 148)
         Me.btnPickup.Margin = New System.Windows.Forms.Padding(80, 3, 3, 3)
@@ -172,7 +172,7 @@ Partial Class LogImageTransfer
         '
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.Label3.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size0
+        Me.Label3.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.Label3.ForeColor = System.Drawing.Color.White
         Me.Label3.Location = New System.Drawing.Point(3, 199)
         Me.Label3.Name = "Label3"
@@ -186,7 +186,7 @@ Partial Class LogImageTransfer
         '
         Me.lblSaveImage.AutoSize = True
         Me.lblSaveImage.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.lblSaveImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size1
+        Me.lblSaveImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblSaveImage.ForeColor = System.Drawing.Color.White
         Me.lblSaveImage.Location = New System.Drawing.Point(3, 231)
         Me.lblSaveImage.Name = "lblSaveImage"
@@ -201,7 +201,7 @@ Partial Class LogImageTransfer
         '
         Me.lblSaveDir.AutoSize = True
         Me.lblSaveDir.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.lblSaveDir.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size1
+        Me.lblSaveDir.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblSaveDir.ForeColor = System.Drawing.Color.White
         Me.lblSaveDir.Location = New System.Drawing.Point(3, 271)
         Me.lblSaveDir.Name = "lblSaveDir"
@@ -216,7 +216,7 @@ Partial Class LogImageTransfer
         '
         Me.lblPCDir.AutoSize = True
         Me.lblPCDir.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblPCDir.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size0
+        Me.lblPCDir.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblPCDir.ForeColor = System.Drawing.Color.White
         Me.lblPCDir.Location = New System.Drawing.Point(3, 311)
         Me.lblPCDir.Name = "lblPCDir"
@@ -254,7 +254,7 @@ Partial Class LogImageTransfer
         Me.btnSaveFileDialog.AutoSize = True
         Me.btnSaveFileDialog.Dock = System.Windows.Forms.DockStyle.Right
         Me.btnSaveFileDialog.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.btnSaveFileDialog.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Size0
+        Me.btnSaveFileDialog.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Small
         Me.btnSaveFileDialog.ForeColor = System.Drawing.Color.Black
         Me.btnSaveFileDialog.Location = New System.Drawing.Point(540, 0)
         Me.btnSaveFileDialog.Name = "btnSaveFileDialog"
@@ -271,7 +271,7 @@ Partial Class LogImageTransfer
         '
         Me.lblSaveExecute.AutoSize = True
         Me.lblSaveExecute.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.lblSaveExecute.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size1
+        Me.lblSaveExecute.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblSaveExecute.ForeColor = System.Drawing.Color.White
         Me.lblSaveExecute.Location = New System.Drawing.Point(3, 373)
         Me.lblSaveExecute.Name = "lblSaveExecute"
@@ -285,7 +285,7 @@ Partial Class LogImageTransfer
         'btnSave
         '
         Me.btnSave.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.btnSave.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Size1
+        Me.btnSave.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnSave.ForeColor = System.Drawing.Color.Black
         Me.btnSave.Location = New System.Drawing.Point(120, 416)
         Me.btnSave.Margin = New System.Windows.Forms.Padding(120, 3, 3, 3)
@@ -303,7 +303,7 @@ Partial Class LogImageTransfer
         '
         Me.NLabel1.AutoSize = True
         Me.NLabel1.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size0
+        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel1.ForeColor = System.Drawing.Color.White
         Me.NLabel1.Location = New System.Drawing.Point(3, 467)
         Me.NLabel1.Name = "NLabel1"
@@ -317,7 +317,7 @@ Partial Class LogImageTransfer
         '
         Me.lblDeleteImage.AutoSize = True
         Me.lblDeleteImage.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.lblDeleteImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size1
+        Me.lblDeleteImage.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblDeleteImage.ForeColor = System.Drawing.Color.White
         Me.lblDeleteImage.Location = New System.Drawing.Point(3, 499)
         Me.lblDeleteImage.Name = "lblDeleteImage"
@@ -331,7 +331,7 @@ Partial Class LogImageTransfer
         'btnDelete
         '
         Me.btnDelete.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.btnDelete.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Size1
+        Me.btnDelete.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnDelete.ForeColor = System.Drawing.Color.Black
         Me.btnDelete.Location = New System.Drawing.Point(120, 542)
         Me.btnDelete.Margin = New System.Windows.Forms.Padding(120, 3, 3, 3)
@@ -349,7 +349,7 @@ Partial Class LogImageTransfer
         '
         Me.NLabel4.AutoSize = True
         Me.NLabel4.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel4.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Size0
+        Me.NLabel4.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel4.ForeColor = System.Drawing.Color.White
         Me.NLabel4.Location = New System.Drawing.Point(3, 593)
         Me.NLabel4.Name = "NLabel4"

@@ -78,7 +78,7 @@ Partial Class LoggingSetting
         '
         Me.lblImageLoggingSetting.AutoSize = True
         Me.lblImageLoggingSetting.Font = New System.Drawing.Font("Meiryo UI", 19.0!)
-        Me.lblImageLoggingSetting.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.H1
+        Me.lblImageLoggingSetting.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblImageLoggingSetting.ForeColor = System.Drawing.Color.White
         Me.lblImageLoggingSetting.Location = New System.Drawing.Point(3, 0)
         Me.lblImageLoggingSetting.Name = "lblImageLoggingSetting"
@@ -93,7 +93,7 @@ Partial Class LoggingSetting
         '
         Me.lblImageLogging.AutoSize = True
         Me.lblImageLogging.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.lblImageLogging.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.H2
+        Me.lblImageLogging.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblImageLogging.ForeColor = System.Drawing.Color.White
         Me.lblImageLogging.Location = New System.Drawing.Point(3, 49)
         Me.lblImageLogging.Name = "lblImageLogging"
@@ -118,7 +118,7 @@ Partial Class LoggingSetting
         '
         Me.lblToggle.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lblToggle.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblToggle.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.H3
+        Me.lblToggle.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblToggle.ForeColor = System.Drawing.Color.White
         Me.lblToggle.Location = New System.Drawing.Point(0, 0)
         Me.lblToggle.Name = "lblToggle"
@@ -145,7 +145,7 @@ Partial Class LoggingSetting
         '
         Me.Label19.AutoSize = True
         Me.Label19.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.H3
+        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.Label19.ForeColor = System.Drawing.Color.White
         Me.Label19.Location = New System.Drawing.Point(3, 119)
         Me.Label19.Name = "Label19"
@@ -159,7 +159,7 @@ Partial Class LoggingSetting
         '
         Me.NLabel1.AutoSize = True
         Me.NLabel1.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.H3
+        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel1.ForeColor = System.Drawing.Color.White
         Me.NLabel1.Location = New System.Drawing.Point(3, 147)
         Me.NLabel1.Name = "NLabel1"
@@ -183,7 +183,7 @@ Partial Class LoggingSetting
         '
         Me.lblLoggingCondition.AutoSize = True
         Me.lblLoggingCondition.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.lblLoggingCondition.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.H2
+        Me.lblLoggingCondition.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblLoggingCondition.ForeColor = System.Drawing.Color.White
         Me.lblLoggingCondition.Location = New System.Drawing.Point(3, 0)
         Me.lblLoggingCondition.Name = "lblLoggingCondition"

@@ -32,7 +32,7 @@ Public Class MessageDialog
         diag.pnlMain.Controls.Add(lblMsg)
         lblMsg.Dock = DockStyle.Fill
         lblMsg.Theme = theme
-        lblMsg.FontSize = NLabel.FontSizeEnum.Middle
+        lblMsg.FontSize = NLabel.FontSizeEnum.Medium
         ' Lookups must stay before CloseTextData; each ";" becomes a line break, so "A;B" shows
         ' two lines.
         lblMsg.Text = GetText(pInt, msgKey).Replace(";", vbCrLf)

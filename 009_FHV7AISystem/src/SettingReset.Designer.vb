@@ -78,7 +78,7 @@ Partial Class SettingReset
         '
         Me.lblSensorInitialization.AutoSize = True
         Me.lblSensorInitialization.Font = New System.Drawing.Font("Meiryo UI", 19.0!)
-        Me.lblSensorInitialization.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.M
+        Me.lblSensorInitialization.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblSensorInitialization.ForeColor = System.Drawing.Color.White
         Me.lblSensorInitialization.Location = New System.Drawing.Point(3, 0)
         Me.lblSensorInitialization.Name = "lblSensorInitialization"
@@ -93,7 +93,7 @@ Partial Class SettingReset
         '
         Me.Label19.AutoSize = True
         Me.Label19.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.Label19.ForeColor = System.Drawing.Color.White
         Me.Label19.Location = New System.Drawing.Point(3, 49)
         Me.Label19.Name = "Label19"
@@ -106,7 +106,7 @@ Partial Class SettingReset
         'btnSystemReset
         '
         Me.btnSystemReset.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.btnSystemReset.FontSize = FHV7AI_Common.NButton.FontSizeEnum.L
+        Me.btnSystemReset.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Large
         Me.btnSystemReset.ForeColor = System.Drawing.Color.Black
         Me.btnSystemReset.Location = New System.Drawing.Point(80, 80)
         Me.btnSystemReset.Margin = New System.Windows.Forms.Padding(80, 3, 3, 3)
@@ -124,7 +124,7 @@ Partial Class SettingReset
         '
         Me.NLabel1.AutoSize = True
         Me.NLabel1.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel1.ForeColor = System.Drawing.Color.White
         Me.NLabel1.Location = New System.Drawing.Point(3, 131)
         Me.NLabel1.Name = "NLabel1"
@@ -153,7 +153,7 @@ Partial Class SettingReset
         '
         Me.lblCaution_Logging.AutoSize = True
         Me.lblCaution_Logging.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblCaution_Logging.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.lblCaution_Logging.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblCaution_Logging.ForeColor = System.Drawing.Color.White
         Me.lblCaution_Logging.Location = New System.Drawing.Point(100, 169)
         Me.lblCaution_Logging.Name = "lblCaution_Logging"
@@ -167,7 +167,7 @@ Partial Class SettingReset
         '
         Me.lblCaution_IMAGES2.AutoSize = True
         Me.lblCaution_IMAGES2.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblCaution_IMAGES2.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.lblCaution_IMAGES2.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblCaution_IMAGES2.ForeColor = System.Drawing.Color.White
         Me.lblCaution_IMAGES2.Location = New System.Drawing.Point(100, 137)
         Me.lblCaution_IMAGES2.Name = "lblCaution_IMAGES2"
@@ -181,7 +181,7 @@ Partial Class SettingReset
         '
         Me.lblCaution_IMAGES1.AutoSize = True
         Me.lblCaution_IMAGES1.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblCaution_IMAGES1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.lblCaution_IMAGES1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblCaution_IMAGES1.ForeColor = System.Drawing.Color.White
         Me.lblCaution_IMAGES1.Location = New System.Drawing.Point(100, 102)
         Me.lblCaution_IMAGES1.Name = "lblCaution_IMAGES1"
@@ -195,7 +195,7 @@ Partial Class SettingReset
         '
         Me.lblCaution_SettingData.AutoSize = True
         Me.lblCaution_SettingData.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblCaution_SettingData.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.lblCaution_SettingData.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblCaution_SettingData.ForeColor = System.Drawing.Color.White
         Me.lblCaution_SettingData.Location = New System.Drawing.Point(100, 65)
         Me.lblCaution_SettingData.Name = "lblCaution_SettingData"
@@ -209,7 +209,7 @@ Partial Class SettingReset
         '
         Me.NLabel4.AutoSize = True
         Me.NLabel4.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel4.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.NLabel4.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel4.ForeColor = System.Drawing.Color.White
         Me.NLabel4.Location = New System.Drawing.Point(73, 169)
         Me.NLabel4.Name = "NLabel4"
@@ -223,7 +223,7 @@ Partial Class SettingReset
         '
         Me.NLabel3.AutoSize = True
         Me.NLabel3.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel3.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.NLabel3.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel3.ForeColor = System.Drawing.Color.White
         Me.NLabel3.Location = New System.Drawing.Point(73, 101)
         Me.NLabel3.Name = "NLabel3"
@@ -237,7 +237,7 @@ Partial Class SettingReset
         '
         Me.NLabel2.AutoSize = True
         Me.NLabel2.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel2.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.NLabel2.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel2.ForeColor = System.Drawing.Color.White
         Me.NLabel2.Location = New System.Drawing.Point(73, 64)
         Me.NLabel2.Name = "NLabel2"
@@ -251,7 +251,7 @@ Partial Class SettingReset
         '
         Me.lblCaution_Title.AutoSize = True
         Me.lblCaution_Title.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.lblCaution_Title.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.S
+        Me.lblCaution_Title.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblCaution_Title.ForeColor = System.Drawing.Color.White
         Me.lblCaution_Title.Location = New System.Drawing.Point(73, 21)
         Me.lblCaution_Title.Name = "lblCaution_Title"

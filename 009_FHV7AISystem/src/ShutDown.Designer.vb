@@ -66,7 +66,7 @@ Partial Class ShutDown
         '
         Me.lblShutDown.AutoSize = True
         Me.lblShutDown.Font = New System.Drawing.Font("Meiryo UI", 19.0!)
-        Me.lblShutDown.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Level2
+        Me.lblShutDown.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblShutDown.ForeColor = System.Drawing.Color.White
         Me.lblShutDown.Location = New System.Drawing.Point(3, 0)
         Me.lblShutDown.Name = "lblShutDown"
@@ -81,7 +81,7 @@ Partial Class ShutDown
         '
         Me.Label19.AutoSize = True
         Me.Label19.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Level0
+        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.Label19.ForeColor = System.Drawing.Color.White
         Me.Label19.Location = New System.Drawing.Point(3, 49)
         Me.Label19.Name = "Label19"
@@ -94,7 +94,7 @@ Partial Class ShutDown
         'btnShutDown
         '
         Me.btnShutDown.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
-        Me.btnShutDown.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Level1
+        Me.btnShutDown.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnShutDown.ForeColor = System.Drawing.Color.Black
         Me.btnShutDown.Location = New System.Drawing.Point(80, 80)
         Me.btnShutDown.Margin = New System.Windows.Forms.Padding(80, 3, 3, 3)
@@ -112,7 +112,7 @@ Partial Class ShutDown
         '
         Me.NLabel1.AutoSize = True
         Me.NLabel1.Font = New System.Drawing.Font("Meiryo UI", 11.0!)
-        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Level0
+        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel1.ForeColor = System.Drawing.Color.White
         Me.NLabel1.Location = New System.Drawing.Point(3, 131)
         Me.NLabel1.Name = "NLabel1"

@@ -74,7 +74,7 @@ Partial Class SoftwareUpdate
         '
         Me.lblSoftwareUpDate.AutoSize = True
         Me.lblSoftwareUpDate.Font = New System.Drawing.Font("Meiryo UI", 20.0!)
-        Me.lblSoftwareUpDate.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.LaregeSize
+        Me.lblSoftwareUpDate.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Large
         Me.lblSoftwareUpDate.ForeColor = System.Drawing.Color.White
         Me.lblSoftwareUpDate.Location = New System.Drawing.Point(3, 0)
         Me.lblSoftwareUpDate.Name = "lblSoftwareUpDate"
@@ -89,7 +89,7 @@ Partial Class SoftwareUpdate
         '
         Me.lblCurrentVer.AutoSize = True
         Me.lblCurrentVer.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.lblCurrentVer.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.MiddleSize
+        Me.lblCurrentVer.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Medium
         Me.lblCurrentVer.ForeColor = System.Drawing.Color.White
         Me.lblCurrentVer.Location = New System.Drawing.Point(3, 43)
         Me.lblCurrentVer.Name = "lblCurrentVer"
@@ -104,7 +104,7 @@ Partial Class SoftwareUpdate
         '
         Me.lblCurrentVer_Value.AutoSize = True
         Me.lblCurrentVer_Value.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.lblCurrentVer_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.SmallSize
+        Me.lblCurrentVer_Value.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.lblCurrentVer_Value.ForeColor = System.Drawing.Color.White
         Me.lblCurrentVer_Value.Location = New System.Drawing.Point(3, 79)
         Me.lblCurrentVer_Value.Name = "lblCurrentVer_Value"
@@ -119,7 +119,7 @@ Partial Class SoftwareUpdate
         '
         Me.Label19.AutoSize = True
         Me.Label19.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.SmallSize
+        Me.Label19.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.Label19.ForeColor = System.Drawing.Color.White
         Me.Label19.Location = New System.Drawing.Point(3, 103)
         Me.Label19.Name = "Label19"
@@ -132,7 +132,7 @@ Partial Class SoftwareUpdate
         'btnSoftwareUpdate
         '
         Me.btnSoftwareUpdate.Font = New System.Drawing.Font("Meiryo UI", 16.0!)
-        Me.btnSoftwareUpdate.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Middle
+        Me.btnSoftwareUpdate.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
         Me.btnSoftwareUpdate.ForeColor = System.Drawing.Color.Black
         Me.btnSoftwareUpdate.Location = New System.Drawing.Point(80, 130)
         Me.btnSoftwareUpdate.Margin = New System.Windows.Forms.Padding(80, 3, 3, 3)
@@ -150,7 +150,7 @@ Partial Class SoftwareUpdate
         '
         Me.NLabel1.AutoSize = True
         Me.NLabel1.Font = New System.Drawing.Font("Meiryo UI", 12.0!)
-        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.SmallSize
+        Me.NLabel1.FontSize = FHV7AI_Common.NLabel.FontSizeEnum.Small
         Me.NLabel1.ForeColor = System.Drawing.Color.White
         Me.NLabel1.Location = New System.Drawing.Point(3, 181)
         Me.NLabel1.Name = "NLabel1"
