@@ -184,25 +184,38 @@ API int LoadSystemData(const char *fileName)
 
 static ini_t *globals, *dialogs;
 
+/* Global data is the controller's, shared by all its programs: kept in GlobalData.ini of the
+ * data root, read again before each use and written after each change (set: the ident). */
+static void globals_sync(const char *set, const char *data, int add)
+{
+    char *f = root_file("GlobalData.ini");
+    ini_free(globals);
+    globals = is_file(f) ? ini_load(f, 1) : ini_new();
+    if (set && (!add || !ini_get(globals, "", set))) {
+        ini_set(globals, "", set, data);
+        ini_save(globals, f, 1);
+    }
+    free(f);
+}
+
 API int SetGlobalData(const char *ident, const char *data)
 {
     GUARD;
-    if (!globals) globals = ini_new();
-    ini_set(globals, "", ident ? ident : "", data);
+    globals_sync(ident ? ident : "", data, 0);
     return FZ_OK;
 }
 
 API int AddGlobalData(const char *ident, const char *data)
 {
     GUARD;
-    if (!globals) globals = ini_new();
-    if (!ini_get(globals, "", ident)) ini_set(globals, "", ident ? ident : "", data);
+    globals_sync(ident ? ident : "", data, 1);
     return FZ_OK;
 }
 
 API int GetGlobalData(const char *ident, wchar16 *data)
 {
     GUARD;
+    globals_sync(NULL, NULL, 0);
     const char *v = ini_get(globals, "", ident);
     put_u16(data, 1024, v);
     return v ? FZ_OK : FZ_NOTFOUND;
