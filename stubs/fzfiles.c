@@ -102,10 +102,24 @@ API int CreateDirectory2(const char *directoryName)
     return r;
 }
 
+/* A name with '*' or '?' in its last part removes what matches in that folder. */
 API int RemoveFile(const char *pathName)
 {
     char *p = data_file(pathName, "");
-    int r = is_dir(p) || is_file(p) ? remove_tree(p) : FZ_NOTFOUND;
+    char *slash = strrchr(p, '/');
+    int r;
+    if (slash && strpbrk(slash, "*?")) {
+        *slash = 0;
+        DIR *d = opendir(p);
+        r = d ? FZ_OK : FZ_NOTFOUND;
+        for (struct dirent *e; d && (e = readdir(d));) {
+            if (!strcmp(e->d_name, ".") || !strcmp(e->d_name, "..") || fnmatch(slash + 1, e->d_name, FNM_CASEFOLD) != 0) continue;
+            char *f = xprintf("%s/%s", p, e->d_name);
+            if (remove_tree(f) != FZ_OK) r = FZ_ERROR;
+            free(f);
+        }
+        if (d) closedir(d);
+    } else r = is_dir(p) || is_file(p) ? remove_tree(p) : FZ_NOTFOUND;
     free(p);
     return r;
 }

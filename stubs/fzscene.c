@@ -424,6 +424,7 @@ static int set_datum(int u, int no, const char *ident, const char *value)
     int r = key && key[0] != '@' ? FZ_OK : FZ_NOTFOUND;
     if (r == FZ_OK) ini_set(model(), sec, key, value);
     free(sec);
+    if (r == FZ_OK && ident) ai_set(u, ident, value);
     return r;
 }
 

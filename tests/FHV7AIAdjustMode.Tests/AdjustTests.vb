@@ -88,4 +88,99 @@ Public Class AdjustTests
                 End Try
             End Sub)
     End Sub
+    ''' <summary>Selects image n of a gallery as a click on its thumbnail does.</summary>
+    Private Shared Sub SelectThumbnail(ByVal gallery As ThumbnailGallery, ByVal n As Integer)
+        FindAll(Of ListView)(gallery)(0).Items(n).Selected = True
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Mouse(ByVal ctrl As Control, ByVal handler As String, ByVal x As Integer, ByVal y As Integer)
+        GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctrl, New Object() {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub TrainingImagesMoveBetweenTheGalleriesWithTheMaskOfAnNGImageAndBack()
+        InNewDataRoot(1,
+            Sub(root)
+                Dim train As String = Path.Combine(root, "IMAGES", "1", "TRAIN")
+                WriteImage(Path.Combine(train, "a.ifz"), 100)
+                WriteImage(Path.Combine(train, "b.ifz"), 200)
+                Dim form As Form = OpenAdjust()
+                Try
+                    GoToStep(form, 4)
+                    Dim uncategorised As ThumbnailGallery = Find(Of ThumbnailGallery)(form, "tnUncategorised")
+                    Assert.Equal(2, uncategorised.PathImages.Length)
+                    SelectThumbnail(uncategorised, 0)
+                    Click(Find(Of Control)(form, "btnMoveToOK"))
+                    ' an image moved to NG opens the mask editor: a stroke marks its defect
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            Dim window As Control = FindAll(Of FZ_CustomControl.SetupImageWindow)(FindAll(Of FHV7AI_Adjust_AiDnnInspectLite.DrawAnnotationMask)(d)(0))(0)
+                            Mouse(window, "OnMouseDown", 20, 20)
+                            Mouse(window, "OnMouseMove", 30, 25)
+                            Mouse(window, "OnMouseUp", 30, 25)
+                            Click(d.btnClose)
+                        End Sub)
+                    SelectThumbnail(uncategorised, 0)
+                    Click(Find(Of Control)(form, "btnMoveToNG"))
+                    Assert.True(File.Exists(Path.Combine(train, "NG", "MASK", "b.txt")))
+                    Assert.True(File.Exists(Path.Combine(train, "OK", "a.ifz")))
+                    Assert.True(File.Exists(Path.Combine(train, "NG", "b.ifz")))
+                    Assert.Empty(uncategorised.PathImages)
+
+                    SelectThumbnail(Find(Of ThumbnailGallery)(form, "tnImageNG"), 0)
+                    Click(Find(Of Control)(form, "btnUndoImageNG"))
+                    Assert.True(File.Exists(Path.Combine(train, "b.ifz")))
+                    Assert.False(File.Exists(Path.Combine(train, "NG", "b.ifz")))
+                    Assert.Equal(1, uncategorised.PathImages.Length)
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TrainingLearnsFromTheSortedImagesAndShowsTheScores()
+        InNewDataRoot(1,
+            Sub(root)
+                Dim train As String = Path.Combine(root, "IMAGES", "1", "TRAIN")
+                For Each shade As Integer In {100, 104}
+                    WriteImage(Path.Combine(train, "OK", "ok" & shade & ".ifz"), shade)
+                Next
+                For Each shade As Integer In {10, 250}
+                    WriteImage(Path.Combine(train, "NG", "ng" & shade & ".ifz"), shade)
+                    Directory.CreateDirectory(Path.Combine(train, "NG", "MASK"))
+                    File.WriteAllText(Path.Combine(train, "NG", "MASK", "ng" & shade & ".txt"), "8,8,10,1" & vbLf)
+                Next
+                Dim form As Form = OpenAdjust()
+                Try
+                    ' the inspection region
+                    GoToStep(form, 2)
+                    Click(Find(Of Control)(form, "btnRectangle"))
+                    GoToStep(form, 4)
+                    Dim histogram As String = Nothing
+                    Dim charts As Integer = 0
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            histogram = d.Text
+                            charts = FindAll(Of FHV7AI_Adjust_AiDnnInspectLite.ChartHistogram)(d).Count
+                            Click(d.btnClose)
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnTrainExec"))
+                    Assert.Equal("Training result", histogram)
+                    Assert.Equal(1, charts)
+                    Dim trained As String = ""
+                    Base.GetUnitData(3, "IsTrained", trained)
+                    Assert.Equal("1", trained)
+                    ' an NG image scores above the good ones
+                    Base.SetUnitData(3, "imageFileLabel", 0)
+                    Base.SetUnitData(3, "imageFileN", 0)
+                    Dim ngScore As Double
+                    Base.GetUnitData(3, "imageFileNgScore", ngScore)
+                    Assert.True(ngScore > 50)
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
 End Class
