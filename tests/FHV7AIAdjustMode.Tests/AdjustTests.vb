@@ -183,4 +183,68 @@ Public Class AdjustTests
                 End Try
             End Sub)
     End Sub
+    <Fact>
+    Public Sub TestMeasuresAnImageFileThenTheNextAndThePreviousOfItsFolder()
+        InNewDataRoot(1,
+            Sub(root)
+                Dim folder As String = Path.Combine(root, "USBDisk")
+                For Each name As String In {"a", "b", "c"}
+                    WriteImage(Path.Combine(folder, name & ".ifz"), 120)
+                Next
+                Dim form As Form = OpenAdjust()
+                Try
+                    GoToStep(form, 5)
+                    OnDialog(Of FZ_CustomControl.FileExplorer)(
+                        Sub(d)
+                            d.SelectedFolder = folder
+                            d.SelectedFile = "a.ifz"
+                            d.SelectedFileKind = 0
+                            d.DialogResult = DialogResult.OK
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnMeasureFile"))
+                    Dim fileName As Control = Find(Of Control)(form, "lblFileName")
+                    Dim total As String = ""
+                    Base.GetSceneData("TOTAL_COUNT&", total)
+                    Assert.EndsWith("a.ifz", fileName.Text)
+                    Click(Find(Of Control)(form, "btnMeasureNext"))
+                    Assert.Equal("b.ifz", fileName.Text)
+                    Click(Find(Of Control)(form, "btnMeasurePrev"))
+                    Assert.Equal("a.ifz", fileName.Text)
+                    Dim after As String = ""
+                    Base.GetSceneData("TOTAL_COUNT&", after)
+                    Assert.Equal(CInt(total) + 2, CInt(after))
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+    <Fact>
+    Public Sub HeaderSwitchesTheJobToTheWizardOfTheOtherProgramAndSavesTheSettings()
+        InNewDataRoot(1,
+            Sub(root)
+                ' the job list shows the jobs saved in the program folder
+                Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
+                For job As Integer = 0 To 2
+                    PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
+                Next
+                Dim form As Form = OpenAdjust()
+                Try
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            Find(Of ListView)(d, "lvJobList").Items(1).Selected = True
+                            Click(d.btnOK)
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnJobSwitch"))
+                    Assert.Equal(2, PanDA.GetSceneGroupNo())
+                    Assert.Equal("2.AI classification", FindAll(Of CommonHeader)(form)(0).Job)
+                    Assert.IsType(Of FHV7AI_Adjust_DnnClassify.MainControl)(FindAll(Of UserControlCommon)(Find(Of Panel)(form, "pnlMain"))(0))
+
+                    Base.SetSceneData("BRIGHTLEVEL&&", "6")
+                    Click(Find(Of Control)(form, "btnSave"))
+                    Assert.Contains("BRIGHTLEVEL&&=6", File.ReadAllText(Path.Combine(root, "SceneModel.ini")))
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
 End Class
