@@ -709,13 +709,18 @@ static void free_argv(char **argv)
     free(argv);
 }
 
-/* Runs the program and waits: answers its exit code, or -1 when it cannot start. */
+/* Runs the program and waits: answers its exit code, or -1 when it cannot start. Programs run in
+ * the application folder, where they start the programs they name without a folder. */
 API int Execute(const char *exeName, const char *argument)
 {
     char **argv = command_line(exeName, argument);
     if (!argv) return FZ_ERROR;
     pid_t pid;
-    int status = 0, r = posix_spawn(&pid, argv[0], NULL, NULL, argv, environ);
+    posix_spawn_file_actions_t in_bin;
+    posix_spawn_file_actions_init(&in_bin);
+    posix_spawn_file_actions_addchdir_np(&in_bin, app_dir());
+    int status = 0, r = posix_spawn(&pid, argv[0], &in_bin, NULL, argv, environ);
+    posix_spawn_file_actions_destroy(&in_bin);
     free_argv(argv);
     if (r != 0) return FZ_ERROR;
     while (waitpid(pid, &status, 0) < 0)
@@ -732,6 +737,7 @@ API int Execute2(const char *exeName, const char *argument)
     if (pid == 0) {
         if (fork() == 0) {
             setsid();
+            if (chdir(app_dir()) != 0) _exit(127);
             execv(argv[0], argv);
         }
         _exit(0);

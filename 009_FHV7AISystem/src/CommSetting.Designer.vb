@@ -222,6 +222,7 @@ Partial Public Class CommSetting
         Me.txtBoxPortNo.Location = New System.Drawing.Point(223, 3)
         Me.txtBoxPortNo.Margin = New System.Windows.Forms.Padding(40, 3, 3, 3)
         Me.txtBoxPortNo.Name = "txtBoxPortNo"
+        Me.txtBoxPortNo.CausesValidation = False
         Me.txtBoxPortNo.Size = New System.Drawing.Size(83, 33)
         Me.txtBoxPortNo.TabIndex = 26
         '

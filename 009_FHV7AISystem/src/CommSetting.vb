@@ -134,6 +134,8 @@ Public Class CommSetting
     ' GetSystemdata()でDBからデータを取得してコントロールにセットする
     '------------------------------------------------------------------
     Private Sub CommSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The port is checked once the page has shown it (Mono validates every control on closing).
+        Me.txtBoxPortNo.CausesValidation = True
         Dim theme As ThemeBase = SystemTheme.Theme
         ' テクストデータを取得
         Dim Data As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
