@@ -132,6 +132,7 @@ Public Class LoggingSetting
             FZ_FormBase.FZ_FormBase.SetSystemData(IDENT_LOGGING, IDENT_LOGGINGMODE, 0)
 
         End If
+        SetLoggingDirectory(If(ToggleSwitch1.Checked, 1, 0))
     End Sub
 
     Private Sub SetLoggingDirectory(ByVal mode As Integer)

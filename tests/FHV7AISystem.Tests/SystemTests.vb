@@ -1,0 +1,201 @@
+Imports FHV7AI_Common
+Imports Base = FZ_FormBase.FZ_FormBase
+Imports PanDA = FZ_PanDAForm.FZ_PanDAForm
+
+''' <summary>The system settings program (009): its pages on the controller's data.</summary>
+Public Class SystemTests
+
+    Private Shared Function OpenSettings() As FHV7AI_System.MainForm
+        Dim form As New FHV7AI_System.MainForm()
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>Shows a page through its button in the menu on the left.</summary>
+    Private Shared Sub ShowPage(ByVal form As Form, ByVal title As String)
+        Click(FindAll(Of NButton)(Find(Of Control)(form, "pnlLeftArea")).First(Function(b) b.Text = title))
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function SystemData(ByVal section As String, ByVal key As String) As String
+        Dim value As String = ""
+        Base.GetSystemData(section, key, value)
+        Return value
+    End Function
+
+    <Fact>
+    Public Sub GeneralPageStoresLanguageWindowAndStartUpJobAndClosingOffersTheRestart()
+        InNewDataRoot(
+            Sub(root)
+                ' the job list shows the jobs saved in the program folder
+                Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
+                For job As Integer = 0 To 2
+                    PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
+                Next
+                ' the main window's layout as its layout save leaves it (x\y\w\h\maximized\control box)
+                Base.SetSystemData("PanDA", "Layout0_WindowSetting", "0\0\1024\768\False\True")
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                OnDialog(Of NDialog)(
+                    Sub(d)
+                        Dim combo As ComboBox = FindAll(Of ComboBox)(d)(0)
+                        combo.SelectedIndex = combo.Items.IndexOf("German ")
+                        Click(d.btnOK)
+                    End Sub)
+                Click(Find(Of Control)(form, "btnSetLanguage"))
+                Assert.Equal("deu", SystemData("Configuration", "language"))
+
+                OnDialog(Of NDialog)(
+                    Sub(d)
+                        FindAll(Of NToggleSwitch)(d)(0).Checked = True
+                        Click(d.btnOK)
+                    End Sub)
+                Click(Find(Of Control)(form, "btnSetWindowSize"))
+                Assert.Equal("1", SystemData("PanDA", "fixMaxWindow"))
+
+                OnDialog(Of NDialog)(
+                    Sub(d)
+                        Find(Of ListView)(d, "lvJobList").Items(1).Selected = True
+                        Click(d.btnOK)
+                    End Sub)
+                Click(Find(Of Control)(form, "btn_SelectProgram"))
+                Assert.Equal("2", SystemData("Configuration", "initialSceneGroupNo"))
+
+                ' closing asks about the restart the changes need; OK stores them and restarts
+                Dim asked As String = ""
+                OnDialog(Of NDialog)(
+                    Sub(d)
+                        asked = d.Text
+                        Click(d.btnOK)
+                    End Sub)
+                form.Close()
+                Application.DoEvents()
+                Assert.Equal("Restart", asked)
+                Assert.False(form.Visible)
+                Assert.Contains("language=deu", File.ReadAllText(Path.Combine(root, "SystemData.ini")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SecurityPageSetsTheUserPasswordTypedTwice()
+        InNewDataRoot(
+            Sub(root)
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                Try
+                    ShowPage(form, "Security")
+                    Dim refused As Boolean = False
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            FindAll(Of NToggleSwitch)(d)(0).Checked = True
+                            Dim boxes As List(Of TextBox) = FindAll(Of TextBox)(d)
+                            boxes(0).Text = "secret1"
+                            boxes(1).Text = "secret2"
+                            ' the two differ: the error is shown and the dialog stays
+                            OnDialog(Of NDialog)(Sub(e) Click(e.btnClose), d)
+                            Click(d.btnOK)
+                            refused = d.Visible
+                            boxes(1).Text = "secret1"
+                            Click(d.btnOK)
+                        End Sub)
+                    Click(Find(Of Control)(FindAll(Of FHV7AI_System.SecuritySetting)(form)(0), "btnApply"))
+                    Assert.True(refused)
+                    Assert.Equal("1", SystemData("macro_sy", "SECURITY_SETTING&&"))
+                    Assert.Equal(0, Base.UserLogin("User", "secret1"))
+                Finally
+                    Base.UserLogout()
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LoggingAndCommunicationPagesWriteTheImageLoggingAndTheControllerAddress()
+        InNewDataRoot(
+            Sub(root)
+                PanDA.ChangeSceneGroup(1)
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                Try
+                    ShowPage(form, "Logging")
+                    Find(Of NToggleSwitch)(form, "ToggleSwitch1").Checked = True
+                    Assert.Equal("2", SystemData("Logging", "imageLogging"))
+                    Find(Of RadioButton)(form, "rdoImgCaseNG").Checked = True
+                    Assert.Equal("1", SystemData("Logging", "imageLogging"))
+                    Assert.EndsWith("LOGGING\1\RUN", SystemData("Logging", "imageLoggingDirectory").Replace("/", "\"))
+
+                    ShowPage(form, "Communication")
+
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            Dim fields As List(Of FHV7AI_System.IpAddressControl) = FindAll(Of FHV7AI_System.IpAddressControl)(d)
+                            fields(0).IPAddress = "10.0.0.5"
+                            fields(1).IPAddress = "255.255.255.0"
+                            fields(2).IPAddress = "10.0.0.1"
+                            ' the change needs a restart, which is confirmed
+                            OnDialog(Of NDialog)(Sub(c) Click(c.btnOK), d)
+                            Click(d.btnOK)
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnSetIPAddr"))
+                    Assert.Equal("10.0.0.5", SystemData("TcpNormal", "ipAddress2"))
+                    Assert.Equal("255.255.255.0", SystemData("TcpNormal", "subnetMask2"))
+                    Assert.Equal("10.0.0.1", SystemData("TcpNormal", "defaultGateway2"))
+                Finally
+                    OnDialog(Of NDialog)(Sub(c) Click(c.btnOK))
+                    form.Close()
+                    PanDA.ChangeSceneGroup(0)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DateAndTimePageSetsTheControllerClock()
+        InNewDataRoot(
+            Sub(root)
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                Try
+                    ShowPage(form, "Date and time")
+                    Find(Of DateTimePicker)(form, "dtpDate").Value = New Date(2031, 5, 6)
+                    Click(Find(Of Control)(FindAll(Of FHV7AI_System.DateTimeSetting)(form)(0), "btnApply"))
+                    Dim clock As New Base.SystemTime
+                    Base.GetTime(Base.TimeKind.LocalTime, clock)
+                    Assert.Equal({2031, 5, 6}, {CInt(clock.Year), CInt(clock.Month), CInt(clock.Day)})
+                Finally
+                    Base.SetTime(Base.TimeKind.LocalTime, ToSystemTime(Date.Now))
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
+    Private Shared Function ToSystemTime(ByVal d As Date) As Base.SystemTime
+        Dim t As New Base.SystemTime
+        t.Year = CShort(d.Year) : t.Month = CShort(d.Month) : t.Day = CShort(d.Day)
+        t.Hour = CShort(d.Hour) : t.Minute = CShort(d.Minute) : t.Second = CShort(d.Second)
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub SettingResetDeletesTheStoredDataAndEndsWithTheResetCode()
+        InNewDataRoot(
+            Sub(root)
+                Directory.CreateDirectory(Path.Combine(root, "IMAGES", "1"))
+                PanDA.SaveSystemData()
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                Try
+                    ShowPage(form, "Setting reset")
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            OnDialog(Of NDialog)(Sub(c) Click(c.btnOK), d)
+                            Click(d.btnOK)
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnSystemReset"))
+                    Application.DoEvents()
+                    Assert.Equal(100, Environment.ExitCode)
+                    Assert.False(Directory.Exists(Path.Combine(root, "IMAGES")))
+                Finally
+                    Environment.ExitCode = 0
+                    ' the program closes its own window (the default instance); this one is the test's
+                    form.Close()
+                    Directory.CreateDirectory(root)
+                End Try
+            End Sub)
+    End Sub
+End Class
