@@ -1654,7 +1654,7 @@ Public Class MainWindow
             dispLine2 = MessageManager.GetText("SkipState")
             dispLine3 = MessageManager.GetText("NetDisconnect")
             ' Invoke also works when called on the UI thread, where it runs the delegate at once.
-            updateDataGridView = New dlgUpdateDataGridView(AddressOf UpdateDataGridView)
+            updateDataGridView = New dlgUpdateDataGridView(AddressOf Me.UpdateDataGridView)
             '1ラインの情報を更新する
             Invoke(updateDataGridView, dispLine, dispLine2, dispLine3)
         Next
