@@ -159,6 +159,13 @@ Public Class NButton : Inherits Button
                     Me.Font = _theme.Theme.TitleFont
             End Select
         End If
+        ' Medium1 and Medium2 lie either side of Medium, with or without a theme.
+        Select Case _fontSize
+            Case FontSizeEnum.Medium1
+                Me.Font = ThemeDefault.MultiLanguagesFont(13, FontStyle.Regular)
+            Case FontSizeEnum.Medium2
+                Me.Font = ThemeDefault.MultiLanguagesFont(17, FontStyle.Regular)
+        End Select
     End Sub
 
     Private Sub SetColor()
@@ -219,6 +226,8 @@ Public Class NButton : Inherits Button
         ''' Custom leaves the font untouched, so a Font set directly is kept.
         ''' </summary>
         Custom
+        Medium1
+        Medium2
     End Enum
 
 End Class

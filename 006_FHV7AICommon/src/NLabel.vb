@@ -14,6 +14,8 @@ Public Class NLabel
         Medium
         Large
         Custom
+        Medium1
+        Medium2
     End Enum
 
     Private _theme As ThemeComponent
@@ -112,6 +114,13 @@ Public Class NLabel
                     Font = _theme.Theme.TitleFont
             End Select
         End If
+        ' Medium1 and Medium2 lie either side of Medium, with or without a theme.
+        Select Case _fontSize
+            Case FontSizeEnum.Medium1
+                Font = ThemeDefault.MultiLanguagesFont(13, FontStyle.Regular)
+            Case FontSizeEnum.Medium2
+                Font = ThemeDefault.MultiLanguagesFont(17, FontStyle.Regular)
+        End Select
     End Sub
 
     Private Sub SetColor()
