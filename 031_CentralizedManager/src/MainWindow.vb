@@ -150,7 +150,7 @@ Public Class MainWindow
         Try
             Try
                 'アプリケーションが起動していなければTrue、起動していればFalse
-                hasHandle = objMutex.WaitOne(0, False)
+                hasHandle = objMutex.WaitOne(0, False) AndAlso TakeInstanceLock()
                 '.Netバージョン4.0以降の場合
             Catch ex As System.Threading.AbandonedMutexException
                 ' An abandoned mutex still passes ownership to this thread, so it counts as

@@ -1,0 +1,40 @@
+Imports System.IO
+Imports System.Runtime.InteropServices
+
+' What Main's single-start check needs of the platform and Mono lacks: a named mutex that other
+' processes see (Mono's is the process's own), and AppActivate that finds no window to activate
+' when none has the title (Mono's throws, after the window has closed too).
+Partial Class MainWindow
+
+    <DllImport("libc", EntryPoint:="flock", SetLastError:=True)>
+    Private Shared Function flock(ByVal fd As Integer, ByVal operation As Integer) As Integer
+    End Function
+
+    Private Const LOCK_EX As Integer = 2
+    Private Const LOCK_NB As Integer = 4
+    Private Shared instanceLock As FileStream
+
+    ''' <summary>
+    ''' True when no other process of the program runs: takes a lock on a file in the temp folder,
+    ''' which the system drops when the process ends. Where the platform has no such lock, the
+    ''' named mutex alone decides.
+    ''' </summary>
+    Private Shared Function TakeInstanceLock() As Boolean
+        Try
+            instanceLock = New FileStream(Path.Combine(Path.GetTempPath(), "CentralizedManager.lock"), FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.ReadWrite)
+            Return flock(CInt(instanceLock.SafeFileHandle.DangerousGetHandle()), LOCK_EX Or LOCK_NB) = 0
+        Catch ex As DllNotFoundException
+            Return True
+        Catch ex As EntryPointNotFoundException
+            Return True
+        End Try
+    End Function
+
+    ''' <summary>Activates the window with the title; does nothing when there is none.</summary>
+    Private Shared Sub AppActivate(ByVal title As String)
+        Try
+            Microsoft.VisualBasic.Interaction.AppActivate(title)
+        Catch ex As ArgumentException
+        End Try
+    End Sub
+End Class
