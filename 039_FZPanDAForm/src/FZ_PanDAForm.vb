@@ -448,87 +448,19 @@ Public Class FZ_PanDAForm
 
 #Region "Unit setup"
     ''' <summary>
-    ''' Opens the setting UI of the unit through the processing-item dialog library of the
-    ''' application folder: the unit's own form when it has one, else its setting pages. Returns
-    ''' 0 once the UI has been shown and closed, -1 when it cannot be made. mode is not used.
+    ''' Opens the setting UI of the unit in the unit setting dialog of the processing-item dialog
+    ''' library of the application folder. Returns what the dialog answers, -1 when it cannot be
+    ''' made. mode is not used.
     ''' </summary>
     Public Shared Function SetupUnit(ByVal unitNo As Integer, ByVal mode As Integer) As Integer
         Try
             Dim asm As Assembly = Assembly.LoadFrom(GetCoreRAPath() & "ProcItemDialog.dll")
-            Dim factory As Type = asm.GetType("ProcItemDialog.ProcItemUiFactory", True)
-            Dim call_ = Function(name As String, args As Object()) factory.InvokeMember(name, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, args)
-            Using host As New Form()
-                host.Text = GetUnitTitle(unitNo)
-                host.StartPosition = FormStartPosition.CenterScreen
-                If CBool(call_("IsSupportProcItemOwnForm", New Object() {unitNo})) Then
-                    Dim ownForm As Control = CType(call_("CreateProcItemOwnForm", New Object() {unitNo}), Control)
-                    If ownForm Is Nothing Then Return -1
-                    Dim closer As New DialogCloser(host)
-                    For Each pair As String() In New String()() {New String() {"Ok", "CloseOk"}, New String() {"Cancel", "CloseCancel"}}
-                        Dim ev As EventInfo = ownForm.GetType().GetEvent(pair(0))
-                        ev.AddEventHandler(ownForm, [Delegate].CreateDelegate(ev.EventHandlerType, closer, pair(1)))
-                    Next
-                    host.ClientSize = ownForm.Size
-                    ownForm.Dock = DockStyle.Fill
-                    host.Controls.Add(ownForm)
-                    host.ShowDialog()
-                    Return 0
-                End If
-                If Not CBool(call_("IsSupprtProcItemPage", New Object() {unitNo})) Then Return -1
-                Dim uiInfo As Object = call_("CreateProcItemUiInfo", New Object() {unitNo})
-                Dim tabs As New TabControl()
-                tabs.Dock = DockStyle.Fill
-                Dim pages As New List(Of Object)
-                For i As Integer = 0 To CInt(uiInfo.ChildCount) - 1
-                    Dim page As Object = call_("CreateProcItemSettingPage", New Object() {uiInfo.Child(i), unitNo})
-                    If page Is Nothing Then Continue For
-                    Dim tab As New TabPage(CStr(page.Title))
-                    CType(page, Control).Dock = DockStyle.Fill
-                    tab.Controls.Add(CType(page, Control))
-                    tabs.TabPages.Add(tab)
-                    pages.Add(page)
-                Next
-                If pages.Count = 0 Then Return -1
-                Dim buttons As New FlowLayoutPanel()
-                buttons.Dock = DockStyle.Bottom
-                buttons.FlowDirection = FlowDirection.RightToLeft
-                buttons.AutoSize = True
-                For Each result As DialogResult In New DialogResult() {DialogResult.Cancel, DialogResult.OK}
-                    Dim button As New Button()
-                    button.Text = result.ToString()
-                    button.DialogResult = result
-                    buttons.Controls.Add(button)
-                Next
-                host.Controls.Add(tabs)
-                host.Controls.Add(buttons)
-                host.Size = New Size(800, 600)
-                AddHandler host.FormClosing, Sub(sender, e)
-                                                 For Each page As Object In pages
-                                                     page.DialogResult = host.DialogResult
-                                                     page.ClosingProc(e)
-                                                 Next
-                                             End Sub
-                host.ShowDialog()
-                Return 0
-            End Using
+            Dim dialog As Type = asm.GetType("ProcItemDialog.ProcItemSettingDialog", True)
+            Return CInt(dialog.InvokeMember("SetupUnit", BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {unitNo}))
         Catch ex As Exception
             Return -1
         End Try
     End Function
-
-    ''' <summary>Ends the unit setup dialog when the unit's own form reports Ok or Cancel.</summary>
-    Private Class DialogCloser
-        Private ReadOnly host As Form
-        Public Sub New(ByVal host As Form)
-            Me.host = host
-        End Sub
-        Public Sub CloseOk(ByVal sender As Object, ByVal e As EventArgs)
-            host.DialogResult = DialogResult.OK
-        End Sub
-        Public Sub CloseCancel(ByVal sender As Object, ByVal e As EventArgs)
-            host.DialogResult = DialogResult.Cancel
-        End Sub
-    End Class
 #End Region
 
 End Class
