@@ -75,6 +75,7 @@ Public Class RemoteOperatorTests
             Assert.Equal({"127.0.0.1:1", "127.0.0.2:0"}, Find(Of ComboBox)(main, "cmbIPAddress").Items.Cast(Of String)().ToArray())
             main.Close()
         End Using
+        File.Delete(IniPath)
     End Sub
 
     <Fact>
@@ -147,6 +148,7 @@ Public Class RemoteOperatorTests
             Assert.Equal(640D, Find(Of NumericUpDown)(setting, "numTransSizeX").Value)
             setting.Close()
         End Using
+        File.Delete(IniPath)
     End Sub
 
 End Class
