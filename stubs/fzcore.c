@@ -129,9 +129,32 @@ ini_t *sysdata(void)
     return sys;
 }
 
+/* ErrorLog/output = 1 has the controller write out its error log, into the folder D:\ErrorLog that
+ * the error log program lists. Like every path here that doesn't start at "/", it lies in the data
+ * root ("D:/ErrorLog"), where Mono (MONO_IOMAP) finds it too when the data root is the working
+ * folder. The stand-in meets no controller errors, so the log holds only its header. */
+static int write_error_log(void)
+{
+    time_t now = time(NULL);
+    char name[64], stamp[32];
+    strftime(name, sizeof name, "D:\\ErrorLog\\%Y%m%d%H%M%S.Log", localtime(&now));
+    strftime(stamp, sizeof stamp, "%Y/%m/%d %H:%M:%S", localtime(&now));
+    char *dir = data_file("D:\\ErrorLog", ""), *path = data_file(name, "");
+    mkdirs(dir);
+    FILE *f = fopen(path, "w");
+    free(dir);
+    free(path);
+    if (!f) return FZ_ERROR;
+    fprintf(f, "%s Error log\r\n", stamp);
+    fclose(f);
+    return FZ_OK;
+}
+
 API int SetSystemData2(const char *ident0, const char *ident1, const char *data)
 {
     GUARD;
+    if (ident0 && ident1 && data && strcmp(ident0, "ErrorLog") == 0 && strcmp(ident1, "output") == 0 && atoi(data) == 1)
+        return write_error_log();
     ini_set(sysdata(), ident0 ? ident0 : "", ident1 ? ident1 : "", data);
     return FZ_OK;
 }
@@ -378,7 +401,8 @@ API int GetSystemInfo2(int kind)
     if (uname(&un) == 0) sscanf(un.release, "%d.%d", &major, &minor);
     switch (kind) {
     case 2: return (int)(sysconf(_SC_PHYS_PAGES) / 1024 * sysconf(_SC_PAGESIZE) / 1024); /* SystemMemorySize, MB */
-    case 4: return 0;       /* ControllerModel (DeviceType, PlayAppType, ...): a controller, not -1 (PC) */
+    case 4:                 /* ControllerModel (DeviceType, PlayAppType, ...): a controller, not -1 (PC); */
+        return getenv("FZ_DEVICE_TYPE") ? atoi(getenv("FZ_DEVICE_TYPE")) : 0; /* the setting names another */
     case 5: return 0;       /* CameraType: digital */
     case 6: return 1;       /* OsType: the controller's own, not 0 (a PC) */
     case 20: return major;  /* osMajorVersion */
