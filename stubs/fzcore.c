@@ -68,6 +68,13 @@ char *root_file(const char *name) { return xprintf("%s%s", data_root(), name); }
 char *data_file(const char *name, const char *def)
 {
     if (!name || !*name) return root_file(def);
+    /* The folder pickers' short forms "<RAMDisk>\..." and "<USBDisk>\..." name those folders of
+     * the data root. */
+    if (!strncmp(name, "<RAMDisk>", 9) || !strncmp(name, "<USBDisk>", 9)) {
+        char *full = xprintf("%.7s%s", name + 1, name + 9), *r = data_file(full, def);
+        free(full);
+        return r;
+    }
     char *p = native_path(name);
     if (p[0] == '/') return p;
     char *r = root_file(p);

@@ -181,6 +181,28 @@ Friend Class ReMeasureData
     FZ_PanDAForm.FZ_PanDAForm.TestMeasure(_filename, 0, Nothing)
   End Sub
 
+  ''' <summary>
+  ''' Takes the results of the measurement just made: each unit's data, judged against the limits
+  ''' that flowInfo holds for it, the unit's own judge (its JG datum) and the total judge, NG when a
+  ''' unit is NG. The values also widen flowInfo's minimum and maximum.
+  ''' </summary>
+  Public Sub GetMeasureData(ByVal flowInfo As FlowInfo, ByVal pdInfo As ProcItemDataInfo)
+    _judge = JUDGE_KIND.OK
+    For n As Integer = 0 To flowInfo.UnitCount - 1
+      Dim pd As ProcItemInfo = CType(pdInfo.ProcItemData(flowInfo.UnitItemIdent(n).ToUpper), ProcItemInfo)
+      For m As Integer = 0 To flowInfo.DataCount(n) - 1
+        _Data(n)(m) = ProcItemDataInfo.GetUnitDataN(n, pd.datainfo(m).DataNo)
+        _DataJudge(n)(m) = GetJudge(_Data(n)(m), flowInfo.JudgeLower(n, m), flowInfo.JudgeUpper(n, m))
+        flowInfo.DataMax(n, m) = _Data(n)(m)
+        flowInfo.DataMin(n, m) = _Data(n)(m)
+      Next m
+      _UnitJudge(n) = CType(CInt(ProcItemDataInfo.GetUnitDataD(n, "JG")), JUDGE_KIND)
+      If _UnitJudge(n) = JUDGE_KIND.NG Then
+        _judge = JUDGE_KIND.NG
+      End If
+    Next n
+  End Sub
+
   Public Sub ReMeasure(ByVal imageno As Integer)
     ' Log images have no path, so "LOG_<n>" is recorded as the name.
     _filename = "LOG_" & imageno.ToString

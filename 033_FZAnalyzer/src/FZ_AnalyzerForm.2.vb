@@ -8,7 +8,7 @@ Partial Public Class FZ_AnalyzerForm
 #Region "グローバル変数"
 
     ''' <summary>リメジャーデータインデックス</summary>
-    Default Private Shadows ReadOnly Property RemeasureData(ByVal n As Integer) As ReMeasureData
+    Default Friend Shadows ReadOnly Property RemeasureData(ByVal n As Integer) As ReMeasureData
         Get
             ' An index at or past the end of rmData returns Nothing instead of failing, so callers
             ' must check for Nothing before using the result. When rmData is empty, every index

@@ -49,7 +49,7 @@ Partial Public Class FZ_AnalyzerForm
     ''' If the form closes while a re-measure is running, this goes through the cancel branch of the
     ''' same click handler. That clears continueReMeasure, so the loop stops at its next check.
     ''' </summary>
-    Private Sub FZ_AnalyzerForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FZ_AnalyzerForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         If continueReMeasure Then
             btnReMeasureAll_Click(Nothing, Nothing)
         End If
@@ -68,7 +68,7 @@ Partial Public Class FZ_AnalyzerForm
         End Set
     End Property
 
-    Private Sub FormMain_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FormMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' キーボードフォームを表示した状態によって大きさを設定する
         If Environment.OSVersion.Platform = PlatformID.WinCE Then
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
@@ -100,6 +100,14 @@ Partial Public Class FZ_AnalyzerForm
         RefreshFlowItemList()
 
         ' 描画する矩形設定
+        ' The graph's layout, which nothing else sets: unit or data titles in the 180 px on the
+        ' left, the frame below a 30 px band of ticks, one row a unit, as many rows as fit, and
+        ' the histogram right of the frame (ValueChanged keeps 340 px outside it).
+        itemCharHeight = Me.Font.Height + 6
+        unitMax = (pictGraph.Height - 60) \ itemCharHeight
+        unitDataHeight = 1
+        rectFrame.Location = New Point(180, 30)
+        rectInner.Location = rectFrame.Location
         rectInner.Height = itemCharHeight * unitMax
         rectFrame.Height = rectInner.Height
 

@@ -84,7 +84,7 @@ Partial Public Class FZ_AnalyzerForm
 #End Region
 
 #Region "Draw Paint"
-    Private Sub FormMain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FormMain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ValueChanged()
     End Sub
 

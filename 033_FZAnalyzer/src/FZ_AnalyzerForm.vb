@@ -107,7 +107,7 @@ Partial Public Class FZ_AnalyzerForm
     Private isRemeasureLogging As Boolean
     Private itemCharHeight As Integer  'データ種別フォント高
     Private itemWidth As Integer    '測定項目幅
-    Private magnificationX As Integer  '拡大率X軸
+    Private magnificationX As Integer = 1  '拡大率X軸
     Private magnificationY As Integer  '拡大率Y軸
     Private unitDataHeight As Integer  '単位データ種類数
     Private unitDataWidth As Integer  '単位データ幅
