@@ -110,7 +110,7 @@ Partial Public Class FZ_AnalyzerForm
         ' This rounds the width down to a whole multiple of magnificationX so every data item gets
         ' the same number of pixels. For example, 1003 px at magnification 10 becomes 1000 px,
         ' which shows 100 items.
-        rectInner.Width = rectFrame.Width \ magnificationX * magnificationX
+        rectInner.Width = (rectFrame.Width \ magnificationX) * magnificationX
 
         Try
             ' When fewer items exist than fit in the graph, scrolling is pointless and the offset

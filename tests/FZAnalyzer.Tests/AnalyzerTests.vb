@@ -50,8 +50,9 @@ Public Class AnalyzerTests
         Environment.SetEnvironmentVariable("FZ_DATA_ROOT", root)
     End Sub
 
+    ' The form's control of that name (its WithEvents field).
     Private Function Find(Of T As Control)(name As String) As T
-        Return CType(form.Controls.Find(name, True)(0), T)
+        Return CType(GetType(FZ_Analyzer.FZ_AnalyzerForm).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(form), T)
     End Function
 
     Private Shared Sub Answer(Of T As Form)(answer As Action(Of T))
@@ -67,12 +68,15 @@ Public Class AnalyzerTests
 
     ' What a click on the control does (the form's buttons are 036's ImageButtons).
     Private Sub Click(name As String)
-        Dim button = form.Controls.Find(name, True)(0)
+        Click(Find(Of Control)(name))
+    End Sub
+
+    Private Shared Sub Click(button As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, New Object() {EventArgs.Empty})
     End Sub
 
     Private Function Shown(name As String) As String
-        Return form.Controls.Find(name, True)(0).Text
+        Return Find(Of Control)(name).Text
     End Function
 
     Private Shared Function Texts(parent As Control) As IEnumerable(Of String)
@@ -116,5 +120,122 @@ Public Class AnalyzerTests
         Assert.Equal("0/2", Counts("ListViewUnit", 1))
         Assert.Equal("0/3", Counts("ListViewFlow", 0))
         Assert.Equal("12.0000", Shown("lblValue"))
+    End Sub
+
+    <Fact>
+    Public Sub ASecondClickCancelsTheRemeasureAfterTheImageInHand()
+        Dim disp As New FZ_PanDAForm.MeasureDisp()
+        AddHandler disp.MeasureDisp, Sub()
+                                         If Find(Of Control)("btnReMeasureAll").Text = "Cancel" Then Click("btnReMeasureAll")
+                                     End Sub
+        form = New FZ_Analyzer.FZ_AnalyzerForm()
+        disp.userForm = form
+        form.Show()
+        Find(Of RadioButton)("rdImageFile").Checked = True
+        Dim picker = Find(Of FZ_CustomControl.FolderBrowser)("foldImagePath")
+        picker.FolderName = "<RAMDisk>\imgs"
+        picker.OnValueChanged(EventArgs.Empty)
+        Click("btnReMeasureAll")
+        Assert.Equal(0.0, Find(Of FZ_CustomControl.ValueSetControl)("numDataIndex").MaxValue)
+        Assert.Equal("ok1.ifz", Shown("lblMeasureingFileName"))
+        Assert.Equal("Re-measure all", Shown("btnReMeasureAll"))
+    End Sub
+
+    <Fact>
+    Public Sub TheImageLogIsRemeasuredImageByImage()
+        FZ_FormBase.FZ_FormBase.SetSystemData("Logging", "imageLogging", "1")
+        Try
+            FZ_PanDAForm.FZ_PanDAForm.Measure(FZ_PanDAForm.FZ_PanDAForm.MeasureWait.NoWait)
+            FZ_PanDAForm.FZ_PanDAForm.Measure(FZ_PanDAForm.FZ_PanDAForm.MeasureWait.NoWait)
+        Finally
+            FZ_FormBase.FZ_FormBase.SetSystemData("Logging", "imageLogging", "0")
+        End Try
+        form = New FZ_Analyzer.FZ_AnalyzerForm()
+        form.Show()
+        Find(Of RadioButton)("rdImageFile").Checked = True
+        Find(Of RadioButton)("rdImageLogging").Checked = True
+        Assert.Equal("2", Shown("lblImageCountUC"))
+        Click("btnReMeasureAll")
+        Assert.Equal(1.0, Find(Of FZ_CustomControl.ValueSetControl)("numDataIndex").MaxValue)
+        Assert.Equal("LOG_1", Shown("lblMeasureingFileName"))
+    End Sub
+
+    <Fact>
+    Public Sub AClickInTheZoomedGraphChoosesThatImageAndUnit()
+        RemeasureFolder()
+        Find(Of ComboBox)("cmbMagnification").SelectedIndex = 4
+        Dim graph = Find(Of PictureBox)("pictGraph")
+        Dim row = form.Font.Height + 6
+        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(graph,
+            New Object() {New MouseEventArgs(MouseButtons.Left, 1, 180 + 2 * 10 + 5, 30 + row + 2, 0)})
+        Assert.Equal(2.0, Find(Of FZ_CustomControl.ValueSetControl)("numDataIndex").Value)
+        Assert.Equal("1.Measurement", Find(Of ComboBox)("cmbUnit").Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheChosenImageIsPreviewedPageByPage()
+        Using bmp As New Drawing.Bitmap(8, 8)
+            bmp.Save(Path.Combine(images, "x1.ifz"), Drawing.Imaging.ImageFormat.Png)
+        End Using
+        RemeasureFolder()
+        Assert.Equal("x1.ifz", Shown("lblMeasureingFileName"))
+        Assert.NotNull(Find(Of PictureBox)("PictureBox1").Image)
+        Click("btnImagePageNext")
+        Assert.Equal("1 / 1", Shown("lblImagePageNo"))
+    End Sub
+
+    <Fact>
+    Public Sub AMisjudgedImageMovesToTheOtherFolder()
+        RemeasureFolder()
+        Dim down = Find(Of FZ_CustomControl.ValueSetControl)("numDataIndex").Controls.Find("BtnDown", True)(0)
+        Click(down)
+        Click(down)
+        Assert.Equal("ng1.ifz", Shown("lblMeasureingFileName"))
+        Click("btnSendOK")
+        Assert.True(IO.File.Exists(Path.Combine(images, "OK", "ng1.ifz")))
+        Assert.False(IO.File.Exists(Path.Combine(images, "NG", "ng1.ifz")))
+        Click("btnSendNG")
+        Assert.True(IO.File.Exists(Path.Combine(images, "NG", "ng1.ifz")))
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsAndValuesAreSavedAsCsv()
+        RemeasureFolder()
+        Find(Of ComboBox)("cmbUnit").SelectedIndex = 1
+        Answer(Of FZ_CustomControl.FileExplorer)(Sub(explorer)
+                                                     explorer.SelectedFolder = root
+                                                     explorer.SelectedFile = "values.csv"
+                                                     explorer.DialogResult = DialogResult.OK
+                                                 End Sub)
+        Click("btnCSVSave")
+        Dim lines = IO.File.ReadAllLines(Path.Combine(root, "values.csv"))
+        Assert.Equal("Unit,1.Measurement", lines(3))
+        Assert.Equal("Maximum,5", lines(5))
+        Assert.Equal({"0,5", "1,5", "2,5", "3,5", "4,5", "5,5"}, lines.Skip(12).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SetupOnTheImageTellsWhenTheUnitHasNoSettingWindow()
+        RemeasureFolder()
+        Find(Of ComboBox)("cmbUnit").SelectedIndex = 1
+        Dim message As String = Nothing
+        Answer(Of FZ_CustomControl.MessageDialog)(Sub(dialog)
+                                                      message = String.Join("|", Texts(dialog))
+                                                      dialog.Close()
+                                                  End Sub)
+        Click("btnSetupOnSelectImage")
+        Assert.Contains("The unit setting could not be opened.", message)
+    End Sub
+
+    <Fact>
+    Public Sub WithoutAUnitTheProgramSaysSoAndEnds()
+        Scene(0, False)
+        Dim message As String = Nothing
+        Answer(Of FZ_CustomControl.MessageDialog)(Sub(dialog)
+                                                      message = String.Join("|", Texts(dialog))
+                                                      dialog.Close()
+                                                  End Sub)
+        Assert.Equal(0, FZ_Analyzer.FZ_AnalyzerForm.Main(New String() {}))
+        Assert.Contains("The scene holds no unit to analyze.", message)
     End Sub
 End Class
