@@ -4,14 +4,15 @@
 usage: tools/resx.py <part>/src
 The part's My.Resources images go to <src>/Resources/<its ResourceManager name>.resx.
 For each class that builds a ComponentResourceManager, writes <src>/Resources/<Namespace.Class>.resx
-with every key its code reads through resources.GetObject (Image: a blank 16x16 PNG; Icon: a blank
-16x16 icon; ImageListStreamer: as many blank images as the code names with Images.SetKeyName).
+with every key its code reads through resources.GetObject (Image: a blank 16x16 PNG, a button face a
+plain grey 40x40 one; Icon: a blank 16x16 icon; ImageListStreamer: as many blank images as the code
+names with Images.SetKeyName).
 The project embeds them as "<Namespace.Class>.resources" (see Directory.Build.targets).
 """
 import base64, os, re, struct, sys, zlib
 
-def png(w=16, h=16):
-    raw = b"".join(b"\0" + b"\0\0\0\0" * w for _ in range(h))
+def png(w=16, h=16, rgba=b"\0\0\0\0"):
+    raw = b"".join(b"\0" + rgba * w for _ in range(h))
     chunk = lambda t, d: struct.pack(">I", len(d)) + t + d + struct.pack(">I", zlib.crc32(t + d))
     return (b"\x89PNG\r\n\x1a\n" + chunk(b"IHDR", struct.pack(">IIBBBBB", w, h, 8, 6, 0, 0, 0))
             + chunk(b"IDAT", zlib.compress(raw)) + chunk(b"IEND", b""))
@@ -62,13 +63,19 @@ HEAD = '''<?xml version="1.0" encoding="utf-8"?>
 DRAWING = "System.Drawing, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"
 BYTES = "application/x-microsoft.net.object.bytearray.base64"
 
+FACES = [("ImageEnabledOFF", b"\xd4\xd0\xc8\xff"), ("ButtonImageOFF", b"\xd4\xd0\xc8\xff"),
+         ("ImageEnabledON", b"\xb0\xac\xa4\xff"), ("ButtonImageON", b"\xb0\xac\xa4\xff"),
+         ("ImageDisabled", b"\xe8\xe6\xe2\xff"), ("ButtonImageDisabled", b"\xe8\xe6\xe2\xff")]
+
 def entry(name, kind, count=0):
     if kind == "ImageListStreamer":
         t, m, v = None, "application/x-microsoft.net.object.binary.base64", imagelist(count)
     elif kind == "Icon":
         t, m, v = "System.Drawing.Icon, " + DRAWING, BYTES, ico()
     else:
-        t, m, v = "System.Drawing.Bitmap, " + DRAWING, BYTES, png()
+        # a button's face (off, on, disabled) is a plain grey one, so its caption shows
+        face = next((c for k, c in FACES if name.endswith(k)), None)
+        t, m, v = "System.Drawing.Bitmap, " + DRAWING, BYTES, png(40, 40, face) if face else png()
     attr = f' type="{t}"' if t else ""
     return f'  <data name="{name}"{attr} mimetype="{m}"><value>{base64.b64encode(v).decode()}</value></data>\n'
 
