@@ -9,9 +9,9 @@ Imports CentralizedManager
 ''' tests start on this machine (pyftpdlib, serving the data root).
 ''' </summary>
 Public Class CentralizedManagerTests
-    Implements IDisposable
+    Implements IDisposable, IClassFixture(Of FtpServer)
 
-    Private Shared ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "cm-tests-" & Process.GetCurrentProcess().Id.ToString())
+    Friend Shared ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "cm-tests-" & Process.GetCurrentProcess().Id.ToString())
 
     Private Shared ReadOnly Property IniPath As String
         Get
@@ -20,9 +20,10 @@ Public Class CentralizedManagerTests
     End Property
 
     Private ReadOnly oldRoot As String = Environment.GetEnvironmentVariable("FZ_DATA_ROOT")
+    Private ReadOnly ftp As FtpServer
 
-    Public Sub New()
-        Directory.CreateDirectory(Path.Combine(Root, "RAMDisk"))
+    Public Sub New(ByVal ftp As FtpServer)
+        Me.ftp = ftp
         Environment.SetEnvironmentVariable("FZ_DATA_ROOT", Root)
     End Sub
 
@@ -111,26 +112,6 @@ Public Class CentralizedManagerTests
         Return list.Cast(Of String)().ToArray()
     End Function
 
-    ''' <summary>An FTP server on this machine, serving the data root as the units' file area.</summary>
-    Private Shared Function StartFtp() As Process
-        Dim psi As New ProcessStartInfo("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p 21 -w -d """ & Root & """")
-        psi.UseShellExecute = False
-        psi.RedirectStandardError = True
-        Dim server As Process = Process.Start(psi)
-        server.BeginErrorReadLine()
-        WaitFor(Function()
-                    Try
-                        Using client As New Net.Sockets.TcpClient("127.0.0.1", 21)
-                            Return True
-                        End Using
-                    Catch ex As Net.Sockets.SocketException
-                        Return server.HasExited
-                    End Try
-                End Function)
-        Assert.False(server.HasExited, "the FTP server (python3-pyftpdlib) did not start")
-        Return server
-    End Function
-
     ' ---- the jobs ----
 
     <Fact>
@@ -186,8 +167,7 @@ Public Class CentralizedManagerTests
     Public Sub BackupFetchesEachCheckedUnitsSystemSettingsIntoTheFolder()
         Dim folder As String = Path.Combine(Root, "backup")
         Directory.CreateDirectory(folder)
-        Dim server As Process = StartFtp()
-        Try
+        Assert.True(ftp.Running, "the FTP server (python3-pyftpdlib) is not running on port 21")
             Using window As MainWindow = Open("127.0.0.1:0", "127.0.0.2:0")
                 Rows(window)(0).Cells("checkBox").Value = True
                 Find(Of TabControl)(window, "TabRunAct").SelectedIndex = 2
@@ -198,9 +178,6 @@ Public Class CentralizedManagerTests
                 Assert.Equal("Backup done", Cell(window, 0, "Result"))
                 Assert.Equal("-", Cell(window, 1, "Result"))
             End Using
-        Finally
-            server.Kill()
-        End Try
         Dim expected As String = Path.Combine(Root, "expected.ini")
         Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.SaveSystemData(expected))
         Assert.Equal(File.ReadAllText(expected), File.ReadAllText(Path.Combine(folder, "127.0.0.1_Line0_SysSet.ini")))
@@ -211,9 +188,8 @@ Public Class CentralizedManagerTests
     Public Sub ReflectSkipsAUnitThatFailsAndLoadsTheVariablesIntoTheOther()
         Dim csv As String = Path.Combine(Root, "vars.csv")
         File.WriteAllLines(csv, {"CMTEST,0,reflected,42"})
-        Dim server As Process = StartFtp()
+        Assert.True(ftp.Running, "the FTP server (python3-pyftpdlib) is not running on port 21")
         Dim asked As Integer = 0
-        Try
             Using window As MainWindow = Open("127.0.0.9:0", "127.0.0.1:0")
                 Click(Find(Of Button)(window, "btnAllOn"))
                 Find(Of ComboBox)(window, "ReftgtMode").SelectedIndex = 0
@@ -234,9 +210,6 @@ Public Class CentralizedManagerTests
                 Assert.Equal("Error", Cell(window, 0, "Result"))
                 Assert.Equal("Done", Cell(window, 1, "Result"))
             End Using
-        Finally
-            server.Kill()
-        End Try
         Dim value As String = ""
         Assert.Equal(0, VariableManager.Variable.GetValue("SY.CMTEST", value))
         Assert.Equal("42", value)
@@ -277,5 +250,38 @@ Public Class CentralizedManagerTests
             owner.Join()
         End Try
         Assert.Equal("CentralizedManager", caption)
+    End Sub
+End Class
+
+''' <summary>An FTP server on this machine for the tests of the class, serving the data root as the units' file area.</summary>
+Public Class FtpServer
+    Implements IDisposable
+
+    Private ReadOnly server As Process
+    Public ReadOnly Running As Boolean
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(CentralizedManagerTests.Root, "RAMDisk"))
+        Dim psi As New ProcessStartInfo("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p 21 -w -d """ & CentralizedManagerTests.Root & """")
+        psi.UseShellExecute = False
+        psi.RedirectStandardError = True
+        server = Process.Start(psi)
+        server.BeginErrorReadLine()
+        For i As Integer = 1 To 100
+            Try
+                Using client As New Net.Sockets.TcpClient("127.0.0.1", 21)
+                End Using
+                Running = Not server.HasExited
+                Exit For
+            Catch ex As Net.Sockets.SocketException
+                If server.HasExited Then Exit For
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not server.HasExited Then server.Kill()
+        server.WaitForExit()
     End Sub
 End Class
