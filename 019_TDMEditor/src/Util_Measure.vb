@@ -21,11 +21,11 @@ Friend Class CameraMeasureControl : Implements IMeasureControl
 
     End Sub
 
-    Public Function PopNextMeasure() As FZ_CustomControl.IMeasure Implements IMeasureControl.PopNextMeasure
+    Public Function PopNextMeasure() As IMeasure Implements IMeasureControl.PopNextMeasure
         Return New CameraMeasure
     End Function
 
-    Public Function PopPrevious() As FZ_CustomControl.IMeasure Implements IMeasureControl.PopPrevious
+    Public Function PopPrevious() As IMeasure Implements IMeasureControl.PopPrevious
         Return New CameraMeasure
     End Function
 
