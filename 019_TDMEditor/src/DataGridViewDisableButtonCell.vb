@@ -48,11 +48,11 @@ Public Class DataGridViewDisableButtonCell
         End If
 
         Dim buttonArea As Rectangle = cellBounds
-        Dim borderWidths As Rectangle = BorderWidths(advancedBorderStyle)
-        buttonArea.X += borderWidths.X
-        buttonArea.Y += borderWidths.Y
-        buttonArea.Height -= borderWidths.Height
-        buttonArea.Width -= borderWidths.Width
+        Dim widths As Rectangle = BorderWidths(advancedBorderStyle)
+        buttonArea.X += widths.X
+        buttonArea.Y += widths.Y
+        buttonArea.Height -= widths.Height
+        buttonArea.Width -= widths.Width
         ButtonRenderer.DrawButton(graphics, buttonArea, PushButtonState.Disabled)
         If TypeOf formattedValue Is String Then
             TextRenderer.DrawText(graphics, CStr(formattedValue), DataGridView.Font, buttonArea, SystemColors.GrayText)
