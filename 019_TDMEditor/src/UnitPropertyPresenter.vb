@@ -132,9 +132,10 @@ Public Class UnitPropertyPresenter
     Private Sub EndEdit(ByVal result As DialogResult)
         m_isEditing = False
         m_model.NotifyUnitDataChanged()
-        ' A modal list ends with its DialogResult; its own close button stays refused.
+        ' Hiding ends the modal list also where the close that DialogResult starts counts as the
+        ' user's (which the list refuses).
         m_view.DialogResult = result
-        If Not m_view.Modal Then m_view.Hide()
+        m_view.Hide()
     End Sub
 #End Region
 

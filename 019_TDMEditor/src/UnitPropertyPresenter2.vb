@@ -298,7 +298,7 @@ Public Class UnitPropertyPresenter2
         m_ending = True
         m_model.NotifyUnitDataChanged()
         m_view.DialogResult = result
-        If Not m_view.Modal Then m_view.Hide()
+        m_view.Hide()
     End Sub
 
     ''' <summary>The window has no close button: only OK and Cancel end it.</summary>
