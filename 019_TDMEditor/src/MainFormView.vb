@@ -93,7 +93,7 @@ Public Class MainFormView
 
         Me.stripState.Items.Add(Me.lblState)
 
-        Me.ClientSize = New Size(760, 600)
+        Me.ClientSize = New Size(1000, 680)
         Me.Controls.Add(Me.flowDiagram)
         Me.Controls.Add(Me.dgvVariables)
         Me.Controls.Add(Me.pnlTitle)

@@ -15,6 +15,7 @@ Public Class UnitPropertyPresenter
     Private m_unit As VariableManager.Unit
     Private m_original As VariableManager.Unit
     Private m_isEditing As Boolean = False
+    Private m_ending As Boolean = False
     Private m_selectedParam As VariableManager.UnitParam = Nothing
     Private m_showVariable As Boolean = True
     Private m_showReadOnly As Boolean = False
@@ -33,6 +34,7 @@ Public Class UnitPropertyPresenter
         BuildRows()
         m_view = New UnitPropertyView()
         SetView(m_view)
+        AddHandler m_view.FormClosing, AddressOf View_FormClosing
         m_isEditing = True
         UpdateView(RefreshType.ToolMenu Or RefreshType.AssignTable Or RefreshType.UnitParamArea)
     End Sub
@@ -132,10 +134,16 @@ Public Class UnitPropertyPresenter
     Private Sub EndEdit(ByVal result As DialogResult)
         m_isEditing = False
         m_model.NotifyUnitDataChanged()
-        ' Hiding ends the modal list also where the close that DialogResult starts counts as the
-        ' user's (which the list refuses).
+        m_ending = True
         m_view.DialogResult = result
-        m_view.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' The list refuses the user's close; the close that OK and Cancel start goes through (also
+    ''' where the runtime counts it as the user's).
+    ''' </summary>
+    Private Sub View_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        If m_ending Then e.Cancel = False
     End Sub
 #End Region
 

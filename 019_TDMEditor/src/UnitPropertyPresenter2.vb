@@ -298,12 +298,14 @@ Public Class UnitPropertyPresenter2
         m_ending = True
         m_model.NotifyUnitDataChanged()
         m_view.DialogResult = result
-        m_view.Hide()
     End Sub
 
-    ''' <summary>The window has no close button: only OK and Cancel end it.</summary>
+    ''' <summary>
+    ''' The window has no close button: only OK and Cancel end it (their close goes through also
+    ''' where the runtime counts it as the user's).
+    ''' </summary>
     Private Sub View_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
-        If Not m_ending AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
+        e.Cancel = Not m_ending AndAlso e.CloseReason = CloseReason.UserClosing
     End Sub
 #End Region
 

@@ -665,7 +665,7 @@ namespace FZ_CustomControl
             ArrayList SoftName = new ArrayList();
             ArrayList ImageName = new ArrayList();
 
-            defPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\dummy.bmp";
+            defPngPath = System.IO.Path.Combine(FZ_FormBase.FZ_FormBase.GetCoreRAPath(), "Icon", "dummy.bmp");
             imglist.Images.Add(new Bitmap(defPngPath));
             imglist_NG.Images.Add(new Bitmap(defPngPath));
 
@@ -762,7 +762,7 @@ namespace FZ_CustomControl
                     string defunit = (string)SoftName[i];
                     OkPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\OK\\" + name + ".png";
                     NgPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\NG\\" + name + ".png";
-                    defPngPath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "Icon\\dummy.bmp";
+                    defPngPath = System.IO.Path.Combine(FZ_FormBase.FZ_FormBase.GetCoreRAPath(), "Icon", "dummy.bmp");
 
 
 
