@@ -159,7 +159,7 @@ Public Class ProcItemSettingPage
     ''' </summary>
     Public Function SetOperationDisabled(ByVal state As Integer) As Integer
         Dim ret As Integer = -1
-        Dim ctrl As Control
+        Dim ctrl As System.Windows.Forms.Control
         Dim method As System.Reflection.MethodInfo
         Dim args() As Object
 

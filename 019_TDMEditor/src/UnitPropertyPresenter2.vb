@@ -46,6 +46,13 @@ Public Class UnitPropertyPresenter2
         End If
         SetView(m_view)
         AddHandler m_view.FormClosing, AddressOf View_FormClosing
+        If TypeOf m_view Is UnitPropertyView2 AndAlso m_pages.Count = 0 Then
+            ' No page of the item could be made: told as for an own form that cannot be made.
+            VariableManager.MessageDialog.ShowMessageDialog(Nothing, MessageMgr.GetText("ErrorTitle"), MessageMgr.GetText("ErrorTitle"), _
+                                                            MessageBoxButtons.OK, MessageBoxIcon.Error)
+            m_ending = True
+            Return
+        End If
         UpdateView(AppFrameLib.ViewUpdateType.ViewInit Or AppFrameLib.ViewUpdateType.ViewUpdate Or AppFrameLib.ViewUpdateType.ValueUpdate)
     End Sub
 
