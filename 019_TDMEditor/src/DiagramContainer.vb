@@ -345,8 +345,8 @@ Public Class DiagramContainer
 
     Private Sub DrawConnections(ByVal g As Graphics)
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+        ' The links of a folded block's units are drawn from (or to) the block's tile.
         For Each item As Item In m_items
-            If Not IsShown(item) Then Continue For
             For Each link As DiagramConnection In item.DiagramParts.Connection
                 Dim fromParts As DiagramParts = ShownParts(link.From)
                 Dim toParts As DiagramParts = ShownParts(link.To)

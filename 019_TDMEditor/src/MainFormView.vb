@@ -18,6 +18,10 @@ Public Class MainFormView
     Friend WithEvents pnlTitle As Panel
     Friend WithEvents lblTitle As Label
     Friend WithEvents flowDiagram As UnitFlowDiagram
+    Friend WithEvents splitMain As SplitContainer
+    Friend WithEvents titleUnits As PopupPanelTitle
+    Friend WithEvents unitList As UnitFlowEx
+    Friend WithEvents btnUnitList As ToolStripButton
     Friend WithEvents dgvVariables As SafeDataGridView
     Friend WithEvents cmenuUnit As ContextMenuStrip
     Friend WithEvents cmenuUnitProperty As ToolStripMenuItem
@@ -43,6 +47,10 @@ Public Class MainFormView
         Me.pnlTitle = New Panel()
         Me.lblTitle = New Label()
         Me.flowDiagram = New UnitFlowDiagram()
+        Me.splitMain = New SplitContainer()
+        Me.titleUnits = New PopupPanelTitle()
+        Me.unitList = New UnitFlowEx()
+        Me.btnUnitList = New ToolStripButton(MessageMgr.GetText("MenuUnitList"), My.Resources.window)
         Me.dgvVariables = New SafeDataGridView()
         Me.cmenuUnit = New ContextMenuStrip()
         Me.cmenuUnitProperty = New ToolStripMenuItem(MessageMgr.GetText("MenuUnitProperty"))
@@ -52,7 +60,7 @@ Public Class MainFormView
         Me.lblState = New ToolStripStatusLabel()
         Me.SuspendLayout()
 
-        For Each button As ToolStripButton In New ToolStripButton() {btnUnitProperty, btnUnitSetting, btnTestMeasure, btnUnitMeasure, btnCleanup, btnRefresh, btnSave}
+        For Each button As ToolStripButton In New ToolStripButton() {btnUnitProperty, btnUnitSetting, btnTestMeasure, btnUnitMeasure, btnCleanup, btnRefresh, btnUnitList, btnSave}
             button.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
             button.TextImageRelation = TextImageRelation.ImageBeforeText
         Next
@@ -60,7 +68,7 @@ Public Class MainFormView
         Me.toolMain.ImageScalingSize = New Size(16, 16)
         Me.toolMain.Items.AddRange(New ToolStripItem() {btnUnitProperty, btnUnitSetting, New ToolStripSeparator(), _
                                                         btnTestMeasure, btnUnitMeasure, New ToolStripSeparator(), _
-                                                        btnCleanup, btnRefresh, New ToolStripSeparator(), btnSave, txtFilePath})
+                                                        btnCleanup, btnRefresh, btnUnitList, New ToolStripSeparator(), btnSave, txtFilePath})
 
         Me.lblTitle.Dock = DockStyle.Fill
         Me.lblTitle.TextAlign = ContentAlignment.MiddleLeft
@@ -70,6 +78,17 @@ Public Class MainFormView
         Me.pnlTitle.Padding = New Padding(6, 0, 0, 0)
         Me.pnlTitle.Controls.Add(Me.lblTitle)
 
+        ' The units as a list (with a measure button at the selected one) beside the diagram.
+        Me.btnUnitList.CheckOnClick = True
+        Me.btnUnitList.Checked = True
+        Me.titleUnits.Dock = DockStyle.Top
+        Me.titleUnits.Title = MessageMgr.GetText("MenuUnitList")
+        Me.unitList.Dock = DockStyle.Fill
+        Me.splitMain.Dock = DockStyle.Fill
+        Me.splitMain.FixedPanel = FixedPanel.Panel1
+        Me.splitMain.Panel1.Controls.Add(Me.unitList)
+        Me.splitMain.Panel1.Controls.Add(Me.titleUnits)
+        Me.splitMain.Panel2.Controls.Add(Me.flowDiagram)
         Me.flowDiagram.Dock = DockStyle.Fill
         Me.flowDiagram.AutoScroll = True
         Me.flowDiagram.BackColor = Color.White
@@ -94,7 +113,7 @@ Public Class MainFormView
         Me.stripState.Items.Add(Me.lblState)
 
         Me.ClientSize = New Size(1000, 680)
-        Me.Controls.Add(Me.flowDiagram)
+        Me.Controls.Add(Me.splitMain)
         Me.Controls.Add(Me.dgvVariables)
         Me.Controls.Add(Me.pnlTitle)
         Me.Controls.Add(Me.toolMain)
@@ -103,6 +122,7 @@ Public Class MainFormView
         Me.StartPosition = FormStartPosition.CenterScreen
         Me.ResumeLayout(False)
         Me.PerformLayout()
+        Me.splitMain.SplitterDistance = 220
     End Sub
 
     Private ReadOnly Property Presenter() As MainFormPresenter
@@ -146,10 +166,10 @@ Public Class MainFormView
         Me.cmenuUnitSetting.Enabled = Me.btnUnitSetting.Enabled
         Me.btnUnitMeasure.Enabled = Presenter.CanShowUnitProperty
         Me.cmenuUnitMeasure.Enabled = Me.btnUnitMeasure.Enabled
-        For Each item As ToolStripItem In New ToolStripItem() {btnUnitProperty, btnUnitSetting, btnTestMeasure, btnUnitMeasure, btnCleanup, btnRefresh}
+        For Each item As ToolStripItem In New ToolStripItem() {btnUnitProperty, btnUnitSetting, btnTestMeasure, btnUnitMeasure, btnCleanup, btnRefresh, btnUnitList}
             item.Visible = Not isBase
         Next
-        Me.flowDiagram.Visible = Not isBase
+        Me.splitMain.Visible = Not isBase
         Me.dgvVariables.Visible = isBase
 
         If unitNo >= 0 Then
@@ -234,6 +254,25 @@ Public Class MainFormView
     Private Sub btnRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRefresh.Click
         If Me.IsSuspend Then Exit Sub
         Presenter.RefreshFlow()
+    End Sub
+
+    Private Sub unitList_SelectedItemChange(ByVal item As FZ_CustomControl.UnitFlowItem) Handles unitList.SelectedItemChange
+        If Me.IsSuspend OrElse item Is Nothing Then Exit Sub
+        Presenter.SelectUnit(item.UnitNo)
+    End Sub
+
+    Private Sub unitList_UnitMeasureClick(ByVal sender As Object, ByVal e As UnitMeasureEventArgs) Handles unitList.UnitMeasureClick
+        If Me.IsSuspend OrElse e.UnitNo < 0 Then Exit Sub
+        Presenter.SelectUnit(e.UnitNo)
+        Presenter.UnitMeasure()
+    End Sub
+
+    Private Sub titleUnits_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles titleUnits.ButtonClick
+        Me.btnUnitList.Checked = False
+    End Sub
+
+    Private Sub btnUnitList_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles btnUnitList.CheckedChanged
+        Me.splitMain.Panel1Collapsed = Not Me.btnUnitList.Checked
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
