@@ -22,12 +22,15 @@ Public Class UnitPropertyPresenter2
     Private m_operationDisable As Integer = 0
     Private m_links As New Dictionary(Of String, String)
     Private m_ending As Boolean = False
+    Private m_keptData As New List(Of String)
+    Private m_keptFigures As New Dictionary(Of Integer, Integer())
 
     ''' <summary>The settings of the unit: its own form when its item has one, else its pages.</summary>
     Public Sub New(ByVal model As Model, ByVal unitNo As Integer, ByVal mode As Program.Mode)
         MyBase.New(model)
         m_unitNo = unitNo
         m_mode = mode
+        KeepUnit()
         If ProcItemUiFactory.IsSupportProcItemOwnForm(unitNo) Then
             m_view = New ProcItemSettingFormView()
         Else
@@ -53,6 +56,14 @@ Public Class UnitPropertyPresenter2
             m_ending = True
             Return
         End If
+        AddHandler m_view.Load, AddressOf View_Load
+    End Sub
+
+    ''' <summary>
+    ''' The pages (or the own form) are put in the window as it opens: a page's form made before
+    ''' the modal window opens would count as another window, which the modal window disables.
+    ''' </summary>
+    Private Sub View_Load(ByVal sender As Object, ByVal e As EventArgs)
         UpdateView(AppFrameLib.ViewUpdateType.ViewInit Or AppFrameLib.ViewUpdateType.ViewUpdate Or AppFrameLib.ViewUpdateType.ValueUpdate)
     End Sub
 
@@ -294,25 +305,57 @@ Public Class UnitPropertyPresenter2
     End Sub
 
     Private Sub EndEdit(ByVal result As DialogResult)
-        ' The pages are told the result and may keep the window open (e.Cancel).
-        Dim e As New System.ComponentModel.CancelEventArgs()
-        For Each page As ProcItemSettingPage In m_pages
-            page.DialogResult = result
-            page.ClosingProc(e)
-            If e.Cancel Then Return
-        Next
-        s_sizes(FZ_FormBase.FZ_FormBase.GetUnitItemIdent(m_unitNo)) = m_view.Size
         m_ending = True
-        m_model.NotifyUnitDataChanged()
         m_view.DialogResult = result
     End Sub
 
     ''' <summary>
-    ''' The window has no close button: only OK and Cancel end it (their close goes through also
-    ''' where the runtime counts it as the user's).
+    ''' The window has no close button: only OK and Cancel end it. Closing, the pages are told the
+    ''' result (ClosingProc) and may keep the window open.
     ''' </summary>
     Private Sub View_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
-        e.Cancel = Not m_ending AndAlso e.CloseReason = CloseReason.UserClosing
+        If Not m_ending Then
+            e.Cancel = (e.CloseReason = CloseReason.UserClosing)
+            Return
+        End If
+        e.Cancel = False
+        For Each page As ProcItemSettingPage In m_pages
+            page.DialogResult = m_view.DialogResult
+            page.ClosingProc(e)
+        Next
+        If e.Cancel Then
+            m_ending = False
+            Return
+        End If
+        s_sizes(FZ_FormBase.FZ_FormBase.GetUnitItemIdent(m_unitNo)) = m_view.Size
+        If m_view.DialogResult <> DialogResult.OK Then RestoreUnit()
+        m_model.NotifyUnitDataChanged()
+    End Sub
+
+    ''' <summary>Keeps the unit's data (by number) and figures as the settings open.</summary>
+    Private Sub KeepUnit()
+        Dim count As Integer = FZ_FormBase.FZ_FormBase.GetUnitInfo(m_unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.SetupDataSize)
+        For dataNo As Integer = 0 To count - 1
+            Dim value As String = ""
+            FZ_FormBase.FZ_FormBase.GetUnitData(m_unitNo, dataNo, value)
+            m_keptData.Add(value)
+        Next
+        count = FZ_FormBase.FZ_FormBase.GetUnitInfo(m_unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.FigureDataCount)
+        For figureNo As Integer = 0 To count - 1
+            Dim kind As Integer
+            Dim figure() As Integer = Nothing
+            If FZ_FormBase.FZ_FormBase.GetUnitFigure(m_unitNo, figureNo, kind, figure) = 0 AndAlso figure IsNot Nothing Then m_keptFigures(figureNo) = figure
+        Next
+    End Sub
+
+    ''' <summary>Cancel: the unit's data and figures go back to what they were.</summary>
+    Private Sub RestoreUnit()
+        For dataNo As Integer = 0 To m_keptData.Count - 1
+            FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, dataNo, m_keptData(dataNo))
+        Next
+        For Each figure As KeyValuePair(Of Integer, Integer()) In m_keptFigures
+            FZ_FormBase.FZ_FormBase.SetUnitFigure(m_unitNo, figure.Key, figure.Value)
+        Next
     End Sub
 #End Region
 
