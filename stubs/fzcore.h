@@ -22,6 +22,9 @@ enum { FZ_OK = 0, FZ_NOTFOUND = 1, FZ_ERROR = -1 };
 
 /* Hands a UTF-8 string to a two-step getter (_..._0): malloc'd UTF-16, freed by _..._1. */
 int give_u16(const char *s, void **commData);
+/* fzscenemacro.c: the macro editor's keyed scene data and the "direct" scene macro command. */
+char *scene_macro_get(ini_t *model, const char *sec, const char *ident);
+int scene_macro_set(ini_t *model, const char *sec, const char *ident, const char *data, int *result);
 
 /* State held in memory, loaded from the data root on first use. */
 ini_t *sysdata(void);

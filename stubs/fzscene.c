@@ -118,7 +118,8 @@ API int SetSceneData2(int sceneNo, const char *ident, const char *data)
 {
     GUARD;
     char *sec = scene_sec(sceneNo);
-    int ok = ini_has_section(model(), sec);
+    int ok = ini_has_section(model(), sec), r;
+    if (ok && scene_macro_set(model(), sec, ident, data, &r)) { free(sec); return r; }
     if (ok) ini_set(model(), sec, ident ? ident : "", data);
     free(sec);
     return ok ? FZ_OK : FZ_NOTFOUND;
@@ -127,8 +128,9 @@ API int SetSceneData2(int sceneNo, const char *ident, const char *data)
 API int _GetSceneData2_0(int sceneNo, const char *ident, void **commData)
 {
     GUARD;
-    char *sec = scene_sec(sceneNo);
-    int r = give_u16(ini_get(model(), sec, ident), commData);
+    char *sec = scene_sec(sceneNo), *list = scene_macro_get(model(), sec, ident);
+    int r = give_u16(list ? list : ini_get(model(), sec, ident), commData);
+    free(list);
     free(sec);
     return r;
 }

@@ -5,7 +5,9 @@
  * the XTest extension; GetSystemMetrics answers from the X screen. */
 #define _GNU_SOURCE
 #include "fzcommon.h"
+#include <dlfcn.h>
 #include <stdint.h>
+#include <stdlib.h>
 #include <string.h>
 
 typedef struct { int left, top, right, bottom; } rect;
@@ -42,12 +44,39 @@ API int64_t GetScrollInfo(int64_t hWnd, int64_t bar, void *info) { (void)hWnd; (
 API int64_t SetScrollInfo(int64_t hWnd, int64_t bar, void *info, int redraw) { (void)hWnd; (void)bar; (void)info; (void)redraw; return 0; }
 API int BeginPaint(intptr_t hWnd, void *paint) { (void)hWnd; (void)paint; return 0; }
 API int EndPaint(intptr_t hWnd, void *paint) { (void)hWnd; (void)paint; return 1; }
-API int FillRect(intptr_t hdc, const rect *r, intptr_t brush) { (void)hdc; (void)r; (void)brush; return 1; }
-
-/* Nothing is drawn; with DT_CALCRECT the rectangle is fitted to the text (8 x 16 per character). */
-API int DrawText(intptr_t hdc, const char *text, int count, rect *r, unsigned int format)
+/* Drawing is gdi32's (the stand-in beside this one): FillRect and DrawText draw through it. */
+static void *gdi(const char *name)
 {
-    (void)hdc;
+    static void *lib;
+    if (!lib) { char *f = xprintf("%slibgdi32.so", app_dir()); lib = dlopen(f, RTLD_NOW); free(f); }
+    return lib ? dlsym(lib, name) : NULL;
+}
+
+API int FillRect(intptr_t hdc, const rect *r, intptr_t brush)
+{
+    int (*fill)(int, const rect *, int) = (int (*)(int, const rect *, int))gdi("gdi_fill");
+    if (fill) fill((int)hdc, r, (int)brush);
+    return 1;
+}
+
+/* Through gdi32; without a font there, nothing is drawn and with DT_CALCRECT the rectangle is
+ * fitted to the text (8 x 16 per character). */
+/* Mono copies a Declare's ByVal String back from its UTF-8 buffer, as many bytes as the string
+ * had characters: the buffer's text is made ASCII ('?' for the others) so that this is whole. */
+static void ascii_copy_back(char *text)
+{
+    char *out = text;
+    for (const char *c = text; *c; c++)
+        if ((*c & 0xC0) != 0x80) *out++ = (*c & 0x80) ? '?' : *c;
+    while (out < text + strlen(text)) *out++ = '?';
+}
+
+API int DrawText(intptr_t hdc, char *text, int count, rect *r, unsigned int format)
+{
+    int (*draw)(int, const char *, int, rect *, unsigned) = (int (*)(int, const char *, int, rect *, unsigned))gdi("gdi_text");
+    int drawn = draw ? draw((int)hdc, text, count, r, format) : -1;
+    if (text) ascii_copy_back(text);
+    if (drawn >= 0) return drawn;
     int lines = 1, width = 0, longest = 0;
     for (const char *c = text ? text : ""; *c && count != 0; c++, count--) {
         if (*c == '\n') { lines++; width = 0; continue; }

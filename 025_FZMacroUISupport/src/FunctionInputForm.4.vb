@@ -154,7 +154,7 @@ Partial Public Class FunctionInputForm
         btnShowKeyBord.ImageEnabledON = My.Resources.Disabled
         'テンプレートモードでは、ユニットの設定を優先する
         'テンプレートモードではユニットへ設定を書き戻す必要がある
-        DataIdent_scn = "editabledata:" & _unitNo.ToString
+        DataIdent_scn = "editableData:" & _unitNo.ToString
         DataIdent_unt = "editabledata"
         FZ_FormBase.FZ_FormBase.GetSceneData(DataIdent_scn, settings)
         FZ_FormBase.FZ_FormBase.GetUnitData(UnitNo, DataIdent_unt, setEditData)

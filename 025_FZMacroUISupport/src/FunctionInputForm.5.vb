@@ -5,9 +5,6 @@ Imports System.Text.RegularExpressions
 Partial Public Class FunctionInputForm
     Inherits FZ_PanDAForm.FZ_PanDAForm
 
-    Private Const VK_ENTER As Integer = &HD               'Enterキー
-    Private Const VK_DEL As Integer = &H2E                'Delキー
-    Private Const VK_SPACE As Integer = &H20              'Spaceキー
 
     '参照値によって生成される行情報
 

@@ -20,7 +20,7 @@ Partial Public Class FunctionInputForm
         setEditableStateForm = New SetEditableState(Me, _unitNo, tmpEditableState)
         ' The identifiers are set before the dialog opens, so they change even when the user
         ' cancels.
-        DataIdent_scn = "editabledata:" & _unitNo.ToString
+        DataIdent_scn = "editableData:" & _unitNo.ToString
         DataIdent_unt = "editabledata"
 
         setEditableStateForm.ShowDialog()
@@ -143,7 +143,7 @@ Partial Public Class FunctionInputForm
                 Select Case _type
                     Case "0"
                         Try
-                            GetUnitData(ident0, ident1, ret)
+                            GetUnitData(CInt(ident0), ident1, ret)
                         Catch
                         End Try
                     Case "1"

@@ -97,6 +97,27 @@ Public Class RichTextEditor
     Private FontSizeChangeFlg As Boolean
 #End Region
 
+    ''' <summary>
+    ''' Creates the editor's brushes, pen, lists and menu, with the defaults its properties name
+    ''' (tab width 4, row header 30, ruler 10); the designer sets the colours and ruler marks.
+    ''' </summary>
+    Public Sub New()
+        m_backBrush = New SolidBrush(MyBase.BackColor)
+        m_RowHeaderBackBrush = New SolidBrush(Color.Gray)
+        m_RulerBackBrush = New SolidBrush(Color.Gray)
+        m_RulerForePen = New Pen(Color.Black)
+        m_RulerLineHeight = New Integer() {10}
+        m_highLightInfo = New List(Of HightLight)
+        m_codeCharInfo = New List(Of HightLight)
+        m_guideList = New List(Of GuideItem)
+        m_GuideInfos = New List(Of GuideInfo)
+        m_IntellisenseMenu = New ContextMenu
+        m_tabWidth = 4
+        m_RowHeaderWidth = 30
+        m_RulerHeight = 10
+        MyBase.Multiline = True
+    End Sub
+
 #Region "追加フィールド定数"
 
     ''' <summary>１行の最大文字列数、これを超えると次の行必要</summary>
@@ -471,14 +492,15 @@ Public Class RichTextEditor
         ' limit, so the result is never empty.
         lineCount = str.Length \ MAX_CHAR_IN_LINE
         If (str.Length Mod MAX_CHAR_IN_LINE = 0) Then lineCount -= 1
-        ReDim SplitStrByMaxChar(lineCount)
+        Dim pieces(lineCount) As String
         For i As Integer = 0 To lineCount
             If (i < lineCount) Then
-                SplitStrByMaxChar(i) = str.Substring(i * MAX_CHAR_IN_LINE, MAX_CHAR_IN_LINE)
+                pieces(i) = str.Substring(i * MAX_CHAR_IN_LINE, MAX_CHAR_IN_LINE)
             Else
-                SplitStrByMaxChar(i) = str.Substring(i * MAX_CHAR_IN_LINE, str.Length - i * MAX_CHAR_IN_LINE)
+                pieces(i) = str.Substring(i * MAX_CHAR_IN_LINE, str.Length - i * MAX_CHAR_IN_LINE)
             End If
         Next
+        Return pieces
     End Function
 
     ''' <summary>テキストボックスの列簡単な取得</summary>

@@ -1,5 +1,6 @@
 using System;
 using System.Drawing;
+using System.Reflection;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 
@@ -23,6 +24,10 @@ namespace FZ_CustomControl
         SetupImageWindow refreshWindow;
         bool doSubClass;
         Graphics paintGraphics;
+        PaintEventArgs paintArgs;
+        Message paintMessage;
+        const int WM_PAINT = 0xF;
+        static readonly Type XplatUI = typeof(Control).Assembly.GetType("System.Windows.Forms.XplatUI");
 
         [StructLayout(LayoutKind.Sequential)]
         struct RECT
@@ -67,10 +72,19 @@ namespace FZ_CustomControl
             return (int)m.Result.ToInt64();
         }
 
-        protected void InvalidateEx(bool invalidateChildren)
+        public void InvalidateEx(bool invalidateChildren)
         {
             Invalidate(invalidateChildren);
         }
+
+        /// <summary>The line of a character, counted from 0 (Mono's text box answers from 1).</summary>
+        public override int GetLineFromCharIndex(int index)
+        {
+            int line = base.GetLineFromCharIndex(index);
+            return OnMono && line > 0 ? line - 1 : line;
+        }
+
+        static readonly bool OnMono = Type.GetType("Mono.Runtime") != null;
 
         protected int GetFirstVisibleLine()
         {
@@ -82,6 +96,25 @@ namespace FZ_CustomControl
         {
             RECT r = new RECT { Left = left, Top = top, Right = left + width, Bottom = top + height };
             SendMessage(Handle, EM_SETRECT, 0, ref r);
+            if (OnMono)
+                SetDocumentMargins(left, top);
+        }
+
+        /// <summary>Mono's text box has no EM_SETRECT: its document's margins move the text instead.</summary>
+        void SetDocumentMargins(int left, int top)
+        {
+            const BindingFlags any = BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic;
+            FieldInfo field = typeof(TextBoxBase).GetField("document", any);
+            object document = field == null ? null : field.GetValue(this);
+            if (document == null)
+                return;
+            Type type = document.GetType();
+            type.GetField("left_margin", any).SetValue(document, left);
+            type.GetField("top_margin", any).SetValue(document, top);
+            using (Graphics g = CreateGraphics())
+                type.GetMethod("RecalculateDocument", any, null, new[] { typeof(Graphics), typeof(int), typeof(int), typeof(bool) }, null)
+                    .Invoke(document, new object[] { g, 1, type.GetProperty("Lines", any).GetValue(document, null), false });
+            Invalidate();
         }
 
         protected void SetTabStop(int tabStop)
@@ -89,10 +122,22 @@ namespace FZ_CustomControl
             SendMessage(Handle, EM_SETTABSTOPS, 1, new int[] { tabStop });
         }
 
-        /// <summary>A device context to draw the box in WM_PAINT; EndPaint releases it.</summary>
+        /// <summary>
+        /// A device context to draw the box in WM_PAINT; EndPaint releases it. As on Windows, the
+        /// paint validates the update region (Mono's paint start), so the message is not sent again.
+        /// </summary>
         protected IntPtr BeginPaint(IntPtr hwnd)
         {
-            paintGraphics = Graphics.FromHwnd(hwnd);
+            MethodInfo start = XplatUI == null ? null : XplatUI.GetMethod("PaintEventStart", BindingFlags.Static | BindingFlags.Public | BindingFlags.NonPublic);
+            if (start == null)
+                paintGraphics = Graphics.FromHwnd(hwnd);
+            else
+            {
+                object[] args = { Message.Create(hwnd, WM_PAINT, IntPtr.Zero, IntPtr.Zero), hwnd, true };
+                paintArgs = (PaintEventArgs)start.Invoke(null, args);
+                paintMessage = (Message)args[0];
+                paintGraphics = paintArgs.Graphics;
+            }
             return paintGraphics.GetHdc();
         }
 
@@ -101,8 +146,13 @@ namespace FZ_CustomControl
             if (paintGraphics == null)
                 return;
             paintGraphics.ReleaseHdc();
-            paintGraphics.Dispose();
+            if (paintArgs == null)
+                paintGraphics.Dispose();
+            else
+                XplatUI.GetMethod("PaintEventEnd", BindingFlags.Static | BindingFlags.Public | BindingFlags.NonPublic)
+                    .Invoke(null, new object[] { paintMessage, hwnd, true, paintArgs });
             paintGraphics = null;
+            paintArgs = null;
         }
     }
 }
