@@ -4,7 +4,7 @@
 ''' editor dialog (FZ_MacroUISupport.FunctionInputForm) on the /l file; OK writes the file back,
 ''' Cancel leaves it. Exit code 0 after OK, 1 otherwise.
 ''' </summary>
-Module MacroEditor
+Public Module MacroEditor
 
     ''' <summary>The byte limit of a macro text (the editor box's own MaxLength).</summary>
     Const MaxMacroBytes As Integer = 4100000
