@@ -1,11 +1,10 @@
-''' <summary>How a unit datum can be accessed (UnitDataInfo.DataType), as the search types number it.</summary>
+''' <summary>
+''' A unit data item's access (UnitDataInfo.DataType, from its setEnable/getEnable flags): the numbers
+''' that the searches compare, 0 neither, 1 set only, 2 get only, 3 set and get.
+''' </summary>
 Public Enum ControlTypeEnum As Integer
-    ''' <summary>Neither set nor got.</summary>
     STR = 0
-    ''' <summary>Set only.</summary>
     OWRITE = 1
-    ''' <summary>Got only.</summary>
     READ = 2
-    ''' <summary>Set and got.</summary>
     WDOWN = 3
 End Enum
