@@ -123,7 +123,8 @@ API int SetSceneData2(int sceneNo, const char *ident, const char *data)
 {
     GUARD;
     char *sec = scene_sec(sceneNo);
-    int ok = ini_has_section(model(), sec);
+    int ok = ini_has_section(model(), sec), r;
+    if (ok && scene_macro_set(model(), sec, ident, data, &r)) { free(sec); return r; }
     if (ok) ini_set(model(), sec, ident ? ident : "", data);
     free(sec);
     return ok ? FZ_OK : FZ_NOTFOUND;
@@ -158,9 +159,10 @@ static const char *scene_array_get(const char *sec, const char *ident)
 API int _GetSceneData2_0(int sceneNo, const char *ident, void **commData)
 {
     GUARD;
-    char *sec = scene_sec(sceneNo);
-    const char *v = ini_get(model(), sec, ident);
+    char *sec = scene_sec(sceneNo), *list = scene_macro_get(model(), sec, ident);
+    const char *v = list ? list : ini_get(model(), sec, ident);
     int r = give_u16(v ? v : scene_array_get(sec, ident), commData);
+    free(list);
     free(sec);
     return r;
 }
