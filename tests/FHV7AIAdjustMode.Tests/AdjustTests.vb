@@ -247,4 +247,38 @@ Public Class AdjustTests
                 End Try
             End Sub)
     End Sub
+    <Fact>
+    Public Sub ClassificationTrainingLabelsTheSortedImagesAndLearns()
+        InNewDataRoot(2,
+            Sub(root)
+                Dim train As String = Path.Combine(root, "IMAGES", "2", "TRAIN")
+                For Each shade As Integer In {100, 104}
+                    WriteImage(Path.Combine(train, "OK", "ok" & shade & ".ifz"), shade)
+                Next
+                For Each shade As Integer In {10, 250}
+                    WriteImage(Path.Combine(train, "NG", "ng" & shade & ".ifz"), shade)
+                Next
+                Dim form As Form = OpenAdjust()
+                Try
+                    GoToStep(form, 2)
+                    Click(Find(Of Control)(form, "btnRectangle"))
+                    GoToStep(form, 4)
+                    Dim histogram As String = Nothing
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            histogram = d.Text
+                            Click(d.btnClose)
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnTrainExec"))
+                    Assert.Equal("Training result", histogram)
+                    Dim trained As String = ""
+                    Base.GetUnitData(3, "IsTrained", trained)
+                    Assert.Equal("1", trained)
+                    ' each image got its class label: 0 good, 1 NG
+                    Assert.Equal("1", File.ReadAllText(Path.Combine(train, "LABELED", "MASK", "ng10.txt")).Trim())
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
 End Class
