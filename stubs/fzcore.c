@@ -57,6 +57,7 @@ const char *data_root(void)
         sys = NULL;
         model_reset();
         security_reset();
+        image_log_reset();
         snprintf(root, sizeof root, "%s", want);
     }
     mkdirs(root);

@@ -42,6 +42,7 @@ const char *unit_title(int sceneNo, int unitNo);
 int unit_disabled(int sceneNo, int unitNo);
 long image_log_count(void);
 void image_log_add(const char *file);
+void image_log_reset(void);
 /* fzai.c: a datum the unit works out (SystemInfo, AI items), else NULL; a datum set on it. */
 const char *ai_datum(int unitNo, const char *ident);
 void ai_set(int unitNo, const char *ident, const char *value);

@@ -789,6 +789,14 @@ API int GetImageLogInfo(int kind)
 
 API int ClearImageLogCount(void) { GUARD; log_count = 0; return FZ_OK; }
 
+/* The image log belongs to the data root: a new root starts with none. */
+void image_log_reset(void)
+{
+    log_count = 0;
+    free(log_file);
+    log_file = NULL;
+}
+
 API int GetImageLogFile(wchar16 *fileName, int maxLength)
 {
     GUARD;
