@@ -198,4 +198,63 @@ Public Class SystemTests
                 End Try
             End Sub)
     End Sub
+    <Fact>
+    Public Sub LoggedImagesPageDeletesTheRunImagesOfTheChosenJob()
+        InNewDataRoot(
+            Sub(root)
+                Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
+                For job As Integer = 0 To 2
+                    PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
+                Next
+                ' E:\LOGGING\1\RUN: the stand-in keeps drive E: as a folder of the data root
+                Dim run As String = Path.Combine(root, "E:", "LOGGING", "1", "RUN")
+                Directory.CreateDirectory(run)
+                File.WriteAllText(Path.Combine(run, "a.ifz"), "image")
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                Try
+                    ShowPage(form, "Logged images")
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            Find(Of ListView)(d, "lvJobList").Items(0).Selected = True
+                            Click(d.btnOK)
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnPickup"))
+                    Dim finished As String = ""
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            OnDialog(Of NDialog)(
+                                Sub(c)
+                                    finished = FindAll(Of NLabel)(c)(0).Text
+                                    Click(c.btnClose)
+                                End Sub, d)
+                            Click(d.btnOK)
+                        End Sub)
+                    Click(Find(Of Control)(FindAll(Of FHV7AI_System.LogImageTransfer)(form)(0), "btnDelete"))
+                    Assert.Equal("The logged images were deleted.", finished)
+                    Assert.False(Directory.Exists(run))
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ShutDownRestartsTheControllerAfterTheConfirmation()
+        InNewDataRoot(
+            Sub(root)
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                Try
+                    ShowPage(form, "Shut down")
+                    ' a change that is not saved does not outlive the restart
+                    Base.SetSceneData("BRIGHTLEVEL&&", "6")
+                    OnDialog(Of NDialog)(Sub(d) Click(d.btnOK))
+                    Click(Find(Of Control)(form, "btnShutDown"))
+                    Dim value As String = ""
+                    Base.GetSceneData("BRIGHTLEVEL&&", value)
+                    Assert.NotEqual("6", value)
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
 End Class
