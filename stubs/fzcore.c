@@ -367,7 +367,14 @@ API int _GetLanguageString1(void *commData) { return release(commData); }
 
 /* ---- system, memory, camera and time information ---- */
 
-API int GetOperatingMode2(void) { return 0; }
+/* The operating mode the startup setting chose (Configuration/operatingMode, as StartupForm
+ * stores it; 0 = standard when unset). */
+API int GetOperatingMode2(void)
+{
+    GUARD;
+    const char *v = ini_get(sysdata(), "Configuration", "operatingMode");
+    return v ? atoi(v) : 0;
+}
 
 /* A controller (not the PC simulator) with no camera connected, on this machine. Kinds as
  * FZ_FormBase.SystemInfoKind numbers them. */

@@ -668,11 +668,13 @@ API int ClearMeasureData(void)
 /* ---- clearing and resetting the settings ---- */
 
 /* A cleared scene or scene group holds no unit and no data. */
+/* A cleared scene or scene group stays, empty (no title, units or data). */
 API int ClearScene(int sceneNo)
 {
     GUARD;
     char *sec = scene_sec(sceneNo);
     ini_del_sections(model(), sec);
+    ini_set(model(), sec, "title", "");
     free(sec);
     return FZ_OK;
 }
@@ -682,16 +684,19 @@ API int ClearSceneGroup(int sceneGroupNo)
     GUARD;
     char *sec = group_sec(sceneGroupNo);
     ini_del_sections(model(), sec);
+    ini_set(model(), sec, "title", "");
     free(sec);
     return FZ_OK;
 }
 
-/* The settings go back to the ones shipped beside the stand-in, with no system data; what was
- * saved stays until the next save. */
+/* The settings go back to the ones shipped beside the stand-in, with no system data; the saved
+ * settings go too (an initialised controller). */
 API int ClearSettingData(void)
 {
     GUARD;
     model_reset();
+    const char *saved[] = {"SceneModel.ini", "SystemData.ini"};
+    for (int i = 0; i < 2; i++) { char *s = root_file(saved[i]); remove(s); free(s); }
     char *f = xprintf("%sSceneModel.ini", app_dir());
     scene_model = ini_load(f, 1);
     free(f);

@@ -198,6 +198,8 @@ Partial Public Class MainWindow
 			fileSavePath = FZ_SharedClass.GetDefaultPath()         '自動保存レイアウトデータの場所
 
 			Me.MakeToolMenu(ExToolToolStripMenuItem)        '拡張機能メニューの作成
+			SystemDataManager.Instance.SetDefaultPanDASetting()
+			Me.MakeIoMenu(ExToolToolStripMenuItem)
 
 			activePanel = ""
 

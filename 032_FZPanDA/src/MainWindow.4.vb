@@ -304,8 +304,8 @@ Partial Public Class MainWindow
 
             ChangeLayout(_layoutno, measureStopFlg, True, re)
             If re = 0 Then
-                If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 0 Then FZ_FormBase.FZ_FormBase.RaiseOptionEvent(RemoteExeOptionEvent.ChangeLayoutCoexistenceLocal, 0)
-                If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 1 Then FZ_FormBase.FZ_FormBase.RaiseOptionEvent(RemoteExeOptionEvent.ChangeLayoutCoexistenceRemote, 0)
+                If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 0 Then FZ_PanDAForm.FZ_PanDAForm.RaiseOptionEvent(RemoteExeOptionEvent.ChangeLayoutCoexistenceLocal, 0)
+                If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 1 Then FZ_PanDAForm.FZ_PanDAForm.RaiseOptionEvent(RemoteExeOptionEvent.ChangeLayoutCoexistenceRemote, 0)
             End If
         ElseIf Me.BeforeLayoutNo <> 8 And _layoutno = 8 Then
             Dim s1 As String = ""

@@ -9,7 +9,7 @@ Partial Public Class MainWindow
 #Region "Menu"
 
 #Region "Function"
-    Private Sub ScnChangeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ScnChangeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScnChangeToolStripMenuItem.Click
         ' If measurement cannot be stopped, the action is refused and MeasureStart is not called.
         ' Every handler that stops measurement follows the same order: stop, modal work, restart.
         If MeasureStop(0) <> 0 Then
@@ -24,7 +24,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub FlowEditToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FlowEditToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FlowEditToolStripMenuItem.Click
         If MeasureStop(0) <> 0 Then
             MessageDialog.Show(GetText("RemoteEdit"))
             Return
@@ -37,7 +37,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub ScnMaintenanceToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ScnMaintenanceToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScnMaintenanceToolStripMenuItem.Click
         If MeasureStop(0) <> 0 Then
             MessageDialog.Show(GetText("RemoteEdit"))
             Return
@@ -50,7 +50,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub MeasDataClrToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MeasDataClrToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasDataClrToolStripMenuItem.Click
         If Not Security.CheckAccessFunction("\\ClearMeasureData") Then
             Return
         End If
@@ -70,7 +70,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub LoggingImgClrToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoggingImgClrToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LoggingImgClrToolStripMenuItem.Click
         If Not Security.CheckAccessFunction("\\ClearImageLogCount") Then
             Return
         End If
@@ -89,7 +89,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub CaptureToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CaptureToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptureToolStripMenuItem.Click
 
         If Not Security.CheckAccessFunction("\\ScreenCapture") Then
             Return
@@ -125,7 +125,7 @@ Partial Public Class MainWindow
         End If
     End Sub
 
-    Private Sub SaveLastImageToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveLastImageToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveLastImageToolStripMenuItem.Click
         If Not Security.CheckAccessFunction("\\SaveLastLoggingImage") Then
             Return
         End If
@@ -144,7 +144,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub SaveDataToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveDataToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveDataToolStripMenuItem.Click
         If Not Security.CheckAccessFunction("\\SaveSettingToFlash") Then
             Return
         End If
@@ -168,7 +168,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub FileSaveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FileSaveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileSaveToolStripMenuItem.Click
         If MeasureStop(0) <> 0 Then
             MessageDialog.Show(GetText("RemoteEdit"))
             Return
@@ -185,7 +185,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub FileLoadToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FileLoadToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileLoadToolStripMenuItem.Click
         If MeasureStop(0) <> 0 Then
             MessageDialog.Show(GetText("RemoteEdit"))
             Return
@@ -201,7 +201,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub InitSystemToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InitSystemToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InitSystemToolStripMenuItem.Click
         If MeasureStop(0) <> 0 Then
             MessageDialog.Show(GetText("RemoteEdit"))
             Return
@@ -214,7 +214,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub RebootToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RebootToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RebootToolStripMenuItem.Click
         If MeasureStop(0) <> 0 Then
             MessageDialog.Show(GetText("RemoteEdit"))
             Return
@@ -227,7 +227,7 @@ Partial Public Class MainWindow
         MeasureStart()
     End Sub
 
-    Private Sub SystemInfoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SystemInfoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SystemInfoToolStripMenuItem.Click
         If MeasureStop(0) <> 0 Then
             MessageDialog.Show(GetText("RemoteEdit"))
             Return
@@ -256,7 +256,7 @@ Partial Public Class MainWindow
         Measure(MeasureWait.NoWait)
     End Sub
 
-    Private Sub LayoutChangeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LayoutChangeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutChangeToolStripMenuItem.Click
         ' The layout change only locks measurement and does not restart it. UnlockMeasureStop runs
         ' on every path past this check.
         If LockMeasureStop(0) <> 0 Then
@@ -585,7 +585,7 @@ Partial Public Class MainWindow
 
     End Function
 
-    Private Sub ContextMenuStripWindow_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ContextMenuStripWindow_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStripWindow.Opening
 
         ' マウスカーソルの位置を保存する
         m_ContextMousePoint = pnlLayout.PointToClient(Cursor.Position)
@@ -604,7 +604,7 @@ Partial Public Class MainWindow
         Me.ContextMenuStripWindow.Items.Add(MenuLayoutCopyMDIWindowToolStripMenuItem)
     End Sub
 
-    Private Sub AddDllWindowMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AddDllWindowMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuAddMDIWindowToolStripMenuItem.Click, tsmiAddMDIWindow.Click
 
 
         Using frm As New AddMDIWindowForm
@@ -757,7 +757,7 @@ Partial Public Class MainWindow
 
 #Region " LayoutManager "
 
-    Private Sub MenuDataTransToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuDataTransToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuDataTransToolStripMenuItem.Click
 
         If GetOperatingMode() <> OperatingMode.OffLineEdit Then
             Return
@@ -782,7 +782,7 @@ Partial Public Class MainWindow
 
     End Sub
 
-    Private Sub MenuNonstopSyncToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuNonstopSyncToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuNonstopSyncToolStripMenuItem.Click
 
         If GetOperatingMode() <> OperatingMode.OffLineEdit Then
             Return
@@ -809,7 +809,7 @@ Partial Public Class MainWindow
 
 #Region " OperationLogForm "
 
-    Private Sub OperationLogToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OperationLogToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OperationLogToolStripMenuItem.Click
         If Not Security.CheckAccessFunction("\\OperationLog") Then
             Return
         End If
@@ -828,7 +828,7 @@ Partial Public Class MainWindow
 
 #Region "D&D"
 
-    Public Sub DragDropFile(ByVal sender As Object, ByVal e As DragEventArgs)
+    Public Sub DragDropFile(ByVal sender As Object, ByVal e As DragEventArgs) Handles Me.DragDrop
         Dim data As Object = e.Data.GetData(DataFormats.FileDrop)
 
         Dim sfp As String() = CType(data, String())

@@ -471,7 +471,7 @@ Partial Public Class MainWindow
         SetCurrentCoreRA(0)
     End Sub
 
-    Private Sub BeginLayoutSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BeginLayoutSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeginLayoutManagerToolStripMenuItem.Click
         'アクセス権をチェック
         If Not Security.CheckAccessFunction("FZ_PanDA.LayoutSettingForm") Then
             Exit Sub
@@ -493,7 +493,7 @@ Partial Public Class MainWindow
         End Using
     End Sub
 
-    Private Sub EndLayoutSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EndLayoutSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEndLayoutSettingToolStripMenuItem.Click
         If EditorExists() Then
             FZ_CustomControl.MessageDialog.Show(Me.GetText("MessageErrorLayoutEditModeClosing").Replace(";", vbCrLf), Me.GetText("ErrorTitle"))
             Exit Sub
@@ -519,11 +519,11 @@ Partial Public Class MainWindow
         LayoutSettingClose()
 
         If bPreLocalEdt And bPreRemoteEdt Then
-            FZ_FormBase.FZ_FormBase.RaiseOptionEvent(255, -1)            'REV00.03
+            FZ_PanDAForm.FZ_PanDAForm.RaiseOptionEvent(255, -1)            'REV00.03
         ElseIf bPreLocalEdt Then
-            FZ_FormBase.FZ_FormBase.RaiseOptionEvent(511, -1)            '080924 MOD
+            FZ_PanDAForm.FZ_PanDAForm.RaiseOptionEvent(511, -1)            '080924 MOD
         ElseIf bPreRemoteEdt Then
-            FZ_FormBase.FZ_FormBase.RaiseOptionEvent(767, -1)            '080924 MOD
+            FZ_PanDAForm.FZ_PanDAForm.RaiseOptionEvent(767, -1)            '080924 MOD
         End If
 
     End Sub

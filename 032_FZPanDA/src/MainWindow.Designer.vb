@@ -67,6 +67,7 @@ Partial Class MainWindow
         Me.TimerCloseApp = New System.Windows.Forms.Timer(Me.components)
         Me.pnlDisplay = New MainWindow.DisplayPanel
         Me.pnlLayout = New MainWindow.LayoutPanel
+        Me.AllowDrop = True
         Me.MenuStripMain.SuspendLayout()
         Me.ContextMenuStripWindow.SuspendLayout()
         Me.pnlDisplay.SuspendLayout()

@@ -48,7 +48,7 @@ Partial Public Class MainWindow
         End With
     End Sub
 
-    Private Sub MenuLayoutToolStripMenuItem_DropDownOpening(sender As Object, e As EventArgs)
+    Private Sub MenuLayoutToolStripMenuItem_DropDownOpening(sender As Object, e As EventArgs) Handles MenuLayoutToolStripMenuItem.DropDownOpening
         '選單開啟時更新刀叉牌現況
         UpdateMenuLayoutToolStripCheckState()
 
@@ -293,7 +293,7 @@ Partial Public Class MainWindow
         MenuLayoutCopyMDIWindowToolStripMenuItem.Enabled = False
     End Sub
 
-    Private Sub MenuLayoutMaximizedToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MenuLayoutMaximizedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuLayoutMaximizedToolStripMenuItem.Click
         '滿螢幕
         If MenuLayoutMaximizedToolStripMenuItem.CheckState = CheckState.Checked Then
             '按下前是打勾
@@ -317,7 +317,7 @@ Partial Public Class MainWindow
     End Sub
 
 
-    Private Sub MenuLayoutNoTitleBarToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MenuLayoutNoTitleBarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuLayoutNoTitleBarToolStripMenuItem.Click
         '無邊框
         If MenuLayoutNoTitleBarToolStripMenuItem.CheckState = CheckState.Checked Then
             MenuLayoutNoTitleBarToolStripMenuItem.CheckState = CheckState.Unchecked
@@ -328,7 +328,7 @@ Partial Public Class MainWindow
         End If
     End Sub
 
-    Private Sub MenuLayoutControlBoxToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MenuLayoutControlBoxToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuLayoutControlBoxToolStripMenuItem.Click
         '按鈕
         If MenuLayoutControlBoxToolStripMenuItem.CheckState = CheckState.Checked Then
             MenuLayoutControlBoxToolStripMenuItem.CheckState = CheckState.Unchecked
@@ -339,7 +339,7 @@ Partial Public Class MainWindow
         End If
     End Sub
 
-    Private Sub MenuLayoutMenuVisibleToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MenuLayoutMenuVisibleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuLayoutMenuVisibleToolStripMenuItem.Click
         '顯示選單列
         If MenuLayoutMenuVisibleToolStripMenuItem.CheckState = CheckState.Checked Then
             MenuLayoutMenuVisibleToolStripMenuItem.CheckState = CheckState.Unchecked
@@ -350,7 +350,7 @@ Partial Public Class MainWindow
         End If
     End Sub
 
-    Private Sub MenuLayoutLockToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MenuLayoutLockToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuLayoutLockToolStripMenuItem.Click
         '視窗鎖定
         If MenuLayoutLockToolStripMenuItem.CheckState = CheckState.Checked Then
             MenuLayoutLockToolStripMenuItem.CheckState = CheckState.Unchecked
@@ -361,7 +361,7 @@ Partial Public Class MainWindow
         End If
     End Sub
 
-    Private Sub MenuLayoutDeleteWindowToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MenuLayoutDeleteWindowToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuLayoutDeleteWindowToolStripMenuItem.Click
         '刪除此視窗
         Dim mdi As FZ_PanDA_MDIBase
         ' MdiChildren returns an array, so deleting a child inside the loop doesn't disturb the

@@ -553,7 +553,7 @@ Partial Public Class MainWindow
 
     End Function
 
-    Private Sub MenuLayoutSettingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MenuLayoutSettingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuLayoutSettingToolStripMenuItem.Click
         '測定中はレイアウト処理はできない
         If FZ_PanDAForm.FZ_PanDAForm.LockMeasureStop(0) <> 0 Then
             MessageDialog.Show(GetText("RemoteEdit"))
@@ -717,7 +717,7 @@ Partial Public Class MainWindow
         Next
     End Sub
 
-    Private Sub AplCloseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AplCloseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AplCloseToolStripMenuItem.Click
 
         If Not (Security.CheckAccessFunction("\\AplClose")) Then Exit Sub
 

@@ -659,7 +659,7 @@ Public Class FZ_SharedClass
         If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 0 Then
             RaiseOptionEvent2(0, 509, 0)
         Else
-            FZ_FormBase.FZ_FormBase.RaiseOptionEvent(509, 0)
+            FZ_PanDAForm.FZ_PanDAForm.RaiseOptionEvent(509, 0)
         End If
     End Sub
 

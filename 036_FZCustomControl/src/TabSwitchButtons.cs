@@ -82,12 +82,18 @@ namespace FZ_CustomControl
             foreach (ImageButton b in buttons)
             {
                 bool on = tabControl != null && tabControl.SelectedTab == b.Tag;
-                b.ImageEnabledON = imageOn;
-                b.ImageEnabledOFF = on ? imageOn : imageOff;
-                b.ImageDisabled = imageDisabled;
+                // Each button gets copies: ImageButton disposes the image an assignment replaces.
+                b.ImageEnabledON = Copy(imageOn);
+                b.ImageEnabledOFF = Copy(on ? imageOn : imageOff);
+                b.ImageDisabled = Copy(imageDisabled);
                 b.Enabled = Enabled;
                 b.Invalidate();
             }
+        }
+
+        static Image Copy(Image image)
+        {
+            return image == null ? null : (Image)image.Clone();
         }
 
         void button_Click(object sender, EventArgs e)

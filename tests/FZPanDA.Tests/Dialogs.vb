@@ -1,0 +1,139 @@
+Imports System.Reflection
+
+''' <summary>
+''' Answers the modal dialogs that a command opens, in their order: each step waits until a form of
+''' its type shows, then runs on it, posted to the message loop so that a step may open the next
+''' dialog. A dialog that no step expects is cancelled after a few seconds and noted in Unexpected.
+''' </summary>
+Friend NotInheritable Class DialogSteps
+    Implements IDisposable
+
+    Private ReadOnly steps As New Queue(Of Tuple(Of Type, Action(Of Form)))
+    Private ReadOnly poll As New Timer() With {.Interval = 50}
+    Private ReadOnly known As New HashSet(Of Form)
+    Private waited As Integer = 0
+    Public ReadOnly Unexpected As New List(Of String)
+
+    Public Sub New()
+        For Each f As Form In Application.OpenForms
+            known.Add(f)
+        Next
+        AddHandler poll.Tick, AddressOf Tick
+        poll.Start()
+    End Sub
+
+    Public Function Add(Of T As Form)(ByVal body As Action(Of T)) As DialogSteps
+        steps.Enqueue(Tuple.Create(GetType(T), CType(Sub(f As Form) body(CType(f, T)), Action(Of Form))))
+        Return Me
+    End Function
+
+    ''' <summary>The steps not taken yet, by form type.</summary>
+    Public ReadOnly Property Left() As String()
+        Get
+            Return steps.Select(Function(s) s.Item1.Name).ToArray()
+        End Get
+    End Property
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim open As Form() = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso Not known.Contains(f)).ToArray()
+        If open.Length = 0 Then Return
+        Dim top As Form = open(open.Length - 1)
+        If steps.Count > 0 AndAlso steps.Peek().Item1.IsInstanceOfType(top) Then
+            Dim s As Tuple(Of Type, Action(Of Form)) = steps.Dequeue()
+            known.Add(top)
+            waited = 0
+            top.BeginInvoke(Sub() s.Item2.Invoke(top))
+        ElseIf top.Modal Then
+            waited += 1
+            If waited > 100 Then
+                Unexpected.Add(top.GetType().Name)
+                known.Add(top)
+                waited = 0
+                top.DialogResult = DialogResult.Cancel
+            End If
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        poll.Stop()
+        poll.Dispose()
+    End Sub
+End Class
+
+Friend Module Ui
+
+    ''' <summary>Clicks a button as the user does (its OnClick).</summary>
+    Sub Press(ByVal ctrl As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctrl, {EventArgs.Empty})
+    End Sub
+
+    Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>Answers a message or confirmation with result.</summary>
+    Function Answer(ByVal result As DialogResult) As Action(Of Form)
+        Return Sub(f) f.DialogResult = result
+    End Function
+
+    ''' <summary>The main menu's item of that name, at any depth.</summary>
+    Function MenuItem(ByVal main As Form, ByVal name As String) As ToolStripMenuItem
+        Dim items As New Stack(Of ToolStripItem)(main.MainMenuStrip.Items.Cast(Of ToolStripItem)())
+        While items.Count > 0
+            Dim item As ToolStripMenuItem = TryCast(items.Pop(), ToolStripMenuItem)
+            If item Is Nothing Then Continue While
+            If item.Name = name Then Return item
+            For Each child As ToolStripItem In item.DropDownItems
+                items.Push(child)
+            Next
+        End While
+        Throw New ArgumentException(name)
+    End Function
+
+    ''' <summary>Runs body with a controller of its own: an empty data root in a new folder.</summary>
+    Sub WithNewController(ByVal body As Action(Of String))
+        Dim oldRoot As String = Environment.GetEnvironmentVariable("FZ_DATA_ROOT")
+        Dim root As String = Path.Combine(Path.GetTempPath(), "shell" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(root)
+        Environment.SetEnvironmentVariable("FZ_DATA_ROOT", root)
+        Try
+            body(root)
+        Finally
+            Environment.SetEnvironmentVariable("FZ_DATA_ROOT", oldRoot)
+            Directory.Delete(root, True)
+        End Try
+    End Sub
+
+End Module
+
+Friend Module Shell
+
+    ''' <summary>Opens the main window as the program's start does, runs body on it and closes it.</summary>
+    Sub WithMainWindow(ByVal body As Action(Of FZ_PanDA.MainWindow))
+        Dim main As New FZ_PanDA.MainWindow()
+        Try
+            main.Show()
+            Application.DoEvents()
+            body(main)
+        Finally
+            If Not main.IsDisposed Then main.Close()
+            main.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Chooses the main menu command name, answering the dialogs it opens with steps.</summary>
+    Sub Command(ByVal main As Form, ByVal name As String, ByVal steps As DialogSteps)
+        Using steps
+            MenuItem(main, name).PerformClick()
+            Assert.Empty(steps.Left)
+            Assert.Empty(steps.Unexpected)
+        End Using
+    End Sub
+
+    Function SystemData(ByVal section As String, ByVal key As String) As String
+        Dim value As String = ""
+        FZ_FormBase.FZ_FormBase.GetSystemData(section, key, value)
+        Return value
+    End Function
+
+End Module
