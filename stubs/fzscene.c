@@ -667,7 +667,6 @@ API int ClearMeasureData(void)
 
 /* ---- clearing and resetting the settings ---- */
 
-/* A cleared scene or scene group holds no unit and no data. */
 /* A cleared scene or scene group stays, empty (no title, units or data). */
 API int ClearScene(int sceneNo)
 {

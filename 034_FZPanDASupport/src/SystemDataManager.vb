@@ -349,11 +349,11 @@ Public Class SystemDataManager
             t_target = New Hashtable
             For Each key In target.Keys
                 def = target.Item(key).ToString
-                ' Start from the cached value, so it is kept when GetSystemData leaves value
-                ' unchanged. Sections and names not already cached are never read from the
-                ' store.
+                ' The cached value is kept when the store holds no such datum (GetSystemData
+                ' then answers ""). Sections and names not already cached are never read from
+                ' the store.
                 value = def
-                FZ_FormBase.FZ_FormBase.GetSystemData(section, key, value)
+                If FZ_FormBase.FZ_FormBase.GetSystemData(section, key, value) <> 0 Then value = def
                 t_target.Add(key, value)
             Next
             table.Add(section, t_target)

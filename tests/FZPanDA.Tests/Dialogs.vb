@@ -3,7 +3,8 @@ Imports System.Reflection
 ''' <summary>
 ''' Answers the modal dialogs that a command opens, in their order: each step waits until a form of
 ''' its type shows, then runs on it, posted to the message loop so that a step may open the next
-''' dialog. A dialog that no step expects is cancelled after a few seconds and noted in Unexpected.
+''' dialog (the next step on the same form waits until the step before it is done). A dialog that
+''' no step expects is cancelled after a few seconds and noted in Unexpected.
 ''' </summary>
 Friend NotInheritable Class DialogSteps
     Implements IDisposable
@@ -11,6 +12,7 @@ Friend NotInheritable Class DialogSteps
     Private ReadOnly steps As New Queue(Of Tuple(Of Type, Action(Of Form)))
     Private ReadOnly poll As New Timer() With {.Interval = 50}
     Private ReadOnly known As New HashSet(Of Form)
+    Private ReadOnly busy As New HashSet(Of Form)
     Private waited As Integer = 0
     Public ReadOnly Unexpected As New List(Of String)
 
@@ -23,7 +25,11 @@ Friend NotInheritable Class DialogSteps
     End Sub
 
     Public Function Add(Of T As Form)(ByVal body As Action(Of T)) As DialogSteps
-        steps.Enqueue(Tuple.Create(GetType(T), CType(Sub(f As Form) body(CType(f, T)), Action(Of Form))))
+        Return Add(GetType(T), Sub(f As Form) body(CType(f, T)))
+    End Function
+
+    Public Function Add(ByVal formType As Type, ByVal body As Action(Of Form)) As DialogSteps
+        steps.Enqueue(Tuple.Create(formType, body))
         Return Me
     End Function
 
@@ -38,16 +44,20 @@ Friend NotInheritable Class DialogSteps
         Dim open As Form() = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso Not known.Contains(f)).ToArray()
         If open.Length = 0 Then Return
         Dim top As Form = open(open.Length - 1)
+        If busy.Contains(top) Then Return
         If steps.Count > 0 AndAlso steps.Peek().Item1.IsInstanceOfType(top) Then
             Dim s As Tuple(Of Type, Action(Of Form)) = steps.Dequeue()
-            known.Add(top)
+            busy.Add(top)
             waited = 0
-            top.BeginInvoke(Sub() s.Item2.Invoke(top))
+            top.BeginInvoke(Sub()
+                                s.Item2.Invoke(top)
+                                If top.IsDisposed OrElse top.DialogResult <> DialogResult.None Then known.Add(top)
+                                busy.Remove(top)
+                            End Sub)
         ElseIf top.Modal Then
             waited += 1
             If waited > 100 Then
                 Unexpected.Add(top.GetType().Name)
-                known.Add(top)
                 waited = 0
                 top.DialogResult = DialogResult.Cancel
             End If

@@ -1,0 +1,122 @@
+Imports FZ_FormBase.FZ_FormBase
+Imports FZ_PanDASupport
+
+''' <summary>
+''' The main window's tool commands: system information, the operation log, data transfer in
+''' off-line editing, the add-in tools of ToolMenu.ini and the communication settings of the I/O
+''' modules, each chosen from its menu and answered as a user would, on a controller of its own.
+''' </summary>
+Public Class ToolMenuTests
+
+    <Fact>
+    Public Sub SystemInformationShowsTheVersionAndOpensTheMemoryCheck()
+        WithNewController(
+            Sub(root)
+                WithMainWindow(
+                    Sub(main)
+                        Dim shownMemory As String = ""
+                        Command(main, "SystemInfoToolStripMenuItem", New DialogSteps() _
+                                .Add(Of InformationForm)(
+                                    Sub(f)
+                                        Assert.Equal(FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(0), Find(Of Control)(f, "lblType").Text)
+                                        Press(Find(Of Control)(f, "btnCheckMem"))
+                                    End Sub) _
+                                .Add(Of CheckMemoryForm)(
+                                    Sub(f)
+                                        shownMemory = Find(Of Control)(f, "lblValAppMem").Text
+                                        Press(Find(Of Control)(f, "btnClose"))
+                                    End Sub) _
+                                .Add(Of InformationForm)(Sub(f) Press(Find(Of Control)(f, "btnClose"))))
+                        Assert.Equal(GetMemoryInfo(MemoryInfoKind.AppMemory).ToString(), shownMemory)
+                        Assert.True(main.Visible)
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OperationLogStartsAndStopsTheLog()
+        WithNewController(
+            Sub(root)
+                WithMainWindow(
+                    Sub(main)
+                        For Each expected As String In {"1", "0"}
+                            Command(main, "OperationLogToolStripMenuItem", New DialogSteps().Add(Of OperationLogForm)(Sub(f) Press(Find(Of Control)(f, "btnAction"))))
+                            Assert.Equal(expected, SystemData("OperationLog", "enabled"))
+                        Next
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DataTransferAndNonstopSyncStoreTheDataOnlyInOffLineEditing()
+        WithNewController(
+            Sub(root)
+                WithMainWindow(
+                    Sub(main)
+                        For Each name As String In {"MenuDataTransToolStripMenuItem", "MenuNonstopSyncToolStripMenuItem"}
+                            File.Delete(root & "SystemData.ini")
+                            SetSystemData("Configuration", "operatingMode", "0")
+                            Command(main, name, New DialogSteps())
+                            Assert.False(File.Exists(root & "SystemData.ini"))
+                            SetSystemData("Configuration", "operatingMode", CInt(OperatingMode.OffLineEdit).ToString())
+                            Command(main, name, New DialogSteps())
+                            Assert.True(File.Exists(root & "SystemData.ini"))
+                        Next
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheToolMenuHoldsTheAddInsOfToolMenuIni()
+        Dim ini As String = GetCoreRAPath() & "ToolMenu.ini"
+        File.WriteAllLines(ini, {"[FZ-Controller]", "0=Custom,CustomDialog.exe", "1=Viewer,Viewer.exeB,NoMeasureStop"})
+        Try
+            WithNewController(
+                Sub(root)
+                    WithMainWindow(
+                        Sub(main)
+                            Dim tool As ToolStripMenuItem = MenuItem(main, "ExToolToolStripMenuItem")
+                            Assert.IsType(Of FZ_PanDA.MainWindow.MenuItemAddin)(tool.DropDownItems("MenuCustom"))
+                            Assert.IsType(Of FZ_PanDA.MainWindow.MenuItemAddin)(tool.DropDownItems("MenuViewer"))
+                        End Sub)
+                End Sub)
+        Finally
+            File.Delete(ini)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EachIoModulesSettingsOpenFromTheToolMenuAndAreStored()
+        Dim modules As Tuple(Of Integer, String, Type, String)() = {
+            Tuple.Create(0, "Parallel", GetType(ParallelForm), "ParallelIo"),
+            Tuple.Create(1, "SerialNormal", GetType(SerialForm), "SerialNormal"),
+            Tuple.Create(1, "SerialPlcLink", GetType(SerialPLCLinkForm), "SerialPlcLink"),
+            Tuple.Create(1, "SerialPlcLinkM", GetType(SerialPLCLinkMForm), "SerialPlcLinkM"),
+            Tuple.Create(2, "UdpNormal", GetType(EthernetForm), "UdpNormal"),
+            Tuple.Create(2, "TcpNormal", GetType(EthernetFormTCP), "TcpNormal"),
+            Tuple.Create(2, "TcpClient", GetType(EthernetFormTcpClient), "TcpClient"),
+            Tuple.Create(2, "UdpPlcLink", GetType(EtherPLCLinkForm), "UdpPlcLink"),
+            Tuple.Create(2, "UdpPlcLinkM", GetType(EtherPLCLinkMForm), "UdpPlcLinkM"),
+            Tuple.Create(2, "UdpPlcLinkY", GetType(EtherPLCLinkYForm), "UdpPlcLinkY"),
+            Tuple.Create(3, "EtherCAT", GetType(EtherCatForm), "EtherCAT"),
+            Tuple.Create(3, "EtherNetIP", GetType(EtherNetIPForm), "EtherNetIP")}
+        For Each m As Tuple(Of Integer, String, Type, String) In modules
+            WithNewController(
+                Sub(root)
+                    SetSystemData("IoModule", "ioIdent" & m.Item1, m.Item2)
+                    WithMainWindow(
+                        Sub(main)
+                            Dim tool As ToolStripMenuItem = MenuItem(main, "ExToolToolStripMenuItem")
+                            Dim item As ToolStripItem = tool.DropDownItems(tool.DropDownItems.Count - 1)
+                            Using steps As DialogSteps = New DialogSteps().Add(m.Item3, Sub(f) Press(Find(Of Control)(f, "btnOK")))
+                                item.PerformClick()
+                                Assert.Equal({m.Item2}, {m.Item2}.Concat(steps.Left).Concat(steps.Unexpected).ToArray())
+                            End Using
+                            Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.SaveSystemData(root & "stored.ini"))
+                            Assert.Contains("[" & m.Item4 & "]", File.ReadAllText(root & "stored.ini"))
+                        End Sub)
+                End Sub)
+        Next
+    End Sub
+
+End Class
