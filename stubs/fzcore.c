@@ -60,6 +60,10 @@ const char *data_root(void)
         snprintf(root, sizeof root, "%s", want);
     }
     mkdirs(root);
+    /* The controller's RAM disk folder, where its file dialogs save and load first. */
+    char ram[sizeof root + 16];
+    snprintf(ram, sizeof ram, "%sRAMDisk/", root);
+    mkdirs(ram);
     return root;
 }
 

@@ -50,14 +50,19 @@ Friend NotInheritable Class DialogSteps
             busy.Add(top)
             waited = 0
             top.BeginInvoke(Sub()
-                                s.Item2.Invoke(top)
+                                Try
+                                    s.Item2.Invoke(top)
+                                Catch ex As Exception
+                                    Unexpected.Add(top.GetType().Name & ": " & ex.Message)
+                                    top.DialogResult = DialogResult.Cancel
+                                End Try
                                 If top.IsDisposed OrElse top.DialogResult <> DialogResult.None Then known.Add(top)
                                 busy.Remove(top)
                             End Sub)
         ElseIf top.Modal Then
             waited += 1
             If waited > 100 Then
-                Unexpected.Add(top.GetType().Name)
+                Unexpected.Add(top.GetType().Name & " " & String.Join(" ", top.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
                 waited = 0
                 top.DialogResult = DialogResult.Cancel
             End If
@@ -75,6 +80,28 @@ Friend Module Ui
     ''' <summary>Clicks a button as the user does (its OnClick).</summary>
     Sub Press(ByVal ctrl As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctrl, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Clicks the button or tool strip button name of form.</summary>
+    Sub Press(ByVal form As Form, ByVal name As String)
+        Dim found As Control() = form.Controls.Find(name, True)
+        If found.Length > 0 Then
+            Press(found(0))
+            Return
+        End If
+        Dim controls As New Stack(Of Control)({form})
+        While controls.Count > 0
+            Dim c As Control = controls.Pop()
+            Dim strip As ToolStrip = TryCast(c, ToolStrip)
+            If strip IsNot Nothing AndAlso strip.Items.ContainsKey(name) Then
+                strip.Items(name).PerformClick()
+                Return
+            End If
+            For Each child As Control In c.Controls
+                controls.Push(child)
+            Next
+        End While
+        Throw New ArgumentException(name)
     End Sub
 
     Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
@@ -135,8 +162,7 @@ Friend Module Shell
     Sub Command(ByVal main As Form, ByVal name As String, ByVal steps As DialogSteps)
         Using steps
             MenuItem(main, name).PerformClick()
-            Assert.Empty(steps.Left)
-            Assert.Empty(steps.Unexpected)
+            Assert.Empty(steps.Unexpected.Concat(steps.Left))
         End Using
     End Sub
 
