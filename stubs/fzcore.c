@@ -120,13 +120,15 @@ int give_u16(const char *s, void **commData)
 
 static int release(void *commData) { free(commData); return 0; }
 
-/* ---- system data: a file in the data root, saved by the save calls ---- */
+/* ---- system data: a file in the data root, saved by the save calls; until then the factory
+ * data shipped beside the stand-in (SystemData.ini in bin/) ---- */
 
 ini_t *sysdata(void)
 {
     data_root();
     if (!sys) {
         char *f = root_file("SystemData.ini");
+        if (!is_file(f)) { free(f); f = xprintf("%sSystemData.ini", app_dir()); }
         sys = ini_load(f, 1);
         free(f);
     }

@@ -688,8 +688,8 @@ API int ClearSceneGroup(int sceneGroupNo)
     return FZ_OK;
 }
 
-/* The settings go back to the ones shipped beside the stand-in, with no system data; the saved
- * settings go too (an initialised controller). */
+/* The settings go back to the ones shipped beside the stand-in (scene model and factory system
+ * data); the saved settings go too (an initialised controller). */
 API int ClearSettingData(void)
 {
     GUARD;
@@ -699,7 +699,9 @@ API int ClearSettingData(void)
     char *f = xprintf("%sSceneModel.ini", app_dir());
     scene_model = ini_load(f, 1);
     free(f);
-    ini_del_sections(sysdata(), "");
+    char *factory = xprintf("%sSystemData.ini", app_dir());
+    if (LoadSystemData(factory) != FZ_OK) ini_del_sections(sysdata(), "");
+    free(factory);
     return FZ_OK;
 }
 

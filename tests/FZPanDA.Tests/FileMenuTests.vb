@@ -95,4 +95,24 @@ Public Class FileMenuTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DroppingASceneFileOnTheWindowLoadsIt()
+        WithNewController(
+            Sub(root)
+                WithMainWindow(
+                    Sub(main)
+                        FZ_PanDAForm.FZ_PanDAForm.SetSceneTitle(0, "Dropped scene")
+                        Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.SaveScene(0, root & "dropped.scn"))
+                        FZ_PanDAForm.FZ_PanDAForm.SetSceneTitle(0, "Changed")
+                        Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {root & "dropped.scn"}), 0, 10, 10, DragDropEffects.Copy, DragDropEffects.None)
+                        For Each handler As String In {"OnDragEnter", "OnDragDrop"}
+                            GetType(Control).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main, {drop})
+                        Next
+                        Assert.True(main.AllowDrop)
+                        Assert.Equal(DragDropEffects.Copy, drop.Effect)
+                        Assert.Equal("Dropped scene", FZ_PanDAForm.FZ_PanDAForm.GetSceneTitle(0))
+                    End Sub)
+            End Sub)
+    End Sub
+
 End Class

@@ -1,0 +1,45 @@
+Imports FZ_PanDASupport
+
+''' <summary>
+''' The setting dialogs of 034 that the example program shows (no caller in the main window):
+''' each opens on the host's system data and stores its settings on OK.
+''' </summary>
+Public Class SettingDialogTests
+
+    <Fact>
+    Public Sub EachSettingDialogStoresItsSettingsOnOK()
+        Dim dialogs As Tuple(Of Type, String, String)() = {
+            Tuple.Create(GetType(CameraSettingForm), "CameraControl", "cameraDelay0"),
+            Tuple.Create(GetType(CameraSettingAnalogForm), "CameraAnalog0", "cameraType"),
+            Tuple.Create(GetType(CameraSettingIEEE1394Form), "CameraIEEE13940", ""),
+            Tuple.Create(GetType(STEPSettingForm), "Trigger", "digitalFilter"),
+            Tuple.Create(GetType(SetEncoderDataForm), "Trigger", "encoderEnabled"),
+            Tuple.Create(GetType(CaptureSettingForm), "Measure", "captureDirectory"),
+            Tuple.Create(GetType(LoggingSettingForm), "Logging", "imageLogging"),
+            Tuple.Create(GetType(MeasureSettingForm), "Measure", "stepError"),
+            Tuple.Create(GetType(OperationLogSettingForm), "OperationLog", "autoEnabled"),
+            Tuple.Create(GetType(StartupForm), "Configuration", "operatingMode"),
+            Tuple.Create(GetType(OperationViewSettingForm), "PanDA", "OP_Disp_Judge_Visible"),
+            Tuple.Create(GetType(ShortCutSettingForm), "PanDA", "SHORTCUT_COUNT"),
+            Tuple.Create(GetType(FTPForm), "FTP", "ftpAddress"),
+            Tuple.Create(GetType(NetworkDriveSetting), "NetworkDrive", "Drive0"),
+            Tuple.Create(GetType(PasswordSettingForm), "PanDA", "passwordUsed")}
+        For Each d As Tuple(Of Type, String, String) In dialogs
+            WithNewController(
+                Sub(root)
+                    SystemDataManager.Instance.SetDefaultPanDASetting()
+                    Using dialog As Form = CType(Activator.CreateInstance(d.Item1), Form),
+                          steps As DialogSteps = New DialogSteps().Add(d.Item1, Sub(f) Press(f, "btnOK"))
+                        ' the startup settings take effect at the next start, which they say
+                        If d.Item1 Is GetType(StartupForm) OrElse d.Item1 Is GetType(NetworkDriveSetting) Then steps.Add(Of FZ_CustomControl.MessageDialog)(Answer(DialogResult.OK))
+                        dialog.ShowDialog()
+                        Assert.Equal({d.Item1.Name}, {d.Item1.Name}.Concat(steps.Left).Concat(steps.Unexpected).ToArray())
+                    End Using
+                    Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.SaveSystemData(root & "stored.ini"))
+                    Dim section As String = File.ReadAllText(root & "stored.ini").Split({"[" & d.Item2 & "]"}, StringSplitOptions.None).Skip(1).DefaultIfEmpty("").First().Split("["c)(0)
+                    Assert.True(section.Contains(vbLf & d.Item3), d.Item1.Name & ": " & d.Item2 & "/" & d.Item3)
+                End Sub)
+        Next
+    End Sub
+
+End Class
