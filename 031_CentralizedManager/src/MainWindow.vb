@@ -150,7 +150,7 @@ Public Class MainWindow
         Try
             Try
                 'アプリケーションが起動していなければTrue、起動していればFalse
-                hasHandle = objMutex.WaitOne(0, False)
+                hasHandle = objMutex.WaitOne(0, False) AndAlso TakeInstanceLock()
                 '.Netバージョン4.0以降の場合
             Catch ex As System.Threading.AbandonedMutexException
                 ' An abandoned mutex still passes ownership to this thread, so it counts as
@@ -1654,7 +1654,7 @@ Public Class MainWindow
             dispLine2 = MessageManager.GetText("SkipState")
             dispLine3 = MessageManager.GetText("NetDisconnect")
             ' Invoke also works when called on the UI thread, where it runs the delegate at once.
-            updateDataGridView = New dlgUpdateDataGridView(AddressOf UpdateDataGridView)
+            updateDataGridView = New dlgUpdateDataGridView(AddressOf Me.UpdateDataGridView)
             '1ラインの情報を更新する
             Invoke(updateDataGridView, dispLine, dispLine2, dispLine3)
         Next
