@@ -7,18 +7,18 @@ Public Class AdjustTests
 
     <Fact>
     Public Sub ShowsTheJobAndTheWizardOfItsProgramWithTheStepsGuidance()
-        For Each job As Integer In {1, 2}
+        For Each job As Integer In {2, 3}
             InNewDataRoot(job,
                 Sub(root)
                     Dim form As Form = OpenAdjust()
                     Try
                         Dim header As CommonHeader = FindAll(Of CommonHeader)(form)(0)
                         Dim wizard As UserControlCommon = FindAll(Of UserControlCommon)(Find(Of Panel)(form, "pnlMain"))(0)
-                        If job = 1 Then
-                            Assert.Equal("1.AI inspection", header.Job)
+                        If job = 2 Then
+                            Assert.Equal("2.AI inspection", header.Job)
                             Assert.IsType(Of FHV7AI_Adjust_AiDnnInspectLite.MainControl)(wizard)
                         Else
-                            Assert.Equal("2.AI classification", header.Job)
+                            Assert.Equal("3.AI classification", header.Job)
                             Assert.IsType(Of FHV7AI_Adjust_DnnClassify.MainControl)(wizard)
                         End If
                         Assert.StartsWith("The state of the adjustment of this job.", header.GuideText)
@@ -33,7 +33,7 @@ Public Class AdjustTests
 
     <Fact>
     Public Sub BrightnessLevelSetsTheSceneAndTheCameraFromTheTablesAndMeasures()
-        InNewDataRoot(1,
+        InNewDataRoot(2,
             Sub(root)
                 Dim form As Form = OpenAdjust()
                 Try
@@ -57,7 +57,7 @@ Public Class AdjustTests
     End Sub
     <Fact>
     Public Sub MasterImageComesFromTheLastTestImageWithTheRegionAndIsDeletedOnConfirmation()
-        InNewDataRoot(1,
+        InNewDataRoot(2,
             Sub(root)
                 Dim live As String = Path.Combine(root, "RAMDisk", "live.bmp")
                 WriteImage(live, 128)
@@ -67,7 +67,7 @@ Public Class AdjustTests
                 Try
                     GoToStep(form, 2)
                     Click(Find(Of Control)(form, "btnRegisterStandardImage"))
-                    Dim master As String = Path.Combine(root, "IMAGES", "1", "STANDARD", "live.bmp")
+                    Dim master As String = Path.Combine(root, "IMAGES", "2", "STANDARD", "live.bmp")
                     Assert.True(File.Exists(master))
                     Assert.True(Find(Of Control)(form, "btnDeleteMasterImage").Visible)
 
@@ -100,9 +100,9 @@ Public Class AdjustTests
 
     <Fact>
     Public Sub TrainingImagesMoveBetweenTheGalleriesWithTheMaskOfAnNGImageAndBack()
-        InNewDataRoot(1,
+        InNewDataRoot(2,
             Sub(root)
-                Dim train As String = Path.Combine(root, "IMAGES", "1", "TRAIN")
+                Dim train As String = Path.Combine(root, "IMAGES", "2", "TRAIN")
                 WriteImage(Path.Combine(train, "a.ifz"), 100)
                 WriteImage(Path.Combine(train, "b.ifz"), 200)
                 Dim form As Form = OpenAdjust()
@@ -141,9 +141,9 @@ Public Class AdjustTests
 
     <Fact>
     Public Sub TrainingLearnsFromTheSortedImagesAndShowsTheScores()
-        InNewDataRoot(1,
+        InNewDataRoot(2,
             Sub(root)
-                Dim train As String = Path.Combine(root, "IMAGES", "1", "TRAIN")
+                Dim train As String = Path.Combine(root, "IMAGES", "2", "TRAIN")
                 For Each shade As Integer In {100, 104}
                     WriteImage(Path.Combine(train, "OK", "ok" & shade & ".ifz"), shade)
                 Next
@@ -185,7 +185,7 @@ Public Class AdjustTests
     End Sub
     <Fact>
     Public Sub TestMeasuresAnImageFileThenTheNextAndThePreviousOfItsFolder()
-        InNewDataRoot(1,
+        InNewDataRoot(2,
             Sub(root)
                 Dim folder As String = Path.Combine(root, "USBDisk")
                 For Each name As String In {"a", "b", "c"}
@@ -220,11 +220,11 @@ Public Class AdjustTests
     End Sub
     <Fact>
     Public Sub HeaderSwitchesTheJobToTheWizardOfTheOtherProgramAndSavesTheSettings()
-        InNewDataRoot(1,
+        InNewDataRoot(2,
             Sub(root)
                 ' the job list shows the jobs saved in the program folder
                 Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
-                For job As Integer = 0 To 2
+                For job As Integer = 0 To 3
                     PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
                 Next
                 Dim form As Form = OpenAdjust()
@@ -235,8 +235,8 @@ Public Class AdjustTests
                             Click(d.btnOK)
                         End Sub)
                     Click(Find(Of Control)(form, "btnJobSwitch"))
-                    Assert.Equal(2, PanDA.GetSceneGroupNo())
-                    Assert.Equal("2.AI classification", FindAll(Of CommonHeader)(form)(0).Job)
+                    Assert.Equal(3, PanDA.GetSceneGroupNo())
+                    Assert.Equal("3.AI classification", FindAll(Of CommonHeader)(form)(0).Job)
                     Assert.IsType(Of FHV7AI_Adjust_DnnClassify.MainControl)(FindAll(Of UserControlCommon)(Find(Of Panel)(form, "pnlMain"))(0))
 
                     Base.SetSceneData("BRIGHTLEVEL&&", "6")
@@ -249,9 +249,9 @@ Public Class AdjustTests
     End Sub
     <Fact>
     Public Sub ClassificationTrainingLabelsTheSortedImagesAndLearns()
-        InNewDataRoot(2,
+        InNewDataRoot(3,
             Sub(root)
-                Dim train As String = Path.Combine(root, "IMAGES", "2", "TRAIN")
+                Dim train As String = Path.Combine(root, "IMAGES", "3", "TRAIN")
                 For Each shade As Integer In {100, 104}
                     WriteImage(Path.Combine(train, "OK", "ok" & shade & ".ifz"), shade)
                 Next

@@ -30,7 +30,7 @@ Public Class SystemTests
             Sub(root)
                 ' the job list shows the jobs saved in the program folder
                 Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
-                For job As Integer = 0 To 2
+                For job As Integer = 0 To 3
                     PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
                 Next
                 ' the main window's layout as its layout save leaves it (x\y\w\h\maximized\control box)
@@ -59,7 +59,7 @@ Public Class SystemTests
                         Click(d.btnOK)
                     End Sub)
                 Click(Find(Of Control)(form, "btn_SelectProgram"))
-                Assert.Equal("2", SystemData("Configuration", "initialSceneGroupNo"))
+                Assert.Equal("3", SystemData("Configuration", "initialSceneGroupNo"))
 
                 ' closing asks about the restart the changes need; OK stores them and restarts
                 Dim asked As String = ""
@@ -203,11 +203,11 @@ Public Class SystemTests
         InNewDataRoot(
             Sub(root)
                 Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
-                For job As Integer = 0 To 2
+                For job As Integer = 0 To 3
                     PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
                 Next
                 ' E:\LOGGING\1\RUN: the stand-in keeps drive E: as a folder of the data root
-                Dim run As String = Path.Combine(root, "E:", "LOGGING", "1", "RUN")
+                Dim run As String = Path.Combine(root, "E:", "LOGGING", "2", "RUN")
                 Directory.CreateDirectory(run)
                 File.WriteAllText(Path.Combine(run, "a.ifz"), "image")
                 Dim form As FHV7AI_System.MainForm = OpenSettings()
