@@ -113,6 +113,12 @@ Public Class SystemTests
         InNewDataRoot(
             Sub(root)
                 PanDA.ChangeSceneGroup(1)
+                ' the controller's Ethernet module and its address
+                Base.SetSystemData("IoModule", "ioIdent2", "TcpNormal")
+                Base.SetSystemData("TcpNormal", "ipAddress2", "127.0.0.1")
+                Base.SetSystemData("TcpNormal", "subnetMask2", "255.0.0.0")
+                Base.SetSystemData("TcpNormal", "defaultGateway2", "0.0.0.0")
+                Base.SetSystemData("TcpNormal", "portNo", "9600")
                 Dim form As FHV7AI_System.MainForm = OpenSettings()
                 Try
                     ShowPage(form, "Logging")
@@ -123,6 +129,8 @@ Public Class SystemTests
                     Assert.EndsWith("LOGGING\1\RUN", SystemData("Logging", "imageLoggingDirectory").Replace("/", "\"))
 
                     ShowPage(form, "Communication")
+                    Assert.Equal("9600", Find(Of TextBox)(form, "txtBoxPortNo").Text)
+                    Find(Of TextBox)(form, "txtBoxPortNo").Text = "9876"
 
                     OnDialog(Of NDialog)(
                         Sub(d)
@@ -138,6 +146,7 @@ Public Class SystemTests
                     Assert.Equal("10.0.0.5", SystemData("TcpNormal", "ipAddress2"))
                     Assert.Equal("255.255.255.0", SystemData("TcpNormal", "subnetMask2"))
                     Assert.Equal("10.0.0.1", SystemData("TcpNormal", "defaultGateway2"))
+                    Assert.Equal("9876", SystemData("TcpNormal", "portNo"))
                 Finally
                     OnDialog(Of NDialog)(Sub(c) Click(c.btnOK))
                     form.Close()
