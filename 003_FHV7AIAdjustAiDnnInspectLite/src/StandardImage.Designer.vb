@@ -36,6 +36,7 @@ Partial Class StandardImage
         Me.Panel3 = New System.Windows.Forms.Panel()
         Me.btnDeleteMasterImage = New FHV7AI_Common.NButton()
         Me.btnRegisterStandardImage = New FHV7AI_Common.NButton()
+        Me.btnRegisterImageFile = New FHV7AI_Common.NButton()
         Me.Panel4 = New System.Windows.Forms.Panel()
         Me.btnAdvancedSetting = New FHV7AI_Common.NButton()
         Me.lblErrorText = New FHV7AI_Common.NLabel()
@@ -183,8 +184,10 @@ Partial Class StandardImage
         '
         'Panel3
         '
+        Me.Panel3.Controls.Add(Me.btnRegisterImageFile)
         Me.Panel3.Controls.Add(Me.btnDeleteMasterImage)
         Me.Panel3.Controls.Add(Me.btnRegisterStandardImage)
+        Me.Panel3.AutoSize = True
         Me.Panel3.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel3.Location = New System.Drawing.Point(0, 0)
         Me.Panel3.Margin = New System.Windows.Forms.Padding(0)
@@ -227,6 +230,18 @@ Partial Class StandardImage
         Me.btnRegisterStandardImage.Text = "Live画像登録"
         Me.btnRegisterStandardImage.Theme = Nothing
         Me.btnRegisterStandardImage.UseVisualStyleBackColor = False
+        '
+        'btnRegisterImageFile
+        '
+        Me.btnRegisterImageFile.Dock = System.Windows.Forms.DockStyle.Top
+        Me.btnRegisterImageFile.Font = New System.Drawing.Font("Meiryo UI", 15.0!)
+        Me.btnRegisterImageFile.FontSize = FHV7AI_Common.NButton.FontSizeEnum.Medium
+        Me.btnRegisterImageFile.ForeColor = System.Drawing.Color.Black
+        Me.btnRegisterImageFile.Margin = New System.Windows.Forms.Padding(0)
+        Me.btnRegisterImageFile.Name = "btnRegisterImageFile"
+        Me.btnRegisterImageFile.Size = New System.Drawing.Size(240, 48)
+        Me.btnRegisterImageFile.TabIndex = 2
+        Me.btnRegisterImageFile.UseVisualStyleBackColor = False
         '
         'Panel4
         '
@@ -419,6 +434,7 @@ Partial Class StandardImage
     Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
     Friend WithEvents TableLayoutPanel3 As TableLayoutPanel
     Friend WithEvents btnRegisterStandardImage As NButton
+    Friend WithEvents btnRegisterImageFile As NButton
     Friend WithEvents pbStandardImage As PictureBox
     Friend WithEvents btnAdvancedSetting As NButton
     Friend WithEvents pnlImageWindow As TableLayoutPanel

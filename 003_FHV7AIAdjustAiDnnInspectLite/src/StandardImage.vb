@@ -172,6 +172,7 @@ Public Class StandardImage
     ''' <summary>標準画像の登録状態に合わせてボタンの表示を切り替える</summary>
     Private Sub RegisteredImage(ByVal state As Boolean)
         btnRegisterStandardImage.Visible = Not state
+        btnRegisterImageFile.Visible = Not state
         btnDeleteMasterImage.Visible = state
     End Sub
 
@@ -190,6 +191,7 @@ Public Class StandardImage
         MSG_DialogMessage = GetTextEx(p, "Dialog_ClearFigure")
 
         btnRegisterStandardImage.Text = GetText(p, "btnRegisterStandardImage")
+        btnRegisterImageFile.Text = GetText(p, "btnRegisterImageFile")
         btnDeleteMasterImage.Text = GetText(p, "btnDeleteMasterImage")
         AdvancedSettingText = GetText(p, "btnAdvancedSetting")
         btnAdvancedSetting.Text = AdvancedSettingText
@@ -407,7 +409,7 @@ Public Class StandardImage
         SetupImageWindow1.Invalidate()
     End Sub
 
-    Private Sub btnRegisterImageFile_Click(sender As Object, e As EventArgs)
+    Private Sub btnRegisterImageFile_Click(sender As Object, e As EventArgs) Handles btnRegisterImageFile.Click
         If IsExistDirectory(PathResolver.GetPath("UNCAT")) Then
 
             Using fd As New FileExplorer

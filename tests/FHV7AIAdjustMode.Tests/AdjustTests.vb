@@ -56,7 +56,7 @@ Public Class AdjustTests
             End Sub)
     End Sub
     <Fact>
-    Public Sub MasterImageComesFromTheLastTestImageWithTheRegionAndIsDeletedOnConfirmation()
+    Public Sub MasterImageComesFromTheLastTestImageOrAFileWithTheRegionAndIsDeletedOnConfirmation()
         InNewDataRoot(2,
             Sub(root)
                 Dim live As String = Path.Combine(root, "RAMDisk", "live.bmp")
@@ -83,6 +83,18 @@ Public Class AdjustTests
                     Click(Find(Of Control)(form, "btnDeleteMasterImage"))
                     Assert.False(File.Exists(master))
                     Assert.True(Find(Of Control)(form, "btnRegisterStandardImage").Visible)
+
+                    ' or from an image file
+                    OnDialog(Of FZ_CustomControl.FileExplorer)(
+                        Sub(d)
+                            d.SelectedFolder = Path.GetDirectoryName(live)
+                            d.SelectedFile = "live.bmp"
+                            d.SelectedFileKind = 0
+                            d.DialogResult = DialogResult.OK
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnRegisterImageFile"))
+                    Assert.True(File.Exists(master))
+                    Assert.True(Find(Of Control)(form, "btnDeleteMasterImage").Visible)
                 Finally
                     form.Close()
                 End Try
