@@ -57,6 +57,7 @@ const char *data_root(void)
         sys = NULL;
         model_reset();
         security_reset();
+        image_log_reset();
         snprintf(root, sizeof root, "%s", want);
     }
     mkdirs(root);
@@ -218,25 +219,38 @@ API int LoadSystemData(const char *fileName)
 
 static ini_t *globals, *dialogs;
 
+/* Global data is the controller's, shared by all its programs: kept in GlobalData.ini of the
+ * data root, read again before each use and written after each change (set: the ident). */
+static void globals_sync(const char *set, const char *data, int add)
+{
+    char *f = root_file("GlobalData.ini");
+    ini_free(globals);
+    globals = is_file(f) ? ini_load(f, 1) : ini_new();
+    if (set && (!add || !ini_get(globals, "", set))) {
+        ini_set(globals, "", set, data);
+        ini_save(globals, f, 1);
+    }
+    free(f);
+}
+
 API int SetGlobalData(const char *ident, const char *data)
 {
     GUARD;
-    if (!globals) globals = ini_new();
-    ini_set(globals, "", ident ? ident : "", data);
+    globals_sync(ident ? ident : "", data, 0);
     return FZ_OK;
 }
 
 API int AddGlobalData(const char *ident, const char *data)
 {
     GUARD;
-    if (!globals) globals = ini_new();
-    if (!ini_get(globals, "", ident)) ini_set(globals, "", ident ? ident : "", data);
+    globals_sync(ident ? ident : "", data, 1);
     return FZ_OK;
 }
 
 API int GetGlobalData(const char *ident, wchar16 *data)
 {
     GUARD;
+    globals_sync(NULL, NULL, 0);
     const char *v = ini_get(globals, "", ident);
     put_u16(data, 1024, v);
     return v ? FZ_OK : FZ_NOTFOUND;
@@ -738,13 +752,18 @@ static void free_argv(char **argv)
     free(argv);
 }
 
-/* Runs the program and waits: answers its exit code, or -1 when it cannot start. */
+/* Runs the program and waits: answers its exit code, or -1 when it cannot start. Programs run in
+ * the application folder, where they start the programs they name without a folder. */
 API int Execute(const char *exeName, const char *argument)
 {
     char **argv = command_line(exeName, argument);
     if (!argv) return FZ_ERROR;
     pid_t pid;
-    int status = 0, r = posix_spawn(&pid, argv[0], NULL, NULL, argv, environ);
+    posix_spawn_file_actions_t in_bin;
+    posix_spawn_file_actions_init(&in_bin);
+    posix_spawn_file_actions_addchdir_np(&in_bin, app_dir());
+    int status = 0, r = posix_spawn(&pid, argv[0], &in_bin, NULL, argv, environ);
+    posix_spawn_file_actions_destroy(&in_bin);
     free_argv(argv);
     if (r != 0) return FZ_ERROR;
     while (waitpid(pid, &status, 0) < 0)
@@ -761,6 +780,7 @@ API int Execute2(const char *exeName, const char *argument)
     if (pid == 0) {
         if (fork() == 0) {
             setsid();
+            if (chdir(app_dir()) != 0) _exit(127);
             execv(argv[0], argv);
         }
         _exit(0);

@@ -87,7 +87,7 @@ Public Class StandardImage
         ' 標準画像フォルダ内のファイル名チェック (2025/9/4)
         Dim path As String = GetFirstFilePath(PathResolver.GetPath("STD"))
         ' A zero result from IsExistFile means no standard image file was found.
-        If FZ_FormBase.IsExistFile(path) = 0 Then
+        If FZ_FormBase.FZ_FormBase.IsExistFile(path) = 0 Then
             ' 標準画像ファイルが存在しない場合
             RegisteredImage(False)
             pbStandardImage.Image = Nothing
@@ -172,6 +172,7 @@ Public Class StandardImage
     ''' <summary>標準画像の登録状態に合わせてボタンの表示を切り替える</summary>
     Private Sub RegisteredImage(ByVal state As Boolean)
         btnRegisterStandardImage.Visible = Not state
+        btnRegisterImageFile.Visible = Not state
         btnDeleteMasterImage.Visible = state
     End Sub
 
@@ -184,12 +185,13 @@ Public Class StandardImage
         Dim guidanceTextIdent As String = $"Guidance_{Me.GetType().Name}"
         Dim guidance As String = GetTextEx(p, guidanceTextIdent)
         ' The guidance text is passed to the host through CustomEvent each time the step opens.
-        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.Guidance, guidance))
+        RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, guidance))
 
         MSG_DialogTitle = GetTextEx(p, "Dialog_Confirm")
         MSG_DialogMessage = GetTextEx(p, "Dialog_ClearFigure")
 
         btnRegisterStandardImage.Text = GetText(p, "btnRegisterStandardImage")
+        btnRegisterImageFile.Text = GetText(p, "btnRegisterImageFile")
         btnDeleteMasterImage.Text = GetText(p, "btnDeleteMasterImage")
         AdvancedSettingText = GetText(p, "btnAdvancedSetting")
         btnAdvancedSetting.Text = AdvancedSettingText
@@ -283,7 +285,7 @@ Public Class StandardImage
     Private Sub btnDeleteMasterImage_Click(sender As Object, e As EventArgs) Handles btnDeleteMasterImage.Click
         Dim result As DialogResult = FHV7AI_MessageDialog.Show(True, True, False, False, False, Dialog_ConfirmDelete, StandardImage_ConfirmDeleteImage.Replace("{crlf}", vbCrLf), Theme, TopLevelControl)
 
-        If result = DialogResult.Cancel Then
+        If result = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -407,7 +409,7 @@ Public Class StandardImage
         SetupImageWindow1.Invalidate()
     End Sub
 
-    Private Sub btnRegisterImageFile_Click(sender As Object, e As EventArgs)
+    Private Sub btnRegisterImageFile_Click(sender As Object, e As EventArgs) Handles btnRegisterImageFile.Click
         If IsExistDirectory(PathResolver.GetPath("UNCAT")) Then
 
             Using fd As New FileExplorer
@@ -438,7 +440,7 @@ Public Class StandardImage
                 fd.MinimizeBox = False
                 fd.MaximizeBox = False
                 fd.ControlBox = False
-                If fd.ShowDialog() = DialogResult.OK Then
+                If fd.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     _fKind = fd.SelectedFileKind
                     _fIndex = fd.SelectedFileIndex
                     _fImgNo = fd.SelectedImageNo
