@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Layout window with the measurement flow of the current scene: one line per unit with its
-''' number, title and the judge of the last measurement.
+''' number, title and the judge of the last measurement; a double click opens the unit's settings.
 ''' </summary>
 Public Class FlowWindow
     Inherits FZ_PanDA_MDIBase
@@ -19,6 +19,14 @@ Public Class FlowWindow
         lstFlow.Columns.Add("Unit", 140)
         lstFlow.Columns.Add("Judge", 50)
         Me.Controls.Add(lstFlow)
+        AddHandler lstFlow.DoubleClick, AddressOf lstFlow_DoubleClick
+    End Sub
+
+    ''' <summary>A double click on a unit opens its settings in the unit setting dialog.</summary>
+    Private Sub lstFlow_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+        If lstFlow.SelectedItems.Count = 0 Then Return
+        FZ_PanDAForm.FZ_PanDAForm.SetupUnit(lstFlow.SelectedItems(0).Index, 0)
+        ShowFlow()
     End Sub
 
     Public Shared Shadows ReadOnly Property DefaultSetting() As String

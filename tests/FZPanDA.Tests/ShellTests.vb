@@ -79,6 +79,34 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub DoubleClickingAUnitInTheFlowWindowOpensItsSettings()
+        WithMainWindow(
+            Sub(main)
+                FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
+                Dim list As ListView = CType(Window(main, "FlowWindow").Controls.Find("lstFlow", True)(0), ListView)
+                Dim dialog As Type = Reflection.Assembly.LoadFrom(Path.Combine(FZ_FormBase.FZ_FormBase.GetCoreRAPath(), "ProcItemDialog.dll")).GetType("ProcItemDialog.ProcItemSettingDialog")
+                Dim opened As String = Nothing
+                ' The unit setting dialog (not the unit's form it hosts) is cancelled once it shows.
+                Using timer As New Timer() With {.Interval = 100}
+                    AddHandler timer.Tick, Sub()
+                                               For Each f As Form In Application.OpenForms
+                                                   If dialog.IsInstanceOfType(f) AndAlso f.Visible Then
+                                                       timer.Stop()
+                                                       opened = f.Text
+                                                       f.DialogResult = DialogResult.Cancel
+                                                       Exit For
+                                                   End If
+                                               Next
+                                           End Sub
+                    timer.Start()
+                    list.Items(3).Selected = True
+                    GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(list, {EventArgs.Empty})
+                End Using
+                Assert.Equal("3. " & FZ_FormBase.FZ_FormBase.GetUnitTitle(3), opened)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub HostErrorReachesTheErrorDisplayAsItsKindSays()
         Dim kind As FZ_PanDAForm.ErrorProc.ErrorKind = FZ_PanDAForm.ErrorProc.ErrorKind.ErrorSwitchGroupExec
         Dim key As String = "ErrorKind" & CInt(kind).ToString("00000")
