@@ -5,14 +5,17 @@
 ''' cleared, MeasureDisp after each measurement, ErrorProc on a host error, OptionEvent for each
 ''' option event raised through FZ_PanDAForm.RaiseOptionEvent. A handler runs on userForm's thread.
 ''' </summary>
-Friend Interface IPanDAEventSource
-    ReadOnly Property Target() As Form
-End Interface
+Public MustInherit Class PanDAEventSource
+    Public userForm As Form
+    Protected Sub New()
+        PanDAEventHub.Add(Me)
+    End Sub
+End Class
 
 Friend Module PanDAEventHub
     Private ReadOnly sources As New List(Of WeakReference)
 
-    Friend Sub Add(ByVal source As IPanDAEventSource)
+    Friend Sub Add(ByVal source As PanDAEventSource)
         SyncLock sources
             sources.Add(New WeakReference(source))
         End SyncLock
@@ -22,7 +25,7 @@ Friend Module PanDAEventHub
     ''' Runs raise for every live source of type T. A source whose form is disposed is skipped; one
     ''' whose form lives on another thread is raised there (posted when post is True).
     ''' </summary>
-    Friend Sub Dispatch(Of T As IPanDAEventSource)(ByVal raise As Action(Of T), Optional ByVal post As Boolean = False)
+    Friend Sub Dispatch(Of T As PanDAEventSource)(ByVal raise As Action(Of T), Optional ByVal post As Boolean = False)
         Dim live As New List(Of T)
         SyncLock sources
             sources.RemoveAll(Function(w) Not w.IsAlive)
@@ -32,7 +35,7 @@ Friend Module PanDAEventHub
             Next
         End SyncLock
         For Each s As T In live
-            Dim f As Form = s.Target
+            Dim f As Form = s.userForm
             Dim one As T = s
             If f IsNot Nothing AndAlso f.IsDisposed Then
                 Continue For
@@ -50,75 +53,39 @@ Friend Module PanDAEventHub
 End Module
 
 Public Class SceneChange
-    Implements IPanDAEventSource
-    Public userForm As Form
+    Inherits PanDAEventSource
     Public Event SceneChange()
-    Public Sub New()
-        PanDAEventHub.Add(Me)
-    End Sub
-    Friend ReadOnly Property Target() As Form Implements IPanDAEventSource.Target
-        Get
-            Return userForm
-        End Get
-    End Property
     Friend Sub Raise()
         RaiseEvent SceneChange()
     End Sub
 End Class
 
 Public Class MeasureInit
-    Implements IPanDAEventSource
-    Public userForm As Form
+    Inherits PanDAEventSource
     Public Event MeasureInit()
-    Public Sub New()
-        PanDAEventHub.Add(Me)
-    End Sub
-    Friend ReadOnly Property Target() As Form Implements IPanDAEventSource.Target
-        Get
-            Return userForm
-        End Get
-    End Property
     Friend Sub Raise()
         RaiseEvent MeasureInit()
     End Sub
 End Class
 
 Public Class MeasureDisp
-    Implements IPanDAEventSource
-    Public userForm As Form
+    Inherits PanDAEventSource
     Public Event MeasureDisp()
-    Public Sub New()
-        PanDAEventHub.Add(Me)
-    End Sub
-    Friend ReadOnly Property Target() As Form Implements IPanDAEventSource.Target
-        Get
-            Return userForm
-        End Get
-    End Property
     Friend Sub Raise()
         RaiseEvent MeasureDisp()
     End Sub
 End Class
 
 Public Class OptionEvent
-    Implements IPanDAEventSource
-    Public userForm As Form
+    Inherits PanDAEventSource
     Public Event OptionEvent(ByVal eventNo As Integer, ByVal parameter As Integer)
-    Public Sub New()
-        PanDAEventHub.Add(Me)
-    End Sub
-    Friend ReadOnly Property Target() As Form Implements IPanDAEventSource.Target
-        Get
-            Return userForm
-        End Get
-    End Property
     Friend Sub Raise(ByVal eventNo As Integer, ByVal parameter As Integer)
         RaiseEvent OptionEvent(eventNo, parameter)
     End Sub
 End Class
 
 Public Class ErrorProc
-    Implements IPanDAEventSource
+    Inherits PanDAEventSource
 
     ''' <summary>
     ''' The shell reads each kind's display setting under the key ErrorKind plus the number in five
@@ -150,16 +117,7 @@ Public Class ErrorProc
         EK_CAM_V_CAM_ERROR = ErrorCamera
     End Enum
 
-    Public userForm As Form
     Public Event ErrorProc(ByVal kind As ErrorKind)
-    Public Sub New()
-        PanDAEventHub.Add(Me)
-    End Sub
-    Friend ReadOnly Property Target() As Form Implements IPanDAEventSource.Target
-        Get
-            Return userForm
-        End Get
-    End Property
     Friend Sub Raise(ByVal kind As ErrorKind)
         RaiseEvent ErrorProc(kind)
     End Sub
