@@ -33,10 +33,6 @@ Public Class CentralizedManagerTests
 
     ' ---- driving the forms ----
 
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>A private field or WithEvents member of a form.</summary>
     Private Shared Function Member(Of T)(ByVal obj As Object, ByVal name As String) As T
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance

@@ -17,32 +17,10 @@ Friend Module Ui
         GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, New Object() {e})
     End Sub
 
-    Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>A field of a form or control that has no name to find it by.</summary>
     Function Field(Of T)(ByVal obj As Object, ByVal name As String) As T
         Return CType(obj.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(obj), T)
     End Function
-
-    ''' <summary>Runs act on the next dialog of type T that is shown.</summary>
-    Sub OnDialog(Of T As Form)(ByVal act As Action(Of T))
-        Dim timer As New Timer()
-        timer.Interval = 100
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       Dim dlg As T = TryCast(f, T)
-                                       If dlg IsNot Nothing AndAlso dlg.Visible Then
-                                           timer.Stop()
-                                           timer.Dispose()
-                                           act(dlg)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-    End Sub
 
     ''' <summary>Shows the controls on a form (their Load starts the change events).</summary>
     Function Host(ByVal ParamArray controls As Control()) As Form

@@ -104,10 +104,6 @@ Friend Module Ui
         Throw New ArgumentException(name)
     End Sub
 
-    Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>Answers a message or confirmation with result.</summary>
     Function Answer(ByVal result As DialogResult) As Action(Of Form)
         Return Sub(f) f.DialogResult = result

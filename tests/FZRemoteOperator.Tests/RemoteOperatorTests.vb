@@ -36,10 +36,6 @@ Public Class RemoteOperatorTests
         End Try
     End Sub
 
-    Private Shared Function Find(Of T As Control)(form As Control, name As String) As T
-        Return CType(form.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Shared Sub WaitFor(done As Func(Of Boolean))
         Dim limit = DateTime.Now.AddSeconds(20)
         While Not done() AndAlso DateTime.Now < limit

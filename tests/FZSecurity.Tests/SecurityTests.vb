@@ -97,25 +97,4 @@ Public Class SecurityTests
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, New Object() {EventArgs.Empty})
     End Sub
 
-    Private Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
-    ''' <summary>Runs act on the next dialog of type T that is shown (from a timer ticking in its message loop).</summary>
-    Private Sub OnDialog(Of T As Form)(ByVal act As Action(Of T))
-        Dim timer As New Timer()
-        timer.Interval = 100
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       Dim dlg As T = TryCast(f, T)
-                                       If dlg IsNot Nothing AndAlso dlg.Visible Then
-                                           timer.Stop()
-                                           timer.Dispose()
-                                           act(dlg)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-    End Sub
 End Class

@@ -53,10 +53,6 @@ Friend Module Shell
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, New Object() {New KeyEventArgs(Keys.Enter)})
     End Sub
 
-    Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
     Function FindAll(Of T As Control)(ByVal parent As Control) As List(Of T)
         Dim found As New List(Of T)
         For Each child As Control In parent.Controls
@@ -66,21 +62,4 @@ Friend Module Shell
         Return found
     End Function
 
-    ''' <summary>Runs act on the next dialog of type T that is shown (from a timer in its message loop).</summary>
-    Sub OnDialog(Of T As Form)(ByVal act As Action(Of T))
-        Dim timer As New Timer()
-        timer.Interval = 100
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       Dim dlg As T = TryCast(f, T)
-                                       If dlg IsNot Nothing AndAlso dlg.Visible Then
-                                           timer.Stop()
-                                           timer.Dispose()
-                                           act(dlg)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-    End Sub
 End Module

@@ -1,0 +1,26 @@
+''' <summary>What the tests of every part use to work a program's forms as a user does.</summary>
+Friend Module Dialogs
+
+    ''' <summary>The control named name anywhere below parent.</summary>
+    Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>Runs act on the next dialog of type T that is shown (from a timer in its message loop), other than except.</summary>
+    Sub OnDialog(Of T As Form)(ByVal act As Action(Of T), Optional ByVal except As Form = Nothing)
+        Dim timer As New Timer()
+        timer.Interval = 100
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       Dim dlg As T = TryCast(f, T)
+                                       If dlg IsNot Nothing AndAlso dlg.Visible AndAlso dlg IsNot except Then
+                                           timer.Stop()
+                                           timer.Dispose()
+                                           act(dlg)
+                                           Return
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+    End Sub
+End Module
