@@ -28,6 +28,7 @@ int scene_macro_set(ini_t *model, const char *sec, const char *ident, const char
 
 /* State held in memory, loaded from the data root on first use. */
 ini_t *sysdata(void);
+int LoadSystemData(const char *fileName);
 ini_t *model(void);
 int model_save(const char *file);
 int model_load(const char *file);

@@ -741,7 +741,6 @@ API int ClearSettingData(void)
     return FZ_OK;
 }
 
-int LoadSystemData(const char *fileName);
 
 /* A restart of the controller: the saved settings are read again. */
 API int SystemReset(void)
@@ -985,64 +984,62 @@ API int SaveData(void)
     return r | model_save("");
 }
 
-API int SaveSceneGroup(int sceneGroupNo, const char *fileName)
+/* A scene group or scene file holds the part's sections renamed to "SceneGroup..." / "Scene...";
+ * loading one replaces the part (sec, which these free). */
+static int save_part(char *sec, const char *as, const char *fileName)
 {
-    GUARD;
-    if (!fileName || !*fileName) return model_save("");
     ini_t *out = ini_new();
-    char *sec = group_sec(sceneGroupNo), *f = data_file(fileName, "");
-    ini_copy_sections(out, model(), sec, "SceneGroup");
+    char *f = data_file(fileName, "");
+    ini_copy_sections(out, model(), sec, as);
     int r = ini_save(out, f, 1);
     ini_free(out);
     free(sec);
     free(f);
     return r;
+}
+
+static int load_part(char *sec, const char *as, const char *fileName)
+{
+    char *f = data_file(fileName, "");
+    int found = is_file(f);
+    if (found) {
+        ini_t *in = ini_load(f, 1);
+        ini_del_sections(model(), sec);
+        ini_copy_sections(model(), in, as, sec);
+        ini_free(in);
+    }
+    free(sec);
+    free(f);
+    return found ? FZ_OK : FZ_NOTFOUND;
+}
+
+API int SaveSceneGroup(int sceneGroupNo, const char *fileName)
+{
+    GUARD;
+    if (!fileName || !*fileName) return model_save("");
+    return save_part(group_sec(sceneGroupNo), "SceneGroup", fileName);
 }
 
 API int LoadSceneGroup(int sceneGroupNo, const char *fileName)
 {
     GUARD;
     if (!fileName || !*fileName) return model_load("");
-    char *f = data_file(fileName, "");
-    if (!is_file(f)) { free(f); return FZ_NOTFOUND; }
-    ini_t *in = ini_load(f, 1);
-    char *sec = group_sec(sceneGroupNo);
-    ini_del_sections(model(), sec);
-    ini_copy_sections(model(), in, "SceneGroup", sec);
-    if (sceneGroupNo < 0 || sceneGroupNo == cur_group) cur_scene = 0;
-    ini_free(in);
-    free(sec);
-    free(f);
-    return FZ_OK;
+    int r = load_part(group_sec(sceneGroupNo), "SceneGroup", fileName);
+    if (r == FZ_OK && (sceneGroupNo < 0 || sceneGroupNo == cur_group)) cur_scene = 0;
+    return r;
 }
 
 API int SaveScene(int sceneNo, const char *fileName)
 {
     GUARD;
     if (!fileName || !*fileName) return model_save("");
-    ini_t *out = ini_new();
-    char *sec = scene_sec(sceneNo), *f = data_file(fileName, "");
-    ini_copy_sections(out, model(), sec, "Scene");
-    int r = ini_save(out, f, 1);
-    ini_free(out);
-    free(sec);
-    free(f);
-    return r;
+    return save_part(scene_sec(sceneNo), "Scene", fileName);
 }
 
 API int LoadScene(int sceneNo, const char *fileName)
 {
     GUARD;
-    char *f = data_file(fileName, "");
-    if (!is_file(f)) { free(f); return FZ_NOTFOUND; }
-    ini_t *in = ini_load(f, 1);
-    char *sec = scene_sec(sceneNo);
-    ini_del_sections(model(), sec);
-    ini_copy_sections(model(), in, "Scene", sec);
-    ini_free(in);
-    free(sec);
-    free(f);
-    return FZ_OK;
+    return load_part(scene_sec(sceneNo), "Scene", fileName);
 }
 
 /* A backup holds the system data as [System/...] and the model as [Model/...] sections. */
