@@ -72,6 +72,44 @@ Public Class RemoteOperatorTests
             main.Close()
         End Using
         File.Delete(IniPath)
+        WaitFor(Function() StartedClients().Length = 2)
+        For Each client In StartedClients()
+            client.Kill()
+        Next
+    End Sub
+
+    ' The remote clients that this process started (Mono names each one mono-sgen, so they are
+    ' found by parent and command line).
+    Private Shared Function StartedClients() As Diagnostics.Process()
+        Dim self = Diagnostics.Process.GetCurrentProcess().Id.ToString()
+        Dim found As New List(Of Diagnostics.Process)
+        For Each p In Diagnostics.Process.GetProcesses()
+            Try
+                If File.ReadAllText("/proc/" & p.Id & "/stat").Split(" "c)(3) = self AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("FZ-RemoteClient.exe") Then found.Add(p)
+            Catch ex As IOException
+            End Try
+        Next
+        Return found.ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StartedClientStaysOpenAfterTheOperatorCloses()
+        RunInProgram(NameOf(ClientJob))
+    End Sub
+
+    Private Shared Sub ClientJob()
+        Environment.CurrentDirectory = BinDir
+        Using main As New FZ_RemoteOperator.MainForm()
+            main.Show()
+            Find(Of ComboBox)(main, "cmbIPAddress").Text = "127.0.0.1:1"
+            Find(Of Button)(main, "btnStart").PerformClick()
+        End Using
+        WaitFor(Function() StartedClients().Length = 1)
+        Dim client = StartedClients()(0)
+        Threading.Thread.Sleep(3000)
+        Assert.False(client.HasExited)
+        client.Kill()
+        File.Delete(IniPath)
     End Sub
 
     <Fact>
