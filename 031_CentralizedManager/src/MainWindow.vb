@@ -1004,13 +1004,13 @@ Public Class MainWindow
 
             cRaNo = FZ_FormBase.FZ_FormBase.Execute(Path.Combine(FZ_FormBase.FZ_FormBase.GetCoreRAPath(), SETTING_COMPARE), arg)
             If cRaNo < 0 Then                              '処理エラー→処理終了
-                FZ_FormBase.FZ_FormBase.RemoveFile(m_FilePathAtFZ)  'RAMDiskにアップロードしたファイルを削除
+                If targetMode = 2 Then FZ_FormBase.FZ_FormBase.RemoveFile(m_FilePathAtFZ)  'RAMDiskにアップロードしたファイルを削除
                 result = False
                 Exit Sub
             End If
 
             '6.対象ファイルを、RAMDisk上から削除する。
-            cRaNo = FZ_FormBase.FZ_FormBase.RemoveFile(m_FilePathAtFZ)     'Uploadファイル削除（DEL202）
+            If targetMode = 2 Then cRaNo = FZ_FormBase.FZ_FormBase.RemoveFile(m_FilePathAtFZ)     'Uploadファイル削除（DEL202）
             If cRaNo < 0 Then                              '処理エラー→処理終了
                 result = False
                 Exit Sub
@@ -1040,7 +1040,7 @@ Public Class MainWindow
 
         Catch ex As Exception
             ' Removes the uploaded file on any exception. The Finally then sets the row state.
-            FZ_FormBase.FZ_FormBase.RemoveFile(m_FilePathAtFZ)   '失敗したらファイル削除
+            If targetMode = 2 Then FZ_FormBase.FZ_FormBase.RemoveFile(m_FilePathAtFZ)   '失敗したらファイル削除
             result = False
         Finally
             If result = False Then

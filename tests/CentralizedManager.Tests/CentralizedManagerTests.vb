@@ -213,6 +213,22 @@ Public Class CentralizedManagerTests
     End Sub
 
     <Fact>
+    Public Sub CollationOfSystemSettingsKeepsTheMasterFile()
+        Dim master As String = Path.Combine(Root, "master.ini")
+        Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.SaveSystemData(master))
+        Using window As MainWindow = Open("127.0.0.1:0")
+            Rows(window)(0).Cells("checkBox").Value = True
+            Find(Of TabControl)(window, "TabRunAct").SelectedIndex = 1
+            Find(Of ComboBox)(window, "ColltgtMode").SelectedIndex = 0
+            Find(Of TextBox)(window, "CollFileName").Text = master
+            GetType(MainWindow).GetField("CollFileNameStr", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(window, "master.ini")
+            Click(Find(Of Button)(window, "CollRunBtn"))
+            Assert.Equal("Done", Cell(window, 0, "Result"))
+        End Using
+        Assert.True(File.Exists(master))
+    End Sub
+
+    <Fact>
     Public Sub VersionUpRefusesAToolWithoutTheMakersVersionInformation()
         Using window As MainWindow = Open("127.0.0.1:0")
             Dim check As MethodInfo = GetType(MainWindow).GetMethod("IsValidAssemblyInformation", BindingFlags.NonPublic Or BindingFlags.Instance)
