@@ -692,6 +692,9 @@ Public Class UnitPropertyView
         End If
     End Sub
     Private Sub dgvInput_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvInput.CellMouseDown
+        ' The grid shows the menu of its Variable column through its own menu, as Mono's grid
+        ' opens no column's menu.
+        dgvInput.ContextMenuStrip = If(e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0, dgvInput.Columns(e.ColumnIndex).ContextMenuStrip, Nothing)
         If e.Button = MouseButtons.Right AndAlso _
             e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
             Dim cell As DataGridViewCell = dgvInput(e.ColumnIndex, e.RowIndex)
@@ -997,6 +1000,7 @@ Public Class UnitPropertyView
         End If
     End Sub
     Private Sub dgvOutput_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvOutput.CellMouseDown
+        dgvOutput.ContextMenuStrip = If(e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0, dgvOutput.Columns(e.ColumnIndex).ContextMenuStrip, Nothing)
         If e.Button = MouseButtons.Right AndAlso _
             e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
             Dim cell As DataGridViewCell = dgvOutput(e.ColumnIndex, e.RowIndex)

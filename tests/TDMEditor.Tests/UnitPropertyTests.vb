@@ -82,4 +82,43 @@ Public Class UnitPropertyTests
         Assert.Equal("", model.GetUnit(unitNo).InputParams(indexes(0)).AssignedVariable)
         Assert.DoesNotContain(unitNo, model.GetVariableMissmatchInfo().Units)
     End Sub
+
+    ''' <summary>A right click on the Variable cell of the parameter's row, as the grid gets it: mouse down, then the context menu message.</summary>
+    Private Shared Sub RightClick(ByVal grid As DataGridView, ByVal presenter As UnitPropertyPresenter, ByVal index As Integer)
+        Dim row As Integer = Enumerable.Range(0, grid.RowCount).First(Function(r) presenter.GetInputParamIndexFromRowNo(r) = index)
+        Dim cell As Drawing.Rectangle = grid.GetCellDisplayRectangle(grid.Columns("colInputVariable").Index, row, False)
+        Dim at As New Drawing.Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(Control).GetMethod("OnMouseDown", flags).Invoke(grid, New Object() {New MouseEventArgs(MouseButtons.Right, 1, at.X, at.Y, 0)})
+        Dim screen = grid.PointToScreen(at)
+        Dim contextMenu = Message.Create(grid.Handle, &H7B, grid.Handle, New IntPtr(screen.Y << 16 Or screen.X))
+        GetType(Control).GetMethod("WndProc", flags).Invoke(grid, New Object() {contextMenu})
+    End Sub
+
+    <Fact>
+    Public Sub TheVariableMenuOpensOnARightClickAndItsSequentialPasteAssigns()
+        Dim model As New Model()
+        Dim indexes As List(Of Integer) = Nothing
+        Dim unitNo As Integer = AssignableUnit(model, indexes)
+        Dim setup = model.GetUnit(unitNo)
+        setup.SetInputAssignVariable(setup.InputParams(indexes(0)).Ident, "SC.TDMTESTARRAY&(5)")
+        setup.FlushAssignInfo()
+
+        Dim presenter As New UnitPropertyPresenter(model, unitNo, Program.Mode.Normal)
+        Using view As UnitPropertyView = presenter.View
+            view.Show()
+            Dim grid = Find(Of DataGridView)(view, "dgvInput")
+            Dim menu As ContextMenuStrip = grid.Columns("colInputVariable").ContextMenuStrip
+            RightClick(grid, presenter, indexes(0))
+            Assert.True(menu.Visible)
+            menu.Items("cmenuInParamCopy").PerformClick()
+            menu.Close()
+            RightClick(grid, presenter, indexes(1))
+            Assert.True(menu.Visible)
+            menu.Items("cmenuInParamSequentialPaste").PerformClick()
+            menu.Close()
+            presenter.EndEditUnitOk()
+        End Using
+        Assert.Equal("SC.TDMTESTARRAY&(5)", model.GetUnit(unitNo).InputParams(indexes(1)).AssignedVariable)
+    End Sub
 End Class
