@@ -240,6 +240,9 @@ Public Class SettingDataTransfer
                 f.Tag = GetTextEx("SettingDataTransfer_Load_ProgressForm")
                 f.ShowDialog(Me)
             End Using
+            ' After a load the program ends once the progress window has closed (a window that
+            ' owns an open modal dialog does not close).
+            If bNotSave Then My.Forms.MainForm.Close()
         End If
 
     End Sub
@@ -341,7 +344,6 @@ Public Class SettingDataTransfer
                 ' This is set before the main form is closed, so anything reading NotSave while
                 ' the form closes already sees True.
                 bNotSave = True
-                My.Forms.MainForm.Close()
                 Return
 
         End Select

@@ -208,6 +208,46 @@ Public Class SystemTests
             End Sub)
     End Sub
     <Fact>
+    Public Sub SettingDataLoadEndsTheProgramWithTheResetCode()
+        InNewDataRoot(
+            Sub(root)
+                ' on the simulator (-1) the setting manager loads straight from the folder; it is
+                ' started by name from the working folder, the application folder
+                Dim oldDir As String = Environment.CurrentDirectory
+                Environment.CurrentDirectory = Path.GetDirectoryName(GetType(FHV7AI_System.MainForm).Assembly.Location)
+                Environment.SetEnvironmentVariable("FZ_DEVICE_TYPE", "-1")
+                Diagnostics.Process.Start("FZ-SettingManager.exe", "1 """ & root & """ proj").WaitForExit()
+                ' the program's own window (its default instance), which the load ends
+                Dim myForms As Object = GetType(FHV7AI_System.MainForm).Assembly.GetType("FHV7AI_System.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+                Dim form As Form = CType(myForms.GetType().GetProperty("MainForm").GetValue(myForms), Form)
+                Try
+                    form.Show()
+                    ShowPage(form, "Setting data")
+                    Find(Of TextBox)(form, "txtLoadFileSelect").Text = Path.Combine(root, "proj")
+                    ' confirm; then "loaded" and "restarts now"
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            OnDialog(Of NDialog)(
+                                Sub(m)
+                                    OnDialog(Of NDialog)(Sub(r) Click(r.btnClose), m)
+                                    Click(m.btnClose)
+                                End Sub, d)
+                            Click(d.btnOK)
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnLoad"))
+                    Application.DoEvents()
+                    Assert.Equal(100, Environment.ExitCode)
+                    Assert.False(form.Visible)
+                Finally
+                    Environment.ExitCode = 0
+                    Environment.SetEnvironmentVariable("FZ_DEVICE_TYPE", Nothing)
+                    Environment.CurrentDirectory = oldDir
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LoggedImagesPageDeletesTheRunImagesOfTheChosenJob()
         InNewDataRoot(
             Sub(root)
