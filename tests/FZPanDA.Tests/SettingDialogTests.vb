@@ -42,4 +42,28 @@ Public Class SettingDialogTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub AnOtherAnalogCamerasDetailsOpenOnTheFactoryDataAndAreStoredOnOK()
+        WithNewController(
+            Sub(root)
+                Dim shown As Integer = -1
+                Using dialog As New CameraSettingAnalogForm(),
+                      steps As DialogSteps = New DialogSteps().Add(Of CameraSettingAnalogForm)(
+                          Sub(f)
+                              CType(f.Controls.Find("cmbCameraType0", True)(0), ComboBox).SelectedIndex = 5
+                              Press(f, "btnSet0")
+                              Press(f, "btnOK")
+                          End Sub).Add(Of CameraSettingDetailForm)(
+                          Sub(f)
+                              shown = CType(f.Controls.Find("cmbShutterFunction", True)(0), ComboBox).SelectedIndex
+                              Press(f, "btnOK")
+                          End Sub)
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+                Assert.Equal(0, shown)
+                Assert.Equal({"5", "1", "0", "23"}, {SystemData("CameraAnalog0", "cameraType"), SystemData("CameraAnalog0", "cameraSpeed"), SystemData("CameraAnalog0", "externalVD"), SystemData("CameraAnalog0", "inputImageYTiming")})
+            End Sub)
+    End Sub
+
 End Class
