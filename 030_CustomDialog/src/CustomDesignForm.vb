@@ -332,12 +332,13 @@ Partial Public Class CustomDesignForm
         Dim focusNo As Integer = listItem.FocusedItem.Index
         Dim pageIndex = TabControl.SelectedIndex
 
-        ' Moves the item above below the focused one without moving the focused item itself, so it
-        ' stays focused. Example: focusNo=3 on A,B,C,D,E: a clone of C goes in at 4, then the old
-        ' C at 2 is removed, giving A,B,D,C,E. Needs FocusedItem set and focusNo at least 1.
-        Dim tmp As ListViewItem = DirectCast(listItem.Items(focusNo - 1).Clone(), ListViewItem)
-        listItem.Items.Insert(focusNo + 1, tmp)
+        ' Moves the item above below the focused one, and the focus stays on the focused item.
+        ' Example: focusNo=3 on A,B,C,D,E: C is taken out at 2 and put back at 3, giving
+        ' A,B,D,C,E. Needs FocusedItem set and focusNo at least 1.
+        Dim tmp As ListViewItem = listItem.Items(focusNo - 1)
         listItem.Items.RemoveAt(focusNo - 1)
+        listItem.Items.Insert(focusNo, tmp)
+        listItem.Items(focusNo - 1).Focused = True
 
         For i = 0 To listItem.Items.Count - 1
             If i = focusNo - 1 Then
@@ -363,12 +364,12 @@ Partial Public Class CustomDesignForm
         Dim focusNo As Integer = listItem.FocusedItem.Index
         Dim pageIndex = TabControl.SelectedIndex
 
-        ' Mirror of btnUp: a clone of the item below goes in front of the focused item, then the
-        ' original, now at focusNo+2, is removed. Example: focusNo=1 on A,B,C,D gives A,C,B,D.
-        ' Needs focusNo below Count-1.
-        Dim tmp As ListViewItem = DirectCast(listItem.Items(focusNo + 1).Clone(), ListViewItem)
+        ' Mirror of btnUp: the item below is taken out and put back in front of the focused item.
+        ' Example: focusNo=1 on A,B,C,D gives A,C,B,D. Needs focusNo below Count-1.
+        Dim tmp As ListViewItem = listItem.Items(focusNo + 1)
+        listItem.Items.RemoveAt(focusNo + 1)
         listItem.Items.Insert(focusNo, tmp)
-        listItem.Items.RemoveAt(focusNo + 2)
+        listItem.Items(focusNo + 1).Focused = True
 
         For i = 0 To listItem.Items.Count - 1
             If i = focusNo Then

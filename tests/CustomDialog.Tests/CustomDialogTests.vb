@@ -231,6 +231,39 @@ Public Class CustomDialogTests
     End Sub
 
     <Fact>
+    Public Sub TheDesignersUpMovesTheFocusedPartOnEachPressAndOkSavesThatOrder()
+        ' the list editor's working copy, which the designer edits: parts P0, P1, P2 (listed P2, P1, P0)
+        Dim temp As String = Path.Combine(GetFzPath(FzPathKind.VarFolder), "RAMDisk", "temp")
+        Directory.CreateDirectory(temp)
+        Dim file As String = Path.Combine(temp, CStr(GetType(CustomForm).Assembly.GetType("CustomDialog.Common").GetMethod("GetTempFileName").Invoke(Nothing, Nothing)))
+        Dim s As New Serializer("CustomDialog", False)
+        Dim page As String = "Dialog_D.Panel1.TabControl.DialogNormal"
+        s.SetValue("Dialog_D", "DialogKind", GetType(Integer), 0)
+        s.SetValue(page, "Name", GetType(String), "DialogNormal")
+        For i As Integer = 0 To 2
+            s.SetValue(page & ".P" & i, "TypeName", GetType(String), "CustomDialog.NumericBox")
+            s.SetValue(page & ".P" & i, "Location", GetType(Point), New Point(10, 10 + 40 * i))
+        Next
+        s.Save(file)
+        Using designer As New CustomDesignForm(New String() {}, -1, 0, "D", "D")
+            designer.Show()
+            Dim list As ListView = DirectCast(designer.Controls.Find("listItem", True).Single(), ListView)
+            list.Items(2).Focused = True
+            Invoke(designer, "btnUp_Click", designer, EventArgs.Empty)
+            Invoke(designer, "btnUp_Click", designer, EventArgs.Empty)
+            Assert.Equal(0, list.FocusedItem.Index)
+            Invoke(designer, "btnOK_Click", designer, EventArgs.Empty)
+        End Using
+        Dim saved As New Serializer(file, "CustomDialog", False)
+        Dim order(2) As Integer
+        For i As Integer = 0 To 2
+            saved.GetValue(page & ".P" & i, "ChildIndex", GetType(Integer), order(i))
+        Next
+        ' the last part listed (P0) went to the top, the others keep their order
+        Assert.Equal({0, 2, 1}, order)
+    End Sub
+
+    <Fact>
     Public Sub APositionDialogOpensOnItsUnitAndWritesTheDataItNames()
         Dim s As New Serializer("CustomDialog", False)
         s.SetValue("Dialog_P", "DialogKind", GetType(Integer), DIALOG_TYPE.PositionSet)
