@@ -421,9 +421,10 @@ Public Class FZ_PanDAForm
         Return ret
     End Function
 
-    ''' <summary>The controller is this machine.</summary>
+    ''' <summary>The controller's address (its FTP server's): the setting FZ_CONTROLLER_ADDRESS (an environment variable), 127.0.0.1 when unset.</summary>
     Public Shared Function GetRemoteOperationInfo(ByVal kind As RemoteOperationInfoKind) As String
-        Return "localhost"
+        Dim address As String = Environment.GetEnvironmentVariable("FZ_CONTROLLER_ADDRESS")
+        Return If(String.IsNullOrEmpty(address), "127.0.0.1", address)
     End Function
 
     ''' <summary>0 the program's name, 1 its version, 2 its build, 11 and 12 the OS name and version; 100 and up the same for the controller, which is this machine.</summary>

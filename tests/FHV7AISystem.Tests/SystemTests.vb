@@ -288,6 +288,87 @@ Public Class SystemTests
     End Sub
 
     <Fact>
+    Public Sub LoggedImagesPageSavesTheRunImagesOfTheChosenJobFromTheControllersFtpServer()
+        InNewDataRoot(
+            Sub(root)
+                Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
+                For job As Integer = 0 To 3
+                    PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
+                Next
+                ' the controller's SDDisk\LOGGING\2\RUN: its drive E:, the data root's folder E:
+                Dim run As String = Path.Combine(root, "E:", "LOGGING", "2", "RUN")
+                Directory.CreateDirectory(run)
+                File.WriteAllText(Path.Combine(run, "a.ifz"), "image")
+                Dim folder As String = Path.Combine(root, "pc")
+                WithControllerFtp(root,
+                    Sub()
+                        Dim form As FHV7AI_System.MainForm = OpenSettings()
+                        Try
+                            ShowPage(form, "Logged images")
+                            OnDialog(Of NDialog)(
+                                Sub(d)
+                                    Find(Of ListView)(d, "lvJobList").Items(0).Selected = True
+                                    Click(d.btnOK)
+                                End Sub)
+                            Click(Find(Of Control)(form, "btnPickup"))
+                            Find(Of TextBox)(form, "txtBoxSaveDir").Text = folder
+                            Dim finished As String = ""
+                            OnDialog(Of NDialog)(
+                                Sub(d)
+                                    OnDialog(Of NDialog)(
+                                        Sub(c)
+                                            finished = FindAll(Of NLabel)(c)(0).Text
+                                            Click(c.btnClose)
+                                        End Sub, d)
+                                    Click(d.btnOK)
+                                End Sub)
+                            Click(Find(Of Control)(FindAll(Of FHV7AI_System.LogImageTransfer)(form)(0), "btnSave"))
+                            Assert.Equal("The logged images were saved.", finished)
+                            Assert.Equal("image", File.ReadAllText(Path.Combine(folder, "2", "a.ifz")))
+                        Finally
+                            form.Close()
+                        End Try
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SettingDataSaveFetchesTheSavedSettingsFromTheControllersFtpServer()
+        InNewDataRoot(
+            Sub(root)
+                ' the setting manager is started by name from the working folder, the application folder
+                Dim oldDir As String = Environment.CurrentDirectory
+                Environment.CurrentDirectory = Path.GetDirectoryName(GetType(FHV7AI_System.MainForm).Assembly.Location)
+                Base.SetSystemData("Configuration", "initialSceneGroupNo", "3")
+                WithControllerFtp(root,
+                    Sub()
+                        Dim form As FHV7AI_System.MainForm = OpenSettings()
+                        Try
+                            ShowPage(form, "Setting data")
+                            Find(Of TextBox)(form, "txtSavePath").Text = root
+                            Find(Of TextBox)(form, "txtSaveFileName").Text = "proj"
+                            Dim finished As String = ""
+                            OnDialog(Of NDialog)(
+                                Sub(d)
+                                    OnDialog(Of NDialog)(
+                                        Sub(c)
+                                            finished = FindAll(Of NLabel)(c)(0).Text
+                                            Click(c.btnClose)
+                                        End Sub, d)
+                                    Click(d.btnOK)
+                                End Sub)
+                            Click(Find(Of Control)(FindAll(Of FHV7AI_System.SettingDataTransfer)(form)(0), "btnSave"))
+                            Assert.Equal("The setting data was saved.", finished)
+                            Assert.Contains("initialSceneGroupNo=3", File.ReadAllText(Path.Combine(root, "proj", "Data0", "Root", "SystemData.ini")))
+                        Finally
+                            Environment.CurrentDirectory = oldDir
+                            form.Close()
+                        End Try
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ShutDownRestartsTheControllerAfterTheConfirmation()
         InNewDataRoot(
             Sub(root)

@@ -16,6 +16,39 @@ Friend Module Ui
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs body with the controller's FTP server (stubs/ftpserver.py) serving root on a loopback
+    ''' address of the tests' own, which the setting FZ_CONTROLLER_ADDRESS names to the program.
+    ''' </summary>
+    Sub WithControllerFtp(ByVal root As String, ByVal body As Action)
+        Dim launcher As String = Path.Combine(Path.GetDirectoryName(GetType(Ui).Assembly.Location), "..", "stubs", "ftpserver.py")
+        Dim psi As New Diagnostics.ProcessStartInfo("/usr/bin/python3", """" & launcher & """")
+        psi.UseShellExecute = False
+        psi.RedirectStandardError = True
+        psi.EnvironmentVariables("FZ_DATA_ROOT") = root
+        psi.EnvironmentVariables("FZ_CONTROLLER_ADDRESS") = "127.0.0.26"
+        Using server As Diagnostics.Process = Diagnostics.Process.Start(psi)
+            server.BeginErrorReadLine()
+            Environment.SetEnvironmentVariable("FZ_CONTROLLER_ADDRESS", "127.0.0.26")
+            Try
+                For i As Integer = 1 To 100
+                    Try
+                        Using client As New Net.Sockets.TcpClient("127.0.0.26", 21)
+                        End Using
+                        Exit For
+                    Catch ex As Net.Sockets.SocketException
+                        Threading.Thread.Sleep(100)
+                    End Try
+                Next
+                body()
+            Finally
+                Environment.SetEnvironmentVariable("FZ_CONTROLLER_ADDRESS", Nothing)
+                server.Kill()
+                server.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
     Sub Click(ByVal ctrl As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, New Object() {EventArgs.Empty})
     End Sub
