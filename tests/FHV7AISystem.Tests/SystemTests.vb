@@ -208,6 +208,46 @@ Public Class SystemTests
             End Sub)
     End Sub
     <Fact>
+    Public Sub SettingDataLoadEndsTheProgramWithTheResetCode()
+        InNewDataRoot(
+            Sub(root)
+                ' on the simulator (-1) the setting manager loads straight from the folder; it is
+                ' started by name from the working folder, the application folder
+                Dim oldDir As String = Environment.CurrentDirectory
+                Environment.CurrentDirectory = Path.GetDirectoryName(GetType(FHV7AI_System.MainForm).Assembly.Location)
+                Environment.SetEnvironmentVariable("FZ_DEVICE_TYPE", "-1")
+                Diagnostics.Process.Start("FZ-SettingManager.exe", "1 """ & root & """ proj").WaitForExit()
+                ' the program's own window (its default instance), which the load ends
+                Dim myForms As Object = GetType(FHV7AI_System.MainForm).Assembly.GetType("FHV7AI_System.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+                Dim form As Form = CType(myForms.GetType().GetProperty("MainForm").GetValue(myForms), Form)
+                Try
+                    form.Show()
+                    ShowPage(form, "Setting data")
+                    Find(Of TextBox)(form, "txtLoadFileSelect").Text = Path.Combine(root, "proj")
+                    ' confirm; then "loaded" and "restarts now"
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            OnDialog(Of NDialog)(
+                                Sub(m)
+                                    OnDialog(Of NDialog)(Sub(r) Click(r.btnClose), m)
+                                    Click(m.btnClose)
+                                End Sub, d)
+                            Click(d.btnOK)
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnLoad"))
+                    Application.DoEvents()
+                    Assert.Equal(100, Environment.ExitCode)
+                    Assert.False(form.Visible)
+                Finally
+                    Environment.ExitCode = 0
+                    Environment.SetEnvironmentVariable("FZ_DEVICE_TYPE", Nothing)
+                    Environment.CurrentDirectory = oldDir
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LoggedImagesPageDeletesTheRunImagesOfTheChosenJob()
         InNewDataRoot(
             Sub(root)
@@ -244,6 +284,87 @@ Public Class SystemTests
                 Finally
                     form.Close()
                 End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LoggedImagesPageSavesTheRunImagesOfTheChosenJobFromTheControllersFtpServer()
+        InNewDataRoot(
+            Sub(root)
+                Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
+                For job As Integer = 0 To 3
+                    PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
+                Next
+                ' the controller's SDDisk\LOGGING\2\RUN: its drive E:, the data root's folder E:
+                Dim run As String = Path.Combine(root, "E:", "LOGGING", "2", "RUN")
+                Directory.CreateDirectory(run)
+                File.WriteAllText(Path.Combine(run, "a.ifz"), "image")
+                Dim folder As String = Path.Combine(root, "pc")
+                WithControllerFtp(root,
+                    Sub()
+                        Dim form As FHV7AI_System.MainForm = OpenSettings()
+                        Try
+                            ShowPage(form, "Logged images")
+                            OnDialog(Of NDialog)(
+                                Sub(d)
+                                    Find(Of ListView)(d, "lvJobList").Items(0).Selected = True
+                                    Click(d.btnOK)
+                                End Sub)
+                            Click(Find(Of Control)(form, "btnPickup"))
+                            Find(Of TextBox)(form, "txtBoxSaveDir").Text = folder
+                            Dim finished As String = ""
+                            OnDialog(Of NDialog)(
+                                Sub(d)
+                                    OnDialog(Of NDialog)(
+                                        Sub(c)
+                                            finished = FindAll(Of NLabel)(c)(0).Text
+                                            Click(c.btnClose)
+                                        End Sub, d)
+                                    Click(d.btnOK)
+                                End Sub)
+                            Click(Find(Of Control)(FindAll(Of FHV7AI_System.LogImageTransfer)(form)(0), "btnSave"))
+                            Assert.Equal("The logged images were saved.", finished)
+                            Assert.Equal("image", File.ReadAllText(Path.Combine(folder, "2", "a.ifz")))
+                        Finally
+                            form.Close()
+                        End Try
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SettingDataSaveFetchesTheSavedSettingsFromTheControllersFtpServer()
+        InNewDataRoot(
+            Sub(root)
+                ' the setting manager is started by name from the working folder, the application folder
+                Dim oldDir As String = Environment.CurrentDirectory
+                Environment.CurrentDirectory = Path.GetDirectoryName(GetType(FHV7AI_System.MainForm).Assembly.Location)
+                Base.SetSystemData("Configuration", "initialSceneGroupNo", "3")
+                WithControllerFtp(root,
+                    Sub()
+                        Dim form As FHV7AI_System.MainForm = OpenSettings()
+                        Try
+                            ShowPage(form, "Setting data")
+                            Find(Of TextBox)(form, "txtSavePath").Text = root
+                            Find(Of TextBox)(form, "txtSaveFileName").Text = "proj"
+                            Dim finished As String = ""
+                            OnDialog(Of NDialog)(
+                                Sub(d)
+                                    OnDialog(Of NDialog)(
+                                        Sub(c)
+                                            finished = FindAll(Of NLabel)(c)(0).Text
+                                            Click(c.btnClose)
+                                        End Sub, d)
+                                    Click(d.btnOK)
+                                End Sub)
+                            Click(Find(Of Control)(FindAll(Of FHV7AI_System.SettingDataTransfer)(form)(0), "btnSave"))
+                            Assert.Equal("The setting data was saved.", finished)
+                            Assert.Contains("initialSceneGroupNo=3", File.ReadAllText(Path.Combine(root, "proj", "Data0", "Root", "SystemData.ini")))
+                        Finally
+                            Environment.CurrentDirectory = oldDir
+                            form.Close()
+                        End Try
+                    End Sub)
             End Sub)
     End Sub
 
