@@ -148,8 +148,7 @@ Public Class EthernetForm
         Dim splitstr4() As String
 
         Try
-            ' If the key is absent, 9600 is used. The port is read and written through
-            ' Measurement, not Value.
+            ' If the key is absent, 9600 is used.
             numPortNumber.Measurement = SystemDataManager.GetSystemDataInt(IoModuleName, "portNo", 9600)
             ' Any stored value other than 0 selects automatic addressing. Setting a radio button
             ' here raises its CheckedChanged handler, which enables or disables the fixed-address

@@ -17,10 +17,9 @@ namespace FZ_CustomControl
         double minValue = double.MinValue;
         double maxValue = double.MaxValue;
         int decimalDigits;
-        double measurement;
         Color defaultColor = Color.White;
 
-        /// <summary>Raised when the user has entered a new value.</summary>
+        /// <summary>Raised when the value changes (entered or set), unless StopChangeEvent is set.</summary>
         public event EventHandler ValueChanged;
 
         /// <summary>Raised whenever the shown value is redrawn.</summary>
@@ -41,7 +40,7 @@ namespace FZ_CustomControl
         public double Value
         {
             get { return value; }
-            set { this.value = value; ShowValue(); }
+            set { bool changed = this.value != value; this.value = value; ShowValue(); if (changed) OnValueChanged(EventArgs.Empty); }
         }
 
         public double MinValue
@@ -62,11 +61,11 @@ namespace FZ_CustomControl
             set { decimalDigits = Math.Max(0, value); ShowValue(); }
         }
 
-        /// <summary>The measured value that belongs to this setting (kept for the host).</summary>
+        /// <summary>The box's number: the same as Value.</summary>
         public double Measurement
         {
-            get { return measurement; }
-            set { measurement = value; }
+            get { return Value; }
+            set { Value = value; }
         }
 
         public override string Text

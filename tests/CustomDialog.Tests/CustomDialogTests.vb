@@ -257,4 +257,51 @@ Public Class CustomDialogTests
         Assert.Equal(1, CInt(result))
     End Sub
 
+    <Fact>
+    Public Sub TheListEditorKeepsWhereTheDialogWasMovedInThePreview()
+        Using editor As New CustomListForm()
+            editor.Show()
+            editor.dialogKindIndex = 0
+            Invoke(editor, "DialogAddProc", 0, Nothing)
+            Invoke(editor, "RefreshList", False)
+            editor.SelectedIndex = 0
+            OnDialog(Of CustomForm)(Sub(f)
+                                        f.Location = New Point(120, 80)
+                                        f.Close()
+                                    End Sub)
+            Invoke(editor, "btnLocation_Click", editor, EventArgs.Empty)
+            Invoke(editor, "btnOK_Click", editor, EventArgs.Empty)
+        End Using
+        Dim saved As New Serializer(XmlPath, "CustomDialog", False)
+        Dim x As Integer, y As Integer
+        saved.GetValue("Dialog_Dialog0", "LocationX", GetType(Integer), x)
+        saved.GetValue("Dialog_Dialog0", "LocationY", GetType(Integer), y)
+        Assert.Equal({120, 80}, {x, y})
+    End Sub
+
+    <Fact>
+    Public Sub ABinaryDialogWritesTheLevelsSetOnItsSlider()
+        Dim s As New Serializer("CustomDialog", False)
+        s.SetValue("Dialog_B", "DialogKind", GetType(Integer), DIALOG_TYPE.Binary)
+        s.SetValue("Dialog_B", "DisplayTargetSceneNo", GetType(Integer), -1)
+        s.SetValue("Dialog_B", "DisplayTargetUnitNo", GetType(Integer), 0)
+        s.SetValue("Dialog_B", "DisplayTargetUnitIdent", GetType(String), GetUnitItemIdent(0))
+        s.SetValue("Dialog_B", "BinUpperDataNo", GetType(Integer), 1)
+        s.SetValue("Dialog_B", "BinLowerDataNo", GetType(Integer), 0)
+        s.SetValue("Dialog_B", "BinReverseDataNo", GetType(Integer), 2)
+        s.Save(XmlPath)
+        SetUnitData(0, 1, 200.0)
+        SetUnitData(0, 0, 10.0)
+        Using dialog As New SetBinaryForm(XmlPath, "B")
+            dialog.Show()
+            ' The upper level's slider moved to 150: both levels are written at once.
+            Find(Of TrackBar)(dialog, "sldUpp").Value = 150
+            Invoke(dialog, "btnClose_Click", dialog, EventArgs.Empty)
+        End Using
+        Dim upp As Double, low As Double
+        GetUnitData(0, 1, upp)
+        GetUnitData(0, 0, low)
+        Assert.Equal({150.0, 10.0}, {upp, low})
+    End Sub
+
 End Class

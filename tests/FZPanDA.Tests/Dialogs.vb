@@ -104,6 +104,13 @@ Friend Module Ui
         Throw New ArgumentException(name)
     End Sub
 
+    ''' <summary>Types text into the number box name of form and takes it with Enter.</summary>
+    Sub Type(ByVal form As Form, ByVal name As String, ByVal text As String)
+        Dim box As TextBox = Find(Of Control)(form, name).Controls.OfType(Of TextBox)().Single()
+        box.Text = text
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
     ''' <summary>Answers a message or confirmation with result.</summary>
     Function Answer(ByVal result As DialogResult) As Action(Of Form)
         Return Sub(f) f.DialogResult = result

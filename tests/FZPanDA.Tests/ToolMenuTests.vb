@@ -119,4 +119,24 @@ Public Class ToolMenuTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub ATypedParallelTimeoutIsStoredAndShownWhenTheDialogOpensAgain()
+        WithNewController(
+            Sub(root)
+                Using steps As DialogSteps = New DialogSteps().Add(Of ParallelForm)(
+                        Sub(f)
+                            Type(f, "numTimeout", "25")
+                            Press(f, "btnOK")
+                        End Sub), dialog As New ParallelForm()
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Left.Concat(steps.Unexpected))
+                End Using
+                Assert.Equal("250", SystemData("ParallelIo", "timeout"))
+                Using dialog As New ParallelForm()
+                    dialog.Show()
+                    Assert.Equal(25.0, Find(Of FZ_CustomControl.NumericBox)(dialog, "numTimeout").Value)
+                End Using
+            End Sub)
+    End Sub
+
 End Class
