@@ -209,8 +209,10 @@ Public Class EthernetForm
 
     Friend Sub SaveEthernetData()
         ' When the panel is locked in operating mode, the DHCP flag, address, mask, gateway and
-        ' DNS are not written. The port and destination below are always saved.
-        If pnlTCPIP.Enabled Then
+        ' DNS are not written. The port and destination below are always saved. The lock is asked
+        ' as SetItemEnabled sets it: pnlTCPIP.Enabled reads False while the save-progress dialog is
+        ' open.
+        If Not ((GetCoreRANo() <> 0) AndAlso (GetOperatingMode() = OperatingMode.Operating)) Then
             '保存
             If rdoFollowIP.Checked Then
                 SetSystemData(IoModuleName, "enableDhcp", "0")

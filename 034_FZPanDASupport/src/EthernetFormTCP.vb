@@ -211,8 +211,9 @@ Public Class EthernetFormTCP
     Friend Sub SaveEthernetData()
         ' 設定
 
-        ' TCP/IP
-        If pnlTCPIP.Enabled = True Then
+        ' TCP/IP, unless locked as SetItemEnabled locks it (pnlTCPIP.Enabled reads False while the
+        ' save-progress dialog is open)
+        If Not (GetCoreRANo() <> 0 AndAlso GetOperatingMode() = OperatingMode.PowerOn) Then
             ' DHCP
             If rdoFollowIP.Checked = True Then
                 FZ_FormBase.FZ_FormBase.SetSystemData(IoModuleName, "enableDhcp", "0")

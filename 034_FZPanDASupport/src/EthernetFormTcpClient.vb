@@ -208,7 +208,9 @@ Public Class EthernetFormTcpClient
 
         ' While this panel is locked, only the port is written. The DHCP flag, the local addresses
         ' and serverIpAddress are all skipped, even though the destination boxes sit in pnlInput.
-        If pnlTCPIP.Enabled = True Then
+        ' The lock is asked as SetItemEnabled sets it: pnlTCPIP.Enabled reads False while the
+        ' save-progress dialog is open.
+        If Not (GetCoreRANo() <> 0 AndAlso GetOperatingMode() = OperatingMode.User) Then
             If rdoFollowIP.Checked Then
                 SetSystemData(IoModuleName, "enableDhcp", "0")
             Else

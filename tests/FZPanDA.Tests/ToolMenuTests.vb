@@ -139,4 +139,29 @@ Public Class ToolMenuTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheEthernetDialogsStoreTheTypedAddressAndPort()
+        Dim forms As Tuple(Of String, Type)() = {
+            Tuple.Create("UdpNormal", GetType(EthernetForm)),
+            Tuple.Create("TcpNormal", GetType(EthernetFormTCP)),
+            Tuple.Create("TcpClient", GetType(EthernetFormTcpClient))}
+        For Each m As Tuple(Of String, Type) In forms
+            WithNewController(
+                Sub(root)
+                    SetSystemData("IoModule", "ioIdent2", m.Item1)
+                    ' OK saves inside the modal save-progress dialog.
+                    Using steps As DialogSteps = New DialogSteps().Add(m.Item2,
+                            Sub(f)
+                                Type(f, "numIP4", "77")
+                                Type(f, "numPortNumber", "9700")
+                                Press(f, "btnOK")
+                            End Sub), dialog As Form = CType(Activator.CreateInstance(m.Item2), Form)
+                        dialog.ShowDialog()
+                    End Using
+                    Assert.EndsWith(".77", SystemData(m.Item1, "ipAddress"))
+                    Assert.Equal("9700", SystemData(m.Item1, "portNo"))
+                End Sub)
+        Next
+    End Sub
+
 End Class
