@@ -119,4 +119,49 @@ Public Class ToolMenuTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub ATypedParallelTimeoutIsStoredAndShownWhenTheDialogOpensAgain()
+        WithNewController(
+            Sub(root)
+                Using steps As DialogSteps = New DialogSteps().Add(Of ParallelForm)(
+                        Sub(f)
+                            Type(f, "numTimeout", "25")
+                            Press(f, "btnOK")
+                        End Sub), dialog As New ParallelForm()
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Left.Concat(steps.Unexpected))
+                End Using
+                Assert.Equal("250", SystemData("ParallelIo", "timeout"))
+                Using dialog As New ParallelForm()
+                    dialog.Show()
+                    Assert.Equal(25.0, Find(Of FZ_CustomControl.NumericBox)(dialog, "numTimeout").Value)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheEthernetDialogsStoreTheTypedAddressAndPort()
+        Dim forms As Tuple(Of String, Type)() = {
+            Tuple.Create("UdpNormal", GetType(EthernetForm)),
+            Tuple.Create("TcpNormal", GetType(EthernetFormTCP)),
+            Tuple.Create("TcpClient", GetType(EthernetFormTcpClient))}
+        For Each m As Tuple(Of String, Type) In forms
+            WithNewController(
+                Sub(root)
+                    SetSystemData("IoModule", "ioIdent2", m.Item1)
+                    ' OK saves inside the modal save-progress dialog.
+                    Using steps As DialogSteps = New DialogSteps().Add(m.Item2,
+                            Sub(f)
+                                Type(f, "numIP4", "77")
+                                Type(f, "numPortNumber", "9700")
+                                Press(f, "btnOK")
+                            End Sub), dialog As Form = CType(Activator.CreateInstance(m.Item2), Form)
+                        dialog.ShowDialog()
+                    End Using
+                    Assert.EndsWith(".77", SystemData(m.Item1, "ipAddress"))
+                    Assert.Equal("9700", SystemData(m.Item1, "portNo"))
+                End Sub)
+        Next
+    End Sub
+
 End Class
