@@ -417,6 +417,22 @@ static int unit_datum(int u, int no, const char *ident, const char **value)
     return *value ? FZ_OK : FZ_NOTFOUND;
 }
 
+/* The result display's entry commands: assign<N> makes entry N (ident<N>) of the display kind
+ * named, delete<N> empties it (ident<N> and title<N>). */
+static int display_command(const char *sec, const char *ident, const char *value)
+{
+    int n;
+    const char *item = ini_get(model(), sec, "@item");
+    if (!item || !streqi(item, "ResultDisplay")) return 0;
+    if (sscanf(ident, "assign%d", &n) != 1 && sscanf(ident, "delete%d", &n) != 1) return 0;
+    char *key = xprintf("ident%d", n), *title = xprintf("title%d", n);
+    ini_set(model(), sec, key, ident[0] == 'a' ? value : "");
+    if (ident[0] == 'd' && ini_get(model(), sec, title)) ini_set(model(), sec, title, "");
+    free(key);
+    free(title);
+    return 1;
+}
+
 static int set_datum(int u, int no, const char *ident, const char *value)
 {
     if (ident && is_licence(ident)) return FZ_ERROR;
@@ -424,7 +440,7 @@ static int set_datum(int u, int no, const char *ident, const char *value)
     if (!sec) return FZ_NOTFOUND;
     const char *key = ident ? ident : datum_key(sec, no);
     int r = key && key[0] != '@' ? FZ_OK : FZ_NOTFOUND;
-    if (r == FZ_OK) ini_set(model(), sec, key, value);
+    if (r == FZ_OK && !(ident && display_command(sec, ident, value))) ini_set(model(), sec, key, value);
     free(sec);
     if (r == FZ_OK && ident) ai_set(u, ident, value);
     return r;

@@ -94,6 +94,23 @@ Public Class SettingFormTests
                                Sub(f, n) Click(Named(f, "chkScaleFlag")), 1)
     End Sub
 
+    ''' <summary>Add with a display kind chosen makes the list entry of that kind, which OK keeps.</summary>
+    <Fact>
+    Public Sub ResultDisplayAddsAnEntry()
+        Edit(9, DialogResult.OK, Sub(f)
+                                     OnDialog(Of ResultDisplay_UI.SelectDisplay)(Sub(d)
+                                                                                     Dim list As ListView = Find(Of ListView)(d, "listType")
+                                                                                     list.Focus()
+                                                                                     list.Items(9).Focused = True
+                                                                                     Click(Find(Of Control)(d, "btnOK"))
+                                                                                 End Sub)
+                                     Click(Named(f, "btnAdd"))
+                                 End Sub)
+        Dim ident As String = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitData(9, "ident0", ident)
+        Assert.Equal("DisplayJudge", ident)
+    End Sub
+
     ''' <summary>The training of both DNN items stops at the licence check, which the controller refuses (before any other check, whose message would differ).</summary>
     <Theory>
     <InlineData(6)>
