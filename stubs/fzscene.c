@@ -403,6 +403,18 @@ API int GetUnitInfo2(int sceneNo, int unitNo, int kind) { GUARD; return unit_inf
 /* The licence check of the processing items is always refused. */
 static int is_licence(const char *ident) { return streqi(ident, "checkLicense"); }
 
+/* Camera information (_gain<N>, _partial<N>, ...) that the unit does not hold itself: the key
+ * of the model's [Camera] section without the camera number (all cameras are of that kind). */
+static const char *camera_info(const char *ident)
+{
+    size_t n = strlen(ident);
+    while (n > 1 && isdigit((unsigned char)ident[n - 1])) n--;
+    char *k = strndup(ident, n);
+    const char *v = ini_get(model(), "Camera", k);
+    free(k);
+    return v;
+}
+
 /* Finds the value of a datum by number (ident NULL) or by ident. */
 static int unit_datum(int u, int no, const char *ident, const char **value)
 {
@@ -413,6 +425,7 @@ static int unit_datum(int u, int no, const char *ident, const char **value)
     if (ident && (*value = ai_datum(u, ident))) { free(sec); return FZ_OK; }
     const char *key = ident ? ident : datum_key(sec, no);
     if (key && key[0] != '@') *value = ini_get(model(), sec, key);
+    if (!*value && ident && ident[0] == '_') *value = camera_info(ident);
     free(sec);
     return *value ? FZ_OK : FZ_NOTFOUND;
 }

@@ -26,6 +26,14 @@ Public Class SettingFormTests
                                Sub(f, n) Named(f, "cmbCameraNo").SelectedIndex = 1 + n, 2)
     End Sub
 
+    ''' <summary>The camera's information gives the gain its range, and a gain typed in it is the unit's.</summary>
+    <Fact>
+    Public Sub CameraImageGainInTheCameraRange()
+        SetDatum(0, "cameraNo", 0)
+        Edit(0, DialogResult.OK, Sub(f) TypeIn(Named(f, "sldCameraGain"), 7))
+        Assert.Equal(7, Datum(0, "gain0"))
+    End Sub
+
     <Fact>
     Public Sub CameraImageHdrShutterCount()
         OkWritesCancelRestores(1, "setShutterNum", 0, Function(f) If(Named(f, "valShutterNum").Enabled, 1, 0), _
