@@ -151,6 +151,39 @@ Public Class AdjustTests
             End Sub)
     End Sub
 
+    ''' <summary>A file the training step's upload offers is listed again when the program starts anew.</summary>
+    <Fact>
+    Public Sub UploadedTrainingImagesAreListedAfterARestart()
+        InNewDataRoot(2,
+            Sub(root)
+                WriteImage(Path.Combine(root, "RAMDisk", "a.ifz"), 90)
+                WriteImage(Path.Combine(root, "RAMDisk", "b.png"), 90)
+                Dim form As Form = OpenAdjust()
+                Try
+                    GoToStep(form, 4)
+                    ' the last file the upload lists in the folder it opens on (RAMDisk)
+                    OnDialog(Of FZ_CustomControl.FileExplorer)(
+                        Sub(d)
+                            Dim files As ListView = Find(Of ListView)(d, "listFile")
+                            d.SelectedFolder = Path.Combine(root, "RAMDisk")
+                            d.SelectedFile = files.Items(files.Items.Count - 1).Text
+                            d.SelectedFileIndex = -1
+                            d.DialogResult = DialogResult.OK
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnOpenTestMeasImage"))
+                Finally
+                    form.Close()
+                End Try
+                form = OpenAdjust()
+                Try
+                    GoToStep(form, 4)
+                    Assert.Equal(1, Find(Of ThumbnailGallery)(form, "tnUncategorised").PathImages.Length)
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub TrainingLearnsFromTheSortedImagesAndShowsTheScores()
         InNewDataRoot(2,
