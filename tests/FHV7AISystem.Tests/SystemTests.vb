@@ -155,6 +155,29 @@ Public Class SystemTests
             End Sub)
     End Sub
 
+    ''' <summary>On the factory data the communication page keeps a port and a handshake, and the information page shows the controller's address.</summary>
+    <Fact>
+    Public Sub CommunicationAndInformationPagesOpenOnTheFactoryData()
+        InNewDataRoot(
+            Sub(root)
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                Try
+                    ShowPage(form, "Communication")
+                    Dim page As Control = FindAll(Of FHV7AI_System.CommSetting)(form)(0)
+                    Dim port As TextBox = Find(Of TextBox)(page, "txtBoxPortNo")
+                    port.Text = "9876"
+                    GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(port, New Object() {EventArgs.Empty})
+                    Click(Find(Of Control)(page, "ToggleSwitch1"))
+                    Assert.Equal({"9876", "1"}, {SystemData("TcpNormal", "portNo"), SystemData("EtherNetIP", "handshake")})
+
+                    ShowPage(form, "Information")
+                    Assert.Equal("127.0.0.1", Find(Of Control)(form, "lblIPAddress_Controller_Value").Text)
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub DateAndTimePageSetsTheControllerClock()
         InNewDataRoot(

@@ -103,7 +103,10 @@ Public Class ToolMenuTests
         For Each m As Tuple(Of Integer, String, Type, String) In modules
             WithNewController(
                 Sub(root)
-                    SetSystemData("IoModule", "ioIdent" & m.Item1, m.Item2)
+                    ' the module alone (the factory data hold the parallel, Ethernet and EtherNet/IP modules)
+                    For slot As Integer = 0 To 3
+                        SetSystemData("IoModule", "ioIdent" & slot, If(slot = m.Item1, m.Item2, ""))
+                    Next
                     WithMainWindow(
                         Sub(main)
                             Dim tool As ToolStripMenuItem = MenuItem(main, "ExToolToolStripMenuItem")
