@@ -403,6 +403,18 @@ API int GetUnitInfo2(int sceneNo, int unitNo, int kind) { GUARD; return unit_inf
 /* The licence check of the processing items is always refused. */
 static int is_licence(const char *ident) { return streqi(ident, "checkLicense"); }
 
+/* Camera information (_gain<N>, _partial<N>, ...) that the unit does not hold itself: the key
+ * of the model's [Camera] section without the camera number (all cameras are of that kind). */
+static const char *camera_info(const char *ident)
+{
+    size_t n = strlen(ident);
+    while (n > 1 && isdigit((unsigned char)ident[n - 1])) n--;
+    char *k = strndup(ident, n);
+    const char *v = ini_get(model(), "Camera", k);
+    free(k);
+    return v;
+}
+
 /* Finds the value of a datum by number (ident NULL) or by ident. */
 static int unit_datum(int u, int no, const char *ident, const char **value)
 {
@@ -413,8 +425,25 @@ static int unit_datum(int u, int no, const char *ident, const char **value)
     if (ident && (*value = ai_datum(u, ident))) { free(sec); return FZ_OK; }
     const char *key = ident ? ident : datum_key(sec, no);
     if (key && key[0] != '@') *value = ini_get(model(), sec, key);
+    if (!*value && ident && ident[0] == '_') *value = camera_info(ident);
     free(sec);
     return *value ? FZ_OK : FZ_NOTFOUND;
+}
+
+/* The result display's entry commands: assign<N> makes entry N (ident<N>) of the display kind
+ * named, delete<N> empties it (ident<N> and title<N>). */
+static int display_command(const char *sec, const char *ident, const char *value)
+{
+    int n;
+    const char *item = ini_get(model(), sec, "@item");
+    if (!item || !streqi(item, "ResultDisplay")) return 0;
+    if (sscanf(ident, "assign%d", &n) != 1 && sscanf(ident, "delete%d", &n) != 1) return 0;
+    char *key = xprintf("ident%d", n), *title = xprintf("title%d", n);
+    ini_set(model(), sec, key, ident[0] == 'a' ? value : "");
+    if (ident[0] == 'd' && ini_get(model(), sec, title)) ini_set(model(), sec, title, "");
+    free(key);
+    free(title);
+    return 1;
 }
 
 static int set_datum(int u, int no, const char *ident, const char *value)
@@ -424,7 +453,7 @@ static int set_datum(int u, int no, const char *ident, const char *value)
     if (!sec) return FZ_NOTFOUND;
     const char *key = ident ? ident : datum_key(sec, no);
     int r = key && key[0] != '@' ? FZ_OK : FZ_NOTFOUND;
-    if (r == FZ_OK) ini_set(model(), sec, key, value);
+    if (r == FZ_OK && !(ident && display_command(sec, ident, value))) ini_set(model(), sec, key, value);
     free(sec);
     if (r == FZ_OK && ident) ai_set(u, ident, value);
     return r;

@@ -26,6 +26,14 @@ Public Class SettingFormTests
                                Sub(f, n) Named(f, "cmbCameraNo").SelectedIndex = 1 + n, 2)
     End Sub
 
+    ''' <summary>The camera's information gives the gain its range, and a gain typed in it is the unit's.</summary>
+    <Fact>
+    Public Sub CameraImageGainInTheCameraRange()
+        SetDatum(0, "cameraNo", 0)
+        Edit(0, DialogResult.OK, Sub(f) TypeIn(Named(f, "sldCameraGain"), 7))
+        Assert.Equal(7, Datum(0, "gain0"))
+    End Sub
+
     <Fact>
     Public Sub CameraImageHdrShutterCount()
         OkWritesCancelRestores(1, "setShutterNum", 0, Function(f) If(Named(f, "valShutterNum").Enabled, 1, 0), _
@@ -92,6 +100,23 @@ Public Class SettingFormTests
     Public Sub ResultDisplayScale()
         OkWritesCancelRestores(9, "0.dispScale", 0, Function(f) If(Named(f, "chkScaleFlag").Checked, 1, 0), _
                                Sub(f, n) Click(Named(f, "chkScaleFlag")), 1)
+    End Sub
+
+    ''' <summary>Add with a display kind chosen makes the list entry of that kind, which OK keeps.</summary>
+    <Fact>
+    Public Sub ResultDisplayAddsAnEntry()
+        Edit(9, DialogResult.OK, Sub(f)
+                                     OnDialog(Of ResultDisplay_UI.SelectDisplay)(Sub(d)
+                                                                                     Dim list As ListView = Find(Of ListView)(d, "listType")
+                                                                                     list.Focus()
+                                                                                     list.Items(9).Focused = True
+                                                                                     Click(Find(Of Control)(d, "btnOK"))
+                                                                                 End Sub)
+                                     Click(Named(f, "btnAdd"))
+                                 End Sub)
+        Dim ident As String = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitData(9, "ident0", ident)
+        Assert.Equal("DisplayJudge", ident)
     End Sub
 
     ''' <summary>The training of both DNN items stops at the licence check, which the controller refuses (before any other check, whose message would differ).</summary>
