@@ -29,7 +29,9 @@ Public Class ImageWindowS
         End Get
         Set(ByVal value As Integer)
             _unitNo = value
-            If redrawDisabled2 = False Then
+            ' Until the window exists the values wait for its first paint: a handle made before
+            ' the form's own (the designer sets these first) leaves the window unshown under Mono.
+            If redrawDisabled2 = False AndAlso IsHandleCreated Then
                 If (Me.Site Is Nothing) OrElse (Not Me.Site.DesignMode) Then
                     _magnification2 = _magnification
                     SetupDisp(Me.Handle, _unitNo, _subNo, _magnification2, _origin.X, _origin.Y)
@@ -44,7 +46,7 @@ Public Class ImageWindowS
         End Get
         Set(ByVal value As Integer)
             _subNo = value
-            If redrawDisabled2 = False Then
+            If redrawDisabled2 = False AndAlso IsHandleCreated Then
                 If (Me.Site Is Nothing) OrElse (Not Me.Site.DesignMode) Then
                     _magnification2 = _magnification
                     SetupDisp(Me.Handle, _unitNo, _subNo, _magnification2, _origin.X, _origin.Y)
@@ -59,7 +61,7 @@ Public Class ImageWindowS
         End Get
         Set(ByVal value As Double)
             _magnification = value
-            If redrawDisabled2 = False Then
+            If redrawDisabled2 = False AndAlso IsHandleCreated Then
                 If (Me.Site Is Nothing) OrElse (Not Me.Site.DesignMode) Then
                     _magnification2 = _magnification
                     SetupDisp(Me.Handle, _unitNo, _subNo, _magnification2, _origin.X, _origin.Y)
@@ -150,7 +152,7 @@ Public Class ImageWindowS
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
         MyBase.OnResize(e)
-        If redrawDisabled = False And redrawDisabled2 = False Then
+        If redrawDisabled = False And redrawDisabled2 = False AndAlso IsHandleCreated Then
             If (Me.Site Is Nothing) OrElse (Not Me.Site.DesignMode) Then
                 _magnification2 = _magnification
                 SetupDisp(Me.Handle, _unitNo, _subNo, _magnification2, _origin.X, _origin.Y)

@@ -257,4 +257,49 @@ Public Class CustomDialogTests
         Assert.Equal(1, CInt(result))
     End Sub
 
+    <Fact>
+    Public Sub TheModelDialogsShowTheImageWindowTheModelRegionIsDrawnOn()
+        ' A Classification and a ModelDictionary unit (10, 11) as the dialogs read them: datum 10001
+        ' holds one registration mark per model slot, string and modelNum the dictionary's
+        ' characters and model counts.
+        Dim units As New System.Text.StringBuilder()
+        For Each item As String In {"Classification", "ModelDictionary"}
+            units.AppendFormat("[SceneGroup0.Scene0.Unit{0}]{1}@item={2}{1}", If(item = "Classification", 10, 11), vbLf, item)
+            For i As Integer = 0 To 10000
+                units.AppendFormat("d{0}=0{1}", i, vbLf)
+            Next
+            units.AppendLine("registered=" & New String("0"c, 1000)).AppendLine("string=" & New String("A"c, 48)).AppendLine("modelNum=" & New String("0"c, 36))
+        Next
+        File.WriteAllText(Path.Combine(m_root, "SceneModel.ini"), File.ReadAllText(Path.Combine(GetCoreRAPath(), "SceneModel.ini")).Replace("[SceneGroup0.Scene1]", units.ToString() & "[SceneGroup0.Scene1]"))
+        Dim s As New Serializer("CustomDialog", False)
+        For Each d In {Tuple.Create("C", DIALOG_TYPE.ClassificationModel, 10), Tuple.Create("M", DIALOG_TYPE.DictionaryModel, 11)}
+            s.SetValue("Dialog_" & d.Item1, "DialogKind", GetType(Integer), d.Item2)
+            s.SetValue("Dialog_" & d.Item1, "DisplayTargetSceneNo", GetType(Integer), -1)
+            s.SetValue("Dialog_" & d.Item1, "DisplayTargetUnitNo", GetType(Integer), d.Item3)
+        Next
+        s.Save(XmlPath)
+
+        For Each dialog As Form In {DirectCast(New ClassificationModelForm(XmlPath, "C"), Form), New ModelDictionaryForm(XmlPath, "M")}
+            Using dialog
+                dialog.Show()
+                ' Regist shows the image window where the dialog has it on the screen; a rectangle is
+                ' added on it and OK keeps it.
+                Invoke(dialog, "btnInsert_Click", dialog, EventArgs.Empty)
+                Dim image As Control = Find(Of Control)(dialog, "imgMain")
+                dialog.Location = New Point(100, 50)
+                Application.DoEvents()
+                Assert.Equal(dialog.PointToScreen(image.Location), image.PointToScreen(Point.Empty))
+                Dim figures As FZ_CustomControl.FigureSetControl = Find(Of FZ_CustomControl.FigureSetControl)(dialog, "figsetSetting")
+                Dim rectangle As Control = figures.Controls.OfType(Of FlowLayoutPanel)().Single().Controls(0)
+                Invoke(figures, "kind_Click", rectangle, EventArgs.Empty)
+                figures.SwitchEditMode()
+            End Using
+        Next
+        For Each unitNo As Integer In {10, 11}
+            Dim kind As Integer, figure() As Integer = Nothing
+            Assert.Equal(0, GetUnitFigure(unitNo, 0, kind, figure))
+            Assert.Equal(1, figure(0) >> 16)
+        Next
+    End Sub
+
 End Class
