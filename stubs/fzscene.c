@@ -369,12 +369,14 @@ API int SetUnitTitle(int unitNo, const char *title)
     return sec ? FZ_OK : FZ_NOTFOUND;
 }
 
+/* The count of numbered entries (figures, models): the highest number kept + 1. */
 static int count_keys(const char *sec, const char *prefix)
 {
     const char *k;
     int n = 0;
+    size_t p = strlen(prefix);
     for (int i = 0; (k = ini_key_at(model(), sec, i, NULL)); i++)
-        if (strncasecmp(k, prefix, strlen(prefix)) == 0 && isdigit((unsigned char)k[strlen(prefix)])) n++;
+        if (strncasecmp(k, prefix, p) == 0 && isdigit((unsigned char)k[p]) && atoi(k + p) >= n) n = atoi(k + p) + 1;
     return n;
 }
 

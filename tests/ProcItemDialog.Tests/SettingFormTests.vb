@@ -107,4 +107,26 @@ Public Class SettingFormTests
         Assert.Equal("LICENSE ERROR", message())
     End Sub
 
+    ''' <summary>Draws a rectangle as the HDR form's adjust area (figure 2) and keeps it with the figure list's OK.</summary>
+    Private Shared Sub DrawAdjustArea(ByVal f As Form)
+        Click(Named(f, "btnAdjustArea"))
+        Dim area As FZ_CustomControl.FigureSetControl = Named(f, "figSetArea")
+        Click(FindControl(Of FlowLayoutPanel)(area).Controls(0))
+        area.SwitchEditMode()
+    End Sub
+
+    ''' <summary>The form clears figure 0 when it opens and the adjust area changes figure 2: Cancel puts both back.</summary>
+    <Fact>
+    Public Sub CancelPutsBackEveryFigureOfTheUnit()
+        Dim model() As Integer = {65560, 8, 10, 20, 110, 120}, area() As Integer = {65560, 8, 30, 40, 50, 60}
+        FZ_FormBase.FZ_FormBase.SetUnitFigure(1, 0, model)
+        FZ_FormBase.FZ_FormBase.SetUnitFigure(1, 2, area)
+        Edit(1, DialogResult.Cancel, AddressOf DrawAdjustArea)
+        Dim kind As Integer, figure0() As Integer = Nothing, figure2() As Integer = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(1, 0, kind, figure0)
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(1, 2, kind, figure2)
+        Assert.Equal(model, figure0)
+        Assert.Equal(area, figure2)
+    End Sub
+
 End Class
