@@ -113,7 +113,8 @@ namespace FZ_CustomControl
         }
 
         public int FigureMax { get { return figureMax; } set { figureMax = Math.Max(1, value); } }
-        public int DataIdentNum_Figure { get { return dataIdentNumFigure; } set { dataIdentNumFigure = value; } }
+        /// <summary>The unit's figure edited here: setting it loads that figure.</summary>
+        public int DataIdentNum_Figure { get { return dataIdentNumFigure; } set { dataIdentNumFigure = value; OnChangeDataIdent(); } }
         /// <summary>Figures of the list may not overlap (the host checks it with the figure data).</summary>
         public bool ExclusionMode { get { return exclusionMode; } set { exclusionMode = value; } }
         public bool OrNotEnabled { get { return orNotEnabled; } set { orNotEnabled = value; RefreshView(); } }

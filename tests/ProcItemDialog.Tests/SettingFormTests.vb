@@ -115,6 +115,19 @@ Public Class SettingFormTests
         area.SwitchEditMode()
     End Sub
 
+    <Fact>
+    Public Sub CameraImageHdrAdjustAreaShowsTheSavedArea()
+        Dim kind As Integer, saved() As Integer = Nothing, shown() As Integer = Nothing
+        Edit(1, DialogResult.OK, AddressOf DrawAdjustArea)
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(1, 2, kind, saved)
+        Edit(1, DialogResult.Cancel, Sub(f)
+                                         Click(Named(f, "btnAdjustArea"))
+                                         Named(f, "figSetArea").GetFigureData(shown)
+                                     End Sub)
+        Assert.Equal(1, saved(0) >> 16)
+        Assert.Equal(saved, shown)
+    End Sub
+
     ''' <summary>The form clears figure 0 when it opens and the adjust area changes figure 2: Cancel puts both back.</summary>
     <Fact>
     Public Sub CancelPutsBackEveryFigureOfTheUnit()
