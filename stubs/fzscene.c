@@ -570,13 +570,23 @@ API int SetUnitFigure1(int unitNo, int figureNo, void *commData, int commDataOff
     return r;
 }
 
+/* The kinds of figure (FIG_TYPE bits) the unit's figures take, as [FigureKinds] gives them for
+ * its item; 0 when not given. */
+static int figure_kinds(int u)
+{
+    const char *v = unit_item(-1, u) ? ini_get(model(), "FigureKinds", unit_item(-1, u)) : NULL;
+    return v ? atoi(v) : 0;
+}
+
+/* The type answered is the figure's kinds; the figure itself follows a leading copy of it. */
 API int GetUnitFigure0(int unitNo, int figureNo, int *type, int *figureSize, void **commData)
 {
     GUARD;
     char *key = xprintf("@figure%d", figureNo);
     const char *v = unit_get(-1, unitNo, key);
     free(key);
-    *type = *figureSize = 0;
+    *type = figure_kinds(unitNo);
+    *figureSize = 0;
     *commData = NULL;
     if (!v) return FZ_NOTFOUND;
     int n = *v ? 1 : 0;
@@ -584,7 +594,7 @@ API int GetUnitFigure0(int unitNo, int figureNo, int *type, int *figureSize, voi
     int *buf = low_alloc((n + 1) * sizeof(int));
     char *end;
     for (int i = 0; i < n; i++, v = end + (*end == ',')) buf[i + 1] = (int)strtol(v, &end, 10);
-    buf[0] = *type = n ? buf[1] : 0;
+    buf[0] = *type;
     *figureSize = n * (int)sizeof(int);
     *commData = buf;
     return FZ_OK;

@@ -113,7 +113,7 @@ namespace FZ_CustomControl
         }
 
         public int FigureMax { get { return figureMax; } set { figureMax = Math.Max(1, value); } }
-        /// <summary>The unit's figure edited here: setting it loads that figure.</summary>
+        /// <summary>The unit's figure edited here: setting it loads that figure and its kinds.</summary>
         public int DataIdentNum_Figure { get { return dataIdentNumFigure; } set { dataIdentNumFigure = value; OnChangeDataIdent(); } }
         /// <summary>Figures of the list may not overlap (the host checks it with the figure data).</summary>
         public bool ExclusionMode { get { return exclusionMode; } set { exclusionMode = value; } }
@@ -202,6 +202,8 @@ namespace FZ_CustomControl
             int type = 0;
             int[] data = new int[1];
             GetFigure(dataIdentNumFigure, ref type, ref data);
+            if (type != 0)
+                FigureKind = (FIGUREKIND)type;
             SetFigureData(data);
         }
         #endregion

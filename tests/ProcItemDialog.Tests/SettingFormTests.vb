@@ -142,4 +142,22 @@ Public Class SettingFormTests
         Assert.Equal(area, figure2)
     End Sub
 
+    ''' <summary>013's area set (white balance page) offers the kinds of the unit's figure 0, and a rectangle drawn there stays the unit's.</summary>
+    <Fact>
+    Public Sub CameraImageAreaSetOffersKindsAndKeepsTheDrawnArea()
+        Dim kinds As Integer
+        Edit(0, DialogResult.OK, Sub(f)
+                                     Named(f, "tcNormal2").SelectedIndex = 2
+                                     Click(Named(f, "btnAreaSet"))
+                                     Dim buttons As Control = FindControl(Of FlowLayoutPanel)(Named(f, "figSetArea"))
+                                     kinds = buttons.Controls.Count
+                                     Click(buttons.Controls(0))
+                                     Named(f, "figSetArea").SwitchEditMode()
+                                 End Sub)
+        Dim kind As Integer, area() As Integer = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(0, 0, kind, area)
+        Assert.Equal(4, kinds)
+        Assert.Equal(1, area(0) >> 16)
+    End Sub
+
 End Class
