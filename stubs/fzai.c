@@ -13,7 +13,8 @@
  * activeLearnFinish, activeLearnSaveResult) learns the mean and spread of a plain image feature
  * (the mean byte value of the file's pixel data) over the good images, and scores each image by
  * its distance from them (0..100); the model and scores are kept in the unit (keys @ai...) and
- * the unit counts as trained. No licence is checked or granted here. */
+ * the unit counts as trained. checkMeasureRgn is 1 (a bad region) while the unit's figure 0, its
+ * measurement region, holds no figure or one of no kind. No licence is checked or granted here. */
 #define _GNU_SOURCE
 #include "fzcore.h"
 #include <dirent.h>
@@ -311,8 +312,11 @@ const char *ai_datum(int u, const char *ident)
         }
         r = ok || !strokes || !*strokes ? "0" : "1";
         free(name); free(path);
+    } else if (streqi(ident, "checkMeasureRgn")) {
+        const char *f = kept(sec, "@figure0"), *first = f ? strchr(f, ',') : NULL;
+        r = first && atoi(f) >> 16 > 0 && (atoi(first + 1) & 0xFFFF) ? "0" : "1";
     } else if (streqi(ident, "backupAnnotImage") || streqi(ident, "overlayAnnotImage") || streqi(ident, "freeOverlaidImage") ||
-               streqi(ident, "annotImage2DefArea") || streqi(ident, "checkMeasureRgn") || streqi(ident, "checkFileWriteError")) r = "0";
+               streqi(ident, "annotImage2DefArea")) r = "0";
     free(sec);
     return r;
 }

@@ -196,6 +196,30 @@ Public Class AdjustTests
             End Sub)
     End Sub
     <Fact>
+    Public Sub MasterImageStepOffersTheRegionKindsAndTrainingWaitsForARegion()
+        InNewDataRoot(2,
+            Sub(root)
+                Dim form As Form = OpenAdjust()
+                Try
+                    ' the unit's figure kinds show the rectangle and the ellipse; none is picked
+                    GoToStep(form, 2)
+                    Assert.True(Find(Of Control)(form, "btnRectangle").Visible)
+                    Assert.True(Find(Of Control)(form, "btnCircle").Visible)
+                    GoToStep(form, 4)
+                    Dim message As String = Nothing
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            message = FindAll(Of FHV7AI_Common.NLabel)(d)(0).Text
+                            Click(d.btnClose)
+                        End Sub)
+                    Click(Find(Of Control)(form, "btnTrainExec"))
+                    Assert.Equal("Set the inspection region first.", message)
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+    <Fact>
     Public Sub TestMeasuresAnImageFileThenTheNextAndThePreviousOfItsFolder()
         InNewDataRoot(2,
             Sub(root)
