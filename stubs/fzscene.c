@@ -369,12 +369,14 @@ API int SetUnitTitle(int unitNo, const char *title)
     return sec ? FZ_OK : FZ_NOTFOUND;
 }
 
+/* The count of numbered entries (figures, models): the highest number kept + 1. */
 static int count_keys(const char *sec, const char *prefix)
 {
     const char *k;
     int n = 0;
+    size_t p = strlen(prefix);
     for (int i = 0; (k = ini_key_at(model(), sec, i, NULL)); i++)
-        if (strncasecmp(k, prefix, strlen(prefix)) == 0 && isdigit((unsigned char)k[strlen(prefix)])) n++;
+        if (strncasecmp(k, prefix, p) == 0 && isdigit((unsigned char)k[p]) && atoi(k + p) >= n) n = atoi(k + p) + 1;
     return n;
 }
 
@@ -597,13 +599,23 @@ API int SetUnitFigure1(int unitNo, int figureNo, void *commData, int commDataOff
     return r;
 }
 
+/* The kinds of figure (FIG_TYPE bits) the unit's figures take, as [FigureKinds] gives them for
+ * its item; 0 when not given. */
+static int figure_kinds(int u)
+{
+    const char *v = unit_item(-1, u) ? ini_get(model(), "FigureKinds", unit_item(-1, u)) : NULL;
+    return v ? atoi(v) : 0;
+}
+
+/* The type answered is the figure's kinds; the figure itself follows a leading copy of it. */
 API int GetUnitFigure0(int unitNo, int figureNo, int *type, int *figureSize, void **commData)
 {
     GUARD;
     char *key = xprintf("@figure%d", figureNo);
     const char *v = unit_get(-1, unitNo, key);
     free(key);
-    *type = *figureSize = 0;
+    *type = figure_kinds(unitNo);
+    *figureSize = 0;
     *commData = NULL;
     if (!v) return FZ_NOTFOUND;
     int n = *v ? 1 : 0;
@@ -611,7 +623,7 @@ API int GetUnitFigure0(int unitNo, int figureNo, int *type, int *figureSize, voi
     int *buf = low_alloc((n + 1) * sizeof(int));
     char *end;
     for (int i = 0; i < n; i++, v = end + (*end == ',')) buf[i + 1] = (int)strtol(v, &end, 10);
-    buf[0] = *type = n ? buf[1] : 0;
+    buf[0] = *type;
     *figureSize = n * (int)sizeof(int);
     *commData = buf;
     return FZ_OK;
