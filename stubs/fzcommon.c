@@ -246,7 +246,7 @@ int remove_tree(const char *path)
 /* ---- INI files ---- */
 
 typedef struct { char *name; int n, cap; char **k, **v; } isec;
-struct ini { int n, cap; isec *s; };
+struct ini { int n, cap; isec *s; long changes; };
 
 ini_t *ini_new(void) { return calloc(1, sizeof(ini_t)); }
 
@@ -263,6 +263,7 @@ static isec *add_sec(ini_t *ini, const char *sec)
     if (s) return s;
     if (ini->n == ini->cap) ini->s = realloc(ini->s, (ini->cap = ini->cap * 2 + 8) * sizeof(isec));
     s = &ini->s[ini->n++];
+    ini->changes++;
     memset(s, 0, sizeof *s);
     s->name = xstrdup(sec);
     return s;
@@ -311,6 +312,7 @@ ini_t *ini_parse(const char *text, int escape)
     }
     free(sec);
     free(copy);
+    ini->changes = 0;
     return ini;
 }
 
@@ -378,6 +380,7 @@ void ini_set(ini_t *ini, const char *sec, const char *key, const char *val)
 {
     isec *s = add_sec(ini, sec);
     int j = find_key(s, key);
+    ini->changes++;
     if (j >= 0) { free(s->v[j]); s->v[j] = xstrdup(val); return; }
     if (s->n == s->cap) {
         s->cap = s->cap * 2 + 8;
@@ -392,6 +395,7 @@ int ini_del(ini_t *ini, const char *sec, const char *key, int header)
 {
     isec *s = find_sec(ini, sec);
     if (!s) return 0;
+    ini->changes++;
     if (key) {
         int j = find_key(s, key);
         if (j < 0) return 0;
@@ -413,6 +417,8 @@ int ini_del(ini_t *ini, const char *sec, const char *key, int header)
     ini->n--;
     return 1;
 }
+
+long ini_changes(const ini_t *ini) { return ini ? ini->changes : 0; }
 
 int ini_has_section(const ini_t *ini, const char *sec) { return find_sec(ini, sec) != NULL; }
 

@@ -6,6 +6,7 @@
 #define _GNU_SOURCE
 #include "fzcore.h"
 #include <errno.h>
+#include <fcntl.h>
 #include <pthread.h>
 #include <signal.h>
 #include <spawn.h>
@@ -13,6 +14,7 @@
 #include <stdlib.h>
 #include <string.h>
 #include <strings.h>
+#include <sys/file.h>
 #include <sys/sysinfo.h>
 #include <sys/utsname.h>
 #include <sys/wait.h>
@@ -22,21 +24,174 @@
 extern char **environ;
 
 static pthread_mutex_t lock = PTHREAD_RECURSIVE_MUTEX_INITIALIZER_NP;
-int fz_lock(void) { pthread_mutex_lock(&lock); return 0; }
-void fz_unlock(int *unused) { (void)unused; pthread_mutex_unlock(&lock); }
+static int depth;
+static void root_setting(void);
+static void live_attach(void);
+static void live_detach(void);
+
+/* The outermost lock also takes the controller's live state (see live_attach). */
+int fz_lock(void)
+{
+    pthread_mutex_lock(&lock);
+    if (depth++ == 0) live_attach();
+    return 0;
+}
+
+void fz_unlock(int *unused)
+{
+    (void)unused;
+    if (depth == 1) live_detach();
+    depth--;
+    pthread_mutex_unlock(&lock);
+}
+
+/* ---- the live state: one controller for every process on the data root ----
+ * Between calls the state lives in RAMDisk/.controller/ of the data root. Each entry point
+ * holds the file lock there; when another process has changed the state since (the generation
+ * number in the lock file), it is read again; what the call changed is written back. Every
+ * process holds the power file while it runs: the first one drops what a former run left, so
+ * the state starts from the saved settings. */
+
+typedef struct { const char *file; char kind; void *p; ini_t *seen; long changes; } share;
+static share shares[16];
+static int share_count, lock_fd = -1, power_fd = -1;
+static long gen_seen = -1;
+static ini_t *state_seen;
+
+void live_share(const char *file, char kind, void *p) { shares[share_count++] = (share){ file, kind, p, NULL, 0 }; }
+
+static char *live_file(const char *name) { return xprintf("%sRAMDisk/.controller/%s", data_root(), name); }
+
+static ini_t *state_now(void)
+{
+    ini_t *st = ini_new();
+    for (share *s = shares; s < shares + share_count; s++) {
+        if (s->kind == 'n') continue;
+        char *v = s->kind == 'i' ? xprintf("%d", *(int *)s->p) : s->kind == 'l' ? xprintf("%ld", *(long *)s->p)
+                                 : xstrdup(*(char **)s->p);
+        ini_set(st, "State", s->file, v);
+        free(v);
+    }
+    return st;
+}
+
+static void live_load(void)
+{
+    char *f = live_file("State.ini");
+    ini_t *st = ini_load(f, 1);
+    free(f);
+    for (share *s = shares; s < shares + share_count; s++) {
+        const char *v = ini_get(st, "State", s->file);
+        if (s->kind == 'i') *(int *)s->p = v ? atoi(v) : 0;
+        else if (s->kind == 'l') *(long *)s->p = v ? atol(v) : 0;
+        else if (s->kind == 's') { free(*(char **)s->p); *(char **)s->p = v && *v ? xstrdup(v) : NULL; }
+        else {
+            char *lf = s->file ? live_file(s->file) : NULL;
+            ini_free(*(ini_t **)s->p);
+            *(ini_t **)s->p = s->seen = lf && is_file(lf) ? ini_load(lf, 1) : NULL;
+            s->changes = 0;
+            free(lf);
+        }
+    }
+    ini_free(st);
+    ini_free(state_seen);
+    state_seen = state_now();
+}
+
+static void live_close(void)
+{
+    if (lock_fd >= 0) close(lock_fd);
+    if (power_fd >= 0) close(power_fd);
+    lock_fd = power_fd = -1;
+    gen_seen = -1;
+}
+
+static void live_attach(void)
+{
+    root_setting();
+    if (lock_fd < 0) {
+        char *dir = live_file(""), *lf = live_file("lock"), *pf = live_file("power");
+        mkdirs(dir);
+        lock_fd = open(lf, O_RDWR | O_CREAT | O_CLOEXEC, 0666);
+        power_fd = open(pf, O_RDWR | O_CREAT | O_CLOEXEC, 0666);
+        free(dir); free(lf); free(pf);
+        if (lock_fd < 0) return;
+        flock(lock_fd, LOCK_EX);
+        if (flock(power_fd, LOCK_EX | LOCK_NB) == 0) {
+            /* power on */
+            for (share *s = shares; s < shares + share_count; s++)
+                if (s->kind == 'n' && s->file) { char *f = live_file(s->file); remove(f); free(f); }
+            char *f = live_file("State.ini");
+            remove(f);
+            free(f);
+        }
+        flock(power_fd, LOCK_SH);
+    } else flock(lock_fd, LOCK_EX);
+    long gen = 0;
+    if (pread(lock_fd, &gen, sizeof gen, 0) != sizeof gen) gen = 0;
+    if (gen != gen_seen) live_load();
+    gen_seen = gen;
+}
+
+static void live_detach(void)
+{
+    if (lock_fd < 0) return;
+    int changed = 0;
+    for (share *s = shares; s < shares + share_count; s++) {
+        if (s->kind != 'n') continue;
+        ini_t *now = *(ini_t **)s->p;
+        long n = ini_changes(now);
+        int dirty = s->file ? now != s->seen || n != s->changes : n != (now == s->seen ? s->changes : 0);
+        if (dirty && s->file) {
+            char *f = live_file(s->file);
+            if (now) ini_save(now, f, 1); else remove(f);
+            free(f);
+        }
+        changed |= dirty;
+        s->seen = now;
+        s->changes = n;
+    }
+    ini_t *st = state_now();
+    int same = 1;
+    for (int i = 0; same && i < ini_count(st, "State"); i++) {
+        const char *v, *k = ini_key_at(st, "State", i, &v), *was = ini_get(state_seen, "State", k);
+        same = was && strcmp(v, was) == 0;
+    }
+    if (!same) {
+        char *f = live_file("State.ini");
+        ini_save(st, f, 1);
+        free(f);
+        changed = 1;
+    }
+    ini_free(state_seen);
+    state_seen = st;
+    if (changed) {
+        gen_seen++;
+        if (pwrite(lock_fd, &gen_seen, sizeof gen_seen, 0) != sizeof gen_seen) gen_seen = -1;
+    }
+    flock(lock_fd, LOCK_UN);
+}
 
 /* ---- data root and paths ---- */
 
 static char root[4096], last_setting[4096];
 static int have_root;
 static ini_t *sys;
-
-const char *data_root(void)
+static ini_t *dialogs;
+static long clock_offset;
+static void __attribute__((constructor)) share_core(void)
 {
-    GUARD;
+    live_share("SystemData.ini", 'n', &sys);
+    live_share("DialogData.ini", 'n', &dialogs);
+    live_share("clockOffset", 'l', &clock_offset);
+}
+
+/* Read as an entry point begins, so the root stays the same until it returns. */
+static void root_setting(void)
+{
     const char *env = getenv("FZ_DATA_ROOT");
     if (!env) env = "";
-    if (have_root && strcmp(env, last_setting) == 0) return root;
+    if (have_root && strcmp(env, last_setting) == 0) return;
     char want[4096];
     if (*env) {
         char *p = native_path(env);
@@ -53,6 +208,7 @@ const char *data_root(void)
     snprintf(last_setting, sizeof last_setting, "%s", env);
     have_root = 1;
     if (strcmp(want, root) != 0) {
+        live_close();
         ini_free(sys);
         sys = NULL;
         model_reset();
@@ -65,8 +221,9 @@ const char *data_root(void)
     char ram[sizeof root + 16];
     snprintf(ram, sizeof ram, "%sRAMDisk/", root);
     mkdirs(ram);
-    return root;
 }
+
+const char *data_root(void) { GUARD; return root; }
 
 char *root_file(const char *name) { return xprintf("%s%s", data_root(), name); }
 
@@ -128,14 +285,14 @@ int give_u16(const char *s, void **commData)
 
 static int release(void *commData) { free(commData); return 0; }
 
-/* ---- system data: a file in the data root, saved by the save calls; until one is saved, the
- * defaults shipped beside the stand-in (stubs/SystemData.ini) ---- */
+/* ---- system data: a file in the controller's storage, saved by the save calls; until one is
+ * saved, the defaults shipped beside the stand-in (stubs/SystemData.ini) ---- */
 
 ini_t *sysdata(void)
 {
     data_root();
     if (!sys) {
-        char *f = root_file("SystemData.ini");
+        char *f = root_file(SAVED "SystemData.ini");
         if (!is_file(f)) { free(f); f = xprintf("%sSystemData.ini", app_dir()); }
         sys = ini_load(f, 1);
         free(f);
@@ -199,7 +356,7 @@ API int _GetSystemData2_1(void *commData) { return release(commData); }
 API int SaveSystemData(const char *fileName)
 {
     GUARD;
-    char *f = data_file(fileName, "SystemData.ini");
+    char *f = data_file(fileName, SAVED "SystemData.ini");
     int r = ini_save(sysdata(), f, 1);
     free(f);
     return r;
@@ -208,16 +365,16 @@ API int SaveSystemData(const char *fileName)
 API int LoadSystemData(const char *fileName)
 {
     GUARD;
-    char *f = data_file(fileName, "SystemData.ini");
+    char *f = data_file(fileName, SAVED "SystemData.ini");
     int found = is_file(f);
     if (found) { ini_free(sysdata()); sys = ini_load(f, 1); }
     free(f);
     return found ? FZ_OK : FZ_NOTFOUND;
 }
 
-/* ---- global and dialog data: in memory ---- */
+/* ---- global and dialog data (dialog data in the live state) ---- */
 
-static ini_t *globals, *dialogs;
+static ini_t *globals;
 
 /* Global data is the controller's, shared by all its programs: kept in GlobalData.ini of the
  * data root, read again before each use and written after each change (set: the ident). */
@@ -486,7 +643,6 @@ API int GetCameraList0(int *cameraCount, void **commData)
 API int GetCameraList1(void *commData) { low_free(commData); return FZ_OK; }
 
 typedef struct { short year, month, dayOfWeek, day, hour, minute, second, milliseconds; } systemtime;
-static time_t clock_offset;
 
 API int GetTime(int kind, systemtime *st)
 {

@@ -9,6 +9,14 @@ int fz_lock(void);
 void fz_unlock(int *unused);
 #define GUARD __attribute__((cleanup(fz_unlock))) int guard_ = fz_lock()
 
+/* What the controller holds while it runs is one live state for every process on the data root:
+ * an ini ('n', kept in the file of that name under RAMDisk/.controller/; with file NULL only
+ * dropped when another process changed the state, to be read again from its own file), an int
+ * ('i'), a long ('l') or a malloc'd string ('s') under its name in that folder's State.ini. */
+void live_share(const char *file, char kind, void *p);
+/* The controller's storage (GetFzPath kind 1), where its saved settings lie. */
+#define SAVED "path1/"
+
 /* The data root (setting FZ_DATA_ROOT, default <bin>/../data/), with its trailing '/'. A change
  * of the setting drops the state held in memory, which is then read again from the new root. */
 const char *data_root(void);

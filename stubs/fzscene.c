@@ -3,7 +3,7 @@
  * judges the units from their data and counts the measurements, the image log counts, the
  * calculation of expressions, and the save and load calls. No image is processed.
  *
- * The model is an INI file: SceneModel.ini in the data root once saved, else the one shipped
+ * The model is an INI file: SceneModel.ini in the controller's storage once saved, else the one shipped
  * beside the stand-in (stubs/SceneModel.ini). Sections: [Items] (ident=kind,title),
  * [SceneGroup<g>] (scene group data), [SceneGroup<g>.Scene<s>] (scene data) and
  * [SceneGroup<g>.Scene<s>.Unit<n>] (unit data in data-number order; keys that start with '@'
@@ -22,6 +22,17 @@ static ini_t *scene_model;
 static int cur_group, cur_scene, total_judge, measure_ms;
 static long log_count;
 static char *log_file;
+static void __attribute__((constructor)) share_scene(void)
+{
+    live_share("SceneModel.ini", 'n', &scene_model);
+    live_share("sceneGroup", 'i', &cur_group);
+    live_share("scene", 'i', &cur_scene);
+    live_share("totalJudge", 'i', &total_judge);
+    live_share("measureTime", 'i', &measure_ms);
+    live_share("imageLogCount", 'l', &log_count);
+    live_share("imageLogFile", 's', &log_file);
+}
+static void scg_save(void);
 
 void model_reset(void)
 {
@@ -34,10 +45,11 @@ ini_t *model(void)
 {
     data_root();
     if (!scene_model) {
-        char *f = root_file("SceneModel.ini");
+        char *f = root_file(SAVED "SceneModel.ini");
         if (!is_file(f)) { free(f); f = xprintf("%sSceneModel.ini", app_dir()); }
         scene_model = ini_load(f, 1);
         free(f);
+        scg_save();
         /* the controller starts with the start-up scene group of its system data */
         const char *g = ini_get(sysdata(), "Configuration", "initialSceneGroupNo");
         char *sec = xprintf("SceneGroup%d", g ? atoi(g) : 0);
@@ -49,15 +61,16 @@ ini_t *model(void)
 
 int model_save(const char *file)
 {
-    char *f = data_file(file, "SceneModel.ini");
+    char *f = data_file(file, SAVED "SceneModel.ini");
     int r = ini_save(model(), f, 1);
     free(f);
+    if (!file || !*file) scg_save();
     return r;
 }
 
 int model_load(const char *file)
 {
-    char *f = data_file(file, "SceneModel.ini");
+    char *f = data_file(file, SAVED "SceneModel.ini");
     int found = is_file(f);
     if (found) { model_reset(); scene_model = ini_load(f, 1); }
     free(f);
@@ -730,24 +743,27 @@ API int ClearSettingData(void)
 {
     GUARD;
     model_reset();
-    const char *saved[] = {"SceneModel.ini", "SystemData.ini"};
+    const char *saved[] = {SAVED "SceneModel.ini", SAVED "SystemData.ini"};
     for (int i = 0; i < 2; i++) { char *s = root_file(saved[i]); remove(s); free(s); }
-    char *f = xprintf("%sSceneModel.ini", app_dir());
-    scene_model = ini_load(f, 1);
-    free(f);
     char *factory = xprintf("%sSystemData.ini", app_dir());
     if (LoadSystemData(factory) != FZ_OK) ini_del_sections(sysdata(), "");
     free(factory);
+    model();
     return FZ_OK;
 }
 
 
-/* A restart of the controller: the saved settings are read again. */
+/* A restart of the controller: the saved settings (or the factory ones) are read again. */
 API int SystemReset(void)
 {
     GUARD;
     model_reset();
-    LoadSystemData("");
+    security_reset();
+    if (LoadSystemData("") != FZ_OK) {
+        char *factory = xprintf("%sSystemData.ini", app_dir());
+        LoadSystemData(factory);
+        free(factory);
+    }
     return FZ_OK;
 }
 
@@ -978,7 +994,7 @@ API int GetUnitExpression(int unitNo, wchar16 *expString)
 API int SaveData(void)
 {
     GUARD;
-    char *f = root_file("SystemData.ini");
+    char *f = root_file(SAVED "SystemData.ini");
     int r = ini_save(sysdata(), f, 1);
     free(f);
     return r | model_save("");
@@ -1011,6 +1027,20 @@ static int load_part(char *sec, const char *as, const char *fileName)
     free(sec);
     free(f);
     return found ? FZ_OK : FZ_NOTFOUND;
+}
+
+/* The controller keeps each scene group as SceneGroup<g>.scg in its setting data folder, where
+ * the job lists look for it: written with the saved model, and as the model is read from it. */
+static void scg_save(void)
+{
+    char *dir = fz_path(2);
+    for (int g = 0;; g++) {
+        char *sec = group_sec(g), *f = xprintf("%sSceneGroup%d.scg", dir, g);
+        if (!ini_has_section(model(), sec)) { free(sec); free(f); break; }
+        save_part(sec, "SceneGroup", f);
+        free(f);
+    }
+    free(dir);
 }
 
 API int SaveSceneGroup(int sceneGroupNo, const char *fileName)

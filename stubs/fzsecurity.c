@@ -1,5 +1,5 @@
 /* Stand-in for the controller's FZ-VBSupport.dll, part 4: the sign-in service (user accounts,
- * login, access control, security parameters). Kept in Security.ini in the data root and
+ * login, access control, security parameters). Kept in Security/Security.ini of the data root and
  * written on every change: [Accounts] name=group,password; [AccessControl] name=group mask
  * (bit g lets user group g in; 0 or no rule lets everyone in); [Parameters] ident=value.
  * While no account exists, security is not set up: every login and every request is accepted,
@@ -15,6 +15,7 @@
 static ini_t *sec;
 static char *login_name;
 static int login_group = -1;
+static void __attribute__((constructor)) share_security(void) { live_share(NULL, 'n', &sec); }
 
 void security_reset(void)
 {
@@ -29,7 +30,7 @@ static ini_t *store(void)
 {
     data_root();
     if (!sec) {
-        char *f = root_file("Security.ini");
+        char *f = root_file("Security/Security.ini");
         sec = ini_load(f, 1);
         free(f);
     }
@@ -38,7 +39,7 @@ static ini_t *store(void)
 
 static int save(void)
 {
-    char *f = root_file("Security.ini");
+    char *f = root_file("Security/Security.ini");
     int r = ini_save(store(), f, 1);
     free(f);
     return r;
@@ -242,12 +243,12 @@ API int ClearSecurityData(const char *_userName, const char *_password, int mode
     return save();
 }
 
-/* "" is the data root's Security.ini (always up to date); another name gets a copy. */
+/* "" is the data root's Security/Security.ini (always up to date); another name gets a copy. */
 API int SaveSecurityData(const char *_userName, const char *_password, const char *fileName)
 {
     GUARD;
     if (!admin(_userName, _password)) return FZ_ERROR;
-    char *f = data_file(fileName, "Security.ini");
+    char *f = data_file(fileName, "Security/Security.ini");
     int r = ini_save(store(), f, 1);
     free(f);
     return r;
@@ -257,7 +258,7 @@ API int LoadSecurityData(const char *_userName, const char *_password, const cha
 {
     GUARD;
     if (!admin(_userName, _password)) return FZ_ERROR;
-    char *f = data_file(fileName, "Security.ini");
+    char *f = data_file(fileName, "Security/Security.ini");
     int found = is_file(f);
     if (found) {
         ini_t *in = ini_load(f, 1);
