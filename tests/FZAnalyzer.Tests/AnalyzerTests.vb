@@ -42,8 +42,8 @@ Public Class AnalyzerTests
                      "[SceneGroup0.Scene0.Unit1]" & vbLf & "@item=Measurement" & vbLf & "@title=Measurement" & vbLf & "JG=0" & vbLf &
                      "X=" & value.ToString(Globalization.CultureInfo.InvariantCulture) & vbLf & "upperX=10" & vbLf & "lowerX=0" & vbLf
         End If
-        Directory.CreateDirectory(root)
-        IO.File.WriteAllText(Path.Combine(root, "SceneModel.ini"), model)
+        Directory.CreateDirectory(Path.Combine(root, "path1"))
+        IO.File.WriteAllText(Path.Combine(root, "path1", "SceneModel.ini"), model)
         ' The stand-in reads the model again when its data root changes.
         Environment.SetEnvironmentVariable("FZ_DATA_ROOT", Nothing)
         FZ_FormBase.FZ_FormBase.GetUnitCount()

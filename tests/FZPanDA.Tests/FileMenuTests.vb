@@ -17,8 +17,8 @@ Public Class FileMenuTests
                         SetSystemData("Measure", "sceneWaitTime", "7")
                         FZ_PanDAForm.FZ_PanDAForm.SetSceneTitle(0, "Saved scene")
                         Command(main, "SaveDataToolStripMenuItem", New DialogSteps().Add(Of MessageDialog)(Answer(DialogResult.OK)))
-                        Assert.Contains("sceneWaitTime=7", File.ReadAllText(root & "SystemData.ini"))
-                        Assert.Contains("title=Saved scene", File.ReadAllText(root & "SceneModel.ini"))
+                        Assert.Contains("sceneWaitTime=7", File.ReadAllText(root & "path1/SystemData.ini"))
+                        Assert.Contains("title=Saved scene", File.ReadAllText(root & "path1/SceneModel.ini"))
                     End Sub)
             End Sub)
     End Sub
@@ -74,7 +74,7 @@ Public Class FileMenuTests
                                 .Add(Of InitializeForm)(Sub(f) Press(Find(Of Control)(f, "btnExecute"))) _
                                 .Add(Of MessageDialog)(Answer(DialogResult.Yes)))
                         Assert.Equal("", SystemData("Measure", "sceneWaitTime"))
-                        Assert.False(File.Exists(root & "SystemData.ini"))
+                        Assert.False(File.Exists(root & "path1/SystemData.ini"))
                     End Sub)
             End Sub)
     End Sub
@@ -90,7 +90,7 @@ Public Class FileMenuTests
                         SetSystemData("Measure", "sceneWaitTime", "7")
                         Command(main, "AplCloseToolStripMenuItem", New DialogSteps().Add(Of MessageDialog)(Answer(DialogResult.Yes)))
                         Assert.True(main.IsDisposed OrElse Not main.Visible)
-                        Assert.Contains("sceneWaitTime=7", File.ReadAllText(root & "SystemData.ini"))
+                        Assert.Contains("sceneWaitTime=7", File.ReadAllText(root & "path1/SystemData.ini"))
                     End Sub)
             End Sub)
     End Sub

@@ -54,13 +54,13 @@ Public Class ToolMenuTests
                 WithMainWindow(
                     Sub(main)
                         For Each name As String In {"MenuDataTransToolStripMenuItem", "MenuNonstopSyncToolStripMenuItem"}
-                            File.Delete(root & "SystemData.ini")
+                            File.Delete(root & "path1/SystemData.ini")
                             SetSystemData("Configuration", "operatingMode", "0")
                             Command(main, name, New DialogSteps())
-                            Assert.False(File.Exists(root & "SystemData.ini"))
+                            Assert.False(File.Exists(root & "path1/SystemData.ini"))
                             SetSystemData("Configuration", "operatingMode", CInt(OperatingMode.OffLineEdit).ToString())
                             Command(main, name, New DialogSteps())
-                            Assert.True(File.Exists(root & "SystemData.ini"))
+                            Assert.True(File.Exists(root & "path1/SystemData.ini"))
                         Next
                     End Sub)
             End Sub)

@@ -128,7 +128,7 @@ Public Class RunModeTests
                     Click(Find(Of Control)(window, "btnSwitch"))
                     PanDA.MeasureStop()
 
-                    Assert.Equal({"0.Cap check (AI inspection)", "1.Label check (AI classification)"}, listed)
+                    Assert.Equal({"0.Cap check (AI inspection)", "1.Label check (AI classification)", "2.AI inspection (AI inspection)", "3.AI classification (AI classification)"}, listed)
                     Assert.Equal(1, PanDA.GetSceneGroupNo())
                     window.MeasureInitProc()
                     Assert.Equal("1.Label check", Find(Of Control)(window, "lblJob").Text)
