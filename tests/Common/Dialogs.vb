@@ -23,4 +23,27 @@ Friend Module Dialogs
                                End Sub
         timer.Start()
     End Sub
+
+    ''' <summary>Runs body while the program exe of the application folder runs beside the test, a second process on the same controller; ends it after.</summary>
+    Sub WithOtherProgram(ByVal exe As String, ByVal args As String, ByVal body As Action)
+        Dim bin As String = Path.GetDirectoryName(GetType(Dialogs).Assembly.Location)
+        Using other As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(bin, exe) & """ " & args) With {.UseShellExecute = False, .WorkingDirectory = bin})
+            Try
+                body()
+            Finally
+                If Not other.HasExited Then other.Kill()
+                other.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Keeps the test's forms running until done answers True (at most a minute); answers done.</summary>
+    Function WaitUntil(ByVal done As Func(Of Boolean)) As Boolean
+        Dim timeout As Date = Date.Now.AddMinutes(1)
+        While Not done() AndAlso Date.Now < timeout
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+        End While
+        Return done()
+    End Function
 End Module

@@ -161,6 +161,18 @@ Public Class CustomDialogTests
     End Sub
 
     <Fact>
+    Public Sub AStartedDialogTakesTheCallersUnitDatumAndHandsItsValuesBack()
+        WriteDialog("T6", 1, 0)
+        SetUnitData(0, "cameraNo", 5.0)
+        ' the dialog runs as a program of its own, as the shell starts it
+        WithOtherProgram("CustomDialog.exe", "DialogStart ID=T6",
+            Sub()
+                Dim value As Object = Nothing
+                Assert.True(WaitUntil(Function() GetDialogData("T6", "Num.Value", value) = 0 AndAlso CDbl(value) = 5.0))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheOkButtonWritesThePartsToTheUnitAndItsResultToTheDialogData()
         WriteDialog("T4", ACTION.FormOK, 7)
         SetUnitData(0, "cameraNo", 1.0)

@@ -234,26 +234,26 @@ Public Class AdjustTests
     Public Sub HeaderSwitchesTheJobToTheWizardOfTheOtherProgramAndSavesTheSettings()
         InNewDataRoot(2,
             Sub(root)
-                ' the job list shows the jobs saved in the program folder
-                Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
-                For job As Integer = 0 To 3
-                    PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
-                Next
+                ' a new controller's job list holds its two AI jobs (2 and 3)
                 Dim form As Form = OpenAdjust()
+                Dim listed As String() = Nothing
                 Try
                     OnDialog(Of NDialog)(
                         Sub(d)
-                            Find(Of ListView)(d, "lvJobList").Items(1).Selected = True
+                            Dim jobs As ListView = Find(Of ListView)(d, "lvJobList")
+                            listed = jobs.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+                            jobs.Items(1).Selected = True
                             Click(d.btnOK)
                         End Sub)
                     Click(Find(Of Control)(form, "btnJobSwitch"))
+                    Assert.Equal({"2", "3"}, listed)
                     Assert.Equal(3, PanDA.GetSceneGroupNo())
                     Assert.Equal("3.AI classification", FindAll(Of CommonHeader)(form)(0).Job)
                     Assert.IsType(Of FHV7AI_Adjust_DnnClassify.MainControl)(FindAll(Of UserControlCommon)(Find(Of Panel)(form, "pnlMain"))(0))
 
                     Base.SetSceneData("BRIGHTLEVEL&&", "6")
                     Click(Find(Of Control)(form, "btnSave"))
-                    Assert.Contains("BRIGHTLEVEL&&=6", File.ReadAllText(Path.Combine(root, "SceneModel.ini")))
+                    Assert.Contains("BRIGHTLEVEL&&=6", File.ReadAllText(Path.Combine(root, "path1", "SceneModel.ini")))
                 Finally
                     form.Close()
                 End Try

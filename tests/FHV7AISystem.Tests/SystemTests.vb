@@ -72,7 +72,7 @@ Public Class SystemTests
                 Application.DoEvents()
                 Assert.Equal("Restart", asked)
                 Assert.False(form.Visible)
-                Assert.Contains("language=deu", File.ReadAllText(Path.Combine(root, "SystemData.ini")))
+                Assert.Contains("language=deu", File.ReadAllText(Path.Combine(root, "path1", "SystemData.ini")))
             End Sub)
     End Sub
 
@@ -186,6 +186,7 @@ Public Class SystemTests
         InNewDataRoot(
             Sub(root)
                 Directory.CreateDirectory(Path.Combine(root, "IMAGES", "1"))
+                Base.SetSystemData("Configuration", "initialSceneGroupNo", "2")
                 PanDA.SaveSystemData()
                 Dim form As FHV7AI_System.MainForm = OpenSettings()
                 Try
@@ -199,6 +200,8 @@ Public Class SystemTests
                     Application.DoEvents()
                     Assert.Equal(100, Environment.ExitCode)
                     Assert.False(Directory.Exists(Path.Combine(root, "IMAGES")))
+                    ' the controller restarts on its factory data
+                    Assert.Equal("0", SystemData("Configuration", "initialSceneGroupNo"))
                 Finally
                     Environment.ExitCode = 0
                     ' the program closes its own window (the default instance); this one is the test's

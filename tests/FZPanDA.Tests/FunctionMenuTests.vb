@@ -170,4 +170,21 @@ Public Class FunctionMenuTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AUnitValueTheFlowEditorSetsReachesTheShellsMeasurementAndSaveData()
+        WithNewController(
+            Sub(root)
+                ' a scene whose unit 0 lies above its upper limit, as the flow editor takes it in (its /t start)
+                File.WriteAllText(root & "edited.scn", "[Scene]" & vbLf & "title=Edited" & vbLf & "[Scene.Unit0]" & vbLf &
+                                  "@item=CameraImage" & vbLf & "@title=Camera Image" & vbLf & "focus=700" & vbLf & "upperfocus=600" & vbLf)
+                WithMainWindow(
+                    Sub(main)
+                        Dim flow As ListView = CType(CType(main.LayoutPanels("FlowWindow"), Control).Controls.Find("lstFlow", True)(0), ListView)
+                        WithOtherProgram("FZ-Flow.exe", "/t 0 " & root & "edited.scn",
+                            Sub() Assert.True(WaitUntil(Function() flow.Items.Count = 1 AndAlso flow.Items(0).SubItems(1).Text = "NG")))
+                        Command(main, "SaveDataToolStripMenuItem", New DialogSteps().Add(Of MessageDialog)(Answer(DialogResult.OK)))
+                        Assert.Contains("focus=700", File.ReadAllText(root & "path1/SceneModel.ini"))
+                    End Sub)
+            End Sub)
+    End Sub
 End Class
