@@ -246,9 +246,17 @@ int remove_tree(const char *path)
 /* ---- INI files ---- */
 
 typedef struct { char *name; int n, cap; char **k, **v; } isec;
-struct ini { int n, cap; isec *s; long changes; };
+struct ini { int n, cap; isec *s; long stamp; };
 
-ini_t *ini_new(void) { return calloc(1, sizeof(ini_t)); }
+/* Every ini made or changed takes the next stamp. */
+static long stamps;
+
+ini_t *ini_new(void)
+{
+    ini_t *ini = calloc(1, sizeof(ini_t));
+    ini->stamp = ++stamps;
+    return ini;
+}
 
 static isec *find_sec(const ini_t *ini, const char *sec)
 {
@@ -263,7 +271,7 @@ static isec *add_sec(ini_t *ini, const char *sec)
     if (s) return s;
     if (ini->n == ini->cap) ini->s = realloc(ini->s, (ini->cap = ini->cap * 2 + 8) * sizeof(isec));
     s = &ini->s[ini->n++];
-    ini->changes++;
+    ini->stamp = ++stamps;
     memset(s, 0, sizeof *s);
     s->name = xstrdup(sec);
     return s;
@@ -312,7 +320,6 @@ ini_t *ini_parse(const char *text, int escape)
     }
     free(sec);
     free(copy);
-    ini->changes = 0;
     return ini;
 }
 
@@ -380,7 +387,7 @@ void ini_set(ini_t *ini, const char *sec, const char *key, const char *val)
 {
     isec *s = add_sec(ini, sec);
     int j = find_key(s, key);
-    ini->changes++;
+    ini->stamp = ++stamps;
     if (j >= 0) { free(s->v[j]); s->v[j] = xstrdup(val); return; }
     if (s->n == s->cap) {
         s->cap = s->cap * 2 + 8;
@@ -395,7 +402,7 @@ int ini_del(ini_t *ini, const char *sec, const char *key, int header)
 {
     isec *s = find_sec(ini, sec);
     if (!s) return 0;
-    ini->changes++;
+    ini->stamp = ++stamps;
     if (key) {
         int j = find_key(s, key);
         if (j < 0) return 0;
@@ -418,7 +425,7 @@ int ini_del(ini_t *ini, const char *sec, const char *key, int header)
     return 1;
 }
 
-long ini_changes(const ini_t *ini) { return ini ? ini->changes : 0; }
+long ini_stamp(const ini_t *ini) { return ini ? ini->stamp : 0; }
 
 int ini_has_section(const ini_t *ini, const char *sec) { return find_sec(ini, sec) != NULL; }
 

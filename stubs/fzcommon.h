@@ -53,8 +53,8 @@ const char *ini_get(const ini_t *ini, const char *sec, const char *key);
 void ini_set(ini_t *ini, const char *sec, const char *key, const char *val);
 /* key NULL removes all keys; header set also removes the section itself. Returns 1 if found. */
 int ini_del(ini_t *ini, const char *sec, const char *key, int header);
-/* How often the ini was changed since it was made or read (0 for NULL). */
-long ini_changes(const ini_t *ini);
+/* A number no other ini had, taken again at each change of the ini (0 for NULL). */
+long ini_stamp(const ini_t *ini);
 int ini_has_section(const ini_t *ini, const char *sec);
 int ini_count(const ini_t *ini, const char *sec);
 const char *ini_key_at(const ini_t *ini, const char *sec, int i, const char **val);

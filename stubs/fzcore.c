@@ -52,13 +52,13 @@ void fz_unlock(int *unused)
  * process holds the power file while it runs: the first one drops what a former run left, so
  * the state starts from the saved settings. */
 
-typedef struct { const char *file; char kind; void *p; ini_t *seen; long changes; } share;
+typedef struct { const char *file; char kind; void *p; long stamp; } share;
 static share shares[16];
 static int share_count, lock_fd = -1, power_fd = -1;
 static long gen_seen = -1;
 static ini_t *state_seen;
 
-void live_share(const char *file, char kind, void *p) { shares[share_count++] = (share){ file, kind, p, NULL, 0 }; }
+void live_share(const char *file, char kind, void *p) { shares[share_count++] = (share){ file, kind, p, 0 }; }
 
 static char *live_file(const char *name) { return xprintf("%sRAMDisk/.controller/%s", data_root(), name); }
 
@@ -86,10 +86,10 @@ static void live_load(void)
         else if (s->kind == 'l') *(long *)s->p = v ? atol(v) : 0;
         else if (s->kind == 's') { free(*(char **)s->p); *(char **)s->p = v && *v ? xstrdup(v) : NULL; }
         else {
-            char *lf = s->file ? live_file(s->file) : NULL;
+            char *lf = live_file(s->file);
             ini_free(*(ini_t **)s->p);
-            *(ini_t **)s->p = s->seen = lf && is_file(lf) ? ini_load(lf, 1) : NULL;
-            s->changes = 0;
+            *(ini_t **)s->p = is_file(lf) ? ini_load(lf, 1) : NULL;
+            s->stamp = ini_stamp(*(ini_t **)s->p);
             free(lf);
         }
     }
@@ -120,7 +120,7 @@ static void live_attach(void)
         if (flock(power_fd, LOCK_EX | LOCK_NB) == 0) {
             /* power on */
             for (share *s = shares; s < shares + share_count; s++)
-                if (s->kind == 'n' && s->file) { char *f = live_file(s->file); remove(f); free(f); }
+                if (s->kind == 'n') { char *f = live_file(s->file); remove(f); free(f); }
             char *f = live_file("State.ini");
             remove(f);
             free(f);
@@ -140,16 +140,12 @@ static void live_detach(void)
     for (share *s = shares; s < shares + share_count; s++) {
         if (s->kind != 'n') continue;
         ini_t *now = *(ini_t **)s->p;
-        long n = ini_changes(now);
-        int dirty = s->file ? now != s->seen || n != s->changes : n != (now == s->seen ? s->changes : 0);
-        if (dirty && s->file) {
-            char *f = live_file(s->file);
-            if (now) ini_save(now, f, 1); else remove(f);
-            free(f);
-        }
-        changed |= dirty;
-        s->seen = now;
-        s->changes = n;
+        if (ini_stamp(now) == s->stamp) continue;
+        char *f = live_file(s->file);
+        if (now) ini_save(now, f, 1); else remove(f);
+        free(f);
+        changed = 1;
+        s->stamp = ini_stamp(now);
     }
     ini_t *st = state_now();
     int same = 1;

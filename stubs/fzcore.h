@@ -10,9 +10,9 @@ void fz_unlock(int *unused);
 #define GUARD __attribute__((cleanup(fz_unlock))) int guard_ = fz_lock()
 
 /* What the controller holds while it runs is one live state for every process on the data root:
- * an ini ('n', kept in the file of that name under RAMDisk/.controller/; with file NULL only
- * dropped when another process changed the state, to be read again from its own file), an int
- * ('i'), a long ('l') or a malloc'd string ('s') under its name in that folder's State.ini. */
+ * an ini ('n', kept in the file of that name under RAMDisk/.controller/; NULL until it is read
+ * from the saved settings), an int ('i'), a long ('l') or a malloc'd string ('s') under its name
+ * in that folder's State.ini. */
 void live_share(const char *file, char kind, void *p);
 /* The controller's storage (GetFzPath kind 1), where its saved settings lie. */
 #define SAVED "path1/"

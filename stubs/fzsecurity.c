@@ -15,7 +15,7 @@
 static ini_t *sec;
 static char *login_name;
 static int login_group = -1;
-static void __attribute__((constructor)) share_security(void) { live_share(NULL, 'n', &sec); }
+static void __attribute__((constructor)) share_security(void) { live_share("Security.ini", 'n', &sec); }
 
 void security_reset(void)
 {
