@@ -362,7 +362,8 @@ Public Class CustomDialogTests
             Next
             units.AppendLine("registered=" & New String("0"c, 1000)).AppendLine("string=" & New String("A"c, 48)).AppendLine("modelNum=" & New String("0"c, 36))
         Next
-        File.WriteAllText(Path.Combine(m_root, "SceneModel.ini"), File.ReadAllText(Path.Combine(GetCoreRAPath(), "SceneModel.ini")).Replace("[SceneGroup0.Scene1]", units.ToString() & "[SceneGroup0.Scene1]"))
+        Directory.CreateDirectory(Path.Combine(m_root, "path1"))
+        File.WriteAllText(Path.Combine(m_root, "path1", "SceneModel.ini"), File.ReadAllText(Path.Combine(GetCoreRAPath(), "SceneModel.ini")).Replace("[SceneGroup0.Scene1]", units.ToString() & "[SceneGroup0.Scene1]"))
         Dim s As New Serializer("CustomDialog", False)
         For Each d In {Tuple.Create("C", DIALOG_TYPE.ClassificationModel, 10), Tuple.Create("M", DIALOG_TYPE.DictionaryModel, 11)}
             s.SetValue("Dialog_" & d.Item1, "DialogKind", GetType(Integer), d.Item2)
