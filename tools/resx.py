@@ -5,8 +5,10 @@ usage: tools/resx.py <part>/src
 The part's My.Resources images go to <src>/Resources/<its ResourceManager name>.resx.
 For each class that builds a ComponentResourceManager, writes <src>/Resources/<Namespace.Class>.resx
 with every key its code reads through resources.GetObject (Image: a blank 16x16 PNG, a button face a
-plain grey 40x40 one; Icon: a blank 16x16 icon; ImageListStreamer: as many blank images as the code
+plain grey 151x151 one; Icon: a blank 16x16 icon; ImageListStreamer: as many blank images as the code
 names with Images.SetKeyName).
+A face is 151x151, a size no control here has: Mono's libgdiplus leaves an image unscaled when one of
+its sides already fits the control, and the rest of the button stays black.
 The project embeds them as "<Namespace.Class>.resources" (see Directory.Build.targets).
 """
 import base64, os, re, struct, sys, zlib
@@ -75,7 +77,7 @@ def entry(name, kind, count=0):
     else:
         # a button's face (off, on, disabled) is a plain grey one, so its caption shows
         face = next((c for k, c in FACES if name.endswith(k)), None)
-        t, m, v = "System.Drawing.Bitmap, " + DRAWING, BYTES, png(40, 40, face) if face else png()
+        t, m, v = "System.Drawing.Bitmap, " + DRAWING, BYTES, png(151, 151, face) if face else png()
     attr = f' type="{t}"' if t else ""
     return f'  <data name="{name}"{attr} mimetype="{m}"><value>{base64.b64encode(v).decode()}</value></data>\n'
 
