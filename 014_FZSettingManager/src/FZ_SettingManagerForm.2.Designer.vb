@@ -1913,13 +1913,15 @@ Partial Class FZ_SettingManagerForm
         '
         'tcNormal
         '
+        ' Sized before its pages join it: Mono lays a page out to the tab control's size as it is added,
+        ' and the pages' Bottom|Right buttons keep their distance from that size.
+        Me.tcNormal.Size = New System.Drawing.Size(1036, 669)
         Me.tcNormal.Controls.Add(Me.TabSave)
         Me.tcNormal.Controls.Add(Me.TabRead)
         Me.tcNormal.Font = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Regular)
         Me.tcNormal.Location = New System.Drawing.Point(0, 18)
         Me.tcNormal.Name = "tcNormal"
         Me.tcNormal.SelectedIndex = 0
-        Me.tcNormal.Size = New System.Drawing.Size(1036, 669)
         Me.tcNormal.TabIndex = 1
         '
         'ImageButton1
