@@ -4,9 +4,9 @@
 usage: tools/resx.py <part>/src
 The part's My.Resources images go to <src>/Resources/<its ResourceManager name>.resx.
 For each class that builds a ComponentResourceManager, writes <src>/Resources/<Namespace.Class>.resx
-with every key its code reads through resources.GetObject (Image: a blank 16x16 PNG, a button face a
-plain grey 151x151 one; Icon: a blank 16x16 icon; ImageListStreamer: as many blank images as the code
-names with Images.SetKeyName).
+with every key its code reads through resources.GetObject (Image: a blank 16x16 PNG, a button face,
+also an image of a list whose images the code puts on buttons, a plain grey 151x151 one; Icon: a blank
+16x16 icon; ImageListStreamer: as many blank images as the code names with Images.SetKeyName).
 A face is 151x151, a size no control here has: Mono's libgdiplus leaves an image unscaled when one of
 its sides already fits the control, and the rest of the button stays black.
 The project embeds them as "<Namespace.Class>.resources" (see Directory.Build.targets).
@@ -76,7 +76,7 @@ def entry(name, kind, count=0):
         t, m, v = "System.Drawing.Icon, " + DRAWING, BYTES, ico()
     else:
         # a button's face (off, on, disabled) is a plain grey one, so its caption shows
-        face = next((c for k, c in FACES if name.endswith(k)), None)
+        face = next((c for k, c in FACES if name.endswith(k) or kind == k), None)
         t, m, v = "System.Drawing.Bitmap, " + DRAWING, BYTES, png(151, 151, face) if face else png()
     attr = f' type="{t}"' if t else ""
     return f'  <data name="{name}"{attr} mimetype="{m}"><value>{base64.b64encode(v).decode()}</value></data>\n'
@@ -84,7 +84,14 @@ def entry(name, kind, count=0):
 def main(src):
     proj = next(f for f in os.listdir(src) if f.endswith("proj"))
     rootns = (re.search(r"<RootNamespace>([^<]*)<", open(os.path.join(src, proj)).read()) or [None, ""])[1]
-    classes = {}
+    classes, texts = {}, {}
+    for dirpath, _, files in os.walk(src):
+        if "/obj" not in dirpath and "/bin" not in dirpath:
+            for f in files:
+                if f.endswith((".vb", ".cs")):
+                    texts[f] = open(os.path.join(dirpath, f), encoding="utf-8-sig", errors="replace").read()
+    # image lists whose images the code puts on buttons as their faces
+    facelists = set(re.findall(r"\.(?:ImageEnabledOFF|ButtonImageOFF)\s*=\s*(?:Me\.)?(\w+)\.Images", "".join(texts.values())))
     for dirpath, _, files in os.walk(src):
         if "/obj" in dirpath or "/bin" in dirpath:
             continue
@@ -105,6 +112,9 @@ def main(src):
                 keys[key] = kind
             for kind, key in re.findall(r'\((?:System\.(?:Drawing|Windows\.Forms)\.)?(\w+)\)\s*\(?resources\.GetObject\("([^"]+)"\)', text):
                 keys[key] = kind
+            for lst, key in re.findall(r'\b(\w+)\.Images\.Add\(CType\(resources\.GetObject\("([^"]+)"\)', text):
+                if lst in facelists:
+                    keys[key] = "ImageEnabledOFF"
             for key in [k for k, v in keys.items() if v == "ImageListStreamer"]:
                 lst = key.rsplit(".", 1)[0]
                 n = len(re.findall(r"\b%s\.Images\.SetKeyName\(" % re.escape(lst), text))
