@@ -2,9 +2,10 @@
 ''' Example of FZ_PanDASupport: shows one of its setting dialogs, chosen by name, on the host's
 ''' system data, as a program of the controller would. FZ_PanDASupportExample.exe [Name [argument...]]
 ''' opens the dialog Name (arguments go to its constructor, e.g. "ChangeImageModeForm 1"); without a
-''' name it lists the dialogs and opens the one picked, until the list is closed.
+''' name it lists the dialogs and opens the one picked, until the list is closed. A dialog closed with
+''' OK is saved into the controller's data.
 ''' </summary>
-Module Example
+Public Module Example
 
     Sub Main(ByVal args As String())
         Application.EnableVisualStyles()
@@ -26,7 +27,12 @@ Module Example
         Dim ctor As Reflection.ConstructorInfo = dialog.GetConstructors().First(Function(c) c.GetParameters().Length = arguments.Length)
         Dim values As Object() = ctor.GetParameters().Select(Function(p, i) ComponentModel.TypeDescriptor.GetConverter(p.ParameterType).ConvertFromString(arguments(i))).ToArray()
         Using form As Form = CType(ctor.Invoke(values), Form)
-            form.ShowDialog()
+            ' Closed with OK (most of them close with no result): saved as the shell's Save data saves
+            Dim ok As Boolean = False
+            For Each button As Control In form.Controls.Find("btnOK", True)
+                AddHandler button.Click, Sub() ok = True
+            Next
+            If form.ShowDialog() = DialogResult.OK OrElse ok Then FZ_PanDASupport.SaveLoad.SaveSettingToFlash()
         End Using
     End Sub
 

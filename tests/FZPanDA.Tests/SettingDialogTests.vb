@@ -42,4 +42,16 @@ Public Class SettingDialogTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub TheExampleSavesTheDataOfADialogClosedWithOK()
+        WithNewController(
+            Sub(root)
+                Using steps As DialogSteps = New DialogSteps().Add(Of LoggingSettingForm)(Sub(f) Press(f, "btnOK"))
+                    FZ_PanDASupportExample.Example.Main({"LoggingSettingForm"})
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+                Assert.Contains("[Logging]", File.ReadAllText(root & "SystemData.ini"))
+            End Sub)
+    End Sub
+
 End Class
