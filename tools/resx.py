@@ -6,15 +6,17 @@ The part's My.Resources images go to <src>/Resources/<its ResourceManager name>.
 For each class that builds a ComponentResourceManager, writes <src>/Resources/<Namespace.Class>.resx
 with every key its code reads through resources.GetObject (Image: a blank 16x16 PNG, a button face,
 also an image of a list whose images the code puts on buttons, a plain grey 151x151 one; Icon: a blank
-16x16 icon; ImageListStreamer: as many blank images as the code names with Images.SetKeyName).
+16x16 icon; ImageListStreamer: as many blank images as the code names with Images.SetKeyName). The
+image of a tool bar button that shows its image alone is a grey 16x16 square, so the button shows.
 A face is 151x151, a size no control here has: Mono's libgdiplus leaves an image unscaled when one of
 its sides already fits the control, and the rest of the button stays black.
 The project embeds them as "<Namespace.Class>.resources" (see Directory.Build.targets).
 """
 import base64, os, re, struct, sys, zlib
 
-def png(w=16, h=16, rgba=b"\0\0\0\0"):
-    raw = b"".join(b"\0" + rgba * w for _ in range(h))
+def png(w=16, h=16, rgba=b"\0\0\0\0", edge=None):
+    edge = edge or rgba
+    raw = b"".join(b"\0" + (edge * w if y in (0, h - 1) else edge + rgba * (w - 2) + edge) for y in range(h))
     chunk = lambda t, d: struct.pack(">I", len(d)) + t + d + struct.pack(">I", zlib.crc32(t + d))
     return (b"\x89PNG\r\n\x1a\n" + chunk(b"IHDR", struct.pack(">IIBBBBB", w, h, 8, 6, 0, 0, 0))
             + chunk(b"IDAT", zlib.compress(raw)) + chunk(b"IEND", b""))
@@ -77,7 +79,8 @@ def entry(name, kind, count=0):
     else:
         # a button's face (off, on, disabled) is a plain grey one, so its caption shows
         face = next((c for k, c in FACES if name.endswith(k) or kind == k), None)
-        t, m, v = "System.Drawing.Bitmap, " + DRAWING, BYTES, png(151, 151, face) if face else png()
+        v = png(151, 151, face) if face else png(16, 16, FACES[0][1], b"\x80\x80\x80\xff") if kind == "ToolIcon" else png()
+        t, m = "System.Drawing.Bitmap, " + DRAWING, BYTES
     attr = f' type="{t}"' if t else ""
     return f'  <data name="{name}"{attr} mimetype="{m}"><value>{base64.b64encode(v).decode()}</value></data>\n'
 
@@ -92,6 +95,10 @@ def main(src):
                     texts[f] = open(os.path.join(dirpath, f), encoding="utf-8-sig", errors="replace").read()
     # image lists whose images the code puts on buttons as their faces
     facelists = set(re.findall(r"\.(?:ImageEnabledOFF|ButtonImageOFF)\s*=\s*(?:Me\.)?(\w+)\.Images", "".join(texts.values())))
+    # the images of tool bar buttons that show their image alone (the name is in their tool tip)
+    items = set(re.findall(r"Me\.(\w+)\.DisplayStyle = System\.Windows\.Forms\.ToolStripItemDisplayStyle\.Image\s*$", "".join(texts.values()), re.M))
+    toolicons = {n for t in texts.values() for i, n in re.findall(r"Me\.(\w+)\.Image = My\.Resources\.(?:Resources\.)?(\w+)", t) if i in items}
+    toolicons |= {i + ".Image" for i in items}
     for dirpath, _, files in os.walk(src):
         if "/obj" in dirpath or "/bin" in dirpath:
             continue
@@ -115,6 +122,8 @@ def main(src):
             for lst, key in re.findall(r'\b(\w+)\.Images\.Add\(CType\(resources\.GetObject\("([^"]+)"\)', text):
                 if lst in facelists:
                     keys[key] = "ImageEnabledOFF"
+            for key in [k for k in keys if k in toolicons]:
+                keys[key] = "ToolIcon"
             for key in [k for k, v in keys.items() if v == "ImageListStreamer"]:
                 lst = key.rsplit(".", 1)[0]
                 n = len(re.findall(r"\b%s\.Images\.SetKeyName\(" % re.escape(lst), text))
@@ -132,7 +141,7 @@ def main(src):
                     my.update(re.findall(r"ReadOnly Property (\w+)\(\) As System\.Drawing\.Bitmap", text))
     my -= {"Resources", "ResourceManager", "Culture"}
     if my:
-        classes[myname] = {k: "Bitmap" for k in my}
+        classes[myname] = {k: "ToolIcon" if k in toolicons else "Bitmap" for k in my}
     os.makedirs(os.path.join(src, "Resources"), exist_ok=True)
     for cls, keys in classes.items():
         with open(os.path.join(src, "Resources", cls + ".resx"), "w", encoding="utf-8") as out:
