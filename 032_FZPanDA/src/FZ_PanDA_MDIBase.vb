@@ -143,6 +143,19 @@ Public Class FZ_PanDA_MDIBase
 
     Protected Overrides Sub OnResizeEnd(ByVal e As System.EventArgs)
         MyBase.OnResizeEnd(e)
+        SnapToGrid()
+    End Sub
+
+    ''' <summary>
+    ''' Mono ends a drag of the frame by releasing the mouse capture, with no ResizeEnd, and sets the
+    ''' dragged bounds after that: the snap is posted to follow them.
+    ''' </summary>
+    Protected Overrides Sub OnMouseCaptureChanged(ByVal e As System.EventArgs)
+        MyBase.OnMouseCaptureChanged(e)
+        If m_moveEnabled AndAlso IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf SnapToGrid))
+    End Sub
+
+    Private Sub SnapToGrid()
         Dim main As MainWindow = TryCast(m_mainWindow, MainWindow)
         If m_moveEnabled AndAlso main IsNot Nothing AndAlso main.SnapToGrid AndAlso main.GridSize > 0 Then
             Dim grid As Integer = main.GridSize
