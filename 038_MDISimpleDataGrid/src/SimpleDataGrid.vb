@@ -11,7 +11,8 @@ Imports System.Runtime.Serialization.Json
 Partial Public Class SimpleDataGrid
     Inherits FZ_PanDA.FZ_PanDA_MDIBase
 
-    Public Const DEF_CellHeight = 20
+    ' 24: a row of 20 is too low for a 12-point line under Mono, which then draws no text
+    Public Const DEF_CellHeight = 24
     Public Const DEF_CellWidth = 100
     Public Const DEF_FontName = "ＭＳ ゴシック"
     Public Const DEF_FontSize = 12

@@ -186,9 +186,9 @@ Public Class SimpleDataGrid_setting
     End Function
 
     Protected Overrides Sub LoadSettingData()
-        ' The template height is set before UpdateCellCount creates rows, so new rows start at 20.
-        ' Saved heights then overwrite it in UpdateCellSize.
-        dgvMain.RowTemplate.Height = 20
+        ' The template height is set before UpdateCellCount creates rows, so new rows start at the
+        ' default height. Saved heights then overwrite it in UpdateCellSize.
+        dgvMain.RowTemplate.Height = SimpleDataGrid.DEF_CellHeight
         Dim data As SimpleDataGrid.DataDef = SimpleDataGrid.StringToObj(SettingData)
 
         ' isSuspend stops the count, colour and check box handlers from rebuilding the grid or
