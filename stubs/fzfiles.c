@@ -91,8 +91,18 @@ API int GetFileList1(void *hFind, int mode, int *endFlag, int *fileCount, void *
 
 API int GetFileList2(void *fileList) { low_free(fileList); return FZ_OK; }
 
-/* This machine has no drive letters. */
-API int GetDriveList(void) { return 0; }
+/* This machine has no drive letters: a drive "X:\" is the folder "X:" of the data root, as the
+ * paths map it; bit i of the answer is letter 'A' + i. */
+API int GetDriveList(void)
+{
+    int mask = 0;
+    for (int i = 0; i < 26; i++) {
+        char name[3] = {(char)('A' + i), ':', 0}, *p = data_file(name, "");
+        if (is_dir(p)) mask |= 1 << i;
+        free(p);
+    }
+    return mask;
+}
 
 API int CreateDirectory2(const char *directoryName)
 {

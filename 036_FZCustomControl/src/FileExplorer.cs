@@ -1628,7 +1628,8 @@ namespace FZ_CustomControl
                 }
                 else
                 {
-                    FileControl.GetFileList(listFile, FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder), filter[cmbType.SelectedIndex], preview_enabled);
+                    // A drive's folder ("E:\") is listed where the controller keeps it.
+                    FileControl.GetFileList(listFile, FZ_FormBase.FZ_FormBase.GetAbsolutePath(FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder)), filter[cmbType.SelectedIndex], preview_enabled);
                 }
 
                 //QuickAccess内のファイルは並び替えなしで直接表示する

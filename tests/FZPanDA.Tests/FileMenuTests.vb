@@ -60,6 +60,32 @@ Public Class FileMenuTests
     End Sub
 
     <Fact>
+    Public Sub FileLoadsBrowserOffersTheFileThatFileSaveWroteToDriveE()
+        WithNewController(
+            Sub(root)
+                Directory.CreateDirectory(root & "E:")
+                WithMainWindow(
+                    Sub(main)
+                        SetSystemData("Measure", "sceneWaitTime", "7")
+                        Command(main, "FileSaveToolStripMenuItem", New DialogSteps().Add(Of FileSaveForm)(
+                            Sub(f)
+                                Find(Of RadioButton)(f, "rdoSystem").Checked = True
+                                Press(Find(Of Control)(f, "btnOK"))
+                            End Sub))
+                        Assert.True(File.Exists(root & "E:/FZSysSet.ini"))
+                        SetSystemData("Measure", "sceneWaitTime", "9")
+                        Command(main, "FileLoadToolStripMenuItem", New DialogSteps().Add(Of FileLoadForm)(
+                            Sub(f) Press(Find(Of FZ_CustomControl.FileDialog)(f, "dlgFileDialog").Controls.OfType(Of ImageButton)().First())).Add(Of FileExplorer)(
+                            Sub(d)
+                                Find(Of ListView)(d, "listFile").Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "FZSysSet.ini").Selected = True
+                                Press(Find(Of Control)(d, "btnOK"))
+                            End Sub).Add(Of FileLoadForm)(Sub(f) Press(Find(Of Control)(f, "btnOK"))).Add(Of MessageDialog)(Answer(DialogResult.OK)))
+                        Assert.Equal("7", SystemData("Measure", "sceneWaitTime"))
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub InitializeClearsEvenTheSavedSettingsAndRestartKeepsThem()
         WithNewController(
             Sub(root)
