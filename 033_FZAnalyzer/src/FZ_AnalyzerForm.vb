@@ -114,7 +114,7 @@ Partial Public Class FZ_AnalyzerForm
     Private unitMax As Integer '単位数
 
     Private Measureing As Boolean
-    Private BaseImagePath As String
+    Private BaseImagePath As String = ""
     Private txtFilter As String
     Private txtSendOK As String
     Private txtSendNG As String                                                          '<--- Add 2011.10.18

@@ -228,6 +228,28 @@ Public Class AnalyzerTests
     End Sub
 
     <Fact>
+    Public Sub SetupOnAnImageOpensTheFileDialogThenTheUnitSetup()
+        form = New FZ_Analyzer.FZ_AnalyzerForm()
+        form.Show()
+        Find(Of ComboBox)("cmbUnit").SelectedIndex = 1
+        Dim message As String = Nothing
+        Answer(Of FZ_CustomControl.FileExplorer)(Sub(dialog)
+                                                     Dim tree = CType(dialog.Controls.Find("treeFolder", True)(0), TreeView)
+                                                     Dim ram = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "RAMDisk")
+                                                     ram.Expand()
+                                                     tree.SelectedNode = ram.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "imgs")
+                                                     CType(dialog.Controls.Find("listFile", True)(0), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "x1.ifz").Selected = True
+                                                     Click(dialog.Controls.Find("btnOK", True)(0))
+                                                 End Sub)
+        Answer(Of FZ_CustomControl.MessageDialog)(Sub(dialog)
+                                                      message = String.Join("|", Texts(dialog))
+                                                      dialog.Close()
+                                                  End Sub)
+        Click("btnSetupOnBaseImage")
+        Assert.Contains("The unit setting could not be opened.", message)
+    End Sub
+
+    <Fact>
     Public Sub WithoutAUnitTheProgramSaysSoAndEnds()
         Scene(0, False)
         Dim message As String = Nothing
