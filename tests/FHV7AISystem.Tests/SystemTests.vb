@@ -277,36 +277,10 @@ Public Class SystemTests
     Public Sub LoggedImagesPageDeletesTheRunImagesOfTheChosenJob()
         InNewDataRoot(
             Sub(root)
-                Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
-                For job As Integer = 0 To 3
-                    PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
-                Next
-                ' E:\LOGGING\1\RUN: the stand-in keeps drive E: as a folder of the data root
-                Dim run As String = Path.Combine(root, "E:", "LOGGING", "2", "RUN")
-                Directory.CreateDirectory(run)
-                File.WriteAllText(Path.Combine(run, "a.ifz"), "image")
-                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                Dim form As FHV7AI_System.MainForm = OpenLoggedImagesOfJob2(root)
                 Try
-                    ShowPage(form, "Logged images")
-                    OnDialog(Of NDialog)(
-                        Sub(d)
-                            Find(Of ListView)(d, "lvJobList").Items(0).Selected = True
-                            Click(d.btnOK)
-                        End Sub)
-                    Click(Find(Of Control)(form, "btnPickup"))
-                    Dim finished As String = ""
-                    OnDialog(Of NDialog)(
-                        Sub(d)
-                            OnDialog(Of NDialog)(
-                                Sub(c)
-                                    finished = FindAll(Of NLabel)(c)(0).Text
-                                    Click(c.btnClose)
-                                End Sub, d)
-                            Click(d.btnOK)
-                        End Sub)
-                    Click(Find(Of Control)(FindAll(Of FHV7AI_System.LogImageTransfer)(form)(0), "btnDelete"))
-                    Assert.Equal("The logged images were deleted.", finished)
-                    Assert.False(Directory.Exists(run))
+                    Assert.Equal("The logged images were deleted.", PressOnLoggedImages(form, "btnDelete"))
+                    Assert.False(Directory.Exists(Path.Combine(root, "E:", "LOGGING", "2", "RUN")))
                 Finally
                     form.Close()
                 End Try
@@ -317,39 +291,13 @@ Public Class SystemTests
     Public Sub LoggedImagesPageSavesTheRunImagesOfTheChosenJobFromTheControllersFtpServer()
         InNewDataRoot(
             Sub(root)
-                Dim programPath As String = Base.GetFzPath(Base.FzPathKind.FzProgramPath)
-                For job As Integer = 0 To 3
-                    PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
-                Next
-                ' the controller's SDDisk\LOGGING\2\RUN: its drive E:, the data root's folder E:
-                Dim run As String = Path.Combine(root, "E:", "LOGGING", "2", "RUN")
-                Directory.CreateDirectory(run)
-                File.WriteAllText(Path.Combine(run, "a.ifz"), "image")
                 Dim folder As String = Path.Combine(root, "pc")
                 WithControllerFtp(root,
                     Sub()
-                        Dim form As FHV7AI_System.MainForm = OpenSettings()
+                        Dim form As FHV7AI_System.MainForm = OpenLoggedImagesOfJob2(root)
                         Try
-                            ShowPage(form, "Logged images")
-                            OnDialog(Of NDialog)(
-                                Sub(d)
-                                    Find(Of ListView)(d, "lvJobList").Items(0).Selected = True
-                                    Click(d.btnOK)
-                                End Sub)
-                            Click(Find(Of Control)(form, "btnPickup"))
                             Find(Of TextBox)(form, "txtBoxSaveDir").Text = folder
-                            Dim finished As String = ""
-                            OnDialog(Of NDialog)(
-                                Sub(d)
-                                    OnDialog(Of NDialog)(
-                                        Sub(c)
-                                            finished = FindAll(Of NLabel)(c)(0).Text
-                                            Click(c.btnClose)
-                                        End Sub, d)
-                                    Click(d.btnOK)
-                                End Sub)
-                            Click(Find(Of Control)(FindAll(Of FHV7AI_System.LogImageTransfer)(form)(0), "btnSave"))
-                            Assert.Equal("The logged images were saved.", finished)
+                            Assert.Equal("The logged images were saved.", PressOnLoggedImages(form, "btnSave"))
                             Assert.Equal("image", File.ReadAllText(Path.Combine(folder, "2", "a.ifz")))
                         Finally
                             form.Close()
@@ -357,6 +305,38 @@ Public Class SystemTests
                     End Sub)
             End Sub)
     End Sub
+
+    ''' <summary>The settings on the logged images page with job 2 picked, whose run folder holds a.ifz (the controller's SDDisk\LOGGING\2\RUN: its drive E:, the data root's folder E:).</summary>
+    Private Function OpenLoggedImagesOfJob2(ByVal root As String) As FHV7AI_System.MainForm
+        Dim run As String = Path.Combine(root, "E:", "LOGGING", "2", "RUN")
+        Directory.CreateDirectory(run)
+        File.WriteAllText(Path.Combine(run, "a.ifz"), "image")
+        Dim form As FHV7AI_System.MainForm = OpenSettings()
+        ShowPage(form, "Logged images")
+        OnDialog(Of NDialog)(
+            Sub(d)
+                Find(Of ListView)(d, "lvJobList").Items(0).Selected = True
+                Click(d.btnOK)
+            End Sub)
+        Click(Find(Of Control)(form, "btnPickup"))
+        Return form
+    End Function
+
+    ''' <summary>Presses the page's button, confirms, and answers the message that ends the transfer.</summary>
+    Private Function PressOnLoggedImages(ByVal form As FHV7AI_System.MainForm, ByVal button As String) As String
+        Dim finished As String = ""
+        OnDialog(Of NDialog)(
+            Sub(d)
+                OnDialog(Of NDialog)(
+                    Sub(c)
+                        finished = FindAll(Of NLabel)(c)(0).Text
+                        Click(c.btnClose)
+                    End Sub, d)
+                Click(d.btnOK)
+            End Sub)
+        Click(Find(Of Control)(FindAll(Of FHV7AI_System.LogImageTransfer)(form)(0), button))
+        Return finished
+    End Function
 
     <Fact>
     Public Sub SettingDataSaveFetchesTheSavedSettingsFromTheControllersFtpServer()
