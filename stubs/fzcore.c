@@ -5,6 +5,7 @@
  * renderer) is not rebuilt: what is set is kept and read back, nothing is drawn or sent. */
 #define _GNU_SOURCE
 #include "fzcore.h"
+#include <dlfcn.h>
 #include <errno.h>
 #include <fcntl.h>
 #include <pthread.h>
@@ -904,8 +905,23 @@ static void free_argv(char **argv)
     free(argv);
 }
 
+/* A method of the caller's Forms (Mono's System.Windows.Forms, through Mono's embedding API) on obj
+ * (NULL for a static one): its result, or NULL when the caller has no Forms or the method threw. */
+static void *forms_call(const char *cls, const char *name, int argc, void *obj, void **args)
+{
+    void *(*image)(const char *) = dlsym(RTLD_DEFAULT, "mono_image_loaded");
+    void *(*klass)(void *, const char *, const char *) = dlsym(RTLD_DEFAULT, "mono_class_from_name");
+    void *(*method)(void *, const char *, int) = dlsym(RTLD_DEFAULT, "mono_class_get_method_from_name");
+    void *(*invoke)(void *, void *, void **, void **) = dlsym(RTLD_DEFAULT, "mono_runtime_invoke");
+    void *img = image ? image("System.Windows.Forms") : NULL, *c = img ? klass(img, "System.Windows.Forms", cls) : NULL;
+    void *m = c ? method(c, name, argc) : NULL, *exc = NULL, *r = m ? invoke(m, obj, args, &exc) : NULL;
+    return exc ? NULL : r;
+}
+
 /* Runs the program and waits: answers its exit code, or -1 when it cannot start. Programs run in
- * the application folder, where they start the programs they name without a folder. */
+ * the application folder, where they start the programs they name without a folder. The caller
+ * waits as under a modal dialog: its open menu closes (and lets go of the pointer), its forms take
+ * no input, and their window messages and timers go on. */
 API int Execute(const char *exeName, const char *argument)
 {
     char **argv = command_line(exeName, argument);
@@ -914,12 +930,24 @@ API int Execute(const char *exeName, const char *argument)
     posix_spawn_file_actions_t in_bin;
     posix_spawn_file_actions_init(&in_bin);
     posix_spawn_file_actions_addchdir_np(&in_bin, app_dir());
-    int status = 0, r = posix_spawn(&pid, argv[0], &in_bin, NULL, argv, environ);
+    int status = 0, r = posix_spawn(&pid, argv[0], &in_bin, NULL, argv, environ), n = 0;
     posix_spawn_file_actions_destroy(&in_bin);
     free_argv(argv);
     if (r != 0) return FZ_ERROR;
-    while (waitpid(pid, &status, 0) < 0)
-        if (errno != EINTR) return 0;
+    void *(*unbox)(void *) = dlsym(RTLD_DEFAULT, "mono_object_unbox"), *forms = forms_call("Application", "get_OpenForms", 0, NULL, NULL), *form, *off[32];
+    char on = 0;
+    forms_call("ToolStripManager", "FireAppClicked", 0, NULL, NULL);
+    for (int i = 0; n < 32 && forms && (form = forms_call("FormCollection", "get_Item", 1, forms, (void *[]){ &i })); i++) {
+        off[n] = *(void **)unbox(forms_call("Control", "get_Handle", 0, form, NULL));
+        if (*(char *)unbox(forms_call("XplatUI", "IsEnabled", 1, NULL, (void *[]){ &off[n] })))
+            forms_call("XplatUI", "EnableWindow", 2, NULL, (void *[]){ &off[n++], &on });
+    }
+    while ((r = waitpid(pid, &status, WNOHANG)) == 0 || (r < 0 && errno == EINTR)) {
+        forms_call("Application", "DoEvents", 0, NULL, NULL);
+        usleep(20000);
+    }
+    for (on = 1; n > 0; n--) forms_call("XplatUI", "EnableWindow", 2, NULL, (void *[]){ &off[n - 1], &on });
+    if (r < 0) return 0;
     return WIFEXITED(status) ? WEXITSTATUS(status) : FZ_ERROR;
 }
 

@@ -169,6 +169,41 @@ Friend Module Shell
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Clicks item, which starts a program and waits for it. While it runs, the shell's messages
+    ''' ask done; once it answers True, the program is ended as its user would. Answers whether
+    ''' that happened (the program is ended anyway after a minute).
+    ''' </summary>
+    Function ClickWhileItRuns(ByVal item As ToolStripItem, ByVal done As Func(Of Boolean)) As Boolean
+        Dim reached As Boolean = False
+        Dim check As New Timer() With {.Interval = 100}
+        AddHandler check.Tick, Sub()
+                                   If Started().Length = 0 OrElse Not done() Then Return
+                                   reached = True
+                                   check.Stop()
+                                   Array.ForEach(Started(), Sub(p) p.Kill())
+                               End Sub
+        check.Start()
+        Using lastly As New Threading.Timer(Sub(state) Array.ForEach(Started(), Sub(p) p.Kill()), Nothing, 60000, Threading.Timeout.Infinite)
+            item.PerformClick()
+        End Using
+        check.Dispose()
+        Return reached
+    End Function
+
+    ''' <summary>The programs this process started (their parent process, in /proc).</summary>
+    Private Function Started() As Diagnostics.Process()
+        Dim self As String = Diagnostics.Process.GetCurrentProcess().Id.ToString()
+        Return Diagnostics.Process.GetProcesses().Where(
+            Function(p)
+                Try
+                    Return File.ReadAllText("/proc/" & p.Id & "/stat").Split(")"c).Last().Split(" "c)(2) = self
+                Catch ex As IOException
+                    Return False
+                End Try
+            End Function).ToArray()
+    End Function
+
     Function SystemData(ByVal section As String, ByVal key As String) As String
         Dim value As String = ""
         FZ_FormBase.FZ_FormBase.GetSystemData(section, key, value)

@@ -3,8 +3,9 @@ Imports FZ_PanDASupport
 
 ''' <summary>
 ''' The main window's tool commands: system information, the operation log, data transfer in
-''' off-line editing, the add-in tools of ToolMenu.ini and the communication settings of the I/O
-''' modules, each chosen from its menu and answered as a user would, on a controller of its own.
+''' off-line editing, the add-in tools of ToolMenu.ini (and the window menu's user dialog tool) and
+''' the communication settings of the I/O modules, each chosen from its menu and answered as a user
+''' would, on a controller of its own.
 ''' </summary>
 Public Class ToolMenuTests
 
@@ -78,6 +79,42 @@ Public Class ToolMenuTests
                             Dim tool As ToolStripMenuItem = MenuItem(main, "ExToolToolStripMenuItem")
                             Assert.IsType(Of FZ_PanDA.MainWindow.MenuItemAddin)(tool.DropDownItems("MenuCustom"))
                             Assert.IsType(Of FZ_PanDA.MainWindow.MenuItemAddin)(tool.DropDownItems("MenuViewer"))
+                        End Sub)
+                End Sub)
+        Finally
+            File.Delete(ini)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheUserDialogToolRunsBesideTheShellWhichMeasuresAgainAfterIt()
+        WithNewController(
+            Sub(root)
+                WithMainWindow(
+                    Sub(main)
+                        Dim count As Control = CType(main.LayoutPanels("MeasureWindow"), Control).Controls.Find("lblCount", True)(0)
+                        ' the tool's list editor works on a copy of the dialog list
+                        Assert.True(ClickWhileItRuns(MenuItem(main, "MenuCustomDialog.exe"),
+                                                     Function() File.Exists(root & "RAMDisk/temp/CustomDialog_Line0.xml")))
+                        Assert.Equal("0", count.Text)
+                        Assert.True(WaitUntil(Function() count.Text <> "0"))
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ANoMeasureStopAddInRunsWhileTheShellKeepsMeasuring()
+        Dim ini As String = GetCoreRAPath() & "ToolMenu.ini"
+        File.WriteAllLines(ini, {"[FZ-Controller]", "0=Keyboard,osk.exe,NoMeasureStop"})
+        Try
+            WithNewController(
+                Sub(root)
+                    WithMainWindow(
+                        Sub(main)
+                            Dim count As Control = CType(main.LayoutPanels("MeasureWindow"), Control).Controls.Find("lblCount", True)(0)
+                            Dim before As Integer = CInt(count.Text)
+                            Assert.True(ClickWhileItRuns(MenuItem(main, "ExToolToolStripMenuItem").DropDownItems("MenuKeyboard"),
+                                                         Function() CInt(count.Text) >= before + 2))
                         End Sub)
                 End Sub)
         Finally
