@@ -44,7 +44,7 @@ void model_reset(void);
 void security_reset(void);
 int current_scene(void);
 int current_group(void);
-int scene_measure(void);
+int scene_measure(const char *file);
 int unit_count(int sceneNo);
 const char *unit_item(int sceneNo, int unitNo);
 const char *unit_title(int sceneNo, int unitNo);

@@ -20,7 +20,7 @@
 
 static ini_t *scene_model;
 static int cur_group, cur_scene, total_judge, measure_ms;
-static long log_count;
+static long log_count, measure_count;
 static char *log_file;
 static void __attribute__((constructor)) share_scene(void)
 {
@@ -31,6 +31,7 @@ static void __attribute__((constructor)) share_scene(void)
     live_share("measureTime", 'i', &measure_ms);
     live_share("imageLogCount", 'l', &log_count);
     live_share("imageLogFile", 's', &log_file);
+    live_share("measureCount", 'l', &measure_count);
 }
 static void scg_save(void);
 
@@ -712,9 +713,10 @@ static double clock_ms(void)
     return ts.tv_sec * 1000.0 + ts.tv_nsec / 1e6;
 }
 
-/* Measures every unit of the current scene; counts TOTAL_COUNT&, OK_COUNT& and NG_COUNT& in
- * the scene data, and adds to the image log when image logging is on. */
-int scene_measure(void)
+/* Measures every unit of the current scene (on the image file file, or NULL the camera's); counts
+ * TOTAL_COUNT&, OK_COUNT& and NG_COUNT& in the scene data, and adds to the image log when image
+ * logging is on. */
+int scene_measure(const char *file)
 {
     double start = clock_ms();
     int measured = 0, judge = 1;
@@ -727,8 +729,9 @@ int scene_measure(void)
     count_up("TOTAL_COUNT&");
     count_up(total_judge == -1 ? "NG_COUNT&" : "OK_COUNT&");
     const char *logging = ini_get(sysdata(), "Logging", "imageLogging");
-    if (logging && atoi(logging) != 0) image_log_add(NULL);
+    if (logging && atoi(logging) != 0) image_log_add(file);
     measure_ms = (int)(clock_ms() - start + 0.5);
+    measure_count++;
     return FZ_OK;
 }
 
@@ -736,13 +739,22 @@ int scene_measure(void)
 API int MeasureProc(int unitNo)
 {
     GUARD;
-    if (unitNo < 0) return scene_measure();
+    if (unitNo < 0) return scene_measure(NULL);
     if (unitNo >= unit_count(-1)) return FZ_NOTFOUND;
     measure_unit(unitNo);
     return FZ_OK;
 }
 
-API int Measure(void) { GUARD; return scene_measure(); }
+API int Measure(void) { GUARD; return scene_measure(NULL); }
+
+API int MeasureFile(const char *fileName)
+{
+    GUARD;
+    char *f = data_file(fileName, "");
+    int r = scene_measure(f);
+    free(f);
+    return r;
+}
 
 /* No output device: the results stay where they are. */
 API int MeasureOut(int unitNo) { GUARD; return unitNo < unit_count(-1) ? FZ_OK : FZ_NOTFOUND; }
@@ -827,15 +839,20 @@ API int GetUnitJudge(int unitNo)
 }
 
 API int GetTotalJudge(void) { GUARD; return total_judge; }
+/* The measurements since power-on, by every program: a program sees in it that another measured. */
+API int GetMeasureCount(void) { GUARD; return (int)measure_count; }
 API int GetMeasureTime(void) { GUARD; return measure_ms; }
 
-/* ---- image log: counts only, no image is kept ---- */
+/* ---- image log: counts, and the image file a logged measurement measured (no camera image) ---- */
 
 long image_log_count(void) { return log_count; }
 
+/* A measurement of the camera's image logs no image (there is none): the last logged image stays
+ * the image file last measured. */
 void image_log_add(const char *file)
 {
     log_count++;
+    if (!file) return;
     free(log_file);
     log_file = xstrdup(file);
 }
@@ -868,8 +885,18 @@ API int GetImageLogFile(wchar16 *fileName, int maxLength)
 
 API int GetImageCountM(int preImageNo) { GUARD; (void)preImageNo; return (int)log_count; }
 
+/* Writes the last logged image to the file. */
+API int ImageLogging(const char *fileName)
+{
+    GUARD;
+    if (!log_file || !*log_file) return FZ_NOTFOUND;
+    char *f = data_file(fileName, "");
+    int r = copy_file(log_file, f) == 0 ? FZ_OK : FZ_ERROR;
+    free(f);
+    return r;
+}
+
 /* No camera: no unit holds an image. */
-API int ImageLogging(const char *fileName) { (void)fileName; return FZ_NOTFOUND; }
 API int GetImageFormat(int unitNo, int measureImageNo) { (void)unitNo; (void)measureImageNo; return -1; }
 
 API int GetImageSize2(int unitNo, int measureImageNo, int *sizeX, int *sizeY)

@@ -81,6 +81,10 @@ Public Class FZ_PanDAForm
     Public Declare Unicode Function ClearSettingData Lib "FZ-VBSupport.dll" Alias "ClearSettingData" () As Integer
     Public Declare Unicode Function SystemReset Lib "FZ-VBSupport.dll" Alias "SystemReset" () As Integer
     Public Declare Unicode Function DisableUnit Lib "FZ-VBSupport.dll" Alias "DisableUnit" (ByVal unitNo As Integer, ByVal disabled As Integer) As Integer
+    ' The measurements the controller made since power-on, by any program on it.
+    Friend Declare Unicode Function GetMeasureCount Lib "FZ-VBSupport.dll" Alias "GetMeasureCount" () As Integer
+    ' Measures the current scene (as MeasureProc(-1)) on an image file.
+    Private Declare Unicode Function MeasureFile Lib "FZ-VBSupport.dll" Alias "MeasureFile" (ByVal fileName As String) As Integer
 #End Region
 
 #Region "Scenes and scene groups"
@@ -286,7 +290,7 @@ Public Class FZ_PanDAForm
     ''' <summary>Measures the image file fileName.</summary>
     Public Shared Function Measure(ByVal fileName As String, ByVal wait As MeasureWait) As Integer
         If IsExistFile(fileName) = 0 Then Return -1
-        Return RunMeasure(False, Nothing)
+        Return RunMeasure(False, Nothing, fileName)
     End Function
 
     ''' <summary>
@@ -295,7 +299,7 @@ Public Class FZ_PanDAForm
     ''' </summary>
     Public Shared Function TestMeasure(ByVal fileName As String, Optional ByVal mode As Integer = 0, Optional ByRef info As Integer() = Nothing) As Integer
         If IsExistFile(fileName) = 0 Then Return -1
-        Return TestMeasure(mode, info)
+        Return TestMeasure(mode, info, fileName)
     End Function
 
     ''' <summary>Test measurement of the logged image imageNo (-1 the latest).</summary>
@@ -304,10 +308,10 @@ Public Class FZ_PanDAForm
         Return TestMeasure(mode, info)
     End Function
 
-    ''' <summary>Test measurement of the camera image.</summary>
-    Public Shared Function TestMeasure(ByVal mode As Integer, ByRef info As Integer()) As Integer
+    ''' <summary>Test measurement of the camera image (or of the image file fileName).</summary>
+    Public Shared Function TestMeasure(ByVal mode As Integer, ByRef info As Integer(), Optional ByVal fileName As String = Nothing) As Integer
         Dim times As Integer() = Nothing
-        Dim ret As Integer = RunMeasure(False, times)
+        Dim ret As Integer = RunMeasure(False, times, fileName)
         If mode <> 0 Then info = times
         Return ret
     End Function
@@ -315,10 +319,11 @@ Public Class FZ_PanDAForm
     ''' <summary>
     ''' The host measures the current scene (unit -1: all its enabled units), then outputs the
     ''' results when output is on. times gets each enabled unit with the span of the measurement.
+    ''' An image file is measured by name, which the image log keeps.
     ''' </summary>
-    Private Shared Function RunMeasure(ByVal output As Boolean, ByRef times As Integer()) As Integer
+    Private Shared Function RunMeasure(ByVal output As Boolean, ByRef times As Integer(), Optional ByVal fileName As String = Nothing) As Integer
         Dim clock As Stopwatch = Stopwatch.StartNew()
-        Dim ret As Integer = ExecuteMeasureProc(-1)
+        Dim ret As Integer = If(fileName Is Nothing, ExecuteMeasureProc(-1), MeasureFile(fileName))
         Dim span As Integer = CInt(clock.ElapsedMilliseconds)
         If ret = 0 AndAlso output Then ret = ExecuteMeasureOut(-1)
         Dim info As New List(Of Integer)

@@ -2,7 +2,8 @@
 ''' The shell's event sources. A form keeps one of these in a WithEvents field, sets userForm to
 ''' itself and handles the event of the class's own name. FZ_PanDAForm raises them: SceneChange
 ''' after a scene or scene-group switch, MeasureInit when measurement (re)starts or its data is
-''' cleared, MeasureDisp after each measurement, ErrorProc on a host error, OptionEvent for each
+''' cleared, MeasureDisp after each measurement (also one that another program on the controller
+''' made, seen in the controller's measure count), ErrorProc on a host error, OptionEvent for each
 ''' option event raised through FZ_PanDAForm.RaiseOptionEvent. A handler runs on userForm's thread.
 ''' </summary>
 Public MustInherit Class PanDAEventSource
@@ -71,8 +72,19 @@ End Class
 Public Class MeasureDisp
     Inherits PanDAEventSource
     Public Event MeasureDisp()
+    ' looks at the controller's measure count five times a second
+    Private WithEvents watch As New Timer() With {.Interval = 200, .Enabled = True}
+    Private seen As Integer = FZ_PanDAForm.GetMeasureCount()
     Friend Sub Raise()
+        seen = FZ_PanDAForm.GetMeasureCount()
         RaiseEvent MeasureDisp()
+    End Sub
+    Private Sub watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watch.Tick
+        If userForm IsNot Nothing AndAlso userForm.IsDisposed Then
+            watch.Dispose()
+        ElseIf FZ_PanDAForm.GetMeasureCount() <> seen Then
+            Raise()
+        End If
     End Sub
 End Class
 

@@ -155,6 +155,25 @@ Public Class FunctionMenuTests
     End Sub
 
     <Fact>
+    Public Sub SaveLastImageWritesTheImageFileLastMeasuredWithImageLogging()
+        WithNewController(
+            Sub(root)
+                WithMainWindow(
+                    Sub(main)
+                        SetSystemData("Logging", "imageLogging", "2")
+                        File.WriteAllText(root & "RAMDisk/work.ifz", "work image")
+                        Assert.Equal(0, Measure(root & "RAMDisk/work.ifz", MeasureWait.NoWait))
+                        Command(main, "SaveLastImageToolStripMenuItem", New DialogSteps().Add(Of FileExplorer)(
+                            Sub(f)
+                                f.SelectedFile = "saved.ifz"
+                                f.DialogResult = DialogResult.OK
+                            End Sub))
+                        Assert.Equal("work image", File.ReadAllText(root & "RAMDisk/saved.ifz"))
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ScreenCaptureWritesABitmapIntoTheCaptureFolder()
         WithNewController(
             Sub(root)

@@ -65,6 +65,20 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub AMeasurementAnotherProgramMadeShowsInTheJudgeWindow()
+        WithMainWindow(
+            Sub(main)
+                FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
+                FZ_FormBase.FZ_FormBase.SetUnitData(0, "level", 80.0)
+                FZ_FormBase.FZ_FormBase.SetUnitData(0, "upperlevel", 50.0)
+                ' the controller measures as for another program: not through this program's FZ_PanDAForm
+                FZ_FormBase.FZ_FormBase.ExecuteMeasureProc(-1)
+                Assert.True(WaitUntil(Function() Shown(Window(main, "JudgeWindow"), "lblJudge") = "NG"))
+                FZ_FormBase.FZ_FormBase.SetUnitData(0, "upperlevel", 100.0)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SceneChangeShowsInTheInformationWindow()
         Dim before As Integer = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo()
         Dim target As Integer = If(before = 1, 0, 1)
