@@ -81,14 +81,18 @@ Public Class TestMeasurePresenter
         End Get
     End Property
 
-    ''' <summary>Chooses an image file to measure; one in the registered images folder counts as a registered image.</summary>
+    ''' <summary>Chooses the image to measure: an image file (one in the registered images folder counts as a registered image) or a logged image.</summary>
     Public Sub ShowSelectForm()
-        Using dialog As New OpenFileDialog()
-            dialog.Filter = "Image (*.ifz;*.bmp;*.jpg;*.byr)|*.ifz;*.bmp;*.jpg;*.byr|All (*.*)|*.*"
-            Dim dir As String = RegisteredImage.GetRegisteredImageDir()
-            If IO.Directory.Exists(dir) Then dialog.InitialDirectory = dir
+        Using dialog As New FZ_PanDASupport.SelectImageForm()
+            dialog.FileFlg = (m_measure.SelectedFileKind = 1)
+            If m_measure.SelectedFile <> "" AndAlso Not dialog.FileFlg Then dialog.FilePath = IO.Path.Combine(m_measure.SelectedFolder, m_measure.SelectedFile)
             If dialog.ShowDialog(m_view) <> DialogResult.OK Then Return
-            SelectImageFile(dialog.FileName)
+            If Not dialog.FileFlg Then
+                If dialog.FilePath <> "" Then SelectImageFile(FZ_FormBase.FZ_FormBase.GetAbsolutePath(dialog.FilePath))
+                Return
+            End If
+            m_measure.SetLoggingImageIndex(dialog.FileIndex)
+            ThroughMode = False
         End Using
     End Sub
 

@@ -85,6 +85,8 @@ Public Class FZ_PanDAForm
     Friend Declare Unicode Function GetMeasureCount Lib "FZ-VBSupport.dll" Alias "GetMeasureCount" () As Integer
     ' Measures the current scene (as MeasureProc(-1)) on an image file.
     Private Declare Unicode Function MeasureFile Lib "FZ-VBSupport.dll" Alias "MeasureFile" (ByVal fileName As String) As Integer
+    ' Measures the current scene (as MeasureProc(-1)) on the logged image imageNo (0 the newest), which it doesn't log again.
+    Private Declare Unicode Function MeasureLogImage Lib "FZ-VBSupport.dll" Alias "MeasureLogImage" (ByVal imageNo As Integer) As Integer
 #End Region
 
 #Region "Scenes and scene groups"
@@ -302,16 +304,16 @@ Public Class FZ_PanDAForm
         Return TestMeasure(mode, info, fileName)
     End Function
 
-    ''' <summary>Test measurement of the logged image imageNo (-1 the latest).</summary>
+    ''' <summary>Test measurement of the logged image imageNo (0 the newest, -1 the latest image).</summary>
     Public Shared Function TestMeasure(ByVal imageNo As Integer, ByVal mode As Integer, ByRef info As Integer()) As Integer
         If imageNo >= GetImageLogInfo(ImageLogInfoKind.ImageLogCount) Then Return -1
-        Return TestMeasure(mode, info)
+        Return TestMeasure(mode, info, Nothing, imageNo)
     End Function
 
-    ''' <summary>Test measurement of the camera image (or of the image file fileName).</summary>
-    Public Shared Function TestMeasure(ByVal mode As Integer, ByRef info As Integer(), Optional ByVal fileName As String = Nothing) As Integer
+    ''' <summary>Test measurement of the camera image (or of the image file fileName, or of the logged image imageNo).</summary>
+    Public Shared Function TestMeasure(ByVal mode As Integer, ByRef info As Integer(), Optional ByVal fileName As String = Nothing, Optional ByVal imageNo As Integer = -1) As Integer
         Dim times As Integer() = Nothing
-        Dim ret As Integer = RunMeasure(False, times, fileName)
+        Dim ret As Integer = RunMeasure(False, times, fileName, imageNo)
         If mode <> 0 Then info = times
         Return ret
     End Function
@@ -321,9 +323,9 @@ Public Class FZ_PanDAForm
     ''' results when output is on. times gets each enabled unit with the span of the measurement.
     ''' An image file is measured by name, which the image log keeps.
     ''' </summary>
-    Private Shared Function RunMeasure(ByVal output As Boolean, ByRef times As Integer(), Optional ByVal fileName As String = Nothing) As Integer
+    Private Shared Function RunMeasure(ByVal output As Boolean, ByRef times As Integer(), Optional ByVal fileName As String = Nothing, Optional ByVal imageNo As Integer = -1) As Integer
         Dim clock As Stopwatch = Stopwatch.StartNew()
-        Dim ret As Integer = If(fileName Is Nothing, ExecuteMeasureProc(-1), MeasureFile(fileName))
+        Dim ret As Integer = If(imageNo >= 0, MeasureLogImage(imageNo), If(fileName Is Nothing, ExecuteMeasureProc(-1), MeasureFile(fileName)))
         Dim span As Integer = CInt(clock.ElapsedMilliseconds)
         If ret = 0 AndAlso output Then ret = ExecuteMeasureOut(-1)
         Dim info As New List(Of Integer)

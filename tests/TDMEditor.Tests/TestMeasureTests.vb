@@ -30,4 +30,42 @@ Public Class TestMeasureTests
         main.CanClose()
         main.View.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub ALoggedImagePickedInTheSelectDialogIsMeasuredAndNextStepsThroughTheLog()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "tdm-images")
+        Directory.CreateDirectory(dir)
+        Dim model As New Model()
+        Dim main As New MainFormPresenter(model, Program.Mode.Normal, Nothing)
+        FZ_FormBase.FZ_FormBase.SetSystemData("Logging", "imageLogging", "1")
+        Try
+            For n As Integer = 1 To 3
+                Dim file As String = Path.Combine(dir, "log" & n & ".bmp")
+                Using bmp As New Drawing.Bitmap(8 * n, 8)
+                    bmp.Save(file, Drawing.Imaging.ImageFormat.Bmp)
+                End Using
+                main.TestMeasure.SelectImageFile(file)
+                main.TestMeasure.Measure()
+            Next
+            Dim logged As Integer = FZ_FormBase.FZ_FormBase.GetImageLogInfo(FZ_FormBase.FZ_FormBase.ImageLogInfoKind.Count)
+
+            OnDialog(Of FZ_PanDASupport.SelectImageForm)(Sub(d)
+                                                              Find(Of RadioButton)(d, "rdoLogging").Checked = True
+                                                              Find(Of ComboBox)(d, "cmbLoggingNo").SelectedIndex = 1
+                                                              GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(d, "btnOK"), New Object() {EventArgs.Empty})
+                                                          End Sub)
+            main.TestMeasure.ShowSelectForm()
+            Assert.Equal("Logged image No.1", main.TestMeasure.CurrentImage)
+            main.TestMeasure.Measure()
+            Assert.True(model.MeasureResult.ContainsUnit(0))
+            ' The logged image is measured again, not logged again.
+            Assert.Equal(logged, FZ_FormBase.FZ_FormBase.GetImageLogInfo(FZ_FormBase.FZ_FormBase.ImageLogInfoKind.Count))
+            main.TestMeasure.Next()
+            Assert.Equal("Logged image No.2", main.TestMeasure.CurrentImage)
+        Finally
+            FZ_FormBase.FZ_FormBase.SetSystemData("Logging", "imageLogging", "0")
+            main.CanClose()
+            main.View.Dispose()
+        End Try
+    End Sub
 End Class
