@@ -27,7 +27,10 @@ Public Class TextWindow
         End Get
     End Property
 
+    ' Mono's TextBox fails when its text is replaced under a selection of more lines (the user's
+    ' Ctrl+A): the selection is dropped first.
     Public Overrides Sub MeasureInitProc()
+        txtRecord.SelectionLength = 0
         txtRecord.Clear()
     End Sub
 
@@ -44,6 +47,7 @@ Public Class TextWindow
         Dim lines As New List(Of String)(txtRecord.Lines)
         lines.Add(String.Format("{0:HH:mm:ss.fff}  {1,-2}  {2} ms", Date.Now, judge, GetMeasureTime()))
         If lines.Count > MaxLines Then lines.RemoveRange(0, lines.Count - MaxLines)
+        txtRecord.SelectionLength = 0
         txtRecord.Lines = lines.ToArray()
         txtRecord.SelectionStart = txtRecord.TextLength
         txtRecord.ScrollToCaret()

@@ -65,6 +65,28 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub TheTextWindowGoesOnRecordingAndClearingWhileAllItsTextIsSelected()
+        WithMainWindow(
+            Sub(main)
+                FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
+                Dim record As TextBox = CType(Window(main, "TextWindow").Controls.Find("txtRecord", True)(0), TextBox)
+                For i As Integer = 1 To 30
+                    MenuItem(main, "MeasureToolStripMenuItem").PerformClick()
+                Next
+                ' the user's Ctrl+A in the record
+                record.Focus()
+                record.SelectAll()
+                Assert.True(record.Focused)
+                Dim before As Integer = record.Lines.Length
+                MenuItem(main, "MeasureToolStripMenuItem").PerformClick()
+                Assert.Equal(before + 1, record.Lines.Length)
+                record.SelectAll()
+                Command(main, "MeasDataClrToolStripMenuItem", New DialogSteps().Add(Of FZ_CustomControl.MessageDialog)(Answer(DialogResult.OK)))
+                Assert.Equal("", record.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AMeasurementAnotherProgramMadeShowsInTheJudgeWindow()
         WithMainWindow(
             Sub(main)
