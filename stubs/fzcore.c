@@ -905,17 +905,37 @@ static void free_argv(char **argv)
     free(argv);
 }
 
-/* A method of the caller's Forms (Mono's System.Windows.Forms, through Mono's embedding API) on obj
- * (NULL for a static one): its result, or NULL when the caller has no Forms or the method threw. */
-static void *forms_call(const char *cls, const char *name, int argc, void *obj, void **args)
+/* A class of the caller's Forms (Mono's System.Windows.Forms, through Mono's embedding API), or NULL. */
+static void *forms_class(const char *cls)
 {
     void *(*image)(const char *) = dlsym(RTLD_DEFAULT, "mono_image_loaded");
     void *(*klass)(void *, const char *, const char *) = dlsym(RTLD_DEFAULT, "mono_class_from_name");
+    void *img = image ? image("System.Windows.Forms") : NULL;
+    return img ? klass(img, "System.Windows.Forms", cls) : NULL;
+}
+
+/* A method of the caller's Forms on obj (NULL for a static one): its result, or NULL when the
+ * caller has no Forms or the method threw. */
+static void *forms_call(const char *cls, const char *name, int argc, void *obj, void **args)
+{
     void *(*method)(void *, const char *, int) = dlsym(RTLD_DEFAULT, "mono_class_get_method_from_name");
     void *(*invoke)(void *, void *, void **, void **) = dlsym(RTLD_DEFAULT, "mono_runtime_invoke");
-    void *img = image ? image("System.Windows.Forms") : NULL, *c = img ? klass(img, "System.Windows.Forms", cls) : NULL;
-    void *m = c ? method(c, name, argc) : NULL, *exc = NULL, *r = m ? invoke(m, obj, args, &exc) : NULL;
+    void *c = forms_class(cls), *m = c ? method(c, name, argc) : NULL, *exc = NULL, *r = m ? invoke(m, obj, args, &exc) : NULL;
     return exc ? NULL : r;
+}
+
+/* Mono's X11 driver gives every key to the window it holds as focused (its FocusWindow), disabled
+ * or not: swaps that with *focus (the caller keeps none while it waits, as a disabled window on Windows). */
+static void forms_swap_focus(void **focus)
+{
+    void *(*field)(void *, const char *) = dlsym(RTLD_DEFAULT, "mono_class_get_field_from_name");
+    void *(*vtable)(void *, void *) = dlsym(RTLD_DEFAULT, "mono_class_vtable"), *(*domain)(void) = dlsym(RTLD_DEFAULT, "mono_domain_get");
+    void (*get)(void *, void *, void *) = dlsym(RTLD_DEFAULT, "mono_field_static_get_value"), (*set)(void *, void *, void *) = dlsym(RTLD_DEFAULT, "mono_field_static_set_value");
+    void *c = forms_class("XplatUIX11"), *f = c ? field(c, "FocusWindow") : NULL, *vt = f ? vtable(domain(), c) : NULL, *was = NULL;
+    if (!vt) return;
+    get(vt, f, &was);
+    set(vt, f, focus);
+    *focus = was;
 }
 
 /* Runs the program and waits: answers its exit code, or -1 when it cannot start. Programs run in
@@ -942,11 +962,15 @@ API int Execute(const char *exeName, const char *argument)
         if (*(char *)unbox(forms_call("XplatUI", "IsEnabled", 1, NULL, (void *[]){ &off[n] })))
             forms_call("XplatUI", "EnableWindow", 2, NULL, (void *[]){ &off[n++], &on });
     }
+    void *focus = NULL, *none = NULL;
+    forms_swap_focus(&focus);
+    if (focus) forms_call("XplatUI", "SendMessage", 4, NULL, (void *[]){ &focus, &(int){ 8 /* WM_KILLFOCUS */ }, &none, &none });
     while ((r = waitpid(pid, &status, WNOHANG)) == 0 || (r < 0 && errno == EINTR)) {
         forms_call("Application", "DoEvents", 0, NULL, NULL);
         usleep(20000);
     }
     for (on = 1; n > 0; n--) forms_call("XplatUI", "EnableWindow", 2, NULL, (void *[]){ &off[n - 1], &on });
+    if (focus) forms_call("XplatUI", "SetFocus", 1, NULL, (void *[]){ &focus });
     if (r < 0) return 0;
     return WIFEXITED(status) ? WEXITSTATUS(status) : FZ_ERROR;
 }

@@ -87,6 +87,17 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub TheShellHoldsNoKeyboardFocusWhileFlowEditRuns()
+        WithMainWindow(
+            Sub(main)
+                Dim record As TextBox = CType(Window(main, "TextWindow").Controls.Find("txtRecord", True)(0), TextBox)
+                record.Focus()
+                Assert.True(ClickWhileItRuns(MenuItem(main, "FlowEditToolStripMenuItem"), Function() Not record.Focused))
+                Assert.True(record.Focused)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AMeasurementAnotherProgramMadeShowsInTheJudgeWindow()
         WithMainWindow(
             Sub(main)
