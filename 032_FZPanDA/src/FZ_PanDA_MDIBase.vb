@@ -179,13 +179,21 @@ Public Class FZ_PanDA_MDIBase
         If m_moveEnabled Then SetFocus()
     End Sub
 
-    ''' <summary>In layout edit mode a double click (on the frame too) opens the settings dialog.</summary>
+    ''' <summary>
+    ''' In layout edit mode a double click (on the frame too) opens the settings dialog, and a click
+    ''' on the frame or on a control of the window (of which Mono tells the window only by these
+    ''' messages) picks the window.
+    ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
         Const WM_NCLBUTTONDBLCLK As Integer = &HA3
+        Const WM_NCLBUTTONDOWN As Integer = &HA1
+        Const WM_PARENTNOTIFY As Integer = &H210
         If m_moveEnabled AndAlso m.Msg = WM_NCLBUTTONDBLCLK Then
             ShowSettingForm()
             Return
         End If
+        ' a parent notification tells of a child's creation (1), end (2) or a mouse button down
+        If m_moveEnabled AndAlso (m.Msg = WM_NCLBUTTONDOWN OrElse (m.Msg = WM_PARENTNOTIFY AndAlso (m.WParam.ToInt32() And &HFFFF) > 2)) Then SetFocus()
         MyBase.WndProc(m)
     End Sub
 

@@ -117,6 +117,30 @@ Public Class LayoutTests
     End Sub
 
     <Fact>
+    Public Sub EditModeAClickOnAWindowsTitleBarPicksItForDelete()
+        WithNewController(
+            Sub(root)
+                WithMainWindow(
+                    Sub(main)
+                        Command(main, "BeginLayoutManagerToolStripMenuItem", New DialogSteps().Add(Row(0, "btnEdit")))
+                        Dim judge As Control = CType(main.LayoutPanels("JudgeWindow"), Control)
+                        Dim text As Control = CType(main.LayoutPanels("TextWindow"), Control)
+                        judge.Left += 16
+                        ' a click on the text window's title bar, as Mono hands it to the window
+                        For Each msg As Integer In {&HA1, &HA2}
+                            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(text, {Message.Create(text.Handle, msg, New IntPtr(2), IntPtr.Zero)})
+                        Next
+                        Dim layoutMenu As ToolStripMenuItem = MenuItem(main, "MenuLayoutToolStripMenuItem")
+                        layoutMenu.ShowDropDown()
+                        layoutMenu.HideDropDown()
+                        MenuItem(main, "MenuLayoutDeleteWindowToolStripMenuItem").PerformClick()
+                        Assert.False(text.Visible)
+                        Assert.True(judge.Visible)
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EditModeWindowSettingsAreStoredWithTheLayout()
         WithNewController(
             Sub(root)
