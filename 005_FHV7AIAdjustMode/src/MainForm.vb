@@ -45,21 +45,24 @@ Public Class MainForm
         ShowAdjust()
     End Sub
 
+    ''' <summary>On a scene group that is no job the job switch comes first; cancelled, the program ends.</summary>
     Private Sub MainForm_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        adjust.Open()
+        If adjust Is Nothing Then cmmHeader_JobSwitchClicked() Else adjust.Open()
+        If adjust Is Nothing Then Close()
     End Sub
 
     Private Sub MainForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
-        adjust.Close()
+        If adjust IsNot Nothing Then adjust.Close()
         LoggingSettingManager.RestoreLoggingSetting()
     End Sub
 
-    ''' <summary>Shows the current job in the header and its wizard in pnlMain (opened by the caller once shown).</summary>
+    ''' <summary>Shows the current job in the header and its wizard in pnlMain (opened by the caller once shown); a scene group that the job list doesn't list (no job title) has none.</summary>
     Private Sub ShowAdjust()
         Dim jobNo As Integer = GetSceneGroupNo()
         Dim titles As String() = GetSceneGroupTitle(jobNo).Split(";"c)
         cmmHeader.Job = String.Format("{0}.{1}", jobNo, titles(0))
         cmmHeader.Program = If(titles.Length > 1, titles(1), "")
+        If titles.Length < 3 Then Return
 
         If adjust IsNot Nothing Then
             pnlMain.Controls.Remove(adjust)
@@ -104,11 +107,11 @@ Public Class MainForm
     End Sub
 
     Private Sub measureDispEvent_MeasureDisp() Handles measureDispEvent.MeasureDisp
-        adjust.MeasureDispProc()
+        If adjust IsNot Nothing Then adjust.MeasureDispProc()
     End Sub
 
     Private Sub errorProcEvent_ErrorProc(ByVal kind As FZ_PanDAForm.ErrorProc.ErrorKind) Handles errorProcEvent.ErrorProc
-        adjust.ErrorProc(kind)
+        If adjust IsNot Nothing Then adjust.ErrorProc(kind)
     End Sub
 
     Private Sub cmmHeader_JobSwitchClicked() Handles cmmHeader.JobSwitchClicked
@@ -131,7 +134,7 @@ Public Class MainForm
             jobList.UpdateJobInfo()
 
             If dialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK AndAlso GetSceneGroupNo() <> jobList.SelectedJobNo Then
-                adjust.Close()
+                If adjust IsNot Nothing Then adjust.Close()
                 Using progress As New ProgressForm(BackgroundWorker1, jobList.SelectedJobNo)
                     progress.Tag = GetText("JobSwitchInProgress")
                     progress.ShowDialog(Me)

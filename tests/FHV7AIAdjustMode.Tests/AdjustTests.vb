@@ -31,6 +31,22 @@ Public Class AdjustTests
         Next
     End Sub
 
+    ''' <summary>On a scene group that is no job (the factory job 0) the job switch comes first.</summary>
+    <Fact>
+    Public Sub OnASceneGroupThatIsNoJobTheJobSwitchOpensTheChosenJob()
+        InNewDataRoot(0,
+            Sub(root)
+                OnDialog(Of NDialog)(Sub(d) Click(d.btnOK))
+                Dim form As Form = OpenAdjust()
+                Try
+                    Assert.Equal("2.AI inspection", FindAll(Of CommonHeader)(form)(0).Job)
+                    Assert.IsType(Of FHV7AI_Adjust_AiDnnInspectLite.MainControl)(FindAll(Of UserControlCommon)(Find(Of Panel)(form, "pnlMain"))(0))
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub BrightnessLevelSetsTheSceneAndTheCameraFromTheTablesAndMeasures()
         InNewDataRoot(2,
