@@ -162,11 +162,10 @@ Public Class Information
     End Sub
 
     Private Sub Update_RealTimeInfo()
-        ' A failure in the storage readout also skips the time update, leaving the previous text.
         Try
             ' リアルタイム情報（ハードディスク容量、時刻）
-            StorageCapacity1.UpdateInfo()
             lblDateTime_Value.Text = GetControllerDateTime()
+            StorageCapacity1.UpdateInfo()
         Catch ex As Exception
 
         End Try

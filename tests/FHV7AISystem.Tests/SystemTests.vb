@@ -155,7 +155,7 @@ Public Class SystemTests
             End Sub)
     End Sub
 
-    ''' <summary>On the factory data the communication page keeps a port and a handshake, and the information page shows the controller's address.</summary>
+    ''' <summary>On the factory data the communication page keeps a port and a handshake, and the information page shows the controller's address and date.</summary>
     <Fact>
     Public Sub CommunicationAndInformationPagesOpenOnTheFactoryData()
         InNewDataRoot(
@@ -172,6 +172,7 @@ Public Class SystemTests
 
                     ShowPage(form, "Information")
                     Assert.Equal("127.0.0.1", Find(Of Control)(form, "lblIPAddress_Controller_Value").Text)
+                    Assert.InRange(Date.Parse(Find(Of Control)(form, "lblDateTime_Value").Text), Date.Now.AddMinutes(-1), Date.Now)
                 Finally
                     form.Close()
                 End Try
