@@ -51,7 +51,7 @@ Public Class ProcItemSettingDialog
         m_tabs.Dock = DockStyle.Fill
         Controls.Add(m_tabs)
         Controls.Add(m_buttons)
-        KeepUnit()
+        KeepUnit(m_unitNo, m_data, m_figures)
 
         If ProcItemUiFactory.IsSupportProcItemOwnForm(unitNo) Then
             m_ownForm = ProcItemUiFactory.CreateProcItemOwnForm(unitNo)
@@ -130,31 +130,38 @@ Public Class ProcItemSettingDialog
             page.ClosingProc(e)
         Next
         MyBase.OnFormClosing(e)
-        If Not e.Cancel AndAlso DialogResult <> DialogResult.OK Then RestoreUnit()
+        If Not e.Cancel AndAlso DialogResult <> DialogResult.OK Then RestoreUnit(m_unitNo, m_data, m_figures)
     End Sub
 
     ''' <summary>Keeps the unit's data (by number) and figures.</summary>
-    Private Sub KeepUnit()
-        Dim count As Integer = FZ_FormBase.FZ_FormBase.GetUnitInfo(m_unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.SetupDataSize)
+    Public Shared Sub KeepUnit(ByVal unitNo As Integer, ByVal data As List(Of String), ByVal figures As Dictionary(Of Integer, Integer()))
+        Dim count As Integer = FZ_FormBase.FZ_FormBase.GetUnitInfo(unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.SetupDataSize)
         For dataNo As Integer = 0 To count - 1
             Dim value As String = ""
-            FZ_FormBase.FZ_FormBase.GetUnitData(m_unitNo, dataNo, value)
-            m_data.Add(value)
+            FZ_FormBase.FZ_FormBase.GetUnitData(unitNo, dataNo, value)
+            data.Add(value)
         Next
-        count = FZ_FormBase.FZ_FormBase.GetUnitInfo(m_unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.FigureDataCount)
+        count = FZ_FormBase.FZ_FormBase.GetUnitInfo(unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.FigureDataCount)
         For figureNo As Integer = 0 To count - 1
             Dim kind As Integer
             Dim figure() As Integer = Nothing
-            If FZ_FormBase.FZ_FormBase.GetUnitFigure(m_unitNo, figureNo, kind, figure) = 0 AndAlso figure IsNot Nothing Then m_figures(figureNo) = figure
+            If FZ_FormBase.FZ_FormBase.GetUnitFigure(unitNo, figureNo, kind, figure) = 0 AndAlso figure IsNot Nothing Then figures(figureNo) = figure
         Next
     End Sub
 
-    Private Sub RestoreUnit()
-        For dataNo As Integer = 0 To m_data.Count - 1
-            FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, dataNo, m_data(dataNo))
+    ''' <summary>Puts the kept data and figures back; a figure made since is cleared (an empty figure list).</summary>
+    Public Shared Sub RestoreUnit(ByVal unitNo As Integer, ByVal data As List(Of String), ByVal figures As Dictionary(Of Integer, Integer()))
+        For dataNo As Integer = 0 To data.Count - 1
+            FZ_FormBase.FZ_FormBase.SetUnitData(unitNo, dataNo, data(dataNo))
         Next
-        For Each figure As KeyValuePair(Of Integer, Integer()) In m_figures
-            FZ_FormBase.FZ_FormBase.SetUnitFigure(m_unitNo, figure.Key, figure.Value)
+        For figureNo As Integer = 0 To FZ_FormBase.FZ_FormBase.GetUnitInfo(unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.FigureDataCount) - 1
+            Dim kind As Integer
+            Dim figure() As Integer = Nothing
+            If figures.ContainsKey(figureNo) Then
+                FZ_FormBase.FZ_FormBase.SetUnitFigure(unitNo, figureNo, figures(figureNo))
+            ElseIf FZ_FormBase.FZ_FormBase.GetUnitFigure(unitNo, figureNo, kind, figure) = 0 AndAlso figure IsNot Nothing Then
+                FZ_FormBase.FZ_FormBase.SetUnitFigure(unitNo, figureNo, New Integer() {4})
+            End If
         Next
     End Sub
 

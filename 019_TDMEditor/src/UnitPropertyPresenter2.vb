@@ -30,7 +30,7 @@ Public Class UnitPropertyPresenter2
         MyBase.New(model)
         m_unitNo = unitNo
         m_mode = mode
-        KeepUnit()
+        ProcItemSettingDialog.KeepUnit(m_unitNo, m_keptData, m_keptFigures)
         If ProcItemUiFactory.IsSupportProcItemOwnForm(unitNo) Then
             m_view = New ProcItemSettingFormView()
         Else
@@ -328,35 +328,10 @@ Public Class UnitPropertyPresenter2
             Return
         End If
         s_sizes(FZ_FormBase.FZ_FormBase.GetUnitItemIdent(m_unitNo)) = m_view.Size
-        If m_view.DialogResult <> DialogResult.OK Then RestoreUnit()
+        If m_view.DialogResult <> DialogResult.OK Then ProcItemSettingDialog.RestoreUnit(m_unitNo, m_keptData, m_keptFigures)
         m_model.NotifyUnitDataChanged()
     End Sub
 
-    ''' <summary>Keeps the unit's data (by number) and figures as the settings open.</summary>
-    Private Sub KeepUnit()
-        Dim count As Integer = FZ_FormBase.FZ_FormBase.GetUnitInfo(m_unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.SetupDataSize)
-        For dataNo As Integer = 0 To count - 1
-            Dim value As String = ""
-            FZ_FormBase.FZ_FormBase.GetUnitData(m_unitNo, dataNo, value)
-            m_keptData.Add(value)
-        Next
-        count = FZ_FormBase.FZ_FormBase.GetUnitInfo(m_unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.FigureDataCount)
-        For figureNo As Integer = 0 To count - 1
-            Dim kind As Integer
-            Dim figure() As Integer = Nothing
-            If FZ_FormBase.FZ_FormBase.GetUnitFigure(m_unitNo, figureNo, kind, figure) = 0 AndAlso figure IsNot Nothing Then m_keptFigures(figureNo) = figure
-        Next
-    End Sub
-
-    ''' <summary>Cancel: the unit's data and figures go back to what they were.</summary>
-    Private Sub RestoreUnit()
-        For dataNo As Integer = 0 To m_keptData.Count - 1
-            FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, dataNo, m_keptData(dataNo))
-        Next
-        For Each figure As KeyValuePair(Of Integer, Integer()) In m_keptFigures
-            FZ_FormBase.FZ_FormBase.SetUnitFigure(m_unitNo, figure.Key, figure.Value)
-        Next
-    End Sub
 #End Region
 
 End Class

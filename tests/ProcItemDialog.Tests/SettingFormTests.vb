@@ -167,6 +167,20 @@ Public Class SettingFormTests
         Assert.Equal(area, figure2)
     End Sub
 
+    ''' <summary>The calibration's search region (figure 1), none when the dialog opens, drawn and kept with the figure list's OK: Cancel leaves none.</summary>
+    <Fact>
+    Public Sub CancelLeavesNoFigureMadeInTheDialog()
+        Edit(5, DialogResult.Cancel, Sub(f)
+                                         Click(Named(f, "btnRegion"))
+                                         Dim region As FZ_CustomControl.FigureSetControl = Named(f, "figSetArea")
+                                         Click(FindControl(Of FlowLayoutPanel)(region).Controls(0))
+                                         region.SwitchEditMode()
+                                     End Sub)
+        Dim kind As Integer, figure() As Integer = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(5, 1, kind, figure)
+        Assert.Equal(0, If(figure Is Nothing, 0, figure(0) >> 16))
+    End Sub
+
     ''' <summary>013's area set (white balance page) offers the kinds of the unit's figure 0, and a rectangle drawn there stays the unit's.</summary>
     <Fact>
     Public Sub CameraImageAreaSetOffersKindsAndKeepsTheDrawnArea()
