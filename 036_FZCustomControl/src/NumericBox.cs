@@ -8,7 +8,8 @@ namespace FZ_CustomControl
     /// <summary>
     /// A numeric entry box bound to a data item. A typed value is taken on Enter or when the box
     /// is left; a value that is not a number or lies outside MinValue..MaxValue, or that the host
-    /// refuses, is not taken: the box shows the old value on red.
+    /// refuses, is not taken: the box shows the old value on red. A value set (e.g. by the arrows
+    /// of a ValueSetControl) is written too, unless StopChangeEvent is set.
     /// </summary>
     public class NumericBox : ControlBase
     {
@@ -40,7 +41,7 @@ namespace FZ_CustomControl
         public double Value
         {
             get { return value; }
-            set { bool changed = this.value != value; this.value = value; ShowValue(); if (changed) OnValueChanged(EventArgs.Empty); }
+            set { bool changed = this.value != value; this.value = value; ShowValue(); if (changed && !StopChangeEvent) TrySetData(value); if (changed) OnValueChanged(EventArgs.Empty); }
         }
 
         public double MinValue

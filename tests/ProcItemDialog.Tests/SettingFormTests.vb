@@ -96,6 +96,19 @@ Public Class SettingFormTests
                                Sub(f, n) TypeIn(Named(f, "vscMaxData"), 10 + 10 * n), 20)
     End Sub
 
+    ''' <summary>The data count stepped down with its arrow is the unit's after OK, as a typed one is.</summary>
+    <Fact>
+    Public Sub StatisticsSavedDataCountByArrow()
+        SetDatum(8, "saveDataNum", 100)
+        Edit(8, DialogResult.OK, Sub(f)
+                                     Dim down As Control = Named(f, "vscMaxData").Controls.Find("BtnDown", True)(0)
+                                     For i As Integer = 1 To 3
+                                         Click(down)
+                                     Next
+                                 End Sub)
+        Assert.Equal(97, Datum(8, "saveDataNum"))
+    End Sub
+
     <Fact>
     Public Sub ResultDisplayScale()
         OkWritesCancelRestores(9, "0.dispScale", 0, Function(f) If(Named(f, "chkScaleFlag").Checked, 1, 0), _
