@@ -321,8 +321,9 @@ Partial Public Class FZ_SettingManagerForm
         Else
             Dim msg As String = GetText("SaveError1") & vbCrLf
             Dim projectPath As String
-            ' A return of 2 exits with no message and no cleanup. Every other nonzero code,
-            ' including ones not listed, goes on to remove the project folder below.
+            ' A return of 2 exits with no message and no cleanup. A missing folder or name and a
+            ' name refused (-9) come before the save makes the project folder, so nothing is
+            ' removed; every other nonzero code goes on to remove the project folder below.
             Select Case ret
                 Case ERR_SAVEFOLDER
                     MessageDialog.Show(msg & vbCrLf & GetText("ERR_SAVEFOLDER"), GetText("MsgboxErrorTitle"), MessageBoxButtons.OK)
@@ -346,7 +347,7 @@ Partial Public Class FZ_SettingManagerForm
             ' Built from the same folder and name that were passed to SaveProjectFile, so it
             ' points at the folder that save may have partly created.
             projectPath = fldSaveFileName.FolderName & "\" & skbPrcjectName.TextString
-            If IsExistDirectory(projectPath) <> 0 Then
+            If ret <> ERR_SAVEFOLDER AndAlso ret <> ERR_PRONAME AndAlso ret <> -9 AndAlso IsExistDirectory(projectPath) <> 0 Then
                 RemoveFile(projectPath)
             End If
         End If

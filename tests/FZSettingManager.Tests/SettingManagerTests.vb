@@ -54,4 +54,28 @@ Public Class SettingManagerTests
         FZ_FormBase.FZ_FormBase.GetSystemData("Test", "value", value)
         Assert.Equal("kept", value)
     End Sub
+
+    ''' <summary>The window's Save with a folder and no project name says so and removes nothing of the folder.</summary>
+    <Fact>
+    Public Sub ASaveWithNoNameInTheWindowRemovesNothing()
+        Dim keep As String = Path.Combine(root, "RAMDisk", "keepme")
+        Directory.CreateDirectory(keep)
+        Dim started As Boolean = False, told As Boolean = False
+        Using form As New FZ_SettingManagerForm()
+            OnDialog(Of StartUpComfirmForm)(Sub(d)
+                                                started = True
+                                                d.DialogResult = DialogResult.OK
+                                            End Sub)
+            form.Show()
+            WaitUntil(Function() started)
+            Find(Of FZ_CustomControl.FolderBrowser)(form, "fldSaveFileName").FolderName = "<RAMDisk>"
+            OnDialog(Of FZ_CustomControl.MessageDialog)(Sub(m)
+                                                            told = True
+                                                            m.Close()
+                                                        End Sub)
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(form, "btnSave"), New Object() {EventArgs.Empty})
+        End Using
+        Assert.True(told)
+        Assert.True(Directory.Exists(keep))
+    End Sub
 End Class
