@@ -96,6 +96,19 @@ Public Class SettingFormTests
                                Sub(f, n) TypeIn(Named(f, "vscMaxData"), 10 + 10 * n), 20)
     End Sub
 
+    ''' <summary>The data count stepped down with its arrow is the unit's after OK, as a typed one is.</summary>
+    <Fact>
+    Public Sub StatisticsSavedDataCountByArrow()
+        SetDatum(8, "saveDataNum", 100)
+        Edit(8, DialogResult.OK, Sub(f)
+                                     Dim down As Control = Named(f, "vscMaxData").Controls.Find("BtnDown", True)(0)
+                                     For i As Integer = 1 To 3
+                                         Click(down)
+                                     Next
+                                 End Sub)
+        Assert.Equal(97, Datum(8, "saveDataNum"))
+    End Sub
+
     <Fact>
     Public Sub ResultDisplayScale()
         OkWritesCancelRestores(9, "0.dispScale", 0, Function(f) If(Named(f, "chkScaleFlag").Checked, 1, 0), _
@@ -165,6 +178,20 @@ Public Class SettingFormTests
         FZ_FormBase.FZ_FormBase.GetUnitFigure(1, 2, kind, figure2)
         Assert.Equal(model, figure0)
         Assert.Equal(area, figure2)
+    End Sub
+
+    ''' <summary>The calibration's search region (figure 1), none when the dialog opens, drawn and kept with the figure list's OK: Cancel leaves none.</summary>
+    <Fact>
+    Public Sub CancelLeavesNoFigureMadeInTheDialog()
+        Edit(5, DialogResult.Cancel, Sub(f)
+                                         Click(Named(f, "btnRegion"))
+                                         Dim region As FZ_CustomControl.FigureSetControl = Named(f, "figSetArea")
+                                         Click(FindControl(Of FlowLayoutPanel)(region).Controls(0))
+                                         region.SwitchEditMode()
+                                     End Sub)
+        Dim kind As Integer, figure() As Integer = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(5, 1, kind, figure)
+        Assert.Equal(0, If(figure Is Nothing, 0, figure(0) >> 16))
     End Sub
 
     ''' <summary>013's area set (white balance page) offers the kinds of the unit's figure 0, and a rectangle drawn there stays the unit's.</summary>
