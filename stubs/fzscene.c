@@ -613,11 +613,15 @@ API int SetUnitFigure1(int unitNo, int figureNo, void *commData, int commDataOff
     return r;
 }
 
-/* The kinds of figure (FIG_TYPE bits) the unit's figures take, as [FigureKinds] gives them for
- * its item; 0 when not given. */
-static int figure_kinds(int u)
+/* The kinds of figure (FIG_TYPE bits) the unit's figure takes, as [FigureKinds] gives them for
+ * its item: <item>.<figure>, else <item> (every figure); 0 when not given. */
+static int figure_kinds(int u, int figureNo)
 {
-    const char *v = unit_item(-1, u) ? ini_get(model(), "FigureKinds", unit_item(-1, u)) : NULL;
+    const char *item = unit_item(-1, u);
+    char *key = xprintf("%s.%d", item, figureNo);
+    const char *v = item ? ini_get(model(), "FigureKinds", key) : NULL;
+    if (!v && item) v = ini_get(model(), "FigureKinds", item);
+    free(key);
     return v ? atoi(v) : 0;
 }
 
@@ -628,7 +632,7 @@ API int GetUnitFigure0(int unitNo, int figureNo, int *type, int *figureSize, voi
     char *key = xprintf("@figure%d", figureNo);
     const char *v = unit_get(-1, unitNo, key);
     free(key);
-    *type = figure_kinds(unitNo);
+    *type = figure_kinds(unitNo, figureNo);
     *figureSize = 0;
     *commData = NULL;
     if (!v) return FZ_NOTFOUND;

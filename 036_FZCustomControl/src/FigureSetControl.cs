@@ -16,7 +16,7 @@ namespace FZ_CustomControl
         FigureList backup;
         SetupImageWindow imageWindow;
         FigEditMode mode = FigEditMode.VIEW;
-        FIGUREKIND figureKind = FIGUREKIND.REGION;
+        FIGUREKIND figureKind = FIGUREKIND.REGION, formKind = FIGUREKIND.REGION;
         CIRCLEMODE circleMode = CIRCLEMODE.NORMAL;
         int figureMax = 1;
         int dataIdentNumFigure = -1;
@@ -99,11 +99,11 @@ namespace FZ_CustomControl
             }
         }
 
-        /// <summary>The kinds of figure that can be added (FIG_TYPE bits).</summary>
+        /// <summary>The kinds of figure that can be added (FIG_TYPE bits); the form's, where the unit's figure gives none.</summary>
         public FIGUREKIND FigureKind
         {
             get { return figureKind; }
-            set { figureKind = value; MakeKindButtons(); }
+            set { figureKind = formKind = value; MakeKindButtons(); }
         }
 
         public CIRCLEMODE CircleMode
@@ -202,8 +202,8 @@ namespace FZ_CustomControl
             int type = 0;
             int[] data = new int[1];
             GetFigure(dataIdentNumFigure, ref type, ref data);
-            if (type != 0)
-                FigureKind = (FIGUREKIND)type;
+            figureKind = type != 0 ? (FIGUREKIND)type : formKind;
+            MakeKindButtons();
             SetFigureData(data);
         }
         #endregion

@@ -132,7 +132,7 @@ Public Class SettingFormTests
         Assert.Equal("LICENSE ERROR", message())
     End Sub
 
-    ''' <summary>Draws a rectangle as the HDR form's adjust area (figure 2) and keeps it with the figure list's OK.</summary>
+    ''' <summary>Draws the first kind offered as the HDR form's adjust area (figure 2) and keeps it with the figure list's OK.</summary>
     Private Shared Sub DrawAdjustArea(ByVal f As Form)
         Click(Named(f, "btnAdjustArea"))
         Dim area As FZ_CustomControl.FigureSetControl = Named(f, "figSetArea")
@@ -140,6 +140,7 @@ Public Class SettingFormTests
         area.SwitchEditMode()
     End Sub
 
+    ''' <summary>The adjust area offers the point, the form's own kind (the controller gives none for figure 2), stores it and shows it again.</summary>
     <Fact>
     Public Sub CameraImageHdrAdjustAreaShowsTheSavedArea()
         Dim kind As Integer, saved() As Integer = Nothing, shown() As Integer = Nothing
@@ -150,6 +151,7 @@ Public Class SettingFormTests
                                          Named(f, "figSetArea").GetFigureData(shown)
                                      End Sub)
         Assert.Equal(1, saved(0) >> 16)
+        Assert.Equal(1, saved(1) And &HFFFF)
         Assert.Equal(saved, shown)
     End Sub
 
