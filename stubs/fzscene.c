@@ -431,6 +431,62 @@ static const char *camera_info(const char *ident)
     return v;
 }
 
+/* What a unit of the item holds from the start ([Item.<ident>]), for a key it has not set itself. */
+static const char *item_default(const char *sec, const char *key)
+{
+    char *s = xprintf("Item.%s", ini_get(model(), sec, "@item"));
+    const char *v = ini_get(model(), s, key);
+    free(s);
+    return v;
+}
+
+/* The figure's integers (at most cap) into v; their count. */
+static int figure_ints(const char *sec, int figureNo, int *v, int cap)
+{
+    char *key = xprintf("@figure%d", figureNo), *end;
+    const char *p = ini_get(model(), sec, key);
+    int n = 0;
+    for (; p && *p && n < cap; n++, p = end + (*end == ',')) v[n] = (int)strtol(p, &end, 10);
+    free(key);
+    return n;
+}
+
+/* The model dialogs' units (their item's @models: the count of models, five an index): model n is
+ * registered while the unit's figure n holds a figure. Datum 10001 marks each model ('1'
+ * registered), modelNum counts each index's; detectionPosX/Y (of model targetDetNo) and standardX/Y
+ * (of model operateModelNo) are the middle of the model's first figure. */
+static const char *model_datum(const char *sec, int no, const char *ident)
+{
+    static char buf[4096];
+    const char *m = item_default(sec, "@models"), *sel = NULL;
+    int models = m ? atoi(m) : 0, v[4096], n = 0;
+    if (!models) return NULL;
+    if (ident ? streqi(ident, "modelNum") : no == 10001) {
+        for (int per = ident ? 5 : 1; n * per < models && n < (int)sizeof buf - 1; n++) {
+            buf[n] = '0';
+            for (int k = 0; k < per; k++) buf[n] += figure_ints(sec, n * per + k, v, 1) && v[0] >> 16;
+        }
+        buf[n] = 0;
+        return buf;
+    }
+    if (ident && (streqi(ident, "detectionPosX") || streqi(ident, "detectionPosY"))) sel = "targetDetNo";
+    if (ident && (streqi(ident, "standardX") || streqi(ident, "standardY"))) sel = "operateModelNo";
+    if (!sel) return NULL;
+    const char *t = ini_get(model(), sec, sel);
+    n = figure_ints(sec, t ? atoi(t) : 0, v, 4096);
+    /* a box's two corners, a polygon's points (after their count), else the figure's centre */
+    int kind = n > 2 ? v[1] & 0xFFFF : 0, y = toupper((unsigned char)ident[strlen(ident) - 1]) == 'Y';
+    int first = kind == 512 ? 3 : 2, points = kind == 512 ? v[2] : kind == 8 ? 2 : 1;
+    double lo = 0, hi = 0;
+    for (int i = 0; i < points && first + 2 * i + y < n; i++) {
+        double c = v[first + 2 * i + y];
+        if (!i || c < lo) lo = c;
+        if (!i || c > hi) hi = c;
+    }
+    snprintf(buf, sizeof buf, "%g", (lo + hi) / 2);
+    return buf;
+}
+
 /* Finds the value of a datum by number (ident NULL) or by ident. */
 static int unit_datum(int u, int no, const char *ident, const char **value)
 {
@@ -438,9 +494,10 @@ static int unit_datum(int u, int no, const char *ident, const char **value)
     if (ident && is_licence(ident)) { *value = unit_count(-1) > u && u >= 0 ? "0" : NULL; return *value ? FZ_OK : FZ_NOTFOUND; }
     char *sec = unit_sec(-1, u);
     if (!sec) return FZ_NOTFOUND;
-    if (ident && (*value = ai_datum(u, ident))) { free(sec); return FZ_OK; }
+    if ((ident && (*value = ai_datum(u, ident))) || (*value = model_datum(sec, no, ident))) { free(sec); return FZ_OK; }
     const char *key = ident ? ident : datum_key(sec, no);
     if (key && key[0] != '@') *value = ini_get(model(), sec, key);
+    if (!*value && ident && ident[0] != '@') *value = item_default(sec, ident);
     if (!*value && ident && ident[0] == '_') *value = camera_info(ident);
     free(sec);
     return *value ? FZ_OK : FZ_NOTFOUND;

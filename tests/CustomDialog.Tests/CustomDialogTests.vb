@@ -349,29 +349,26 @@ Public Class CustomDialogTests
         Assert.Equal({150.0, 10.0}, {upp, low})
     End Sub
 
-    <Fact>
-    Public Sub TheModelDialogsShowTheImageWindowTheModelRegionIsDrawnOn()
-        ' A Classification and a ModelDictionary unit (10, 11) as the dialogs read them: datum 10001
-        ' holds one registration mark per model slot, string and modelNum the dictionary's
-        ' characters and model counts.
-        Dim units As New System.Text.StringBuilder()
-        For Each item As String In {"Classification", "ModelDictionary"}
-            units.AppendFormat("[SceneGroup0.Scene0.Unit{0}]{1}@item={2}{1}", If(item = "Classification", 10, 11), vbLf, item)
-            For i As Integer = 0 To 10000
-                units.AppendFormat("d{0}=0{1}", i, vbLf)
-            Next
-            units.AppendLine("registered=" & New String("0"c, 1000)).AppendLine("string=" & New String("A"c, 48)).AppendLine("modelNum=" & New String("0"c, 36))
-        Next
+    ''' <summary>A Classification and a ModelDictionary unit (10, 11) as a user adds them (no data of their own), and a dialog of each kind (C, M) on them.</summary>
+    Private Sub WriteModelDialogs()
+        Dim units As String = "[SceneGroup0.Scene0.Unit10]" & vbLf & "@item=Classification" & vbLf & "[SceneGroup0.Scene0.Unit11]" & vbLf & "@item=ModelDictionary" & vbLf
         Directory.CreateDirectory(Path.Combine(m_root, "path1"))
-        File.WriteAllText(Path.Combine(m_root, "path1", "SceneModel.ini"), File.ReadAllText(Path.Combine(GetCoreRAPath(), "SceneModel.ini")).Replace("[SceneGroup0.Scene1]", units.ToString() & "[SceneGroup0.Scene1]"))
+        File.WriteAllText(Path.Combine(m_root, "path1", "SceneModel.ini"), File.ReadAllText(Path.Combine(GetCoreRAPath(), "SceneModel.ini")).Replace("[SceneGroup0.Scene1]", units & "[SceneGroup0.Scene1]"))
         Dim s As New Serializer("CustomDialog", False)
+        s.SetValue("DialogSetting.DialogList", "DialogCount", GetType(Integer), 2)
         For Each d In {Tuple.Create("C", DIALOG_TYPE.ClassificationModel, 10), Tuple.Create("M", DIALOG_TYPE.DictionaryModel, 11)}
-            s.SetValue("Dialog_" & d.Item1, "DialogKind", GetType(Integer), d.Item2)
+            s.SetValue("DialogSetting.DialogList", "Dialog" & d.Item3 - 10, GetType(String), "Dialog_" & d.Item1)
+            s.SetValue("Dialog_" & d.Item1, "DialogID", GetType(String), d.Item1)
+            s.SetValue("Dialog_" & d.Item1, "DialogKind", GetType(Integer), CInt(d.Item2))
             s.SetValue("Dialog_" & d.Item1, "DisplayTargetSceneNo", GetType(Integer), -1)
             s.SetValue("Dialog_" & d.Item1, "DisplayTargetUnitNo", GetType(Integer), d.Item3)
         Next
         s.Save(XmlPath)
+    End Sub
 
+    <Fact>
+    Public Sub TheModelDialogsRegisterTheModelDrawnOnTheirImageWindowAndDeleteIt()
+        WriteModelDialogs()
         For Each dialog As Form In {DirectCast(New ClassificationModelForm(XmlPath, "C"), Form), New ModelDictionaryForm(XmlPath, "M")}
             Using dialog
                 dialog.Show()
@@ -386,13 +383,32 @@ Public Class CustomDialogTests
                 Dim rectangle As Control = figures.Controls.OfType(Of FlowLayoutPanel)().Single().Controls(0)
                 Invoke(figures, "kind_Click", rectangle, EventArgs.Empty)
                 figures.SwitchEditMode()
+                ' The unit keeps the rectangle as model 0, which the lists show registered at its centre.
+                Dim kind As Integer, figure() As Integer = Nothing
+                Assert.Equal(0, GetUnitFigure(If(TypeOf dialog Is ClassificationModelForm, 10, 11), 0, kind, figure))
+                Assert.Equal(1, figure(0) >> 16)
+                Dim models As ListView = Find(Of ListView)(dialog, "listModel")
+                Assert.Equal(String.Format("({0},{1})", CInt((figure(2) + figure(4)) / 2), CInt((figure(3) + figure(5)) / 2)), models.Items(0).SubItems(1).Text)
+                Assert.Equal("1", Find(Of ListView)(dialog, "listIndex").Items(0).SubItems(1).Text)
+                Assert.True(Find(Of Control)(dialog, "btnDelete").Enabled)
+                Invoke(dialog, "btnDelete_Click", dialog, EventArgs.Empty)
+                Assert.Equal("", models.Items(0).SubItems(1).Text)
+                Assert.Equal("0", Find(Of ListView)(dialog, "listIndex").Items(0).SubItems(1).Text)
             End Using
         Next
-        For Each unitNo As Integer In {10, 11}
-            Dim kind As Integer, figure() As Integer = Nothing
-            Assert.Equal(0, GetUnitFigure(unitNo, 0, kind, figure))
-            Assert.Equal(1, figure(0) >> 16)
+    End Sub
+
+    <Fact>
+    Public Sub DialogStartOpensTheModelDialogsOnNewUnits()
+        WriteModelDialogs()
+        Dim shown As New List(Of String)
+        For Each id As String In {"C", "M"}
+            RunProgram(Sub(f)
+                           shown.Add(f.GetType().Name)
+                           f.Close()
+                       End Sub, "DialogStart", "ID=" & id)
         Next
+        Assert.Equal({"ClassificationModelForm", "ModelDictionaryForm"}, shown)
     End Sub
 
 End Class
