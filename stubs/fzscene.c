@@ -503,13 +503,34 @@ static int unit_datum(int u, int no, const char *ident, const char **value)
     return *value ? FZ_OK : FZ_NOTFOUND;
 }
 
+/* Entry to of the result display becomes a copy of entry from: ident<N>, title<N>, its settings
+ * <N>.<name> and its figure (N + 1) * 1000. */
+static void display_copy(const char *sec, int from, int to)
+{
+    const char *k, *v;
+    char *pre = xprintf("%d.", from), *fig = xprintf("@figure%d", (from + 1) * 1000);
+    for (int i = 0, m, len; (k = ini_key_at(model(), sec, i, &v)); i++) {
+        char *key = NULL, *copy = xstrdup(v);
+        if (strncmp(k, pre, strlen(pre)) == 0) key = xprintf("%d.%s", to, k + strlen(pre));
+        else if ((sscanf(k, "ident%d%n", &m, &len) == 1 || sscanf(k, "title%d%n", &m, &len) == 1) && m == from && !k[len])
+            key = xprintf("%.5s%d", k, to);
+        else if (strcmp(k, fig) == 0) key = xprintf("@figure%d", (to + 1) * 1000);
+        if (key) ini_set(model(), sec, key, copy);
+        free(key);
+        free(copy);
+    }
+    free(pre);
+    free(fig);
+}
+
 /* The result display's entry commands: assign<N> makes entry N (ident<N>) of the display kind
- * named, delete<N> empties it (ident<N> and title<N>). */
+ * named, delete<N> empties it (ident<N> and title<N>), copy (from * 10000 + to) copies an entry. */
 static int display_command(const char *sec, const char *ident, const char *value)
 {
     int n;
     const char *item = ini_get(model(), sec, "@item");
     if (!item || !streqi(item, "ResultDisplay")) return 0;
+    if (streqi(ident, "copy")) { display_copy(sec, atoi(value) / 10000, atoi(value) % 10000); return 1; }
     if (sscanf(ident, "assign%d", &n) != 1 && sscanf(ident, "delete%d", &n) != 1) return 0;
     char *key = xprintf("ident%d", n), *title = xprintf("title%d", n);
     ini_set(model(), sec, key, ident[0] == 'a' ? value : "");

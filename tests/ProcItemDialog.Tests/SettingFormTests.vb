@@ -119,6 +119,30 @@ Public Class SettingFormTests
         Assert.Equal("DisplayJudge", ident)
     End Sub
 
+    ''' <summary>Copy on an entry and Paste on another row make that row a copy of the entry (its kind and settings), which the list shows and OK keeps.</summary>
+    <Fact>
+    Public Sub ResultDisplayPastesACopiedEntry()
+        FZ_FormBase.FZ_FormBase.SetUnitData(9, "assign0", "DisplayJudge")
+        SetDatum(9, "0.dispScale", 1)
+        Dim shown As String = Nothing
+        Edit(9, DialogResult.OK, Sub(f)
+                                     Dim list As ListView = Named(f, "listDisplay")
+                                     For Each row As Integer In {0, 1}
+                                         list.Focus()
+                                         WaitUntil(Function() list.Focused)
+                                         list.Items(row).Focused = True
+                                         list.Items(row).Selected = True
+                                         Click(Named(f, If(row = 0, "btnCopy", "btnPaste")))
+                                     Next
+                                     shown = list.Items(1).Text
+                                 End Sub)
+        Dim ident As String = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitData(9, "ident1", ident)
+        Assert.NotEqual("1.", shown)
+        Assert.Equal("DisplayJudge", ident)
+        Assert.Equal(1, Datum(9, "1.dispScale"))
+    End Sub
+
     ''' <summary>The training of both DNN items stops at the licence check, which the controller refuses (before any other check, whose message would differ).</summary>
     <Theory>
     <InlineData(6)>
