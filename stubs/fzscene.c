@@ -16,6 +16,7 @@
 #include <stdlib.h>
 #include <string.h>
 #include <strings.h>
+#include <sys/stat.h>
 #include <time.h>
 
 static ini_t *scene_model;
@@ -34,6 +35,7 @@ static void __attribute__((constructor)) share_scene(void)
     live_share("measureCount", 'l', &measure_count);
 }
 static void scg_save(void);
+static void scg_load(const char *from);
 
 void model_reset(void)
 {
@@ -49,6 +51,7 @@ ini_t *model(void)
         char *f = root_file(SAVED "SceneModel.ini");
         if (!is_file(f)) { free(f); f = xprintf("%sSceneModel.ini", app_dir()); }
         scene_model = ini_load(f, 1);
+        scg_load(f);
         free(f);
         scg_save();
         /* the controller starts with the start-up scene group of its system data */
@@ -873,10 +876,18 @@ API int ClearSceneGroup(int sceneGroupNo)
 }
 
 /* The settings go back to the ones shipped beside the stand-in (scene model and factory system
- * data); the saved settings go too (an initialised controller). */
+ * data); the saved settings and scene group files go too (an initialised controller). */
 API int ClearSettingData(void)
 {
     GUARD;
+    char *dir = fz_path(2);
+    for (int g = 0, n = GetSceneGroupCount();; g++) {
+        char *f = xprintf("%sSceneGroup%d.scg", dir, g);
+        int gone = remove(f) == 0;
+        free(f);
+        if (!gone && g >= n) break;
+    }
+    free(dir);
     model_reset();
     const char *saved[] = {SAVED "SceneModel.ini", SAVED "SystemData.ini"};
     for (int i = 0; i < 2; i++) { char *s = root_file(saved[i]); remove(s); free(s); }
@@ -1180,7 +1191,26 @@ static int load_part(char *sec, const char *as, const char *fileName)
 }
 
 /* The controller keeps each scene group as SceneGroup<g>.scg in its setting data folder, where
- * the job lists look for it: written with the saved model, and as the model is read from it. */
+ * the job lists look for it: written with the saved model, and as the model is read from it; a
+ * file newer than the model file read (one a settings load put there) replaces its scene group. */
+static void scg_load(const char *from)
+{
+    struct stat m, s;
+    char *dir = fz_path(2);
+    int have = stat(from, &m) == 0;
+    for (int g = 0;; g++) {
+        char *sec = group_sec(g), *f = xprintf("%sSceneGroup%d.scg", dir, g);
+        int found = stat(f, &s) == 0, known = ini_has_section(model(), sec);
+        if (found && (!have || s.st_mtim.tv_sec > m.st_mtim.tv_sec ||
+                      (s.st_mtim.tv_sec == m.st_mtim.tv_sec && s.st_mtim.tv_nsec >= m.st_mtim.tv_nsec)))
+            load_part(sec, "SceneGroup", f);
+        else free(sec);
+        free(f);
+        if (!found && !known) break;
+    }
+    free(dir);
+}
+
 static void scg_save(void)
 {
     char *dir = fz_path(2);

@@ -54,4 +54,35 @@ Public Class SettingManagerTests
         FZ_FormBase.FZ_FormBase.GetSystemData("Test", "value", value)
         Assert.Equal("kept", value)
     End Sub
+
+    <Fact>
+    Public Sub AProjectOfTheSceneGroupsAloneBringsThemBack()
+        SetSceneGroupTitle(0, "Saved group")
+        Assert.Equal(0, SaveData())
+        ' the window's save with the scene group data set alone ticked
+        Using form As New FZ_SettingManagerForm()
+            ' its start-up question first: go on without saving
+            Dim asked As Boolean
+            OnDialog(Of StartUpComfirmForm)(Sub(d)
+                                               d.DialogResult = DialogResult.OK
+                                               asked = True
+                                           End Sub)
+            form.Show()
+            WaitUntil(Function() asked AndAlso Not Application.OpenForms.OfType(Of StartUpComfirmForm)().Any())
+            For Each node As TreeNode In Find(Of TreeView)(form, "tvSaveSetting").Nodes(0).Nodes
+                If CStr(node.Tag) <> "SettingData" Then node.Checked = False
+            Next
+            Find(Of FZ_CustomControl.FolderBrowser)(form, "fldSaveFileName").FolderName = projects
+            Find(Of FZ_CustomControl.SoftKeyboard2)(form, "skbPrcjectName").TextString = "P3"
+            OnDialog(Of FZ_CustomControl.MessageDialog)(Sub(d) d.Close())
+            form.GetType().GetMethod("btnSave_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
+        End Using
+        Assert.Empty(Directory.GetFiles(Path.Combine(projects, "P3"), "SceneModel.ini", SearchOption.AllDirectories))
+
+        SetSceneGroupTitle(0, "Changed group")
+        Assert.Equal(0, SaveData())
+        Assert.Equal(0, FZ_SettingManagerForm.Main(New String() {"0", Path.Combine(projects, "P3")}))
+        SystemReset()
+        Assert.Equal("Saved group", GetSceneGroupTitle(0))
+    End Sub
 End Class
