@@ -132,6 +132,30 @@ Public Class SettingFormTests
         Assert.Equal("DisplayJudge", ident)
     End Sub
 
+    ''' <summary>Copy on an entry and Paste on another row make that row a copy of the entry (its kind and settings), which the list shows and OK keeps.</summary>
+    <Fact>
+    Public Sub ResultDisplayPastesACopiedEntry()
+        FZ_FormBase.FZ_FormBase.SetUnitData(9, "assign0", "DisplayJudge")
+        SetDatum(9, "0.dispScale", 1)
+        Dim shown As String = Nothing
+        Edit(9, DialogResult.OK, Sub(f)
+                                     Dim list As ListView = Named(f, "listDisplay")
+                                     For Each row As Integer In {0, 1}
+                                         list.Focus()
+                                         WaitUntil(Function() list.Focused)
+                                         list.Items(row).Focused = True
+                                         list.Items(row).Selected = True
+                                         Click(Named(f, If(row = 0, "btnCopy", "btnPaste")))
+                                     Next
+                                     shown = list.Items(1).Text
+                                 End Sub)
+        Dim ident As String = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitData(9, "ident1", ident)
+        Assert.NotEqual("1.", shown)
+        Assert.Equal("DisplayJudge", ident)
+        Assert.Equal(1, Datum(9, "1.dispScale"))
+    End Sub
+
     ''' <summary>The training of both DNN items stops at the licence check, which the controller refuses (before any other check, whose message would differ).</summary>
     <Theory>
     <InlineData(6)>
@@ -145,7 +169,7 @@ Public Class SettingFormTests
         Assert.Equal("LICENSE ERROR", message())
     End Sub
 
-    ''' <summary>Draws a rectangle as the HDR form's adjust area (figure 2) and keeps it with the figure list's OK.</summary>
+    ''' <summary>Draws the first kind offered as the HDR form's adjust area (figure 2) and keeps it with the figure list's OK.</summary>
     Private Shared Sub DrawAdjustArea(ByVal f As Form)
         Click(Named(f, "btnAdjustArea"))
         Dim area As FZ_CustomControl.FigureSetControl = Named(f, "figSetArea")
@@ -153,6 +177,7 @@ Public Class SettingFormTests
         area.SwitchEditMode()
     End Sub
 
+    ''' <summary>The adjust area offers the point, the form's own kind (the controller gives none for figure 2), stores it and shows it again.</summary>
     <Fact>
     Public Sub CameraImageHdrAdjustAreaShowsTheSavedArea()
         Dim kind As Integer, saved() As Integer = Nothing, shown() As Integer = Nothing
@@ -163,6 +188,7 @@ Public Class SettingFormTests
                                          Named(f, "figSetArea").GetFigureData(shown)
                                      End Sub)
         Assert.Equal(1, saved(0) >> 16)
+        Assert.Equal(1, saved(1) And &HFFFF)
         Assert.Equal(saved, shown)
     End Sub
 
