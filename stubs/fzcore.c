@@ -110,6 +110,7 @@ static void live_close(void)
 static void live_attach(void)
 {
     root_setting();
+    int powered = 0;
     if (lock_fd < 0) {
         char *dir = live_file(""), *lf = live_file("lock"), *pf = live_file("power");
         mkdirs(dir);
@@ -120,6 +121,7 @@ static void live_attach(void)
         flock(lock_fd, LOCK_EX);
         if (flock(power_fd, LOCK_EX | LOCK_NB) == 0) {
             /* power on */
+            powered = 1;
             for (share *s = shares; s < shares + share_count; s++)
                 if (s->kind == 'n') { char *f = live_file(s->file); remove(f); free(f); }
             char *f = live_file("State.ini");
@@ -132,6 +134,7 @@ static void live_attach(void)
     if (pread(lock_fd, &gen, sizeof gen, 0) != sizeof gen) gen = 0;
     if (gen != gen_seen) live_load();
     gen_seen = gen;
+    if (powered) model();
 }
 
 static void live_detach(void)
