@@ -684,7 +684,9 @@ API int SetUnitFigure1(int unitNo, int figureNo, void *commData, int commDataOff
     char *sec = unit_sec(-1, unitNo);
     if (sec && buf) {
         char *key = xprintf("@figure%d", figureNo), *text = ints_text(buf, n);
-        ini_set(model(), sec, key, text);
+        /* an empty figure list ({4}: its size alone) clears the figure */
+        if (n == 1 && buf[0] == 4) ini_del(model(), sec, key, 0);
+        else ini_set(model(), sec, key, text);
         free(key);
         free(text);
     }
