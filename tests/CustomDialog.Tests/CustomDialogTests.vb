@@ -349,15 +349,15 @@ Public Class CustomDialogTests
         Assert.Equal({150.0, 10.0}, {upp, low})
     End Sub
 
-    ''' <summary>A Classification and a ModelDictionary unit (10, 11) as a user adds them (no data of their own), and a dialog of each kind (C, M) on them.</summary>
+    ''' <summary>A Classification and a ModelDictionary unit (11, 12) as a user adds them (no data of their own), and a dialog of each kind (C, M) on them.</summary>
     Private Sub WriteModelDialogs()
-        Dim units As String = "[SceneGroup0.Scene0.Unit10]" & vbLf & "@item=Classification" & vbLf & "[SceneGroup0.Scene0.Unit11]" & vbLf & "@item=ModelDictionary" & vbLf
+        Dim units As String = "[SceneGroup0.Scene0.Unit11]" & vbLf & "@item=Classification" & vbLf & "[SceneGroup0.Scene0.Unit12]" & vbLf & "@item=ModelDictionary" & vbLf
         Directory.CreateDirectory(Path.Combine(m_root, "path1"))
         File.WriteAllText(Path.Combine(m_root, "path1", "SceneModel.ini"), File.ReadAllText(Path.Combine(GetCoreRAPath(), "SceneModel.ini")).Replace("[SceneGroup0.Scene1]", units & "[SceneGroup0.Scene1]"))
         Dim s As New Serializer("CustomDialog", False)
         s.SetValue("DialogSetting.DialogList", "DialogCount", GetType(Integer), 2)
-        For Each d In {Tuple.Create("C", DIALOG_TYPE.ClassificationModel, 10), Tuple.Create("M", DIALOG_TYPE.DictionaryModel, 11)}
-            s.SetValue("DialogSetting.DialogList", "Dialog" & d.Item3 - 10, GetType(String), "Dialog_" & d.Item1)
+        For Each d In {Tuple.Create("C", DIALOG_TYPE.ClassificationModel, 11), Tuple.Create("M", DIALOG_TYPE.DictionaryModel, 12)}
+            s.SetValue("DialogSetting.DialogList", "Dialog" & d.Item3 - 11, GetType(String), "Dialog_" & d.Item1)
             s.SetValue("Dialog_" & d.Item1, "DialogID", GetType(String), d.Item1)
             s.SetValue("Dialog_" & d.Item1, "DialogKind", GetType(Integer), CInt(d.Item2))
             s.SetValue("Dialog_" & d.Item1, "DisplayTargetSceneNo", GetType(Integer), -1)
@@ -385,7 +385,7 @@ Public Class CustomDialogTests
                 figures.SwitchEditMode()
                 ' The unit keeps the rectangle as model 0, which the lists show registered at its centre.
                 Dim kind As Integer, figure() As Integer = Nothing
-                Assert.Equal(0, GetUnitFigure(If(TypeOf dialog Is ClassificationModelForm, 10, 11), 0, kind, figure))
+                Assert.Equal(0, GetUnitFigure(If(TypeOf dialog Is ClassificationModelForm, 11, 12), 0, kind, figure))
                 Assert.Equal(1, figure(0) >> 16)
                 Dim models As ListView = Find(Of ListView)(dialog, "listModel")
                 Assert.Equal(String.Format("({0},{1})", CInt((figure(2) + figure(4)) / 2), CInt((figure(3) + figure(5)) / 2)), models.Items(0).SubItems(1).Text)

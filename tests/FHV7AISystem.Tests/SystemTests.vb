@@ -173,6 +173,8 @@ Public Class SystemTests
                     ShowPage(form, "Information")
                     Assert.Equal("127.0.0.1", Find(Of Control)(form, "lblIPAddress_Controller_Value").Text)
                     Assert.InRange(Date.Parse(Find(Of Control)(form, "lblDateTime_Value").Text), Date.Now.AddMinutes(-1), Date.Now)
+                    Dim storage As FHV7AI_Common.StorageCapacity = FindAll(Of FHV7AI_Common.StorageCapacity)(form)(0)
+                    Assert.Matches("\d", CStr(storage.GetType().GetField("_labelText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(storage)))
                 Finally
                     form.Close()
                 End Try
