@@ -16,6 +16,7 @@
 #include <stdlib.h>
 #include <string.h>
 #include <strings.h>
+#include <sys/stat.h>
 #include <time.h>
 
 static ini_t *scene_model;
@@ -34,6 +35,7 @@ static void __attribute__((constructor)) share_scene(void)
     live_share("measureCount", 'l', &measure_count);
 }
 static void scg_save(void);
+static void scg_load(const char *from);
 
 void model_reset(void)
 {
@@ -49,6 +51,7 @@ ini_t *model(void)
         char *f = root_file(SAVED "SceneModel.ini");
         if (!is_file(f)) { free(f); f = xprintf("%sSceneModel.ini", app_dir()); }
         scene_model = ini_load(f, 1);
+        scg_load(f);
         free(f);
         scg_save();
         /* the controller starts with the start-up scene group of its system data */
@@ -431,6 +434,62 @@ static const char *camera_info(const char *ident)
     return v;
 }
 
+/* What a unit of the item holds from the start ([Item.<ident>]), for a key it has not set itself. */
+static const char *item_default(const char *sec, const char *key)
+{
+    char *s = xprintf("Item.%s", ini_get(model(), sec, "@item"));
+    const char *v = ini_get(model(), s, key);
+    free(s);
+    return v;
+}
+
+/* The figure's integers (at most cap) into v; their count. */
+static int figure_ints(const char *sec, int figureNo, int *v, int cap)
+{
+    char *key = xprintf("@figure%d", figureNo), *end;
+    const char *p = ini_get(model(), sec, key);
+    int n = 0;
+    for (; p && *p && n < cap; n++, p = end + (*end == ',')) v[n] = (int)strtol(p, &end, 10);
+    free(key);
+    return n;
+}
+
+/* The model dialogs' units (their item's @models: the count of models, five an index): model n is
+ * registered while the unit's figure n holds a figure. Datum 10001 marks each model ('1'
+ * registered), modelNum counts each index's; detectionPosX/Y (of model targetDetNo) and standardX/Y
+ * (of model operateModelNo) are the middle of the model's first figure. */
+static const char *model_datum(const char *sec, int no, const char *ident)
+{
+    static char buf[4096];
+    const char *m = item_default(sec, "@models"), *sel = NULL;
+    int models = m ? atoi(m) : 0, v[4096], n = 0;
+    if (!models) return NULL;
+    if (ident ? streqi(ident, "modelNum") : no == 10001) {
+        for (int per = ident ? 5 : 1; n * per < models && n < (int)sizeof buf - 1; n++) {
+            buf[n] = '0';
+            for (int k = 0; k < per; k++) buf[n] += figure_ints(sec, n * per + k, v, 1) && v[0] >> 16;
+        }
+        buf[n] = 0;
+        return buf;
+    }
+    if (ident && (streqi(ident, "detectionPosX") || streqi(ident, "detectionPosY"))) sel = "targetDetNo";
+    if (ident && (streqi(ident, "standardX") || streqi(ident, "standardY"))) sel = "operateModelNo";
+    if (!sel) return NULL;
+    const char *t = ini_get(model(), sec, sel);
+    n = figure_ints(sec, t ? atoi(t) : 0, v, 4096);
+    /* a box's two corners, a polygon's points (after their count), else the figure's centre */
+    int kind = n > 2 ? v[1] & 0xFFFF : 0, y = toupper((unsigned char)ident[strlen(ident) - 1]) == 'Y';
+    int first = kind == 512 ? 3 : 2, points = kind == 512 ? v[2] : kind == 8 ? 2 : 1;
+    double lo = 0, hi = 0;
+    for (int i = 0; i < points && first + 2 * i + y < n; i++) {
+        double c = v[first + 2 * i + y];
+        if (!i || c < lo) lo = c;
+        if (!i || c > hi) hi = c;
+    }
+    snprintf(buf, sizeof buf, "%g", (lo + hi) / 2);
+    return buf;
+}
+
 /* Finds the value of a datum by number (ident NULL) or by ident. */
 static int unit_datum(int u, int no, const char *ident, const char **value)
 {
@@ -438,21 +497,43 @@ static int unit_datum(int u, int no, const char *ident, const char **value)
     if (ident && is_licence(ident)) { *value = unit_count(-1) > u && u >= 0 ? "0" : NULL; return *value ? FZ_OK : FZ_NOTFOUND; }
     char *sec = unit_sec(-1, u);
     if (!sec) return FZ_NOTFOUND;
-    if (ident && (*value = ai_datum(u, ident))) { free(sec); return FZ_OK; }
+    if ((ident && (*value = ai_datum(u, ident))) || (*value = model_datum(sec, no, ident))) { free(sec); return FZ_OK; }
     const char *key = ident ? ident : datum_key(sec, no);
     if (key && key[0] != '@') *value = ini_get(model(), sec, key);
+    if (!*value && ident && ident[0] != '@') *value = item_default(sec, ident);
     if (!*value && ident && ident[0] == '_') *value = camera_info(ident);
     free(sec);
     return *value ? FZ_OK : FZ_NOTFOUND;
 }
 
+/* Entry to of the result display becomes a copy of entry from: ident<N>, title<N>, its settings
+ * <N>.<name> and its figure (N + 1) * 1000. */
+static void display_copy(const char *sec, int from, int to)
+{
+    const char *k, *v;
+    char *pre = xprintf("%d.", from), *fig = xprintf("@figure%d", (from + 1) * 1000);
+    for (int i = 0, m, len; (k = ini_key_at(model(), sec, i, &v)); i++) {
+        char *key = NULL, *copy = xstrdup(v);
+        if (strncmp(k, pre, strlen(pre)) == 0) key = xprintf("%d.%s", to, k + strlen(pre));
+        else if ((sscanf(k, "ident%d%n", &m, &len) == 1 || sscanf(k, "title%d%n", &m, &len) == 1) && m == from && !k[len])
+            key = xprintf("%.5s%d", k, to);
+        else if (strcmp(k, fig) == 0) key = xprintf("@figure%d", (to + 1) * 1000);
+        if (key) ini_set(model(), sec, key, copy);
+        free(key);
+        free(copy);
+    }
+    free(pre);
+    free(fig);
+}
+
 /* The result display's entry commands: assign<N> makes entry N (ident<N>) of the display kind
- * named, delete<N> empties it (ident<N> and title<N>). */
+ * named, delete<N> empties it (ident<N> and title<N>), copy (from * 10000 + to) copies an entry. */
 static int display_command(const char *sec, const char *ident, const char *value)
 {
     int n;
     const char *item = ini_get(model(), sec, "@item");
     if (!item || !streqi(item, "ResultDisplay")) return 0;
+    if (streqi(ident, "copy")) { display_copy(sec, atoi(value) / 10000, atoi(value) % 10000); return 1; }
     if (sscanf(ident, "assign%d", &n) != 1 && sscanf(ident, "delete%d", &n) != 1) return 0;
     char *key = xprintf("ident%d", n), *title = xprintf("title%d", n);
     ini_set(model(), sec, key, ident[0] == 'a' ? value : "");
@@ -603,7 +684,9 @@ API int SetUnitFigure1(int unitNo, int figureNo, void *commData, int commDataOff
     char *sec = unit_sec(-1, unitNo);
     if (sec && buf) {
         char *key = xprintf("@figure%d", figureNo), *text = ints_text(buf, n);
-        ini_set(model(), sec, key, text);
+        /* an empty figure list ({4}: its size alone) clears the figure */
+        if (n == 1 && buf[0] == 4) ini_del(model(), sec, key, 0);
+        else ini_set(model(), sec, key, text);
         free(key);
         free(text);
     }
@@ -613,11 +696,15 @@ API int SetUnitFigure1(int unitNo, int figureNo, void *commData, int commDataOff
     return r;
 }
 
-/* The kinds of figure (FIG_TYPE bits) the unit's figures take, as [FigureKinds] gives them for
- * its item; 0 when not given. */
-static int figure_kinds(int u)
+/* The kinds of figure (FIG_TYPE bits) the unit's figure takes, as [FigureKinds] gives them for
+ * its item: <item>.<figure>, else <item> (every figure); 0 when not given. */
+static int figure_kinds(int u, int figureNo)
 {
-    const char *v = unit_item(-1, u) ? ini_get(model(), "FigureKinds", unit_item(-1, u)) : NULL;
+    const char *item = unit_item(-1, u);
+    char *key = xprintf("%s.%d", item, figureNo);
+    const char *v = item ? ini_get(model(), "FigureKinds", key) : NULL;
+    if (!v && item) v = ini_get(model(), "FigureKinds", item);
+    free(key);
     return v ? atoi(v) : 0;
 }
 
@@ -628,7 +715,7 @@ API int GetUnitFigure0(int unitNo, int figureNo, int *type, int *figureSize, voi
     char *key = xprintf("@figure%d", figureNo);
     const char *v = unit_get(-1, unitNo, key);
     free(key);
-    *type = figure_kinds(unitNo);
+    *type = figure_kinds(unitNo, figureNo);
     *figureSize = 0;
     *commData = NULL;
     if (!v) return FZ_NOTFOUND;
@@ -791,10 +878,18 @@ API int ClearSceneGroup(int sceneGroupNo)
 }
 
 /* The settings go back to the ones shipped beside the stand-in (scene model and factory system
- * data); the saved settings go too (an initialised controller). */
+ * data); the saved settings and scene group files go too (an initialised controller). */
 API int ClearSettingData(void)
 {
     GUARD;
+    char *dir = fz_path(2);
+    for (int g = 0, n = GetSceneGroupCount();; g++) {
+        char *f = xprintf("%sSceneGroup%d.scg", dir, g);
+        int gone = remove(f) == 0;
+        free(f);
+        if (!gone && g >= n) break;
+    }
+    free(dir);
     model_reset();
     const char *saved[] = {SAVED "SceneModel.ini", SAVED "SystemData.ini"};
     for (int i = 0; i < 2; i++) { char *s = root_file(saved[i]); remove(s); free(s); }
@@ -1098,7 +1193,26 @@ static int load_part(char *sec, const char *as, const char *fileName)
 }
 
 /* The controller keeps each scene group as SceneGroup<g>.scg in its setting data folder, where
- * the job lists look for it: written with the saved model, and as the model is read from it. */
+ * the job lists look for it: written with the saved model, and as the model is read from it; a
+ * file newer than the model file read (one a settings load put there) replaces its scene group. */
+static void scg_load(const char *from)
+{
+    struct stat m, s;
+    char *dir = fz_path(2);
+    int have = stat(from, &m) == 0;
+    for (int g = 0;; g++) {
+        char *sec = group_sec(g), *f = xprintf("%sSceneGroup%d.scg", dir, g);
+        int found = stat(f, &s) == 0, known = ini_has_section(model(), sec);
+        if (found && (!have || s.st_mtim.tv_sec > m.st_mtim.tv_sec ||
+                      (s.st_mtim.tv_sec == m.st_mtim.tv_sec && s.st_mtim.tv_nsec >= m.st_mtim.tv_nsec)))
+            load_part(sec, "SceneGroup", f);
+        else free(sec);
+        free(f);
+        if (!found && !known) break;
+    }
+    free(dir);
+}
+
 static void scg_save(void)
 {
     char *dir = fz_path(2);

@@ -54,4 +54,59 @@ Public Class SettingManagerTests
         FZ_FormBase.FZ_FormBase.GetSystemData("Test", "value", value)
         Assert.Equal("kept", value)
     End Sub
+
+    ''' <summary>The window's Save with a folder and no project name says so and removes nothing of the folder.</summary>
+    <Fact>
+    Public Sub ASaveWithNoNameInTheWindowRemovesNothing()
+        Dim keep As String = Path.Combine(root, "RAMDisk", "keepme")
+        Directory.CreateDirectory(keep)
+        Dim started As Boolean = False, told As Boolean = False
+        Using form As New FZ_SettingManagerForm()
+            OnDialog(Of StartUpComfirmForm)(Sub(d)
+                                                started = True
+                                                d.DialogResult = DialogResult.OK
+                                            End Sub)
+            form.Show()
+            WaitUntil(Function() started)
+            Find(Of FZ_CustomControl.FolderBrowser)(form, "fldSaveFileName").FolderName = "<RAMDisk>"
+            OnDialog(Of FZ_CustomControl.MessageDialog)(Sub(m)
+                                                            told = True
+                                                            m.Close()
+                                                        End Sub)
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(form, "btnSave"), New Object() {EventArgs.Empty})
+        End Using
+        Assert.True(told)
+        Assert.True(Directory.Exists(keep))
+    End Sub
+
+    <Fact>
+    Public Sub AProjectOfTheSceneGroupsAloneBringsThemBack()
+        SetSceneGroupTitle(0, "Saved group")
+        Assert.Equal(0, SaveData())
+        ' the window's save with the scene group data set alone ticked
+        Using form As New FZ_SettingManagerForm()
+            ' its start-up question first: go on without saving
+            Dim asked As Boolean
+            OnDialog(Of StartUpComfirmForm)(Sub(d)
+                                               d.DialogResult = DialogResult.OK
+                                               asked = True
+                                           End Sub)
+            form.Show()
+            WaitUntil(Function() asked AndAlso Not Application.OpenForms.OfType(Of StartUpComfirmForm)().Any())
+            For Each node As TreeNode In Find(Of TreeView)(form, "tvSaveSetting").Nodes(0).Nodes
+                If CStr(node.Tag) <> "SettingData" Then node.Checked = False
+            Next
+            Find(Of FZ_CustomControl.FolderBrowser)(form, "fldSaveFileName").FolderName = projects
+            Find(Of FZ_CustomControl.SoftKeyboard2)(form, "skbPrcjectName").TextString = "P3"
+            OnDialog(Of FZ_CustomControl.MessageDialog)(Sub(d) d.Close())
+            form.GetType().GetMethod("btnSave_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
+        End Using
+        Assert.Empty(Directory.GetFiles(Path.Combine(projects, "P3"), "SceneModel.ini", SearchOption.AllDirectories))
+
+        SetSceneGroupTitle(0, "Changed group")
+        Assert.Equal(0, SaveData())
+        Assert.Equal(0, FZ_SettingManagerForm.Main(New String() {"0", Path.Combine(projects, "P3")}))
+        SystemReset()
+        Assert.Equal("Saved group", GetSceneGroupTitle(0))
+    End Sub
 End Class

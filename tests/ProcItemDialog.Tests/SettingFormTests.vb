@@ -96,6 +96,19 @@ Public Class SettingFormTests
                                Sub(f, n) TypeIn(Named(f, "vscMaxData"), 10 + 10 * n), 20)
     End Sub
 
+    ''' <summary>The data count stepped down with its arrow is the unit's after OK, as a typed one is.</summary>
+    <Fact>
+    Public Sub StatisticsSavedDataCountByArrow()
+        SetDatum(8, "saveDataNum", 100)
+        Edit(8, DialogResult.OK, Sub(f)
+                                     Dim down As Control = Named(f, "vscMaxData").Controls.Find("BtnDown", True)(0)
+                                     For i As Integer = 1 To 3
+                                         Click(down)
+                                     Next
+                                 End Sub)
+        Assert.Equal(97, Datum(8, "saveDataNum"))
+    End Sub
+
     <Fact>
     Public Sub ResultDisplayScale()
         OkWritesCancelRestores(9, "0.dispScale", 0, Function(f) If(Named(f, "chkScaleFlag").Checked, 1, 0), _
@@ -119,6 +132,30 @@ Public Class SettingFormTests
         Assert.Equal("DisplayJudge", ident)
     End Sub
 
+    ''' <summary>Copy on an entry and Paste on another row make that row a copy of the entry (its kind and settings), which the list shows and OK keeps.</summary>
+    <Fact>
+    Public Sub ResultDisplayPastesACopiedEntry()
+        FZ_FormBase.FZ_FormBase.SetUnitData(9, "assign0", "DisplayJudge")
+        SetDatum(9, "0.dispScale", 1)
+        Dim shown As String = Nothing
+        Edit(9, DialogResult.OK, Sub(f)
+                                     Dim list As ListView = Named(f, "listDisplay")
+                                     For Each row As Integer In {0, 1}
+                                         list.Focus()
+                                         WaitUntil(Function() list.Focused)
+                                         list.Items(row).Focused = True
+                                         list.Items(row).Selected = True
+                                         Click(Named(f, If(row = 0, "btnCopy", "btnPaste")))
+                                     Next
+                                     shown = list.Items(1).Text
+                                 End Sub)
+        Dim ident As String = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitData(9, "ident1", ident)
+        Assert.NotEqual("1.", shown)
+        Assert.Equal("DisplayJudge", ident)
+        Assert.Equal(1, Datum(9, "1.dispScale"))
+    End Sub
+
     ''' <summary>The training of both DNN items stops at the licence check, which the controller refuses (before any other check, whose message would differ).</summary>
     <Theory>
     <InlineData(6)>
@@ -132,7 +169,7 @@ Public Class SettingFormTests
         Assert.Equal("LICENSE ERROR", message())
     End Sub
 
-    ''' <summary>Draws a rectangle as the HDR form's adjust area (figure 2) and keeps it with the figure list's OK.</summary>
+    ''' <summary>Draws the first kind offered as the HDR form's adjust area (figure 2) and keeps it with the figure list's OK.</summary>
     Private Shared Sub DrawAdjustArea(ByVal f As Form)
         Click(Named(f, "btnAdjustArea"))
         Dim area As FZ_CustomControl.FigureSetControl = Named(f, "figSetArea")
@@ -140,6 +177,7 @@ Public Class SettingFormTests
         area.SwitchEditMode()
     End Sub
 
+    ''' <summary>The adjust area offers the point, the form's own kind (the controller gives none for figure 2), stores it and shows it again.</summary>
     <Fact>
     Public Sub CameraImageHdrAdjustAreaShowsTheSavedArea()
         Dim kind As Integer, saved() As Integer = Nothing, shown() As Integer = Nothing
@@ -150,6 +188,7 @@ Public Class SettingFormTests
                                          Named(f, "figSetArea").GetFigureData(shown)
                                      End Sub)
         Assert.Equal(1, saved(0) >> 16)
+        Assert.Equal(1, saved(1) And &HFFFF)
         Assert.Equal(saved, shown)
     End Sub
 
@@ -165,6 +204,20 @@ Public Class SettingFormTests
         FZ_FormBase.FZ_FormBase.GetUnitFigure(1, 2, kind, figure2)
         Assert.Equal(model, figure0)
         Assert.Equal(area, figure2)
+    End Sub
+
+    ''' <summary>The calibration's search region (figure 1), none when the dialog opens, drawn and kept with the figure list's OK: Cancel leaves none.</summary>
+    <Fact>
+    Public Sub CancelLeavesNoFigureMadeInTheDialog()
+        Edit(5, DialogResult.Cancel, Sub(f)
+                                         Click(Named(f, "btnRegion"))
+                                         Dim region As FZ_CustomControl.FigureSetControl = Named(f, "figSetArea")
+                                         Click(FindControl(Of FlowLayoutPanel)(region).Controls(0))
+                                         region.SwitchEditMode()
+                                     End Sub)
+        Dim kind As Integer, figure() As Integer = Nothing
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(5, 1, kind, figure)
+        Assert.Equal(0, If(figure Is Nothing, 0, figure(0) >> 16))
     End Sub
 
     ''' <summary>013's area set (white balance page) offers the kinds of the unit's figure 0, and a rectangle drawn there stays the unit's.</summary>
