@@ -938,15 +938,43 @@ API int GetTotalJudge(void) { GUARD; return total_judge; }
 API int GetMeasureCount(void) { GUARD; return (int)measure_count; }
 API int GetMeasureTime(void) { GUARD; return measure_ms; }
 
-/* ---- image log: counts, and the image file a logged measurement measured (no camera image) ---- */
+/* ---- image log: counts, and the image file each logged measurement measured (no camera image) ---- */
+
+/* The logged images' files, newest first, one a line (an empty one the camera's), as many as the
+ * log keeps; a logged image measured again is not logged anew. */
+static char *log_files;
+static int remeasure;
+static void __attribute__((constructor)) share_image_log(void) { live_share("imageLogFiles", 's', &log_files); }
 
 long image_log_count(void) { return log_count; }
+
+/* The most images the log keeps (Logging/imageLogMaxCount, else 1000). */
+static int log_max(void)
+{
+    const char *max = ini_get(sysdata(), "Logging", "imageLogMaxCount");
+    return max ? atoi(max) : 1000;
+}
+
+/* The file of logged image no (0 the newest), malloc'd; NULL for none or the camera's. */
+char *image_log_file(int no)
+{
+    const char *p = no >= 0 && no < log_count ? log_files : NULL;
+    while (p && no-- > 0) if ((p = strchr(p, '\n'))) p++;
+    size_t n = p ? strcspn(p, "\n") : 0;
+    return n ? strndup(p, n) : NULL;
+}
 
 /* A measurement of the camera's image logs no image (there is none): the last logged image stays
  * the image file last measured. */
 void image_log_add(const char *file)
 {
+    if (remeasure) return;
     log_count++;
+    char *files = xprintf("%s\n%s", file ? file : "", log_files ? log_files : ""), *end = files;
+    for (int n = log_max(); end && n > 0; n--) if ((end = strchr(end, '\n'))) end++;
+    if (end) *end = 0;
+    free(log_files);
+    log_files = files;
     if (!file) return;
     free(log_file);
     log_file = xstrdup(file);
@@ -957,8 +985,7 @@ API int GetImageLogInfo(int kind)
 {
     GUARD;
     if (kind == 1) return (int)log_count;
-    const char *max = ini_get(sysdata(), "Logging", "imageLogMaxCount");
-    return kind == 0 ? (max ? atoi(max) : 1000) : 0;
+    return kind == 0 ? log_max() : 0;
 }
 
 API int ClearImageLogCount(void) { GUARD; log_count = 0; return FZ_OK; }
@@ -968,7 +995,8 @@ void image_log_reset(void)
 {
     log_count = 0;
     free(log_file);
-    log_file = NULL;
+    free(log_files);
+    log_file = log_files = NULL;
 }
 
 API int GetImageLogFile(wchar16 *fileName, int maxLength)
@@ -976,6 +1004,19 @@ API int GetImageLogFile(wchar16 *fileName, int maxLength)
     GUARD;
     put_u16(fileName, maxLength > 0 ? (size_t)maxLength : 1, log_file);
     return log_file && *log_file ? FZ_OK : FZ_NOTFOUND;
+}
+
+/* Measures the current scene again on logged image imageNo (0 the newest). */
+API int MeasureLogImage(int imageNo)
+{
+    GUARD;
+    if (imageNo < 0 || imageNo >= log_count || imageNo >= log_max()) return FZ_NOTFOUND;
+    char *f = image_log_file(imageNo);
+    remeasure = 1;
+    int r = scene_measure(f);
+    remeasure = 0;
+    free(f);
+    return r;
 }
 
 API int GetImageCountM(int preImageNo) { GUARD; (void)preImageNo; return (int)log_count; }
