@@ -50,6 +50,7 @@ const char *unit_item(int sceneNo, int unitNo);
 const char *unit_title(int sceneNo, int unitNo);
 int unit_disabled(int sceneNo, int unitNo);
 long image_log_count(void);
+char *image_log_file(int no);
 void image_log_add(const char *file);
 void image_log_reset(void);
 /* fzai.c: a datum the unit works out (SystemInfo, AI items), else NULL; a datum set on it. */

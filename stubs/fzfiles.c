@@ -214,9 +214,13 @@ API int ConvertImageFileF(const char *srcFileName, const char *destFileName, int
     return ok ? copy(srcFileName, destFileName) : FZ_NOTFOUND;
 }
 
-/* No image is kept in memory (no camera). */
+/* Logged image preImageNo (0 the newest) is the image file it measured; no other image is kept in
+ * memory (no camera). */
 API int ConvertImageFileM(int preImageNo, const char *destFileName, int imageNo, int imageFormat)
 {
-    (void)preImageNo; (void)destFileName; (void)imageNo; (void)imageFormat;
-    return FZ_NOTFOUND;
+    GUARD;
+    char *src = image_log_file(preImageNo);
+    int r = src ? ConvertImageFileF(src, destFileName, imageNo, imageFormat) : FZ_NOTFOUND;
+    free(src);
+    return r;
 }
