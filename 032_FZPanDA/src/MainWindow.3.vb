@@ -483,8 +483,8 @@ Partial Public Class MainWindow
 
     Public Sub MakeDefaultFormSetting_Adjust(ByVal layout As Integer)
 
-        ' Main window at 0,0 with size 1024 x 768; fields are x\y\width\height\flag.
-        SetSystemData("PanDA", "Layout" & layout & "_WindowSetting", "0\0\1024\768\true")
+        ' Main window at 0,0 with size 1024 x 768; fields are x\y\width\height\menu\maximised\control box.
+        SetSystemData("PanDA", "Layout" & layout & "_WindowSetting", "0\0\1024\768\true\False\False")
         SetSystemData("PanDA", "Layout" & layout & "_ClientSetting", "")
 
         SetControlBox(False)

@@ -33,8 +33,6 @@ Public Class SystemTests
                 For job As Integer = 0 To 3
                     PanDA.SaveSceneGroup(job, programPath & "SceneGroup" & job & ".scg")
                 Next
-                ' the main window's layout as its layout save leaves it (x\y\w\h\maximized\control box)
-                Base.SetSystemData("PanDA", "Layout0_WindowSetting", "0\0\1024\768\False\True")
                 Dim form As FHV7AI_System.MainForm = OpenSettings()
                 OnDialog(Of NDialog)(
                     Sub(d)
@@ -52,6 +50,7 @@ Public Class SystemTests
                     End Sub)
                 Click(Find(Of Control)(form, "btnSetWindowSize"))
                 Assert.Equal("1", SystemData("PanDA", "fixMaxWindow"))
+                Assert.Equal("0\0\1024\768\True\True\False", SystemData("PanDA", "Layout0_WindowSetting"))
 
                 OnDialog(Of NDialog)(
                     Sub(d)
@@ -73,6 +72,34 @@ Public Class SystemTests
                 Assert.Equal("Restart", asked)
                 Assert.False(form.Visible)
                 Assert.Contains("language=deu", File.ReadAllText(Path.Combine(root, "path1", "SystemData.ini")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WindowSizeOnAfterTheShellMadeItsLayoutsStartsTheShellMaximised()
+        InNewDataRoot(
+            Sub(root)
+                ' the shell's start makes its default layouts
+                Dim main As New FZ_PanDA.MainWindow()
+                main.Show()
+                main.Close()
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                OnDialog(Of NDialog)(
+                    Sub(d)
+                        FindAll(Of NToggleSwitch)(d)(0).Checked = True
+                        Click(d.btnOK)
+                    End Sub)
+                Click(Find(Of Control)(form, "btnSetWindowSize"))
+                Assert.True(form.Visible)
+                form.Dispose()
+                ' the shell's next start reads the maximised state of layout 0
+                main = New FZ_PanDA.MainWindow()
+                Try
+                    main.Show()
+                    Assert.Equal(Screen.GetBounds(main), main.Bounds)
+                Finally
+                    main.Close()
+                End Try
             End Sub)
     End Sub
 
