@@ -286,7 +286,7 @@ Public Class FZ_PanDAForm
     ''' <summary>Measures again the logged image at loggingIndex.</summary>
     Public Shared Function Measure(ByVal loggingIndex As Integer, ByVal wait As MeasureWait) As Integer
         If loggingIndex < 0 OrElse loggingIndex >= GetImageLogInfo(ImageLogInfoKind.ImageLogCount) Then Return -1
-        Return RunMeasure(False, Nothing)
+        Return RunMeasure(False, Nothing, Nothing, loggingIndex)
     End Function
 
     ''' <summary>Measures the image file fileName.</summary>

@@ -88,6 +88,23 @@ Public Class FZPanDAFormTests
     End Sub
 
     <Fact>
+    Public Sub MeasuringALoggedImageAgainLogsNoNewImage()
+        FZ_FormBase.FZ_FormBase.SetSystemData("Logging", "imageLogging", "1")
+        Try
+            For n As Integer = 1 To 3
+                Dim file As String = Path.Combine(Path.GetTempPath(), "bases-log" & n & ".ifz")
+                IO.File.WriteAllText(file, "image " & n)
+                Assert.Equal(0, Measure(file, MeasureWait.NoWait))
+            Next
+            Dim logged As Integer = GetImageLogInfo(ImageLogInfoKind.ImageLogCount)
+            Assert.Equal(0, Measure(1, MeasureWait.NoWait))
+            Assert.Equal(logged, GetImageLogInfo(ImageLogInfoKind.ImageLogCount))
+        Finally
+            FZ_FormBase.FZ_FormBase.SetSystemData("Logging", "imageLogging", "0")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnOptionEventRaisedInTheProgramReachesItsSubscribers()
         Using shell As New ShellWindow()
             RaiseOptionEvent(511, -1)
