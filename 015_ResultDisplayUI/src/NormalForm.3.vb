@@ -160,6 +160,7 @@ Partial Public Class NormalForm
 
         ' innerUnitNo must be within 0 to 99, or Items() throws.
         Me.listDisplay.Items(innerUnitNo).Focused = True
+        Me.listDisplay.Focus()
         Me.listDisplay.EnsureVisible(innerUnitNo)
         Ident = Me.UnitDataS("ident" & innerUnitNo.ToString)
         ' Copy, Edit and Clear need an overlay in the slot, so they are disabled for an empty one.

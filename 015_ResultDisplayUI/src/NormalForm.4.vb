@@ -17,6 +17,8 @@ Partial Public Class NormalForm
     If listDisplay.FocusedItem Is Nothing Then
       Return
     End If
+    ' Mono selects a row moved to with the keys before it moves FocusedItem there.
+    If Not listDisplay.FocusedItem.Selected AndAlso listDisplay.SelectedItems.Count > 0 Then listDisplay.SelectedItems(0).Focused = True
 
     If listDisplay.Focused AndAlso listDisplay.SelectedIndices.Count > 0 Then
       ' innerUnitNo changes only when the list itself has focus and something is selected, so

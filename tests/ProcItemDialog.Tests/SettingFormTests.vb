@@ -156,6 +156,58 @@ Public Class SettingFormTests
         Assert.Equal(1, Datum(9, "1.dispScale"))
     End Sub
 
+    ''' <summary>Presses and releases the mouse on the list's row as Mono gets a click (on the window of the list's rows).</summary>
+    Private Shared Sub ClickRow(ByVal list As ListView, ByVal row As Integer)
+        Dim rows As Control = GetType(ListView).GetField("item_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(list)
+        Dim at As Drawing.Point = rows.PointToClient(list.PointToScreen(list.Items(row).Bounds.Location))
+        For Each msg As Integer In {&H201, &H202}
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rows, _
+                New Object() {Message.Create(rows.Handle, msg, New IntPtr(&H203 - msg), New IntPtr((at.Y + 3) << 16 Or (at.X + 5)))})
+        Next
+    End Sub
+
+    ''' <summary>After Add on row 4, a click on row 5 makes Delete act on row 5.</summary>
+    <Fact>
+    Public Sub ResultDisplayClickAfterAddPicksTheRow()
+        FZ_FormBase.FZ_FormBase.SetUnitData(9, "assign5", "DisplayJudge")
+        Edit(9, DialogResult.OK, Sub(f)
+                                     Dim list As ListView = Named(f, "listDisplay")
+                                     ClickRow(list, 4)
+                                     OnDialog(Of ResultDisplay_UI.SelectDisplay)(Sub(d)
+                                                                                     Dim kinds As ListView = Find(Of ListView)(d, "listType")
+                                                                                     kinds.Focus()
+                                                                                     kinds.Items(9).Focused = True
+                                                                                     Click(Find(Of Control)(d, "btnOK"))
+                                                                                 End Sub)
+                                     Click(Named(f, "btnAdd"))
+                                     ClickRow(list, 5)
+                                     Click(Named(f, "btnClear"))
+                                 End Sub)
+        Dim idents(1) As String
+        FZ_FormBase.FZ_FormBase.GetUnitData(9, "ident4", idents(0))
+        FZ_FormBase.FZ_FormBase.GetUnitData(9, "ident5", idents(1))
+        Assert.Equal(New String() {"DisplayJudge", ""}, idents)
+    End Sub
+
+    ''' <summary>A click on row 3 and the Down key twice make Delete act on row 5.</summary>
+    <Fact>
+    Public Sub ResultDisplayDownKeyPicksTheRow()
+        FZ_FormBase.FZ_FormBase.SetUnitData(9, "assign4", "DisplayJudge")
+        FZ_FormBase.FZ_FormBase.SetUnitData(9, "assign5", "DisplayJudge")
+        Edit(9, DialogResult.OK, Sub(f)
+                                     Dim list As ListView = Named(f, "listDisplay")
+                                     ClickRow(list, 3)
+                                     For i As Integer = 1 To 2
+                                         list.PreProcessMessage(Message.Create(list.Handle, &H100, New IntPtr(Keys.Down), IntPtr.Zero))
+                                     Next
+                                     Click(Named(f, "btnClear"))
+                                 End Sub)
+        Dim idents(1) As String
+        FZ_FormBase.FZ_FormBase.GetUnitData(9, "ident4", idents(0))
+        FZ_FormBase.FZ_FormBase.GetUnitData(9, "ident5", idents(1))
+        Assert.Equal(New String() {"DisplayJudge", ""}, idents)
+    End Sub
+
     ''' <summary>The training of both DNN items stops at the licence check, which the controller refuses (before any other check, whose message would differ).</summary>
     <Theory>
     <InlineData(6)>
