@@ -398,7 +398,8 @@ static int count_keys(const char *sec, const char *prefix)
 }
 
 /* @info<kind> when the data file gives it; else the item kind (0), the figure count (4), the
- * model count (5) and the data count (1 to 3); 0 for the rest. */
+ * model count (5) and the data count (1 to 3: the unit's data and the number the next datum it is
+ * given takes, which reads as not found till then); 0 for the rest. */
 static int unit_info(int s, int u, int kind)
 {
     char *sec = unit_sec(s, u);
@@ -410,7 +411,7 @@ static int unit_info(int s, int u, int kind)
     else if (kind == 0) { const char *it = ini_get(model(), "Items", ini_get(model(), sec, "@item")); r = it ? atoi(it) : 0; }
     else if (kind == 4) r = count_keys(sec, "@figure");
     else if (kind == 5) r = count_keys(sec, "@model");
-    else if (kind >= 1 && kind <= 3) { while (datum_key(sec, r)) r++; }
+    else if (kind >= 1 && kind <= 3) { while (datum_key(sec, r)) r++; r++; }
     free(key);
     free(sec);
     return r;
@@ -550,7 +551,9 @@ static int set_datum(int u, int no, const char *ident, const char *value)
     if (!sec) return FZ_NOTFOUND;
     const char *key = ident ? ident : datum_key(sec, no);
     int r = key && key[0] != '@' ? FZ_OK : FZ_NOTFOUND;
-    if (r == FZ_OK && !(ident && display_command(sec, ident, value))) ini_set(model(), sec, key, value);
+    /* a datum set by number to no value (NaN): the unit holds neither it nor the data given after it */
+    if (r == FZ_OK && !ident && !value) while ((key = datum_key(sec, no))) ini_del(model(), sec, key, 0);
+    else if (r == FZ_OK && !(ident && display_command(sec, ident, value))) ini_set(model(), sec, key, value);
     free(sec);
     if (r == FZ_OK && ident) ai_set(u, ident, value);
     return r;
@@ -559,7 +562,7 @@ static int set_datum(int u, int no, const char *ident, const char *value)
 static int set_number(int u, int no, const char *ident, double v)
 {
     char *s = xprintf("%.15g", v);
-    int r = set_datum(u, no, ident, s);
+    int r = set_datum(u, no, ident, isnan(v) && !ident ? NULL : s);
     free(s);
     return r;
 }

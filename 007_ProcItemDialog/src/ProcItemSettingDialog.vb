@@ -133,12 +133,12 @@ Public Class ProcItemSettingDialog
         If Not e.Cancel AndAlso DialogResult <> DialogResult.OK Then RestoreUnit(m_unitNo, m_data, m_figures)
     End Sub
 
-    ''' <summary>Keeps the unit's data (by number) and figures.</summary>
+    ''' <summary>Keeps the unit's data (by number; Nothing for a number that holds none, which RestoreUnit gives back as no value, NaN) and figures.</summary>
     Public Shared Sub KeepUnit(ByVal unitNo As Integer, ByVal data As List(Of String), ByVal figures As Dictionary(Of Integer, Integer()))
         Dim count As Integer = FZ_FormBase.FZ_FormBase.GetUnitInfo(unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.SetupDataSize)
         For dataNo As Integer = 0 To count - 1
             Dim value As String = ""
-            FZ_FormBase.FZ_FormBase.GetUnitData(unitNo, dataNo, value)
+            If FZ_FormBase.FZ_FormBase.GetUnitData(unitNo, dataNo, value) <> 0 Then value = Nothing
             data.Add(value)
         Next
         count = FZ_FormBase.FZ_FormBase.GetUnitInfo(unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.FigureDataCount)
@@ -152,7 +152,7 @@ Public Class ProcItemSettingDialog
     ''' <summary>Puts the kept data and figures back; a figure made since is cleared (an empty figure list).</summary>
     Public Shared Sub RestoreUnit(ByVal unitNo As Integer, ByVal data As List(Of String), ByVal figures As Dictionary(Of Integer, Integer()))
         For dataNo As Integer = 0 To data.Count - 1
-            FZ_FormBase.FZ_FormBase.SetUnitData(unitNo, dataNo, data(dataNo))
+            If data(dataNo) Is Nothing Then FZ_FormBase.FZ_FormBase.SetUnitData(unitNo, dataNo, Double.NaN) Else FZ_FormBase.FZ_FormBase.SetUnitData(unitNo, dataNo, data(dataNo))
         Next
         For figureNo As Integer = 0 To FZ_FormBase.FZ_FormBase.GetUnitInfo(unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.FigureDataCount) - 1
             Dim kind As Integer

@@ -220,6 +220,14 @@ Public Class SettingFormTests
         Assert.Equal(0, If(figure Is Nothing, 0, figure(0) >> 16))
     End Sub
 
+    ''' <summary>021's conversion image display, which the unit does not hold when the dialog opens, ticked: after Cancel the unit holds none (1, not found).</summary>
+    <Fact>
+    Public Sub CancelTakesBackADatumFirstWrittenInTheDialog()
+        Edit(4, DialogResult.Cancel, Sub(f) Click(Named(f, "chkConvDisp")))
+        Dim value As String = Nothing
+        Assert.Equal(1, FZ_FormBase.FZ_FormBase.GetUnitData(4, "convertImageDisp", value))
+    End Sub
+
     ''' <summary>013's area set (white balance page) offers the kinds of the unit's figure 0, and a rectangle drawn there stays the unit's.</summary>
     <Fact>
     Public Sub CameraImageAreaSetOffersKindsAndKeepsTheDrawnArea()
