@@ -28,9 +28,11 @@ Public Class TextWindow
     End Property
 
     ' Mono's TextBox fails when its text is replaced under a selection of more lines (the user's
-    ' Ctrl+A): the selection is dropped first.
+    ' Ctrl+A, or one made upwards, which Mono keeps at SelectionLength = 0): the selection is
+    ' dropped first, and the caret put at its end.
     Public Overrides Sub MeasureInitProc()
         txtRecord.SelectionLength = 0
+        txtRecord.SelectionStart += txtRecord.SelectionLength
         txtRecord.Clear()
     End Sub
 
@@ -48,6 +50,7 @@ Public Class TextWindow
         lines.Add(String.Format("{0:HH:mm:ss.fff}  {1,-2}  {2} ms", Date.Now, judge, GetMeasureTime()))
         If lines.Count > MaxLines Then lines.RemoveRange(0, lines.Count - MaxLines)
         txtRecord.SelectionLength = 0
+        txtRecord.SelectionStart += txtRecord.SelectionLength
         txtRecord.Lines = lines.ToArray()
         txtRecord.SelectionStart = txtRecord.TextLength
         txtRecord.ScrollToCaret()

@@ -65,7 +65,7 @@ Public Class ShellTests
     End Sub
 
     <Fact>
-    Public Sub TheTextWindowGoesOnRecordingAndClearingWhileAllItsTextIsSelected()
+    Public Sub TheTextWindowGoesOnRecordingAndClearingWhileItsTextIsSelectedUpwards()
         WithMainWindow(
             Sub(main)
                 FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
@@ -73,14 +73,23 @@ Public Class ShellTests
                 For i As Integer = 1 To 30
                     MenuItem(main, "MeasureToolStripMenuItem").PerformClick()
                 Next
-                ' the user's Ctrl+A in the record
-                record.Focus()
-                record.SelectAll()
+                ' the user drags from the record's bottom line to its top
+                Dim mouse As Action(Of String, Integer) =
+                    Sub(name, y) GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(record, {New MouseEventArgs(MouseButtons.Left, 1, 5, y, 0)})
+                Dim drag As Action = Sub()
+                                         record.Focus()
+                                         mouse("OnMouseDown", record.ClientSize.Height - 5)
+                                         record.Capture = True
+                                         mouse("OnMouseMove", 5)
+                                         mouse("OnMouseUp", 5)
+                                     End Sub
+                drag()
                 Assert.True(record.Focused)
+                Assert.Contains(vbLf, record.SelectedText)
                 Dim before As Integer = record.Lines.Length
                 MenuItem(main, "MeasureToolStripMenuItem").PerformClick()
                 Assert.Equal(before + 1, record.Lines.Length)
-                record.SelectAll()
+                drag()
                 Command(main, "MeasDataClrToolStripMenuItem", New DialogSteps().Add(Of FZ_CustomControl.MessageDialog)(Answer(DialogResult.OK)))
                 Assert.Equal("", record.Text)
             End Sub)
@@ -92,7 +101,13 @@ Public Class ShellTests
             Sub(main)
                 Dim record As TextBox = CType(Window(main, "TextWindow").Controls.Find("txtRecord", True)(0), TextBox)
                 record.Focus()
-                Assert.True(ClickWhileItRuns(MenuItem(main, "FlowEditToolStripMenuItem"), Function() Not record.Focused))
+                ' while it runs, the shell's window gets the focus back (Mono activates it)
+                Dim activate As Func(Of Boolean) =
+                    Function()
+                        GetType(Form).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main, {Message.Create(main.Handle, &H6, New IntPtr(1), IntPtr.Zero)})
+                        Return Not record.Focused
+                    End Function
+                Assert.True(ClickWhileItRuns(MenuItem(main, "FlowEditToolStripMenuItem"), activate))
                 Assert.True(record.Focused)
             End Sub)
     End Sub
