@@ -943,8 +943,9 @@ static void forms_swap_focus(void **focus)
 
 /* Runs the program and waits: answers its exit code, or -1 when it cannot start. Programs run in
  * the application folder, where they start the programs they name without a folder. The caller
- * waits as under a modal dialog: its open menu closes (and lets go of the pointer), its forms take
- * no input, and their window messages and timers go on. */
+ * waits as under a modal dialog: its open menu closes (and lets go of the pointer), its forms are
+ * disabled (with all their controls, so that no activation gives one the focus back) and take no
+ * input, and their window messages and timers go on. */
 API int Execute(const char *exeName, const char *argument)
 {
     char **argv = command_line(exeName, argument);
@@ -961,9 +962,9 @@ API int Execute(const char *exeName, const char *argument)
     char on = 0;
     forms_call("ToolStripManager", "FireAppClicked", 0, NULL, NULL);
     for (int i = 0; n < 32 && forms && (form = forms_call("FormCollection", "get_Item", 1, forms, (void *[]){ &i })); i++) {
-        off[n] = *(void **)unbox(forms_call("Control", "get_Handle", 0, form, NULL));
-        if (*(char *)unbox(forms_call("XplatUI", "IsEnabled", 1, NULL, (void *[]){ &off[n] })))
-            forms_call("XplatUI", "EnableWindow", 2, NULL, (void *[]){ &off[n++], &on });
+        void *handle = *(void **)unbox(forms_call("Control", "get_Handle", 0, form, NULL));
+        if (*(char *)unbox(forms_call("XplatUI", "IsEnabled", 1, NULL, (void *[]){ &handle })))
+            forms_call("Control", "set_Enabled", 1, off[n++] = form, (void *[]){ &on });
     }
     void *focus = NULL, *none = NULL;
     forms_swap_focus(&focus);
@@ -972,7 +973,7 @@ API int Execute(const char *exeName, const char *argument)
         forms_call("Application", "DoEvents", 0, NULL, NULL);
         usleep(20000);
     }
-    for (on = 1; n > 0; n--) forms_call("XplatUI", "EnableWindow", 2, NULL, (void *[]){ &off[n - 1], &on });
+    for (on = 1; n > 0; n--) forms_call("Control", "set_Enabled", 1, off[n - 1], (void *[]){ &on });
     if (focus) forms_call("XplatUI", "SetFocus", 1, NULL, (void *[]){ &focus });
     if (r < 0) return 0;
     return WIFEXITED(status) ? WEXITSTATUS(status) : FZ_ERROR;
