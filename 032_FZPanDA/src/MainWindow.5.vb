@@ -596,12 +596,13 @@ Partial Public Class MainWindow
         AddLayoutSettingMenu(Me.ContextMenuStripWindow.Items, False)
 
         ' These items are appended after the layout setting items, in this order, so they always
-        ' sit at the end of the menu.
-        Me.ContextMenuStripWindow.Items.Add(MenuLayoutDeleteWindowToolStripMenuItem)
-        Me.ContextMenuStripWindow.Items.Add(MenuLayoutSendToBackToolStripMenuItem)
-        Me.ContextMenuStripWindow.Items.Add(MenuLayoutTransparentColorToolStripMenuItem)
+        ' sit at the end of the menu. Setting the owner moves an item out of the Layout menu, which
+        ' Mono's Items.Add leaves it in.
+        MenuLayoutDeleteWindowToolStripMenuItem.Owner = Me.ContextMenuStripWindow
+        MenuLayoutSendToBackToolStripMenuItem.Owner = Me.ContextMenuStripWindow
+        MenuLayoutTransparentColorToolStripMenuItem.Owner = Me.ContextMenuStripWindow
 
-        Me.ContextMenuStripWindow.Items.Add(MenuLayoutCopyMDIWindowToolStripMenuItem)
+        MenuLayoutCopyMDIWindowToolStripMenuItem.Owner = Me.ContextMenuStripWindow
     End Sub
 
     Private Sub AddDllWindowMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuAddMDIWindowToolStripMenuItem.Click, tsmiAddMDIWindow.Click

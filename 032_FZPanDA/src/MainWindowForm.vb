@@ -54,11 +54,12 @@ Partial Public Class MainWindow
 
         AddLayoutSettingMenu(MenuLayoutToolStripMenuItem.DropDownItems, True)
 
-        ' These four window actions are appended after the fixed block built above.
-        MenuLayoutToolStripMenuItem.DropDownItems.Add(MenuLayoutDeleteWindowToolStripMenuItem)
-        MenuLayoutToolStripMenuItem.DropDownItems.Add(MenuLayoutSendToBackToolStripMenuItem)
-        MenuLayoutToolStripMenuItem.DropDownItems.Add(MenuLayoutTransparentColorToolStripMenuItem)
-        MenuLayoutToolStripMenuItem.DropDownItems.Add(MenuLayoutCopyMDIWindowToolStripMenuItem)
+        ' These four window actions are appended after the fixed block built above (moved back out
+        ' of the right-click menu).
+        MenuLayoutDeleteWindowToolStripMenuItem.Owner = MenuLayoutToolStripMenuItem.DropDown
+        MenuLayoutSendToBackToolStripMenuItem.Owner = MenuLayoutToolStripMenuItem.DropDown
+        MenuLayoutTransparentColorToolStripMenuItem.Owner = MenuLayoutToolStripMenuItem.DropDown
+        MenuLayoutCopyMDIWindowToolStripMenuItem.Owner = MenuLayoutToolStripMenuItem.DropDown
     End Sub
 
     Friend Function CopyMDIWindow(ByRef mdiwindow As FZ_PanDA_MDIBase) As Integer

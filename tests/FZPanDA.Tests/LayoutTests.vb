@@ -141,6 +141,35 @@ Public Class LayoutTests
     End Sub
 
     <Fact>
+    Public Sub EditModeTheRightClickMenusDeleteRemovesTheWindowItWasOpenedOn()
+        WithNewController(
+            Sub(root)
+                WithMainWindow(
+                    Sub(main)
+                        Command(main, "BeginLayoutManagerToolStripMenuItem", New DialogSteps().Add(Row(0, "btnEdit")))
+                        Dim judge As Control = CType(main.LayoutPanels("JudgeWindow"), Control)
+                        Dim measure As Control = CType(main.LayoutPanels("MeasureWindow"), Control)
+                        judge.Left += 16    ' picks the judge window
+                        ' a right click in the measure window, then a click on the menu's Delete, as Mono hands them over
+                        Dim send As Action(Of Control, Integer, Drawing.Point) =
+                            Sub(c, msg, p) GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {Message.Create(c.Handle, msg, IntPtr.Zero, New IntPtr(p.Y << 16 Or p.X))})
+                        send(measure, &H204, New Drawing.Point(10, 10))
+                        send(measure, &H205, New Drawing.Point(10, 10))
+                        send(measure, &H7B, measure.PointToScreen(New Drawing.Point(10, 10)))
+                        Dim menu As ContextMenuStrip = measure.ContextMenuStrip
+                        Dim delete As ToolStripItem = menu.Items("MenuLayoutDeleteWindowToolStripMenuItem")
+                        Assert.True(delete.Visible AndAlso delete.Enabled)
+                        Dim center As New Drawing.Point(delete.Bounds.X + delete.Bounds.Width \ 2, delete.Bounds.Y + delete.Bounds.Height \ 2)
+                        send(menu, &H200, center)
+                        send(menu, &H201, center)
+                        send(menu, &H202, center)
+                        Assert.False(measure.Visible)
+                        Assert.True(judge.Visible)
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EditModeWindowSettingsAreStoredWithTheLayout()
         WithNewController(
             Sub(root)
