@@ -41,7 +41,7 @@ namespace FZ_CustomControl
         public bool TransparentBackground
         {
             get { return transparentBackground; }
-            set { transparentBackground = value; BackColor = value ? Color.Transparent : Color.Empty; Invalidate(); }
+            set { transparentBackground = value; BackColor = Color.Empty; Invalidate(); }
         }
 
         protected override void OnPaint(PaintEventArgs e)

@@ -44,4 +44,33 @@ Public Class UnitSettingTests
         Assert.Equal(0, FZ_FormBase.FZ_FormBase.GetUnitData(0, "cameraNo", value))
         Assert.Equal(2.0, value)
     End Sub
+
+    ''' <summary>Unit 1's settings: its HDR tab opens, and a shutter count raised there with the arrow is kept after OK.</summary>
+    <Fact>
+    Public Sub TheHdrTabOpensAndItsShutterCountIsKeptAfterOk()
+        Dim presenter As New UnitPropertyPresenter2(New Model(), 1, Program.Mode.Normal)
+        Dim failure As Exception = Nothing
+        Dim record As Threading.ThreadExceptionEventHandler = Sub(s, e) failure = e.Exception
+        AddHandler Application.ThreadException, record
+        Using timer As New Timer()
+            timer.Interval = 300
+            AddHandler timer.Tick, Sub()
+                                       timer.Stop()
+                                       Dim page As TabPage = CType(Named(presenter.View, "TabPage2"), TabPage)
+                                       CType(page.Parent, TabControl).SelectedTab = page
+                                       Application.DoEvents()
+                                       CType(Named(page, "chkShutterNum"), CheckBox).Checked = True
+                                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Named(Named(page, "valShutterNum"), "BtnUp"), New Object() {EventArgs.Empty})
+                                       presenter.EndEditUnitOk()
+                                   End Sub
+            timer.Start()
+            presenter.ShowDialog(Nothing)
+        End Using
+        RemoveHandler Application.ThreadException, record
+        presenter.View.Dispose()
+        Assert.Null(failure)
+        Dim value As Double = -1
+        Assert.Equal(0, FZ_FormBase.FZ_FormBase.GetUnitData(1, "shutterNum", value))
+        Assert.Equal(4.0, value)
+    End Sub
 End Class
