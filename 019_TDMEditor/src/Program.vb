@@ -199,6 +199,8 @@ Public Module Program
             End If
             ''アプリケーションを終了する
             Application.Exit()
+            ' Called inside a modal dialog's loop, Exit leaves Mono's message loops waiting on closed forms.
+            Environment.Exit(0)
         End Try
     End Sub
 
