@@ -82,6 +82,11 @@ Friend Module Ui
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctrl, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Hands ctrl the window message msg (its point at in the low and high words of lParam), as Mono's message loop does.</summary>
+    Sub Deliver(ByVal ctrl As Control, ByVal msg As Integer, ByVal wParam As Integer, Optional ByVal at As Drawing.Point = Nothing)
+        GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctrl, {Message.Create(ctrl.Handle, msg, New IntPtr(wParam), New IntPtr(at.Y << 16 Or at.X))})
+    End Sub
+
     ''' <summary>Clicks the button or tool strip button name of form.</summary>
     Sub Press(ByVal form As Form, ByVal name As String)
         Dim found As Control() = form.Controls.Find(name, True)

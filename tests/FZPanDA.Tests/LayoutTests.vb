@@ -128,7 +128,7 @@ Public Class LayoutTests
                         judge.Left += 16
                         ' a click on the text window's title bar, as Mono hands it to the window
                         For Each msg As Integer In {&HA1, &HA2}
-                            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(text, {Message.Create(text.Handle, msg, New IntPtr(2), IntPtr.Zero)})
+                            Deliver(text, msg, 2)
                         Next
                         Dim layoutMenu As ToolStripMenuItem = MenuItem(main, "MenuLayoutToolStripMenuItem")
                         layoutMenu.ShowDropDown()
@@ -151,18 +151,16 @@ Public Class LayoutTests
                         Dim measure As Control = CType(main.LayoutPanels("MeasureWindow"), Control)
                         judge.Left += 16    ' picks the judge window
                         ' a right click in the measure window, then a click on the menu's Delete, as Mono hands them over
-                        Dim send As Action(Of Control, Integer, Drawing.Point) =
-                            Sub(c, msg, p) GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {Message.Create(c.Handle, msg, IntPtr.Zero, New IntPtr(p.Y << 16 Or p.X))})
-                        send(measure, &H204, New Drawing.Point(10, 10))
-                        send(measure, &H205, New Drawing.Point(10, 10))
-                        send(measure, &H7B, measure.PointToScreen(New Drawing.Point(10, 10)))
+                        Deliver(measure, &H204, 0, New Drawing.Point(10, 10))
+                        Deliver(measure, &H205, 0, New Drawing.Point(10, 10))
+                        Deliver(measure, &H7B, 0, measure.PointToScreen(New Drawing.Point(10, 10)))
                         Dim menu As ContextMenuStrip = measure.ContextMenuStrip
                         Dim delete As ToolStripItem = menu.Items("MenuLayoutDeleteWindowToolStripMenuItem")
                         Assert.True(delete.Visible AndAlso delete.Enabled)
                         Dim center As New Drawing.Point(delete.Bounds.X + delete.Bounds.Width \ 2, delete.Bounds.Y + delete.Bounds.Height \ 2)
-                        send(menu, &H200, center)
-                        send(menu, &H201, center)
-                        send(menu, &H202, center)
+                        Deliver(menu, &H200, 0, center)
+                        Deliver(menu, &H201, 0, center)
+                        Deliver(menu, &H202, 0, center)
                         Assert.False(measure.Visible)
                         Assert.True(judge.Visible)
                     End Sub)

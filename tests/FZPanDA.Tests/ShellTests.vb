@@ -104,7 +104,7 @@ Public Class ShellTests
                 ' while it runs, the shell's window gets the focus back (Mono activates it)
                 Dim activate As Func(Of Boolean) =
                     Function()
-                        GetType(Form).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main, {Message.Create(main.Handle, &H6, New IntPtr(1), IntPtr.Zero)})
+                        Deliver(main, &H6, 1)
                         Return Not record.Focused
                     End Function
                 Assert.True(ClickWhileItRuns(MenuItem(main, "FlowEditToolStripMenuItem"), activate))
