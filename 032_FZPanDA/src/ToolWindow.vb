@@ -8,6 +8,8 @@ Public Class ToolWindow
     Inherits FZ_PanDA_MDIBase
 
     Private ReadOnly pnlButtons As New FlowLayoutPanel()
+    ' The menu items the buttons follow, with the handler that follows each.
+    Private ReadOnly followed As New List(Of KeyValuePair(Of ToolStripItem, EventHandler))
 
     Public Sub New()
         MyBase.New()
@@ -26,6 +28,10 @@ Public Class ToolWindow
 
     Public Overrides Sub LayoutChangeProc()
         pnlButtons.Controls.Clear()
+        For Each pair As KeyValuePair(Of ToolStripItem, EventHandler) In followed
+            RemoveHandler pair.Key.EnabledChanged, pair.Value
+        Next
+        followed.Clear()
         Dim main As MainWindow = TryCast(Me.MdiParent, MainWindow)
         Dim fields As String() = Me.SettingData.Split(ControlChars.Tab)
         Dim size As String() = fields(0).Split("$"c)
@@ -39,6 +45,9 @@ Public Class ToolWindow
             button.Margin = New Padding(0)
             button.Text = item.Text
             button.Enabled = item.Enabled
+            Dim follow As EventHandler = Sub(sender, e) button.Enabled = item.Enabled
+            AddHandler item.EnabledChanged, follow
+            followed.Add(New KeyValuePair(Of ToolStripItem, EventHandler)(item, follow))
             AddHandler button.Click, Sub(sender, e) item.PerformClick()
             pnlButtons.Controls.Add(button)
         Next

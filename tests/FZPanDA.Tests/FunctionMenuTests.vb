@@ -131,6 +131,26 @@ Public Class FunctionMenuTests
     End Sub
 
     <Fact>
+    Public Sub BackFromLayout8TheToolWindowsButtonsAreEnabledWithTheirItems()
+        WithNewController(
+            Sub(root)
+                WithMainWindow(
+                    Sub(main)
+                        For Each layout As Integer In {8, 0}
+                            Command(main, "LayoutChangeToolStripMenuItem", New DialogSteps().Add(Of FZ_PanDA.SelectLayout)(
+                                Sub(f)
+                                    Find(Of ListBox)(f, "lstLayout").SelectedIndex = layout
+                                    CType(f.AcceptButton, Button).PerformClick()
+                                End Sub))
+                        Next
+                        Dim buttons As Control = CType(main.LayoutPanels("ToolWindow"), Control).Controls("pnlButtons")
+                        Assert.True(MenuItem(main, "MeasureToolStripMenuItem").Enabled)
+                        Assert.True(buttons.Controls("MeasureToolStripMenuItem").Enabled)
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ClearingTheMeasureDataAndTheImageLogCountAfterAConfirm()
         WithNewController(
             Sub(root)
