@@ -6,11 +6,37 @@ End Interface
 
 ''' <summary>Makes the value dialog of a parameter row.</summary>
 Public Class ValueDialogFactory
-    ''' <summary>The dialog of a parameter row; Nothing for a group.</summary>
+    ''' <summary>The dialog of a parameter row: its setting dialog where its definition names one, else the row's value; Nothing for a group.</summary>
     Public Shared Function CreateValueDialog(ByVal row As VariableManager.ParamDataRow) As IValueDialog
         If row Is Nothing OrElse row.Definition Is Nothing Then Return Nothing
+        If row.Definition.XmlPath <> "" Then
+            Dim dialog As IProcItemDialog = DialogFactory.CreateSettingDialog(row.Definition.XmlPath, row.Definition.SettingNode, row.UnitNo, row.Definition.Ident, row.Definition.MultiNo)
+            If dialog IsNot Nothing Then
+                dialog.Title = row.Text
+                Return New SettingValueDialog(dialog)
+            End If
+        End If
         Return New ValueDialog(row)
     End Function
+
+    ''' <summary>A parameter's setting dialog, which writes the unit's data itself on OK.</summary>
+    Private Class SettingValueDialog
+        Implements IValueDialog
+
+        Private m_dialog As IProcItemDialog
+
+        Public Sub New(ByVal dialog As IProcItemDialog)
+            m_dialog = dialog
+        End Sub
+
+        Public Function ShowValueDialog(ByVal owner As IWin32Window) As DialogResult Implements IValueDialog.ShowValueDialog
+            Return m_dialog.ShowSettingDialog(owner)
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If TypeOf m_dialog Is IDisposable Then DirectCast(m_dialog, IDisposable).Dispose()
+        End Sub
+    End Class
 End Class
 
 ''' <summary>The row's value in a text box; OK writes it to the unit.</summary>

@@ -123,6 +123,9 @@ namespace FZ_CustomControl
             // The filter array has 32 slots, so Filter can hold at most 32 description/pattern
             // pairs.
             filter = new string[32];
+            // Until a filter is given, the all-files entry the Filter setter falls back on.
+            Filter = "";
+            FilterIndex = 0;
             // Paste stays disabled until a copy fills copyItems. A successful rename disables it
             // again.
             btnPaste.Enabled = false;

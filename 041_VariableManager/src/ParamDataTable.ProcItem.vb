@@ -1,6 +1,13 @@
 ''' <summary>The value of a parameter row, which the value dialogs of the setting pages set.</summary>
 Partial Public Class ParamDataRow
 
+    ''' <summary>The unit whose parameter the row is.</summary>
+    Public ReadOnly Property UnitNo() As Integer
+        Get
+            Return m_table.UnitNo
+        End Get
+    End Property
+
     ''' <summary>The unit's value of the parameter; setting it writes the unit's datum ("" for a group).</summary>
     Public Property Value() As String
         Get
