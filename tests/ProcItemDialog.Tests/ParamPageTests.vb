@@ -50,8 +50,8 @@ Public Class ParamPageTests
                                             input = Rows(Page(0))
                                             output = Rows(Page(1))
                                         End Sub)
-        Assert.Equal(New String() {"Storage folder=<RAMDisk>\logs", "Information file=" & Text("infoFile")}, input)
-        Assert.Equal(New String() {"Drive E: size=" & Datum(UNIT, "disk.TotalE"), "Drive E: free space=" & Datum(UNIT, "disk.AvailableE"), "Judge=" & Datum(UNIT, "JG")}, output)
+        Assert.Equal(New String() {"Storage=", "Storage folder=<RAMDisk>\logs", "Information file=" & Text("infoFile")}, input)
+        Assert.Equal(New String() {"Result=", "Drive E: size=" & Datum(UNIT, "disk.TotalE"), "Drive E: free space=" & Datum(UNIT, "disk.AvailableE"), "Judge=" & Datum(UNIT, "JG")}, output)
     End Sub
 
     <Fact>
@@ -59,7 +59,7 @@ Public Class ParamPageTests
         Directory.CreateDirectory(Path.Combine(FZ_FormBase.FZ_FormBase.GetFzPath(0), "RAMDisk", "logs"))
         FZ_FormBase.FZ_FormBase.SetUnitData(UNIT, "diskFolder", "<RAMDisk>\logs")
         Dim shown As String = Nothing
-        Edit(UNIT, DialogResult.OK, Sub(f) SetWith(Of ProcItemDialog.FolderDialog)(0, Sub(d)
+        Edit(UNIT, DialogResult.OK, Sub(f) SetWith(Of ProcItemDialog.FolderDialog)(1, Sub(d)
                                                                                            shown = d.SelectedFolderQuickAccess
                                                                                            Dim tree As TreeView = FindControl(Of TreeView)(d)
                                                                                            tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "RAMDisk")
@@ -75,7 +75,7 @@ Public Class ParamPageTests
         FZ_FormBase.FZ_FormBase.SetUnitData(UNIT, "infoFile", "E:\SystemInfo.txt")
         Dim shown As String = Nothing, chosen As String() = Nothing
         Edit(UNIT, DialogResult.Cancel, Sub(f)
-                                            SetWith(Of ProcItemDialog.FileDialog)(1, Sub(d)
+                                            SetWith(Of ProcItemDialog.FileDialog)(2, Sub(d)
                                                                                          shown = d.SelectedFile
                                                                                          Dim tree As TreeView = FindControl(Of TreeView)(d)
                                                                                          tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "RAMDisk")
@@ -84,7 +84,7 @@ Public Class ParamPageTests
                                             chosen = Rows(Page(0))
                                         End Sub)
         Assert.Equal("SystemInfo.txt", shown)
-        Assert.Equal("Information file=<RAMDisk>\info.txt", chosen(1))
+        Assert.Equal("Information file=<RAMDisk>\info.txt", chosen(2))
         Assert.Equal("E:\SystemInfo.txt", Text("infoFile"))
     End Sub
 
