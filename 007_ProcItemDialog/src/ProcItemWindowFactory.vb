@@ -1,7 +1,7 @@
 Imports VariableManager
 ''' <summary>
 ''' Builds the setup panel named by a configuration entry's "type" attribute and loads its settings;
-''' returns Nothing when the type cannot be created or is not a ToolWindow.
+''' returns Nothing when the type cannot be created, is not a ToolWindow or cannot load its settings.
 ''' </summary>
 Public Class ProcItemWindowFactory
 
@@ -26,13 +26,18 @@ Public Class ProcItemWindowFactory
             Return Nothing
         End Try
 
-        Dim targetWin As ToolWindow = Nothing
-        If (win IsNot Nothing) AndAlso TypeOf (win) Is ToolWindow Then
-            targetWin = DirectCast(win, ToolWindow)
-            targetWin.LoadSetting(unitNo, info, paramDefine)
-        End If
+        ' Exceptions from LoadSetting also give Nothing.
+        Try
+            Dim targetWin As ToolWindow = Nothing
+            If (win IsNot Nothing) AndAlso TypeOf (win) Is ToolWindow Then
+                targetWin = DirectCast(win, ToolWindow)
+                targetWin.LoadSetting(unitNo, info, paramDefine)
+            End If
 
-        Return targetWin
+            Return targetWin
+        Catch e As Exception
+            Return Nothing
+        End Try
     End Function
 
     ''' <summary>
