@@ -428,7 +428,8 @@ Public Class ShapeModelWindow
         m_dispInput = GetUnitDataBool(IDENT_SHOW_INPUTIMAGE, False)
 
         ' XWidth is read from the outer-width Y key, and valXLineWidth_ValueChanged writes it
-        ' back to that same key. YWidth pairs with the outer-width X key in the same way.
+        ' back to that same key. YWidth pairs with the outer-width X key in the same way, and the
+        ' hollow widths likewise.
         ' Change a load key and its save key together, or the value will move between fields
         ' after a reload.
         Me.m_cross.XWidth = GetUnitDataInt(IDENT_CROSS_OUTER_WIDTH_Y, 0)
@@ -436,9 +437,9 @@ Public Class ShapeModelWindow
         Me.m_cross.YWidth = GetUnitDataInt(IDENT_CROSS_OUTER_WIDTH_X, 0)
         Me.m_cross.YLength = GetUnitDataInt(IDENT_CROSS_OUTER_LEN_Y, 0)
 
-        Me.m_cross.MaskXWidth = GetUnitDataInt(IDENT_CROSS_HOLLOW_WIDTH_X, 0)
+        Me.m_cross.MaskXWidth = GetUnitDataInt(IDENT_CROSS_HOLLOW_WIDTH_Y, 0)
         Me.m_cross.MaskXLength = GetUnitDataInt(IDENT_CROSS_HOLLOW_LEN_X, 0)
-        Me.m_cross.MaskYWidth = GetUnitDataInt(IDENT_CROSS_HOLLOW_WIDTH_Y, 0)
+        Me.m_cross.MaskYWidth = GetUnitDataInt(IDENT_CROSS_HOLLOW_WIDTH_X, 0)
         Me.m_cross.MaskYLength = GetUnitDataInt(IDENT_CROSS_HOLLOW_LEN_Y, 0)
 
         Me.m_circle.Radius = GetUnitDataInt(IDENT_CIRCLE_OUTER_RADIUS, 0)
