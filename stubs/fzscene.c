@@ -711,7 +711,8 @@ static int figure_kinds(int u, int figureNo)
     return v ? atoi(v) : 0;
 }
 
-/* The type answered is the figure's kinds; the figure itself follows a leading copy of it. */
+/* The type answered is the figure's kinds; the figure itself follows a leading copy of it. A
+ * figure the item takes (its kinds given) that holds none is an empty figure list ({4}). */
 API int GetUnitFigure0(int unitNo, int figureNo, int *type, int *figureSize, void **commData)
 {
     GUARD;
@@ -721,6 +722,7 @@ API int GetUnitFigure0(int unitNo, int figureNo, int *type, int *figureSize, voi
     *type = figure_kinds(unitNo, figureNo);
     *figureSize = 0;
     *commData = NULL;
+    if (!v && *type) v = "4";
     if (!v) return FZ_NOTFOUND;
     int n = *v ? 1 : 0;
     for (const char *c = v; *c; c++) n += *c == ',';

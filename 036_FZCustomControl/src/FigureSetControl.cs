@@ -277,12 +277,13 @@ namespace FZ_CustomControl
             }
         }
 
+        /// <summary>The circle kinds the mode offers: arc mode keeps the circle (set as an arc, the default of a form in that mode) and drops the ring.</summary>
         bool CircleAllowed(FIG_TYPE t)
         {
             switch (circleMode)
             {
                 case CIRCLEMODE.NORMAL: return t != FIG_TYPE.ARC && t != FIG_TYPE.ARCW;
-                case CIRCLEMODE.Arc: return t != FIG_TYPE.CIRCLE && t != FIG_TYPE.CIRCLEW;
+                case CIRCLEMODE.Arc: return t != FIG_TYPE.CIRCLEW;
                 case CIRCLEMODE.TOLERANCE_NORMAL: return t != FIG_TYPE.CIRCLE && t != FIG_TYPE.ARC;
             }
             return true;
@@ -449,6 +450,19 @@ namespace FZ_CustomControl
             RefreshList();
         }
         #endregion
+
+        /// <summary>The buttons stay inside the control: a shorter one (a tool window's) gives the list less height, a narrower one the buttons less width.</summary>
+        protected override void OnLayout(LayoutEventArgs e)
+        {
+            base.OnLayout(e);
+            int top = Math.Min(130, Height - 30), width = Math.Min(60, Width / 5), x = 0;
+            lstFigure.Height = Math.Max(20, top - 50);
+            foreach (ImageButton b in new ImageButton[] { btnEdit, btnCancel, btnDelete, btnOrNot, btnApply })
+            {
+                b.SetBounds(x, top, width, 30);
+                x += width;
+            }
+        }
 
         protected override void OnPaint(PaintEventArgs e)
         {
