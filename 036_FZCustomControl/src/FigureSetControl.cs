@@ -277,7 +277,7 @@ namespace FZ_CustomControl
             }
         }
 
-        /// <summary>The circle kinds the mode offers: arc mode keeps the circle (set as an arc, the default of a form in that mode) and drops the ring.</summary>
+        /// <summary>The circle kinds the mode offers: arc mode (the model window's, whose own kind is the circle) keeps the circle and drops the ring.</summary>
         bool CircleAllowed(FIG_TYPE t)
         {
             switch (circleMode)
