@@ -34,6 +34,15 @@ Public Class ParamListDialog
 		lblDescription.Text = row.Description
 	End Sub
 
+	''' <summary>
+	''' Centred on its window (CenterParent) and kept inside the screen's working area, as the framework
+	''' centres a dialog on Windows; Mono leaves one that overhangs the screen's edge partly off it.
+	''' </summary>
+	Private Sub ParamListDialog_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+		Dim area As Rectangle = Screen.FromControl(Me).WorkingArea
+		Me.Location = New Point(Math.Max(area.Left, Math.Min(Me.Left, area.Right - Me.Width)), Math.Max(area.Top, Math.Min(Me.Top, area.Bottom - Me.Height)))
+	End Sub
+
 	Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
 		Me.Close()
 	End Sub
