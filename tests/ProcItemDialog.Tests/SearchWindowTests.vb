@@ -28,12 +28,16 @@ Public Class SearchWindowTests
         Return CType(item.Tag, ProcItemDialog.ToolWindowForm).Content
     End Function
 
-    ''' <summary>Adds the first kind the window's figure list offers and ends the edit with its OK; the count of kinds offered.</summary>
+    ''' <summary>Adds the first kind the window's figure list offers, ends the edit with its OK and closes the window; the count of kinds offered.</summary>
     Private Shared Function DrawFirstKind(ByVal window As Control) As Integer
         Dim figures As FZ_CustomControl.FigureSetControl = Find(Of FZ_CustomControl.FigureSetControl)(window, "figMain")
         Dim kinds As Control = FindControl(Of FlowLayoutPanel)(figures)
-        Click(kinds.Controls(0))
-        figures.SwitchEditMode()
+        Try
+            Click(kinds.Controls(0))
+            figures.SwitchEditMode()
+        Finally
+            CType(window, ProcItemDialog.ToolWindow).FormClose()
+        End Try
         Return kinds.Controls.Count
     End Function
 
@@ -41,6 +45,7 @@ Public Class SearchWindowTests
     <Fact>
     Public Sub FigureWindowDrawsTheSearchRegion()
         Dim kinds As Integer
+        FZ_FormBase.FZ_FormBase.SetUnitFigure(UNIT, 0, New Integer() {4})
         Edit(UNIT, DialogResult.OK, Sub(f) kinds = DrawFirstKind(OpenWindow("Search region")))
         Dim kind As Integer, figure() As Integer = Nothing
         FZ_FormBase.FZ_FormBase.GetUnitFigure(UNIT, 0, kind, figure)
@@ -99,15 +104,16 @@ Public Class SearchWindowTests
         Edit(UNIT, DialogResult.Cancel, Sub(f)
                                             Dim window As Control = OpenWindow(title)
                                             OnDialog(Of ProcItemDialog.ParamListDialog)(Sub(d)
-                                                                                            Dim grid As DataGridView = FindControl(Of DataGridView)(d)
-                                                                                            For Each row As DataGridViewRow In grid.Rows
-                                                                                                values.Add(CStr(row.Cells("colValue").Value))
-                                                                                            Next
-                                                                                            d.Close()
+                                                                                            Try
+                                                                                                For Each row As DataGridViewRow In FindControl(Of DataGridView)(d).Rows
+                                                                                                    values.Add(CStr(row.Cells("colValue").Value))
+                                                                                                Next
+                                                                                            Finally
+                                                                                                d.Close()
+                                                                                            End Try
                                                                                         End Sub)
                                             CType(window.Controls.Find("menuMain", True)(0), MenuStrip).Items(0).PerformClick()
-                                            Find(Of FZ_CustomControl.FigureSetControl)(window, "figMain").SwitchEditMode()
-                                            Find(Of FZ_CustomControl.FigureSetControl)(window, "figMain").SwitchEditMode()
+                                            CType(window, ProcItemDialog.ToolWindow).FormClose()
                                         End Sub)
         Assert.Equal(2, values.Count)
         Assert.Equal("55", values(0))
