@@ -530,6 +530,7 @@ Public Class CompatiblePagePresenter
         If dialog IsNot Nothing Then
             ' 設定ダイアログを表示
             dialog.ShowSettingDialog(m_view)
+            m_unit.UpdateUnitInfo(m_unitNo)
 
             ' Raised whenever a dialog was shown, whatever was chosen in it.
             RaiseEvent OnUpdate(UPDATE_TYPE.UnitPropertyTable Or UPDATE_TYPE.UnitPropertyValue Or UPDATE_TYPE.ParamArea)
@@ -2220,6 +2221,7 @@ Public Class CompatiblePagePresenter
         End If
         ' 情報を取得
         m_unit.UpdateUnitInfo(m_unitNo)
+        RaiseEvent OnUpdate(UPDATE_TYPE.UnitPropertyTable Or UPDATE_TYPE.UnitPropertyValue)
     End Sub
 
     ''' <summary>

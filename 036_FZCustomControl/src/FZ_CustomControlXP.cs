@@ -115,7 +115,7 @@ namespace FZ_CustomControl
         Base = None, BOOL_TYPE = None, BRESULT = None, C_NUM = None, CHAR = None, DATA_BIT = None,
         DATA_BITNORMAL = None, DATA_NONE = None, DATA_STRING = None, DataNone = None, DefaultType = None,
         DINT = None, DOUBLE = None, DOUBLEVALUE = None, DT_DOUBLE = None, DT_NONE = None,
-        DT_UNDEFINE = None, DTYPE_BOOL = None, ELEMENT = None, EnumData = None, Figure = None,
+        DT_UNDEFINE = None, DTYPE_BOOL = None, ELEMENT = None, Figure = None,
         Int32 = None, intData = None, IntegerType = None, INTHREE = None, INVALUE = None, LOCAL = None,
         LONG_TYPE = None, LOT = None, NO_SET = None, NO_USE = None, NON = None, Normal = None,
         NOTDATA = None, Nothing = None, NULL = None, NUM_STATE = None, NUMERIC = None, Numerical = None,
@@ -125,7 +125,7 @@ namespace FZ_CustomControl
         YHDOUBLEVAL = None, YHSTR = None,
         // ... and for a control bound to an item of its unit.
         BIT = UnitData, BITDATA = UnitData, BOOL = UnitData, CHAR_1 = UnitData, DT_LONG = UnitData,
-        DwordHex = UnitData, FLOAT = UnitData, I2 = UnitData, INT = UnitData, INTEGER = UnitData,
+        DwordHex = UnitData, EnumData = UnitData, FLOAT = UnitData, I2 = UnitData, INT = UnitData, INTEGER = UnitData,
         K_LONG = UnitData, REAL = UnitData, SHORT_8 = UnitData, STAGE = UnitData, SUB = UnitData,
         TYPE_DWORD = UnitData, TYPE_INTEGER = UnitData, TYPE_STRING = UnitData, VALUE = UnitData
     }
