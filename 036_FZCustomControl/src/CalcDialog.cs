@@ -37,7 +37,7 @@ namespace FZ_CustomControl
             {
                 ImageButton key = new ImageButton();
                 key.SetBounds(10 + (i % 8) * KeySize, 45 + (i / 8) * KeySize, KeySize, KeySize);
-                key.Text = keys[i].TrimEnd('(');
+                key.Text = keys[i].Length > 1 ? keys[i].TrimEnd('(') : keys[i];
                 key.Tag = keys[i];
                 key.TabStop = false;
                 key.Click += key_Click;
