@@ -78,16 +78,17 @@ Public Class SearchWindowTests
         Assert.Equal(New Double() {30, 120, 30}, New Double() {shown, written, Datum(UNIT, "referenceX")})
     End Sub
 
-    ''' <summary>A value set through the parameter list's value button is the unit's after OK.</summary>
+    ''' <summary>A limit set through the parameter list's value button, in the limit dialog its setting node names, is the unit's after OK.</summary>
     <Fact>
     Public Sub ParamListWindowSetsAValue()
         SetDatum(UNIT, "lowerCorrelation", 60)
         Edit(UNIT, DialogResult.OK, Sub(f)
                                         Dim grid As DataGridView = FindControl(Of DataGridView)(OpenWindow("Judgement"))
-                                        OnDialog(Of ProcItemDialog.ValueDialog)(Sub(d)
-                                                                                    FindControl(Of TextBox)(d).Text = "70"
-                                                                                    d.AcceptButton.PerformClick()
-                                                                                End Sub)
+                                        OnDialog(Of ProcItemDialog.LimitSetDialog)(Sub(d)
+                                                                                       Dim limits As Object = d.Controls.Find("limValue", True)(0)
+                                                                                       limits.LowValue = 70
+                                                                                       CObj(d.Controls.Find("btnOk", True)(0)).PerformClick()
+                                                                                   End Sub)
                                         GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, _
                                             New Object() {New DataGridViewCellEventArgs(grid.Columns("colValueSet").Index, 0)})
                                     End Sub)
