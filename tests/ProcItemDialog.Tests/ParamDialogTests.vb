@@ -24,7 +24,9 @@ Public Class ParamDialogTests
 
     Private Shared Function Grid() As DataGridView
         Dim dialog As ProcItemDialog.ProcItemSettingDialog = Application.OpenForms.OfType(Of ProcItemDialog.ProcItemSettingDialog)().First()
-        Return FindControl(Of DataGridView)(dialog.Pages.OfType(Of ProcItemDialog.CompatibleInputParamPage)().First())
+        Dim page As ProcItemDialog.CompatibleInputParamPage = dialog.Pages.OfType(Of ProcItemDialog.CompatibleInputParamPage)().First()
+        FindControl(Of TabControl)(dialog).SelectedTab = CType(page.Parent, TabPage)
+        Return FindControl(Of DataGridView)(page)
     End Function
 
     ''' <summary>The page's rows as "name=value".</summary>
