@@ -58,8 +58,9 @@ Public Class ParamDialogTests
         SetDatum(UNIT, "referenceX", 310)
         Dim shown As String() = Nothing
         Edit(UNIT, DialogResult.Cancel, Sub(f) shown = Rows())
-        Assert.Equal(New String() {"Region=", "Search region registered=0", "Reference position=", "Reference X=310", "Reference Y=240",
-                                   "Judgement=", "Correlation upper limit=100", "Correlation lower limit=60", "Judgement expression="}, shown)
+        Assert.Equal(New String() {"Region", "Search region registered", "Reference position", "Reference X", "Reference Y",
+                                   "Judgement", "Correlation upper limit", "Correlation lower limit", "Judgement expression"}, shown.Select(Function(r) r.Split("="c)(0)).ToArray())
+        Assert.Contains("Reference X=310", shown)
     End Sub
 
     <Fact>

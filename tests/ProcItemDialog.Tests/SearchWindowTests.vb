@@ -85,7 +85,7 @@ Public Class SearchWindowTests
         Edit(UNIT, DialogResult.OK, Sub(f)
                                         Dim grid As DataGridView = FindControl(Of DataGridView)(OpenWindow("Judgement"))
                                         OnDialog(Of ProcItemDialog.LimitSetDialog)(Sub(d)
-                                                                                       Dim limits As Object = d.Controls.Find("limValue", True)(0)
+                                                                                       Dim limits As Object = d.Controls.Find("limSlider", True)(0)
                                                                                        limits.LowValue = 70
                                                                                        CObj(d.Controls.Find("btnOk", True)(0)).PerformClick()
                                                                                    End Sub)
