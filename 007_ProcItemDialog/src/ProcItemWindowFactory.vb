@@ -22,12 +22,7 @@ Public Class ProcItemWindowFactory
             End If
 
             win = System.Activator.CreateInstance(ty)
-        Catch e As Exception
-            Return Nothing
-        End Try
 
-        ' Exceptions from LoadSetting also give Nothing.
-        Try
             Dim targetWin As ToolWindow = Nothing
             If (win IsNot Nothing) AndAlso TypeOf (win) Is ToolWindow Then
                 targetWin = DirectCast(win, ToolWindow)
