@@ -5,16 +5,10 @@
 ''' back. The tests switch to scene 1 and back, as the shell's scene switch does.
 ''' </summary>
 Public Class BinShapeWindowTests
-    Implements IDisposable
-
-    Private Declare Unicode Function ChangeScene Lib "FZ-VBSupport.dll" (ByVal sceneNo As Integer) As Integer
+    Inherits OnScene
 
     Public Sub New()
-        ChangeScene(1)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ChangeScene(0)
+        MyBase.New(0, 1)
     End Sub
 
     ''' <summary>Picks the first page's tool window from the page's menu and runs act on it.</summary>

@@ -8,18 +8,12 @@ Imports System.Reflection
 ''' row shows it. The tests switch to scene group 2 and back, as the shell's scene group switch does.
 ''' </summary>
 Public Class ParamDialogTests
-    Implements IDisposable
+    Inherits OnScene
 
     Private Const UNIT As Integer = 1
 
-    Private Declare Unicode Function ChangeSceneGroup Lib "FZ-VBSupport.dll" (ByVal sceneGroupNo As Integer) As Integer
-
     Public Sub New()
-        ChangeSceneGroup(2)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ChangeSceneGroup(0)
+        MyBase.New(2, 0)
     End Sub
 
     Private Shared Function Grid() As DataGridView
@@ -37,19 +31,8 @@ Public Class ParamDialogTests
 
     ''' <summary>Clicks the "..." of the parameter's row while act works the dialog it opens (of type T); gives the rows after.</summary>
     Private Shared Function SetWith(Of T As Form)(ByVal name As String, ByVal act As Action(Of T)) As String()
-        Dim failure As Exception = Nothing
-        Dim g As DataGridView = Grid()
-        OnDialog(Of T)(Sub(d)
-                           Try
-                               act(d)
-                           Catch ex As Exception
-                               failure = ex
-                               d.Close()
-                           End Try
-                       End Sub)
         Dim row As Integer = Array.IndexOf(Rows().Select(Function(r) r.Split("="c)(0)).ToArray(), name)
-        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, New Object() {New DataGridViewCellEventArgs(g.Columns("colInputValueSet").Index, row)})
-        If failure IsNot Nothing Then Throw failure
+        ClickCell(Grid(), "colInputValueSet", row, act)
         Return Rows()
     End Function
 

@@ -27,19 +27,10 @@ Public Class ParamPageTests
 
     ''' <summary>Clicks the "..." of the input page's row while act works the dialog it opens (of type T), then presses its OK.</summary>
     Private Shared Sub SetWith(Of T As Form)(ByVal row As Integer, ByVal act As Action(Of T))
-        Dim failure As Exception = Nothing
-        OnDialog(Of T)(Sub(d)
-                              Try
-                                  act(d)
-                                  Click(GetType(T).BaseType.GetField("btnOK", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d))
-                              Catch ex As Exception
-                                  failure = ex
-                                  d.Close()
-                              End Try
-                          End Sub)
-        Dim grid As DataGridView = FindControl(Of DataGridView)(Page(0))
-        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(grid.Columns("colValueSet").Index, row)})
-        If failure IsNot Nothing Then Throw failure
+        ClickCell(Of T)(FindControl(Of DataGridView)(Page(0)), "colValueSet", row, Sub(d)
+                                                                                       act(d)
+                                                                                       Click(GetType(T).BaseType.GetField("btnOK", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d))
+                                                                                   End Sub)
     End Sub
 
     <Fact>

@@ -1,22 +1,14 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The Search unit's basic page (unit 1 of the AI inspection job, scene group 2) in the unit setting
 ''' dialog: each tool window, opened from the page's menu, shows and sets the unit's data.
 ''' </summary>
 Public Class SearchWindowTests
-    Implements IDisposable
-
-    Private Declare Unicode Function ChangeSceneGroup Lib "FZ-VBSupport.dll" (ByVal sceneGroupNo As Integer) As Integer
+    Inherits OnScene
 
     Private Const UNIT As Integer = 1
 
     Public Sub New()
-        ChangeSceneGroup(2)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ChangeSceneGroup(0)
+        MyBase.New(2, 0)
     End Sub
 
     ''' <summary>Opens the tool window of the title from the open dialog's page menu (shown: the unit's data are editable); its content.</summary>
@@ -84,13 +76,10 @@ Public Class SearchWindowTests
         SetDatum(UNIT, "lowerCorrelation", 60)
         Edit(UNIT, DialogResult.OK, Sub(f)
                                         Dim grid As DataGridView = FindControl(Of DataGridView)(OpenWindow("Judgement"))
-                                        OnDialog(Of ProcItemDialog.LimitSetDialog)(Sub(d)
-                                                                                       Dim limits As Object = d.Controls.Find("limSlider", True)(0)
-                                                                                       limits.LowValue = 70
-                                                                                       CObj(d.Controls.Find("btnOk", True)(0)).PerformClick()
-                                                                                   End Sub)
-                                        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, _
-                                            New Object() {New DataGridViewCellEventArgs(grid.Columns("colValueSet").Index, 0)})
+                                        ClickCell(Of ProcItemDialog.LimitSetDialog)(grid, "colValueSet", 0, Sub(d)
+                                                                                                           Named(d, "limSlider").LowValue = 70
+                                                                                                           Click(Named(d, "btnOk"))
+                                                                                                       End Sub)
                                     End Sub)
         Assert.Equal(70, Datum(UNIT, "lowerCorrelation"))
     End Sub

@@ -38,6 +38,24 @@ Friend Module SettingDialog
         Return Nothing
     End Function
 
+    ''' <summary>
+    ''' Clicks the grid's cell (its content click, as a "..." button is clicked) while act works the
+    ''' dialog of type T it opens; an exception in act closes that dialog and is thrown here.
+    ''' </summary>
+    Sub ClickCell(Of T As Form)(ByVal grid As DataGridView, ByVal column As String, ByVal row As Integer, ByVal act As Action(Of T))
+        Dim failure As Exception = Nothing
+        OnDialog(Of T)(Sub(d)
+                           Try
+                               act(d)
+                           Catch ex As Exception
+                               failure = ex
+                               d.Close()
+                           End Try
+                       End Sub)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(grid.Columns(column).Index, row)})
+        If failure IsNot Nothing Then Throw failure
+    End Sub
+
     ''' <summary>The form's control of the name (late bound, as the forms' own types are not referenced).</summary>
     Function Named(ByVal form As Form, ByVal name As String) As Object
         Return form.Controls.Find(name, True)(0)
@@ -85,3 +103,24 @@ Friend Module SettingDialog
     End Function
 
 End Module
+
+''' <summary>
+''' A test class whose tests run on a scene group and scene of the stand-in's model other than the
+''' first, switched to as the shell's scene (group) switch does; scene group 0, scene 0 again afterwards.
+''' </summary>
+Public MustInherit Class OnScene
+    Implements IDisposable
+
+    Private Declare Unicode Function ChangeSceneGroup Lib "FZ-VBSupport.dll" (ByVal sceneGroupNo As Integer) As Integer
+    Private Declare Unicode Function ChangeScene Lib "FZ-VBSupport.dll" (ByVal sceneNo As Integer) As Integer
+
+    Protected Sub New(ByVal sceneGroupNo As Integer, ByVal sceneNo As Integer)
+        ChangeSceneGroup(sceneGroupNo)
+        ChangeScene(sceneNo)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ChangeSceneGroup(0)
+    End Sub
+
+End Class
