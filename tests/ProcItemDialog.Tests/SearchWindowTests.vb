@@ -33,16 +33,18 @@ Public Class SearchWindowTests
         Return kinds.Controls.Count
     End Function
 
-    ''' <summary>The search region (figure 0, which the unit does not hold yet) offers the region kinds; the rectangle drawn is the unit's after OK.</summary>
+    ''' <summary>The search region (figure 0, which the unit does not hold yet) offers the region kinds; the rectangle drawn is the unit's after OK, and the window's action marks the region registered.</summary>
     <Fact>
     Public Sub FigureWindowDrawsTheSearchRegion()
         Dim kinds As Integer
         FZ_FormBase.FZ_FormBase.SetUnitFigure(UNIT, 0, New Integer() {4})
+        SetDatum(UNIT, "regionFigure", 0)
         Edit(UNIT, DialogResult.OK, Sub(f) kinds = DrawFirstKind(OpenWindow("Search region")))
         Dim kind As Integer, figure() As Integer = Nothing
         FZ_FormBase.FZ_FormBase.GetUnitFigure(UNIT, 0, kind, figure)
         Assert.Equal(4, kinds)
         Assert.Equal(New Integer() {1, 8}, New Integer() {figure(0) >> 16, figure(1) And &HFFFF})
+        Assert.Equal(1, Datum(UNIT, "regionFigure"))
     End Sub
 
     ''' <summary>The model's figure 1 takes circles, which the model window (in arc mode) offers; the circle drawn is registered.</summary>
