@@ -1160,14 +1160,14 @@ API int Calculate(const char *expression, int option, double *result)
     return FZ_OK;
 }
 
-/* "<ident> U<unit>.<ident>" for each number of the unit, separated by ';'. */
+/* "<ident> <ident>" (description, then the expression as it follows "U<unit>.") for each number of the unit, separated by ';'. */
 static char *unit_expressions(int u)
 {
     char *sec = unit_sec(-1, u), *r = xstrdup("");
     const char *k, *v;
     for (int i = 0; sec && (k = ini_key_at(model(), sec, i, &v)); i++) {
         if (k[0] == '@' || !is_number(v, NULL)) continue;
-        char *n = xprintf("%s%s%s U%d.%s", r, *r ? ";" : "", k, u, k);
+        char *n = xprintf("%s%s%s %s", r, *r ? ";" : "", k, k);
         free(r);
         r = n;
     }

@@ -117,4 +117,28 @@ Public Class ParamDialogTests
         Assert.Contains("Search region registered=1", rows)
     End Sub
 
+    ''' <summary>"U1." typed in the calculation grid's expression cell offers unit 1's data; the first, chosen, is the row's expression and computes.</summary>
+    <Fact>
+    Public Sub CalculationGridCompletesAUnitsDatum()
+        Dim rowXml As New Xml.XmlDocument()
+        rowXml.LoadXml("<table><row expressionPath=""expression"" /></table>")
+        Dim table As ProcItemDialog.CalculationDataTable = ProcItemDialog.CalculationDataTable.CreateCalculationDataTable(UNIT, New VariableManager.XmlNodeInfo(rowXml.DocumentElement), VariableManager.ParamDefinition.GetUnitParamDefinitions(UNIT))
+        Using form As New Form(), calc As New ProcItemDialog.CalculationDataGridView()
+            calc.DataTable = table
+            form.Controls.Add(calc)
+            form.Show()
+            Dim grid As DataGridView = FindControl(Of DataGridView)(calc)
+            grid.CurrentCell = grid.Rows(0).Cells("colExpression")
+            grid.BeginEdit(False)
+            Dim box As TextBox = CType(grid.EditingControl, TextBox)
+            box.Text = "U1"
+            box.SelectionStart = 2
+            OnDialog(Of VariableManager.Control.IntellisenseForm)(Sub(d) GetType(Form).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(d, New Object() {New KeyEventArgs(Keys.Enter)}))
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs("."c)})
+            grid.EndEdit()
+        End Using
+        Assert.Equal("U1.JG", table.GetRow(0).Expression)
+        Assert.NotNull(table.GetRow(0).CalculationResult)
+    End Sub
+
 End Class

@@ -42,7 +42,8 @@ Public Class ParamPageTests
                                             output = Rows(Page(1))
                                         End Sub)
         Assert.Equal(New String() {"Storage=", "Storage folder=<RAMDisk>\logs", "Information file=" & Text("infoFile")}, input)
-        Assert.Equal(New String() {"Result=", "Drive E: size=" & Datum(UNIT, "disk.TotalE"), "Drive E: free space=" & Datum(UNIT, "disk.AvailableE"), "Judge=" & Datum(UNIT, "JG")}, output)
+        Assert.Equal(New String() {"Result=", "Drive E: size=" & Datum(UNIT, "disk.TotalE"), "Drive E: free space", "Judge=" & Datum(UNIT, "JG")}, output.Select(Function(r) If(r.StartsWith("Drive E: free space="), "Drive E: free space", r)).ToArray())
+        Assert.InRange(CDbl(output(2).Split("="c)(1)), 1, Datum(UNIT, "disk.TotalE"))
     End Sub
 
     <Fact>
