@@ -560,7 +560,8 @@ Public Class ColorExtractWindow
         If dgvExtractMulti.IsCurrentCellDirty Then
             ' A checkbox cell only raises CellValueChanged once its edit is committed. Committing
             ' on every dirty change applies an enable toggle immediately instead of when the user
-            ' leaves the cell.
+            ' leaves the cell. Mono's checkbox cell never makes the cell dirty, so there the
+            ' content click commits the toggle.
             dgvExtractMulti.CommitEdit(DataGridViewDataErrorContexts.Commit)
         End If
     End Sub
@@ -572,6 +573,8 @@ Public Class ColorExtractWindow
         If e.RowIndex >= AREA_COUNT Then Exit Sub
 
         Select Case e.ColumnIndex
+            Case colEnable.Index
+                dgvExtractMulti.CommitEdit(DataGridViewDataErrorContexts.Commit)
             Case colClear.Index
                 ' These bounds match the full range that clrMain starts with: hue 0 to 359,
                 ' saturation and brightness 0 to 255. Enable, invert and mask color are left as

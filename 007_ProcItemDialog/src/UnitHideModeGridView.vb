@@ -129,12 +129,16 @@ Public Class UnitHideModeGridView
 
     ''' <summary>
     ''' Committing on the dirty state pushes a checkbox click to the row at once, instead of waiting
-    ''' until the cell loses focus.
+    ''' until the cell loses focus. Mono's checkbox cell never makes the cell dirty, so there the
+    ''' content click commits it.
     ''' </summary>
     Private Sub dgvMain_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvMain.CurrentCellDirtyStateChanged
         If (Me.dgvMain.IsCurrentCellDirty) Then
             Me.dgvMain.CommitEdit(DataGridViewDataErrorContexts.Commit)
         End If
+    End Sub
+    Private Sub dgvMain_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMain.CellContentClick
+        Me.dgvMain.CommitEdit(DataGridViewDataErrorContexts.Commit)
     End Sub
     Private Sub dgvMain_CellValueNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs) Handles dgvMain.CellValueNeeded
         If (Me.m_dataTable Is Nothing) Then Return

@@ -51,6 +51,22 @@ Public Class ColorMaskTests
     End Sub
 
     <Fact>
+    Public Sub ColorExtractWindowEnablesARowAtOneClick()
+        SetDatum(COLOR_UNIT, "enable1", 0)
+        Dim written As Double = Double.NaN
+        EditUnit(COLOR_UNIT, DialogResult.OK, Sub(d)
+                                                      Dim grid As DataGridView = DirectCast(Named(ShowToolWindow(d), "dgvExtractMulti"), DataGridView)
+                                                      Dim box As Drawing.Rectangle = grid.GetCellDisplayRectangle(grid.Columns("colEnable").Index, 1, False)
+                                                      For Each name As String In New String() {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+                                                          GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)})
+                                                      Next
+                                                      written = Datum(COLOR_UNIT, "enable1")
+                                                  End Sub)
+        Assert.Equal(1, written)
+        Assert.Equal(1, Datum(COLOR_UNIT, "enable0"))
+    End Sub
+
+    <Fact>
     Public Sub MaskEditorWindowMakesAMask()
         Dim seeds As Integer = -1
         EditUnit(MASK_UNIT, DialogResult.OK, Sub(d)
