@@ -36,7 +36,10 @@ Namespace WndProcHooker
                     Return
                 End If
             End If
-            MyBase.WndProc(m)
+            ' Mono hands a message to every NativeWindow of the handle in turn, the control's own
+            ' first: here the default handling would run twice, and WM_NCCALCSIZE would take the
+            ' border off the client area again.
+            If Type.GetType("Mono.Runtime") Is Nothing Then MyBase.WndProc(m)
         End Sub
     End Class
 End Namespace

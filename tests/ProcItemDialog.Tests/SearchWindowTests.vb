@@ -109,4 +109,19 @@ Public Class SearchWindowTests
         Assert.Equal("55", values(0))
     End Sub
 
+    ''' <summary>A tool window shown again in one dialog keeps its client size (its buttons stay in view).</summary>
+    <Fact>
+    Public Sub ToolWindowShownAgainKeepsItsSize()
+        Dim sizes As New List(Of Drawing.Size)
+        Edit(UNIT, DialogResult.Cancel, Sub(f)
+                                            For i As Integer = 1 To 2
+                                                Dim window As Control = OpenWindow("Reference point")
+                                                Application.DoEvents()
+                                                sizes.Add(window.FindForm().ClientSize)
+                                                CType(window, ProcItemDialog.ToolWindow).FormClose()
+                                            Next
+                                        End Sub)
+        Assert.Equal(sizes(0), sizes(1))
+    End Sub
+
 End Class
