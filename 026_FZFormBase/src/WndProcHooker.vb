@@ -2,7 +2,7 @@ Namespace WndProcHooker
     ''' <summary>
     ''' Lets a form see one window message before its own WndProc: HookWndProc attaches a
     ''' NativeWindow to the control's handle and calls the callback for that message; when the
-    ''' callback sets handled, the message goes no further.
+    ''' callback sets handled, the message goes no further (under Mono the control has had it already).
     ''' </summary>
     Public Class WndProcHooker
         Inherits NativeWindow
@@ -11,6 +11,7 @@ Namespace WndProcHooker
 
         Private ReadOnly callbacks As New Dictionary(Of Integer, WndProcCallback)
         Private Shared ReadOnly hooks As New Dictionary(Of Control, WndProcHooker)
+        Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
 
         Public Shared Sub HookWndProc(ByVal ctl As Control, ByVal callback As WndProcCallback, ByVal msg As Integer)
             Dim hooker As WndProcHooker = Nothing
@@ -39,7 +40,7 @@ Namespace WndProcHooker
             ' Mono hands a message to every NativeWindow of the handle in turn, the control's own
             ' first: here the default handling would run twice, and WM_NCCALCSIZE would take the
             ' border off the client area again.
-            If Type.GetType("Mono.Runtime") Is Nothing Then MyBase.WndProc(m)
+            If Not OnMono Then MyBase.WndProc(m)
         End Sub
     End Class
 End Namespace
