@@ -41,6 +41,12 @@ internal class TouchDeviceClass : IDisposable
         // DeviceInstancePath must be zero-terminated; it is read as system ANSI text.
         var s = new string(DeviceInstancePath);
 
+        // Without the library, -1 is the failure value.
+        if (type == null)
+        {
+            return -1;
+        }
+
         var m = type.GetMethod("GetComPortNo");
         ParamArray = new object[1];
         ParamArray[0] = s;
