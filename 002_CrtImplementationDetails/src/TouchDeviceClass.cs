@@ -48,8 +48,12 @@ internal class TouchDeviceClass: IDisposable
 		MethodInfo method;
 		string str;
 		str = new string(DeviceInstancePath);
-		// Unlike GetPortName, this does not check the type for null first, so it throws when the
+		// Like GetPortName, this checks the type for null first and returns -1 when the
 		// component is not loaded.
+		if (this.type == (Type)null)
+		{
+			return -1;
+		}
 		method = this.type.GetMethod("GetComPortNo");
 		arguments = new object[1];
 		arguments[0] = (object)str;
