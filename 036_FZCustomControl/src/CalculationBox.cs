@@ -138,7 +138,7 @@ namespace FZ_CustomControl
         /// <summary>
         /// 计算串、最大数据长度
         /// </summary>
-        static int max_length = 256;	
+        int max_length = 256;	
 
         private void textCalculate_TextChanged(object sender, System.EventArgs e)
         {
