@@ -538,7 +538,8 @@ namespace FZ_CustomControl
 				this.SelectedIndex	= (int)nListIndex;
 
 				//スクロール位置変更
-				listCalcucate.EnsureVisible( nListIndex );
+				if( nListIndex < listCalcucate.Items.Count )
+					listCalcucate.EnsureVisible( nListIndex );
 				listCalcucate.EndUpdate();
 
 			}
@@ -564,8 +565,11 @@ namespace FZ_CustomControl
 				{
 					int		index	= (int)SelectedIndex;
 					//選択表示を元に戻す
-					listCalcucate.Items[BeforeSelection].ForeColor	= System.Drawing.Color.Black;
-					listCalcucate.Items[BeforeSelection].BackColor	= System.Drawing.Color.White;
+					if( BeforeSelection < listCalcucate.Items.Count )
+					{
+						listCalcucate.Items[BeforeSelection].ForeColor	= System.Drawing.Color.Black;
+						listCalcucate.Items[BeforeSelection].BackColor	= System.Drawing.Color.White;
+					}
 					//選択状態時の表示を変更
 					listCalcucate.Items[index].ForeColor			= System.Drawing.Color.White;
 					listCalcucate.Items[index].BackColor			= System.Drawing.Color.DarkBlue;
@@ -745,9 +749,10 @@ namespace FZ_CustomControl
 		/////////////////////////////////////////////////////////////////////////////
 		private void limitBox1_ValueChanged(object sender, System.EventArgs e)
 		{
-			// This handler has no try/catch, unlike the other edit handlers, so an empty entry
-			// list throws out of it.
+			// This handler has no try/catch, unlike the other edit handlers, so it returns early
+			// when the entry list is empty.
 			if(StopChangeEvent) return;
+			if( expdata_array.Count == 0 ) return;
 
 			//表示反映
 			ExpData			item		= (ExpData)expdata_array[ SelectedIndex ];
