@@ -1113,8 +1113,8 @@ namespace FZ_CustomControl {
 			bool editable = true;
 			editable &= FZInterface.IsEditableParameter(parent, this.DataType, this.limH_Upp.DataIdent);
 			editable &= FZInterface.IsEditableParameter(parent, this.DataType, this.limH_Low.DataIdent);
-			editable &= FZInterface.IsEditableParameter(parent, this.DataType, this.limS.DataIdent);
-			editable &= FZInterface.IsEditableParameter(parent, this.DataType, this.limV.DataIdent);
+			editable &= FZInterface.IsEditableParameter(parent, this.DataType, this.limS.DataIdentLow) && FZInterface.IsEditableParameter(parent, this.DataType, this.limS.DataIdentUpp);
+			editable &= FZInterface.IsEditableParameter(parent, this.DataType, this.limV.DataIdentLow) && FZInterface.IsEditableParameter(parent, this.DataType, this.limV.DataIdentUpp);
 
 			return editable;
 		}
@@ -1128,7 +1128,7 @@ namespace FZ_CustomControl {
 			if (!IsEditableParam()) {
 				return;
 			}
-			if (Visible) {
+			if (Visible && !busy) {
 				start = ImageWindow.GetLawPoint(me.X, me.Y);
 				end = ImageWindow.GetLawPoint(me.X, me.Y);
 				dragFlag = true;
@@ -1168,6 +1168,8 @@ namespace FZ_CustomControl {
 					// Negative image coordinates are clamped to 0 before the corners are ordered.
 					end.X = Math.Max(end.X, 0);
 					end.Y = Math.Max(end.Y, 0);
+					start.X = Math.Max(start.X, 0);
+					start.Y = Math.Max(start.Y, 0);
 					int c;
 					if (start.X > end.X) {
 						c = end.X;
@@ -1208,10 +1210,10 @@ namespace FZ_CustomControl {
 				}
 
 				GC.Collect();
+				// busy is reset only when this drag's pass ends, so a press or release on the
+				// image while it runs leaves the sampling area alone.
+				busy = false;
 			}
-			// busy is reset here even on the early return above, so it only guards against
-			// re-entry while the try block is running.
-			busy = false;
 
 		}
 
