@@ -380,6 +380,8 @@ namespace FZ_CustomControl {
 						gxOff = Graphics.FromImage(bmpOffscreen);
 					}
 				}else{
+					if(gxOff != null)
+						gxOff.Dispose();
 					gxOff = CreateGraphics();
 				}
 				base.OnPaint(e);
