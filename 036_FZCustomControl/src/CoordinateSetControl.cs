@@ -189,11 +189,15 @@ namespace FZ_CustomControl
 			get { return scroll_mode + calib_mode * 2; }
 			set
 			{
-				// Values outside 0..3 are ignored. Only the fields change here; the radio buttons
-				// keep their state.
+				// Values outside 0..3 are ignored. The radio buttons are updated to match the
+				// fields.
 				if (value < 0 || value > 3) return;
 				scroll_mode = value % 2;
 				calib_mode = value / 2;
+				if (scroll_mode == 1) rdoScroll1.Checked = true;
+				else rdoScroll0.Checked = true;
+				if (calib_mode == 1) rdoCalib1.Checked = true;
+				else rdoCalib0.Checked = true;
 			}
 		}
 
