@@ -291,11 +291,17 @@ namespace FZ_CustomControl
 
 		// 編集可能なアイテムのリストをprocItemのプロパティから取得 (#1950)
 		private static List<string> editableList = new List<string>();
+		private static ProcItemForm.ProcItemForm editableListOwner = null;
 		public static List<string> GetEditableList(ProcItemForm.ProcItemForm procItem)
 		{
-			// The list is filled only once per process, from the first procItem passed in. An
-			// empty result (missing property or empty value) leaves it empty, so it is read again
-			// on the next call.
+			// The list is filled once for the procItem passed in, and read again when a different
+			// procItem is passed. An empty result (missing property or empty value) leaves it
+			// empty, so it is read again on the next call.
+			if (!object.ReferenceEquals(editableListOwner, procItem))
+			{
+				editableList = new List<string>();
+				editableListOwner = procItem;
+			}
 			if (editableList.Count == 0)
 			{
 				string data = "";
