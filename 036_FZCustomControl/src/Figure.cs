@@ -208,6 +208,10 @@ namespace FZ_CustomControl
 
             F.type = this.type;
             F.mode = this.mode;
+            F.Color = this.Color;
+            F.Width = this.Width;
+            F.PaintFill = this.PaintFill;
+            F.LineStyle = this.LineStyle;
             F.Box = this.Box;
             F.Line = this.Line;
             F.LineW = this.LineW;
@@ -227,7 +231,7 @@ namespace FZ_CustomControl
             F.Arc = this.Arc;
             F.ArcW = this.ArcW;
             // The ArcW handle points are rebuilt from the copied fields instead of being copied.
-            // Color, Width and Selected are not copied.
+            // Selected is not copied.
             F.RefreshArcMidHandle();
             return F;
         }
