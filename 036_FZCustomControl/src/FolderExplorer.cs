@@ -461,6 +461,7 @@ namespace FZ_CustomControl
             {
             } finally
             {
+                stopevent = false;
                 treeFolder.EndUpdate();
             }
             if (treeFolder.SelectedNode != null)
