@@ -153,7 +153,7 @@ namespace FZ_CustomControl
 				// after assigning a new one.
 				if ( imageEnabledOFF != null  )
 				{
-					ImageEnabledOFF.Dispose();
+					imageEnabledOFF.Dispose();
 					GC.Collect();
 				}
 
@@ -667,10 +667,10 @@ namespace FZ_CustomControl
 					//  2.0 だと改行してしまうケースあり
 					sz.Width -= 3.5F;
 
-					// Characters per line estimate: Width times the text length over the measured
+					// Characters per line estimate: text area width times the text length over the measured
 					// width, at least 1. Example: 80 px wide, 10 chars measuring 160 px gives 5
 					// chars per line, so 2 lines.
-					int iLineChar = Math.Max( 1, (int)Math.Floor( Width * Text.Length / sz.Width ) );
+					int iLineChar = Math.Max( 1, (int)Math.Floor( rt.Width * Text.Length / sz.Width ) );
 					// Line count rounds up, so a remainder of characters still gets its own last
 					// line.
 					int line = (int)Math.Ceiling( Text.Length * 1.0 / iLineChar );
