@@ -364,6 +364,7 @@ namespace FZ_CustomControl
 			// returns before the selection changes.
 			int index = Math.Max(0, vScroll.Value) + e.Y / ItemHeight;
 
+			this.prevSelection = this.selectedIndex;
 			if (index >= BaseItems.Count)
 				return;
 
@@ -392,12 +393,13 @@ namespace FZ_CustomControl
 		{
 			base.OnMouseUp(e);
 
-			// prevSelection is set only by ChangeSelection, so this compares the selection before
-			// and after the most recent mouse-down.
+			// prevSelection is synced at mouse-down, key-down and mouse-up, so this compares the
+			// selection before and after the most recent mouse-down.
 			if(this.prevSelection != this.selectedIndex)
 			{
 				this.OnSelectedIndexChanged(EventArgs.Empty);
 			}
+			this.prevSelection = this.selectedIndex;
 			if(!this.Focused)
 				this.Focus();
 		}
@@ -463,6 +465,7 @@ namespace FZ_CustomControl
 					break;
 				
 			}
+			this.prevSelection = this.selectedIndex;
 			base.OnKeyDown (e);
 		}
 		/// <summary>
@@ -490,6 +493,8 @@ namespace FZ_CustomControl
 		/// </summary>
 		private void EnsureVisible(int index) 
 		{
+			if (index < 0)
+				return;
 			if (index < vScroll.Value) 
 			{
 				vScroll.Value = index;
