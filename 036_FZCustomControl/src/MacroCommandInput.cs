@@ -290,13 +290,12 @@ namespace FZ_CustomControl
         {
             if(!SharedClass.verifyMouseButtons(e, MouseButtons.Left)) return;
 
-            // The check uses the field min_length, which stays 0 and is not tied to the MinLength
-            // property, so as written it never rejects text. The error message still reports
-            // min_length and MaxLength as the allowed range.
-            if (TextString.Length < min_length)
+            // The check uses the MinLength property, so text shorter than it is rejected. The
+            // error message reports MinLength and MaxLength as the allowed range.
+            if (TextString.Length < MinLength)
             {
                 // Text length error
-                string str_msg = string.Format(ControlBase.GetControlText("FILEEX_FILELENERR"), min_length, MaxLength);
+                string str_msg = string.Format(ControlBase.GetControlText("FILEEX_FILELENERR"), MinLength, MaxLength);
                 MessageDialog.Show(str_msg, ControlBase.GetControlText("MBOX_ERROR"));
 
                 return;
