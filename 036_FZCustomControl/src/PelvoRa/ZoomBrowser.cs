@@ -316,7 +316,7 @@ namespace FZ_CustomControl
             // Compares at three decimal places of percent: numZoom is scaled by 1000 and the
             // fraction magnification by 100000, with rounding on the window side only. The box is
             // rewritten without touching the raw value so wheel precision survives.
-            if ((int)(numZoom.Value * 1000.0) != (int)(imgMainWindowS.GetMagnification() * 100000.0 + 0.5))
+            if ((int)(numZoom.Value * 1000.0) != (int)(imgMainWindowS.GetMagnification * 100000.0 + 0.5))
             {
                 SetValueNumZoom(false);
             }
