@@ -163,6 +163,7 @@ namespace FZ_CustomControl
                 propertyLock = true;
 
                 int intTemp = -1;
+                this.menuDataIdent.DataIdent = dataIdent;
                 try
                 {
                     // The stored value is read with -1 as the default, and this button becomes
