@@ -137,7 +137,11 @@ namespace FZ_CustomControl
                     }
                 }
 
-                // Folder-first is part of iRtn, so the descending sign flips it too.
+                // Folder-first keeps its sign; only the column order follows the direction.
+                if (iFolderA != iFolderB)
+                {
+                    return iRtn;
+                }
                 return iRtn * (ascending ? 1 : -1);
             }
         }
