@@ -24,6 +24,8 @@ namespace FZ_CustomControl
 
 		private bool	_refreshenabled				= true;
 
+		private bool	refreshing					= false;
+
 		private bool	support_nothing				= false;
 		private string	str_nothing					= "";
 		private string	str_def_nothing				= "";
@@ -368,11 +370,13 @@ namespace FZ_CustomControl
 
             // The list is cleared before the native read, so when Ex0 fails the control is left
             // empty with nothing selected.
+            refreshing = true;
             this.cmbUnit.Items.Clear();
             if (SupportNothing)
             {
                 cmbUnit.Items.Add(NothingString);
             }
+            refreshing = false;
 
             int res;
             int cme;
@@ -494,6 +498,7 @@ namespace FZ_CustomControl
             // failure skips it.
             GetUnitTitleAndItemIdentEx2(buffwk);
 
+			refreshing = true;
 			try
 			{
 				// The first entry is selected, which is the "none" entry when SupportNothing is
@@ -501,6 +506,7 @@ namespace FZ_CustomControl
 				cmbUnit.SelectedIndex			= 0;
 			}
 			catch{}
+			refreshing = false;
 		}
 
 		protected override void OnPaint( PaintEventArgs e )
@@ -651,6 +657,7 @@ namespace FZ_CustomControl
 		private void cmbUnit_SelectedIndexChanged(object sender, System.EventArgs e)
 		{
 			if( StopChangeEvent ) return;
+			if( refreshing ) return;
 
 			int					res;
 
