@@ -666,7 +666,11 @@ namespace FZ_CustomControl
 			/// <param name="value"></param>
 			public void Insert(int index, UnitListItem value) 
 			{
-				// Unlike Add, Insert does not fill in fonts, colors or Parent.
+				// Unlike Add, Insert does not fill in colors or Parent.
+				if(value.Font == null)
+					value.Font = parent.Font;
+				if(value.SubtextFont == null)
+					value.SubtextFont = parent.Font;
 				value.imageList = parent.imageList;
 				List.Insert(index, value);
 				
