@@ -190,7 +190,7 @@ namespace FZ_CustomControl
             get { return dataIdent; }
             // The stored value is read only at run time. The flag is raised during the read so
             // that setting Checked from the read does not write the value back. Read errors are
-            // swallowed, and then the menu item keeps its previous DataIdent.
+            // swallowed; the menu item has the new DataIdent before the read.
             set
             {
                 dataIdent = value;
@@ -199,11 +199,10 @@ namespace FZ_CustomControl
 
                 bool bPreValue = StopValueChangeEvent;
                 StopValueChangeEvent = true;
+                menuDataIdent.DataIdent = dataIdent;
                 try
                 {
                     GetDataProc();
-
-                    menuDataIdent.DataIdent = dataIdent;
                 }
                 catch
                 {
