@@ -49,14 +49,19 @@ Public Class DialogTests
                 fe.FilterIndex = 0
                 fe.ModeOpen = True
                 Dim names As String() = Nothing
+                Dim descending As String() = Nothing
                 OnDialog(Of FileExplorer)(Sub(d)
                                               Dim list As ListView = Find(Of ListView)(d, "listFile")
                                               names = list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+                                              GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, New Object() {New ColumnClickEventArgs(0)})
+                                              descending = list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
                                               list.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "b.csv").Selected = True
                                               Click(Find(Of ImageButton)(d, "btnOK"))
                                           End Sub)
                 Assert.Equal(DialogResult.OK, fe.ShowDialog())
                 Assert.Equal(New String() {"sub", "a.txt", "b.csv"}, names)
+                ' a click on the name header sorts it descending, the folder still first
+                Assert.Equal(New String() {"sub", "b.csv", "a.txt"}, descending)
                 Assert.Equal("b.csv", fe.SelectedFile)
                 Assert.EndsWith("data", fe.SelectedFolder)
             End Using
