@@ -224,7 +224,7 @@ namespace FZ_CustomControl
 		}
 
 
-		// 値設定(戻り値あり #1946)
+		// 値設定(戻り値あり)
 		public static int TrySetData(FZ_FormBase.FZ_FormBase parentForm, DATATYPE dataType, int unitNo, string dataIdent, int data)
 		{
 			return TrySetData(parentForm, dataType, unitNo, dataIdent, (double)data);
@@ -289,7 +289,7 @@ namespace FZ_CustomControl
 			return -1;
 		}
 
-		// 編集可能なアイテムのリストをprocItemのプロパティから取得 (#1950)
+		// 編集可能なアイテムのリストをprocItemのプロパティから取得
 		private static List<string> editableList = new List<string>();
 		private static ProcItemForm.ProcItemForm editableListOwner = null;
 		public static List<string> GetEditableList(ProcItemForm.ProcItemForm procItem)
@@ -331,7 +331,7 @@ namespace FZ_CustomControl
 			return true;
 		}
 
-		// 編集可能なパラメタの存在をチェック (#1950)
+		// 編集可能なパラメタの存在をチェック
 		public static bool IsEditableParameter(
 			FZ_FormBase.FZ_FormBase	parentForm,
 			DATATYPE				dataType,
@@ -411,7 +411,7 @@ namespace FZ_CustomControl
 		}
 		// ]]]
 
-		// 入力可能変数かどうかを判定 (#1165)
+		// 入力可能変数かどうかを判定
 		public static bool IsVariableAssigned(
 			FZ_FormBase.FZ_FormBase	parentForm,		// FormName
 			DATATYPE				dataType,		// FormKind
@@ -431,7 +431,7 @@ namespace FZ_CustomControl
 			{
 				case DATATYPE.UnitData:
 				case DATATYPE.UnitData_unset:
-					string inputAssignment = "";    // プロパティ名 "inputAssignment" の値 "pv:proc.PV;..." を取り出す (#1165)
+					string inputAssignment = "";    // プロパティ名 "inputAssignment" の値 "pv:proc.PV;..." を取り出す
 					// With no inputAssignment property nothing is linked, so the variable is not
 					// input-capable.
 					if (src.GetUnitData("inputAssignment", ref inputAssignment) != 0) return false; // "inputAssignment"がない ==> 連動しているものがない ==> 入力不可
