@@ -297,13 +297,13 @@ namespace FZ_CustomControl
 
         private void btnNewFolder_Click(object sender, System.EventArgs e)
         {
-            string aa;
+            string folderPath;
             if (!SharedClass.verifyMouseButtons(e, MouseButtons.Left))
                 return;
             // Assumes a node is selected; btnNewFolder is enabled only after AfterSelect found
             // one.
-            aa = FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder);
-            FileControl.CreateNewDirectory(aa);
+            folderPath = FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder);
+            FileControl.CreateNewDirectory(folderPath);
             // RefreshNode rebuilds the children of the selected node so the new folder shows up;
             // Expand then opens that node.
             RefreshNode();
@@ -380,36 +380,36 @@ namespace FZ_CustomControl
             if (!SharedClass.verifyMouseButtons(e, MouseButtons.Left))
                 return;
 
-            string aa;
+            string folderPath;
 
-            Keyboard base8;
-            base8 = new Keyboard();
+            Keyboard keyboard;
+            keyboard = new Keyboard();
             // New names are limited to 1 to 128 characters and checked as file names on a single
             // line.
-            base8.MaxLength = 128;
-            base8.MinLength = 1;
-            base8.ForFileName = true;
-            base8.MultiLine = false;
+            keyboard.MaxLength = 128;
+            keyboard.MinLength = 1;
+            keyboard.ForFileName = true;
+            keyboard.MultiLine = false;
 
             System.IntPtr tmeText;
             tmeText = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
-            base8.Text = FZ_FormBase.FZ_FormBase.GetText(tmeText, "FLDEX_RENAME");
+            keyboard.Text = FZ_FormBase.FZ_FormBase.GetText(tmeText, "FLDEX_RENAME");
             FZ_FormBase.FZ_FormBase.CloseTextData(tmeText);
 
-            base8.TextString = treeFolder.SelectedNode.Text;
+            keyboard.TextString = treeFolder.SelectedNode.Text;
 
-            DialogResult mover;
+            DialogResult result;
 
             // The owner's TopMost value is read first and written back after Owner is set, so
             // showing the keyboard does not change it.
             bool IsOwnerTopMost = Owner != null && Owner.TopMost;
-            base8.Owner = this;
+            keyboard.Owner = this;
             if (Owner != null) Owner.TopMost = IsOwnerTopMost;
-            mover = ControlBase._ShowDialog(base8, this, IsOwnerTopMost);
-            if (mover == DialogResult.OK)
+            result = ControlBase._ShowDialog(keyboard, this, IsOwnerTopMost);
+            if (result == DialogResult.OK)
             {
-                aa = FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder);
-                if (FileControl.ChangeDirectoryName(aa, base8.TextString) == false)
+                folderPath = FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder);
+                if (FileControl.ChangeDirectoryName(folderPath, keyboard.TextString) == false)
                 {
                     // フォルダー名の変更に失敗しました
                     MessageDialog.Show(ControlBase.GetControlText("FLDEX_RENAMEERR"), ControlBase.GetControlText("MBOX_ERROR"));
@@ -419,8 +419,8 @@ namespace FZ_CustomControl
                     // The new Tag is built from selectedFolder, so that field has to still hold
                     // the path of the renamed node at this point. Path2Path gives the base for
                     // that path, which is then joined to the new name.
-                    treeFolder.SelectedNode.Tag = FileControl.Path2Path(selectedFolder) + @"\" + base8.TextString;
-                    treeFolder.SelectedNode.Text = base8.TextString;
+                    treeFolder.SelectedNode.Tag = FileControl.Path2Path(selectedFolder) + @"\" + keyboard.TextString;
+                    treeFolder.SelectedNode.Text = keyboard.TextString;
                     // Both paths are rebuilt from the renamed node so that OK returns the new
                     // name.
                     selectedFolder = FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder);
@@ -428,7 +428,7 @@ namespace FZ_CustomControl
                 }
             }
             // The keyboard form is disposed whatever the dialog result was.
-            base8.Dispose();
+            keyboard.Dispose();
         }
 
         private void RefreshNode()
@@ -517,19 +517,19 @@ namespace FZ_CustomControl
                 }
 
                 // インストールで指定されている
-                List<KeyValuePair<string, string>> LLL;
-                LLL = FileControl.GetSectionData("QuickAccess");
-                foreach (KeyValuePair<string, string> item in LLL)
+                List<KeyValuePair<string, string>> quickAccessItems;
+                quickAccessItems = FileControl.GetSectionData("QuickAccess");
+                foreach (KeyValuePair<string, string> item in quickAccessItems)
                 {
-                    string[] vvv;
+                    string[] fields;
                     string languageString;
-                    vvv = item.Value.Split(',');
+                    fields = item.Value.Split(',');
                     // Each QuickAccess value is split at commas. Only a non-empty first field is
                     // accepted, and the remaining fields are joined back into the language string;
                     // for "x,a,b" that string is "a,b".
-                    if (!string.IsNullOrEmpty(vvv[0]))
+                    if (!string.IsNullOrEmpty(fields[0]))
                     {
-                        languageString = string.Join(",", vvv, 1, vvv.Length - 1);
+                        languageString = string.Join(",", fields, 1, fields.Length - 1);
 
                         titleN = string.Format("{0}({1})", FZ_FormBase.FZ_FormBase.GetLanguageString(languageString), item.Key);
                         TreeNode itemN = FileExplorer.MakeExFolderNode(titleN, string.Format("<{0}>", item.Key));
@@ -547,90 +547,90 @@ namespace FZ_CustomControl
                 }
             }
 
-            foreach (string aa in filelist)
+            foreach (string fileInfo in filelist)
             {
-                string bb = "";
-                int cc = 0;
-                string dd = "";
-                FileControl.SplitFileInfo(aa, ref bb, ref cc, ref dd);
+                string name = "";
+                int size = 0;
+                string date = "";
+                FileControl.SplitFileInfo(fileInfo, ref name, ref size, ref date);
 
-                string aaa = FileControl.AddYenMark(rootFolder) + bb;
+                string folderPath = FileControl.AddYenMark(rootFolder) + name;
 
                 if (supportfolders != null)
                 {
                     for (int i = 0; i < supportfolders.Length; i++)
                     {
-                        if (FileExplorer.isContain(bb, supportfolders[i]))
+                        if (FileExplorer.isContain(name, supportfolders[i]))
                         {
-                            TreeNode aaaa = FileExplorer.MakeFolderNode(aaa);
-                            if ((aaaa != null) && (FileControl.isExistNode(treeFolder.Nodes, aaaa.Text) == false))
+                            TreeNode folderNode = FileExplorer.MakeFolderNode(folderPath);
+                            if ((folderNode != null) && (FileControl.isExistNode(treeFolder.Nodes, folderNode.Text) == false))
                             {
                                 // RAMDisk and USBDisk get the tags "<RAMDisk>" and "<USBDisk>"
                                 // instead of their paths.
-                                if (bb == "RAMDisk" || bb == "USBDisk")
+                                if (name == "RAMDisk" || name == "USBDisk")
                                 {
-                                    aaaa.Tag = string.Format("<{0}>", bb);
+                                    folderNode.Tag = string.Format("<{0}>", name);
                                 }
-                                treeFolder.Nodes.Add(aaaa);
+                                treeFolder.Nodes.Add(folderNode);
                             }
                         }
                     }
                 }
-                if ((IsImageFolder) && (FileExplorer.isContain(bb, "image")))
+                if ((IsImageFolder) && (FileExplorer.isContain(name, "image")))
                 {
-                    TreeNode aaaa = FileExplorer.MakeFolderNode(aaa);
-                    if ((aaaa != null) && (FileControl.isExistNode(treeFolder.Nodes, aaaa.Text) == false))
+                    TreeNode folderNode = FileExplorer.MakeFolderNode(folderPath);
+                    if ((folderNode != null) && (FileControl.isExistNode(treeFolder.Nodes, folderNode.Text) == false))
                     {
-                        treeFolder.Nodes.Add(aaaa);
+                        treeFolder.Nodes.Add(folderNode);
                     }
                 }
-                if ((IsMemFolder) && (FileExplorer.isContain(bb, "_mem")))
+                if ((IsMemFolder) && (FileExplorer.isContain(name, "_mem")))
                 {
-                    TreeNode aaaa = FileExplorer.MakeFolderNode(aaa);
-                    if ((aaaa != null) && (FileControl.isExistNode(treeFolder.Nodes, aaaa.Text) == false))
+                    TreeNode folderNode = FileExplorer.MakeFolderNode(folderPath);
+                    if ((folderNode != null) && (FileControl.isExistNode(treeFolder.Nodes, folderNode.Text) == false))
                     {
-                        treeFolder.Nodes.Add(aaaa);
+                        treeFolder.Nodes.Add(folderNode);
                     }
                 }
-                if ((isUSBMemory) && (FileExplorer.isContain(bb, "USBDisk")))
+                if ((isUSBMemory) && (FileExplorer.isContain(name, "USBDisk")))
                 {
-                    TreeNode aaaa = FileExplorer.MakeFolderNode(aaa);
-                    if ((aaaa != null) && (FileControl.isExistNode(treeFolder.Nodes, aaaa.Text) == false))
+                    TreeNode folderNode = FileExplorer.MakeFolderNode(folderPath);
+                    if ((folderNode != null) && (FileControl.isExistNode(treeFolder.Nodes, folderNode.Text) == false))
                     {
-                        if (bb == "USBDisk")
+                        if (name == "USBDisk")
                         {
-                            aaaa.Tag = string.Format("<{0}>", bb);
+                            folderNode.Tag = string.Format("<{0}>", name);
                         }
-                        treeFolder.Nodes.Add(aaaa);
+                        treeFolder.Nodes.Add(folderNode);
                     }
                 }
-                if ((isLocalPC) && (FileExplorer.isContain(bb, "localpc")))
+                if ((isLocalPC) && (FileExplorer.isContain(name, "localpc")))
                 {
-                    TreeNode aaaa = FileExplorer.MakeFolderNode(aaa);
-                    if ((aaaa != null) && (FileControl.isExistNode(treeFolder.Nodes, aaaa.Text) == false))
+                    TreeNode folderNode = FileExplorer.MakeFolderNode(folderPath);
+                    if ((folderNode != null) && (FileControl.isExistNode(treeFolder.Nodes, folderNode.Text) == false))
                     {
-                        treeFolder.Nodes.Add(aaaa);
+                        treeFolder.Nodes.Add(folderNode);
                     }
                 }
 
-                if (networkDone && bb == "Network")
+                if (networkDone && name == "Network")
                 {
-                    TreeNode aaaa = FileExplorer.MakeFolderNode(aaa);
+                    TreeNode folderNode = FileExplorer.MakeFolderNode(folderPath);
                     // The Network node is added only if it has children; networkDone is cleared in
                     // any case, so only the first "Network" entry is considered.
-                    if ((aaaa != null) && (aaaa.Nodes.Count > 0) && (FileControl.isExistNode(treeFolder.Nodes, aaaa.Text) == false))
+                    if ((folderNode != null) && (folderNode.Nodes.Count > 0) && (FileControl.isExistNode(treeFolder.Nodes, folderNode.Text) == false))
                     {
-                        treeFolder.Nodes.Add(aaaa);
+                        treeFolder.Nodes.Add(folderNode);
                     }
                     networkDone = false;
                 }
 
-                if (FileExplorer.isContain(bb, "SDDisk"))
+                if (FileExplorer.isContain(name, "SDDisk"))
                 {
-                    TreeNode aaaa = FileExplorer.MakeFolderNode(aaa);
-                    if ((aaaa != null) && (FileControl.isExistNode(treeFolder.Nodes, aaaa.Text) == false))
+                    TreeNode folderNode = FileExplorer.MakeFolderNode(folderPath);
+                    if ((folderNode != null) && (FileControl.isExistNode(treeFolder.Nodes, folderNode.Text) == false))
                     {
-                        treeFolder.Nodes.Add(aaaa);
+                        treeFolder.Nodes.Add(folderNode);
                     }
                 }
             }
@@ -647,17 +647,17 @@ namespace FZ_CustomControl
                     onChar = 'D';
                 }
 
-                foreach (string aa in drivelist)
+                foreach (string drive in drivelist)
                 {
-                    string bb;
+                    string drivePath;
                     // ローカルドライブ
-                    bb = aa + ":\\";
-                    if (bb[0] >= onChar)
+                    drivePath = drive + ":\\";
+                    if (drivePath[0] >= onChar)
                     {
                         TreeNode driveNode;
                         TreeNode dummyNode;
-                        driveNode = new TreeNode(bb);
-                        driveNode.Tag = bb;
+                        driveNode = new TreeNode(drivePath);
+                        driveNode.Tag = drivePath;
 
                         // A placeholder child with the tag "dummy" gives the drive node an expand
                         // glyph; its real subfolders are loaded by BeforeExpand.
