@@ -1125,8 +1125,8 @@ namespace FZ_CustomControl
                 {
                     if (!FileControl.isExistNode(treeFolder.Nodes, quick.Text))
                     {
-                        quick.ImageIndex = 4;
-                        quick.SelectedImageIndex = 5;
+                        quick.ImageIndex = FolderIconImage.LNKFLD_CLOSE;
+                        quick.SelectedImageIndex = FolderIconImage.LNKFLD_OPEN;
                         treeFolder.Nodes.Add(quick);
                     }
                 }
@@ -1154,8 +1154,8 @@ namespace FZ_CustomControl
                         if (!FileControl.isExistNode(quick.Nodes, child_quick.Text))
                         {
                             _GetFolder(ref child_quick, true);
-                            child_quick.ImageIndex = 4;
-                            child_quick.SelectedImageIndex = 5;
+                            child_quick.ImageIndex = FolderIconImage.LNKFLD_CLOSE;
+                            child_quick.SelectedImageIndex = FolderIconImage.LNKFLD_OPEN;
                             quick.Nodes.Add(child_quick);
                         }
                     }
@@ -1174,8 +1174,8 @@ namespace FZ_CustomControl
                     {
                         if (!FileControl.isExistNode(treeFolder.Nodes, logging.Text))
                         {
-                            logging.ImageIndex = 2;
-                            logging.SelectedImageIndex = 3;
+                            logging.ImageIndex = FolderIconImage.IMGFLD_CLOSE;
+                            logging.SelectedImageIndex = FolderIconImage.IMGFLD_OPEN;
                             treeFolder.Nodes.Add(logging);
                         }
                     }
@@ -1187,8 +1187,8 @@ namespace FZ_CustomControl
                     {
                         if (!FileControl.isExistNode(treeFolder.Nodes, standard.Text))
                         {
-                            standard.ImageIndex = 2;
-                            standard.SelectedImageIndex = 3;
+                            standard.ImageIndex = FolderIconImage.IMGFLD_CLOSE;
+                            standard.SelectedImageIndex = FolderIconImage.IMGFLD_OPEN;
                             treeFolder.Nodes.Add(standard);
                         }
                     }
@@ -1200,8 +1200,8 @@ namespace FZ_CustomControl
                     {
                         if (!FileControl.isExistNode(treeFolder.Nodes, registered.Text))
                         {
-                            registered.ImageIndex = 2;
-                            registered.SelectedImageIndex = 3;
+                            registered.ImageIndex = FolderIconImage.IMGFLD_CLOSE;
+                            registered.SelectedImageIndex = FolderIconImage.IMGFLD_OPEN;
                             treeFolder.Nodes.Add(registered);
                         }
                     }

@@ -329,7 +329,7 @@ namespace FZ_CustomControl
                     TreeNode FolderNode = treeFolder.SelectedNode;
 
                     // ドライブなら名前の変更は禁止する
-                    if (FolderNode.ImageIndex == 4)
+                    if (FolderNode.ImageIndex == FolderIconImage.LNKFLD_CLOSE)
                     {
                         btnName.Enabled = false;
 
@@ -511,8 +511,8 @@ namespace FZ_CustomControl
                 // only once in each collection.
                 if ((rootN != null) && (FileControl.isExistNode(treeFolder.Nodes, rootN.Text) == false))
                 {
-                    rootN.ImageIndex = 4;
-                    rootN.SelectedImageIndex = 5;
+                    rootN.ImageIndex = FolderIconImage.LNKFLD_CLOSE;
+                    rootN.SelectedImageIndex = FolderIconImage.LNKFLD_OPEN;
                     treeFolder.Nodes.Add(rootN);
                 }
 
@@ -539,8 +539,8 @@ namespace FZ_CustomControl
                         if((itemN != null) && (FileControl.isExistNode(rootN.Nodes, itemN.Text) == false))
                         {
                             FileExplorer._GetFolder(ref itemN, true);
-                            itemN.ImageIndex = 4;
-                            itemN.SelectedImageIndex = 5;
+                            itemN.ImageIndex = FolderIconImage.LNKFLD_CLOSE;
+                            itemN.SelectedImageIndex = FolderIconImage.LNKFLD_OPEN;
                             rootN.Nodes.Add(itemN);
                         }
                     }
