@@ -217,9 +217,8 @@ namespace FZ_CustomControl
 
 		public static string GetText(FZ_FormBase.FZ_FormBase parentForm, string textIdent, string text)
 		{
-			FZ_FormBase.FZ_FormBase ff = parentForm;
-			if ("" != textIdent && ff != null)
-				return ff.GetText(textIdent);
+			if ("" != textIdent && parentForm != null)
+				return parentForm.GetText(textIdent);
 			return text;
 		}
 
