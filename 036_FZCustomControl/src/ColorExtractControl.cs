@@ -1462,11 +1462,11 @@ namespace FZ_CustomControl {
 			limS.RefreshWindow = RefreshWindow;
 			limV.RefreshWindow = RefreshWindow;
 
-			IntPtr scrno = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
-			lblH.Text = FZ_FormBase.FZ_FormBase.GetText(scrno, "COLEXT_H");
-			lblS.Text = FZ_FormBase.FZ_FormBase.GetText(scrno, "COLEXT_S");
-			lblV.Text = FZ_FormBase.FZ_FormBase.GetText(scrno, "COLEXT_V");
-			FZ_FormBase.FZ_FormBase.CloseTextData(scrno);
+			IntPtr textData = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
+			lblH.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "COLEXT_H");
+			lblS.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "COLEXT_S");
+			lblV.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "COLEXT_V");
+			FZ_FormBase.FZ_FormBase.CloseTextData(textData);
 
 			base.ParentForm_Load(sender, e);
 			// The picture boxes only supply layout and the pad image; drawing is done into the

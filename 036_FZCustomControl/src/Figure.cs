@@ -1051,33 +1051,33 @@ namespace FZ_CustomControl
 
         public override string ToString()
         {
-            IntPtr Ate;
+            IntPtr textData;
             string ret = "";
 
             // The localized name comes from the "FZ_CustomControl" text data. The handle opened
             // here is closed before returning.
-            Ate = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
-            // Ate is an IntPtr value, and Equals(null) is never true for it, so this branch is
+            textData = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
+            // textData is an IntPtr value, and Equals(null) is never true for it, so this branch is
             // always taken. The Japanese names below are then never reached.
-            if (!Ate.Equals(null))
+            if (!textData.Equals(null))
             {
                 switch (type)
                 {
-                    case FIG_TYPE.BOX: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_BOX"); break;
-                    case FIG_TYPE.LINE: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_LINE"); break;
-                    case FIG_TYPE.LINEW: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_LINEW"); break;
-                    case FIG_TYPE.CIRCLE: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_CIRCLE"); break;
-                    case FIG_TYPE.CIRCLEW: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_CIRCLEW"); break;
-                    case FIG_TYPE.ELLIPSE: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_ELLIPSE"); break;
-                    case FIG_TYPE.POLYGON: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_POLYGON"); break;
-                    case FIG_TYPE.CROSS: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_CROSS"); break;
-                    case FIG_TYPE.ARC: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_ARC"); break;
-                    case FIG_TYPE.ARCW: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_ARCW"); break;
-                    case FIG_TYPE.TEXT: ret = FZ_FormBase.FZ_FormBase.GetText(Ate, "FIG_TEXT"); break;
+                    case FIG_TYPE.BOX: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_BOX"); break;
+                    case FIG_TYPE.LINE: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_LINE"); break;
+                    case FIG_TYPE.LINEW: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_LINEW"); break;
+                    case FIG_TYPE.CIRCLE: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_CIRCLE"); break;
+                    case FIG_TYPE.CIRCLEW: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_CIRCLEW"); break;
+                    case FIG_TYPE.ELLIPSE: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_ELLIPSE"); break;
+                    case FIG_TYPE.POLYGON: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_POLYGON"); break;
+                    case FIG_TYPE.CROSS: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_CROSS"); break;
+                    case FIG_TYPE.ARC: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_ARC"); break;
+                    case FIG_TYPE.ARCW: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_ARCW"); break;
+                    case FIG_TYPE.TEXT: ret = FZ_FormBase.FZ_FormBase.GetText(textData, "FIG_TEXT"); break;
                     default: ret = "";
                         break;
                 }
-                FZ_FormBase.FZ_FormBase.CloseTextData(Ate);
+                FZ_FormBase.FZ_FormBase.CloseTextData(textData);
                 return ret;
             }
 

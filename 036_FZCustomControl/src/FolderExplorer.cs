@@ -180,7 +180,7 @@ namespace FZ_CustomControl
         private void FolderExplorer_Load(object sender, System.EventArgs e)
         {
 
-            System.IntPtr tmeText = System.IntPtr.Zero;
+            System.IntPtr textData = System.IntPtr.Zero;
             try
             {
                 treeFolder.Focus();
@@ -218,14 +218,14 @@ namespace FZ_CustomControl
 
                 // The text handle has to be closed once; the OutOfMemory handler closes it only
                 // while it is non-zero.
-                tmeText = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
+                textData = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
                 cmbConnectTo.Items.Clear();
-                cmbConnectTo.Items.Add(FZ_FormBase.FZ_FormBase.GetText(tmeText, "FLDEX_LOCAL"));
-                lblConnectTo.Text = FZ_FormBase.FZ_FormBase.GetText(tmeText, "FLDEX_CONNECTTO");
-                this.Text = FZ_FormBase.FZ_FormBase.GetText(tmeText, "FLDEX_TITLE");
-                btnCancel.Text = FZ_FormBase.FZ_FormBase.GetText(tmeText, "CANCEL");
-                btnOK.Text = FZ_FormBase.FZ_FormBase.GetText(tmeText, "OK");
-                FZ_FormBase.FZ_FormBase.CloseTextData(tmeText);
+                cmbConnectTo.Items.Add(FZ_FormBase.FZ_FormBase.GetText(textData, "FLDEX_LOCAL"));
+                lblConnectTo.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "FLDEX_CONNECTTO");
+                this.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "FLDEX_TITLE");
+                btnCancel.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "CANCEL");
+                btnOK.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "OK");
+                FZ_FormBase.FZ_FormBase.CloseTextData(textData);
 
                 this.FormBorderStyle = FormBorderStyle.FixedSingle;
                 // All action buttons start disabled; the direct AfterSelect call below enables
@@ -244,10 +244,10 @@ namespace FZ_CustomControl
                 {
                     // If the exception came after CloseTextData, the handle is still non-zero and
                     // gets closed a second time.
-                    if (tmeText != System.IntPtr.Zero)
+                    if (textData != System.IntPtr.Zero)
                     {
-                        FZ_FormBase.FZ_FormBase.CloseTextData(tmeText);
-                        tmeText = System.IntPtr.Zero;
+                        FZ_FormBase.FZ_FormBase.CloseTextData(textData);
+                        textData = System.IntPtr.Zero;
                     }
                     SharedClass.ExceptionOutOfMemory(ex, true);
                     this.Close();
@@ -391,10 +391,10 @@ namespace FZ_CustomControl
             keyboard.ForFileName = true;
             keyboard.MultiLine = false;
 
-            System.IntPtr tmeText;
-            tmeText = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
-            keyboard.Text = FZ_FormBase.FZ_FormBase.GetText(tmeText, "FLDEX_RENAME");
-            FZ_FormBase.FZ_FormBase.CloseTextData(tmeText);
+            System.IntPtr textData;
+            textData = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
+            keyboard.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "FLDEX_RENAME");
+            FZ_FormBase.FZ_FormBase.CloseTextData(textData);
 
             keyboard.TextString = treeFolder.SelectedNode.Text;
 
