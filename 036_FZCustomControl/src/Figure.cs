@@ -1222,14 +1222,14 @@ namespace FZ_CustomControl
             // The plain average of the two angles can point to the side of the circle the arc does
             // not cover. Example: start 170 and end -170 average to 0. That is outside the wrapped
             // range, so 180 is added to put the middle handle at 180.
-            double DPP = (ArcW.start_th + ArcW.end_th) / 2.0;
-            if (!CheckDegreeRange(DPP, ArcW.start_th, ArcW.end_th))
+            double midAngle = (ArcW.start_th + ArcW.end_th) / 2.0;
+            if (!CheckDegreeRange(midAngle, ArcW.start_th, ArcW.end_th))
             {
-                DPP += 180;
+                midAngle += 180;
             }
 
-            pArcHandle[2].X = (int)(Math.Cos((double)DPP / 180.0 * Math.PI) * (double)ArcW.r + (double)ArcW.cx);
-            pArcHandle[2].Y = (int)(Math.Sin((double)DPP / 180.0 * Math.PI) * (double)ArcW.r + (double)ArcW.cy);
+            pArcHandle[2].X = (int)(Math.Cos((double)midAngle / 180.0 * Math.PI) * (double)ArcW.r + (double)ArcW.cx);
+            pArcHandle[2].Y = (int)(Math.Sin((double)midAngle / 180.0 * Math.PI) * (double)ArcW.r + (double)ArcW.cy);
 
         }
 
