@@ -6,7 +6,7 @@ internal class CalibrationControlerDLL : IDisposable
 {
 
     const string exGetTouchDeviceCountName = "GetTouchDeviceCountCLR";
-    const string exGetMouseMappingcToRev = "GetMouseMappingCLR";
+    const string exGetMouseMappingName = "GetMouseMappingCLR";
 
     unsafe private bool checkFile(sbyte* fname)
     {
@@ -49,7 +49,7 @@ internal class CalibrationControlerDLL : IDisposable
         ParamArray = new object[2];
         ParamArray[0] = s;
         ParamArray[1] = value;
-        ret = type.GetMethod(exGetMouseMappingcToRev).Invoke(null, ParamArray);
+        ret = type.GetMethod(exGetMouseMappingName).Invoke(null, ParamArray);
 
         // A nonzero result returns -1 and leaves mouseMap unchanged.
         if (0 != (int)ret)
