@@ -58,7 +58,7 @@ internal class CalibrationControlerDLL : IDisposable
         }
         for (int i = 0; i < 8; i++)
         {
-            *(mouseMap + i) = (byte)value[i];
+            *(mouseMap + i) = value[i];
         }
         return 0;
     }
