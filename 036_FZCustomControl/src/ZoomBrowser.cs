@@ -454,8 +454,8 @@ namespace FZ_CustomControl
                     {
                         Frame_X = 0;
                         Frame_Y = 0;
-                        Frame_W = (int)imgThumbnail.Width;
-                        Frame_H = (int)imgThumbnail.Height;
+                        Frame_W = imgThumbnail.Width;
+                        Frame_H = imgThumbnail.Height;
                     }
 
                     Graphics g = imgThumbnail.Graphic;
