@@ -231,16 +231,16 @@ namespace FZ_CustomControl
             if (dataType == DATATYPE.UnitData)
             {
                 // ユニットデータのみここで読む
-                int bieRes = -1;
+                int readValue = -1;
                 // Only a result that equals ValueOff or ValueOn changes Checked. Any other value,
                 // including the -1 default, leaves the current check state as it is.
-                bieRes = GetData(bieRes);
-                if (bieRes == ValueOff)
+                readValue = GetData(readValue);
+                if (readValue == ValueOff)
                 {
                     // 消灯
                     Checked = false;
                 }
-                else if (bieRes == ValueOn)
+                else if (readValue == ValueOn)
                 {
                     // 点灯
                     Checked = true;
@@ -255,17 +255,17 @@ namespace FZ_CustomControl
             if (dataType == DATATYPE.UnitData)
             {
                 // ユニットデータのみここで読む
-                int bieRes = -1;
+                int readValue = -1;
                 // This passes 0 as the default instead of -1 as GetDataProc does. When the stored
                 // value cannot be read, the result is 0, which equals the default ValueOff and so
                 // clears the box; with other ON/OFF values the box may stay as the user left it.
-                bieRes = GetData(0);
-                if (bieRes == ValueOff)
+                readValue = GetData(0);
+                if (readValue == ValueOff)
                 {
                     // 消灯
                     Checked = false;
                 }
-                else if (bieRes == ValueOn)
+                else if (readValue == ValueOn)
                 {
                     // 点灯
                     Checked = true;
