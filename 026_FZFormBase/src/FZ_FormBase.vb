@@ -871,9 +871,9 @@ Public Class FZ_FormBase
     Public Declare Unicode Function SetGlobalData Lib "FZ-VBSupport.dll" Alias "SetGlobalData" (ByVal dataIdent As String, ByVal data As String) As Integer
     Private Declare Unicode Function GetGlobalData Lib "FZ-VBSupport.dll" Alias "GetGlobalData" (ByVal dataIdent As String, ByVal data As System.Text.StringBuilder) As Integer
     Public Shared Function GetGlobalData(ByVal dataIdent As String, ByRef data As String) As Integer
-        Dim data2 As New System.Text.StringBuilder(1024)
-        Dim res As Integer = GetGlobalData(dataIdent, data2)
-        data = data2.ToString
+        Dim buffer As New System.Text.StringBuilder(1024)
+        Dim res As Integer = GetGlobalData(dataIdent, buffer)
+        data = buffer.ToString
         Return res
     End Function
     Public Declare Unicode Function AddGlobalData Lib "FZ-VBSupport.dll" Alias "AddGlobalData" (ByVal dataIdent As String, ByVal data As String) As Integer
@@ -1340,8 +1340,8 @@ Public Class FZ_FormBase
         Dim res As Integer = 0
         Dim workPtr As IntPtr
         Dim count As Integer
-        Dim o1 As Object
-        Dim o2 As Object
+        Dim listLength As Object
+        Dim nextIndex As Object
         Dim endFlag As Integer
         Dim address As IntPtr
 
@@ -1352,34 +1352,34 @@ Public Class FZ_FormBase
             Return res
         End If
 
-        o1 = count
-        o2 = 0
-        ' o1 is the array length so far and o2 is the next write index. o2 is also sent as
-        ' startNo, so each continuation call resumes after the last name read.
-        ReDim userAccountList(o1 - 1)
+        listLength = count
+        nextIndex = 0
+        ' listLength is the array length so far and nextIndex is the next write index. nextIndex
+        ' is also sent as startNo, so each continuation call resumes after the last name read.
+        ReDim userAccountList(listLength - 1)
         address = workPtr
         For i As Integer = 0 To count - 1
-            userAccountList(o2) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
+            userAccountList(nextIndex) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
             ' Names lie back to back as NUL-terminated UTF-16 strings. A 5-character name moves
             ' address on by (5 + 1) * 2 = 12 bytes.
-            address = CType(CType(address, Integer) + (userAccountList(o2).Length + 1) * 2, IntPtr)
-            o2 += 1
+            address = CType(CType(address, Integer) + (userAccountList(nextIndex).Length + 1) * 2, IntPtr)
+            nextIndex += 1
         Next
 
         ' endFlag = 0 means more names remain. Each round grows the array by count and reads the
         ' next batch from the same work buffer.
         While endFlag = 0
-            res = GetUserAccountList1(_userName, _password, o2, endFlag, count, workPtr)
+            res = GetUserAccountList1(_userName, _password, nextIndex, endFlag, count, workPtr)
             ' A failing continuation call keeps the names already read and returns that call's
             ' error code.
             If res Then Exit While
-            o1 += count
-            ReDim Preserve userAccountList(o1 - 1)
+            listLength += count
+            ReDim Preserve userAccountList(listLength - 1)
             address = workPtr
             For i As Integer = 0 To count - 1
-                userAccountList(o2) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
-                address = CType(CType(address, Integer) + (userAccountList(o2).Length + 1) * 2, IntPtr)
-                o2 += 1
+                userAccountList(nextIndex) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
+                address = CType(CType(address, Integer) + (userAccountList(nextIndex).Length + 1) * 2, IntPtr)
+                nextIndex += 1
             Next
         End While
         ' The work buffer is released once, after the last batch.
@@ -1391,14 +1391,14 @@ Public Class FZ_FormBase
     Private Declare Unicode Function GetAccessControlList1 Lib "FZ-VBSupport.dll" Alias "GetAccessControlList1" (ByVal _userName As String, ByVal _password As String, ByVal startNo As Integer, ByRef endFlag As Integer, ByRef count As Integer, ByVal accessControlList As IntPtr) As Integer
     Private Declare Unicode Function GetAccessControlList2 Lib "FZ-VBSupport.dll" Alias "GetAccessControlList2" (ByVal accessControlList As IntPtr) As Integer
     ''' <summary>
-    ''' Same batching scheme as GetUserAccountList, with o2 passed as the resume position.
+    ''' Same batching scheme as GetUserAccountList, with nextIndex passed as the resume position.
     ''' </summary>
     Public Shared Function GetAccessControlList(ByVal _userName As String, ByVal _password As String, ByRef accessControlList As String()) As Integer
         Dim res As Integer = 0
         Dim workPtr As IntPtr
         Dim count As Integer
-        Dim o1 As Object
-        Dim o2 As Object
+        Dim listLength As Object
+        Dim nextIndex As Object
         Dim endFlag As Integer
         Dim address As IntPtr
 
@@ -1408,26 +1408,26 @@ Public Class FZ_FormBase
             Return res
         End If
 
-        o1 = count
-        o2 = 0
-        ReDim accessControlList(o1 - 1)
+        listLength = count
+        nextIndex = 0
+        ReDim accessControlList(listLength - 1)
         address = workPtr
         For i As Integer = 0 To count - 1
-            accessControlList(o2) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
-            address = CType(CType(address, Integer) + (accessControlList(o2).Length + 1) * 2, IntPtr)
-            o2 += 1
+            accessControlList(nextIndex) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
+            address = CType(CType(address, Integer) + (accessControlList(nextIndex).Length + 1) * 2, IntPtr)
+            nextIndex += 1
         Next
 
         While endFlag = 0
-            res = GetAccessControlList1(_userName, _password, o2, endFlag, count, workPtr)
+            res = GetAccessControlList1(_userName, _password, nextIndex, endFlag, count, workPtr)
             If res Then Exit While
-            o1 += count
-            ReDim Preserve accessControlList(o1 - 1)
+            listLength += count
+            ReDim Preserve accessControlList(listLength - 1)
             address = workPtr
             For i As Integer = 0 To count - 1
-                accessControlList(o2) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
-                address = CType(CType(address, Integer) + (accessControlList(o2).Length + 1) * 2, IntPtr)
-                o2 += 1
+                accessControlList(nextIndex) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
+                address = CType(CType(address, Integer) + (accessControlList(nextIndex).Length + 1) * 2, IntPtr)
+                nextIndex += 1
             Next
         End While
         Call GetAccessControlList2(workPtr)
@@ -1500,8 +1500,8 @@ Public Class FZ_FormBase
         Dim workPtr As IntPtr
         Dim hFind As IntPtr
         Dim count As Integer
-        Dim o1 As Object
-        Dim o2 As Object
+        Dim listLength As Object
+        Dim nextIndex As Object
         Dim endFlag As Integer
         Dim address As IntPtr
 
@@ -1511,25 +1511,25 @@ Public Class FZ_FormBase
             Return res
         End If
 
-        o1 = count
-        o2 = 0
-        ReDim fileList(o1 - 1)
+        listLength = count
+        nextIndex = 0
+        ReDim fileList(listLength - 1)
         address = workPtr
         For i As Integer = 0 To count - 1
-            fileList(o2) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
-            address = CType(CType(address, Integer) + (fileList(o2).Length + 1) * 2, IntPtr)
-            o2 += 1
+            fileList(nextIndex) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
+            address = CType(CType(address, Integer) + (fileList(nextIndex).Length + 1) * 2, IntPtr)
+            nextIndex += 1
         Next
 
         While endFlag = 0
             res = GetFileList1(hFind, mode, endFlag, count, workPtr)
-            o1 += count
-            ReDim Preserve fileList(o1 - 1)
+            listLength += count
+            ReDim Preserve fileList(listLength - 1)
             address = workPtr
             For i As Integer = 0 To count - 1
-                fileList(o2) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
-                address = CType(CType(address, Integer) + (fileList(o2).Length + 1) * 2, IntPtr)
-                o2 += 1
+                fileList(nextIndex) = System.Runtime.InteropServices.Marshal.PtrToStringUni(address)
+                address = CType(CType(address, Integer) + (fileList(nextIndex).Length + 1) * 2, IntPtr)
+                nextIndex += 1
             Next
         End While
         Call GetFileList2(workPtr)
@@ -1541,11 +1541,11 @@ Public Class FZ_FormBase
         Dim flag As Integer = GetDriveList()
         Dim n As Integer = 0
         ReDim driveList(25)
-        For i1 As Integer = 0 To 26
+        For i As Integer = 0 To 26
             ' Bit i of the native mask stands for drive letter "A" + i. A mask of 13 (binary 1101)
             ' yields A, C and D.
-            If flag And (CInt(1) << i1) Then
-                driveList(n) = Convert.ToChar(Convert.ToInt32("A"c) + i1)
+            If flag And (CInt(1) << i) Then
+                driveList(n) = Convert.ToChar(Convert.ToInt32("A"c) + i)
                 n += 1
             End If
         Next
