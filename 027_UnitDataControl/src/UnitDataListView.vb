@@ -423,16 +423,16 @@ Public Class UnitDataListView
             If m_dataItemDic.ContainsKey(unitIdent) = False Then
                 Dim tempList As New List(Of UnitDataControl.dataItem)
                 Dim dataRecv As New UnitDataControl
-                Dim strArray As New UnitDataControl.UnitDataRef
-                strArray.p_unitIdent = unitIdent
-                strArray.p_searchType = _searchType
-                strArray.p_symbolDispFlg = _symbolDispFlg
+                Dim dataRef As New UnitDataControl.UnitDataRef
+                dataRef.p_unitIdent = unitIdent
+                dataRef.p_searchType = _searchType
+                dataRef.p_symbolDispFlg = _symbolDispFlg
 
-                dataRecv.unitChanged(strArray)
+                dataRecv.unitChanged(dataRef)
                 Dim index As Integer
                 Dim di As UnitDataControl.dataItem
-                For index = 0 To strArray.Count - 1
-                    di = strArray(index)
+                For index = 0 To dataRef.Count - 1
+                    di = dataRef(index)
                     tempList.Add(di)
                 Next
                 ' 番号順にソート
