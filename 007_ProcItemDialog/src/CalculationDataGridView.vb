@@ -467,12 +467,12 @@ Public Class CalculationDataGridView
             m_func.Add("ATAN(,)")
             m_func.Add("AND(,)")
             ' The text data handle is closed again before the constructor returns.
-            Dim td As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0)
-            m_desc.Add(FZ_FormBase.FZ_FormBase.GetText(td, "SIN1"))
-            m_desc.Add(FZ_FormBase.FZ_FormBase.GetText(td, "COS1"))
-            m_desc.Add(FZ_FormBase.FZ_FormBase.GetText(td, "ATAN2"))
-            m_desc.Add(FZ_FormBase.FZ_FormBase.GetText(td, "AND2"))
-            FZ_FormBase.FZ_FormBase.CloseTextData(td)
+            Dim textData As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0)
+            m_desc.Add(FZ_FormBase.FZ_FormBase.GetText(textData, "SIN1"))
+            m_desc.Add(FZ_FormBase.FZ_FormBase.GetText(textData, "COS1"))
+            m_desc.Add(FZ_FormBase.FZ_FormBase.GetText(textData, "ATAN2"))
+            m_desc.Add(FZ_FormBase.FZ_FormBase.GetText(textData, "AND2"))
+            FZ_FormBase.FZ_FormBase.CloseTextData(textData)
         End Sub
 
         Public ReadOnly Property Count() As Integer

@@ -1076,8 +1076,8 @@ Public Class CompatiblePagePresenter
 
             ' 末尾側から数値の要素を探し、書式文字列を作成する
             Dim startVal As Integer = -1
-            Dim elemttxt As String = var.Type.GetVarElemTextFromIdent(str)
-            Dim elemarray As String() = Split(elemttxt, ",")
+            Dim elemText As String = var.Type.GetVarElemTextFromIdent(str)
+            Dim elemarray As String() = Split(elemText, ",")
             Dim formatText As String = ""
 
             Dim skip As Boolean = True
@@ -1322,8 +1322,8 @@ Public Class CompatiblePagePresenter
             Dim startVal As Integer = -1
             ' Same construction as the input side. Element text "2,5" gives startVal 5 and
             ' formatText "2,{0}".
-            Dim elemttxt As String = var.Type.GetVarElemTextFromIdent(str)
-            Dim elemarray As String() = Split(elemttxt, ",")
+            Dim elemText As String = var.Type.GetVarElemTextFromIdent(str)
+            Dim elemarray As String() = Split(elemText, ",")
             Dim formatText As String = ""
 
             Dim skip As Boolean = True
@@ -1518,10 +1518,10 @@ Public Class CompatiblePagePresenter
     ''' <param name="ident">パラメータのIdent</param>
     ''' <returns>選択に成功した場合は True が、それ以外の場合は False が返ります。</returns>
     Public Function SelectInputParam(ByVal ident As String) As Boolean
-        ' lastParam holds the nearest Param0 before the match and lastParam11 the most recent
+        ' lastParam holds the nearest Param0 before the match and lastParam1 the most recent
         ' Param1 earlier in the list. Both are expanded so the selected row becomes visible.
         Dim lastParam As UnitParam = Nothing
-        Dim lastParam11 As UnitParam = Nothing
+        Dim lastParam1 As UnitParam = Nothing
         For Each param As UnitParam In m_unit.InputParams
             If Not m_showEditable AndAlso param.HasValue = False Then
                 Continue For
@@ -1530,7 +1530,7 @@ Public Class CompatiblePagePresenter
                 lastParam = param
             End If
             If param.Type = UnitParam.ParamType.Param1 Then
-                lastParam11 = param
+                lastParam1 = param
             End If
             Dim temp As String = param.Ident
             ' Same compression rule as GetInputParamName, so zero padding and case are ignored.
@@ -1544,9 +1544,9 @@ Public Class CompatiblePagePresenter
                         lastParam.IsExpand = True
                     End If
                 End If
-                If lastParam11 IsNot Nothing Then
-                    If lastParam11 IsNot param Then
-                        lastParam11.IsExpand = True
+                If lastParam1 IsNot Nothing Then
+                    If lastParam1 IsNot param Then
+                        lastParam1.IsExpand = True
                     End If
                 End If
                 ' Goes through the property so that OnUpdate fires with the table and selection
@@ -1567,7 +1567,7 @@ Public Class CompatiblePagePresenter
     Public Function SelectOutputParam(ByVal ident As String) As Boolean
         ' Same expansion rule as SelectInputParam, over the output list.
         Dim lastParam As UnitParam = Nothing
-        Dim lastParam11 As UnitParam = Nothing
+        Dim lastParam1 As UnitParam = Nothing
         For Each param As UnitParam In m_unit.OutputParams
             If Not m_showEditable AndAlso param.HasValue = False Then
                 Continue For
@@ -1576,7 +1576,7 @@ Public Class CompatiblePagePresenter
                 lastParam = param
             End If
             If param.Type = UnitParam.ParamType.Param1 Then
-                lastParam11 = param
+                lastParam1 = param
             End If
             Dim temp As String = param.Ident
             If IsSequenceNumberIdent(ident) Then
@@ -1589,9 +1589,9 @@ Public Class CompatiblePagePresenter
                         lastParam.IsExpand = True
                     End If
                 End If
-                If lastParam11 IsNot Nothing Then
-                    If lastParam11 IsNot param Then
-                        lastParam11.IsExpand = True
+                If lastParam1 IsNot Nothing Then
+                    If lastParam1 IsNot param Then
+                        lastParam1.IsExpand = True
                     End If
                 End If
                 SetupUnitParam = param
@@ -2192,24 +2192,24 @@ Public Class CompatiblePagePresenter
             Return ident
         End If
 
-        Dim numRev As String = ""
+        Dim digits As String = ""
         Dim num As Integer = -1
-        Dim interest As String = ""
+        Dim prefix As String = ""
         ' Walks from the end, gathering digits until the first non-digit. An ident made only of
         ' digits never reaches the Else branch and comes back as "-1". A digit run too long for
         ' Integer makes CType throw.
         For i As Integer = 0 To ident.Length - 1
             Dim idx = ident.Length - 1 - i
             If IsNumeric(ident(idx)) Then
-                numRev = ident(idx) & numRev
+                digits = ident(idx) & digits
             Else
-                interest = ident.Substring(0, idx + 1)
-                num = CType(numRev, Integer)
+                prefix = ident.Substring(0, idx + 1)
+                num = CType(digits, Integer)
                 Exit For
             End If
         Next
 
-        Return String.Format("{0}{1}", interest, num)
+        Return String.Format("{0}{1}", prefix, num)
     End Function
     ''' <summary>
     ''' ユニット情報を取得更新します。

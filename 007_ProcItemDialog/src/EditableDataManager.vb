@@ -16,22 +16,22 @@ Public Class EditableDataManager
         m_unitNo = unitNo
 
         Dim data As String
-        Dim data2 As String = ""
+        Dim editableData As String = ""
         Dim ret As Integer
 
-        ret = FZ_FormBase.FZ_FormBase.GetSceneData("editableData:" & unitNo.ToString(), data2)
+        ret = FZ_FormBase.FZ_FormBase.GetSceneData("editableData:" & unitNo.ToString(), editableData)
         ' On a failed read, both flags stay False and the list stays empty, so IsReadOnly returns
         ' True for every ident.
         If ret <> 0 Then Return
 
-        Dim sp() As String = Split(data2, ";")
-        If String.Compare(data2, "allEditable", True) = 0 Then
+        Dim sp() As String = Split(editableData, ";")
+        If String.Compare(editableData, "allEditable", True) = 0 Then
             m_allEditable = True
             m_allUneditable = False
             Return
         End If
 
-        If String.Compare(data2, "allUneditable", True) = 0 Then
+        If String.Compare(editableData, "allUneditable", True) = 0 Then
             m_allEditable = False
             m_allUneditable = True
             Return

@@ -234,9 +234,9 @@ Public Class FigureDialog
         DialogFactory.LoadPropertySetting(Me, serializer, nodePath)
 
         ' Only the kind is used here; the shape data is read again on every change.
-        Dim Im(0) As Integer
+        Dim figure(0) As Integer
         Dim kind As Integer
-        GetUnitFigure(figFigureSetting.DataIdentNum_Figure, kind, Im)
+        GetUnitFigure(figFigureSetting.DataIdentNum_Figure, kind, figure)
         figFigureSetting.FigureKind = kind
 
         '2010/4/28↓

@@ -152,15 +152,15 @@ Public Class FileDialog
   '================================================================
   Private Sub LoadParameter()
     Dim value As String
-    Dim i1 As Integer
+    Dim res As Integer
     Dim dirpath As String = "" ''フォルダパス
     Dim filePath As String = "" ''ファイルパス
 
     ''設定保存用ファイルパス取得
-    i1 = GetUnitData(m_unitNo, m_dataIdent, dirpath)
+    res = GetUnitData(m_unitNo, m_dataIdent, dirpath)
     ' A nonzero result from GetUnitData counts as failure, and the dialog then opens with no
     ' folder and no file.
-    If i1 <> 0 Then
+    If res <> 0 Then
       dirpath = ""
     End If
 

@@ -135,12 +135,12 @@ Public Class FolderDialog
   ' [備考]
   '================================================================
   Private Sub LoadParameter()
-    Dim i1 As Integer
+    Dim res As Integer
     Dim value As String = ""
-    i1 = GetUnitData(m_unitNo, m_dataIdent, value)
+    res = GetUnitData(m_unitNo, m_dataIdent, value)
     ' A nonzero result from GetUnitData counts as failure, and the dialog opens with no folder
     ' selected.
-    If i1 <> 0 Then
+    If res <> 0 Then
       value = ""
     End If
     Me.SelectedFolder = value

@@ -421,21 +421,21 @@ Partial Public Class ParamDataGridView
             End If
 
             Dim sequencialIndex As Integer = -1
-            Dim iditext As String = originalVariable.Type.GetVarElemTextFromIdent(variableData)
-            Dim idi() As String = Split(iditext, ",")
+            Dim elemText As String = originalVariable.Type.GetVarElemTextFromIdent(variableData)
+            Dim elems() As String = Split(elemText, ",")
             Dim formatText As String = ""
             Dim found As Boolean = True
             ' The elements are walked from the end, so only the last numeric one becomes the
             ' counter. Every earlier element, numeric or not, goes into the format text unchanged,
             ' with a comma put before the text built so far.
-            For ii As Integer = idi.Length - 1 To 0 Step -1
+            For i As Integer = elems.Length - 1 To 0 Step -1
                 If formatText <> "" Then formatText = "," & formatText
-                If found AndAlso IsNumeric(idi(ii)) Then
-                    sequencialIndex = CType(idi(ii), Integer)
+                If found AndAlso IsNumeric(elems(i)) Then
+                    sequencialIndex = CType(elems(i), Integer)
                     found = False
                     formatText = "{0}" & formatText
                 Else
-                    formatText = idi(ii) & formatText
+                    formatText = elems(i) & formatText
                 End If
             Next
             ' found is still True when no element was numeric, so there is nothing to count up and
@@ -970,9 +970,9 @@ Partial Public Class ParamDataGridView
             Case colValue.Index
                 ' A value with a variable assigned gets a light green background, but only on
                 ' parameter rows that are not read-only.
-                Dim vc As Color = Color.White
+                Dim valueBackColor As Color = Color.White
                 If Not String.IsNullOrEmpty(row.AssignedVariable) Then
-                    vc = Color.FromArgb(186, 241, 227)
+                    valueBackColor = Color.FromArgb(186, 241, 227)
                 End If
                 Select Case row.Level
                     Case 0
@@ -1000,8 +1000,8 @@ Partial Public Class ParamDataGridView
                             e.CellStyle.BackColor = m_backColorReadOnly
                             e.CellStyle.SelectionBackColor = m_backColorReadOnly
                         Else
-                            e.CellStyle.BackColor = vc
-                            e.CellStyle.SelectionBackColor = vc
+                            e.CellStyle.BackColor = valueBackColor
+                            e.CellStyle.SelectionBackColor = valueBackColor
                         End If
 
                 End Select

@@ -31,11 +31,11 @@ Public Class ParamListWindow
             m_errorMessage = Common.GetUnitText(Me.UnitNo, errText)
         End If
 
-        Dim show_As As Boolean
+        Dim canAssignVariable As Boolean
         ' Applied only when the attribute parses as True or False; otherwise the designer value
         ' (False) is kept.
-        If Boolean.TryParse(info.GetAttribute("canAssignVariable"), show_As) Then
-            dgvMain.VariableAssignVisible = show_As
+        If Boolean.TryParse(info.GetAttribute("canAssignVariable"), canAssignVariable) Then
+            dgvMain.VariableAssignVisible = canAssignVariable
         End If
 
         ' Runs last so the warning uses m_checkStatus and m_errorMessage set above.

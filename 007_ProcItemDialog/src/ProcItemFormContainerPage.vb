@@ -42,8 +42,8 @@ Public Class ProcItemFormContainerPage
             Dim t As Type = asm.[GetType](className)
             ' The class must have a public parameterless constructor. The cast below throws if the
             ' class is not a ProcItemForm.
-            Dim a As Object = Activator.CreateInstance(t, New Object() {})
-            m_child = CType(a, ProcItemForm.ProcItemForm)
+            Dim instance As Object = Activator.CreateInstance(t, New Object() {})
+            m_child = CType(instance, ProcItemForm.ProcItemForm)
 
             ' The child's own OK and Cancel are hidden because the dialog's buttons stand in for
             ' them. The references are kept so ClosingProc can still fire their click handlers.

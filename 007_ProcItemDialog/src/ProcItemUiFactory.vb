@@ -70,10 +70,10 @@ Public Class ProcItemUiFactory
             ' The first dotted segment is taken as the assembly name, so "Abc.Def.Form1" loads
             ' assembly "Abc" and looks up "Abc.Def.Form1". A name with no dot, or one starting
             ' with ProcItemDialog in any case, goes to Type.GetType instead.
-            Dim ssplit2() As String = Split(typename, ".")
-            If (ssplit2.Length > 1 AndAlso _
-                String.Compare(ssplit2(0), "ProcItemDialog", True) <> 0) Then
-                Dim assm As Reflection.Assembly = Reflection.Assembly.Load(ssplit2(0))
+            Dim segments() As String = Split(typename, ".")
+            If (segments.Length > 1 AndAlso _
+                String.Compare(segments(0), "ProcItemDialog", True) <> 0) Then
+                Dim assm As Reflection.Assembly = Reflection.Assembly.Load(segments(0))
                 instanceType = assm.GetType(typename)
             Else
                 instanceType = Type.GetType(typename)
@@ -109,10 +109,10 @@ Public Class ProcItemUiFactory
         Try
             Dim typename As String = pageInfo.GetAttribute("type")
             Dim instanceType As Type = Nothing
-            Dim ssplit2() As String = Split(typename, ".")
-            If (ssplit2.Length > 1 AndAlso _
-                String.Compare(ssplit2(0), "ProcItemDialog", True) <> 0) Then
-                Dim assm As Reflection.Assembly = Reflection.Assembly.Load(ssplit2(0))
+            Dim segments() As String = Split(typename, ".")
+            If (segments.Length > 1 AndAlso _
+                String.Compare(segments(0), "ProcItemDialog", True) <> 0) Then
+                Dim assm As Reflection.Assembly = Reflection.Assembly.Load(segments(0))
                 instanceType = assm.GetType(typename)
             Else
                 instanceType = Type.GetType(typename)

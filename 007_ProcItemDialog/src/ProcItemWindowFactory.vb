@@ -9,19 +9,19 @@ Public Class ProcItemWindowFactory
         Dim win As Object = Nothing
         Try
 
-            Dim ty As System.Type = Nothing
+            Dim windowType As System.Type = Nothing
             Dim typeName As String = info.GetAttribute("type")
-            Dim temp() As String = Split(typeName, ".")
+            Dim segments() As String = Split(typeName, ".")
             ' A dotted name whose first segment is not ProcItemDialog (case-insensitive) is loaded
             ' from the assembly named by that segment, e.g. "Foo.Bar" loads assembly "Foo".
-            If (temp.Length > 1) AndAlso (String.Compare(temp(0), "ProcItemDialog", True) <> 0) Then
-                Dim asm As System.Reflection.Assembly = System.Reflection.Assembly.Load(temp(0))
-                ty = asm.GetType(typeName)
+            If (segments.Length > 1) AndAlso (String.Compare(segments(0), "ProcItemDialog", True) <> 0) Then
+                Dim asm As System.Reflection.Assembly = System.Reflection.Assembly.Load(segments(0))
+                windowType = asm.GetType(typeName)
             Else
-                ty = System.Type.GetType(typeName)
+                windowType = System.Type.GetType(typeName)
             End If
 
-            win = System.Activator.CreateInstance(ty)
+            win = System.Activator.CreateInstance(windowType)
 
             Dim targetWin As ToolWindow = Nothing
             If (win IsNot Nothing) AndAlso TypeOf (win) Is ToolWindow Then
