@@ -13,9 +13,9 @@ Public Class InputParamPage
     ''' <summary>
     ''' Unused fill colours, kept as fixed RGB values.
     ''' </summary>
-    Private m_backColor0 As System.Drawing.Color = System.Drawing.Color.FromArgb(CType(CType(149, Byte), Integer), CType(CType(179, Byte), Integer), CType(CType(215, Byte), Integer))
-    Private m_backColor1 As System.Drawing.Color = System.Drawing.Color.FromArgb(CType(CType(185, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(229, Byte), Integer)) ' = 0xb9, 0xcd, 0xe5
-    Private m_backColor2 As System.Drawing.Color = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(242, Byte), Integer))
+    Private m_backColor0 As System.Drawing.Color = System.Drawing.Color.FromArgb(149, 179, 215)
+    Private m_backColor1 As System.Drawing.Color = System.Drawing.Color.FromArgb(185, 205, 229) ' = 0xb9, 0xcd, 0xe5
+    Private m_backColor2 As System.Drawing.Color = System.Drawing.Color.FromArgb(220, 230, 242)
     Private m_backColor3 As System.Drawing.Color = System.Drawing.SystemColors.Control
 
     Public Overrides ReadOnly Property Title() As String

@@ -266,8 +266,8 @@ Partial Public Class LimitSetDialog
   Private Sub CorrectSliderProperty()
     ' InStr gives the 1-based position of ".", so subtracting 1 gives the integer digit count. For
     ' example, "12345.5" gives 5.
-    Dim digitsMax As Integer = CInt(Strings.InStr(Me.Max.ToString.Replace("-", ""), ".")) - 1
-    Dim digitsMin As Integer = CInt(Strings.InStr(Me.Min.ToString.Replace("-", ""), ".")) - 1
+    Dim digitsMax As Integer = Strings.InStr(Me.Max.ToString.Replace("-", ""), ".") - 1
+    Dim digitsMin As Integer = Strings.InStr(Me.Min.ToString.Replace("-", ""), ".") - 1
     ' Example: Max 123456.5 with 4 decimal places gives 6 + 4 = 10, which is more than 9, so the
     ' slider falls back to ±99999.9999.
     If digitsMax + CInt(Me.DecimalPlaces) > DEGITSNO Or digitsMin + CInt(Me.DecimalPlaces) > DEGITSNO Then

@@ -106,9 +106,9 @@ Public Class ParamAvailabilityGridView
 #Region " variable "
     Dim m_groupHeaderFont As Font = Nothing
 
-    Dim m_backColor0 As Color = Color.FromArgb(CType(149, Integer), CType(179, Integer), CType(215, Integer))
-    Dim m_backColor1 As Color = Color.FromArgb(CType(185, Integer), CType(205, Integer), CType(229, Integer))
-    Dim m_backColor2 As Color = Color.FromArgb(CType(220, Integer), CType(230, Integer), CType(242, Integer))
+    Dim m_backColor0 As Color = Color.FromArgb(149, 179, 215)
+    Dim m_backColor1 As Color = Color.FromArgb(185, 205, 229)
+    Dim m_backColor2 As Color = Color.FromArgb(220, 230, 242)
     Dim m_backColor3 As Color = SystemColors.Control
 
     Dim m_linePen0 As Pen = New Pen(m_backColor0)

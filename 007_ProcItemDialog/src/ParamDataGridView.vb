@@ -195,9 +195,9 @@ Partial Public Class ParamDataGridView
         Bottom
     End Enum
 
-    Dim m_backColor0 As Color = CType(Color.FromArgb(149, 179, 215), Color)
-    Dim m_backColor1 As Color = CType(Color.FromArgb(185, 205, 229), Color)
-    Dim m_backColor2 As Color = CType(Color.FromArgb(220, 230, 242), Color)
+    Dim m_backColor0 As Color = Color.FromArgb(149, 179, 215)
+    Dim m_backColor1 As Color = Color.FromArgb(185, 205, 229)
+    Dim m_backColor2 As Color = Color.FromArgb(220, 230, 242)
     Dim m_backColor3 As Color = SystemColors.Control
     Dim m_backColorReadOnly As Color = Color.Gold
 
@@ -612,9 +612,9 @@ Partial Public Class ParamDataGridView
             e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
             Dim imgRect As New Rectangle(e.CellBounds.X + 2, e.CellBounds.Y, e.CellBounds.Width, e.CellBounds.Height)
             If columnCollapse Then
-                e.Graphics.DrawImage(ImageList1.Images(0), imgRect.X, CType(imgRect.Height - ImageList1.ImageSize.Height, Integer) \ 2, ImageList1.ImageSize.Width, ImageList1.ImageSize.Height)
+                e.Graphics.DrawImage(ImageList1.Images(0), imgRect.X, (imgRect.Height - ImageList1.ImageSize.Height) \ 2, ImageList1.ImageSize.Width, ImageList1.ImageSize.Height)
             Else
-                e.Graphics.DrawImage(ImageList1.Images(1), imgRect.X, CType(imgRect.Height - ImageList1.ImageSize.Height, Integer) \ 2, ImageList1.ImageSize.Width, ImageList1.ImageSize.Height)
+                e.Graphics.DrawImage(ImageList1.Images(1), imgRect.X, (imgRect.Height - ImageList1.ImageSize.Height) \ 2, ImageList1.ImageSize.Width, ImageList1.ImageSize.Height)
             End If
             e.Handled = True
             Return

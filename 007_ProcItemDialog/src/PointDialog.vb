@@ -32,7 +32,7 @@ Public Class PointDialog
             ' The handler is detached so that setting the value here does not run
             ' valSubNo_ValueChanged and refresh the image a second time.
             RemoveHandler valSubNo.ValueChanged, AddressOf valSubNo_ValueChanged
-            valSubNo.Value = CType(subno, Double)
+            valSubNo.Value = subno
             AddHandler valSubNo.ValueChanged, AddressOf valSubNo_ValueChanged
             imgSetupImage.Refresh()
         End Set

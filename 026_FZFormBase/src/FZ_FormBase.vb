@@ -1544,7 +1544,7 @@ Public Class FZ_FormBase
         For i As Integer = 0 To 26
             ' Bit i of the native mask stands for drive letter "A" + i. A mask of 13 (binary 1101)
             ' yields A, C and D.
-            If flag And (CInt(1) << i) Then
+            If flag And (1 << i) Then
                 driveList(n) = Convert.ToChar(Convert.ToInt32("A"c) + i)
                 n += 1
             End If
