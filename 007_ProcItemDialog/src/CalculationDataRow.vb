@@ -117,8 +117,7 @@ Public Class CalculationDataRow
 	''' <param name="name">属性の名称</param>
 	''' <returns>属性の値</returns>
 	Public Function GetAttribute(name As String) As String
-		Dim val As String = m_node.GetAttribute(name)
-		Return val
+		Return m_node.GetAttribute(name)
 	End Function
 
 	''' <summary>このノードの指定された属性の値を整数型で取得する</summary>

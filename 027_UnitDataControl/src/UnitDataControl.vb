@@ -60,8 +60,7 @@ Public Class UnitDataControl
                                                 ByRef data As String) As Integer
         ' data is passed ByRef to an Object parameter, so it is converted back to the caller's
         ' type after GetValue returns.
-        Dim ret As Integer = GetValue(False, 0, unitIdent, section, key, GetType(String), data)
-        Return ret
+        Return GetValue(False, 0, unitIdent, section, key, GetType(String), data)
     End Function
 
     ''' <summary>
@@ -77,8 +76,7 @@ Public Class UnitDataControl
                                                 ByVal section As String, _
                                                 ByVal key As String, _
                                                 ByRef data As Double) As Integer
-        Dim ret As Integer = GetValue(False, 0, unitIdent, section, key, GetType(Double), data)
-        Return ret
+        Return GetValue(False, 0, unitIdent, section, key, GetType(Double), data)
     End Function
 
     ''' <summary>
@@ -94,8 +92,7 @@ Public Class UnitDataControl
                                                 ByVal section As String, _
                                                 ByVal key As String, _
                                                 ByRef data As String) As Integer
-        Dim ret As Integer = GetValue(True, unitNo, Nothing, section, key, GetType(String), data)
-        Return ret
+        Return GetValue(True, unitNo, Nothing, section, key, GetType(String), data)
     End Function
 
     ''' <summary>
@@ -111,8 +108,7 @@ Public Class UnitDataControl
                                                 ByVal section As String, _
                                                 ByVal key As String, _
                                                 ByRef data As Double) As Integer
-        Dim ret As Integer = GetValue(True, unitNo, Nothing, section, key, GetType(Double), data)
-        Return ret
+        Return GetValue(True, unitNo, Nothing, section, key, GetType(Double), data)
     End Function
 
     ''' <summary>
@@ -449,8 +445,7 @@ Public Class UnitDataControl
         ''' that readXML finds no file.
         ''' </summary>
         Public Overrides Function setProperty() As Integer
-            Dim ret As Integer = 0
-            Return ret
+            Return 0
         End Function
 
         ''' <summary>１．xmlListをForで回す
