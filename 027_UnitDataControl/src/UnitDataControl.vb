@@ -673,7 +673,7 @@ Public Class UnitDataControl
 
 
         ''' <summary> 検索対象フラグ(デフォルトはなにも検索しない) </summary>
-        Public p_searchType As Integer = 0
+        Public p_searchType As Integer = SearchTypeNothing
         ''' <summary>
         ''' DataType values in the XML use the same numbers: 0 none, 1 Set, 2 Get, 3 Set and
         ''' Get, matching the mapping in dataItem. p_searchType 0 keeps every item that passes
