@@ -1,4 +1,0 @@
-Partial Class FZ_SettingManagerForm
-    Inherits FZ_PanDAForm.FZ_PanDAForm
-
-End Class
