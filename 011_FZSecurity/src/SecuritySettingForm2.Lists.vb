@@ -202,7 +202,6 @@ Partial Public Class SecuritySettingForm2
             '\\Layout0が現れた場合はFJと判定
             pandaMode = ApplicationPanDAMode.FJ
         ElseIf layoutList.Contains("\\FZ_AdjustmentForm") Then
-            'バグ3679対応
             '\\FZ_AdjustmentFormが現れた場合はFZと判定
             pandaMode = ApplicationPanDAMode.FZ
         Else
