@@ -370,18 +370,15 @@ Partial Public Class SecuritySettingForm2
 
         count = listAccessControls.Length
         For loop1 As Integer = 0 To count - 1
-            Dim index As Integer = loop1
-
             ' Layout and operation boxes alike are refreshed from the same table.
-            listAccessControls(index).RefreshValue(groupList)
+            listAccessControls(loop1).RefreshValue(groupList)
         Next
     End Sub
     Private Sub RefreshEtcSetting()
         'user login timeout(minute)
 
 
-        Dim timeoutSecond As Integer = GetSecurityDataInt("userLoginTimeout", 10)
-        vscNonOperationTime.Value = timeoutSecond
+        vscNonOperationTime.Value = GetSecurityDataInt("userLoginTimeout", 10)
 
     End Sub
     ''' <summary>

@@ -22,9 +22,7 @@ Partial Public Class FZ_SettingManagerForm
         Dim elmStrings() As String
         Dim child As New TreeNode
 
-        Dim point As String = dataIdent
-
-        elmStrings = point.Split(Serializer.Delimiter)
+        elmStrings = dataIdent.Split(Serializer.Delimiter)
         ' ROOTか？
         If 1 = elmStrings.Length Then
 

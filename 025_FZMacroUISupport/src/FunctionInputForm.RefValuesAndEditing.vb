@@ -756,8 +756,7 @@ Partial Public Class FunctionInputForm
     End Sub
 
     Public Sub InsertRefValue(ByVal refval As RefValue)
-        Dim refData As RefValue = refval
-        txtMacro.SelectedText = refData.Name
+        txtMacro.SelectedText = refval.Name
         txtMacro.Focus()
     End Sub
 #End Region
