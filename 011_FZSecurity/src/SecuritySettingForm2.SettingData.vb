@@ -185,13 +185,13 @@ Partial Public Class SecuritySettingForm2
     End Sub
 
     Private Sub btnConvert_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnConvert.Click
-        Dim cresp As System.Windows.Forms.DialogResult
+        Dim answer As System.Windows.Forms.DialogResult
 
-        cresp = MessageDialog.Show(String.Format(GetText("SaveConvertMessage"), vbCrLf), Me.Text, _
+        answer = MessageDialog.Show(String.Format(GetText("SaveConvertMessage"), vbCrLf), Me.Text, _
         System.Windows.Forms.MessageBoxButtons.OKCancel)
 
         ' Only Cancel aborts; OK converts.
-        If cresp = Windows.Forms.DialogResult.Cancel Then
+        If answer = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
         SecurityConvert()
@@ -470,21 +470,21 @@ Partial Public Class SecuritySettingForm2
     ''' An empty list returns 0.
     ''' </summary>
     Public Shared Function CheckUserInfo(ByVal AdminOnly As Boolean) As Integer
-        Dim grplist() As String
-        Dim gstr As String
-        Dim gtrg As String
-        Dim grds As String
-        grplist = {}
+        Dim accountList() As String
+        Dim account As String
+        Dim accountName As String
+        Dim groupNo As String
+        accountList = {}
         Dim res As Integer
-        res = GetUserAccountList(Config.loginUserName, Config.loginPassword, grplist)
+        res = GetUserAccountList(Config.loginUserName, Config.loginPassword, accountList)
         If res Then
             Return -1
         End If
 
-        For Each gstr In grplist
-            gtrg = gstr.Split("=")(0)
-            grds = gstr.Split("=")(1).Split(",")(0)
-            If gtrg = "Administrator" And Not grds = "0" Then
+        For Each account In accountList
+            accountName = account.Split("=")(0)
+            groupNo = account.Split("=")(1).Split(",")(0)
+            If accountName = "Administrator" And Not groupNo = "0" Then
                 Return -1
             End If
             ' With AdminOnly, the loop returns after the first entry has passed the Administrator
@@ -492,10 +492,10 @@ Partial Public Class SecuritySettingForm2
             If AdminOnly Then
                 Return 0
             End If
-            If gtrg = "Supervisor" And Not grds = "1" Then
+            If accountName = "Supervisor" And Not groupNo = "1" Then
                 Return -1
             End If
-            If gtrg = "Operator" And Not grds = "2" Then
+            If accountName = "Operator" And Not groupNo = "2" Then
                 Return -1
 
             End If
@@ -571,9 +571,9 @@ Partial Public Class SecuritySettingForm2
                 Return False
             End If
         Loop
-        Dim linfo As String
-        linfo = ""
-        If GetUserLoginInfo(linfo) Then
+        Dim loginInfo As String
+        loginInfo = ""
+        If GetUserLoginInfo(loginInfo) Then
             Return False
         End If
 

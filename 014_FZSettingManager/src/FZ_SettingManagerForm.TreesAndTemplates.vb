@@ -141,7 +141,7 @@ Partial Public Class FZ_SettingManagerForm
     '     -"both"が下位にある場合に、そのしたにある
     Public Sub UpdateReadDataTree()
         Dim readInfo As DATAINFO
-        Dim Data As TreeNode
+        Dim rootNode As TreeNode
         Dim baseDataNode As TreeNode
         Dim datasetPath As String
 
@@ -159,8 +159,8 @@ Partial Public Class FZ_SettingManagerForm
         '/*///////////////////////////////////////////////////////////////////////////
         'データセットフォルダを捜査して該当データセットが存在する場合は表示するように対応
         '/*///////////////////////////////////////////////////////////////////////////
-        Data = New TreeNode()
-        Data.Text = GetText(ROOT)
+        rootNode = New TreeNode()
+        rootNode.Text = GetText(ROOT)
         baseDataNode = New TreeNode()
         baseDataNode.Text = GetText(BASEDATA)
         datasetPath = ""
@@ -183,7 +183,7 @@ Partial Public Class FZ_SettingManagerForm
                     ' readInfo is reset for each folder so flags from the previous ident do not
                     ' carry over. With HideFlag empty, CheckDispFlag shows the node.
                     readInfo = Nothing
-                    RefreshNode(Data, dataIdent, readInfo)
+                    RefreshNode(rootNode, dataIdent, readInfo)
                 ElseIf dataIdent.StartsWith(BASEDATA) Then
                     readInfo = Nothing
                     RefreshNode(baseDataNode, dataIdent, readInfo)
@@ -195,7 +195,7 @@ Partial Public Class FZ_SettingManagerForm
         '/*///////////////////////////////////////////////////////////////////////////
 
         ' 親TreeViewに追加
-        tvReadSetting.Nodes.Add(Data)
+        tvReadSetting.Nodes.Add(rootNode)
 
         ' ツリーを全開にする
         tvReadSetting.ExpandAll()
@@ -274,16 +274,16 @@ Partial Public Class FZ_SettingManagerForm
             Dim Value As String = ""
             Dim values1() As String
             Dim m As Integer
-            Dim byte_size As Integer
+            Dim keyCount As Integer
             Dim str1 As String
 
             ctrlPath = System.IO.Path.Combine(System.IO.Path.Combine(FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.CommonData), "CommonData"), "CommonSetting.Ini")       '★Commonデータフォルダのパス
 
-            byte_size = 0
-            ' The loop treats byte_size as the number of entries filled into Keys and Values. It
+            keyCount = 0
+            ' The loop treats keyCount as the number of entries filled into Keys and Values. It
             ' starts at 0, so nothing is added if the call fills nothing.
-            Program.GetProfileDataEx(ctrlPath, "QuickAccess", Keys, Values, byte_size, m_isRemote)
-            For i As Integer = 0 To byte_size - 1
+            Program.GetProfileDataEx(ctrlPath, "QuickAccess", Keys, Values, keyCount, m_isRemote)
+            For i As Integer = 0 To keyCount - 1
                 str1 = Values(i).ToString
                 values1 = str1.Split(",")
                 ' A key whose value has an empty first comma field is skipped and takes no slot.
@@ -806,7 +806,7 @@ Partial Public Class FZ_SettingManagerForm
     Private Function SaveProjectInfo(ByVal saveFolderPath As String, ByVal proName As String, ByVal comment As String) As Integer
         ' The first failed write returns -1, and later keys are not written.
         Dim ctlPath As String = saveFolderPath + "\ProjectInfo.ini"
-        Dim oplBuf As String
+        Dim versionText As String
 
         ' 各パラメーターセクションの登録
         If Program.SetProfileDataEx(ctlPath, PRARAMETER, PROINFO_NAME, proName, m_isRemote) Then
@@ -825,16 +825,16 @@ Partial Public Class FZ_SettingManagerForm
         End If
 
 
-        oplBuf = String.Empty
+        versionText = String.Empty
 
         If Not m_isRemote Then
             ' The version is three parts joined by spaces. The remote case reads parts 100 to 102
             ' instead of 0 to 2.
-            oplBuf = String.Format("{0} {1} {2}", GetApplicationVersion(0), GetApplicationVersion(1), GetApplicationVersion(2))
+            versionText = String.Format("{0} {1} {2}", GetApplicationVersion(0), GetApplicationVersion(1), GetApplicationVersion(2))
         Else
-            oplBuf = String.Format("{0} {1} {2}", GetApplicationVersion(100), GetApplicationVersion(101), GetApplicationVersion(102))
+            versionText = String.Format("{0} {1} {2}", GetApplicationVersion(100), GetApplicationVersion(101), GetApplicationVersion(102))
         End If
-        If Program.SetProfileDataEx(ctlPath, PRARAMETER, PROINFO_VER, oplBuf, m_isRemote) Then
+        If Program.SetProfileDataEx(ctlPath, PRARAMETER, PROINFO_VER, versionText, m_isRemote) Then
             Return -1
         End If
 

@@ -92,22 +92,22 @@ Partial Public Class FZ_SettingManagerForm
                     End If
 
                     'Save file data
-                    Dim stc As Integer = SaveDataFile(savePath, xmlInfo(i))
-                    If stc = -4 Then
+                    Dim saveResult As Integer = SaveDataFile(savePath, xmlInfo(i))
+                    If saveResult = -4 Then
                         progForm.Dispose()
                         nameIdentForErr = GetErrIdent(xmlInfo(i))
                         Return -4
-                    ElseIf stc = -6 Then
+                    ElseIf saveResult = -6 Then
                         progForm.Dispose()
                         nameIdentForErr = GetErrIdent(xmlInfo(i))
                         Return -6
-                    ElseIf stc = 1 Then
+                    ElseIf saveResult = 1 Then
                         ' A result of 1 means nothing was saved for this entry, so its Data folder
                         ' is removed and its number reused. This keeps the folders numbered
                         ' without gaps, which loading relies on.
                         RemoveFile(saveFilePath)
                         dataCnt = dataCnt - 1
-                    ElseIf stc <> 0 Then
+                    ElseIf saveResult <> 0 Then
                         progForm.Dispose()
                         nameIdentForErr = GetErrIdent(xmlInfo(i))
                         Return -5
@@ -150,7 +150,7 @@ Partial Public Class FZ_SettingManagerForm
         Dim srcPath As String
         Dim DstPath As String
         Dim fileData As String
-        Dim goFld As String
+        Dim subFolder As String
 
         ' Off CE, a missing source folder saves nothing and still returns 0, so the DataN folder
         ' is kept. On CE, CFDisk is never skipped, and trimming backslashes lets "\CFDisk\" match
@@ -186,16 +186,16 @@ Partial Public Class FZ_SettingManagerForm
             ' DeleteFiles is colon-separated. An entry with a backslash names a folder, and only
             ' its first segment is used. A "*" in that segment is expanded over matching folders.
             If InStr(fileData, "\") > 0 Then
-                goFld = fileData.Split(CChar("\"))(0)
+                subFolder = fileData.Split(CChar("\"))(0)
 
-                If InStr(goFld, "*") > 0 Then
+                If InStr(subFolder, "*") > 0 Then
                     Dim gList() As String = Nothing
-                    GetFileList(srcFldPath & "\" & goFld, 15, gList)
+                    GetFileList(srcFldPath & "\" & subFolder, 15, gList)
                     For i As Integer = 0 To gList.Length - 1
                         If SaveFolderFiles(srcFldPath, saveFolderPath, gList(i).Split(CChar("\"))(0)) <> 0 Then Return -1
                     Next
                 Else
-                    If SaveFolderFiles(srcFldPath, saveFolderPath, goFld) <> 0 Then Return -1
+                    If SaveFolderFiles(srcFldPath, saveFolderPath, subFolder) <> 0 Then Return -1
                 End If
 
             ElseIf InStr(fileData, "*") > 0 Then
@@ -701,15 +701,15 @@ Partial Public Class FZ_SettingManagerForm
 
                 'rload other parameters (not scene data) 
                 'device driver path
-                Dim pdxml As New DATAINFO
-                pdxml.NameIdent = nameIdent
-                pdxml.DestinationDirectory = destPath
+                Dim pathInfo As New DATAINFO
+                pathInfo.NameIdent = nameIdent
+                pathInfo.DestinationDirectory = destPath
 
                 'Access Dir Path
                 Dim ErrorCode As Integer
                 Dim strFilePath As String = ""
                 Dim strFileName As String = ""
-                ErrorCode = GetFilePath(pdxml, strFilePath, strFileName)
+                ErrorCode = GetFilePath(pathInfo, strFilePath, strFileName)
                 ' -4 and -6 end the load, and 1 skips only this entry.
                 If ErrorCode = -4 Or ErrorCode = -6 Then
                     Return ErrorCode

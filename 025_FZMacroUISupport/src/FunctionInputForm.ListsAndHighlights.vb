@@ -17,7 +17,7 @@ Partial Public Class FunctionInputForm
             Dim ptr As Integer = 0
             Dim tmp As String
             Dim toptree As TreeNode
-            Dim torf As Boolean
+            Dim hasUserFunction As Boolean
             ' rootitem keeps every top node, including those not shown, so rootitem(DisplayOrder)
             ' stays aligned with the DisplayOrder entries.
             Dim rootitem As New List(Of TreeNode)
@@ -41,17 +41,17 @@ Partial Public Class FunctionInputForm
                     toptree = New TreeNode(GetText(tmp))
                     rootitem.Add(toptree)
 
-                    torf = False
+                    hasUserFunction = False
                     For i As Integer = 0 To _userFunctionInfo.Count - 1
                         If _userFunctionInfo(i).DisplayOrder = ptr Then
-                            torf = True
+                            hasUserFunction = True
                             Exit For
                         End If
                     Next
 
                     ' A top node is added to the tree only if at least one user function has that
                     ' display order.
-                    If torf Then
+                    If hasUserFunction Then
                         ItemTree1.Nodes.Add(toptree)
                     End If
 

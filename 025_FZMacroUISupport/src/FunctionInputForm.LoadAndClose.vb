@@ -336,7 +336,7 @@ Partial Public Class FunctionInputForm
     ''' <returns>True:記載あり  False:記載なし</returns>
     ''' <remarks></remarks>
     Private Function isEditableParam(ByVal Ident As String) As Boolean
-        Dim Eparary() As String
+        Dim editableParams() As String
         Dim paraList As String = ""
         ' The list is split on ";" and matched by whole entry. For "load;save", the idents "load"
         ' and "save" give True and "loa" gives False.
@@ -344,9 +344,9 @@ Partial Public Class FunctionInputForm
 
         '限定語の取得
         FZ_FormBase.FZ_FormBase.GetUnitData(UnitNo, itemIdent, paraList)
-        Eparary = paraList.Split(";"c)
+        editableParams = paraList.Split(";"c)
 
-        If Eparary.Contains(Ident) Then
+        If editableParams.Contains(Ident) Then
             Return True
         End If
 
@@ -704,14 +704,14 @@ Partial Public Class FunctionInputForm
 
         ' The checks search an uppercased copy. Neither "'!" nor a tab changes under ToUpper, so
         ' case does not affect the result. Error code 1 means "'!" and 2 means a tab.
-        Dim text2 As String = text.ToUpper()
+        Dim upperText As String = text.ToUpper()
 
-        If text2.IndexOf("'!".ToUpper()) >= 0 Then
+        If upperText.IndexOf("'!".ToUpper()) >= 0 Then
             errorCode = 1
             Return False
         End If
 
-        If text2.IndexOf(vbTab.ToUpper()) >= 0 Then
+        If upperText.IndexOf(vbTab.ToUpper()) >= 0 Then
             errorCode = 2
             Return False
         End If

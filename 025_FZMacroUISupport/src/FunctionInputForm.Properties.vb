@@ -292,6 +292,6 @@ Partial Public Class FunctionInputForm
     ''' リファレンス値ソートindex比較
     ''' </summary>
     ''' <remarks></remarks>
-    Private st As New RefValueSort
+    Private refValueSorter As New RefValueSort
 
 End Class

@@ -622,11 +622,11 @@ Partial Public Class FunctionInputForm
         SetSceneData("macroEnabled", "1")
 
 
-        Dim unitLabelss As String = ""
-        GetSceneData("unitLabel", unitLabelss)
+        Dim unitLabelText As String = ""
+        GetSceneData("unitLabel", unitLabelText)
 
-        If unitLabelss <> "" Then
-            Dim unitLabels As String() = Split(unitLabelss, ",")
+        If unitLabelText <> "" Then
+            Dim unitLabels As String() = Split(unitLabelText, ",")
             For index As Integer = 0 To unitLabels.Length - 1
                 Dim labelStr As String = ""
                 ' A "direct" scene command copies "unitLabel:<name>" into SceneMacro_unitLabel&,
@@ -649,7 +649,7 @@ Partial Public Class FunctionInputForm
 
 #Region "クリックしてListヘッダをソートする"
     Private Sub RefValueListView_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles RefValueListView.ColumnClick
-        st.Col = e.Column
+        refValueSorter.Col = e.Column
         Dim focusedRefValueName As String = Nothing
         ' The focused name is captured before sorting because the sort moves entries and changes
         ' their indices.
@@ -657,7 +657,7 @@ Partial Public Class FunctionInputForm
             focusedRefValueName = Me._refValue(Me.RefValueListView.FocusedItem.Index).Name
         End If
         'Array.Sortメソッドに渡された順でソートをする
-        Array.Sort(Me._refValue, st)
+        Array.Sort(Me._refValue, refValueSorter)
 
         'リセットする
         CreateRefValueListView()
@@ -710,17 +710,17 @@ Partial Public Class FunctionInputForm
 
 #Region "ユーザー関数と参照値をクリックすると、フォーカスが試験入力エリア中に入る"
     Public Sub txtMacro_ClickContextMenuItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMacro.ClickContextMenuItem
-        Dim f As Boolean = False
+        Dim inserted As Boolean = False
         'ユーザー関数
         For Each func As FunctionInfo In _userFunctionInfo
             If txtMacro.ContextMenuItemText = func.Text Then
                 InsertFunction(func)
-                f = True
+                inserted = True
             End If
         Next func
         ' User functions take priority. Every function whose text matches is inserted, and
         ' reference values are then not checked.
-        If f Then
+        If inserted Then
             Exit Sub
         End If
         '参照値
