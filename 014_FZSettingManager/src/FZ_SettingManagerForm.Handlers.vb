@@ -331,17 +331,17 @@ Partial Public Class FZ_SettingManagerForm
                     MessageDialog.Show(msg & vbCrLf & GetText("ERR_PRONAME"), GetText("MsgboxErrorTitle"), MessageBoxButtons.OK)
                 Case ERR_MAKEFOLDER
                     MessageDialog.Show(msg & vbCrLf & GetText("ERR_MAKEFOLDER"), GetText("MsgboxErrorTitle"), MessageBoxButtons.OK)
-                Case -4
+                Case ERR_STORAGE
                     ' nameIdentForErr and driverNameForErr are filled in by SaveProjectFile before
                     ' it returns -4, -5 or ERR_INI.
                     MessageDialog.Show(msg & GetText("MsgSaveError") & nameIdentForErr & GetText("SaveError2") & vbCrLf & GetText("ERR_STORAGE1") & driverNameForErr & GetText("ERR_STORAGE2"), GetText("MsgboxErrorTitle"), MessageBoxButtons.OK)
-                Case -5
+                Case ERR_MEMORY
                     MessageDialog.Show(msg & GetText("MsgSaveError") & nameIdentForErr & GetText("SaveError2") & vbCrLf & GetText("ERR_MEMORY1"), GetText("MsgboxErrorTitle"), MessageBoxButtons.OK)
                 Case ERR_INI
                     MessageDialog.Show(msg & GetText("MsgSaveError") & nameIdentForErr & GetText("SaveError2") & vbCrLf & GetText("ERR_INI"), GetText("MsgboxErrorTitle"), MessageBoxButtons.OK)
                 Case -9
                     MessageDialog.Show(GetText("ProjectNameError"), GetText("MsgboxErrorTitle"), MessageBoxButtons.OK)
-                Case 2
+                Case OP_CANCEL
                     Exit Sub
             End Select
             ' Built from the same folder and name that were passed to SaveProjectFile, so it

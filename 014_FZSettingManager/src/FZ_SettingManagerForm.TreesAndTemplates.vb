@@ -368,7 +368,7 @@ Partial Public Class FZ_SettingManagerForm
         ' Recomputes isCheck for all 128 slots from the current template. nodeCount is 128
         ' afterwards.
         nodeCount = 0
-        For j As Integer = 0 To 127
+        For j As Integer = 0 To DATAINFO_MAX - 1
             xmlInfo(j).isCheck = 0
             For Each str As String In DataIdents(dataIndex).DataIdent
                 ' Hidden entries stay unchecked even when the template lists them.
@@ -724,12 +724,12 @@ Partial Public Class FZ_SettingManagerForm
 
             'フォルダ指定なしならエラー
             If saveFolderName = "" Then
-                Return -1
+                Return ERR_SAVEFOLDER
             End If
 
             'プロジェクト設定なしならエラー
             If prcjectName = "" Then
-                Return -2
+                Return ERR_PRONAME
             End If
 
 
@@ -767,7 +767,7 @@ Partial Public Class FZ_SettingManagerForm
                                                              GetText("OverwriteConfirm2"), _
                                                              GetText("MsgboxTitle"), _
                                                              MessageBoxButtons.OKCancel) Then
-                        Return 2
+                        Return OP_CANCEL
                     End If
                 End If
 
@@ -775,7 +775,7 @@ Partial Public Class FZ_SettingManagerForm
             End If
             ' A non-zero result from CreateDirectory is treated as failure.
             If CreateDirectory(dirName) Then
-                Return -3
+                Return ERR_MAKEFOLDER
             End If
 
             'ProjectInfo.iniに情報を書き込む

@@ -425,14 +425,14 @@ Partial Public Class FunctionInputForm
                     ' refIdent formats are "U<ident0>.<ident1>", "S.<ident0>.<ident1>" and
                     ' "G.<ident0>.<ident1>". Only "U" has no dot after the letter. References with
                     ' any other type are not written.
-                    If ref.Type = "0" Then 'ユーザー定義参照の場合
+                    If ref.Type = RefValueTypeUnit Then 'ユーザー定義参照の場合
                         val = val.Replace(".", "-")
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "name", GetType(String), ref.Name)
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "refIdent", GetType(String), "U" & ident0 & "." & ident1)
-                    ElseIf ref.Type = "1" Then 'システムからの参照している場合
+                    ElseIf ref.Type = RefValueTypeSystem Then 'システムからの参照している場合
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "name", GetType(String), ref.Name)
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "refIdent", GetType(String), "S." & ident0 & "." & ident1)
-                    ElseIf ref.Type = "2" Then 'ノードアイテムの場合
+                    ElseIf ref.Type = RefValueTypeGlobal Then 'ノードアイテムの場合
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "name", GetType(String), ref.Name)
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "refIdent", GetType(String), "G." & ident0 & "." & ident1)
                     End If

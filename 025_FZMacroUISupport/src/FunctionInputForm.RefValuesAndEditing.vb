@@ -32,11 +32,11 @@ Partial Public Class FunctionInputForm
                     Dim value As String = refData.Value
 
                     Select Case refData.Type
-                        Case "0" 'ユニットデータ
+                        Case RefValueTypeUnit 'ユニットデータ
                             GetUnitDataMsg(ident0, ident0String, ident1, ident1String)
-                        Case "1" 'システムデータ
+                        Case RefValueTypeSystem 'システムデータ
                             GetSystemDataMsg(ident0, ident0String, ident1, ident1String)
-                        Case "2" 'グローバル変数
+                        Case RefValueTypeGlobal 'グローバル変数
                             ident0String = refData.ident0
                     End Select
                     If ident0String = "#ERROR" Then ident0String = refData.ident0

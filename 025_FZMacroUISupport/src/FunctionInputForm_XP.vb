@@ -104,11 +104,11 @@ Partial Public Class FunctionInputForm
                 tmp = ""
 
                 Select Case _type
-                    Case "0"
+                    Case RefValueTypeUnit
                         tmp = "RefUnit"
-                    Case "1"
+                    Case RefValueTypeSystem
                         tmp = "RefSystem"
-                    Case "2"
+                    Case RefValueTypeGlobal
                         tmp = "RefGlobal"
                 End Select
 
