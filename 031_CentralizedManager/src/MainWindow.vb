@@ -1933,8 +1933,8 @@ Public Class MainWindow
         Dim ramdiskName As String
         Dim filePath As String
         Dim iniFileName As String
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
 
         Dim m_ftpUri As String
         Dim ftpFileName As String
@@ -1992,11 +1992,11 @@ Public Class MainWindow
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
                             ' mStartF is 0 here because measurement was never stopped.
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 ' Retry: pointer goes back one and the Next brings it back to the
                                 ' same entry.
                                 pointer = pointer - 1
@@ -2027,11 +2027,11 @@ Public Class MainWindow
                             If result = False Then
                                 ' mStartF is 1 because measurement is stopped and must be
                                 ' restarted before the row is left.
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
@@ -2042,11 +2042,11 @@ Public Class MainWindow
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理（STEP7）にすすむ
                             If retCode <> 0 Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
@@ -2056,11 +2056,11 @@ Public Class MainWindow
                                 If retCode <> 0 Then
                                     ' mStartF is 0 here because it is MeasureStart itself that
                                     ' failed.
-                                    Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)         '7でエラー --> 次に飛ぶ
-                                    If Findex = 0 Then
+                                    errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)         '7でエラー --> 次に飛ぶ
+                                    If errResult = 0 Then
                                         result = False
                                         Exit Try
-                                    ElseIf Findex = 1 Then
+                                    ElseIf errResult = 1 Then
                                         pointer = pointer - 1
                                         Continue For
                                     End If
@@ -2074,22 +2074,22 @@ Public Class MainWindow
 
                         Else
 
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
 
                         End If
                     Else
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2128,8 +2128,8 @@ Public Class MainWindow
         Dim ramdiskName As String
         Dim filePath As String
         Dim iniFileName As String
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
 
         Dim m_ftpUri As String
         Dim ftpFileName As String
@@ -2177,11 +2177,11 @@ Public Class MainWindow
                         '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2210,11 +2210,11 @@ Public Class MainWindow
                             m_ftpUri = "ftp://" & address & "/RAMDisk/" & ramdiskName
                             result = FTPControl.DownloadFile(m_ftpUri, "anonymous", "", destFolder & iniFileName, True)
                             If result = False Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
@@ -2227,11 +2227,11 @@ Public Class MainWindow
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)
 
                             If retCode <> 0 Then 'エラー
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
@@ -2240,11 +2240,11 @@ Public Class MainWindow
                                 retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
 
                                 If retCode <> 0 Then  ''エラー
-                                    Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                                    If Findex = 0 Then
+                                    errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                                    If errResult = 0 Then
                                         result = False
                                         Exit Try
-                                    ElseIf Findex = 1 Then
+                                    ElseIf errResult = 1 Then
                                         pointer = pointer - 1
                                         Continue For
                                     End If
@@ -2259,21 +2259,21 @@ Public Class MainWindow
 
                         Else
 
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                         End If
                     Else
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2310,8 +2310,8 @@ Public Class MainWindow
         Dim ramdiskName As String
         Dim filePath As String
         Dim iniFileName As String
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
 
         Dim m_ftpUri As String
         Dim ftpFileName As String
@@ -2359,11 +2359,11 @@ Public Class MainWindow
                         '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2398,11 +2398,11 @@ Public Class MainWindow
                             m_ftpUri = "ftp://" & address & "/RAMDisk/" & ramdiskName
                             result = FTPControl.DownloadFile(m_ftpUri, "anonymous", "", destFolder & iniFileName, True)
                             If result = False Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)       'post.Step5NG
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)       'post.Step5NG
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
@@ -2415,11 +2415,11 @@ Public Class MainWindow
 
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理（STEP7）にすすむ
                             If retCode <> 0 Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
@@ -2427,11 +2427,11 @@ Public Class MainWindow
 
                                 retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                                 If retCode <> 0 Then
-                                    Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)         '7でエラー --> 次に飛ぶ
-                                    If Findex = 0 Then
+                                    errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)         '7でエラー --> 次に飛ぶ
+                                    If errResult = 0 Then
                                         result = False
                                         Exit Try
-                                    ElseIf Findex = 1 Then
+                                    ElseIf errResult = 1 Then
                                         pointer = pointer - 1
                                         Continue For
                                     End If
@@ -2444,21 +2444,21 @@ Public Class MainWindow
                             End If
 
                         Else                                                                                'STEP4NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                         End If
                     Else
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2501,8 +2501,8 @@ Public Class MainWindow
         'virtual : FH
         Dim coreRaPath As String
         Dim remoteConnect As Integer
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
         Dim m_ftpUri As String
         Dim startRow As Integer
         Dim ramDiskPath As String
@@ -2543,11 +2543,11 @@ Public Class MainWindow
                         '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2571,22 +2571,22 @@ Public Class MainWindow
                             '１　Setting-file⇒RAMDisk(FZ-S) : to import
                             result = FTPControl.UploadFile(m_ftpUri, "anonymous", "", targetFilePath, True)
                             If result = False Then                                                              'STEP4NG　処理★エラー★
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
                         Else
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2602,11 +2602,11 @@ Public Class MainWindow
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("ReflectLblEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
                         Else
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2618,11 +2618,11 @@ Public Class MainWindow
                         '--20150212STEP８　設定をフラッシュに焼く
                         retCode = SaveSettingToFlash()
                         If (retCode <> 0) Then
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2631,11 +2631,11 @@ Public Class MainWindow
                         '--20150212STEP11　システムリセット
                         retCode = FZ_PanDAForm.FZ_PanDAForm.SystemReset()                                                    'SystemReset
                         If retCode <> 0 Then
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)              'post.Step11NG
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)              'post.Step11NG
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2646,11 +2646,11 @@ Public Class MainWindow
                             End If
                         End If
                     Else
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2688,9 +2688,9 @@ Public Class MainWindow
         'virtual : FH
         Dim coreRaPath As String
         Dim remoteConnect As Integer
-        Dim FInfo As String
+        Dim stopErrResult As String
         Dim FInfo2 As String
-        Dim Findex As Integer
+        Dim errResult As Integer
         Dim m_ftpUri As String
         Dim startRow As Integer
         Dim ramDiskPath As String
@@ -2735,11 +2735,11 @@ Public Class MainWindow
                         '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2761,22 +2761,22 @@ Public Class MainWindow
                             '１　Setting-file⇒RAMDisk(FZ-S) : to import
                             result = FTPControl.UploadFile(m_ftpUri, "anonymous", "", targetFilePath, True)
                             If result = False Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
                         Else
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2793,11 +2793,11 @@ Public Class MainWindow
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
                         Else                                                                                                            'STEP6NG
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2807,11 +2807,11 @@ Public Class MainWindow
                         '--20150212STEP6_OK　RAMDisk上にあるアップロードしたファイルを削除する。
                         retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
                         If retCode <> 0 Then                                                        'STEP6NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2820,11 +2820,11 @@ Public Class MainWindow
                         '--20150212STEP７　dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                         If retCode <> 0 Then                                        'post.Step7NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2834,11 +2834,11 @@ Public Class MainWindow
                         If RefSaveChk.Checked Then  'post.Step8
                             retCode = SaveSettingToFlash()
                             If (retCode <> 0) Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
@@ -2846,11 +2846,11 @@ Public Class MainWindow
                             End If
                         End If 'post.Step8OK
                     Else                                                                                'STEP3NG
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2893,8 +2893,8 @@ Public Class MainWindow
         'virtual : FH
         Dim coreRaPath As String
         Dim remoteConnect As Integer
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
         Dim m_ftpUri As String
         Dim startRow As Integer
         Dim ramDiskPath As String
@@ -2942,11 +2942,11 @@ Public Class MainWindow
                         '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2969,22 +2969,22 @@ Public Class MainWindow
                             '１　Setting-file⇒RAMDisk(FZ-S) : to import
                             result = FTPControl.UploadFile(m_ftpUri, "anonymous", "", targetFilePath, True)
                             If result = False Then                                                                      'STEP4NG　処理★エラー★
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
                         Else                                                                                            'データ準備NG　シーンデータ（targetFilePath）が存在しない。
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -3008,11 +3008,11 @@ Public Class MainWindow
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
                         Else                                                                                                        'STEP6NG　RAMDisk上にあるアップロードしたファイルを削除する。
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -3021,11 +3021,11 @@ Public Class MainWindow
                         '--20150212STEP6_OK　RAMDisk上にあるアップロードしたファイルを削除する。
                         retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
                         If retCode <> 0 Then                                                        'STEP6NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -3034,11 +3034,11 @@ Public Class MainWindow
                         '--20150212STEP7　dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                         If retCode <> 0 Then                                                    'Step7NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -3049,11 +3049,11 @@ Public Class MainWindow
                         If RefSaveChk.Checked Then  'post.Step8
                             retCode = SaveSettingToFlash()
                             If (retCode <> 0) Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
@@ -3061,11 +3061,11 @@ Public Class MainWindow
                             End If
                         End If 'post.Step8OK
                     Else                                                                                'STEP3NG
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
