@@ -851,7 +851,6 @@ Public Class RichTextEditor
                 RaiseEvent SoftKeyBoardClose()
                 form = New SearchForm(Me, SearchForm.FORM_KIND.SEARCH_FORM, SelectedText)
                 form.Owner = Me.Parent
-                '20131021追加
                 'ステップに表示する為のプログラム位置変更
                 Dim screenRc As Rectangle = Screen.PrimaryScreen.Bounds
                 ' The form is placed at 5/16 of the primary screen width and a quarter of the
@@ -863,7 +862,6 @@ Public Class RichTextEditor
                 form.Show()
                 form.Location = targetLoc
 
-                '20131021追加
                 _showSearchFormFlag = True
             End If
             If e.KeyCode = Keys.R And e.Control = True Then 'ctrl + R
@@ -871,7 +869,6 @@ Public Class RichTextEditor
                 RaiseEvent SoftKeyBoardClose()
                 form = New SearchForm(Me, SearchForm.FORM_KIND.RRPLACEMENT_FORM, SelectedText)
                 form.Owner = Me.Parent
-                '20131021追加
                 'ステップに表示する為のプログラム位置変更
                 Dim screenRc As Rectangle = Screen.PrimaryScreen.Bounds
                 Dim targetLoc As Point = New Point(screenRc.Width * (5 / 16), Height / 4)
@@ -879,7 +876,6 @@ Public Class RichTextEditor
 
                 form.Show()
                 form.Location = targetLoc
-                '20131021追加
                 _showSearchFormFlag = True
             End If
 

@@ -1988,7 +1988,7 @@ Public Class MainWindow
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
                             ' mStartF is 0 here because measurement was never stopped.
@@ -2005,23 +2005,23 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP3　"Saving backup"に変更する。
+                        '"Saving backup"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupSaving")
 
-                        '--20150212STEP4　バックアッップをするため、対象fzでシステム設定値をファイル化する
+                        'バックアッップをするため、対象fzでシステム設定値をファイル化する
                         Dim fzPath As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & filePath
                         retCode = FZ_PanDAForm.FZ_PanDAForm.SaveSystemData(fzPath)
 
                         If retCode = 0 Then
                             iniFileName = address & "_Line" & lineNo.ToString & "_SysSet.ini"
-                            '--20150212STEP4　実際のバックアップを行う
+                            '実際のバックアップを行う
                             m_ftpUri = "ftp://" & address & "/RAMDisk/" & ramdiskName
                             result = FTPControl.DownloadFile(m_ftpUri, "anonymous", "", destFolder & iniFileName, True)
                             If result = False Then
@@ -2037,10 +2037,10 @@ Public Class MainWindow
                                 End If
                                 Continue For
                             End If
-                            '--20150212STEP6　"Backup done"に変更する。
+                            '"Backup done"に変更する。
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
-                            retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理（STEP7）にすすむ
+                            retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理にすすむ
                             If retCode <> 0 Then
                                 errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                                 If errResult = 0 Then
@@ -2050,7 +2050,7 @@ Public Class MainWindow
                                     pointer = pointer - 1
                                     Continue For
                                 End If
-                            Else                                                                            'STEP7　dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
+                            Else                                                                            'dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
 
                                 retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                                 If retCode <> 0 Then
@@ -2174,7 +2174,7 @@ Public Class MainWindow
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
                             stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
@@ -2188,7 +2188,7 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
@@ -2196,9 +2196,9 @@ Public Class MainWindow
                         End If
 
                         m_systemVariables = New VariableManager.VariableManager(New VariableManager.SystemVariableAPI)
-                        '--20150212STEP3　"Saving backup"に変更する。
+                        '"Saving backup"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupSaving")
-                        '--20150212STEP4　バックアッップをするため、対象fzでシステム変数をファイル化する
+                        'バックアッップをするため、対象fzでシステム変数をファイル化する
 
                         Dim fzPath As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & filePath
                         result = m_systemVariables.ExportToCsv(fzPath, False)
@@ -2235,7 +2235,7 @@ Public Class MainWindow
                                     pointer = pointer - 1
                                     Continue For
                                 End If
-                            Else  'STEP7　dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
+                            Else  'dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
 
                                 retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
 
@@ -2356,7 +2356,7 @@ Public Class MainWindow
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
                             stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
@@ -2370,14 +2370,14 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP4　バックアッププしたいシーン測定を行う
+                        'バックアッププしたいシーン測定を行う
                         Dim targetScene As Integer = selScnNo
                         ' When the current scene is chosen, the scene number is read from each
                         ' unit in turn, so units can report different numbers.
@@ -2386,7 +2386,7 @@ Public Class MainWindow
                         End If
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupSaving")
 
-                        '--20150212STEP４　シーンメモリオブジェクトにバックアッッププするシーンの情報を取り込む。
+                        'シーンメモリオブジェクトにバックアッッププするシーンの情報を取り込む。
                         '                  次にそのオブジェクトの情報をzip化し、ファイル化する。
                         Dim fzPath As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & filePath
 
@@ -2409,11 +2409,11 @@ Public Class MainWindow
                                 Continue For
                             End If
 
-                            '--20150212STEP6　"Backup done"に変更する。
+                            '"Backup done"に変更する。
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
 
-                            retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理（STEP7）にすすむ
+                            retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理にすすむ
                             If retCode <> 0 Then
                                 errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                                 If errResult = 0 Then
@@ -2423,7 +2423,7 @@ Public Class MainWindow
                                     pointer = pointer - 1
                                     Continue For
                                 End If
-                            Else                                                                            'STEP7　dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
+                            Else                                                                            'dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
 
                                 retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                                 If retCode <> 0 Then
@@ -2443,7 +2443,7 @@ Public Class MainWindow
                                 End If
                             End If
 
-                        Else                                                                                'STEP4NG
+                        Else
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                             If errResult = 0 Then
                                 result = False
@@ -2540,7 +2540,7 @@ Public Class MainWindow
                     retCode = SetCoreRAInfo(coreRaPath, remoteConnect, address, lineNo)
                     If retCode = 0 Then
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
                             stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
@@ -2554,23 +2554,23 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP３　"Transferring"に変更する。
+                        '"Transferring"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("Transferring")
                         'FTP "RAMDisk\" & targetFileName(filePath)=>targetFilePath　開始
-                        '--20150212STEP４　アップロードをする。
+                        'アップロードをする。
                         m_ftpUri = "ftp://" & address & "/RAMDisk/" & targetFileName
                         ' A missing local file is handled like a failed upload.
                         If (File.Exists(targetFilePath)) Then
                             '１　Setting-file⇒RAMDisk(FZ-S) : to import
                             result = FTPControl.UploadFile(m_ftpUri, "anonymous", "", targetFilePath, True)
-                            If result = False Then                                                              'STEP4NG　処理★エラー★
+                            If result = False Then                                                              '処理★エラー★
                                 errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                                 If errResult = 0 Then
                                     result = False
@@ -2593,7 +2593,7 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        '--20150212STEP6　取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
+                        '取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
                         Call PendUpdate()
                         Call Application.DoEvents()            'キーボード動作不能対処
                         ramDiskPath = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & ramDiskFilePath
@@ -2613,9 +2613,9 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        '--20150212STEP７　dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
+                        'dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
-                        '--20150212STEP８　設定をフラッシュに焼く
+                        '設定をフラッシュに焼く
                         retCode = SaveSettingToFlash()
                         If (retCode <> 0) Then
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
@@ -2628,7 +2628,7 @@ Public Class MainWindow
                             End If
                             Continue For
                         End If
-                        '--20150212STEP11　システムリセット
+                        'システムリセット
                         retCode = FZ_PanDAForm.FZ_PanDAForm.SystemReset()                                                    'SystemReset
                         If retCode <> 0 Then
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)              'post.Step11NG
@@ -2732,7 +2732,7 @@ Public Class MainWindow
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
                             stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
@@ -2746,17 +2746,17 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP3　"Transferring"に変更する。
+                        '"Transferring"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("Transferring")
                         m_ftpUri = "ftp://" & address & "/RAMDisk/" & targetFileName
-                        '--20150212STEP4　アップロードをする。
+                        'アップロードをする。
                         If (File.Exists(targetFilePath)) Then
                             '１　Setting-file⇒RAMDisk(FZ-S) : to import
                             result = FTPControl.UploadFile(m_ftpUri, "anonymous", "", targetFilePath, True)
@@ -2783,15 +2783,15 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        '--20150212STEP6　取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
+                        '取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
                         m_systemVariables = New VariableManager.VariableManager(New VariableManager.SystemVariableAPI)
                         ramDiskPath = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & ramDiskFilePath
 
                         result = m_systemVariables.ImportFromCsv(ramDiskPath)
-                        If result = True Then                                                                                           'STEP6OK　ファイル内容を指定のメモリマップに設定する。
+                        If result = True Then                                                                                           'ファイル内容を指定のメモリマップに設定する。
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("ReflectLblEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
-                        Else                                                                                                            'STEP6NG
+                        Else
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                             If errResult = 0 Then
@@ -2804,9 +2804,9 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        '--20150212STEP6_OK　RAMDisk上にあるアップロードしたファイルを削除する。
+                        'RAMDisk上にあるアップロードしたファイルを削除する。
                         retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
-                        If retCode <> 0 Then                                                        'STEP6NG
+                        If retCode <> 0 Then
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                             If errResult = 0 Then
                                 result = False
@@ -2817,7 +2817,7 @@ Public Class MainWindow
                             End If
                             Continue For
                         End If
-                        '--20150212STEP７　dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
+                        'dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                         If retCode <> 0 Then                                        'post.Step7NG
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
@@ -2830,7 +2830,7 @@ Public Class MainWindow
                             End If
                             Continue For
                         End If
-                        '--20150212STEP８　設定をフラッシュに焼く
+                        '設定をフラッシュに焼く
                         If RefSaveChk.Checked Then  'post.Step8
                             retCode = SaveSettingToFlash()
                             If (retCode <> 0) Then
@@ -2845,7 +2845,7 @@ Public Class MainWindow
                                 Continue For
                             End If
                         End If 'post.Step8OK
-                    Else                                                                                'STEP3NG
+                    Else
                         errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
                         If errResult = 0 Then
                             result = False
@@ -2934,12 +2934,12 @@ Public Class MainWindow
 
                     retCode = SetCoreRAInfo(coreRaPath, remoteConnect, address, lineNo)
 
-                    If retCode = 0 Then                                                                                 'STEP1OK　データ準備
+                    If retCode = 0 Then                                                                                 'データ準備
                         If DGV_List.Rows(pointer).Displayed = False Then
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
                             stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
@@ -2953,22 +2953,22 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP3　"Transferring"に変更する。
+                        '"Transferring"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("Transferring")
                         'FTP "RAMDisk\data.scn" = "targetFilePath" > Transfer start
-                        '--20150212STEP４　アップロードをする。
+                        'アップロードをする。
                         m_ftpUri = "ftp://" & address & "/RAMDisk/" & targetFileName
                         If (File.Exists(targetFilePath)) Then                                                            'データ準備OK　シーンデータ（targetFilePath）の存在確認をする。
                             '１　Setting-file⇒RAMDisk(FZ-S) : to import
                             result = FTPControl.UploadFile(m_ftpUri, "anonymous", "", targetFilePath, True)
-                            If result = False Then                                                                      'STEP4NG　処理★エラー★
+                            If result = False Then                                                                      '処理★エラー★
                                 errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                                 If errResult = 0 Then
                                     result = False
@@ -2999,14 +2999,14 @@ Public Class MainWindow
                             targetScene = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo()
                         End If
 
-                        '--20150212STEP6　取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
+                        '取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
                         ramDiskPath = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & ramDiskFilePath
                         retCode = FZ_PanDAForm.FZ_PanDAForm.LoadScene(targetScene, ramDiskPath)                      'LoadScene
                         '上記処理が正常にreturnされ（＝@return = LOADSCENEON）
-                        If (retCode = 0) Then                                                                                       'STEP6OK　実施済み通知をする。
+                        If (retCode = 0) Then                                                                                       '実施済み通知をする。
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("ReflectLblEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
-                        Else                                                                                                        'STEP6NG　RAMDisk上にあるアップロードしたファイルを削除する。
+                        Else                                                                                                        'RAMDisk上にあるアップロードしたファイルを削除する。
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                             If errResult = 0 Then
@@ -3018,9 +3018,9 @@ Public Class MainWindow
                             End If
                             Continue For
                         End If
-                        '--20150212STEP6_OK　RAMDisk上にあるアップロードしたファイルを削除する。
+                        'RAMDisk上にあるアップロードしたファイルを削除する。
                         retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
-                        If retCode <> 0 Then                                                        'STEP6NG
+                        If retCode <> 0 Then
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                             If errResult = 0 Then
                                 result = False
@@ -3031,7 +3031,7 @@ Public Class MainWindow
                             End If
                             Continue For
                         End If
-                        '--20150212STEP7　dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
+                        'dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                         If retCode <> 0 Then                                                    'Step7NG
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
@@ -3045,7 +3045,7 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        '--20150212STEP8　設定をフラッシュに焼く
+                        '設定をフラッシュに焼く
                         If RefSaveChk.Checked Then  'post.Step8
                             retCode = SaveSettingToFlash()
                             If (retCode <> 0) Then
@@ -3060,7 +3060,7 @@ Public Class MainWindow
                                 Continue For
                             End If
                         End If 'post.Step8OK
-                    Else                                                                                'STEP3NG
+                    Else
                         errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
                         If errResult = 0 Then
                             result = False
