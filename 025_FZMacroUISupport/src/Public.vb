@@ -3,7 +3,6 @@ Option Explicit On
 Imports System.xml
 Imports System.Drawing
 
-''''2019/02/22 EDIT START
 <Serializable()>
 Public Structure Padding
 
@@ -36,7 +35,6 @@ Public Structure Padding
         End Get
     End Property
 End Structure
-''''2019/02/22 EDIT END
 
 
 #Region "Segment類"
