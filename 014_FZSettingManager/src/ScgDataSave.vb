@@ -249,11 +249,11 @@ Partial Public Class ScgDataSave
             GetFileList(filename, 15, file_list)
 
             Dim line As String = file_list(0)
-            Dim sary As String() = line.Split("\"c)
-            name = sary(0)
+            Dim fields As String() = line.Split("\"c)
+            name = fields(0)
             ' Size is in KB, rounded up: 1500 bytes gives 2 and 0 bytes gives 0.
-            size = CInt(Math.Ceiling(Double.Parse(sary(1)) / 1024))
-            Time = sary(2)
+            size = CInt(Math.Ceiling(Double.Parse(fields(1)) / 1024))
+            Time = fields(2)
         Catch ex As Exception
             name = ""
             size = 0

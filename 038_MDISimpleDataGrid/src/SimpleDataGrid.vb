@@ -444,10 +444,10 @@ Partial Public Class SimpleDataGrid
         ' The prefix length adds up the key text, the module file name, namespace, type name,
         ' separators and DEF_CellHeight. GetType always gives the base type, even when a numbered
         ' subclass calls this.
-        Dim ptr As Integer = "LayoutSettingX_X=".Length + moduleName.Length + 1 + typeIns.Namespace.Length + 1 + typeIns.Name.Length + 1 + DEF_CellHeight
+        Dim prefixLength As Integer = "LayoutSettingX_X=".Length + moduleName.Length + 1 + typeIns.Namespace.Length + 1 + typeIns.Name.Length + 1 + DEF_CellHeight
 
         ' The prefix plus setting must stay strictly below 1,000,000 characters.
-        If ptr + str.Length < 1000000 Then
+        If prefixLength + str.Length < 1000000 Then
             Return True
         End If
         Return False
