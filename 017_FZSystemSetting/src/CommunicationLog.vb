@@ -89,9 +89,9 @@ Public Class CommunicationLog
     '起動時自動記録
     If chkStartedBoot.Checked Then
       ' Stored as the string "1" or "0", which LoadSetting parses back as an integer.
-      val = CStr(1)
+      val = "1"
     Else
-      val = CStr(0)
+      val = "0"
     End If
     Call FZ_FormBase.FZ_FormBase.SetSystemData(IoModuleName, "logAutoEnabled", val)
     ' A folder name of "?" is not written, so the stored logDirectory stays as it was.

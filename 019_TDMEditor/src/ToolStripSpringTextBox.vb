@@ -44,7 +44,7 @@ Public Class ToolStripSpringTextBox
 
         ' Divide the space between the springs 
         If (springs > 1) Then
-            w = CInt(CDbl(w) / CDbl(springs))
+            w = CInt(w / springs)
         End If
 
         ' If spring space is less than DefaultSize, cap at default 

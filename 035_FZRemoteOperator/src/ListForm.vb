@@ -764,7 +764,7 @@ Public Class ListForm
         startLineNo = line.IndexOf(" (Line")
         If startLineNo < 0 Then
             ipAddress = line
-            lineNo = CType(0, String)
+            lineNo = "0"
         Else
             Dim startLineNoLen As Integer = startLineNo + " (Line".Length
             endLineNo = line.IndexOf(")")
