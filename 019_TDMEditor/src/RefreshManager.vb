@@ -1,6 +1,6 @@
 ''' <summary>
-''' What a presenter asks its views to show again (OnUpdate's bit mask). The test measurement
-''' window reads 16, 32 and 256 as numbers; 2048 and 4096 are AppFrameLib.ViewUpdateType's.
+''' What a presenter asks its views to show again (OnUpdate's bit mask). 2048 and 4096 are
+''' AppFrameLib.ViewUpdateType's.
 ''' </summary>
 <Flags()> _
 Public Enum RefreshType As Integer

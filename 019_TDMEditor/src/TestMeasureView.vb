@@ -60,9 +60,9 @@ Public Class TestMeasureView
 
         ' The type value is a bit mask, so one notification can run any mix of the three updates.
         ' All of them share one RefreshManager for their invalidations.
-        If (type And 16) <> 0 Then OnUpdate_Base(refreshMgr)
-        If (type And 32) <> 0 Then OnUpdate_SetupDisp(refreshMgr)
-        If (type And 256) <> 0 Then OnUpdate_ProgressBar(refreshMgr)
+        If (type And RefreshType.TestMeasureBase) <> 0 Then OnUpdate_Base(refreshMgr)
+        If (type And RefreshType.TestMeasureSetupDisp) <> 0 Then OnUpdate_SetupDisp(refreshMgr)
+        If (type And RefreshType.TestMeasureProgress) <> 0 Then OnUpdate_ProgressBar(refreshMgr)
     End Sub
     Public Sub OnUpdate_Base(refreshMgr As RefreshManager)
         Select Case Presenter.Mode

@@ -1070,7 +1070,7 @@ Public Class RichTextEditor
             Case WM_SYSCOMMAND
                 f_InitMenu = False
                 'WM_KEYDOWN（VK_DOWN）を送信する
-                Win32.PostMessage(hwnd, &H100, &H28, 0)
+                Win32.PostMessage(hwnd, Win32.WM_KEYDOWN, Win32.VK_DOWN, 0)
 
             Case WM_INITMENU
                 ' フォローCtrlTypeでメニューの出るタイミングでメニュー制御を行う.
