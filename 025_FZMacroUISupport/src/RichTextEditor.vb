@@ -1030,9 +1030,6 @@ Public Class RichTextEditor
         Dim result As Integer = 0
         Dim handled As Boolean = False
 
-        Dim WM_SYSCOMMAND As Integer = &H7B
-        Dim WM_INITMENU As Integer = &H11F
-
         Select Case msg
             Case Win32.WM_PAINT
                 result = Me.WndProcPaint(hwnd, msg, wParam, lParam, handled)
@@ -1067,12 +1064,12 @@ Public Class RichTextEditor
                     handled = True
                 End If
 
-            Case WM_SYSCOMMAND
+            Case Win32.WM_CONTEXTMENU
                 f_InitMenu = False
                 'WM_KEYDOWN（VK_DOWN）を送信する
                 Win32.PostMessage(hwnd, Win32.WM_KEYDOWN, Win32.VK_DOWN, 0)
 
-            Case WM_INITMENU
+            Case Win32.WM_MENUSELECT
                 ' フォローCtrlTypeでメニューの出るタイミングでメニュー制御を行う.
                 ' ただし, 同じWM_INITMENUが複数回遷移する場合があり（原因は不明）
                 ' 処理をメニューが最初にOPENされる時に２度目以降をキャンセルする
