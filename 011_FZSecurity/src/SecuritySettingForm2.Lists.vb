@@ -355,16 +355,16 @@ Partial Public Class SecuritySettingForm2
         For lineCount As Integer = 0 To accessControlList.Length - 1
             Dim matchVal As Match = Regex.Match(accessControlList(lineCount), "^(?<FunctionName>.*?)=(?<UserGroupNo>.*?)$", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
             Dim functionName As String = matchVal.Groups("FunctionName").Value
-            Dim func As Integer
+            Dim groupValue As Integer
             ' A non-numeric group value is stored as 0 rather than raising an error.
             If IsNumeric(matchVal.Groups("UserGroupNo").Value) Then
-                func = CInt(matchVal.Groups("UserGroupNo").Value)
+                groupValue = CInt(matchVal.Groups("UserGroupNo").Value)
             Else
-                func = 0
+                groupValue = 0
             End If
             ' Hashtable.Add throws on a duplicate key, so each function name may appear only once.
             ' This also covers two lines without "=", which both give the key "".
-            groupList.Add(functionName, func)
+            groupList.Add(functionName, groupValue)
         Next
 
 
