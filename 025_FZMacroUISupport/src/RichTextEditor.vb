@@ -851,7 +851,6 @@ Public Class RichTextEditor
                 RaiseEvent SoftKeyBoardClose()
                 form = New SearchForm(Me, SearchForm.FORM_KIND.SEARCH_FORM, SelectedText)
                 form.Owner = Me.Parent
-                '20131021追加
                 'ステップに表示する為のプログラム位置変更
                 Dim screenRc As Rectangle = Screen.PrimaryScreen.Bounds
                 ' The form is placed at 5/16 of the primary screen width and a quarter of the
@@ -863,7 +862,6 @@ Public Class RichTextEditor
                 form.Show()
                 form.Location = targetLoc
 
-                '20131021追加
                 _showSearchFormFlag = True
             End If
             If e.KeyCode = Keys.R And e.Control = True Then 'ctrl + R
@@ -871,7 +869,6 @@ Public Class RichTextEditor
                 RaiseEvent SoftKeyBoardClose()
                 form = New SearchForm(Me, SearchForm.FORM_KIND.RRPLACEMENT_FORM, SelectedText)
                 form.Owner = Me.Parent
-                '20131021追加
                 'ステップに表示する為のプログラム位置変更
                 Dim screenRc As Rectangle = Screen.PrimaryScreen.Bounds
                 Dim targetLoc As Point = New Point(screenRc.Width * (5 / 16), Height / 4)
@@ -879,7 +876,6 @@ Public Class RichTextEditor
 
                 form.Show()
                 form.Location = targetLoc
-                '20131021追加
                 _showSearchFormFlag = True
             End If
 
@@ -1034,9 +1030,6 @@ Public Class RichTextEditor
         Dim result As Integer = 0
         Dim handled As Boolean = False
 
-        Dim WM_SYSCOMMAND As Integer = &H7B
-        Dim WM_INITMENU As Integer = &H11F
-
         Select Case msg
             Case Win32.WM_PAINT
                 result = Me.WndProcPaint(hwnd, msg, wParam, lParam, handled)
@@ -1071,12 +1064,12 @@ Public Class RichTextEditor
                     handled = True
                 End If
 
-            Case WM_SYSCOMMAND
+            Case Win32.WM_CONTEXTMENU
                 f_InitMenu = False
                 'WM_KEYDOWN（VK_DOWN）を送信する
-                Win32.PostMessage(hwnd, &H100, &H28, 0)
+                Win32.PostMessage(hwnd, Win32.WM_KEYDOWN, Win32.VK_DOWN, 0)
 
-            Case WM_INITMENU
+            Case Win32.WM_MENUSELECT
                 ' フォローCtrlTypeでメニューの出るタイミングでメニュー制御を行う.
                 ' ただし, 同じWM_INITMENUが複数回遷移する場合があり（原因は不明）
                 ' 処理をメニューが最初にOPENされる時に２度目以降をキャンセルする

@@ -1933,8 +1933,8 @@ Public Class MainWindow
         Dim ramdiskName As String
         Dim filePath As String
         Dim iniFileName As String
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
 
         Dim m_ftpUri As String
         Dim ftpFileName As String
@@ -1988,15 +1988,15 @@ Public Class MainWindow
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
                             ' mStartF is 0 here because measurement was never stopped.
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 ' Retry: pointer goes back one and the Next brings it back to the
                                 ' same entry.
                                 pointer = pointer - 1
@@ -2005,62 +2005,62 @@ Public Class MainWindow
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP3　"Saving backup"に変更する。
+                        '"Saving backup"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupSaving")
 
-                        '--20150212STEP4　バックアッップをするため、対象fzでシステム設定値をファイル化する
+                        'バックアッップをするため、対象fzでシステム設定値をファイル化する
                         Dim fzPath As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & filePath
                         retCode = FZ_PanDAForm.FZ_PanDAForm.SaveSystemData(fzPath)
 
                         If retCode = 0 Then
                             iniFileName = address & "_Line" & lineNo.ToString & "_SysSet.ini"
-                            '--20150212STEP4　実際のバックアップを行う
+                            '実際のバックアップを行う
                             m_ftpUri = "ftp://" & address & "/RAMDisk/" & ramdiskName
                             result = FTPControl.DownloadFile(m_ftpUri, "anonymous", "", destFolder & iniFileName, True)
                             If result = False Then
                                 ' mStartF is 1 because measurement is stopped and must be
                                 ' restarted before the row is left.
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
-                            '--20150212STEP6　"Backup done"に変更する。
+                            '"Backup done"に変更する。
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
-                            retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理（STEP7）にすすむ
+                            retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理にすすむ
                             If retCode <> 0 Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
-                            Else                                                                            'STEP7　dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
+                            Else                                                                            'dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
 
                                 retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                                 If retCode <> 0 Then
                                     ' mStartF is 0 here because it is MeasureStart itself that
                                     ' failed.
-                                    Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)         '7でエラー --> 次に飛ぶ
-                                    If Findex = 0 Then
+                                    errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)         '7でエラー --> 次に飛ぶ
+                                    If errResult = 0 Then
                                         result = False
                                         Exit Try
-                                    ElseIf Findex = 1 Then
+                                    ElseIf errResult = 1 Then
                                         pointer = pointer - 1
                                         Continue For
                                     End If
@@ -2074,22 +2074,22 @@ Public Class MainWindow
 
                         Else
 
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
 
                         End If
                     Else
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2128,8 +2128,8 @@ Public Class MainWindow
         Dim ramdiskName As String
         Dim filePath As String
         Dim iniFileName As String
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
 
         Dim m_ftpUri As String
         Dim ftpFileName As String
@@ -2174,21 +2174,21 @@ Public Class MainWindow
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
@@ -2196,9 +2196,9 @@ Public Class MainWindow
                         End If
 
                         m_systemVariables = New VariableManager.VariableManager(New VariableManager.SystemVariableAPI)
-                        '--20150212STEP3　"Saving backup"に変更する。
+                        '"Saving backup"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupSaving")
-                        '--20150212STEP4　バックアッップをするため、対象fzでシステム変数をファイル化する
+                        'バックアッップをするため、対象fzでシステム変数をファイル化する
 
                         Dim fzPath As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & filePath
                         result = m_systemVariables.ExportToCsv(fzPath, False)
@@ -2210,11 +2210,11 @@ Public Class MainWindow
                             m_ftpUri = "ftp://" & address & "/RAMDisk/" & ramdiskName
                             result = FTPControl.DownloadFile(m_ftpUri, "anonymous", "", destFolder & iniFileName, True)
                             If result = False Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
@@ -2227,24 +2227,24 @@ Public Class MainWindow
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)
 
                             If retCode <> 0 Then 'エラー
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
-                            Else  'STEP7　dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
+                            Else  'dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
 
                                 retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
 
                                 If retCode <> 0 Then  ''エラー
-                                    Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                                    If Findex = 0 Then
+                                    errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                                    If errResult = 0 Then
                                         result = False
                                         Exit Try
-                                    ElseIf Findex = 1 Then
+                                    ElseIf errResult = 1 Then
                                         pointer = pointer - 1
                                         Continue For
                                     End If
@@ -2259,21 +2259,21 @@ Public Class MainWindow
 
                         Else
 
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                         End If
                     Else
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2310,8 +2310,8 @@ Public Class MainWindow
         Dim ramdiskName As String
         Dim filePath As String
         Dim iniFileName As String
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
 
         Dim m_ftpUri As String
         Dim ftpFileName As String
@@ -2356,28 +2356,28 @@ Public Class MainWindow
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP4　バックアッププしたいシーン測定を行う
+                        'バックアッププしたいシーン測定を行う
                         Dim targetScene As Integer = selScnNo
                         ' When the current scene is chosen, the scene number is read from each
                         ' unit in turn, so units can report different numbers.
@@ -2386,7 +2386,7 @@ Public Class MainWindow
                         End If
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupSaving")
 
-                        '--20150212STEP４　シーンメモリオブジェクトにバックアッッププするシーンの情報を取り込む。
+                        'シーンメモリオブジェクトにバックアッッププするシーンの情報を取り込む。
                         '                  次にそのオブジェクトの情報をzip化し、ファイル化する。
                         Dim fzPath As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & filePath
 
@@ -2398,40 +2398,40 @@ Public Class MainWindow
                             m_ftpUri = "ftp://" & address & "/RAMDisk/" & ramdiskName
                             result = FTPControl.DownloadFile(m_ftpUri, "anonymous", "", destFolder & iniFileName, True)
                             If result = False Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)       'post.Step5NG
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)       'post.Step5NG
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
 
-                            '--20150212STEP6　"Backup done"に変更する。
+                            '"Backup done"に変更する。
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("BackupEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
 
-                            retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理（STEP7）にすすむ
+                            retCode = FZ_FormBase.FZ_FormBase.RemoveFile(fzPath)                                                    'RemoveFileが成功したら次の処理にすすむ
                             If retCode <> 0 Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
-                            Else                                                                            'STEP7　dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
+                            Else                                                                            'dETAでMeasure関連サービスのうちストレージへの書き出し状態を稼働にする。
 
                                 retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                                 If retCode <> 0 Then
-                                    Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)         '7でエラー --> 次に飛ぶ
-                                    If Findex = 0 Then
+                                    errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)         '7でエラー --> 次に飛ぶ
+                                    If errResult = 0 Then
                                         result = False
                                         Exit Try
-                                    ElseIf Findex = 1 Then
+                                    ElseIf errResult = 1 Then
                                         pointer = pointer - 1
                                         Continue For
                                     End If
@@ -2443,22 +2443,22 @@ Public Class MainWindow
                                 End If
                             End If
 
-                        Else                                                                                'STEP4NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                        Else
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                         End If
                     Else
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2501,8 +2501,8 @@ Public Class MainWindow
         'virtual : FH
         Dim coreRaPath As String
         Dim remoteConnect As Integer
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
         Dim m_ftpUri As String
         Dim startRow As Integer
         Dim ramDiskPath As String
@@ -2540,60 +2540,60 @@ Public Class MainWindow
                     retCode = SetCoreRAInfo(coreRaPath, remoteConnect, address, lineNo)
                     If retCode = 0 Then
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP３　"Transferring"に変更する。
+                        '"Transferring"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("Transferring")
                         'FTP "RAMDisk\" & targetFileName(filePath)=>targetFilePath　開始
-                        '--20150212STEP４　アップロードをする。
+                        'アップロードをする。
                         m_ftpUri = "ftp://" & address & "/RAMDisk/" & targetFileName
                         ' A missing local file is handled like a failed upload.
                         If (File.Exists(targetFilePath)) Then
                             '１　Setting-file⇒RAMDisk(FZ-S) : to import
                             result = FTPControl.UploadFile(m_ftpUri, "anonymous", "", targetFilePath, True)
-                            If result = False Then                                                              'STEP4NG　処理★エラー★
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                            If result = False Then                                                              '処理★エラー★
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
                         Else
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        '--20150212STEP6　取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
+                        '取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
                         Call PendUpdate()
                         Call Application.DoEvents()            'キーボード動作不能対処
                         ramDiskPath = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & ramDiskFilePath
@@ -2602,40 +2602,40 @@ Public Class MainWindow
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("ReflectLblEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
                         Else
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        '--20150212STEP７　dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
+                        'dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
-                        '--20150212STEP８　設定をフラッシュに焼く
+                        '設定をフラッシュに焼く
                         retCode = SaveSettingToFlash()
                         If (retCode <> 0) Then
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
-                        '--20150212STEP11　システムリセット
+                        'システムリセット
                         retCode = FZ_PanDAForm.FZ_PanDAForm.SystemReset()                                                    'SystemReset
                         If retCode <> 0 Then
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)              'post.Step11NG
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)              'post.Step11NG
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2646,11 +2646,11 @@ Public Class MainWindow
                             End If
                         End If
                     Else
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2688,9 +2688,9 @@ Public Class MainWindow
         'virtual : FH
         Dim coreRaPath As String
         Dim remoteConnect As Integer
-        Dim FInfo As String
+        Dim stopErrResult As String
         Dim FInfo2 As String
-        Dim Findex As Integer
+        Dim errResult As Integer
         Dim m_ftpUri As String
         Dim startRow As Integer
         Dim ramDiskPath As String
@@ -2732,125 +2732,125 @@ Public Class MainWindow
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP3　"Transferring"に変更する。
+                        '"Transferring"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("Transferring")
                         m_ftpUri = "ftp://" & address & "/RAMDisk/" & targetFileName
-                        '--20150212STEP4　アップロードをする。
+                        'アップロードをする。
                         If (File.Exists(targetFilePath)) Then
                             '１　Setting-file⇒RAMDisk(FZ-S) : to import
                             result = FTPControl.UploadFile(m_ftpUri, "anonymous", "", targetFilePath, True)
                             If result = False Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
                         Else
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        '--20150212STEP6　取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
+                        '取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
                         m_systemVariables = New VariableManager.VariableManager(New VariableManager.SystemVariableAPI)
                         ramDiskPath = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & ramDiskFilePath
 
                         result = m_systemVariables.ImportFromCsv(ramDiskPath)
-                        If result = True Then                                                                                           'STEP6OK　ファイル内容を指定のメモリマップに設定する。
+                        If result = True Then                                                                                           'ファイル内容を指定のメモリマップに設定する。
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("ReflectLblEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
-                        Else                                                                                                            'STEP6NG
+                        Else
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        '--20150212STEP6_OK　RAMDisk上にあるアップロードしたファイルを削除する。
+                        'RAMDisk上にあるアップロードしたファイルを削除する。
                         retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
-                        If retCode <> 0 Then                                                        'STEP6NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                        If retCode <> 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
-                        '--20150212STEP７　dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
+                        'dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                         If retCode <> 0 Then                                        'post.Step7NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
-                        '--20150212STEP８　設定をフラッシュに焼く
+                        '設定をフラッシュに焼く
                         If RefSaveChk.Checked Then  'post.Step8
                             retCode = SaveSettingToFlash()
                             If (retCode <> 0) Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
                         End If 'post.Step8OK
-                    Else                                                                                'STEP3NG
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                    Else
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If
@@ -2893,8 +2893,8 @@ Public Class MainWindow
         'virtual : FH
         Dim coreRaPath As String
         Dim remoteConnect As Integer
-        Dim FInfo As String
-        Dim Findex As Integer
+        Dim stopErrResult As String
+        Dim errResult As Integer
         Dim m_ftpUri As String
         Dim startRow As Integer
         Dim ramDiskPath As String
@@ -2934,57 +2934,57 @@ Public Class MainWindow
 
                     retCode = SetCoreRAInfo(coreRaPath, remoteConnect, address, lineNo)
 
-                    If retCode = 0 Then                                                                                 'STEP1OK　データ準備
+                    If retCode = 0 Then                                                                                 'データ準備
                         If DGV_List.Rows(pointer).Displayed = False Then
                             Call RunningListInvalid()
                         End If
 
-                        '--20150212STEP１　dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
+                        'dETAでMeasure関連サービスのうちストレージへの書き出し状態を停止にする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStop(1)                           'dETAをストレージへの書き出し停止にする。
                         If retCode <> 0 Then
-                            FInfo = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If FInfo = 0 Then
+                            stopErrResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If stopErrResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf FInfo = 1 Then
+                            ElseIf stopErrResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        'Measure停止確認■■■■■追加
+                        'Measure停止確認
                         If CheckAccessFunction("\\CentralizedManager") = False Then                              'dETAをMeasure停止状態にする。
                             retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("InitState")
                             Continue For
                         End If
 
-                        '--20150212STEP3　"Transferring"に変更する。
+                        '"Transferring"に変更する。
                         DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("Transferring")
                         'FTP "RAMDisk\data.scn" = "targetFilePath" > Transfer start
-                        '--20150212STEP４　アップロードをする。
+                        'アップロードをする。
                         m_ftpUri = "ftp://" & address & "/RAMDisk/" & targetFileName
                         If (File.Exists(targetFilePath)) Then                                                            'データ準備OK　シーンデータ（targetFilePath）の存在確認をする。
                             '１　Setting-file⇒RAMDisk(FZ-S) : to import
                             result = FTPControl.UploadFile(m_ftpUri, "anonymous", "", targetFilePath, True)
-                            If result = False Then                                                                      'STEP4NG　処理★エラー★
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                                If Findex = 0 Then
+                            If result = False Then                                                                      '処理★エラー★
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
                         Else                                                                                            'データ準備NG　シーンデータ（targetFilePath）が存在しない。
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
@@ -2999,73 +2999,73 @@ Public Class MainWindow
                             targetScene = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo()
                         End If
 
-                        '--20150212STEP6　取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
+                        '取り込みをする（RAMDisk上にあるセーブファイルから設定対象へ設定を読み込む）
                         ramDiskPath = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ComDataPath) & ramDiskFilePath
                         retCode = FZ_PanDAForm.FZ_PanDAForm.LoadScene(targetScene, ramDiskPath)                      'LoadScene
                         '上記処理が正常にreturnされ（＝@return = LOADSCENEON）
-                        If (retCode = 0) Then                                                                                       'STEP6OK　実施済み通知をする。
+                        If (retCode = 0) Then                                                                                       '実施済み通知をする。
                             DGV_List.Rows(pointer).Cells("Result").Value = MessageManager.GetText("ReflectLblEnd")
                             DGV_List.Rows(pointer).Cells("Result").Style.BackColor = System.Drawing.Color.Empty
-                        Else                                                                                                        'STEP6NG　RAMDisk上にあるアップロードしたファイルを削除する。
+                        Else                                                                                                        'RAMDisk上にあるアップロードしたファイルを削除する。
                             retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
-                        '--20150212STEP6_OK　RAMDisk上にあるアップロードしたファイルを削除する。
+                        'RAMDisk上にあるアップロードしたファイルを削除する。
                         retCode = FZ_FormBase.FZ_FormBase.RemoveFile(ramDiskPath)
-                        If retCode <> 0 Then                                                        'STEP6NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
-                            If Findex = 0 Then
+                        If retCode <> 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
-                        '--20150212STEP7　dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
+                        'dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
                         If retCode <> 0 Then                                                    'Step7NG
-                            Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                            If Findex = 0 Then
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                            If errResult = 0 Then
                                 result = False
                                 Exit Try
-                            ElseIf Findex = 1 Then
+                            ElseIf errResult = 1 Then
                                 pointer = pointer - 1
                                 Continue For
                             End If
                             Continue For
                         End If
 
-                        '--20150212STEP8　設定をフラッシュに焼く
+                        '設定をフラッシュに焼く
                         If RefSaveChk.Checked Then  'post.Step8
                             retCode = SaveSettingToFlash()
                             If (retCode <> 0) Then
-                                Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                                If Findex = 0 Then
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                                If errResult = 0 Then
                                     result = False
                                     Exit Try
-                                ElseIf Findex = 1 Then
+                                ElseIf errResult = 1 Then
                                     pointer = pointer - 1
                                     Continue For
                                 End If
                                 Continue For
                             End If
                         End If 'post.Step8OK
-                    Else                                                                                'STEP3NG
-                        Findex = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
-                        If Findex = 0 Then
+                    Else
+                        errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
+                        If errResult = 0 Then
                             result = False
                             Exit Try
-                        ElseIf Findex = 1 Then
+                        ElseIf errResult = 1 Then
                             pointer = pointer - 1
                             Continue For
                         End If

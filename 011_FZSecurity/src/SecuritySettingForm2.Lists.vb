@@ -202,7 +202,6 @@ Partial Public Class SecuritySettingForm2
             '\\Layout0が現れた場合はFJと判定
             pandaMode = ApplicationPanDAMode.FJ
         ElseIf layoutList.Contains("\\FZ_AdjustmentForm") Then
-            'バグ3679対応
             '\\FZ_AdjustmentFormが現れた場合はFZと判定
             pandaMode = ApplicationPanDAMode.FZ
         Else
@@ -356,33 +355,30 @@ Partial Public Class SecuritySettingForm2
         For lineCount As Integer = 0 To accessControlList.Length - 1
             Dim matchVal As Match = Regex.Match(accessControlList(lineCount), "^(?<FunctionName>.*?)=(?<UserGroupNo>.*?)$", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
             Dim functionName As String = matchVal.Groups("FunctionName").Value
-            Dim func As Integer
+            Dim groupValue As Integer
             ' A non-numeric group value is stored as 0 rather than raising an error.
             If IsNumeric(matchVal.Groups("UserGroupNo").Value) Then
-                func = CInt(matchVal.Groups("UserGroupNo").Value)
+                groupValue = CInt(matchVal.Groups("UserGroupNo").Value)
             Else
-                func = 0
+                groupValue = 0
             End If
             ' Hashtable.Add throws on a duplicate key, so each function name may appear only once.
             ' This also covers two lines without "=", which both give the key "".
-            groupList.Add(functionName, func)
+            groupList.Add(functionName, groupValue)
         Next
 
 
         count = listAccessControls.Length
         For loop1 As Integer = 0 To count - 1
-            Dim index As Integer = loop1
-
             ' Layout and operation boxes alike are refreshed from the same table.
-            listAccessControls(index).RefreshValue(groupList)
+            listAccessControls(loop1).RefreshValue(groupList)
         Next
     End Sub
     Private Sub RefreshEtcSetting()
         'user login timeout(minute)
 
 
-        Dim timeoutSecond As Integer = GetSecurityDataInt("userLoginTimeout", 10)
-        vscNonOperationTime.Value = timeoutSecond
+        vscNonOperationTime.Value = GetSecurityDataInt("userLoginTimeout", 10)
 
     End Sub
     ''' <summary>

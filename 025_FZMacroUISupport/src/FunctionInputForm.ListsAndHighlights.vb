@@ -17,7 +17,7 @@ Partial Public Class FunctionInputForm
             Dim ptr As Integer = 0
             Dim tmp As String
             Dim toptree As TreeNode
-            Dim torf As Boolean
+            Dim hasUserFunction As Boolean
             ' rootitem keeps every top node, including those not shown, so rootitem(DisplayOrder)
             ' stays aligned with the DisplayOrder entries.
             Dim rootitem As New List(Of TreeNode)
@@ -41,17 +41,17 @@ Partial Public Class FunctionInputForm
                     toptree = New TreeNode(GetText(tmp))
                     rootitem.Add(toptree)
 
-                    torf = False
+                    hasUserFunction = False
                     For i As Integer = 0 To _userFunctionInfo.Count - 1
                         If _userFunctionInfo(i).DisplayOrder = ptr Then
-                            torf = True
+                            hasUserFunction = True
                             Exit For
                         End If
                     Next
 
                     ' A top node is added to the tree only if at least one user function has that
                     ' display order.
-                    If torf Then
+                    If hasUserFunction Then
                         ItemTree1.Nodes.Add(toptree)
                     End If
 
@@ -425,14 +425,14 @@ Partial Public Class FunctionInputForm
                     ' refIdent formats are "U<ident0>.<ident1>", "S.<ident0>.<ident1>" and
                     ' "G.<ident0>.<ident1>". Only "U" has no dot after the letter. References with
                     ' any other type are not written.
-                    If ref.Type = "0" Then 'ユーザー定義参照の場合
+                    If ref.Type = RefValueTypeUnit Then 'ユーザー定義参照の場合
                         val = val.Replace(".", "-")
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "name", GetType(String), ref.Name)
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "refIdent", GetType(String), "U" & ident0 & "." & ident1)
-                    ElseIf ref.Type = "1" Then 'システムからの参照している場合
+                    ElseIf ref.Type = RefValueTypeSystem Then 'システムからの参照している場合
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "name", GetType(String), ref.Name)
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "refIdent", GetType(String), "S." & ident0 & "." & ident1)
-                    ElseIf ref.Type = "2" Then 'ノードアイテムの場合
+                    ElseIf ref.Type = RefValueTypeGlobal Then 'ノードアイテムの場合
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "name", GetType(String), ref.Name)
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "refIdent", GetType(String), "G." & ident0 & "." & ident1)
                     End If

@@ -22,9 +22,7 @@ Partial Public Class FZ_SettingManagerForm
         Dim elmStrings() As String
         Dim child As New TreeNode
 
-        Dim point As String = dataIdent
-
-        elmStrings = point.Split(Serializer.Delimiter)
+        elmStrings = dataIdent.Split(Serializer.Delimiter)
         ' ROOTか？
         If 1 = elmStrings.Length Then
 
@@ -143,7 +141,7 @@ Partial Public Class FZ_SettingManagerForm
     '     -"both"が下位にある場合に、そのしたにある
     Public Sub UpdateReadDataTree()
         Dim readInfo As DATAINFO
-        Dim Data As TreeNode
+        Dim rootNode As TreeNode
         Dim baseDataNode As TreeNode
         Dim datasetPath As String
 
@@ -161,8 +159,8 @@ Partial Public Class FZ_SettingManagerForm
         '/*///////////////////////////////////////////////////////////////////////////
         'データセットフォルダを捜査して該当データセットが存在する場合は表示するように対応
         '/*///////////////////////////////////////////////////////////////////////////
-        Data = New TreeNode()
-        Data.Text = GetText(ROOT)
+        rootNode = New TreeNode()
+        rootNode.Text = GetText(ROOT)
         baseDataNode = New TreeNode()
         baseDataNode.Text = GetText(BASEDATA)
         datasetPath = ""
@@ -185,7 +183,7 @@ Partial Public Class FZ_SettingManagerForm
                     ' readInfo is reset for each folder so flags from the previous ident do not
                     ' carry over. With HideFlag empty, CheckDispFlag shows the node.
                     readInfo = Nothing
-                    RefreshNode(Data, dataIdent, readInfo)
+                    RefreshNode(rootNode, dataIdent, readInfo)
                 ElseIf dataIdent.StartsWith(BASEDATA) Then
                     readInfo = Nothing
                     RefreshNode(baseDataNode, dataIdent, readInfo)
@@ -197,7 +195,7 @@ Partial Public Class FZ_SettingManagerForm
         '/*///////////////////////////////////////////////////////////////////////////
 
         ' 親TreeViewに追加
-        tvReadSetting.Nodes.Add(Data)
+        tvReadSetting.Nodes.Add(rootNode)
 
         ' ツリーを全開にする
         tvReadSetting.ExpandAll()
@@ -276,16 +274,16 @@ Partial Public Class FZ_SettingManagerForm
             Dim Value As String = ""
             Dim values1() As String
             Dim m As Integer
-            Dim byte_size As Integer
+            Dim keyCount As Integer
             Dim str1 As String
 
             ctrlPath = System.IO.Path.Combine(System.IO.Path.Combine(FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.CommonData), "CommonData"), "CommonSetting.Ini")       '★Commonデータフォルダのパス
 
-            byte_size = 0
-            ' The loop treats byte_size as the number of entries filled into Keys and Values. It
+            keyCount = 0
+            ' The loop treats keyCount as the number of entries filled into Keys and Values. It
             ' starts at 0, so nothing is added if the call fills nothing.
-            Program.GetProfileDataEx(ctrlPath, "QuickAccess", Keys, Values, byte_size, m_isRemote)
-            For i As Integer = 0 To byte_size - 1
+            Program.GetProfileDataEx(ctrlPath, "QuickAccess", Keys, Values, keyCount, m_isRemote)
+            For i As Integer = 0 To keyCount - 1
                 str1 = Values(i).ToString
                 values1 = str1.Split(",")
                 ' A key whose value has an empty first comma field is skipped and takes no slot.
@@ -370,7 +368,7 @@ Partial Public Class FZ_SettingManagerForm
         ' Recomputes isCheck for all 128 slots from the current template. nodeCount is 128
         ' afterwards.
         nodeCount = 0
-        For j As Integer = 0 To 127
+        For j As Integer = 0 To DATAINFO_MAX - 1
             xmlInfo(j).isCheck = 0
             For Each str As String In DataIdents(dataIndex).DataIdent
                 ' Hidden entries stay unchecked even when the template lists them.
@@ -726,12 +724,12 @@ Partial Public Class FZ_SettingManagerForm
 
             'フォルダ指定なしならエラー
             If saveFolderName = "" Then
-                Return -1
+                Return ERR_SAVEFOLDER
             End If
 
             'プロジェクト設定なしならエラー
             If prcjectName = "" Then
-                Return -2
+                Return ERR_PRONAME
             End If
 
 
@@ -769,7 +767,7 @@ Partial Public Class FZ_SettingManagerForm
                                                              GetText("OverwriteConfirm2"), _
                                                              GetText("MsgboxTitle"), _
                                                              MessageBoxButtons.OKCancel) Then
-                        Return 2
+                        Return OP_CANCEL
                     End If
                 End If
 
@@ -777,7 +775,7 @@ Partial Public Class FZ_SettingManagerForm
             End If
             ' A non-zero result from CreateDirectory is treated as failure.
             If CreateDirectory(dirName) Then
-                Return -3
+                Return ERR_MAKEFOLDER
             End If
 
             'ProjectInfo.iniに情報を書き込む
@@ -808,7 +806,7 @@ Partial Public Class FZ_SettingManagerForm
     Private Function SaveProjectInfo(ByVal saveFolderPath As String, ByVal proName As String, ByVal comment As String) As Integer
         ' The first failed write returns -1, and later keys are not written.
         Dim ctlPath As String = saveFolderPath + "\ProjectInfo.ini"
-        Dim oplBuf As String
+        Dim versionText As String
 
         ' 各パラメーターセクションの登録
         If Program.SetProfileDataEx(ctlPath, PRARAMETER, PROINFO_NAME, proName, m_isRemote) Then
@@ -827,16 +825,16 @@ Partial Public Class FZ_SettingManagerForm
         End If
 
 
-        oplBuf = String.Empty
+        versionText = String.Empty
 
         If Not m_isRemote Then
             ' The version is three parts joined by spaces. The remote case reads parts 100 to 102
             ' instead of 0 to 2.
-            oplBuf = String.Format("{0} {1} {2}", GetApplicationVersion(0), GetApplicationVersion(1), GetApplicationVersion(2))
+            versionText = String.Format("{0} {1} {2}", GetApplicationVersion(0), GetApplicationVersion(1), GetApplicationVersion(2))
         Else
-            oplBuf = String.Format("{0} {1} {2}", GetApplicationVersion(100), GetApplicationVersion(101), GetApplicationVersion(102))
+            versionText = String.Format("{0} {1} {2}", GetApplicationVersion(100), GetApplicationVersion(101), GetApplicationVersion(102))
         End If
-        If Program.SetProfileDataEx(ctlPath, PRARAMETER, PROINFO_VER, oplBuf, m_isRemote) Then
+        If Program.SetProfileDataEx(ctlPath, PRARAMETER, PROINFO_VER, versionText, m_isRemote) Then
             Return -1
         End If
 
