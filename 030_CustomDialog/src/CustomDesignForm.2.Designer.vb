@@ -1,4 +1,0 @@
-Partial Class CustomDesignForm
-    Inherits FZ_PanDAForm.FZ_PanDAForm
-
-End Class
