@@ -27,13 +27,11 @@ Partial Public Class MainWindow
     Private InvalidSceneGroupNoFlag As Boolean = False      ' <<<09/02/26 Add>>>
     Private loadComplete As Boolean = False
 
-    ' <<<10/09/30 Add(055145)>>>
     ''' <summary>
     ''' ウィンドウ最大状態
     ''' </summary>
     ''' <remarks></remarks>
     Private maxim As Boolean = False
-    ' <<<10/09/30 Add(055145)END>>>
 
     ' <<<11/02/21 Add>>>
     ''' <summary>
@@ -68,14 +66,12 @@ Partial Public Class MainWindow
     ''' <remarks></remarks>
     Private layoutReturnNo As Integer = -1
 
-    ' <<<11/09/21 Add(058219)>>>
     ''' <summary>
     ''' エディットフラグ
     ''' </summary>
     ''' <remarks></remarks>
     Private _layoutmode As Boolean = False
 
-    ' <<<11/12/02 Add(059608)>>>
     ''' <summary>
     ''' レイアウトエディット時のタイトル(退避用)
     ''' </summary>

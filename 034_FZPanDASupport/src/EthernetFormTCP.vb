@@ -227,7 +227,7 @@ Public Class EthernetFormTCP
 
             ' http設定関連
             ' 該当の項目がレジストリに無かったため、ここでは削除
-            ' 必要になった時点で、再度項目を加え直すやり方とする（新版 issuer No,172 ）
+            ' 必要になった時点で、再度項目を加え直すやり方とする
         End If
 
         ' The port is saved even when the TCP/IP panel is locked.
