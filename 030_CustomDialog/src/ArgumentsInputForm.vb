@@ -147,17 +147,17 @@ Public Class ArgumentsInputForm
     End Sub
 
     Private Sub btnSelectVariableName_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSelectVariableName.Click
-        Dim ResultForm As DialogResult
+        Dim result As DialogResult
 
         'パス名を設定
         Dim manageCorePath As String = Path.Combine(FZ_FormBase.FZ_FormBase.GetCoreRAPath(), "VariableManager.dll")
         Dim inputData As String = ""
 
         '処理は別アセンブリに委託する
-        ResultForm = VariableManagerFunction.ShowVariableAssignForm(manageCorePath, skbDataValue.TextString, "*", inputData)
+        result = VariableManagerFunction.ShowVariableAssignForm(manageCorePath, skbDataValue.TextString, "*", inputData)
 
         'キャンセル判定
-        If ResultForm <> DialogResult.OK Then Exit Sub
+        If result <> DialogResult.OK Then Exit Sub
 
         '変数マネージャの戻り値を設定する
         skbDataValue.TextString = inputData

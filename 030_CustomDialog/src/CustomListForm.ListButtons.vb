@@ -293,7 +293,7 @@ Partial Public Class CustomListForm
     ' ダイヤログデータをファイルに保存
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
-        Dim flg As DialogResult
+        Dim result As DialogResult
         Dim filename As String
 
         Using Dlg As New FileExplorer()
@@ -303,13 +303,13 @@ Partial Public Class CustomListForm
             Dlg.SelectedFolder = GetFzPath(FzPathKind.Log)
             Dlg.ExSupportFolder = New String() {"RAMDISK"}
             Dlg.SelectedFile = "CustomDialog.xml"
-            flg = Dlg.ShowDialog
+            result = Dlg.ShowDialog
             filename = System.IO.Path.Combine(Dlg.SelectedFolder, Dlg.SelectedFile)
             ' The path is built before the cancel check but is used only after it. Nothing is
             ' saved unless CheckFile answers Yes.
-            If flg = Windows.Forms.DialogResult.Cancel Then Return
-            flg = CheckFile(filename)
-            If flg = Windows.Forms.DialogResult.Yes Then ' 上書き
+            If result = Windows.Forms.DialogResult.Cancel Then Return
+            result = CheckFile(filename)
+            If result = Windows.Forms.DialogResult.Yes Then ' 上書き
 
                 For i As Integer = 0 To listDialog.Items.Count - 1 Step 1
                     Serializer.SetValue("DialogSetting.DialogList", "Dialog" + i.ToString, GetType(String), "Dialog_" + listDialog.Items.Item(i).SubItems.Item(0).Text)

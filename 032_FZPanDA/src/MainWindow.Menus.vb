@@ -472,8 +472,8 @@ Partial Public Class MainWindow
             Return Nothing
         End If
         Dim usermenuFunctionName As String
-        Dim chnverfnc As String
-        Dim magfluctfnc As String
+        Dim command As String
+        Dim applicationName As String
         ' ADINインスペクションキャプチャー,true,NoMeasureStop
 
         Dim buff As String = filename
@@ -495,15 +495,15 @@ Partial Public Class MainWindow
             ' "Sample.exe /a" gives "SAMPLE", "Sample.exe" and " /a", and the text key becomes
             ' "/aTitle".
             usermenuFunctionName = filename.ToUpper.Substring(0, filename.ToUpper.IndexOf(".EXE"))
-            magfluctfnc = filename.Substring(0, filename.ToUpper.IndexOf(".EXE") + 4)
-            chnverfnc = filename.Substring(filename.ToUpper.IndexOf(".EXE") + 4)
+            applicationName = filename.Substring(0, filename.ToUpper.IndexOf(".EXE") + 4)
+            command = filename.Substring(filename.ToUpper.IndexOf(".EXE") + 4)
         Catch
             Return Nothing
         End Try
 
         Dim hData As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(usermenuFunctionName, 0)
-        Dim keyChnVerFunc As String = chnverfnc & "Title"
-        Dim dataTitle As String = FZ_FormBase.FZ_FormBase.GetText(hData, keyChnVerFunc.Trim)
+        Dim titleKey As String = command & "Title"
+        Dim dataTitle As String = FZ_FormBase.FZ_FormBase.GetText(hData, titleKey.Trim)
         Call FZ_FormBase.FZ_FormBase.CloseTextData(hData)
 
         ' If no title text is found, the upper-cased executable name is used as the title.
@@ -511,7 +511,7 @@ Partial Public Class MainWindow
             dataTitle = usermenuFunctionName
         End If
 
-        Return New MenuItemAddin(menuTitle, dataTitle, magfluctfnc, chnverfnc, NoMeasureStopFlg)
+        Return New MenuItemAddin(menuTitle, dataTitle, applicationName, command, NoMeasureStopFlg)
 
     End Function
 #End Region

@@ -795,30 +795,30 @@ Public Class FZ_SharedClass
         End If
 
         Dim filepath As String
-        Dim aorg As String
-        Dim aext As String
+        Dim programName As String
+        Dim command As String
         Try
             ' ".EXE" is found without regard to case. Without it, IndexOf gives -1, Substring
             ' throws and the line yields no item.
-            aorg = filename.ToUpper().Substring(0, filename.ToUpper().IndexOf(".EXE"))
+            programName = filename.ToUpper().Substring(0, filename.ToUpper().IndexOf(".EXE"))
             filepath = filename.Substring(0, filename.ToUpper().IndexOf(".EXE") + 4)
-            aext = filename.Substring(filename.ToUpper().IndexOf(".EXE") + 4)
+            command = filename.Substring(filename.ToUpper().IndexOf(".EXE") + 4)
 
         Catch
 
             Return Nothing
         End Try
 
-        Dim ptr As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(aorg, 0)
+        Dim ptr As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(programName, 0)
 
         Dim str As String
-        str = FZ_FormBase.FZ_FormBase.GetText(ptr, (aext & "Title").Trim())
+        str = FZ_FormBase.FZ_FormBase.GetText(ptr, (command & "Title").Trim())
 
         FZ_FormBase.FZ_FormBase.CloseTextData(ptr)
 
         ' A missing title falls back to the upper-cased program name.
         If str = "#ERROR" Then
-            str = aorg
+            str = programName
         End If
 
         ' A path not found as given is taken relative to the CoreRA folder.
@@ -826,7 +826,7 @@ Public Class FZ_SharedClass
             filepath = FZ_FormBase.FZ_FormBase.GetCoreRAPath() & filepath
         End If
 
-        Return New MenuItemAddin(str, filepath, aext, bNoMeasureStop)
+        Return New MenuItemAddin(str, filepath, command, bNoMeasureStop)
 
     End Function
 

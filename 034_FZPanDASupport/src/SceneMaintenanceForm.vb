@@ -91,9 +91,9 @@ Public Class SceneMaintenanceForm
 
         Dim frmWindow As New SceneGroupSwitchForm
 
-        Dim strResult As DialogResult = frmWindow.ShowDialog()
+        Dim result As DialogResult = frmWindow.ShowDialog()
 
-        If strResult = System.Windows.Forms.DialogResult.OK Then
+        If result = System.Windows.Forms.DialogResult.OK Then
             ' シーングループ・シーン一覧の作成
             MakeSceneList()
             ' A new group replaces the scene list, so an index copied from the old group is
@@ -116,9 +116,9 @@ Public Class SceneMaintenanceForm
 
         Dim frmWindow As New SceneGroupMaintenanceForm
 
-        Dim strResult As DialogResult = frmWindow.ShowDialog()
+        Dim result As DialogResult = frmWindow.ShowDialog()
 
-        If strResult = System.Windows.Forms.DialogResult.OK Then
+        If result = System.Windows.Forms.DialogResult.OK Then
             ' シーングループ・シーン一覧の作成
             MakeSceneList()
             ' The group editor may have changed the scenes, so the list is rebuilt and the copy
@@ -372,13 +372,13 @@ Public Class SceneMaintenanceForm
 
     Private Sub btnSceneEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSceneEdit.Click
         Dim frmWindow As New SceneInfoMaintenanceForm
-        Dim strResult As DialogResult
+        Dim result As DialogResult
 
         ' The target scene must be set before the dialog is shown.
         frmWindow.TargetSceneNo = lstScene.SelectedIndex
-        strResult = frmWindow.ShowDialog
+        result = frmWindow.ShowDialog
 
-        If strResult = System.Windows.Forms.DialogResult.OK Then
+        If result = System.Windows.Forms.DialogResult.OK Then
             ' シーン一覧のシーン名を更新
             lstScene.Items(lstScene.SelectedIndex) = String.Format("{0}.{1}", lstScene.SelectedIndex, FZ_PanDAForm.FZ_PanDAForm.GetSceneTitle(lstScene.SelectedIndex))
 
@@ -391,11 +391,11 @@ Public Class SceneMaintenanceForm
 
     Private Sub btnSgpNameEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSgpNameEdit.Click
         Dim frmWindow As New SgpNameEditForm
-        Dim strResult As DialogResult
+        Dim result As DialogResult
 
-        strResult = frmWindow.ShowDialog
+        result = frmWindow.ShowDialog
 
-        If strResult = System.Windows.Forms.DialogResult.OK Then
+        If result = System.Windows.Forms.DialogResult.OK Then
             ' シーングループ名を表示する
             txtSceneGroup.Text = String.Format("{0}.{1}", FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupNo(), FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupTitle(FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupNo()))
 
