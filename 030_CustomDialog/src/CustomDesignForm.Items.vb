@@ -25,7 +25,7 @@ Partial Public Class CustomDesignForm
         End If
         ' Paste needs a copied item and fewer than 128 items. 128 is the item limit also applied
         ' to Add below, and that branch turns Paste off again when the limit is reached.
-        If Not (IsNothing(copyItem)) AndAlso (listItem.Items.Count < 128) Then
+        If Not (IsNothing(copyItem)) AndAlso (listItem.Items.Count < MAX_ITEM_NUM) Then
             btnPaste.Enabled = True
         Else
             btnPaste.Enabled = False
@@ -65,7 +65,7 @@ Partial Public Class CustomDesignForm
                 btnOffsetV.Enabled = False
                 btnOffsetH.Enabled = False
             ElseIf listItem.Items.Count > 1 Then
-                If listItem.Items.Count >= 128 Then
+                If listItem.Items.Count >= MAX_ITEM_NUM Then
                     btnAdd.Enabled = False
                     btnPaste.Enabled = False
                 Else

@@ -255,7 +255,7 @@ Partial Public Class CustomDesignForm
             ' made to the source after Copy also reach the pasted item.
             copyItem = tmp
             ' Paste is offered only while there are fewer than 128 items.
-            If listItem.Items.Count < 128 Then
+            If listItem.Items.Count < MAX_ITEM_NUM Then
                 btnPaste.Enabled = True
             End If
         End If
@@ -309,7 +309,7 @@ Partial Public Class CustomDesignForm
             listItem.Focus()
         End If
         '項目が残っている場合の処理'
-        If listItem.Items.Count > 0 And listItem.Items.Count < 128 Then
+        If listItem.Items.Count > 0 And listItem.Items.Count < MAX_ITEM_NUM Then
             '設計プレビューエリアで選択された項目をセレクト表示にする'
             For i As Integer = 0 To Me.TabControl.TabPages(pageIndex).Controls.Count - 1
                 Dim parts3 As FormParts_Base = DirectCast(TabControl.TabPages(pageIndex).Controls(i), FormParts_Base)

@@ -181,7 +181,7 @@ Partial Public Class CustomListForm
             copyDialogKindIndex = dialogKindIndex
 
             ' Paste is enabled only while the list is below 999 dialogs.
-            If listDialog.Items.Count < 999 Then
+            If listDialog.Items.Count < MAX_DIALOG_NUM Then
                 btnPaste.Enabled = True
             End If
             ' The copy is also written to the temp file, which is deleted again on OK and Cancel.

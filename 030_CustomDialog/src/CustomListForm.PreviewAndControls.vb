@@ -484,7 +484,7 @@ Partial Public Class CustomListForm
         Else
             If listDialog.Items.Count > 0 Then
                 ' The list holds at most 999 dialogs, so Add and Paste are disabled at that count.
-                If listDialog.Items.Count >= 999 Then
+                If listDialog.Items.Count >= MAX_DIALOG_NUM Then
                     btnAdd.Enabled = False
                     btnPaste.Enabled = False
                 Else
