@@ -160,7 +160,7 @@ Partial Public Class MainWindow
                 Case &H84   'WM_NCHITTEST
                     MyBase.WndProc(m)
                     Select Case m.Result.ToInt32()
-                        Case &HA To &H11
+                        Case HTLEFT To HTBOTTOMRIGHT
                             m.Result = New IntPtr(HTBORDER)
                             Exit Sub
                         Case Else
@@ -360,7 +360,7 @@ Partial Public Class MainWindow
         Dim layoutSizeHeight As Integer
         If Me.IsChild Then
             RemoveHandler pnlDisplay.Resize, AddressOf pnlDisplay_Resize
-            SetWindowPos(Me.Handle, Nothing, 0, 0, 0, 0, 35UI)
+            SetWindowPos(Me.Handle, Nothing, 0, 0, 0, 0, SWP_NOSIZE Or SWP_NOMOVE Or SWP_FRAMECHANGED)
         End If
         layoutSizeWidth = pnlDisplay.ClientSize.Width
         layoutSizeHeight = pnlDisplay.ClientSize.Height
