@@ -208,12 +208,12 @@ Partial Public Class MainWindow
         Dim val As String = ""      'REV00.03
         Dim valClient As String = "" 'REV00.03
         Dim blOK As Boolean = True  'REV00.03
-        If (setting And 1) <> 0 AndAlso blOK <> False Then        'REV00.03
+        If (setting And LWS_Location) <> 0 AndAlso blOK <> False Then        'REV00.03
             val &= Me.Left.ToString & "\" & Me.Top.ToString 'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 2) <> 0 AndAlso blOK <> False Then  'REV00.03
+        If (setting And LWS_Size) <> 0 AndAlso blOK <> False Then  'REV00.03
             Dim val1() As String
             ReDim val1(4)
             val1(0) = val
@@ -225,17 +225,17 @@ Partial Public Class MainWindow
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 4) <> 0 AndAlso blOK <> False Then           'REV00.03
+        If (setting And LWS_Menu) <> 0 AndAlso blOK <> False Then           'REV00.03
             val &= "\" & menuVisible.ToString   'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 8) <> 0 AndAlso blOK <> False Then 'REV00.03
+        If (setting And LWS_Maxim) <> 0 AndAlso blOK <> False Then 'REV00.03
             val &= "\" & maximMode.ToString     'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 16) <> 0 AndAlso blOK <> False Then 'REV00.03
+        If (setting And LWS_ControlBox) <> 0 AndAlso blOK <> False Then 'REV00.03
             val &= "\" & controlBoxVisible.ToString 'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
@@ -244,12 +244,12 @@ Partial Public Class MainWindow
 
 
         blOK = True  'REV00.03
-        If (setting And 1) <> 0 AndAlso blOK <> False Then        'REV00.03
+        If (setting And LWS_Location) <> 0 AndAlso blOK <> False Then        'REV00.03
             valClient &= "0" & "\" & "0"   'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 2) <> 0 AndAlso blOK <> False Then  'REV00.03
+        If (setting And LWS_Size) <> 0 AndAlso blOK <> False Then  'REV00.03
             Dim val1() As String
             ReDim val1(4)
             val1(0) = valClient
@@ -261,7 +261,7 @@ Partial Public Class MainWindow
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 32) <> 0 AndAlso blOK <> False Then           'REV00.03
+        If (setting And LWS_Lock) <> 0 AndAlso blOK <> False Then           'REV00.03
             valClient &= "\" & Me.lock.ToString   'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
@@ -290,10 +290,10 @@ Partial Public Class MainWindow
             strList2 = val.Split("\"c)       'REV00.03
         End If                  'REV00.03
 
-        If (setting And 4) <> 0 Then         'REV00.03
+        If (setting And LWS_Menu) <> 0 Then         'REV00.03
             Me.MenuStripMain.Visible = CBool(strList1(4)) 'REV00.03
         End If                  'REV00.03
-        If (setting And 8) <> 0 Then           'REV00.03
+        If (setting And LWS_Maxim) <> 0 Then           'REV00.03
             If CBool(strList1(5)) Then    'REV00.03
                 Dim workSize As Rectangle = Screen.GetBounds(Me)                'REV00.03
                 Me.SetBounds(workSize.Left, workSize.Top, workSize.Width, workSize.Height)   'REV00.03
@@ -303,10 +303,10 @@ Partial Public Class MainWindow
                 Me.maxim = False                'REV00.03
             End If      'REV00.03
         End If                  'REV00.03
-        If (setting And 16) <> 0 Then     'REV00.03
+        If (setting And LWS_ControlBox) <> 0 Then     'REV00.03
             Me.SetControlBox(CBool(strList1(6)))              'REV00.03
         End If                  'REV00.03
-        If (setting And 32) = 32 Then     'REV00.03
+        If (setting And LWS_Lock) = LWS_Lock Then     'REV00.03
             If strList2.Length > 4 Then 'REV00.03
                 Me.lock = CBool(strList2(4))   'REV00.03
             Else        'REV00.03
@@ -322,25 +322,25 @@ Partial Public Class MainWindow
         End If                  'REV00.03
 
         Try
-            If (setting And 3) = 0 Then     'REV00.03
+            If (setting And LWS_Bounds) = 0 Then     'REV00.03
                 Exit Try                    'REV00.03
             ElseIf strList2.Length > 0 Then     'REV00.03
-                Select Case (setting And 3)                            'REV00.03
-                    Case 1           'REV00.03
+                Select Case (setting And LWS_Bounds)                            'REV00.03
+                    Case LWS_Location           'REV00.03
                         Me.Location = New Point(CInt(strList1(0)), CInt(strList1(1)))     'REV00.03
-                    Case 2               'REV00.03
+                    Case LWS_Size               'REV00.03
                         Me.ClientSize = New Size(CInt(strList2(2)) + 4, CInt(CInt(strList2(3)) + 4 + IIf(Me.MenuStripMain.Visible, Me.MenuStripMain.Height, 0)))     'REV00.03
-                    Case 3           'REV00.03
+                    Case LWS_Bounds           'REV00.03
                         Me.Location = New Point(CInt(strList1(0)), CInt(strList1(1)))     'REV00.03
                         Me.ClientSize = New Size(CInt(strList2(2)) + 4, CInt(CInt(strList2(3)) + 4 + IIf(Me.MenuStripMain.Visible, Me.MenuStripMain.Height, 0)))     'REV00.03
                 End Select                  'REV00.03
             Else
-                Select Case (setting And 3)
-                    Case 1           'REV00.03
+                Select Case (setting And LWS_Bounds)
+                    Case LWS_Location           'REV00.03
                         Me.Location = New Point(CInt(strList1(0)), CInt(strList1(1)))     'REV00.03
-                    Case 2           'REV00.03
+                    Case LWS_Size           'REV00.03
                         Me.Size = New Size(CInt(strList1(2)), CInt(strList1(3)))     'REV00.03
-                    Case 3           'REV00.03
+                    Case LWS_Bounds           'REV00.03
                         Me.SetBounds(CInt(strList1(0)), CInt(strList1(1)), CInt(strList1(2)), CInt(strList1(3)))
                 End Select
             End If
