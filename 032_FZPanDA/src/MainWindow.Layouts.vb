@@ -28,7 +28,7 @@ Partial Public Class MainWindow
         Me.MenuStripMain.Visible = False
 
         'レイアウト情報の読み込み
-        Me.LoadWindowSetting(layout, 3)
+        Me.LoadWindowSetting(layout, LWS_Bounds)
 
         'ディスプレイエリアのサイズ調整
         Call SetSystemData("PanDA", "Layout" & LayoutNo & "_ClientSetting", "0\0\" & Me.pnlDisplay.ClientSize.Width & "\" & Me.pnlDisplay.ClientSize.Height & "\False\False")
@@ -67,7 +67,7 @@ Partial Public Class MainWindow
         Me.NoTitleBar = False
 
         'レイアウト情報の読み込み
-        Me.LoadWindowSetting(layout, 3)
+        Me.LoadWindowSetting(layout, LWS_Bounds)
 
         Call SetSystemData("PanDA", "Layout" & LayoutNo & "_ClientSetting", "0\0\" & Me.pnlDisplay.ClientSize.Width & "\" & Me.pnlDisplay.ClientSize.Height & "\" & Me.lock.ToString & "\" & Me._noTitleBar.ToString)
 
@@ -107,7 +107,7 @@ Partial Public Class MainWindow
         Me.NoTitleBar = False
 
         'レイアウト情報の読み込み
-        Me.LoadWindowSetting(layout, 3)
+        Me.LoadWindowSetting(layout, LWS_Bounds)
 
         Call SetSystemData("PanDA", "Layout" & LayoutNo & "_ClientSetting", "0\0\" & Me.pnlDisplay.ClientSize.Width & "\" & Me.pnlDisplay.ClientSize.Height & "\" & Me.lock.ToString & "\" & Me._noTitleBar.ToString)
 

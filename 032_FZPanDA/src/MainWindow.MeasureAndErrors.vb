@@ -494,7 +494,7 @@ Partial Public Class MainWindow
         Me.NoTitleBar = False
 
         ' レイアウト枠組み作成
-        Call Me.LoadWindowSetting(layout, 3)
+        Call Me.LoadWindowSetting(layout, LWS_Bounds)
 
         'LoadWindowSettingでLayoutNoを設定する
         SetSystemData("PanDA", "Layout" & LayoutNo & "_ClientSetting", "0\0\" & pnlDisplay.ClientSize.Width & "\" & pnlDisplay.ClientSize.Height & "\" & Me.lock.ToString & "\" & Me._noTitleBar.ToString)

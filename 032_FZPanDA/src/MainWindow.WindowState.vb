@@ -198,7 +198,7 @@ Partial Public Class MainWindow
             Me._noTitleBar = noTitlebar
         Else
             SetFormBorderStyle(System.Windows.Forms.FormBorderStyle.Sizable)
-            LoadWindowSetting(LayoutNo, 3)    'REV00.03
+            LoadWindowSetting(LayoutNo, LWS_Bounds)    'REV00.03
             Me.maxim = False
         End If
     End Sub
