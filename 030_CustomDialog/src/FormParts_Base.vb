@@ -1700,7 +1700,7 @@ Public Class FormParts_Base
                 System.Reflection.BindingFlags.FlattenHierarchy)
         '_DoubleBufferEnabled = True ‚Å‚Í‚Ü‚µ‚È‰æ–Ì‚ÍŽè“®‚Å•`‚­ÏÝÀÝ
         If fi IsNot Nothing Then
-            fi.SetValue(control, CType(True, Object))
+            fi.SetValue(control, True)
         End If
         'OnPaint ‚ðŽÀs‚³‚¹‚é
         '_DoubleBufferEnabled = True ‚Í‚Ü‚µ‚È‰æ–Ì‚µ‚©•`‚¢‚Ä‚­‚ê‚È‚¢‚æ‚¤‚ÏÝÀÝ
@@ -1724,7 +1724,7 @@ Public Class FormParts_Base
                 System.Reflection.BindingFlags.NonPublic Or _
                 System.Reflection.BindingFlags.InvokeMethod)
         If mi IsNot Nothing Then
-            mi.Invoke(control, New Object() {CType(pea, Object)})
+            mi.Invoke(control, New Object() {pea})
         End If
 
         g.Dispose()

@@ -533,13 +533,13 @@ Partial Public Class MainWindow
         tmp += "\"
         tmp += tag(1)
         tmp += "\"
-        tmp += CType(frm, FZ_FormBase.FZ_FormBase).Left.ToString
+        tmp += frm.Left.ToString
         tmp += "\"
-        tmp += CType(frm, FZ_FormBase.FZ_FormBase).Top.ToString
+        tmp += frm.Top.ToString
         tmp += "\"
-        tmp += CType(frm, Form).Width.ToString
+        tmp += frm.Width.ToString
         tmp += "\"
-        tmp += CType(frm, Form).Height.ToString
+        tmp += frm.Height.ToString
         tmp += "\"
         tmp += frm.SettingData
         tmp += "\ExData\"
