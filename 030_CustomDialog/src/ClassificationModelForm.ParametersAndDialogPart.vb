@@ -581,14 +581,14 @@ Partial Public Class ClassificationModelForm
     '一覧上でクリックされた時
     Private Sub imgModel_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles imgModel.MouseUp
         Dim DisplayImageX1, DisplayImageY1, IndexNo_, ModelNo_ As Integer
-        Dim ints As Integer = 35
+        Dim lastRow As Integer = 35
         ' Page 6 tests only rows 0 to 19; every other page tests rows 0 to 35.
         If numPageNo.Value = 6 Then
-            ints = 19
+            lastRow = 19
         End If
 
         '一覧画面上の設定の検索
-        For ip As Integer = 0 To ints
+        For ip As Integer = 0 To lastRow
             For im As Integer = 0 To 4
                 ' Hit test for the overview: 12 rows per column, columns 210 px apart, five 35
                 ' px model cells per row starting at x 30, and rows 38 px apart starting at y

@@ -957,16 +957,16 @@ Partial Public Class CustomDesignForm
             exFrm.MinimizeBox = False
             exFrm.MaximizeBox = False
             exFrm.ControlBox = False
-            Dim DialogResult As DialogResult = exFrm.ShowDialog()
+            Dim result As DialogResult = exFrm.ShowDialog()
             Dim RelativePath As String = exFrm.SelectedFolder
             Dim fullpath As String = Path.Combine(exFrm.SelectedFolder, exFrm.SelectedFile)
             ' The selected folder prefix is swapped for its quick-access form. This path is
             ' used only when the result is OK.
             fullpath = fullpath.Replace(exFrm.SelectedFolder, exFrm.SelectedFolderQuickAccess)
 
-            If DialogResult = Windows.Forms.DialogResult.Cancel Then
+            If result = Windows.Forms.DialogResult.Cancel Then
                 '処理なし
-            ElseIf DialogResult = Windows.Forms.DialogResult.OK Then
+            ElseIf result = Windows.Forms.DialogResult.OK Then
                 ' The text box is set first and the part reads its path from it, so both hold
                 ' the same string.
                 skbPicBoxFilePath.TextString = fullpath

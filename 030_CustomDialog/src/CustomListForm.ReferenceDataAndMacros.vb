@@ -332,40 +332,40 @@ Partial Public Class CustomListForm
 
 #Region "入出力処理"
     Private Sub MaskControl(ByVal dialogFileMode As Integer)
-        Dim p As Boolean = False
+        Dim editable As Boolean = False
         ' Editing is enabled only for DIALOG_VERSION100. Any other version disables these
         ' controls.
         If dialogFileMode = DIALOG_VERSION.DIALOG_VERSION100 Then
-            p = True
+            editable = True
         End If
 
-        skbDialogTitle.Enabled = p
-        cmbDisplayTargetSceneNo.Enabled = p
-        cmbDisplayTargetUnitNo.Enabled = p
-        skbTargetUnitLabel.Enabled = p
-        numDialogX.Enabled = p
-        numDialogY.Enabled = p
-        btnLocation.Enabled = p
-        btnLocation.Enabled = p
-        numDialogWidth.Enabled = p
-        numDialogHeight.Enabled = p
+        skbDialogTitle.Enabled = editable
+        cmbDisplayTargetSceneNo.Enabled = editable
+        cmbDisplayTargetUnitNo.Enabled = editable
+        skbTargetUnitLabel.Enabled = editable
+        numDialogX.Enabled = editable
+        numDialogY.Enabled = editable
+        btnLocation.Enabled = editable
+        btnLocation.Enabled = editable
+        numDialogWidth.Enabled = editable
+        numDialogHeight.Enabled = editable
 
-        pnlBinarySet.Enabled = p
-        pnlColorExtract.Enabled = p
-        pnlCustom.Enabled = p
-        pnlPositionSet.Enabled = p
-        pnlRegionSet.Enabled = p
+        pnlBinarySet.Enabled = editable
+        pnlColorExtract.Enabled = editable
+        pnlCustom.Enabled = editable
+        pnlPositionSet.Enabled = editable
+        pnlRegionSet.Enabled = editable
 
-        btnEdit.Enabled = p
+        btnEdit.Enabled = editable
 
 
-        btnColorBTargetDataNo.Enabled = p
-        btnColorGTargetDataNo.Enabled = p
-        btnColorRTargetDataNo.Enabled = p
+        btnColorBTargetDataNo.Enabled = editable
+        btnColorGTargetDataNo.Enabled = editable
+        btnColorRTargetDataNo.Enabled = editable
 
-        btnBinLowerDataNo.Enabled = p
-        btnBinReverseDataNo.Enabled = p
-        btnBinUpperDataNo.Enabled = p
+        btnBinLowerDataNo.Enabled = editable
+        btnBinReverseDataNo.Enabled = editable
+        btnBinUpperDataNo.Enabled = editable
 
     End Sub
 
@@ -578,7 +578,7 @@ Partial Public Class CustomListForm
         listDialog.BeginUpdate()
         listDialog.Items.Clear()
         ' The combo text is remembered and restored after refilling.
-        Dim lastIndex As String = cmbSelectedDialog.Text
+        Dim lastText As String = cmbSelectedDialog.Text
         cmbSelectedDialog.BeginUpdate()
         cmbSelectedDialog.Items.Clear()
         cmbSelectedDialog.Items.Add(none)
@@ -663,7 +663,7 @@ Partial Public Class CustomListForm
             listDialog.Items.Add(LviItem)
             cmbSelectedDialog.Items.Add(DialogID)
         Next
-        cmbSelectedDialog.Text = lastIndex
+        cmbSelectedDialog.Text = lastText
 
         cmbSelectedDialog.EndUpdate()
         listDialog.EndUpdate()
