@@ -297,13 +297,13 @@ Partial Public Class MainWindow
     ''' remote layout is 8.
     ''' </summary>
     Public Function ChangeLayout(ByVal _layoutno As Integer, Optional ByVal measureStopFlg As Boolean = True)
-        Dim re As Integer = 0
+        Dim result As Integer = 0
 
         ' The other side is told about leaving layout 8 only when the switch succeeded.
         If Me.BeforeLayoutNo = 8 And _layoutno <> 8 Then
 
-            ChangeLayout(_layoutno, measureStopFlg, True, re)
-            If re = 0 Then
+            ChangeLayout(_layoutno, measureStopFlg, True, result)
+            If result = 0 Then
                 If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 0 Then FZ_PanDAForm.FZ_PanDAForm.RaiseOptionEvent(RemoteExeOptionEvent.ChangeLayoutCoexistenceLocal, 0)
                 If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 1 Then FZ_PanDAForm.FZ_PanDAForm.RaiseOptionEvent(RemoteExeOptionEvent.ChangeLayoutCoexistenceRemote, 0)
             End If
@@ -318,13 +318,13 @@ Partial Public Class MainWindow
                     '一旦共存非共存にりなり新たに共存に切り替えようとするとエラーになる
                     MessageDialog.Show(Me.GetText("RemoteLayoutError1") & vbCrLf & Me.GetText("RemoteLayoutError2"))
                     Me.LayoutNo = Me.BeforeLayoutNo
-                    re = -1
+                    result = -1
                 ElseIf s2 = "8" Then
                     MessageDialog.Show(Me.GetText("RemoteLayoutError3"))
                     Me.LayoutNo = Me.BeforeLayoutNo
-                    re = -1
+                    result = -1
                 Else
-                    ChangeLayout(_layoutno, measureStopFlg, True, re)
+                    ChangeLayout(_layoutno, measureStopFlg, True, result)
                 End If
             End If
             ' For IsRemoteOperation values other than 0 and 1 neither branch runs, so entering
@@ -336,16 +336,16 @@ Partial Public Class MainWindow
                     '一旦共存非共存にりなり新たに共存に切り替えようとするとエラーになる
                     MessageDialog.Show(Me.GetText("RemoteLayoutError1") & vbCrLf & Me.GetText("RemoteLayoutError2"))
                     Me.LayoutNo = Me.BeforeLayoutNo
-                    re = -1
+                    result = -1
                 Else
-                    ChangeLayout(_layoutno, measureStopFlg, True, re)
+                    ChangeLayout(_layoutno, measureStopFlg, True, result)
                 End If
             End If
         Else
-            ChangeLayout(_layoutno, measureStopFlg, True, re)
+            ChangeLayout(_layoutno, measureStopFlg, True, result)
         End If
 
-        Return re
+        Return result
 
     End Function
 

@@ -651,12 +651,12 @@ Partial Public Class MainWindow
                     ' The window name is expected in the form ":Namespace.Type", and the lookup
                     ' uses only the type part. For example, ":FZ_PanDA.JudgeWindow" gives
                     ' "JudgeWindow". A name without ':' or '.' throws here.
-                    Dim detectboradFormName As Control = MdiChildren.Item(frm.AddWindowName.Split(":"c)(1).Split("."c)(1))
-                    If Not detectboradFormName Is Nothing Then
+                    Dim existingChild As Control = MdiChildren.Item(frm.AddWindowName.Split(":"c)(1).Split("."c)(1))
+                    If Not existingChild Is Nothing Then
                         ' A matching child form already exists, so it is reused rather than
                         ' created again. It gets the new bounds, its default settings back, and is
                         ' shown.
-                        Dim frmCore As FZ_PanDA_MDIBase = CType(detectboradFormName, FZ_PanDA_MDIBase)
+                        Dim frmCore As FZ_PanDA_MDIBase = CType(existingChild, FZ_PanDA_MDIBase)
 
                         frmCore.SetBounds(rr.X, rr.Y, rr.Width, rr.Height)
 
