@@ -571,7 +571,7 @@ Partial Public Class MainWindow
             fSetting.ShowInTaskbar = False
             fSetting.Text = MenuLayoutSettingToolStripMenuItem.Text
             AddOwnedForm(fSetting)
-            Dim DialogResult As DialogResult = fSetting.ShowDialog
+            fSetting.ShowDialog()
         End Using
 
     End Sub

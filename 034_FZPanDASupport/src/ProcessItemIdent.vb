@@ -211,8 +211,7 @@ Public Class ProcItemIdentManager
     Public Function GetItem(ByVal ItemNo As Integer) As ProcItemIdent
         ' The Collection is 1-based while item numbers start at 0, hence the +1. A number outside
         ' 0 to Count - 1 throws instead of returning Nothing.
-        Dim Item As ProcItemIdent = CType(Items.Item(ItemNo + 1), ProcItemIdent)
-        Return Item
+        Return CType(Items.Item(ItemNo + 1), ProcItemIdent)
     End Function
 
     ''' -----------------------------------------------------------------------------
@@ -227,8 +226,7 @@ Public Class ProcItemIdentManager
     Public Function GetItem(ByVal ItemIdent As String) As ProcItemIdent
         ' Lookup is by Collection key, so case is ignored and an unknown ident throws rather than
         ' returning Nothing.
-        Dim Item As ProcItemIdent = CType(Items.Item(ItemIdent), ProcItemIdent)
-        Return Item
+        Return CType(Items.Item(ItemIdent), ProcItemIdent)
     End Function
 
     ''' -----------------------------------------------------------------------------
