@@ -140,16 +140,16 @@ Partial Public Class FZ_AnalyzerForm
         Dim index As Int32
 
         Dim diWidth As Int32, diIt As Int32, dWidth As Int32, rm As ReMeasureData
-        Dim depth As String
+        Dim unitCaption As String
         ' Needs a selection in cmbUnit. The lookup key is the unit's item ident in upper case.
         Dim piinfo As ProcItemInfo = pdInfo.ProcItemData(flowInfo.UnitItemIdent(cmbUnit.SelectedIndex).ToUpper)
 
         If DisableUnit2.GetDisableUnit(cmbUnit.SelectedIndex) = 0 Then
-            depth = cmbUnit.SelectedIndex.ToString & "." & flowInfo.UnitTitle(cmbUnit.SelectedIndex)
+            unitCaption = cmbUnit.SelectedIndex.ToString & "." & flowInfo.UnitTitle(cmbUnit.SelectedIndex)
         Else
-            depth = "*" & cmbUnit.SelectedIndex.ToString & "." & flowInfo.UnitTitle(cmbUnit.SelectedIndex)
+            unitCaption = "*" & cmbUnit.SelectedIndex.ToString & "." & flowInfo.UnitTitle(cmbUnit.SelectedIndex)
         End If
-        g.DrawString(depth, Me.Font, New SolidBrush(Color.Black), 10, 10)
+        g.DrawString(unitCaption, Me.Font, New SolidBrush(Color.Black), 10, 10)
 
         Dim backPen As New Pen(Color.Black)
         backPen.DashStyle = Drawing2D.DashStyle.Solid
