@@ -27,13 +27,11 @@ Partial Public Class MainWindow
     Private InvalidSceneGroupNoFlag As Boolean = False      ' <<<09/02/26 Add>>>
     Private loadComplete As Boolean = False
 
-    ' <<<10/09/30 Add(055145)>>>
     ''' <summary>
     ''' ウィンドウ最大状態
     ''' </summary>
     ''' <remarks></remarks>
     Private maxim As Boolean = False
-    ' <<<10/09/30 Add(055145)END>>>
 
     ' <<<11/02/21 Add>>>
     ''' <summary>
@@ -68,14 +66,12 @@ Partial Public Class MainWindow
     ''' <remarks></remarks>
     Private layoutReturnNo As Integer = -1
 
-    ' <<<11/09/21 Add(058219)>>>
     ''' <summary>
     ''' エディットフラグ
     ''' </summary>
     ''' <remarks></remarks>
     Private _layoutmode As Boolean = False
 
-    ' <<<11/12/02 Add(059608)>>>
     ''' <summary>
     ''' レイアウトエディット時のタイトル(退避用)
     ''' </summary>
@@ -164,7 +160,7 @@ Partial Public Class MainWindow
                 Case &H84   'WM_NCHITTEST
                     MyBase.WndProc(m)
                     Select Case m.Result.ToInt32()
-                        Case &HA To &H11
+                        Case HTLEFT To HTBOTTOMRIGHT
                             m.Result = New IntPtr(HTBORDER)
                             Exit Sub
                         Case Else
@@ -202,7 +198,7 @@ Partial Public Class MainWindow
             Me._noTitleBar = noTitlebar
         Else
             SetFormBorderStyle(System.Windows.Forms.FormBorderStyle.Sizable)
-            LoadWindowSetting(LayoutNo, 3)    'REV00.03
+            LoadWindowSetting(LayoutNo, LWS_Bounds)    'REV00.03
             Me.maxim = False
         End If
     End Sub
@@ -212,12 +208,12 @@ Partial Public Class MainWindow
         Dim val As String = ""      'REV00.03
         Dim valClient As String = "" 'REV00.03
         Dim blOK As Boolean = True  'REV00.03
-        If (setting And 1) <> 0 AndAlso blOK <> False Then        'REV00.03
+        If (setting And LWS_Location) <> 0 AndAlso blOK <> False Then        'REV00.03
             val &= Me.Left.ToString & "\" & Me.Top.ToString 'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 2) <> 0 AndAlso blOK <> False Then  'REV00.03
+        If (setting And LWS_Size) <> 0 AndAlso blOK <> False Then  'REV00.03
             Dim val1() As String
             ReDim val1(4)
             val1(0) = val
@@ -229,17 +225,17 @@ Partial Public Class MainWindow
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 4) <> 0 AndAlso blOK <> False Then           'REV00.03
+        If (setting And LWS_Menu) <> 0 AndAlso blOK <> False Then           'REV00.03
             val &= "\" & menuVisible.ToString   'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 8) <> 0 AndAlso blOK <> False Then 'REV00.03
+        If (setting And LWS_Maxim) <> 0 AndAlso blOK <> False Then 'REV00.03
             val &= "\" & maximMode.ToString     'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 16) <> 0 AndAlso blOK <> False Then 'REV00.03
+        If (setting And LWS_ControlBox) <> 0 AndAlso blOK <> False Then 'REV00.03
             val &= "\" & controlBoxVisible.ToString 'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
@@ -248,12 +244,12 @@ Partial Public Class MainWindow
 
 
         blOK = True  'REV00.03
-        If (setting And 1) <> 0 AndAlso blOK <> False Then        'REV00.03
+        If (setting And LWS_Location) <> 0 AndAlso blOK <> False Then        'REV00.03
             valClient &= "0" & "\" & "0"   'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 2) <> 0 AndAlso blOK <> False Then  'REV00.03
+        If (setting And LWS_Size) <> 0 AndAlso blOK <> False Then  'REV00.03
             Dim val1() As String
             ReDim val1(4)
             val1(0) = valClient
@@ -265,7 +261,7 @@ Partial Public Class MainWindow
         Else        'REV00.03
             blOK = False    'REV00.03
         End If      'REV00.03
-        If (setting And 32) <> 0 AndAlso blOK <> False Then           'REV00.03
+        If (setting And LWS_Lock) <> 0 AndAlso blOK <> False Then           'REV00.03
             valClient &= "\" & Me.lock.ToString   'REV00.03
         Else        'REV00.03
             blOK = False    'REV00.03
@@ -294,10 +290,10 @@ Partial Public Class MainWindow
             strList2 = val.Split("\"c)       'REV00.03
         End If                  'REV00.03
 
-        If (setting And 4) <> 0 Then         'REV00.03
+        If (setting And LWS_Menu) <> 0 Then         'REV00.03
             Me.MenuStripMain.Visible = CBool(strList1(4)) 'REV00.03
         End If                  'REV00.03
-        If (setting And 8) <> 0 Then           'REV00.03
+        If (setting And LWS_Maxim) <> 0 Then           'REV00.03
             If CBool(strList1(5)) Then    'REV00.03
                 Dim workSize As Rectangle = Screen.GetBounds(Me)                'REV00.03
                 Me.SetBounds(workSize.Left, workSize.Top, workSize.Width, workSize.Height)   'REV00.03
@@ -307,10 +303,10 @@ Partial Public Class MainWindow
                 Me.maxim = False                'REV00.03
             End If      'REV00.03
         End If                  'REV00.03
-        If (setting And 16) <> 0 Then     'REV00.03
+        If (setting And LWS_ControlBox) <> 0 Then     'REV00.03
             Me.SetControlBox(CBool(strList1(6)))              'REV00.03
         End If                  'REV00.03
-        If (setting And 32) = 32 Then     'REV00.03
+        If (setting And LWS_Lock) = LWS_Lock Then     'REV00.03
             If strList2.Length > 4 Then 'REV00.03
                 Me.lock = CBool(strList2(4))   'REV00.03
             Else        'REV00.03
@@ -326,25 +322,25 @@ Partial Public Class MainWindow
         End If                  'REV00.03
 
         Try
-            If (setting And 3) = 0 Then     'REV00.03
+            If (setting And LWS_Bounds) = 0 Then     'REV00.03
                 Exit Try                    'REV00.03
             ElseIf strList2.Length > 0 Then     'REV00.03
-                Select Case (setting And 3)                            'REV00.03
-                    Case 1           'REV00.03
+                Select Case (setting And LWS_Bounds)                            'REV00.03
+                    Case LWS_Location           'REV00.03
                         Me.Location = New Point(CInt(strList1(0)), CInt(strList1(1)))     'REV00.03
-                    Case 2               'REV00.03
+                    Case LWS_Size               'REV00.03
                         Me.ClientSize = New Size(CInt(strList2(2)) + 4, CInt(CInt(strList2(3)) + 4 + IIf(Me.MenuStripMain.Visible, Me.MenuStripMain.Height, 0)))     'REV00.03
-                    Case 3           'REV00.03
+                    Case LWS_Bounds           'REV00.03
                         Me.Location = New Point(CInt(strList1(0)), CInt(strList1(1)))     'REV00.03
                         Me.ClientSize = New Size(CInt(strList2(2)) + 4, CInt(CInt(strList2(3)) + 4 + IIf(Me.MenuStripMain.Visible, Me.MenuStripMain.Height, 0)))     'REV00.03
                 End Select                  'REV00.03
             Else
-                Select Case (setting And 3)
-                    Case 1           'REV00.03
+                Select Case (setting And LWS_Bounds)
+                    Case LWS_Location           'REV00.03
                         Me.Location = New Point(CInt(strList1(0)), CInt(strList1(1)))     'REV00.03
-                    Case 2           'REV00.03
+                    Case LWS_Size           'REV00.03
                         Me.Size = New Size(CInt(strList1(2)), CInt(strList1(3)))     'REV00.03
-                    Case 3           'REV00.03
+                    Case LWS_Bounds           'REV00.03
                         Me.SetBounds(CInt(strList1(0)), CInt(strList1(1)), CInt(strList1(2)), CInt(strList1(3)))
                 End Select
             End If
@@ -364,7 +360,7 @@ Partial Public Class MainWindow
         Dim layoutSizeHeight As Integer
         If Me.IsChild Then
             RemoveHandler pnlDisplay.Resize, AddressOf pnlDisplay_Resize
-            SetWindowPos(Me.Handle, Nothing, 0, 0, 0, 0, 35UI)
+            SetWindowPos(Me.Handle, Nothing, 0, 0, 0, 0, SWP_NOSIZE Or SWP_NOMOVE Or SWP_FRAMECHANGED)
         End If
         layoutSizeWidth = pnlDisplay.ClientSize.Width
         layoutSizeHeight = pnlDisplay.ClientSize.Height
