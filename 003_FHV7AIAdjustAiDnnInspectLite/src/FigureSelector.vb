@@ -245,13 +245,13 @@ Partial Public Class FigureSelector
 
         ' Text is looked up by this assembly's name, with the button names as keys, and
         ' replaces the designer tooltips.
-        Dim privateData As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
-        NToolTip1.SetToolTip(btnRectangle, FZ_FormBase.FZ_FormBase.GetText(privateData, "btnRectangle"))
-        NToolTip1.SetToolTip(btnCircle, FZ_FormBase.FZ_FormBase.GetText(privateData, "btnCircle"))
-        NToolTip1.SetToolTip(btnPolygon, FZ_FormBase.FZ_FormBase.GetText(privateData, "btnPolygon"))
+        Dim hText As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
+        NToolTip1.SetToolTip(btnRectangle, FZ_FormBase.FZ_FormBase.GetText(hText, "btnRectangle"))
+        NToolTip1.SetToolTip(btnCircle, FZ_FormBase.FZ_FormBase.GetText(hText, "btnCircle"))
+        NToolTip1.SetToolTip(btnPolygon, FZ_FormBase.FZ_FormBase.GetText(hText, "btnPolygon"))
         ' The handle is closed only after every lookup, then cleared so it cannot be used
         ' again.
-        FZ_FormBase.FZ_FormBase.CloseTextData(privateData)
-        privateData = IntPtr.Zero
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
+        hText = IntPtr.Zero
     End Sub
 End Class

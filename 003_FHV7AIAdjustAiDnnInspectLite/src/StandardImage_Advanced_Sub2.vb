@@ -64,16 +64,16 @@ Public Class StandardImage_Advanced_Sub2
     Private Sub SetMessageText()
 
         ' テキストデータを開く
-        Dim strInfo As IntPtr = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
+        Dim hText As IntPtr = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
 
-        Me.lblImageBefore.Text = GetText(strInfo, "lblImageBefore")
+        Me.lblImageBefore.Text = GetText(hText, "lblImageBefore")
 
-        Me.lblImageAfter.Text = GetText(strInfo, "lblImageAfter")
+        Me.lblImageAfter.Text = GetText(hText, "lblImageAfter")
 
-        Me.btnBack.Text = GetText(strInfo, "btnBack")
+        Me.btnBack.Text = GetText(hText, "btnBack")
 
         ' テキストデータを閉じる
-        CloseTextData(strInfo)
+        CloseTextData(hText)
 
     End Sub
 

@@ -147,14 +147,14 @@ Public Class ImageViewControl
     Private Sub LoadText()
 
         Dim strAssemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name '自分のアセンブリ名を取得
-        ' This one key serves every lookup below and is released by CloseTextData after the last
+        ' This one handle serves every lookup below and is released by CloseTextData after the last
         ' text is read.
-        Dim key As IntPtr = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
-        NToolTip1.SetToolTip(btnLive, GetText(key, "ImageDispLive"))
-        NToolTip1.SetToolTip(btnStill, GetText(key, "ImageDispStill"))
-        lbPosComp.Text = GetText(key, "DispPosComp")
-        lbCrossLine.Text = GetText(key, "DispCrossLine")
-        CloseTextData(key)
+        Dim hText As IntPtr = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
+        NToolTip1.SetToolTip(btnLive, GetText(hText, "ImageDispLive"))
+        NToolTip1.SetToolTip(btnStill, GetText(hText, "ImageDispStill"))
+        lbPosComp.Text = GetText(hText, "DispPosComp")
+        lbCrossLine.Text = GetText(hText, "DispCrossLine")
+        CloseTextData(hText)
 
     End Sub
 End Class

@@ -284,13 +284,13 @@ Public Class NDialog
         ' Captions are read on Load, so btnXxxText must be set before the dialog is shown. Nothing
         ' or empty means the caption is looked up by key in the text data.
         Dim assm As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-        Dim pCls As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
-        Me.btnOK.Text = If(String.IsNullOrEmpty(btnOKText), FZ_FormBase.FZ_FormBase.GetText(pCls, "OK"), btnOKText)
-        Me.btnAbort.Text = If(String.IsNullOrEmpty(btnAbortText), FZ_FormBase.FZ_FormBase.GetText(pCls, "Abort"), btnAbortText)
-        Me.btnApply.Text = If(String.IsNullOrEmpty(btnApplyText), FZ_FormBase.FZ_FormBase.GetText(pCls, "Apply"), btnApplyText)
-        Me.btnCancel.Text = If(String.IsNullOrEmpty(btnCancelText), FZ_FormBase.FZ_FormBase.GetText(pCls, "Cancel"), btnCancelText)
-        Me.btnClose.Text = If(String.IsNullOrEmpty(btnCloseText), FZ_FormBase.FZ_FormBase.GetText(pCls, "Close"), btnCloseText)
+        Dim hText As IntPtr = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
+        Me.btnOK.Text = If(String.IsNullOrEmpty(btnOKText), FZ_FormBase.FZ_FormBase.GetText(hText, "OK"), btnOKText)
+        Me.btnAbort.Text = If(String.IsNullOrEmpty(btnAbortText), FZ_FormBase.FZ_FormBase.GetText(hText, "Abort"), btnAbortText)
+        Me.btnApply.Text = If(String.IsNullOrEmpty(btnApplyText), FZ_FormBase.FZ_FormBase.GetText(hText, "Apply"), btnApplyText)
+        Me.btnCancel.Text = If(String.IsNullOrEmpty(btnCancelText), FZ_FormBase.FZ_FormBase.GetText(hText, "Cancel"), btnCancelText)
+        Me.btnClose.Text = If(String.IsNullOrEmpty(btnCloseText), FZ_FormBase.FZ_FormBase.GetText(hText, "Close"), btnCloseText)
         ' The text data handle is opened on every Load and released here.
-        FZ_FormBase.FZ_FormBase.CloseTextData(pCls)
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
     End Sub
 End Class

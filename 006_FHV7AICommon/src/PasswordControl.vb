@@ -86,14 +86,14 @@ Public Class PasswordControl
     Private Sub LoadText()
         Dim strProgId As String
         strProgId = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-        Dim nsn As IntPtr
+        Dim hText As IntPtr
         ' Text data is keyed by this assembly's name. The handle is released only after all three
         ' lookups.
-        nsn = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
-        Me.lblMessage.Text = FZ_FormBase.FZ_FormBase.GetText(nsn, "PasswordRequest")
-        Me.lblError.Text = FZ_FormBase.FZ_FormBase.GetText(nsn, "PasswordError")
-        Me.NToolTip1.SetToolTip(Me.btnOSK, FZ_FormBase.FZ_FormBase.GetText(nsn, "LaunchOSK"))
-        FZ_FormBase.FZ_FormBase.CloseTextData(nsn)
+        hText = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
+        Me.lblMessage.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "PasswordRequest")
+        Me.lblError.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "PasswordError")
+        Me.NToolTip1.SetToolTip(Me.btnOSK, FZ_FormBase.FZ_FormBase.GetText(hText, "LaunchOSK"))
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
     End Sub
 
 

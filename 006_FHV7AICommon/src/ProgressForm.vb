@@ -73,9 +73,9 @@ Public Class ProgressForm
     Private Sub LoadText()
         Dim strProgId As String
         strProgId = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
-        Dim nsn As IntPtr
-        nsn = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
-        Me.Text = FZ_FormBase.FZ_FormBase.GetText(nsn, "InProgress")
-        FZ_FormBase.FZ_FormBase.CloseTextData(nsn)
+        Dim hText As IntPtr
+        hText = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
+        Me.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "InProgress")
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
     End Sub
 End Class

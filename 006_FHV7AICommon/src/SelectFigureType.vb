@@ -19,12 +19,12 @@ Public Class SelectFigureType
     Private Sub LoadText()
         Dim name As String
         name = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-        Dim scope_ = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
-        lbTitle.Text = FZ_FormBase.FZ_FormBase.GetText(scope_, "FigureType")
-        NToolTip1.SetToolTip(btnRect, FZ_FormBase.FZ_FormBase.GetText(scope_, "Rectangle"))
-        NToolTip1.SetToolTip(btnCircle, FZ_FormBase.FZ_FormBase.GetText(scope_, "Circle"))
-        NToolTip1.SetToolTip(btnPolygon, FZ_FormBase.FZ_FormBase.GetText(scope_, "Polygon"))
-        FZ_FormBase.FZ_FormBase.CloseTextData(scope_)
+        Dim hText = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
+        lbTitle.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "FigureType")
+        NToolTip1.SetToolTip(btnRect, FZ_FormBase.FZ_FormBase.GetText(hText, "Rectangle"))
+        NToolTip1.SetToolTip(btnCircle, FZ_FormBase.FZ_FormBase.GetText(hText, "Circle"))
+        NToolTip1.SetToolTip(btnPolygon, FZ_FormBase.FZ_FormBase.GetText(hText, "Polygon"))
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
     End Sub
 
 End Class

@@ -154,9 +154,9 @@ Partial Public Class StorageCapacity
     Private Sub LoadText()
         Dim name As String
         name = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-        Dim scope_ = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
-        TextFormat = FZ_FormBase.FZ_FormBase.GetText(scope_, "StorageCapacityInfo")
-        FZ_FormBase.FZ_FormBase.CloseTextData(scope_)
+        Dim hText = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
+        TextFormat = FZ_FormBase.FZ_FormBase.GetText(hText, "StorageCapacityInfo")
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
     End Sub
 
 End Class

@@ -41,24 +41,24 @@ Public Class LogImageTransfer
         Dim Theme As ThemeBase = SystemTheme.Theme
         ' The text handle serves every GetText call below and is closed before the theme colors
         ' are applied.
-        Dim fPtr As IntPtr = OpenTextData(Assembly.GetExecutingAssembly().GetName().Name, 0)
+        Dim hText As IntPtr = OpenTextData(Assembly.GetExecutingAssembly().GetName().Name, 0)
 
-        Me.lblTransferImage.Text = GetText(fPtr, "LogImageTransfer_lblTransferImage")
+        Me.lblTransferImage.Text = GetText(hText, "LogImageTransfer_lblTransferImage")
 
-        Me.lblPickUpItem.Text = GetText(fPtr, "LogImageTransfer_lblPickUpItem")
-        Me.lblPickupTransfer.Text = GetText(fPtr, "LogImageTransfer_lblPickupTransfer")
-        Me.btnPickup.Text = GetText(fPtr, "LogImageTransfer_btnPickup")
+        Me.lblPickUpItem.Text = GetText(hText, "LogImageTransfer_lblPickUpItem")
+        Me.lblPickupTransfer.Text = GetText(hText, "LogImageTransfer_lblPickupTransfer")
+        Me.btnPickup.Text = GetText(hText, "LogImageTransfer_btnPickup")
 
-        Me.lblSaveDir.Text = GetText(fPtr, "LogImageTransfer_lblSaveDir")
-        Me.lblPCDir.Text = GetText(fPtr, "LogImageTransfer_lblPCDir")
+        Me.lblSaveDir.Text = GetText(hText, "LogImageTransfer_lblSaveDir")
+        Me.lblPCDir.Text = GetText(hText, "LogImageTransfer_lblPCDir")
 
-        Me.lblSaveExecute.Text = GetText(fPtr, "LogImageTransfer_lblSaveExecute")
-        Me.lblSaveImage.Text = GetText(fPtr, "LogImageTransfer_lblSaveImage")
-        Me.lblDeleteImage.Text = GetText(fPtr, "LogImageTransfer_lblDeleteImage")
+        Me.lblSaveExecute.Text = GetText(hText, "LogImageTransfer_lblSaveExecute")
+        Me.lblSaveImage.Text = GetText(hText, "LogImageTransfer_lblSaveImage")
+        Me.lblDeleteImage.Text = GetText(hText, "LogImageTransfer_lblDeleteImage")
 
-        Me.btnSave.Text = GetText(fPtr, "Execute")
-        Me.btnDelete.Text = GetText(fPtr, "Execute")
-        CloseTextData(fPtr)
+        Me.btnSave.Text = GetText(hText, "Execute")
+        Me.btnDelete.Text = GetText(hText, "Execute")
+        CloseTextData(hText)
         Me.BackColor = Theme.BackColor
         Me.btnPickup.BackColor = Theme.ButtonColor
         Me.btnSave.BackColor = Theme.ButtonColor
@@ -100,7 +100,7 @@ Public Class LogImageTransfer
             Exit Sub
         End If
 
-        Dim fPtr As IntPtr = OpenTextData(Assembly.GetExecutingAssembly().GetName().Name, 0)
+        Dim hText As IntPtr = OpenTextData(Assembly.GetExecutingAssembly().GetName().Name, 0)
         'ダイアログを作成する
         Dim pickupJobDialog As New FHV7AI_Common.NDialog
 
@@ -110,7 +110,7 @@ Public Class LogImageTransfer
         pickupJobDialog.btnCancelVisible = True
         pickupJobDialog.btnCloseVisible = False
         pickupJobDialog.Theme = MyBase.SystemTheme
-        pickupJobDialog.Text = GetText(fPtr, "LogImageTransfer_SelectedKind_Title")
+        pickupJobDialog.Text = GetText(hText, "LogImageTransfer_SelectedKind_Title")
         pickupJobDialog.Size = New Size(880, 400)
 
         Dim pickupNumCtrl As New JobList
@@ -120,7 +120,7 @@ Public Class LogImageTransfer
         pickupNumCtrl.Size = New Size(740, 200)
         pickupNumCtrl.UpdateJobInfo()
 
-        CloseTextData(fPtr)
+        CloseTextData(hText)
         'ダイアログを表示する
         If pickupJobDialog.ShowDialog(Me.TopLevelControl) = DialogResult.OK Then
             ' The choice changes only on OK with a row selected (>= 0). Cancel or no selection
@@ -232,7 +232,7 @@ Public Class LogImageTransfer
                                        Me.SystemTheme, Me.TopLevelControl, Nothing)
             Exit Sub
         End If
-        Dim fPtr As IntPtr = OpenTextData(Assembly.GetExecutingAssembly().GetName().Name, 0)
+        Dim hText As IntPtr = OpenTextData(Assembly.GetExecutingAssembly().GetName().Name, 0)
 
         'job選択チェック
         If Me.SelectedJobNo < 0 Then
@@ -274,7 +274,7 @@ Public Class LogImageTransfer
 
             'ダウンロードする
             Using progress As ProgressForm = New ProgressForm(Me.BackgroundWorker_Save, args)
-                progress.Tag = GetText(fPtr, "LogImageTransfer_SaveLogImageProgressMessage")
+                progress.Tag = GetText(hText, "LogImageTransfer_SaveLogImageProgressMessage")
                 progress.ShowDialog(Me)
                 ' DoWork sets e.Result to Failed or Sucess on every path. Only Failed picks the
                 ' error message, and anything else is reported as completed.
@@ -291,7 +291,7 @@ Public Class LogImageTransfer
                                            Me.SystemTheme, Me.TopLevelControl, Nothing)
             End If
 
-            CloseTextData(fPtr)
+            CloseTextData(hText)
         End If
 
     End Sub
@@ -345,7 +345,7 @@ Public Class LogImageTransfer
             Exit Sub
         End If
 
-        Dim fPtr As IntPtr = OpenTextData(Assembly.GetExecutingAssembly().GetName().Name, 0)
+        Dim hText As IntPtr = OpenTextData(Assembly.GetExecutingAssembly().GetName().Name, 0)
         ' The job's RUN folder on the device is removed by a local drive path here, while saving
         ' reaches it over FTP as "SDDisk\LOGGING\<n>\RUN".
         Dim deleteTergetDir As String = "E:\LOGGING\" & Me.SelectedJobNo.ToString() & "\RUN"
@@ -355,12 +355,12 @@ Public Class LogImageTransfer
 
         '削除実行
         Using progress As ProgressForm = New ProgressForm(Me.BackgroundWorker_Delete, args)
-            progress.Tag = GetText(fPtr, "LogImageTransfer_DeleteLogImageProgressMessage")
+            progress.Tag = GetText(hText, "LogImageTransfer_DeleteLogImageProgressMessage")
             ' The form is modal, so the completion message below shows only after the progress
             ' window closes.
             progress.ShowDialog(Me)
         End Using
-        CloseTextData(fPtr)
+        CloseTextData(hText)
         'メッセージ削除が完了しました
         MessageDialog.Show(False, False, False, True, False, "Confirm", "LogImageTransfer_DeleteLogImageEndMessage",
                                            Me.SystemTheme, Me.TopLevelControl, Nothing)

@@ -8,7 +8,7 @@ Public Class MessageDialog
                                 Optional size As Size = Nothing) As DialogResult
 
         ' I18Nデータのオープン
-        Dim pInt As IntPtr = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
+        Dim hText As IntPtr = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
         Dim diag As New NDialog
         diag.btnOKVisible = ok
         diag.btnAbortVisible = abort
@@ -20,7 +20,7 @@ Public Class MessageDialog
         If titleKey = "" Then
             diag.Text = ""
         Else
-            diag.Text = GetText(pInt, titleKey)
+            diag.Text = GetText(hText, titleKey)
         End If
         ' Nothing here means Size(0,0), so an explicit 0x0 size also gets the 500x240 default.
         If size = Nothing Then
@@ -35,10 +35,10 @@ Public Class MessageDialog
         lblMsg.FontSize = NLabel.FontSizeEnum.Medium
         ' Lookups must stay before CloseTextData; each ";" becomes a line break, so "A;B" shows
         ' two lines.
-        lblMsg.Text = GetText(pInt, msgKey).Replace(";", vbCrLf)
+        lblMsg.Text = GetText(hText, msgKey).Replace(";", vbCrLf)
 
         ' I18Nデータのクローズ
-        CloseTextData(pInt)
+        CloseTextData(hText)
 
         Return diag.ShowDialog(topLevelControl)
     End Function
