@@ -256,14 +256,14 @@ Public Class AdjustImage
         ' becomes 1. Otherwise the unit figure is cleared and status becomes 2.
         If figure.Count() = 0 Then
             ' 矩形の形状生成
-            Dim rolecont As Figure = CreateBoxAtCenter(SetupImageWindow1, FigureFunc.DrawPosition.CenterWindow, DRAW_MODE.DRAW_WIDTH, Color.Aqua, 3)
+            Dim centerBox As Figure = CreateBoxAtCenter(SetupImageWindow1, FigureFunc.DrawPosition.CenterWindow, DRAW_MODE.DRAW_WIDTH, Color.Aqua, 3)
 
             ' 矩形の位置・大きさを設定
-            params(2) = rolecont.Box.x1
+            params(2) = centerBox.Box.x1
             ' Parameters 2 to 5 hold the box corners x1, y1, x2, y2.
-            params(3) = rolecont.Box.y1
-            params(4) = rolecont.Box.x2
-            params(5) = rolecont.Box.y2
+            params(3) = centerBox.Box.y1
+            params(4) = centerBox.Box.x2
+            params(5) = centerBox.Box.y2
 
             ' 矩形設定
             FZ_FormBase.FZ_FormBase.SetUnitFigure(winNo, 0, params)

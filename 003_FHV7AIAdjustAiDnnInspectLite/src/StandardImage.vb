@@ -107,9 +107,9 @@ Public Class StandardImage
         End If
 
         ' 図形データ読み込み
-        Dim cx As Integer = Nothing
+        Dim figureKind As Integer = Nothing
         Dim figureData = New Integer(0) {}
-        GetUnitFigure(unInspection, 0, cx, figureData)
+        GetUnitFigure(unInspection, 0, figureKind, figureData)
         Dim fig = FigureFunc.ConvertFigureData(figureData)
 
         ' 図形データのフィギュアリストへの追加
@@ -123,7 +123,7 @@ Public Class StandardImage
 
         ' 図形タイプの設定
         FigureSelector1.SuppressEvents = True
-        FigureSelector1.FigureKind = cx
+        FigureSelector1.FigureKind = figureKind
         FigureSelector1.SelectedFigure = fig.type
         FigureSelector1.SuppressEvents = False
 

@@ -27,10 +27,10 @@ Public Class StandardImage_Advanced_Sub1
         Me.NextButton = btnNext
 
         'メイン観察図形データのセット
-        Dim size As Integer
+        Dim figureKind As Integer
         Dim kind As Integer
         Dim FigPoint(0) As Integer
-        FZ_FormBase.FZ_FormBase.GetUnitFigure(unPosMeas, 0, size, FigPoint)
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(unPosMeas, 0, figureKind, FigPoint)
         Dim newPosMeas As Figure = FigureFunc.ConvertFigureData(FigPoint)
 
         'プレゼンタにメイン観察図形をセットし、Figureの確定
@@ -41,7 +41,7 @@ Public Class StandardImage_Advanced_Sub1
         ' Events are suppressed while the stored shape is restored, because SelectedFigureChanged
         ' would clear the list and replace the loaded shape with a default one.
         FigureSelector1.SuppressEvents = True
-        FigureSelector1.FigureKind = size
+        FigureSelector1.FigureKind = figureKind
         FigureSelector1.SelectedFigure = newPosMeas.type
         FigureSelector1.SuppressEvents = False
 

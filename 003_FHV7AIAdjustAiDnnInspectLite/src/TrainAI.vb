@@ -274,9 +274,9 @@ Public Class TrainAI
         If tnUncategorised.PathImages.Length > 0 Then
             _TargetImagePath = PathTrainImages(0)
 
-            Dim s32 As Integer() = {}
+            Dim result As Integer() = {}
             ' TestMeasure runs on the file before Refresh, so the window redraws with it.
-            TestMeasure(_TargetImagePath, 0, s32)
+            TestMeasure(_TargetImagePath, 0, result)
             SetupImageWindow1.Refresh()
         End If
         ' The result button is enabled only when the unit reports IsTrained = 1.
@@ -439,8 +439,8 @@ Public Class TrainAI
                     SetControlsState(SelectedControl.Uncategorised)
 
                     If Not String.IsNullOrEmpty(_TargetImagePath) Then
-                        Dim s32 As Integer() = {}
-                        TestMeasure(_TargetImagePath, 0, s32)
+                        Dim result As Integer() = {}
+                        TestMeasure(_TargetImagePath, 0, result)
                         SetupImageWindow1.Refresh()
                     End If
                 End If
@@ -460,48 +460,48 @@ Public Class TrainAI
     Private Sub tnUncategorised_ThumbnailSelected(filePath As String) Handles tnUncategorised.ThumbnailSelected
         SetControlsState(SelectedControl.Uncategorised)
         _TargetImagePath = filePath
-        Dim s32 As Integer() = {}
-        TestMeasure(_TargetImagePath, 0, s32)
+        Dim result As Integer() = {}
+        TestMeasure(_TargetImagePath, 0, result)
         SetupImageWindow1.Refresh()
     End Sub
 
     Private Sub tnUncategorised_ThumbnailClicked() Handles tnUncategorised.ThumbnailClicked
         SetControlsState(SelectedControl.Uncategorised)
         _TargetImagePath = tnUncategorised.SelectedImage
-        Dim s32 As Integer() = {}
-        TestMeasure(_TargetImagePath, 0, s32)
+        Dim result As Integer() = {}
+        TestMeasure(_TargetImagePath, 0, result)
         SetupImageWindow1.Refresh()
     End Sub
 
     Private Sub tnImageOK_ThumbnailSelected(filePath As String) Handles tnImageOK.ThumbnailSelected
         SetControlsState(SelectedControl.ImageOK)
         _TargetImagePath = filePath
-        Dim s32 As Integer() = {}
-        TestMeasure(_TargetImagePath, 0, s32)
+        Dim result As Integer() = {}
+        TestMeasure(_TargetImagePath, 0, result)
         SetupImageWindow1.Refresh()
     End Sub
 
     Private Sub tnImageOK_ThumbnailClicked() Handles tnImageOK.ThumbnailClicked
         SetControlsState(SelectedControl.ImageOK)
         _TargetImagePath = tnImageOK.SelectedImage
-        Dim s32 As Integer() = {}
-        TestMeasure(_TargetImagePath, 0, s32)
+        Dim result As Integer() = {}
+        TestMeasure(_TargetImagePath, 0, result)
         SetupImageWindow1.Refresh()
     End Sub
 
     Private Sub tnImageNG_ThumbnailSelected(filePath As String) Handles tnImageNG.ThumbnailSelected
         SetControlsState(SelectedControl.ImageNG)
         _TargetImagePath = filePath
-        Dim s32 As Integer() = {}
-        TestMeasure(_TargetImagePath, 0, s32)
+        Dim result As Integer() = {}
+        TestMeasure(_TargetImagePath, 0, result)
         SetupImageWindow1.Refresh()
     End Sub
 
     Private Sub tnImageNG_ThumbnailClicked() Handles tnImageNG.ThumbnailClicked
         SetControlsState(SelectedControl.ImageNG)
         _TargetImagePath = tnImageNG.SelectedImage
-        Dim s32 As Integer() = {}
-        TestMeasure(_TargetImagePath, 0, s32)
+        Dim result As Integer() = {}
+        TestMeasure(_TargetImagePath, 0, result)
         SetupImageWindow1.Refresh()
     End Sub
 
@@ -614,8 +614,8 @@ Public Class TrainAI
                 _TargetImagePath = tnUncategorised.SelectedImage
                 If Not String.IsNullOrEmpty(_TargetImagePath) Then
                     If IsExistFile(_TargetImagePath) > 0 Then
-                        Dim s32 As Integer() = {}
-                        TestMeasure(_TargetImagePath, 0, s32)
+                        Dim result As Integer() = {}
+                        TestMeasure(_TargetImagePath, 0, result)
                         SetupImageWindow1.unitNo = UnitNo
                         SetupImageWindow1.Refresh()
                     End If
@@ -861,8 +861,8 @@ Public Class TrainAI
         ' Runs after the removal so that a gallery just emptied loses its selection and buttons.
         SetControlsState(sel)
         If Not String.IsNullOrEmpty(_TargetImagePath) Then
-            Dim s32 As Integer() = {}
-            TestMeasure(_TargetImagePath, 0, s32)
+            Dim result As Integer() = {}
+            TestMeasure(_TargetImagePath, 0, result)
             SetupImageWindow1.unitNo = UnitNo
             SetupImageWindow1.Refresh()
         End If

@@ -104,9 +104,9 @@ Module TrainAIExec
             FZ_FormBase.FZ_FormBase.SetUnitData(UnitNo, "startLearnProcFrmmUI", 0)
         End If
 
-        Dim gf As Integer
+        Dim figureType As Integer
         Dim f() As Integer = New Integer(0) {}
-        FZ_FormBase.FZ_FormBase.GetUnitFigure(UnitNo, 0, gf, f)
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(UnitNo, 0, figureType, f)
         ' A figure array of one element or fewer means no region is defined.
         If f.Length <= 1 Then
             TrainAITest = TrainResult.BadRegionDef
@@ -155,14 +155,14 @@ Jpt0:   If i <> 0 Then
             Exit Function
         End If
 Jpt1:   Threading.Thread.Sleep(200)
-        Dim s As String = ""
-        i = FZ_FormBase.FZ_FormBase.GetUnitData(UnitNo, "activeLearnExtractionFilepath", s)
-        If i Or s.Length <= 0 Then
+        Dim filePath As String = ""
+        i = FZ_FormBase.FZ_FormBase.GetUnitData(UnitNo, "activeLearnExtractionFilepath", filePath)
+        If i Or filePath.Length <= 0 Then
             TrainAITest = TrainResult.FileReadError
             Exit Function
         End If
-        Dim s1(100) As Integer
-        i = FZ_PanDAForm.FZ_PanDAForm.TestMeasure(s, 1, s1)
+        Dim result(100) As Integer
+        i = FZ_PanDAForm.FZ_PanDAForm.TestMeasure(filePath, 1, result)
         If i <> 0 Then
             TrainAITest = TrainResult.InternalError
             Exit Function

@@ -140,7 +140,7 @@ Module TrainAIExec
         Dim checkIncriment As Double
 
         Dim filePath As String
-        Dim cntEran As Double
+        Dim extractionCnt As Double
 
         ' This polls every 200 ms and measures one extracted file per pass. It ends only when
         ' the increment reads 0 or a check returns.
@@ -163,12 +163,12 @@ Module TrainAIExec
                 Return TrainResult.FileWriteError
             End If
 
-            ret = GetUnitData(UnitNo, "activeLearnExtractionCnt", cntEran)
+            ret = GetUnitData(UnitNo, "activeLearnExtractionCnt", extractionCnt)
             If (ret) Then
                 Return TrainResult.InternalError
             End If
             ' Once the extraction count is 0 or more, each measured sample must judge as 1.
-            If (cntEran >= 0 And UnitDataN(UnitNo, "JG") <> 1) Then
+            If (extractionCnt >= 0 And UnitDataN(UnitNo, "JG") <> 1) Then
                 Return TrainResult.InternalError
             End If
 
@@ -309,13 +309,13 @@ Module TrainAIExec
     ''' </summary>
     Function remeasure(n As Integer, ByRef predDefKind As Integer, ByRef vrdyDefKind As Integer, ByRef predDefKindScore As Double, ByRef gtDefKind As Integer)
         Call SetUnitData(UnitNo, "imageFileN", n)
-        Dim fy As String
-        fy = UnitDataS(UnitNo, "imageFilePathName")
+        Dim filePath As String
+        filePath = UnitDataS(UnitNo, "imageFilePathName")
         Call SetUnitData(UnitNo, "measureFromUI", 2)
 
         Dim result(100) As Integer
         Dim ret As Integer
-        ret = TestMeasure(fy, 1, result)
+        ret = TestMeasure(filePath, 1, result)
         If (ret <> 0) Then
             MsgBox("error: TestMeasure")
             Return 0
