@@ -102,7 +102,7 @@ Public Class ChartHistogram
             Dim rectPoint2(dataNum + 2) As System.Drawing.Point
             For i = 0 To dataNum - 1
                 ' Rounded to whole pixels, e.g. 654 / 30 = 21.8 gives 22.
-                Dim barWidth As Integer = CType((CType(x_len, Double) / dataNum), Integer)
+                Dim barWidth As Integer = CType(x_len / dataNum, Integer)
 
                 Dim cnt As Integer = CInt(okCounter(i) * y_len / maxCntEx)
                 Dim cnt2g As Integer = CInt(ngCounter(i) * y_len / maxCntEx)
@@ -115,10 +115,10 @@ Public Class ChartHistogram
                 rectPoint2(i).X = CType(i * x_len / dataNum + x_start, Integer)
                 rectPoint2(i).Y = CType(y_len - ngCounter(i) * y_len / maxCntEx + x_min, Integer)
 
-                graphics2.FillRectangle(Brushes.LightGreen, CType(rectPoint(i).X, Integer), rectPoint(i).Y, barWidth, cnt)
+                graphics2.FillRectangle(Brushes.LightGreen, rectPoint(i).X, rectPoint(i).Y, barWidth, cnt)
                 ' Red is painted after green, so where both classes share a bin the NG bar covers
                 ' the lower part of the OK bar.
-                graphics2.FillRectangle(Brushes.LightCoral, CType(rectPoint2(i).X, Integer), rectPoint2(i).Y, barWidth, cnt2g)
+                graphics2.FillRectangle(Brushes.LightCoral, rectPoint2(i).X, rectPoint2(i).Y, barWidth, cnt2g)
             Next
             'NG判定しきい値線を描画
             Dim thErdPosi As Integer = CType(x_len * (scoreThresh - scoreMin) / (scoreMax - scoreMin) + x_start, Integer)

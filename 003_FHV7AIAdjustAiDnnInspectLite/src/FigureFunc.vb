@@ -168,63 +168,63 @@ Module FigureFunc
         Dim fig As New Figure()
         Try
             ' 図形数
-            Dim figNum As Integer = (CType(figData(i), Integer) \ 65536) And &HFFFF
+            Dim figNum As Integer = (figData(i) \ 65536) And &HFFFF
             i += 1
             i = 1
             For n As Integer = 0 To figNum - 1
-                Dim head As Integer = CType(figData(i), Integer)
+                Dim head As Integer = figData(i)
                 i += 1
                 ' Example: head &H00030001 gives type 1 and mode 3.
-                fig.type = (CType(head, Integer) And &HFFFF)
-                fig.mode = (CType(head, Integer) \ 65536) And &HFFFF
+                fig.type = (head And &HFFFF)
+                fig.mode = (head \ 65536) And &HFFFF
                 ' A type that matches no case reads no coordinates.
                 Select Case fig.type
                     Case FIG_TYPE.BOX
                         ' Draw Box
-                        fig.Box.x1 = CType(figData(i), Integer)
+                        fig.Box.x1 = figData(i)
                         i += 1
-                        fig.Box.y1 = CType(figData(i), Integer)
+                        fig.Box.y1 = figData(i)
                         i += 1
-                        fig.Box.x2 = CType(figData(i), Integer)
+                        fig.Box.x2 = figData(i)
                         i += 1
-                        fig.Box.y2 = CType(figData(i), Integer)
+                        fig.Box.y2 = figData(i)
                         i += 1
                     Case FIG_TYPE.ELLIPSE
                         'Draw Ellipse
-                        fig.Ellipse.cx = CType(figData(i), Integer)
+                        fig.Ellipse.cx = figData(i)
                         i += 1
-                        fig.Ellipse.cy = CType(figData(i), Integer)
+                        fig.Ellipse.cy = figData(i)
                         i += 1
-                        fig.Ellipse.rx = CType(figData(i), Integer)
+                        fig.Ellipse.rx = figData(i)
                         i += 1
-                        fig.Ellipse.ry = CType(figData(i), Integer)
+                        fig.Ellipse.ry = figData(i)
                         i += 1
                     Case FIG_TYPE.CIRCLE
                         'Draw Circle
-                        fig.Circle.cx = CType(figData(i), Integer)
+                        fig.Circle.cx = figData(i)
                         i += 1
-                        fig.Circle.cy = CType(figData(i), Integer)
+                        fig.Circle.cy = figData(i)
                         i += 1
-                        fig.Circle.r = CType(figData(i), Integer)
+                        fig.Circle.r = figData(i)
                         i += 1
                     Case FIG_TYPE.CIRCLEW
                         'Draw CircleW
-                        fig.CircleW.cx = CType(figData(i), Integer)
+                        fig.CircleW.cx = figData(i)
                         i += 1
-                        fig.CircleW.cy = CType(figData(i), Integer)
+                        fig.CircleW.cy = figData(i)
                         i += 1
-                        fig.CircleW.r = CType(figData(i), Integer)
+                        fig.CircleW.r = figData(i)
                         i += 1
-                        fig.CircleW.w = CType(figData(i), Integer)
+                        fig.CircleW.w = figData(i)
                         i += 1
                     Case FIG_TYPE.POLYGON
                         'Draw Polygon
-                        fig.Polygon.PCount = CType(figData(i), Integer)
+                        fig.Polygon.PCount = figData(i)
                         i += 1
                         For j As Integer = 0 To fig.Polygon.PCount - 1
-                            fig.Polygon.x(j) = CType(figData(i), Integer)
+                            fig.Polygon.x(j) = figData(i)
                             i += 1
-                            fig.Polygon.y(j) = CType(figData(i), Integer)
+                            fig.Polygon.y(j) = figData(i)
                             i += 1
                         Next
                 End Select
