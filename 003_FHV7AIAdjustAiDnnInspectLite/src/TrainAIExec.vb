@@ -311,12 +311,11 @@ Jpt2:   Try
             Dim measureResult(100) As Integer
             Dim ngImageDataType As Double
             ngImageDataType = FZ_PanDAForm.FZ_PanDAForm.TestMeasure(imageName, 1, measureResult)
-            ' JG 0, or -12 (the same value as JUDGE_MEMORYERROR), on any NG image fails the whole
-            ' check.
+            ' JG 0, or JUDGE_MEMORYERROR, on any NG image fails the whole check.
             If UnitDataN(UnitNo, "JG") = 0 Then
                 Return False
             End If
-            If UnitDataN(UnitNo, "JG") = -12 Then
+            If UnitDataN(UnitNo, "JG") = JUDGE_MEMORYERROR Then
                 Return False
             End If
         Next
