@@ -978,8 +978,7 @@ Public Class TrainAI
         TrainAIExec.UnitNo = Me.UnitNo
         TrainAIExec.FolderImageTrain = Me.FolderImageTrain
         TrainAIExec.FolderTrainTemp = Me.FolderTrainTemp
-        Dim ret = TrainAIExec.TrainAITest()
-        e.Result = ret
+        e.Result = TrainAIExec.TrainAITest()
     End Sub
 
     Private Sub btnDispTrainResult_Click(sender As Object, e As EventArgs) Handles btnDispTrainResult.Click

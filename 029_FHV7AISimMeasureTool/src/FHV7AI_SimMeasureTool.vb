@@ -78,8 +78,7 @@ Public Class FileInfo
     Public Shared Function GetImageFileList(ByVal dirPath As String) As FileInfo()
         Dim fList As New List(Of FileInfo)
         ' Only plain files matching *.ifz, not folders, hidden or system entries.
-        Dim flist1 = GetFzFileList(dirPath, "*.ifz", GetFileMode.File)
-        fList.AddRange(flist1)
+        fList.AddRange(GetFzFileList(dirPath, "*.ifz", GetFileMode.File))
         Return fList.ToArray
     End Function
 
