@@ -1,4 +1,0 @@
-Partial Class NormalForm
-    Inherits ProcItemForm.ProcItemForm
-
-End Class
