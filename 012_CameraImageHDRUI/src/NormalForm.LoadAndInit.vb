@@ -348,8 +348,7 @@ Partial Public Class NormalForm
             FocusTitel.Text = GetText("Model") & ":"
             grpFocusModelSet.TitleText = GetText("LensModel")           'カメラモデル
 
-            '#3383画面拡大
-            '#3384画面拡大
+            '画面拡大
             '強制性的セットパネル
             grpCameraModelSetFHV.Location = New Point(3, 15)
             grpLightModelSet.Location = New Point(3, 125)
@@ -478,10 +477,8 @@ Partial Public Class NormalForm
             lblPoint.Text = GetText("Coordinate")
             lblOriginPoint.Text = GetText("Origin")
             lblBai.Text = GetText("Magnification")
-            '#3630改善要求
             lblAutoSetting.Text = GetText("AutoSetPossible")
 
-            '#3912
             grpDispImage.Visible = False
 
             '座標軸
@@ -530,7 +527,6 @@ Partial Public Class NormalForm
             End With
             Call setWhiteBalanceLimit()
 
-            '#3397
             'デジタル処理画面デジタルスライダの「数が表示範囲を超えています」という警告直し
             ' ズームスライダの桁数変更（3->0）
             With sldZoom
@@ -554,7 +550,6 @@ Partial Public Class NormalForm
                 .MaxValue = 31
             End With
 
-            '#3392:現場改善
             'キャリブレーション画面 表示単位選択コンボボックスの修正
             With cmbUnitSelect
                 .Items.Clear()
@@ -579,7 +574,6 @@ Partial Public Class NormalForm
 
             grppnlFigureSetI.Visible = False
             grppnlImageSetI.Visible = True
-            'END #3392
 
             Call InitLenz()
 
@@ -587,16 +581,13 @@ Partial Public Class NormalForm
             Call setAdjustEnable()
             Call setValShutterEnable()
 
-            '#3460_画面調整でコントロールキー＋マウスで画面を狂わせる
+            '画面調整でコントロールキー＋マウスで画面を狂わせる
 
             DirectCast(cmbCameraNo, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
 
-            '#3913
             DirectCast(cmbPoint, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
 
-            '#3914
             DirectCast(cmbOriginPoint, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
-            '#3915
             cmbUnitSelect.DropDownStyle = ComboBoxStyle.DropDownList
             ctlCameraModelSelect0.InitControl(Me, Integer.MinValue)
 
