@@ -548,7 +548,7 @@ Partial Public Class NormalForm
         With lstPointSet
             ' Clicks add points only on tab 5 in point mode, and only while fewer than three
             ' points are listed.
-            If .Items.Count >= 3 Or tcNormal2.SelectedIndex <> 5 Or rdoPoint.Checked <> True Then
+            If .Items.Count >= MAX_POINT Or tcNormal2.SelectedIndex <> CALIBRATION_INDEX Or rdoPoint.Checked <> True Then
                 Exit Sub
             End If
             ' The handler is detached while the modal PointSetting dialog is open, so further
@@ -613,7 +613,7 @@ Partial Public Class NormalForm
         Dim buf, tmp As String
         With lstPointSet
             ' Editing needs a focused row on tab 5, in either point or sampling mode.
-            If .Items.Count <= 0 Or tcNormal2.SelectedIndex <> 5 Or _
+            If .Items.Count <= 0 Or tcNormal2.SelectedIndex <> CALIBRATION_INDEX Or _
                 (rdoPoint.Checked <> True And rdoSampling.Checked <> True) Then
 
                 Exit Sub
@@ -711,7 +711,7 @@ Partial Public Class NormalForm
     End Sub
 
     Private Sub imgMain_DisplayUpdate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgMain.DisplayUpdate
-        If tcNormal2.SelectedIndex = 5 And rdoPoint.Checked = True Then
+        If tcNormal2.SelectedIndex = CALIBRATION_INDEX And rdoPoint.Checked = True Then
             DrawCalibCursor()
         End If
 

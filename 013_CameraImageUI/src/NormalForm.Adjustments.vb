@@ -642,8 +642,8 @@ Partial Public Class NormalForm
         ' 座標選択ダイアログを表示
         currentListView = lstPointSet
         ' Points are only added in point mode on calibration tab 3, and at most three are kept.
-        If currentListView.Items.Count >= 3 _
-            Or (tcNormal2.SelectedIndex <> 3) _
+        If currentListView.Items.Count >= MAX_POINT _
+            Or (tcNormal2.SelectedIndex <> CALIBRATION_INDEX) _
             Or tcNormal.SelectedIndex = 4 _
             Or rdoPoint.Checked = False Then
             Exit Sub

@@ -95,7 +95,7 @@ Partial Public Class NormalForm
         With lstPointSet
 
             '選択された項目がなし→終了
-            If .Items.Count <= 0 Or tcNormal2.SelectedIndex <> 3 Then
+            If .Items.Count <= 0 Or tcNormal2.SelectedIndex <> CALIBRATION_INDEX Then
                 Exit Sub
             End If
 
@@ -202,7 +202,7 @@ Partial Public Class NormalForm
 
 
     Private Sub imgMain_DisplayUpdate(ByVal sender As Object, ByVal e As EventArgs) Handles imgMain.DisplayUpdate
-        If tcNormal2.SelectedIndex = 3 And rdoPoint.Checked Then
+        If tcNormal2.SelectedIndex = CALIBRATION_INDEX And rdoPoint.Checked Then
             DrawCalibCursor()
         End If
     End Sub

@@ -239,7 +239,7 @@ Partial Public Class NormalForm
 
         ' The camera parameter check follows sub tab 1, so it keeps running across camera switches
         ' while that sub tab is shown.
-        If tcNormal2.SelectedIndex = 1 Then
+        If tcNormal2.SelectedIndex = ADJUST_SET_INDEX Then
             ' 外光センサタイマーをセット
             TimerCamParaCheck.Enabled = True
         Else
