@@ -28,30 +28,30 @@ Partial Public Class NormalForm
         ' backwards to get bit numbers. Example: mask 5 is "101", which unticks images 0 and 2 and
         ' ticks image 1.
         Dim bin As String = Convert.ToString(iCameraMask, 2)
-        Dim chect(bin.Length) As String
+        Dim maskBits(bin.Length) As String
         For i As Integer = bin.Length - 1 To 0 Step -1
-            chect(bin.Length - 1 - i) = bin(i)
+            maskBits(bin.Length - 1 - i) = bin(i)
             Select Case bin.Length - 1 - i
                 Case 0
-                    If chect(0) = "0" Then
+                    If maskBits(0) = "0" Then
                         chkTransferImg0.Checked = True
                     Else
                         chkTransferImg0.Checked = False
                     End If
                 Case 1
-                    If chect(1) = "0" Then
+                    If maskBits(1) = "0" Then
                         chkTransferImg1.Checked = True
                     Else
                         chkTransferImg1.Checked = False
                     End If
                 Case 2
-                    If chect(2) = "0" Then
+                    If maskBits(2) = "0" Then
                         chkTransferImg2.Checked = True
                     Else
                         chkTransferImg2.Checked = False
                     End If
                 Case 3
-                    If chect(3) = "0" Then
+                    If maskBits(3) = "0" Then
                         chkTransferImg3.Checked = True
                     Else
                         chkTransferImg3.Checked = False
@@ -626,15 +626,15 @@ Partial Public Class NormalForm
             Return
         End If
 
-        Dim igc As Integer
+        Dim selectedTab As Integer
         Dim lawPoint As Point
         Dim item As ListViewItem
         Dim currentListView As System.Windows.Forms.ListView
 
         If bInit = False Then Exit Sub
 
-        igc = tcNormal.SelectedIndex
-        Select Case igc
+        selectedTab = tcNormal.SelectedIndex
+        Select Case selectedTab
             Case Is < 0, Is >= 4
                 Exit Sub
         End Select

@@ -535,17 +535,17 @@ Partial Public Class NormalForm
     End Sub
 
     Private Sub chkTrainWnd_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkTrainWnd.CheckedChanged
-        Dim fff As Boolean
+        Dim isEnable As Boolean
         ' Checking the box disables the manual window size and sampling fields.
-        fff = Not chkTrainWnd.Checked
-        valWinW.Enabled = fff
-        valwinH.Enabled = fff
-        valSplNGX.Enabled = fff
-        valSplNGY.Enabled = fff
-        valSplOKX.Enabled = fff
-        valSplOKY.Enabled = fff
-        valSplX.Enabled = fff
-        valSplY.Enabled = fff
+        isEnable = Not chkTrainWnd.Checked
+        valWinW.Enabled = isEnable
+        valwinH.Enabled = isEnable
+        valSplNGX.Enabled = isEnable
+        valSplNGY.Enabled = isEnable
+        valSplOKX.Enabled = isEnable
+        valSplOKY.Enabled = isEnable
+        valSplX.Enabled = isEnable
+        valSplY.Enabled = isEnable
     End Sub
     Private Sub ListViewNGImages_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListViewNGImages.ColumnClick
 

@@ -212,55 +212,55 @@ Public Class LearnProcForm
         Try
 
             '進捗表示
-            Dim sstt As Double
-            Dim itts As Integer                           '現在学習中の繰り返し数
+            Dim status As Double
+            Dim iteration As Integer                           '現在学習中の繰り返し数
             Dim phase As Integer                          '現在学習中の実行フェーズ
             Dim testProgressRatio As Single               'テスト進行度
             Dim trainProgressRatio As Single              '学習進行度
-            Dim elp As ActiveLearnProc.ACTIVE_LEARN_PROGRESS
+            Dim progress As ActiveLearnProc.ACTIVE_LEARN_PROGRESS
 
             If ALProc IsNot Nothing Then
-                If ALProc.getActiveLearnProgress(elp) = False Then
+                If ALProc.getActiveLearnProgress(progress) = False Then
                     LearningTimer.Enabled = False
                     CanselCose()
                     Return
                 End If
 
-                sstt = elp.status
-                itts = elp.iteration
-                phase = elp.phase
-                testProgressRatio = elp.testProgressRatio
-                trainProgressRatio = elp.trainProgressRatio
+                status = progress.status
+                iteration = progress.iteration
+                phase = progress.phase
+                testProgressRatio = progress.testProgressRatio
+                trainProgressRatio = progress.trainProgressRatio
 
             Else
 
-                If normForm.GetUnitData("activeLearnProcCheck", sstt) <> 0 Then
+                If normForm.GetUnitData("activeLearnProcCheck", status) <> 0 Then
                     LearningTimer.Enabled = False
                     MsgBox("error: activeLearnProcCheck")
                     CanselCose()
                     Return
                 End If
 
-                itts = CInt(normForm.UnitDataN("activeLearnProcIteration"))
+                iteration = CInt(normForm.UnitDataN("activeLearnProcIteration"))
                 phase = CInt(normForm.UnitDataN("activeLearnProcPhase"))
                 testProgressRatio = CSng(normForm.UnitDataN("activeLearnTestProgress"))
                 trainProgressRatio = CSng(normForm.UnitDataN("activeLearnTrainProgress"))
             End If
 
 
-            If sstt = 0 Then
+            If status = 0 Then
 
-                If phase >= 0 And itts >= 0 Then
+                If phase >= 0 And iteration >= 0 Then
 
                     ' Phases below 3, 3, and above 3 each get their own message. The graph mode
                     ' 0/1/2 below follows the same split.
                     If phase < 3 Then
-                        TextTrainStatus.Text = normForm.GetText("IterationMessage1") & itts.ToString
+                        TextTrainStatus.Text = normForm.GetText("IterationMessage1") & iteration.ToString
                     Else
                         If phase = 3 Then
-                            TextTrainStatus.Text = normForm.GetText("IterationMessage2") & itts.ToString
+                            TextTrainStatus.Text = normForm.GetText("IterationMessage2") & iteration.ToString
                         Else
-                            TextTrainStatus.Text = normForm.GetText("IterationMessage3") & itts.ToString
+                            TextTrainStatus.Text = normForm.GetText("IterationMessage3") & iteration.ToString
                         End If
                     End If
                 End If
@@ -280,7 +280,7 @@ Public Class LearnProcForm
 
                 ' The message and graph are redrawn only when the iteration changes.
                 ' beforeiteration starts at 0, so iteration 0 never triggers a redraw.
-                If itts <> beforeiteration Then
+                If iteration <> beforeiteration Then
 
                     If ALProc IsNot Nothing Then
                         TextBoxMessage.Text = ALProc.createMessage(normForm)
@@ -299,10 +299,10 @@ Public Class LearnProcForm
                         Graph.DrawHistory(PictureBox1, normForm, 2, ALProc)
                     End If
 
-                    beforeiteration = itts
+                    beforeiteration = iteration
                 End If
 
-            ElseIf sstt = 1 Then
+            ElseIf status = 1 Then
 
                 LearningTimer.Enabled = False
                 ProgressBarTestProgress.Value = 100
@@ -331,16 +331,16 @@ Public Class LearnProcForm
 
             Else
                 'エラー終了
-                If sstt = -1 Then
+                If status = -1 Then
                     LearningTimer.Enabled = False
 
                     Dim errStatus As Double
                     If ALProc IsNot Nothing Then
-                        Dim elp1 As ActiveLearnProc.ACTIVE_LEARN_PROGRESS
-                        ' The return value is not checked; errStatus is taken from elp1
+                        Dim errorProgress As ActiveLearnProc.ACTIVE_LEARN_PROGRESS
+                        ' The return value is not checked; errStatus is taken from errorProgress
                         ' regardless.
-                        ALProc.getActiveLearnProgress(elp1)
-                        errStatus = elp1.error_status
+                        ALProc.getActiveLearnProgress(errorProgress)
+                        errStatus = errorProgress.error_status
 
                     Else
                         normForm.GetUnitData("activeLearnProcErrorStatus", errStatus)
@@ -359,7 +359,7 @@ Public Class LearnProcForm
                     CanselCose()
 
                 Else
-                    MsgBox(sstt.ToString)
+                    MsgBox(status.ToString)
                 End If
             End If
 

@@ -71,8 +71,8 @@ Partial Public Class NormalForm
             Next
 
             ListViewNGImages.EndUpdate()
-            Dim ov As Double
-            If GetUnitData("cntDefectlessNgImage", ov) = 0 And ov > 0 Then
+            Dim defectlessNgCount As Double
+            If GetUnitData("cntDefectlessNgImage", defectlessNgCount) = 0 And defectlessNgCount > 0 Then
                 lblNGCnt.Text = GetText("lblNGimages") & " : " & UnitDataN("NGDataCnt").ToString()
                 grpNGImages.TitleText = lblNGCnt.Text
             Else
@@ -528,9 +528,9 @@ Partial Public Class NormalForm
             If 0 = UnitDataN("useLogFiles") Then
                 ' In log-buffer mode, the list shows one entry per logged image, capped at
                 ' DATA_CNT_MAX; entry 0 is the newest.
-                Dim ii As Integer = FZ_FormBase.FZ_FormBase.GetImageLogInfo(FZ_FormBase.FZ_FormBase.ImageLogInfoKind.LogImages)
-                If ii > 0 Then
-                    Dim number As Integer = ii
+                Dim logImageCount As Integer = FZ_FormBase.FZ_FormBase.GetImageLogInfo(FZ_FormBase.FZ_FormBase.ImageLogInfoKind.LogImages)
+                If logImageCount > 0 Then
+                    Dim number As Integer = logImageCount
                     If number > DATA_CNT_MAX Then
                         number = DATA_CNT_MAX
                     End If
@@ -545,9 +545,9 @@ Partial Public Class NormalForm
                 End If
                 ImageFolderBrowser.Enabled = False
             Else
-                Dim fodler As String = UnitDataS("imageDirPath")
+                Dim imageDirPath As String = UnitDataS("imageDirPath")
                 Dim files As String() = Nothing
-                Dim nn = FZ_FormBase.FZ_FormBase.GetFileList(System.IO.Path.Combine(fodler, "*.ifz"), 1, files)
+                Dim nn = FZ_FormBase.FZ_FormBase.GetFileList(System.IO.Path.Combine(imageDirPath, "*.ifz"), 1, files)
                 ' The three file types share one DATA_CNT_MAX cap, filled in the order .ifz, .bmp,
                 ' .bfz, so later types can be cut off.
                 For Each lfile As String In files
@@ -556,13 +556,13 @@ Partial Public Class NormalForm
                         listLoggingImages.Items.Add(lfile.Split("\")(0))
                     End If
                 Next
-                nn = FZ_FormBase.FZ_FormBase.GetFileList(System.IO.Path.Combine(fodler, "*.bmp"), 1, files)
+                nn = FZ_FormBase.FZ_FormBase.GetFileList(System.IO.Path.Combine(imageDirPath, "*.bmp"), 1, files)
                 For Each lfile As String In files
                     If listLoggingImages.Items.Count < DATA_CNT_MAX Then
                         listLoggingImages.Items.Add(lfile.Split("\")(0))
                     End If
                 Next
-                nn = FZ_FormBase.FZ_FormBase.GetFileList(System.IO.Path.Combine(fodler, "*.bfz"), 2, files)
+                nn = FZ_FormBase.FZ_FormBase.GetFileList(System.IO.Path.Combine(imageDirPath, "*.bfz"), 2, files)
                 For Each lfile As String In files
                     If listLoggingImages.Items.Count < DATA_CNT_MAX Then
                         listLoggingImages.Items.Add(lfile.Split("\")(0))
