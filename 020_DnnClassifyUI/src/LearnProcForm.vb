@@ -125,8 +125,8 @@ Public Class LearnProcForm
                     Return
                 End If
 
-                Dim SS As Double
-                If normForm.GetUnitData("activeLearnExtractionCnt", SS) <> 0 Then
+                Dim extractionCount As Double
+                If normForm.GetUnitData("activeLearnExtractionCnt", extractionCount) <> 0 Then
                     FXTimer.Enabled = False
                     MsgBox("error: activeLearnExtractionCnt")
                     CanselCose()
@@ -135,7 +135,7 @@ Public Class LearnProcForm
 
                 ' A non-negative count with JG not equal to 1 means the measurement did not pass.
                 ' JG = -10 is reported as a bad image.
-                If SS >= 0 And normForm.UnitDataN("JG") <> 1 Then
+                If extractionCount >= 0 And normForm.UnitDataN("JG") <> 1 Then
                     FXTimer.Enabled = False
                     If normForm.UnitDataN("JG") = -10 Then
                         MsgBox(normForm.GetText("BadImageMessage"))
@@ -147,10 +147,10 @@ Public Class LearnProcForm
                     Return
                 End If
 
-                ' If SS falls outside Minimum..Maximum, the assignment throws, and the Catch below
+                ' If extractionCount falls outside Minimum..Maximum, the assignment throws, and the Catch below
                 ' turns that into a cancel.
-                ProgressBarExtraction.Value = CInt(SS)
-                TextBoxMessage.Text = SS.ToString & "/" & ProgressBarExtraction.Maximum.ToString() & " images"
+                ProgressBarExtraction.Value = CInt(extractionCount)
+                TextBoxMessage.Text = extractionCount.ToString & "/" & ProgressBarExtraction.Maximum.ToString() & " images"
 
                 Dim inc As Double
                 If normForm.GetUnitData("activeLearnExtractionIncriment", inc) <> 0 Then
