@@ -583,11 +583,11 @@ Partial Public Class NormalForm
 
             '画面調整でコントロールキー＋マウスで画面を狂わせる
 
-            DirectCast(cmbCameraNo, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
+            cmbCameraNo.DropDownStyle = ComboBoxStyle.DropDownList
 
-            DirectCast(cmbPoint, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
+            cmbPoint.DropDownStyle = ComboBoxStyle.DropDownList
 
-            DirectCast(cmbOriginPoint, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
+            cmbOriginPoint.DropDownStyle = ComboBoxStyle.DropDownList
             cmbUnitSelect.DropDownStyle = ComboBoxStyle.DropDownList
             ctlCameraModelSelect0.InitControl(Me, Integer.MinValue)
 
@@ -601,18 +601,18 @@ Partial Public Class NormalForm
             End If
 
             With cmbBoxLightMode
-                DirectCast(cmbBoxLightMode, ComboBox).Items.Clear()
+                cmbBoxLightMode.Items.Clear()
                 .BeginUpdate()
                 .Items.Add(GetText("OutLight"))
                 .Items.Add(GetText("InLight"))
                 .EndUpdate()
             End With
 
-            DirectCast(cmbBoxLightMode, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
+            cmbBoxLightMode.DropDownStyle = ComboBoxStyle.DropDownList
 
-            DirectCast(cmbCameraModel, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
-            DirectCast(cmbInternalLightModel, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
-            DirectCast(cmbLensModel, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
+            cmbCameraModel.DropDownStyle = ComboBoxStyle.DropDownList
+            cmbInternalLightModel.DropDownStyle = ComboBoxStyle.DropDownList
+            cmbLensModel.DropDownStyle = ComboBoxStyle.DropDownList
 
             ' 2014/08/08 Start
             CameraType.Text = GetCameraModel(0)

@@ -653,7 +653,7 @@ Partial Public Class NormalForm
         ' from it. It is reattached after disposal.
         RemoveHandler imgMain.MouseDown, AddressOf imgMain_MouseDown
 
-        lawPoint = DirectCast(imgMain, SetupImageWindow).GetLawPoint(e.X, e.Y)
+        lawPoint = imgMain.GetLawPoint(e.X, e.Y)
         selectDlg = New PointSetting(Me, lawPoint.X, lawPoint.Y, 0.0, 0.0, 9999.9999, 9999.9999)
         If selectDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
