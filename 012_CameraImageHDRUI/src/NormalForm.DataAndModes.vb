@@ -692,16 +692,16 @@ Partial Public Class NormalForm
 
 
         '↓↓2013/12/06 ADD --------------------------------------------------------------------------------
-        If selectedIndex = 3 Then
+        If selectedIndex = ADJUST_SET_INDEX Then
             grppnlFigureSetC.Visible = False
             grppnlImageSetC.Visible = True
-        ElseIf selectedIndex = 4 Then
+        ElseIf selectedIndex = WHITEBALANCE_INDEX Then
             grppnlFigureSetI.Visible = False
             grppnlImageSetI.Visible = True
-        ElseIf selectedIndex = 6 Then
+        ElseIf selectedIndex = FOCUSADJ_INDEX Then
             grppnlFigureSetF.Visible = False
             grppnlImageSetF.Visible = True
-        ElseIf selectedIndex = 5 Then
+        ElseIf selectedIndex = CALIBRATION_INDEX Then
             '2012/8/30
             Me.GroupPanel6.Visible = True
             Me.grpCalib.Visible = True
@@ -716,7 +716,7 @@ Partial Public Class NormalForm
             End If
             'サンプリング終了
             UnitDataN("operateSamplingNo") = 0
-        ElseIf selectedIndex = 2 Then
+        ElseIf selectedIndex = BRIGHTADJUST_INDEX Then
 
             grppnlAdjustBright.Visible = True
         End If

@@ -192,27 +192,27 @@ Partial Public Class NormalForm
         btnCancel.Location = New System.Drawing.Point(287, 659)
 
 
-        If tabindex = 2 Then
+        If tabindex = BRIGHTADJUST_INDEX Then
             grppnlAdjustBright.Visible = True
             ' imgHistgram and grppnlCombineState are shared between pages 1 and 2. They are moved
             ' into whichever page is shown and placed 4 pixels below the panel above them.
             grpPnlAdjustBright2.Controls.Add(imgHistgram)
             grppnlAdjustBright.Controls.Add(grppnlCombineState)
             grppnlCombineState.Top = grpPnlAdjustBright2.Bottom + 4
-        ElseIf tabindex = 1 Then
+        ElseIf tabindex = HDR_INDEX Then
             grppnlBrightRange.Controls.Add(imgHistgram)
             tcNormal2.TabPages(1).Controls.Add(grppnlCombineState)
             grppnlCombineState.Top = grppnlCombineSetting.Bottom + 4
         End If
 
-        If tabindex = 2 Or tabindex = 4 Then
+        If tabindex = BRIGHTADJUST_INDEX Or tabindex = WHITEBALANCE_INDEX Then
             ' figSetArea is shared by pages 2 and 4 and follows whichever of the two is shown.
             tcNormal2.TabPages(tabindex).Controls.Add(figSetArea)
         End If
 
         ' Each timer runs only while its page is shown. Switching away always stops it, so the
         ' timers never poll against a hidden page.
-        If tabindex = 4 Then
+        If tabindex = WHITEBALANCE_INDEX Then
             UpdateWhiteBalanceState()
             tmrWhiteBalance.Enabled = True
         Else
@@ -221,14 +221,14 @@ Partial Public Class NormalForm
 
         ' The cursor timer needs both page 5 and point mode. Checking rdoPoint after the page is
         ' already shown does not start it from here.
-        If tabindex = 5 And rdoPoint.Checked Then
+        If tabindex = CALIBRATION_INDEX And rdoPoint.Checked Then
             tmrCalibCursor.Interval = 100
             tmrCalibCursor.Enabled = True
         Else
             tmrCalibCursor.Enabled = False
         End If
 
-        If tabindex = 3 Then
+        If tabindex = ADJUST_SET_INDEX Then
             tmrUpdateZoom.Interval = 100
             tmrUpdateZoom.Enabled = True
             'タイマーチェックを有効
@@ -252,7 +252,7 @@ Partial Public Class NormalForm
         Call DispCommonParam()
 
         'Sample用の変数
-        If tabindex = 5 Then
+        If tabindex = CALIBRATION_INDEX Then
             ' operateSamplingNo is 0 only on page 5 with sampling chosen. It is -1 in every other
             ' case.
             If (rdoSampling.Checked = True) Then

@@ -22,7 +22,7 @@ Partial Public Class NormalForm
         ' stays in its current parent but is still switched to edit mode.
         Dim k As Integer = tcNormal2.SelectedIndex
 
-        If k = 3 Then
+        If k = ADJUST_SET_INDEX Then
             ' Adding figSetArea to another Controls collection removes it from its previous
             ' parent. One editor instance is shared by all tabs.
             grppnlFigureSetC.Controls.Add(figSetArea)
@@ -30,13 +30,13 @@ Partial Public Class NormalForm
             grppnlImageSetC.Visible = False
             tsbNormal2.Enabled = False
             grpLenSet3.Enabled = False
-        ElseIf k = 4 Then
+        ElseIf k = WHITEBALANCE_INDEX Then
             grppnlFigureSetI.Controls.Add(figSetArea)
             grppnlFigureSetI.Visible = True
             grppnlImageSetI.Visible = False
             tsbNormal2.Enabled = False
             grpLenSet3.Enabled = False
-        ElseIf k = 6 Then
+        ElseIf k = FOCUSADJ_INDEX Then
             grppnlFigureSetF.Controls.Add(figSetArea)
             grppnlFigureSetF.Visible = True
             grppnlImageSetF.Visible = False
@@ -56,7 +56,7 @@ Partial Public Class NormalForm
         Dim k As Integer = tcNormal2.SelectedIndex
         ' The status is shown immediately on tab 4. After that, the timer updates it only when
         ' the state changes.
-        If k = 4 Then
+        If k = WHITEBALANCE_INDEX Then
             UpdateWhiteBalanceState()
 
             sldDensity.Visible = False
@@ -78,7 +78,7 @@ Partial Public Class NormalForm
             tcNormal2.TabPages.Item(k).Controls.Add(grpLenSet3)
             grpLenSet3.Visible = True
 
-        ElseIf k = 6 Then
+        ElseIf k = FOCUSADJ_INDEX Then
 
             lblDensityComment1.Visible = False
             lblAreaComment1.Text = GetText("AreaComment1")
@@ -87,7 +87,7 @@ Partial Public Class NormalForm
 
             tcNormal2.TabPages.Item(k).Controls.Add(grpLenSet3)
             grpLenSet3.Visible = True
-        ElseIf k = 3 Then
+        ElseIf k = ADJUST_SET_INDEX Then
             ' Light mode is stored per camera under "lightMode" plus the camera number.
             lightMode = CInt(Me.UnitDataN("lightMode" & iCameraNo.ToString))
 
