@@ -501,13 +501,13 @@ Partial Public Class NormalForm
 
                 Dim i As Integer
                 Dim refPosStr(1) As String
-                Dim splitSplit As Char = ","
+                Dim separator As Char = ","
 
                 For i = 0 To MAX_POINT_NUM - 1
                     ' Each row must hold exactly one comma, "x,y", as written by rbRefPosChange,
                     ' e.g. "120,85" becomes "120.0000,85.0000". A row without a comma leaves
                     ' refPosStr(1) out of range.
-                    refPosStr = lvReferencePos.Items(i).SubItems(1).Text.Split(splitSplit)
+                    refPosStr = lvReferencePos.Items(i).SubItems(1).Text.Split(separator)
                     lvReferencePos.Items(i).SubItems(1).Text = refPosStr(0) & ".0000," & refPosStr(1) & ".0000"
 
                     UnitDataS("setDataRefX" & i) = refPosStr(0) & ".0000"
@@ -530,12 +530,12 @@ Partial Public Class NormalForm
 
                 Dim i As Integer
                 Dim measPosStr(1) As String
-                Dim splitSplit As Char = ","
+                Dim separator As Char = ","
 
                 For i = 0 To MAX_POINT_NUM - 1
                     ' Same rule as for the reference rows. Each row must be "x,y" with one comma,
                     ' e.g. "40,310" becomes "40.0000,310.0000".
-                    measPosStr = lvMeasurePos.Items(i).SubItems(1).Text.Split(splitSplit)
+                    measPosStr = lvMeasurePos.Items(i).SubItems(1).Text.Split(separator)
                     lvMeasurePos.Items(i).SubItems(1).Text = measPosStr(0) & ".0000," & measPosStr(1) & ".0000"
 
                     UnitDataS("setDataMeasX" & i) = measPosStr(0) & ".0000"

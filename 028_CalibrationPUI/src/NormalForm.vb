@@ -156,22 +156,22 @@ Public Class NormalForm
     ' サンプリングボタン押下処理
     Private Sub btnSampling_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSampling.Click
         Dim SamplingDlg As Sampling
-        Dim gwnd As Progress
+        Dim progressForm As Progress
         ' Read before sampling runs. The new point is then addressed at this index, for example 3
         ' when three points already exist.
         Dim insertIndex As Integer = UnitDataN("inputPointNum")
 
         '' 処理中ダイアログ表示
-        gwnd = New Progress()
-        gwnd.Text = GetText("ProgressTitle")
-        gwnd.Label1.Text = GetText("ExecuteSampling")
-        gwnd.Owner = Me
-        gwnd.Show()
-        gwnd.Refresh()
+        progressForm = New Progress()
+        progressForm.Text = GetText("ProgressTitle")
+        progressForm.Label1.Text = GetText("ExecuteSampling")
+        progressForm.Owner = Me
+        progressForm.Show()
+        progressForm.Refresh()
 
         UnitDataN("executeSampling") = 0
         ' The progress window is only up while the executeSampling call runs.
-        gwnd.Dispose()
+        progressForm.Dispose()
 
         ' サンプリングダイアログ表示
         SamplingDlg = New Sampling
