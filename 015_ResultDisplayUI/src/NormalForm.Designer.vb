@@ -557,7 +557,7 @@ Partial Public Class NormalForm
         Me.skStringNG.ForFileName = False
         Me.skStringNG.JapaneseEnabled = True
         Me.skStringNG.Location = New System.Drawing.Point(130, 246)
-        Me.skStringNG.MaxLength = DATABOUNDARY
+        Me.skStringNG.MaxLength = 1000
         Me.skStringNG.MinLength = 0
         Me.skStringNG.MultiLine = False
         Me.skStringNG.Name = "skStringNG"
@@ -582,7 +582,7 @@ Partial Public Class NormalForm
         Me.skStringOK.ForFileName = False
         Me.skStringOK.JapaneseEnabled = True
         Me.skStringOK.Location = New System.Drawing.Point(130, 220)
-        Me.skStringOK.MaxLength = DATABOUNDARY
+        Me.skStringOK.MaxLength = 1000
         Me.skStringOK.MinLength = 0
         Me.skStringOK.MultiLine = False
         Me.skStringOK.Name = "skStringOK"
@@ -795,7 +795,7 @@ Partial Public Class NormalForm
         Me.lblTxtPosX.RefreshWindow = Nothing
         Me.lblTxtPosX.Size = New System.Drawing.Size(106, 16)
         Me.lblTxtPosX.StopChangeEvent = True
-        Me.lblTxtPosX.TabIndex = MAX_INTEGER_DIGIT
+        Me.lblTxtPosX.TabIndex = 10
         Me.lblTxtPosX.Text = "表示座標 : "
         Me.lblTxtPosX.TextAlign = System.Drawing.ContentAlignment.TopLeft
         Me.lblTxtPosX.TextIdent = ""
@@ -845,7 +845,7 @@ Partial Public Class NormalForm
         Me.skString.ForFileName = False
         Me.skString.JapaneseEnabled = True
         Me.skString.Location = New System.Drawing.Point(130, 162)
-        Me.skString.MaxLength = DATABOUNDARY
+        Me.skString.MaxLength = 1000
         Me.skString.MinLength = 0
         Me.skString.MultiLine = False
         Me.skString.Name = "skString"
@@ -1112,7 +1112,7 @@ Partial Public Class NormalForm
         Me.valSubNo.DataType = FZ_CustomControl.DATATYPE.INTEGER
         Me.valSubNo.DecimalDigits = 0
         Me.valSubNo.Font = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Regular)
-        Me.valSubNo.Interval = MAXUNIT
+        Me.valSubNo.Interval = 100
         Me.valSubNo.Location = New System.Drawing.Point(132, 53)
         Me.valSubNo.MaxValue = 99.0R
         Me.valSubNo.MinValue = -1.0R
@@ -1235,7 +1235,7 @@ Partial Public Class NormalForm
         Me.vallength.DataType = FZ_CustomControl.DATATYPE.INTEGER
         Me.vallength.DecimalDigits = 4
         Me.vallength.Font = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Regular)
-        Me.vallength.Interval = MAXUNIT
+        Me.vallength.Interval = 100
         Me.vallength.Location = New System.Drawing.Point(110, 93)
         Me.vallength.MaxValue = 9999.9999R
         Me.vallength.MinValue = 0.0R
@@ -1259,7 +1259,7 @@ Partial Public Class NormalForm
         Me.valInterval.DataType = FZ_CustomControl.DATATYPE.INTEGER
         Me.valInterval.DecimalDigits = 4
         Me.valInterval.Font = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Regular)
-        Me.valInterval.Interval = MAXUNIT
+        Me.valInterval.Interval = 100
         Me.valInterval.Location = New System.Drawing.Point(110, 67)
         Me.valInterval.MaxValue = 9999.9999R
         Me.valInterval.MinValue = 0.0R
@@ -1468,7 +1468,7 @@ Partial Public Class NormalForm
         Me.btnPanelFEdit.ImageDisabled = Nothing
         Me.btnPanelFEdit.ImageEnabledOFF = Nothing
         Me.btnPanelFEdit.ImageEnabledON = Nothing
-        Me.btnPanelFEdit.Location = New System.Drawing.Point(250, MAX_INTEGER_DIGIT)
+        Me.btnPanelFEdit.Location = New System.Drawing.Point(250, 10)
         Me.btnPanelFEdit.Name = "btnPanelFEdit"
         Me.btnPanelFEdit.RefreshWindow = Nothing
         Me.btnPanelFEdit.Size = New System.Drawing.Size(80, 40)
@@ -1577,7 +1577,7 @@ Partial Public Class NormalForm
         Me.txtValF5.DataIdent = ""
         Me.txtValF5.DataType = FZ_CustomControl.DATATYPE._NODATA
         Me.txtValF5.Font = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Regular)
-        Me.txtValF5.Location = New System.Drawing.Point(MAXUNIT, 166)
+        Me.txtValF5.Location = New System.Drawing.Point(100, 166)
         Me.txtValF5.Name = "txtValF5"
         Me.txtValF5.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
         Me.txtValF5.RefreshWindow = Nothing
@@ -1713,7 +1713,7 @@ Partial Public Class NormalForm
         Me.displaySetF.LineStyle = -1
         Me.displaySetF.LineStyleEnabled = True
         Me.displaySetF.LineWidth = 1
-        Me.displaySetF.LineWidthMax = MAX_INTEGER_DIGIT
+        Me.displaySetF.LineWidthMax = 10
         Me.displaySetF.Location = New System.Drawing.Point(12, 23)
         Me.displaySetF.LowJudgement = -9999999.999R
         Me.displaySetF.Name = "displaySetF"
@@ -1861,7 +1861,7 @@ Partial Public Class NormalForm
         Me.lblF2.RefreshWindow = Nothing
         Me.lblF2.Size = New System.Drawing.Size(108, 16)
         Me.lblF2.StopChangeEvent = True
-        Me.lblF2.TabIndex = MAX_INTEGER_DIGIT
+        Me.lblF2.TabIndex = 10
         Me.lblF2.Text = "左上座標Y : "
         Me.lblF2.TextAlign = System.Drawing.ContentAlignment.TopLeft
         Me.lblF2.TextIdent = ""
@@ -2001,7 +2001,7 @@ Partial Public Class NormalForm
         Me.btnPaste.RefreshWindow = Nothing
         Me.btnPaste.Size = New System.Drawing.Size(80, 40)
         Me.btnPaste.StopChangeEvent = True
-        Me.btnPaste.TabIndex = MAX_INTEGER_DIGIT
+        Me.btnPaste.TabIndex = 10
         Me.btnPaste.Text = "ペースト"
         Me.btnPaste.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.btnPaste.TextIdent = ""

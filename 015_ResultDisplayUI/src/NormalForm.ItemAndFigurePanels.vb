@@ -280,12 +280,12 @@ Partial Public Class NormalForm
         Me.displaySetF.LowJudgement = UnitDataN(innerUnitNo.ToString & ".colorLow")
         Me.displaySetF.UppJudgement = UnitDataN(innerUnitNo.ToString & ".colorUpp")
         ' Arc figures cap the line width at 2 and disable the line style choice; other figures
-        ' allow up to MAX_INTEGER_DIGIT.
+        ' allow up to 10.
         If bArcflg Then
             Me.displaySetF.LineWidthMax = 2
             Me.displaySetF.LineStyleEnabled = False
         Else
-            Me.displaySetF.LineWidthMax = MAX_INTEGER_DIGIT
+            Me.displaySetF.LineWidthMax = 10
             Me.displaySetF.LineStyleEnabled = True
         End If
 
@@ -405,7 +405,7 @@ Partial Public Class NormalForm
             Me.displaySetF.LineWidthMax = 2
             Me.displaySetF.LineStyleEnabled = False
         Else
-            Me.displaySetF.LineWidthMax = MAX_INTEGER_DIGIT
+            Me.displaySetF.LineWidthMax = 10
             Me.displaySetF.LineStyleEnabled = True
         End If
 

@@ -88,7 +88,7 @@ Partial Public Class NormalForm
         Dim grpPanel As FZ_CustomControl.GroupPanel = CType(btn.Parent, FZ_CustomControl.GroupPanel)
         With key
             .MultiLine = False
-            .MaxLength = DATABOUNDARY
+            .MaxLength = 1000
             .TextString = UnitDataS("title" & Me.innerUnitNo.ToString)
             .Text = Me.GetText("TitleChange")
             ' The title is changed only when the keyboard returns OK. The group title is rebuilt
