@@ -192,27 +192,27 @@ Partial Public Class NormalForm
         btnCancel.Location = New System.Drawing.Point(287, 659)
 
 
-        If tabindex = 2 Then
+        If tabindex = BRIGHTADJUST_INDEX Then
             grppnlAdjustBright.Visible = True
             ' imgHistgram and grppnlCombineState are shared between pages 1 and 2. They are moved
             ' into whichever page is shown and placed 4 pixels below the panel above them.
             grpPnlAdjustBright2.Controls.Add(imgHistgram)
             grppnlAdjustBright.Controls.Add(grppnlCombineState)
             grppnlCombineState.Top = grpPnlAdjustBright2.Bottom + 4
-        ElseIf tabindex = 1 Then
+        ElseIf tabindex = HDR_INDEX Then
             grppnlBrightRange.Controls.Add(imgHistgram)
             tcNormal2.TabPages(1).Controls.Add(grppnlCombineState)
             grppnlCombineState.Top = grppnlCombineSetting.Bottom + 4
         End If
 
-        If tabindex = 2 Or tabindex = 4 Then
+        If tabindex = BRIGHTADJUST_INDEX Or tabindex = WHITEBALANCE_INDEX Then
             ' figSetArea is shared by pages 2 and 4 and follows whichever of the two is shown.
             tcNormal2.TabPages(tabindex).Controls.Add(figSetArea)
         End If
 
         ' Each timer runs only while its page is shown. Switching away always stops it, so the
         ' timers never poll against a hidden page.
-        If tabindex = 4 Then
+        If tabindex = WHITEBALANCE_INDEX Then
             UpdateWhiteBalanceState()
             tmrWhiteBalance.Enabled = True
         Else
@@ -221,14 +221,14 @@ Partial Public Class NormalForm
 
         ' The cursor timer needs both page 5 and point mode. Checking rdoPoint after the page is
         ' already shown does not start it from here.
-        If tabindex = 5 And rdoPoint.Checked Then
+        If tabindex = CALIBRATION_INDEX And rdoPoint.Checked Then
             tmrCalibCursor.Interval = 100
             tmrCalibCursor.Enabled = True
         Else
             tmrCalibCursor.Enabled = False
         End If
 
-        If tabindex = 3 Then
+        If tabindex = ADJUST_SET_INDEX Then
             tmrUpdateZoom.Interval = 100
             tmrUpdateZoom.Enabled = True
             'タイマーチェックを有効
@@ -252,7 +252,7 @@ Partial Public Class NormalForm
         Call DispCommonParam()
 
         'Sample用の変数
-        If tabindex = 5 Then
+        If tabindex = CALIBRATION_INDEX Then
             ' operateSamplingNo is 0 only on page 5 with sampling chosen. It is -1 in every other
             ' case.
             If (rdoSampling.Checked = True) Then
@@ -348,8 +348,7 @@ Partial Public Class NormalForm
             FocusTitel.Text = GetText("Model") & ":"
             grpFocusModelSet.TitleText = GetText("LensModel")           'カメラモデル
 
-            '#3383画面拡大
-            '#3384画面拡大
+            '画面拡大
             '強制性的セットパネル
             grpCameraModelSetFHV.Location = New Point(3, 15)
             grpLightModelSet.Location = New Point(3, 125)
@@ -478,10 +477,8 @@ Partial Public Class NormalForm
             lblPoint.Text = GetText("Coordinate")
             lblOriginPoint.Text = GetText("Origin")
             lblBai.Text = GetText("Magnification")
-            '#3630改善要求
             lblAutoSetting.Text = GetText("AutoSetPossible")
 
-            '#3912
             grpDispImage.Visible = False
 
             '座標軸
@@ -530,7 +527,6 @@ Partial Public Class NormalForm
             End With
             Call setWhiteBalanceLimit()
 
-            '#3397
             'デジタル処理画面デジタルスライダの「数が表示範囲を超えています」という警告直し
             ' ズームスライダの桁数変更（3->0）
             With sldZoom
@@ -554,7 +550,6 @@ Partial Public Class NormalForm
                 .MaxValue = 31
             End With
 
-            '#3392:現場改善
             'キャリブレーション画面 表示単位選択コンボボックスの修正
             With cmbUnitSelect
                 .Items.Clear()
@@ -579,7 +574,6 @@ Partial Public Class NormalForm
 
             grppnlFigureSetI.Visible = False
             grppnlImageSetI.Visible = True
-            'END #3392
 
             Call InitLenz()
 
@@ -587,16 +581,13 @@ Partial Public Class NormalForm
             Call setAdjustEnable()
             Call setValShutterEnable()
 
-            '#3460_画面調整でコントロールキー＋マウスで画面を狂わせる
+            '画面調整でコントロールキー＋マウスで画面を狂わせる
 
-            DirectCast(cmbCameraNo, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
+            cmbCameraNo.DropDownStyle = ComboBoxStyle.DropDownList
 
-            '#3913
-            DirectCast(cmbPoint, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
+            cmbPoint.DropDownStyle = ComboBoxStyle.DropDownList
 
-            '#3914
-            DirectCast(cmbOriginPoint, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
-            '#3915
+            cmbOriginPoint.DropDownStyle = ComboBoxStyle.DropDownList
             cmbUnitSelect.DropDownStyle = ComboBoxStyle.DropDownList
             ctlCameraModelSelect0.InitControl(Me, Integer.MinValue)
 
@@ -610,18 +601,18 @@ Partial Public Class NormalForm
             End If
 
             With cmbBoxLightMode
-                DirectCast(cmbBoxLightMode, ComboBox).Items.Clear()
+                cmbBoxLightMode.Items.Clear()
                 .BeginUpdate()
                 .Items.Add(GetText("OutLight"))
                 .Items.Add(GetText("InLight"))
                 .EndUpdate()
             End With
 
-            DirectCast(cmbBoxLightMode, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
+            cmbBoxLightMode.DropDownStyle = ComboBoxStyle.DropDownList
 
-            DirectCast(cmbCameraModel, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
-            DirectCast(cmbInternalLightModel, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
-            DirectCast(cmbLensModel, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
+            cmbCameraModel.DropDownStyle = ComboBoxStyle.DropDownList
+            cmbInternalLightModel.DropDownStyle = ComboBoxStyle.DropDownList
+            cmbLensModel.DropDownStyle = ComboBoxStyle.DropDownList
 
             ' 2014/08/08 Start
             CameraType.Text = GetCameraModel(0)
