@@ -177,7 +177,6 @@ namespace FZ_CustomControl
                     }
                     RefreshStateBackColor();
                     RefreshDefaultBackColor(false);
-                    this.menuDataIdent.DataIdent = dataIdent;
                 }
                 catch
                 {
