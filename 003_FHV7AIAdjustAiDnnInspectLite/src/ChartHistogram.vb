@@ -18,10 +18,15 @@ Public Class ChartHistogram
     Public txtThresh As String
     Public txtCount As String
     Public txtScore As String
+    Private imageSet As Boolean
 
     Private Sub PictureBox1_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox1.Paint
         ' Nothing is drawn unless both classes have at least one score, and the image already
         ' shown stays in place.
+        If imageSet Then
+            imageSet = False
+            Exit Sub
+        End If
         If ngDataCnt < 1 Or okDataCnt < 1 Then Exit Sub
 
         Dim gScoreGraph As Bitmap = New Bitmap(PictureBox1.Width, PictureBox1.Height)
@@ -95,6 +100,7 @@ Public Class ChartHistogram
                 Dim pen_OKscoreEx As New System.Drawing.Pen(Color.LightGreen, 1)
                 pen_OKscoreEx.DashStyle = Drawing2D.DashStyle.Dash
                 graphics2.DrawLine(pen_OKscoreEx, maxOKscoreEx, x_min, maxOKscoreEx, x_min + y_len)
+                pen_OKscoreEx.Dispose()
             End If
             '''' 追加↑
 
@@ -126,6 +132,7 @@ Public Class ChartHistogram
             graphics2.DrawLine(pen_ErdLine, thErdPosi, x_min, thErdPosi, x_min + y_len)
             graphics2.DrawString(txtThresh, font_Graph, Brushes.Red, thErdPosi, x_min + 3)
             graphics2.DrawString(scoreThresh.ToString("0.000"), font_Graph, Brushes.Red, thErdPosi, x_min + 23)
+            pen_ErdLine.Dispose()
         End If
         ' Moves the origin to the left edge at mid-height and rotates it, so the count label reads
         ' from bottom to top.
@@ -148,7 +155,12 @@ Public Class ChartHistogram
         graphics2.DrawString(scoreMax.ToString("0.000"), font_Graph, Brushes.White, x_start + x_len - 35, x_min + y_len + 3)
 
         pen_gLine.Dispose()
+        font_Graph.Dispose()
+        strFormat.Dispose()
         graphics2.Dispose()
+        Dim oldImage As System.Drawing.Image = PictureBox1.Image
+        imageSet = True
         PictureBox1.Image = gScoreGraph
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 End Class
