@@ -45,13 +45,21 @@ Public Class ExitAdjust
     End Function
 
     ''' <summary>
-    ''' Logging is restored before saving, and the application exits last.
+    ''' Logging is restored before saving, and the application exits last, only once both saves
+    ''' succeeded.
     ''' </summary>
     Private Sub NButton1_Click(sender As Object, e As EventArgs) Handles NButton1.Click
         '一時的な調整ログを再開する
         Call LoggingSettingManager.RestoreLoggingSetting()
 
-        Call SaveSettingToFlash()
+        If SaveSettingToFlash() <> 0 Then
+            Call LoggingSettingManager.LoggingStop()
+            p = FZ_FormBase.FZ_FormBase.OpenTextData(Assembly.GetExecutingAssembly.GetName().Name, 0)
+            FHV7AI_MessageDialog.Show(True, False, False, False, False, FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_ErrorTitle"), GetTextEx(p, "AiTrain_FileWriteError"), Theme, TopLevelControl)
+            FZ_FormBase.FZ_FormBase.CloseTextData(p)
+            p = Nothing
+            Return
+        End If
         Application.Exit()
     End Sub
 
