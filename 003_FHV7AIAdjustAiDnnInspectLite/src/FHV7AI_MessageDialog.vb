@@ -38,6 +38,8 @@ Public Class FHV7AI_MessageDialog
         nlabel.FontSize = NLabel.FontSizeEnum.Large
         ' "{crlf}" in msg becomes a line break. A msg of Nothing throws here.
         nlabel.Text = msg.Replace("{crlf}", vbCrLf)
-        Return dialog.ShowDialog(topLevelControl)
+        Dim result As DialogResult = dialog.ShowDialog(topLevelControl)
+        dialog.Dispose()
+        Return result
     End Function
 End Class
