@@ -40,17 +40,15 @@ Module FigureFunc
     End Function
 
     ''' <summary>
-    ''' p needs at least three elements, or the indexing below throws.
+    ''' Every element of p is copied as a vertex, in order.
     ''' </summary>
     Public Function CreatePolygon(mode As DRAW_MODE, p() As Point, lineColor As Color, lineWidth As Integer) As Figure
         Dim fig As New Figure(FIG_TYPE.POLYGON, mode, lineColor)
         fig.Polygon.PCount = p.Length
-        fig.Polygon.x(0) = p(0).X
-        fig.Polygon.y(0) = p(0).Y
-        fig.Polygon.x(1) = p(1).X
-        fig.Polygon.y(1) = p(1).Y
-        fig.Polygon.x(2) = p(2).X
-        fig.Polygon.y(2) = p(2).Y
+        For j As Integer = 0 To p.Length - 1
+            fig.Polygon.x(j) = p(j).X
+            fig.Polygon.y(j) = p(j).Y
+        Next
         fig.Width = lineWidth
         Return fig
     End Function
