@@ -82,9 +82,9 @@ Module RemoteLoader
             ftpRequest.Method = WebRequestMethods.Ftp.ListDirectory
             ftpRequest.KeepAlive = True
             ftpRequest.UsePassive = True
-            Dim ftpResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
-            Dim fileReader = New StreamReader(ftpResponse.GetResponseStream())
             Dim fileNameList = New List(Of String)()
+            Using ftpResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
+            Using fileReader = New StreamReader(ftpResponse.GetResponseStream())
             Dim fileName = fileReader.ReadLine()
 
             ' Entries without "." are taken as folders and not downloaded.
@@ -98,6 +98,8 @@ Module RemoteLoader
 
             fileReader.Close()
             ftpResponse.Close()
+            End Using
+            End Using
             Dim ftpClient = New WebClient()
 
             For Each fn In fileNameList
