@@ -101,7 +101,9 @@ Public Class StandardImage
             ' 画像表示の設定（標準画像貼付）
             Dim frame As Integer = 0
             Dim bmp As Bitmap = GetBitmapImage(path, frame, imgwidth, imgheight)
+            Dim oldImage As Image = pbStandardImage.Image
             pbStandardImage.Image = bmp
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             btnAdvancedSetting.Enabled = True
             pnlDispStandardImage.Enabled = True
         End If
@@ -277,7 +279,9 @@ Public Class StandardImage
             Dim width As Integer = pbStandardImage.Width
             Dim height As Integer = pbStandardImage.Height
             Dim bmp As Bitmap = GetBitmapImage(imagePath, 0, width, height)
+            Dim oldImage As Image = pbStandardImage.Image
             pbStandardImage.Image = bmp
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 
@@ -467,7 +471,9 @@ Public Class StandardImage
                     Dim height As Integer = pbStandardImage.Height
 
                     Dim bmp As Bitmap = GetBitmapImage(dstFilePath, 0, width, height)
+                    Dim oldImage As Image = pbStandardImage.Image
                     pbStandardImage.Image = bmp
+                    If oldImage IsNot Nothing Then oldImage.Dispose()
                 End If
             End Using
         End If
