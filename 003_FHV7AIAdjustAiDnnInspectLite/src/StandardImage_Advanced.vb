@@ -36,6 +36,7 @@ Public Class StandardImage_Advanced
     End Sub
 
     Private Sub chkEdit_CheckedChanged(sender As Object, e As EventArgs) Handles tglEdit.CheckedChanged
+        If tglEdit.Checked = (_posCompSetting = 1) Then Return
         PosCompSetting = If(tglEdit.Checked, 1, 0)
     End Sub
 
