@@ -24,6 +24,7 @@ Public Class StartAdjust
         ' 前処理情報（マスタ画像）、デフォルトオーダーと同じ
         Dim filepath As String = FHV7AI_Adjust_AiDnnInspectLite.CommonFunctions.GetFirstFilePath(PathResolver.GetPath("STD"))
 
+        Dim oldImage As Image = pbStandardImage.Image
         ' ファイルが存在しない場合
         If FZ_FormBase.FZ_FormBase.IsExistFile(filepath) = 0 Then
             ' 画面の画像をクリア
@@ -32,6 +33,7 @@ Public Class StartAdjust
             ' The image is loaded at the picture box's current size.
             pbStandardImage.Image = FZ_FormBase.FZ_FormBase.GetBitmapImage(filepath, 0, pbStandardImage.Width, pbStandardImage.Height)
         End If
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
         RefreshLabelText()
 
@@ -193,13 +195,13 @@ Public Class StartAdjust
         Dim ph As Integer = pnlImageTray.ClientSize.Height - 40
         Dim cw As Integer = pw
         ' Fit a 4:3 box to the width, then fall back to the height if it would be too tall. For a
-        ' 450x291 tray: pw=410, ph=251, 410*3\4=307 > 251, so the box is 334x251 at (38, 20).
+        ' 450x291 tray: pw=410, ph=251, 410*3\4=307 > 251, so the box is 334x251 at (58, 20).
         Dim ch As Integer = pw * 3 \ 4
         If ch > ph Then
             ch = ph
             cw = ph * 4 \ 3
         End If
         pbStandardImage.Size = New Size(cw, ch)
-        pbStandardImage.Location = New Point((pw - cw) \ 2, (ph - ch) \ 2 + 20)
+        pbStandardImage.Location = New Point((pw - cw) \ 2 + 20, (ph - ch) \ 2 + 20)
     End Sub
 End Class
