@@ -264,7 +264,7 @@ Public Class TestExecute
                         End Select
                         bImageFile = True : Exit Try
                     Catch
-                        files.Clear()
+                        If files IsNot Nothing Then files.Clear()
                         strLabelFileName = "None"
                         btnMeasurePrev.Enabled = False
                         btnMeasureNext.Enabled = False
@@ -537,6 +537,7 @@ Public Class TestExecute
                     If strFile = "" Then Exit Do
                 Loop While (FZ_FormBase.FZ_FormBase.IsExistFile(strFile) = 0 And FZ_FormBase.FZ_FormBase.IsExistDirectory(strFile) = 0)
 
+                If strFile = "" Then Return -1
                 strLabelFileName = strFile
 
                 If remeasure Then
