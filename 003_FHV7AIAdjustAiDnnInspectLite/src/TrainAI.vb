@@ -536,13 +536,17 @@ Public Class TrainAI
                 Exit Sub
             End If
             ' Exceptions from the copy or removal are swallowed. Whether the move succeeded is
-            ' decided only by the destination check below.
+            ' decided by the file checks below.
             Try
                 CopyFile(_TargetImagePath, destImagePath)
                 RemoveFile(_TargetImagePath)
             Catch ex As Exception
 
             End Try
+            ' If the source is still present, the copy is removed so the image stays in one folder.
+            If IsExistFile(_TargetImagePath) > 0 AndAlso IsExistFile(destImagePath) > 0 Then
+                RemoveFile(destImagePath)
+            End If
 
             ' A missing destination counts as a failed move, and the galleries are left as they
             ' were.
@@ -598,6 +602,10 @@ Public Class TrainAI
             Catch ex As Exception
 
             End Try
+            ' If the source is still present, the copy is removed so the image stays in one folder.
+            If IsExistFile(_TargetImagePath) > 0 AndAlso IsExistFile(destImagePath) > 0 Then
+                RemoveFile(destImagePath)
+            End If
             If IsExistFile(destImagePath) = 0 Then
                 DispLabelFileOperationError()
                 Exit Sub
@@ -811,7 +819,7 @@ Public Class TrainAI
             End If
         End If
 
-        If cmd = ButtonCommand.Undo AndAlso sel = SelectedControl.ImageOK Or SelectedControl.ImageNG Then
+        If cmd = ButtonCommand.Undo AndAlso (sel = SelectedControl.ImageOK Or sel = SelectedControl.ImageNG) Then
             Dim destImagePath As String = FolderImageTrain & "\" & System.IO.Path.GetFileName(targetImagePath)
             ' The image returns under its own name, so a file of that name already in the train
             ' folder stops the undo before anything is copied.
