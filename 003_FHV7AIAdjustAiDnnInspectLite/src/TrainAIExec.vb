@@ -203,6 +203,7 @@ Jpt1:   Threading.Thread.Sleep(200)
 
         If alp IsNot Nothing Then
             If Not alp.BeginTrainProcess(groupNo) Then
+                alp.CloseShereMem()
                 TrainAITest = TrainResult.FtpError
                 Exit Function
             End If
@@ -219,6 +220,7 @@ Jpt1:   Threading.Thread.Sleep(200)
             Threading.Thread.Sleep(200)
             If alp IsNot Nothing Then
                 If Not alp.getActiveLearnProgress(a_st, groupNo) Then
+                    alp.Close()
                     TrainAITest = TrainResult.FtpError
                     Exit Function
                 End If
@@ -237,6 +239,9 @@ Jpt1:   Threading.Thread.Sleep(200)
             If status = 1 Then
                 Exit Do
             ElseIf status = -1 Then
+                If alp IsNot Nothing Then
+                    alp.Close()
+                End If
                 i = FZ_FormBase.FZ_FormBase.GetUnitData(UnitNo, "activeLearnProcErrorStatus", errStatus)
                 ' errStatus 2 reports a file write error. Every other error status, including 1,
                 ' reports InternalError.
@@ -265,7 +270,11 @@ Jpt1:   Threading.Thread.Sleep(200)
         ' Both settings are written before activeLearnSaveResult is read.
         FZ_FormBase.FZ_FormBase.SetUnitData(UnitNo, "meanFilterWithinFeatureMap", 1)
         FZ_FormBase.FZ_FormBase.SetUnitData(UnitNo, "roiFineMode", 1)
-        i = UnitDataN(UnitNo, "activeLearnSaveResult")
+        i = FZ_FormBase.FZ_FormBase.GetUnitData(UnitNo, "activeLearnSaveResult", n)
+        If i <> 0 OrElse n <> 0 Then
+            TrainAITest = TrainResult.FileWriteError
+            Exit Function
+        End If
 ' The temporary folder is emptied after training. A failure here turns a finished training into
 ' FileWriteError.
 Jpt2:   Try
@@ -311,6 +320,9 @@ Jpt2:   Try
             Dim measureResult(100) As Integer
             Dim ngImageDataType As Double
             ngImageDataType = FZ_PanDAForm.FZ_PanDAForm.TestMeasure(imageName, 1, measureResult)
+            If ngImageDataType <> 0 Then
+                Return False
+            End If
             ' JG 0, or JUDGE_MEMORYERROR, on any NG image fails the whole check.
             If UnitDataN(UnitNo, "JG") = 0 Then
                 Return False
