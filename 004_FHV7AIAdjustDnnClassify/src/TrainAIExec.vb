@@ -216,10 +216,12 @@ Module TrainAIExec
 
         'deploy
         ret = GetUnitData(UnitNo, "activeLearnFinish", startRetActiveLearnInit)
-        ' Only JUDGE_MODELERROR counts as a failed finish. Every other return goes on to
-        ' cleanup.
+        ' JUDGE_MODELERROR maps to FileReadError and any other nonzero return to InternalError.
+        ' A zero return goes on to cleanup.
         If (ret = JUDGE_MODELERROR) Then
             Return TrainResult.FileReadError
+        ElseIf (ret <> 0) Then
+            Return TrainResult.InternalError
         Else
             Dim saveSuccessful As Integer = UnitDataN(UnitNo, "activeLearnSaveResult")
             Try
