@@ -30,7 +30,7 @@ Module FigureListExtension
             For idx As Integer = 0 To figureList.Count - 1
                 figureList(idx).WriteToStream(bw)
             Next
-            byteList = ms.GetBuffer()
+            byteList = ms.ToArray()
         End Using
 
         Return byteList
