@@ -174,7 +174,7 @@ Public Class JobList
         Else
             For Each i In fileList
                 Dim fileProperty As String() = i.Split(New Char() {"\"c})
-                currentFileSize += Convert.ToInt32(fileProperty(1))
+                currentFileSize += Convert.ToInt64(fileProperty(1))
             Next
 
         End If
@@ -288,7 +288,7 @@ Public Class JobList
     Private Sub SetColor()
         If _theme Is Nothing Then
             Me.lvJobList.ForeColor = System.Drawing.Color.White
-            Me.lvJobList.BackColor = _theme.Theme.PanelColor
+            Me.lvJobList.BackColor = Me.BackColor
             Exit Sub
         End If
         ' Option Theme使用時
