@@ -54,6 +54,7 @@ Public Class NDataGridView
     End Property
     Private Sub SetFontSize()
         If _theme Is Nothing Then
+            If _fontSize <> FontSizeEnum.Custom Then Me.DefaultCellStyle.Font = Nothing
             Select Case _fontSize
                 Case FontSizeEnum.Small
                     ' With no theme the control Font is set; with a theme DefaultCellStyle.Font is
