@@ -265,9 +265,8 @@ Public Class NDialog
             .Owner = owner
         }
         transparentForm.Show()
-        ' The owner is a Form, so this call goes to the ShowDialog overload above, which adds a
-        ' second mat. With two half-opaque mats, only 25% of the owner shows through.
-        Dim result As DialogResult = Me.ShowDialog(owner)
+        ' The base ShowDialog is called so that only this one mat covers the owner.
+        Dim result As DialogResult = MyBase.ShowDialog(owner)
         transparentForm.Close()
         Return result
     End Function
