@@ -112,8 +112,8 @@ Public Class NToggleSwitch
       Dim px As Integer = (Width - r * 4) / 2
       Dim py As Integer = (Height - r * 2) / 2
 
-      Dim brush2 As SolidBrush = New SolidBrush(Color.FromArgb(64, 64, 64))
-      Dim pen As System.Drawing.Pen = New System.Drawing.Pen(Color.LightGray, 2)
+      Dim brush2 As SolidBrush = New SolidBrush(backgroundColor)
+      Dim pen As System.Drawing.Pen = New System.Drawing.Pen(borderColor, 2)
 
       ' The left half-circle spans 90 to 270 degrees and the right one spans -90 to 90.
       ' CloseFigure joins them into a pill shape.
@@ -121,8 +121,10 @@ Public Class NToggleSwitch
       path.AddArc(Me.Width - r * 2 - px, py, r * 2, r * 2, -90, 180)
       path.CloseFigure()
 
-      e.Graphics.FillPath(If(Checked, Brushes.Orange, brush2), path)
+      e.Graphics.FillPath(brush2, path)
       e.Graphics.DrawPath(pen, path)
+      brush2.Dispose()
+      pen.Dispose()
 
       ' The knob is a 14 px circle inset 3 px inside the 20 px track. When checked at 60 px wide,
       ' it spans x 33 to 47.
@@ -136,7 +138,9 @@ Public Class NToggleSwitch
         rect = New Rectangle(px, py, r * 2, r * 2)
       End If
 
-      e.Graphics.FillEllipse(Brushes.LightGray, rect)
+      Using knobBrush As New SolidBrush(knobColor)
+        e.Graphics.FillEllipse(knobBrush, rect)
+      End Using
 
     End Using
 
