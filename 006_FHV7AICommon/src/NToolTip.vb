@@ -15,7 +15,7 @@ Public Class NToolTip
     ' ポップアップ描画時に呼び出される処理をセット
     AddHandler Me.Draw, AddressOf OnDraw
 
-    IsBalloon = True
+    IsBalloon = False
 
   End Sub
 
