@@ -83,7 +83,15 @@ Public Class Navigator
 
     Private Sub CreateButtons()
         Me.SuspendLayout()
+        Dim oldControls(Me.flowLayoutPanel.Controls.Count - 1) As Control
+        Me.flowLayoutPanel.Controls.CopyTo(oldControls, 0)
         Me.flowLayoutPanel.Controls.Clear()
+        For Each oldCtrl As Control In oldControls
+            If TypeOf oldCtrl Is PictureBox AndAlso CType(oldCtrl, PictureBox).Image IsNot Nothing Then
+                CType(oldCtrl, PictureBox).Image.Dispose()
+            End If
+            oldCtrl.Dispose()
+        Next
         If (_buttonTexts IsNot Nothing) Then
             For index As Integer = 0 To _buttonTexts.Length - 1
                 Dim button As NButton = New NButton()
