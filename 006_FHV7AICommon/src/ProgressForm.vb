@@ -59,8 +59,17 @@ Public Class ProgressForm
         RemoveHandler m_background.ProgressChanged, AddressOf m_background_ProgressChanged
         RemoveHandler m_background.RunWorkerCompleted, AddressOf m_background_RunWorkerCompleted
 
-        ' Reading e.Result throws when the work raised an error or was cancelled.
-        WorkResult = e.Result
+        ' Reading e.Result throws when the work raised an error or was cancelled, so those cases
+        ' are reported through DialogResult instead.
+        If e.Error IsNot Nothing Then
+            WorkResult = Nothing
+            Me.DialogResult = DialogResult.Abort
+        ElseIf e.Cancelled Then
+            WorkResult = Nothing
+            Me.DialogResult = DialogResult.Cancel
+        Else
+            WorkResult = e.Result
+        End If
         Me.Close()
     End Sub
 
