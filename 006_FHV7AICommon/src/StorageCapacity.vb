@@ -107,12 +107,17 @@ Partial Public Class StorageCapacity
 
         'フォントを取得
         Dim font As New Font("Meiryo UI", 10) 'デフォルト値
-        If Not _theme Is Nothing Then font = _theme.Theme.BodyFont
+        If Not _theme Is Nothing Then
+            font.Dispose()
+            font = _theme.Theme.BodyFont
+        End If
         Dim b = New SolidBrush(foreColor)
         Dim strSize = g.MeasureString(_labelText, font)
 
         'ラベル描画
         g.DrawString(_labelText, font, b, _margin.Left, (h - strSize.Height) / 2)
+        b.Dispose()
+        If _theme Is Nothing Then font.Dispose()
 
         ' The frame and bar are drawn only when the unit answered and the drive reported a size.
         If _infoAvailable And _driveExists Then
@@ -123,6 +128,7 @@ Partial Public Class StorageCapacity
             Dim left As Integer = strSize.Width + _margin.Left * 2
             Dim maxWidth As Integer = w - _margin.Right - left
             g.DrawRectangle(p, left, _margin.Top, maxWidth, h - _margin.Top - _margin.Bottom)
+            p.Dispose()
 
             '色を決定
             Dim barColor As Color
@@ -141,6 +147,7 @@ Partial Public Class StorageCapacity
             ' The fill is drawn after the frame and covers its left part.
             Dim barWidth As Integer = CInt(maxWidth * _capacityRatio)
             g.FillRectangle(b2, left, _margin.Top, barWidth, h - _margin.Top - _margin.Bottom)
+            b2.Dispose()
         End If
 
 
