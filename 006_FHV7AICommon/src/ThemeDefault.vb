@@ -73,6 +73,7 @@ Public Class ThemeDefault
         ' A zero pointer gives Nothing, which matches no case and ends up in Case Else.
         Dim idStr As String = System.Runtime.InteropServices.Marshal.
             PtrToStringUni(idPtr)
+        FreeLibrary(h1)
 
         ' Any ident not listed here gets Arial. Every branch sets the offset to 0, so font sizes
         ' are currently the same in all languages.
