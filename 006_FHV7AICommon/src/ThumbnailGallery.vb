@@ -16,6 +16,7 @@ Public Class ThumbnailGallery
     End Get
     Set(ByVal Value As ThemeComponent)
       _theme = Value
+      lblClass.Theme = Value
     End Set
   End Property
   Private m_TitleText As String = ""
@@ -48,6 +49,7 @@ Public Class ThumbnailGallery
       imagePaths.Clear()
       ' Cached thumbnails are keyed by position, so they must be dropped whenever the path list is
       ' replaced.
+      DisposeCachedImages()
       imageCache.Clear()
       imageCacheIndex.Clear()
       imagePaths.AddRange(values)
@@ -64,8 +66,8 @@ Public Class ThumbnailGallery
       imglstThumbnail.ImageSize = sz
       'リスト項目数
       If singleMode Then
-        '１項目モードの場合は１項目。
-        lstThumbnail.VirtualListSize = 1
+        '１項目モードの場合は１項目（画像がなければ０）。
+        lstThumbnail.VirtualListSize = Math.Min(1, imagePaths.Count)
       Else
         lstThumbnail.VirtualListSize = imagePaths.Count
       End If
@@ -91,10 +93,11 @@ Public Class ThumbnailGallery
   Public Sub AddImage(ByVal file As String)
     Dim prevCount As Integer = imagePaths.Count
     imagePaths.Add(file)
-    lstThumbnail.VirtualListSize = imagePaths.Count
+    lstThumbnail.VirtualListSize = If(singleMode, Math.Min(1, imagePaths.Count), imagePaths.Count)
     ' The last added image becomes the selected one.
-    selectedIndex = lstThumbnail.VirtualListSize - 1
-    lstThumbnail.Items(selectedIndex).Selected = True
+    selectedIndex = imagePaths.Count - 1
+    If singleMode Then currentPage = Math.Max(selectedIndex, 0)
+    lstThumbnail.Items(lstThumbnail.VirtualListSize - 1).Selected = True
     lstThumbnail.Invalidate(True)
     UpdatePageInfo()
     UpdateTitle()
@@ -103,9 +106,10 @@ Public Class ThumbnailGallery
   Public Sub AddImage(ByVal files As String())
     Dim prevCount As Integer = imagePaths.Count
     imagePaths.AddRange(files)
-    lstThumbnail.VirtualListSize = imagePaths.Count
-    selectedIndex = lstThumbnail.VirtualListSize - 1
-    lstThumbnail.Items(selectedIndex).Selected = True
+    lstThumbnail.VirtualListSize = If(singleMode, Math.Min(1, imagePaths.Count), imagePaths.Count)
+    selectedIndex = imagePaths.Count - 1
+    If singleMode Then currentPage = Math.Max(selectedIndex, 0)
+    lstThumbnail.Items(lstThumbnail.VirtualListSize - 1).Selected = True
     lstThumbnail.Invalidate(True)
     UpdatePageInfo()
     UpdateTitle()
@@ -124,17 +128,19 @@ Public Class ThumbnailGallery
   Public Sub RemoveSelectedImage()
     If selectedIndex >= 0 AndAlso selectedIndex < imagePaths.Count Then
       imagePaths.RemoveAt(selectedIndex)
-      lstThumbnail.VirtualListSize = imagePaths.Count
+      lstThumbnail.VirtualListSize = If(singleMode, Math.Min(1, imagePaths.Count), imagePaths.Count)
       ' After removal the selection stays at the same position, which is now the next image. It
       ' steps back when the last image was removed, and becomes -1 when the list is empty.
       If selectedIndex >= imagePaths.Count Then
         selectedIndex -= 1
       End If
+      If singleMode Then currentPage = Math.Max(selectedIndex, 0)
       If selectedIndex >= 0 Then
-        lstThumbnail.Items(selectedIndex).Selected = True
+        lstThumbnail.Items(If(singleMode, 0, selectedIndex)).Selected = True
       End If
       ' Removing an item shifts every later index, so cached images would no longer match their
       ' keys.
+      DisposeCachedImages()
       imageCache.Clear()
       imageCacheIndex.Clear()
       lstThumbnail.Invalidate(True)
@@ -282,6 +288,12 @@ Public Class ThumbnailGallery
     End Get
     Set(ByVal value As Boolean)
       singleMode = value
+      RemoveHandler lstThumbnail.MouseClick, AddressOf lstThumbnail_MouseClick
+      RemoveHandler lstThumbnail.ItemSelectionChanged, AddressOf listView_ItemSelectionChanged
+      RemoveHandler btnPrev.Click, AddressOf btnPrevImage_Click
+      RemoveHandler btnNext.Click, AddressOf btnNextImage_Click
+      RemoveHandler btnPrev.Click, AddressOf btnPrevPage_Click
+      RemoveHandler btnNext.Click, AddressOf btnNextPage_Click
 
       ' In single mode the buttons step one image at a time. In list mode they scroll the view by
       ' pixels.
@@ -325,6 +337,9 @@ Public Class ThumbnailGallery
   Private Sub btnPrevImage_Click(ByVal sender As Object, ByVal e As EventArgs) '前へ
     If currentPage > 0 Then
       currentPage -= 1
+      selectedIndex = currentPage
+      UpdateTitle()
+      RaiseEvent ThumbnailSelected(imagePaths(selectedIndex))
       lstThumbnail.Invalidate()
     End If
     UpdatePageInfo()
@@ -335,6 +350,9 @@ Public Class ThumbnailGallery
     Dim maxPage As Integer = ((imagePaths.Count - 1) \ pageSize)
     If currentPage < maxPage Then
       currentPage += 1
+      selectedIndex = currentPage
+      UpdateTitle()
+      RaiseEvent ThumbnailSelected(imagePaths(selectedIndex))
       lstThumbnail.Invalidate()
     End If
     UpdatePageInfo()
@@ -442,9 +460,16 @@ Public Class ThumbnailGallery
     ' Evicts in load order: a cache hit does not move the key, so the oldest-loaded image goes
     ' first.
     While imageCache.Count > maxCacheSize
+      imageCache(imageCacheIndex.First).Dispose()
       imageCache.Remove(imageCacheIndex.First)
       imageCacheIndex.RemoveAt(0)
     End While
+  End Sub
+
+  Private Sub DisposeCachedImages()
+    For Each img As Image In imageCache.Values
+      img.Dispose()
+    Next
   End Sub
 
   Protected Overrides Sub OnHandleDestroyed(ByVal e As EventArgs)
