@@ -270,6 +270,7 @@ Public Class ColorDialog
         End If
         Me.SaveParameter()
         Me.m_isSuspend = False
+        imgSetupImage.Refresh()
     End Sub
 
     Public Sub New()
@@ -428,6 +429,7 @@ Public Class ColorDialog
 
         ' Live display is switched off once the dialog closes.
         imgSetupImage.throughDisp = False
+        btnChangeThrough.Text = AppFrameLib.MessageManager.GetText(Common.MSGIDENT, "DispFreeze")
 
         Return dlgRet
     End Function
