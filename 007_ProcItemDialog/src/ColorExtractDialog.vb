@@ -288,6 +288,7 @@ Public Class ColorExtractDialog
 		End If
         ' The view goes back to frozen after every close, whatever the result.
         imgSetupImage.throughDisp = False
+        btnChangeThrough.Text = MessageManager.GetText(Common.MSGIDENT, "DispFreeze")
 		Return ret
 	End Function
 
