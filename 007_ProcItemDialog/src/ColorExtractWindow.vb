@@ -404,6 +404,9 @@ Public Class ColorExtractWindow
 
         'カラー抽出エリア詳細に反映
         Dim index As Integer = Me.SelectedIndex
+        If dgvExtractMulti.CurrentCell Is Nothing OrElse dgvExtractMulti.CurrentCell.RowIndex <> index Then
+            dgvExtractMulti.CurrentCell = dgvExtractMulti.Rows(index).Cells(colName.Index)
+        End If
         grpSelectedDetail.Text = String.Format(Common.GetText("ExtractColor"), index)
         clrMain.SetHSV(LowerH(index), UpperH(index), LowerS(index), UpperS(index), LowerV(index), UpperV(index))
         chkOrNot.Checked = ColorNot(index)
@@ -579,12 +582,14 @@ Public Class ColorExtractWindow
                 ' These bounds match the full range that clrMain starts with: hue 0 to 359,
                 ' saturation and brightness 0 to 255. Enable, invert and mask color are left as
                 ' they are.
-                LowerH(e.RowIndex) = 0
-                UpperH(e.RowIndex) = 359
-                LowerS(e.RowIndex) = 0
-                UpperS(e.RowIndex) = 255
-                LowerV(e.RowIndex) = 0
-                UpperV(e.RowIndex) = 255
+                If Not dgvExtractMulti.Rows(e.RowIndex).Cells(e.ColumnIndex).ReadOnly Then
+                    LowerH(e.RowIndex) = 0
+                    UpperH(e.RowIndex) = 359
+                    LowerS(e.RowIndex) = 0
+                    UpperS(e.RowIndex) = 255
+                    LowerV(e.RowIndex) = 0
+                    UpperV(e.RowIndex) = 255
+                End If
         End Select
 
         ' This runs for a click in any column, not only the clear button, so the row is redrawn
@@ -609,6 +614,8 @@ Public Class ColorExtractWindow
     End Sub
 
     Private Sub dgvExtractMulti_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvExtractMulti.CurrentCellChanged
+        If m_isSuspend Then Exit Sub
+
         Dim cell As DataGridViewCell = dgvExtractMulti.CurrentCell
         If cell Is Nothing Then Exit Sub
 
