@@ -694,13 +694,13 @@ Public Class CompatiblePagePresenter
         End Get
         Set(ByVal value As String)
             ' Clipboard.SetText throws on an empty string, so an empty assignment is stored as a
-            ' single space. A null value empties the clipboard instead, after which the getter
+            ' lone CRLF, which the getter reads back as an empty string. A null value empties the clipboard instead, after which the getter
             ' returns Nothing and IsParamCopied reports False.
             If value Is Nothing Then
                 Clipboard.Clear()
                 Exit Property
             ElseIf value = "" Then
-                value = " "
+                value = vbCrLf
             End If
             Clipboard.SetText(value)
         End Set
