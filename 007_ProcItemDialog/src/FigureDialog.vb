@@ -248,6 +248,7 @@ Public Class FigureDialog
         Dim ans As DialogResult = Me.ShowDialog(owner)
         ' The next showing starts in frozen display, whatever mode the dialog was closed in.
         imgSetupImage.throughDisp = False
+        btnChangeThrough.Text = AppFrameLib.MessageManager.GetText(Common.MSGIDENT, "DispFreeze")
 
         Return ans
     End Function
