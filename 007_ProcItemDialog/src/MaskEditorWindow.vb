@@ -169,8 +169,8 @@ Public Class MaskEditorWindow
 
         m_invertMask = Me.GetUnitDataBool("InvertMask", False)
         m_dilateErodeLevel = Me.GetUnitDataInt("dilateErodeLevel", 0)
-        ' The stored default is 0, but valMaskPenSize allows only 1 to 20.
-        m_penSize = Me.GetUnitDataInt("paintSize", 0)
+        ' With no stored size, 1 is used, the lowest value valMaskPenSize allows (1 to 20).
+        m_penSize = Me.GetUnitDataInt("paintSize", 1)
 
         m_staticUnitNo = Me.GetUnitDataInt("StaticUnitNo", 0)
         m_staticUnitImageNo = Me.GetUnitDataInt("StaticImageNo", 0)
@@ -998,7 +998,7 @@ Public Class MaskEditorWindow
     Private Sub AddFreeHandMask(X As Integer, Y As Integer)
         ' The bounds are checked in window coordinates before conversion, so presses outside the
         ' window client area never write paint data.
-        If X < 0 OrElse Y < 0 OrElse X > ImageWindow.Width OrElse Y > ImageWindow.Height Then
+        If X < 0 OrElse Y < 0 OrElse X >= ImageWindow.Width OrElse Y >= ImageWindow.Height Then
             Exit Sub
         End If
 
