@@ -300,7 +300,9 @@ Partial Public Class ParamDataGridView
         Dim index As Integer
         For Each index In indexes
             Dim r = m_dataTable.GetRow(index)
-            r.AssignedVariable = ""
+            If r.CanAssignVariable AndAlso r.CanEditAssignment Then
+                r.AssignedVariable = ""
+            End If
         Next
         m_dataTable.AssignedVariables.Flush()
 
@@ -335,7 +337,7 @@ Partial Public Class ParamDataGridView
             End If
             For index As Integer = 0 To destIndexes.Length - 1
                 Dim row = m_dataTable.GetRow(destIndexes(index))
-                If Not row Is Nothing Then
+                If Not row Is Nothing AndAlso row.CanAssignVariable AndAlso row.CanEditAssignment Then
                     row.AssignedVariable = variableData
                 End If
             Next
@@ -358,9 +360,10 @@ Partial Public Class ParamDataGridView
                     Exit For
                 End If
                 ' Consecutive rows are counted from the first selected row in table order,
-                ' whatever their level. A row for which GetRow returns Nothing is skipped.
+                ' whatever their level. A row for which GetRow returns Nothing, or that takes no
+                ' variable, is skipped.
                 Dim row = m_dataTable.GetRow(destIndexes(0) + index)
-                If Not row Is Nothing Then
+                If Not row Is Nothing AndAlso row.CanAssignVariable AndAlso row.CanEditAssignment Then
                     row.AssignedVariable = variableDataList(index)
                 End If
             Next
@@ -381,7 +384,7 @@ Partial Public Class ParamDataGridView
                     Exit For
                 End If
                 Dim row = m_dataTable.GetRow(destIndexes(index))
-                If Not row Is Nothing Then
+                If Not row Is Nothing AndAlso row.CanAssignVariable AndAlso row.CanEditAssignment Then
                     row.AssignedVariable = variableDataList(index)
                 End If
             Next
@@ -449,7 +452,9 @@ Partial Public Class ParamDataGridView
                 Dim row = m_dataTable.GetRow(destIndexes(index))
                 ' The number is the start value plus the position in the selection, not the row
                 ' index, so gaps between selected rows do not skip numbers.
-                row.AssignedVariable = originalVariable.ScopedDataText(String.Format(formatText, sequencialIndex + index))
+                If row.CanAssignVariable AndAlso row.CanEditAssignment Then
+                    row.AssignedVariable = originalVariable.ScopedDataText(String.Format(formatText, sequencialIndex + index))
+                End If
             Next
             m_dataTable.AssignedVariables.Flush()
         Else
