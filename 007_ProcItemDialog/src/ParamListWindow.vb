@@ -68,7 +68,7 @@ Public Class ParamListWindow
     Public Overrides ReadOnly Property IsReadOnly() As Boolean
         Get
             ' The panel counts as read-only when the table has no rows.
-            Return (Me.m_dataTable.RowCount <= 0)
+            Return (Me.m_dataTable Is Nothing) OrElse (Me.m_dataTable.RowCount <= 0)
         End Get
     End Property
 
@@ -78,7 +78,7 @@ Public Class ParamListWindow
         End Get
         Set(ByVal value As Boolean)
             MyBase.ShowReadOnlyParameters = value
-            Me.m_dataTable.ShowReadOnlyItems = value
+            If (Me.m_dataTable IsNot Nothing) Then Me.m_dataTable.ShowReadOnlyItems = value
         End Set
     End Property
 
