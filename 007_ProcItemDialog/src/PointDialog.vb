@@ -229,6 +229,7 @@ Public Class PointDialog
         End If
         ' Live view is switched off once the dialog closes, whatever the result.
         Me.imgSetupImage.throughDisp = False
+        btnChangeThrough.Text = MessageManager.GetText(Common.MSGIDENT, "DispFreeze")
 
         Return result
     End Function
