@@ -191,6 +191,7 @@ Public Class SetupImageWindowEx
     Private Sub SetupImageWindowEx_DisplayUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DisplayUpdate
         Dim mag As Double = Me.GetMagnification
         If mag = m_mag Then Return
+        m_mag = mag
         RaiseEvent MagnificationChanged(Me, New EventArgs())
 
     End Sub
