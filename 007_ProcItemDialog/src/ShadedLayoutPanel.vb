@@ -127,7 +127,7 @@ Public Class ShadedLayoutPanel
                 ' The shadow is the child's size shifted right and down by ShadowOffset. With
                 ' offset 4, a 4-pixel band shows on the right and bottom.
                 Dim rect As New Rectangle(item.Left + m_offset, item.Top + m_offset, item.Width, item.Height)
-                Dim path As New GraphicsPath
+                Using path As New GraphicsPath
                 path.AddRectangle(rect)
                 Using brush As New PathGradientBrush(path)
                     brush.CenterColor = m_centerColor
@@ -135,6 +135,7 @@ Public Class ShadedLayoutPanel
                     ' There is one surround color for each corner point of the rectangle path.
                     brush.SurroundColors = New Color() {m_borderColor, m_borderColor, m_borderColor, m_borderColor}
                     e.Graphics.FillRectangle(brush, rect)
+                End Using
                 End Using
             End If
             ' Draw selected item outline.
