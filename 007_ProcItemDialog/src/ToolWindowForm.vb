@@ -38,7 +38,7 @@ Public Class ToolWindowForm
             screenOrg.X = targetZone.Bounds.Right - Width
         End If
         If targetZone.Bounds.Bottom < screenOrg.Y + Height Then
-            screenOrg.Y = Math.Max(0, targetZone.Bounds.Bottom - Height)
+            screenOrg.Y = Math.Max(targetZone.Bounds.Top, targetZone.Bounds.Bottom - Height)
         End If
         Location = screenOrg
     End Sub
