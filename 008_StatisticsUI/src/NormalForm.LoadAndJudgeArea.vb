@@ -144,6 +144,11 @@ Partial Public Class NormalForm
         limGraphArea.DataIdentLow = "minVertical" & i
         '1目盛りあたり(グラフエリア)
         numButton.DataIdent = "unitVertical" & i
+        limGraphArea.LowValue = Me.UnitDataN(limGraphArea.DataIdentLow)
+        limGraphArea.UppValue = Me.UnitDataN(limGraphArea.DataIdentUpp)
+        limJudgeArea.LowValue = Me.UnitDataN(limJudgeArea.DataIdentLow)
+        limJudgeArea.UppValue = Me.UnitDataN(limJudgeArea.DataIdentUpp)
+        numButton.Value = Me.UnitDataN(numButton.DataIdent)
         '部品点推移
         lblMax.Text = Format(Me.UnitDataN("saveDataMax" & i.ToString), "0.0000")
         lblMin.Text = Format(Me.UnitDataN("saveDataMin" & i.ToString), "0.0000")
@@ -402,14 +407,14 @@ Partial Public Class NormalForm
     Private Sub btnWarningUpL_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnWarningUpL.MouseUp
         timGlaphMax.Enabled = False
         TrackBarValueSet(sldWarningMax, limJudgeArea.UppValue, limJudgeArea.MinValue, limJudgeArea.MaxValue)
-        sldWarningMin.Refresh()
+        sldWarningMax.Refresh()
         imgMain.Refresh()
     End Sub
 
     Private Sub btnWarningUpR_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnWarningUpR.MouseUp
         timGlaphMax.Enabled = False
         TrackBarValueSet(sldWarningMax, limJudgeArea.UppValue, limJudgeArea.MinValue, limJudgeArea.MaxValue)
-        sldWarningMin.Refresh()
+        sldWarningMax.Refresh()
         imgMain.Refresh()
     End Sub
 
