@@ -99,8 +99,8 @@ Partial Public Class NormalForm
 
         dDiff = UnitDataN(Me.numButton.DataIdent)
 
-        Me.limGraphArea.UppValue = Me.limGraphArea.UppValue - dDiff
         Me.limGraphArea.LowValue = Me.limGraphArea.LowValue - dDiff
+        Me.limGraphArea.UppValue = Me.limGraphArea.UppValue - dDiff
 
         Me.TrackBarValueSet(Me.sldAreaMax, Me.limGraphArea.UppValue, Me.limGraphArea.MinValue, Me.limGraphArea.MaxValue)
         Me.TrackBarValueSet(Me.sldAreaMin, Me.limGraphArea.LowValue, Me.limGraphArea.MinValue, Me.limGraphArea.MaxValue)
@@ -463,7 +463,7 @@ Partial Public Class NormalForm
     Private Sub btnAreaUpR_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnAreaUpR.MouseUp
         Me.timGlaphMax.Enabled = False
         Me.TrackBarValueSet(Me.sldAreaMax, Me.limGraphArea.UppValue, Me.limGraphArea.MinValue, Me.limGraphArea.MaxValue)
-        Me.sldAreaMin.Refresh()
+        Me.sldAreaMax.Refresh()
         imgMain.Refresh()
     End Sub
 
