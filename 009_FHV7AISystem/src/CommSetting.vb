@@ -386,7 +386,8 @@ Public Class CommSetting
         ' ソフトウェアキーボード起動ボタン
         Dim btnSkb As New NButton
         dlgIPAddress.pnlMain.Controls.Add(btnSkb)
-        btnSkb.Font = New Font("Meiryo UI", 12)
+        Dim skbFont As New Font("Meiryo UI", 12)
+        btnSkb.Font = skbFont
         btnSkb.FontSize = NButton.FontSizeEnum.Small
         btnSkb.ForeColor = Color.Black
         btnSkb.Image = My.Resources.btnOSK_Image
@@ -420,6 +421,11 @@ Public Class CommSetting
             Me.lblControllerDefGareway_Val.Text = Me.saveDefaultGateway
             Me.SaveIPSetting()
         End If
+        dlgIPAddress.pnlMain.Controls.Remove(Me.mskSettingIPAddr)
+        dlgIPAddress.pnlMain.Controls.Remove(Me.mskSettingSubnet)
+        dlgIPAddress.pnlMain.Controls.Remove(Me.mskSettingDefGateway)
+        dlgIPAddress.Dispose()
+        skbFont.Dispose()
 
     End Sub
 
@@ -705,6 +711,10 @@ Public Class CommSetting
             Me.SaveOutputSetting()
 
         End If
+        dlgDataOutput.Dispose()
+        rbTCP.Font.Dispose()
+        rbEther.Font.Dispose()
+        rbProfinet.Font.Dispose()
 
     End Sub
     ''' <summary>
@@ -811,10 +821,12 @@ Public Class CommSetting
     End Sub
 
     ''' <summary>
-    ''' WinForms raises Leave before Validating, so this stores the port text before the 0 to 65535
-    ''' check runs. It goes under the section named by the stored ioIdent2.
+    ''' WinForms raises Leave before Validating, so the port text is checked here too: only a
+    ''' value of 0 to 65535 is stored. It goes under the section named by the stored ioIdent2.
     ''' </summary>
     Private Sub txtBoxPortNo_Leave(sender As Object, e As EventArgs) Handles txtBoxPortNo.Leave
+        Dim val As Integer
+        If Not Integer.TryParse(Me.txtBoxPortNo.Text, val) OrElse val < 0 OrElse val > 65535 Then Exit Sub
         Dim ioIdent2 As String = ""
         FZ_FormBase.FZ_FormBase.GetSystemData("IoModule", "ioIdent2", ioIdent2)
         FZ_FormBase.FZ_FormBase.SetSystemData(ioIdent2, "portNo", Me.txtBoxPortNo.Text)
