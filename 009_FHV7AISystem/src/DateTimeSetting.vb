@@ -18,8 +18,10 @@ Public Class DateTimeSetting
 
         lblCurrentTime_Value.Text = GetControllerDateTime()
         Dim tmpDateTime = DateTime.Parse(lblCurrentTime_Value.Text)
-        dtpDate.Value = tmpDateTime
-        dtpTime.Value = tmpDateTime
+        If tmpDateTime >= DateTimePicker.MinimumDateTime Then
+            dtpDate.Value = tmpDateTime
+            dtpTime.Value = tmpDateTime
+        End If
 
 
         '新しいテーマを適応
