@@ -166,6 +166,8 @@ Public Class FtpTransferClient
                 Loop While bytesRead > 0
             End Using
         End Using
+        Using response As FtpWebResponse = CType(request.GetResponse(), FtpWebResponse)
+        End Using
     End Sub
 
     ' FTPサーバ上にディレクトリを作成する
