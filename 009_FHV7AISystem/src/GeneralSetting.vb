@@ -122,6 +122,9 @@ Public Class GeneralSetting
         Dim selectedLanguage As String = ""
 
         '言語
+        If cmbBox.SelectedIndex < 0 Then
+            Return
+        End If
         selectedLanguage = abbrevLanguage(cmbBox.SelectedIndex)
         FZ_FormBase.FZ_FormBase.SetSystemData("Configuration", "language", selectedLanguage)
 
@@ -196,6 +199,7 @@ Public Class GeneralSetting
                 FZ_FormBase.FZ_FormBase.SetSystemData("Configuration", "initialSceneGroupNo", jobList.SelectedJobNo.ToString)
             End If
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub btnSetLanguage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetLanguage.Click
@@ -240,6 +244,7 @@ Public Class GeneralSetting
 
 
         End If
+        dlg.Dispose()
 
     End Sub
 
@@ -345,7 +350,7 @@ Public Class GeneralSetting
         End If
         For Each fileEntry In retStr
             Dim files() As String = fileEntry.Split("\")
-            folderSize = folderSize + Convert.ToInt32(files(1))
+            folderSize = folderSize + Convert.ToInt64(files(1))
         Next
 
         '下層フォルダのサイズ
@@ -448,6 +453,9 @@ Public Class GeneralSetting
 
 
         End If
+        NInputPanel.Controls.Remove(LabelToggle)
+        NInputPanel.Controls.Remove(Toggle)
+        dlg.Dispose()
 
     End Sub
 
