@@ -209,7 +209,7 @@ Public Class CustomRadioButton
             renderer.DrawBackground(pevent.Graphics, glyphRectangle)
         Else
             'ボタンの外観がクラシックスタイルの場合
-            Dim state As System.Windows.Forms.ButtonState = If(Me.Checked, System.Windows.Forms.ButtonState.Checked, System.Windows.Forms.ButtonState.Normal)
+            Dim state As System.Windows.Forms.ButtonState = If(Me.Checked, System.Windows.Forms.ButtonState.Checked, System.Windows.Forms.ButtonState.Normal) Or System.Windows.Forms.ButtonState.Inactive
             System.Windows.Forms.ControlPaint.DrawRadioButton(pevent.Graphics, glyphRectangle, state)
         End If
 
