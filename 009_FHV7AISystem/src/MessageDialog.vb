@@ -40,6 +40,10 @@ Public Class MessageDialog
         ' I18Nデータのクローズ
         CloseTextData(hText)
 
-        Return diag.ShowDialog(topLevelControl)
+        Try
+            Return diag.ShowDialog(topLevelControl)
+        Finally
+            diag.Dispose()
+        End Try
     End Function
 End Class
