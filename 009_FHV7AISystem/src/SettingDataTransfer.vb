@@ -292,7 +292,7 @@ Public Class SettingDataTransfer
 
         ' The path is split here and joined again inside ExecuteSettingManager for mode "0". The
         ' final tool argument is therefore projectPath itself.
-        If Not ExecuteSettingManager("0", Path.GetDirectoryName(projectPath), Path.GetFileName(projectPath)) Then
+        If Not ExecuteSettingManager("0", If(Path.GetDirectoryName(projectPath), projectPath), Path.GetFileName(projectPath)) Then
             '読込処理を行わず終了※設定変更防止機能に保存データの読込を通知するため
             e.Result = -5
             Return
@@ -357,7 +357,7 @@ Public Class SettingDataTransfer
     ''' <param name="projectName">データの格納先ディレクトリ</param>
     ''' <returns>True：成功 False：失敗</returns>
     Private Function ExecuteSettingManager(ByVal mode As String, directory As String, projectName As String) As Boolean
-        Dim process As New System.Diagnostics.Process
+        Using process As New System.Diagnostics.Process
         process.StartInfo.FileName = "FZ-SettingManager.exe"
         If mode = "1" Then
             ' Save passes three quoted arguments: mode, source folder and project name. Load
@@ -377,6 +377,7 @@ Public Class SettingDataTransfer
         Else
             Return True
         End If
+        End Using
 
     End Function
 
