@@ -81,11 +81,15 @@ Public Class ToggleSwitch
         path.AddArc(rect.Right - Height, rect.Y, Height, Height, 270, 180)
         path.CloseFigure()
 
-        g.FillPath(New SolidBrush(bgColor), path)
+        Using bgBrush As New SolidBrush(bgColor)
+            g.FillPath(bgBrush, path)
+        End Using
+        path.Dispose()
 
         ' ノブ描画
-        Dim knobBrush = New SolidBrush(If(Me.Enabled, _knobColor, Color.DarkGray))
-        g.FillEllipse(knobBrush, knobRect)
+        Using knobBrush = New SolidBrush(If(Me.Enabled, _knobColor, Color.DarkGray))
+            g.FillEllipse(knobBrush, knobRect)
+        End Using
     End Sub
 
     Protected Overrides Sub OnClick(e As EventArgs)
