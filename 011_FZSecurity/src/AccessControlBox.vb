@@ -69,7 +69,9 @@ Public Class AccessControlBox
             chkAccessControls(i).Enabled = Not (i = 0)
             AddHandler chkAccessControls(i).CheckStateChanged, AddressOf chkAccessControl_CheckStateChanged
         Next
+        RemoveHandler chkTarget.CheckStateChanged, AddressOf chkAccessControl_CheckStateChanged
         chkTarget.Checked = Not CInt(ht.Item(sAccessControlId)) = 0
+        AddHandler chkTarget.CheckStateChanged, AddressOf chkAccessControl_CheckStateChanged
         ' This runs with bUserChange False, so it only sets box visibility and saves nothing.
         chkAccessControl_CheckedChanged(chkTarget)
     End Sub
@@ -145,8 +147,10 @@ Public Class AccessControlBox
             End If
             BackColor = Parent.BackColor
             '下線を引く
-            e.Graphics.DrawLine(New Pen(Color.DarkGray, 0.75), _
-                    0, Height - 1, Width, Height - 1)
+            Using linePen As New Pen(Color.DarkGray, 0.75)
+                e.Graphics.DrawLine(linePen, _
+                        0, Height - 1, Width, Height - 1)
+            End Using
         Catch ex As System.OutOfMemoryException
             SharedClass.ExceptionOutOfMemory(ex)
         End Try
