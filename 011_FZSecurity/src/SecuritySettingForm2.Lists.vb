@@ -233,7 +233,7 @@ Partial Public Class SecuritySettingForm2
             listAccessControls(index).Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
 
 
-            listAccessControls(index).Bounds = New Rectangle(0, 24 * loop1, Me.pnlLayoutList.Width, listAccessControls(index).Height)
+            listAccessControls(index).Bounds = New Rectangle(0, 24 * loop1, Me.pnlAccessControlList.Width, listAccessControls(index).Height)
 
             listAccessControls(index).Text = GetText(controlName)
             Me.pnlAccessControlList.Controls.Add(listAccessControls(index))
