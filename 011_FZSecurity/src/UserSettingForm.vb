@@ -162,6 +162,7 @@ Public Class UserSettingForm
         If Config.loginUserName = userName Then
             Config.loginPassword = password
         End If
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
