@@ -274,7 +274,7 @@ Partial Public Class NormalForm
     Private Sub InitControl()
         Dim i As Integer
         Dim CameraModelInfoArray() As CameraModelSelectBox
-        ' Any exception ends initialization without a message. Every step after the failing one is
+        ' Any exception ends initialization with a message. Every step after the failing one is
         ' skipped, including the labels and combo setup.
         Try
             '相機的Control初始化
@@ -659,7 +659,7 @@ Partial Public Class NormalForm
             If (LensInfoTmp <> "") Then
                 Dim buf() As String = LensInfoTmp.Split(",")
                 ' Field 0 is the lens type and field 2 is the serial. With fewer than three
-                ' fields, the buf(2) read throws and the Try of InitControl swallows it, so
+                ' fields, the buf(2) read throws and InitControl reports it, so
                 ' FocusType is set but the serial is not.
                 If (buf(0) = "") Then
                     FocusTitel.Visible = True
@@ -677,7 +677,7 @@ Partial Public Class NormalForm
 
             End If
         Catch ex As Exception
-
+            FZ_CustomControl.MessageDialog.Show(ex.Message, GetText("MsgboxTitle"), MessageBoxButtons.OK)
         End Try
 
     End Sub
