@@ -358,12 +358,12 @@ Partial Public Class NormalForm
             Dim da2() As String
             da = whiteBalance.Split("/".ToCharArray())
             ' The fourth field of the first "/" group (red) is compared as text with "0.000". Any
-            ' other text, including "0", counts as having white balance. The group needs at least
-            ' four fields, because nothing here catches the index error.
+            ' other text, including "0", counts as having white balance. A group without the
+            ' optional fourth field also counts as having white balance.
             da2 = da(0).Split(",".ToCharArray())
             'ゲイン
             'ホワイトバランスの有無
-            If Not da2(3) = "0.000" Then
+            If UBound(da2) < 3 OrElse Not da2(3) = "0.000" Then
                 haveWhiteBalance = True
             End If
         End If
@@ -577,7 +577,7 @@ Partial Public Class NormalForm
             da2 = da(0).Split(",".ToCharArray())
             'ゲイン
             'ホワイトバランスの有無
-            If Not da2(3) = "0.000" Then
+            If UBound(da2) < 3 OrElse Not da2(3) = "0.000" Then
                 haveWhiteBalance = True
             End If
         End If
