@@ -256,6 +256,8 @@ Partial Public Class NormalForm
                 Me.lblAutoSetting.Text = GetText("AutoSetBright")
             ElseIf newState = -2 Then
                 Me.lblAutoSetting.Text = GetText("AutoSetDark")
+            ElseIf newState = -3 Then
+                Me.lblAutoSetting.Text = GetText("AutoSetError")
             End If
             iStatus = newState
         End If
