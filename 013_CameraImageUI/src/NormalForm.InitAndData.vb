@@ -524,7 +524,9 @@ Partial Public Class NormalForm
     Public Overrides Function UpdateTargetData() As Integer
         _updateFlag = 1
         ' UnitDataを読み込みform上に編集. 
-        Me.cmbCameraNo.SelectedIndex = CInt(Me.UnitDataN("cameraNo"))
+        Dim storedCameraNo As Integer = CInt(Me.UnitDataN("cameraNo"))
+        If storedCameraNo = -1 Then storedCameraNo = Me.cmbCameraNo.Items.Count - 1
+        Me.cmbCameraNo.SelectedIndex = storedCameraNo
 
         Select Case Me.iMachineKind
             Case MachineKind.Digital
