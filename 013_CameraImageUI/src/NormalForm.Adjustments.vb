@@ -549,10 +549,10 @@ Partial Public Class NormalForm
         Dim index As Integer, i As Integer
         Dim value As Double
         Try
-            If lstPointSet.Items.Count = 0 Or bInit = False Then
+            If lstPointSet.Items.Count = 0 Or bInit = False Or lstPointSet.FocusedItem Is Nothing Then
                 Exit Sub
             Else
-                ' FocusedItem can be Nothing. The resulting exception is swallowed, and only the
+                ' With no focused row nothing is deleted. A failure below is reported, and only the
                 ' button states after the Try are refreshed.
                 index = lstPointSet.FocusedItem.Index
                 If rdoSampling.Checked Then
@@ -578,6 +578,7 @@ Partial Public Class NormalForm
                 End If
             End If
         Catch ex As Exception
+            FZ_CustomControl.MessageDialog.Show(ex.Message, GetText("MsgboxTitle"), MessageBoxButtons.OK)
         End Try
         If rdoSampling.Checked Then
             CheckSamplingFase()
