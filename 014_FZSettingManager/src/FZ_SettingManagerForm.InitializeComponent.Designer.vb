@@ -1222,7 +1222,7 @@ Partial Class FZ_SettingManagerForm
         Me.FileDialog3.IsMem = True
         Me.FileDialog3.IsUSBMemory = True
         Me.FileDialog3.Location = New System.Drawing.Point(130, 39)
-        Me.FileDialog3.ModeOpen = False
+        Me.FileDialog3.ModeOpen = True
         Me.FileDialog3.Name = "FileDialog3"
         Me.FileDialog3.PreviewEnabled = False
         Me.FileDialog3.RefreshWindow = Nothing
