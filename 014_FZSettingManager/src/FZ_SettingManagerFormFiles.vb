@@ -316,8 +316,8 @@ Partial Public Class FZ_SettingManagerForm
         Dim commonSetteingFileName As String = Path.GetFileName(commonSetteingPath)
         Dim CommonSetteingSavePath As String = Path.Combine(savePath, commonSetteingFileName)
 
-        If IsExistFile(CommonSetteingSavePath) = 1 Then
-            If CopyFile(CommonSetteingSavePath, commonSetteingPath) <> 0 Then Return -1
+        If IsExistFile(commonSetteingPath) = 1 Then
+            If CopyFile(commonSetteingPath, CommonSetteingSavePath) <> 0 Then Return -1
         End If
 
         Dim settingIni As IniFile = New IniFile(commonSetteingPath, System.Text.Encoding.Unicode, m_isRemote)
@@ -551,7 +551,7 @@ Partial Public Class FZ_SettingManagerForm
                                     ' The second item is looked up as text and the third is shown
                                     ' with its angle brackets removed. For example, "<abc>" is
                                     ' shown as "abc".
-                                    If words(2).StartsWith("<") Then
+                                    If words.Length > 2 AndAlso words(2).StartsWith("<") Then
                                         errForm.nameIdent &= GetText(words(1)) _
                                             & " "
                                         errForm.nameIdent &= words(2).TrimStart(CChar("<")).TrimEnd(CChar(">"))
