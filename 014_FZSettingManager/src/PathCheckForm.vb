@@ -65,7 +65,7 @@ Public Class PathCheckForm
             Dim path As String = ""
             file = Me.editPath
 
-            Dim data As New ScgDataSave
+            Using data As New ScgDataSave
             data.curLineNo = CInt(Me.curLineNo)
             data.ShowDialog()
 
@@ -77,6 +77,7 @@ Public Class PathCheckForm
                 data.Dispose()
                 Me.Close()
             End If
+            End Using
 
         Catch ex As Exception
         End Try
