@@ -64,27 +64,31 @@ Public Class Serializer
             tempoFileName = System.IO.Path.GetTempFileName()
             ret = FZ_FormBase.FZ_FormBase.GetFile(fileName, tempoFileName)
         End If
-        ' A local file always takes this branch. A failed remote fetch starts an empty document
-        ' with the given root instead.
-        If ret = 0 Then
-            _xml.Load(tempoFileName)
-            ' Item returns Nothing when the file's top element has another name, which sets
-            ' errFlag below.
-            _rootElement = _xml.Item(root)
-        Else
-            _xml.AppendChild(_xml.CreateXmlDeclaration("1.0", "UTF-8", "no"))
-            _rootElement = _xml.CreateElement(root)
-            _xml.AppendChild(_rootElement)
-        End If
-        If _rootElement Is Nothing Then
-            ' Only ever set here and never cleared, so one bad Load stays flagged for the life of
-            ' the object.
-            errFlag = True
-        End If
-        ' The temp file is removed whether the fetch succeeded or not.
-        If m_isRemote AndAlso System.IO.File.Exists(tempoFileName) Then
-            System.IO.File.Delete(tempoFileName)
-        End If
+        Try
+            ' A local file always takes this branch. A failed remote fetch starts an empty document
+            ' with the given root instead.
+            If ret = 0 Then
+                _xml.Load(tempoFileName)
+                ' Item returns Nothing when the file's top element has another name, which sets
+                ' errFlag below.
+                _rootElement = _xml.Item(root)
+            Else
+                _xml.RemoveAll()
+                _xml.AppendChild(_xml.CreateXmlDeclaration("1.0", "UTF-8", "no"))
+                _rootElement = _xml.CreateElement(root)
+                _xml.AppendChild(_rootElement)
+            End If
+            If _rootElement Is Nothing Then
+                ' Only ever set here and never cleared, so one bad Load stays flagged for the life of
+                ' the object.
+                errFlag = True
+            End If
+        Finally
+            ' The temp file is removed whether the fetch succeeded or not.
+            If m_isRemote AndAlso System.IO.File.Exists(tempoFileName) Then
+                System.IO.File.Delete(tempoFileName)
+            End If
+        End Try
     End Sub
 
     ''' <summary>XMLファイルを書き出す</summary>
@@ -143,13 +147,14 @@ Public Class Serializer
     ''' <param name="dest">コピー先のパス(デリミタ区切り)</param>
     ''' <remarks>アトリビュートとコピー元以下を再帰的に子要素もコピー</remarks>
     Public Sub CopyElements(ByVal source As String, ByVal dest As String)
-        'まず、コピー先を削除する
-        DeleteElement(dest)
-
         'コピー元の要素を取得
         Dim sourceElement As XmlElement = GetElementByName(source, True)
-        ' If source and dest are the same path, the element has just been deleted and both come
-        ' back empty. A missing source is created empty, leaving dest empty too.
+
+        'コピー先を削除する
+        DeleteElement(dest)
+
+        ' If source and dest are the same path, the element is deleted and recreated, and its
+        ' content is copied back from the removed source. A missing source is created empty, leaving dest empty too.
         Dim destElement As XmlElement = GetElementByName(dest, True)
 
         'アトリビュートをコピー
@@ -161,7 +166,7 @@ Public Class Serializer
 
         ' 子エレメントの複製
         ' ディープコピーをして丸ごとコピーする(bool deep=true)
-        Dim child As XmlElement
+        Dim child As XmlNode
         For Each child In sourceElement.ChildNodes
             ' The clone belongs to the same document, so it can be appended without ImportNode.
             destElement.AppendChild(child.CloneNode(True))
