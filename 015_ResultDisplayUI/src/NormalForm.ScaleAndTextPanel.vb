@@ -793,7 +793,6 @@ Partial Public Class NormalForm
         If tssText.Visible = True Then
             tssText.BringToFront()
         End If
-        _isEditDetail = 1
     End Sub
 
 End Class
