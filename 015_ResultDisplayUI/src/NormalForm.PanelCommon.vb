@@ -427,11 +427,13 @@ Partial Public Class NormalForm
             ' The text data is closed right after StringInfo is read, before the entries are
             ' parsed.
             FZ_FormBase.FZ_FormBase.CloseTextData(textMain)
+            Dim iRow As Integer = 0
             For iLoop As Integer = 0 To arrString.Length - 1
                 If arrString(iLoop).Split(" ").Length >= 2 Then
-                    stringInfo(iLoop + 1, 0) = arrString(iLoop).Substring(0, arrString(iLoop).LastIndexOf(" "))    '表示用
-                    stringInfo(iLoop + 1, 1) = arrString(iLoop).Substring(arrString(iLoop).LastIndexOf(" ") + 1)    'ident
-                    cmbUnitString.Items.Add(stringInfo(iLoop + 1, 0))
+                    iRow += 1
+                    stringInfo(iRow, 0) = arrString(iLoop).Substring(0, arrString(iLoop).LastIndexOf(" "))    '表示用
+                    stringInfo(iRow, 1) = arrString(iLoop).Substring(arrString(iLoop).LastIndexOf(" ") + 1)    'ident
+                    cmbUnitString.Items.Add(stringInfo(iRow, 0))
                 End If
             Next iLoop
 
