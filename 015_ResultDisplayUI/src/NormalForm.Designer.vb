@@ -1799,7 +1799,7 @@ Partial Public Class NormalForm
         '
         'lblF3
         '
-        Me.lblF3.DataIdent = "calcstr2Box_00"
+        Me.lblF3.DataIdent = ""
         Me.lblF3.DataType = FZ_CustomControl.DATATYPE._NODATA
         Me.lblF3.Font = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Regular)
         Me.lblF3.Location = New System.Drawing.Point(12, 110)
@@ -1818,7 +1818,7 @@ Partial Public Class NormalForm
         'clbF3
         '
         Me.clbF3.CalculateStr = ""
-        Me.clbF3.DataIdent = ""
+        Me.clbF3.DataIdent = "calcstr2Box_00"
         Me.clbF3.DataType = FZ_CustomControl.DATATYPE.INTEGER
         Me.clbF3.Font = New System.Drawing.Font("ＭＳ ゴシック", 10.0!, System.Drawing.FontStyle.Regular)
         Me.clbF3.Location = New System.Drawing.Point(190, 108)
