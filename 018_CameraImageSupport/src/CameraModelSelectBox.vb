@@ -6,6 +6,7 @@ Public Class CameraModelSelectBox
     Private m_frmParentForm As ProcItemForm.ProcItemForm = Nothing 'ProcItemFormオブジェクト
     Private m_clsNowCameraModel As CameraModel = Nothing 'カメラモデルオブジェクト
     Private m_clsPreviousCameraModel As CameraModel = Nothing
+    Private m_blnInitializing As Boolean = False
 
     #Region "プロパティ"
     ''' <summary>
@@ -22,7 +23,7 @@ Public Class CameraModelSelectBox
     ''' </summary>
     Public ReadOnly Property SelectedCameraModel() As CameraModel
         Get
-            If cmbCameraModel.Visible Then
+            If cmbCameraModel.DataSource IsNot Nothing Then
                 Return CType(cmbCameraModel.SelectedItem, CameraModel)
             Else
                 Return m_clsNowCameraModel
@@ -36,6 +37,9 @@ Public Class CameraModelSelectBox
     ''' カメラモデル選択リストの値が変わった
     ''' </summary>
     Private Sub cmbCameraModel_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCameraModel.SelectedIndexChanged
+        If m_blnInitializing Then
+            Exit Sub
+        End If
         Dim currentModel As CameraModel = SelectedCameraModel()
         Dim beginUpdateQM As Boolean = False
 
@@ -126,13 +130,16 @@ Public Class CameraModelSelectBox
         lblCameraModelTitle.Text = m_frmParentForm.GetText("Camera") & If(cameraNo < 0, "", cameraNo) & "："
 
         ''カメラモデル選択リストの初期化
+        m_blnInitializing = True
         With cmbCameraModel
+            ' Bound to its key only after the list is set, so the binding does not write the
+            ' combo's index over the stored model.
+            .DataIdent = ""
             ' DataSource must be cleared first, because Items cannot be changed while a DataSource
             ' is bound.
             .DataSource = Nothing
             .Items.Clear()
             .DropDownStyle = ComboBoxStyle.DropDownList
-            .DataIdent = String.Format("cameraModel{0}", If(cameraNo < 0, "", cameraNo))
 
             If listCameraModels.Count = 0 Then
                 blnGetFlag = True
@@ -146,11 +153,14 @@ Public Class CameraModelSelectBox
                 .SelectedValue = strCameraModel
             End If
 
+            .DataIdent = String.Format("cameraModel{0}", If(cameraNo < 0, "", cameraNo))
+
             ' Exactly one of combo and label is visible. SelectedCameraModel uses the combo's
-            ' visibility to choose its source.
+            ' DataSource to choose its source.
             .Visible = Not blnGetFlag
             lblCameraModel.Visible = blnGetFlag
         End With
+        m_blnInitializing = False
 
     End Sub
 
