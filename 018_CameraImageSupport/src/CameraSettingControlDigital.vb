@@ -413,6 +413,7 @@ Public Class CameraSettingControlDigital
 
     Public Sub ShowShutterSpeed()
         If hideShutterSpeedFlag = 1 Then
+            grpCameraSetting.Visible = True
             lblShutterSpeedTitle.Visible = True
             rdoNormal.Visible = True
             cmbShutterSpeedNormal.Visible = True
@@ -442,7 +443,7 @@ Public Class CameraSettingControlDigital
             ' 5 the minimum width. Non-numeric entries throw on conversion.
             Dim vUpp() As String = v(3).Split(",".ToCharArray)
             Dim vLow() As String = v(4).Split(",".ToCharArray)
-            If (vUpp(3) <> "0") And (vLow(3) <> "") Then
+            If (vUpp(3) <> "0") And (vUpp(3) <> "") Then
                 startYMin = vUpp(1)
                 startYMax = vUpp(2)
                 endYMin = vLow(1)
