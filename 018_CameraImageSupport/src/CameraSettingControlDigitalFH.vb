@@ -864,6 +864,8 @@ Public Class CameraSettingControlDigitalFH
 
             Me.tmpGrpCameraSetHeight = grpCameraSetting.Height
             Me.tmpLblCameraGainTop = lblCameraGainTitle.Top
+            tmpLblResetModeTitleTop = lblResetModeTitle.Top
+            tmpRdoResetModeTop = rdoResetModeRollingShutter.Top
             Me.tmpGrpFrameFieldTop = grpBinning.Top
             Me.tmpGrpPartialTop = grpPartial.Top
             Me.tmpGrpStrobeSetTop = grpStrobeSetting.Top
@@ -884,6 +886,16 @@ Public Class CameraSettingControlDigitalFH
         If hideShutterSpeedFlag = 1 Then
             Me.lblShutterSpeedTitle.Visible = True
             Me.numShutterSpeedDirect.Visible = True
+            Me.lblDirectUnit2.Visible = True
+            Me.lblMultiSlopeTitle.Visible = True
+            Me.chbMultiSlopeEnable.Visible = True
+            Me.sldMultiSlope.Visible = True
+            Me.grpCameraSetting.Visible = True
+
+            Dim moveHeight As Integer = tmpLblCameraGainTop - lblCameraGainTitle.Top
+            lblMirrorImageTitle.Top = lblMirrorImageTitle.Top + moveHeight
+            chbMirrorImageUD.Top = chbMirrorImageUD.Top + moveHeight
+            chbMirrorImageLR.Top = chbMirrorImageLR.Top + moveHeight
 
             Me.grpCameraSetting.Height = tmpGrpCameraSetHeight
             Me.lblCameraGainTitle.Top = tmpLblCameraGainTop
