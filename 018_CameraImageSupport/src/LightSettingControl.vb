@@ -69,6 +69,7 @@ Public Class LightSettingControl
                 selectedImageIndex = 0
             End If
             selectImageIndexTable(iCameraNo) = selectedImageIndex
+            picImage.Image = imglst.Images(selectedImageIndex)
         End If
 
     End Sub
@@ -290,6 +291,7 @@ Public Class LightSettingControl
         iCameraNo = cameraNo
         ' Pattern cycling restarts for each camera.
         iSelectPattern = -1
+        loading = True
 
         Dim ComposeNo As Integer
         ComposeNo = FZ_FormBase.FZ_FormBase.GetCameraInfo(iCameraNo, FZ_FormBase.FZ_FormBase.CameraInfoKind.Compose, -1)
@@ -498,9 +500,11 @@ Public Class LightSettingControl
     End Function
 
     Private Sub UpdateList(ByVal listString As String, ByVal maxPartsNum As Integer)
+        Dim noGain As Boolean = (listString = "")
         With lstLightSetting
             Try
 				.Items.Clear()
+				If noGain Then listString = New String("0"c, maxPartsNum * 2)
 
                 For i As Integer = 0 To (maxPartsNum - 1)
                     ' Reads two hex characters per part, the layout SaveLightGain writes, and
@@ -526,6 +530,7 @@ Public Class LightSettingControl
 
             ' _activateFlag stays 0 until the first DataLoad finishes. On later loads the part
             ' selected before (_partNo) keeps focus instead of part 0.
+            If _partNo >= .Items.Count Then _partNo = 0
             If _activateFlag = 0 Then
 				.Items(0).Focused = True
 				.Items(0).Selected = True
@@ -544,8 +549,9 @@ Public Class LightSettingControl
 
         If iLightKind = 51 Then Call Storobe_4x2Setting()
 
-        ' Writing back makes the stored string hold the clamped values.
-        Call SaveLightGain()
+        ' Writing back makes the stored string hold the clamped values. A light without gain
+        ' editing keeps its stored gains.
+        If Not noGain Then Call SaveLightGain()
 
     End Sub
 
