@@ -509,10 +509,13 @@ Public Class LightSettingControlFH
     Private Sub chbLEDLightSet_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbLEDLightSet.CheckStateChanged
         Dim selectItem As Integer = 0
         Me.lstLightSetting.Focus()
-        If Me.lstLightSetting.Focused Then
+        If Me.lstLightSetting.Focused AndAlso Me.lstLightSetting.Items.Count > 0 Then
             selectItem = Me.lstLightSetting.FocusedItem.Index
         End If
-        Dim selectCh As Integer = Me.lstLightSetting.Items(selectItem).SubItems(0).Text
+        Dim selectCh As Integer = 0
+        If Me.lstLightSetting.Items.Count > 0 Then
+            selectCh = Me.lstLightSetting.Items(selectItem).SubItems(0).Text
+        End If
         Dim partsNo As Integer = selectCh * partOfCh
         Dim itemColor As Color
 
@@ -525,6 +528,7 @@ Public Class LightSettingControlFH
         chbLEDLightSet.Checked = LoadEnabledChannel(selectCh)
         AddHandler chbLEDLightSet.CheckStateChanged, AddressOf chbLEDLightSet_CheckStateChanged
 
+        If Me.lstLightSetting.Items.Count = 0 Then Exit Sub
         ' リスト表示を更新する(LVに表示順があるため)
         For ch As Integer = 0 To chNum - 1
             ' Every part of a disabled channel is shown grey.
