@@ -101,7 +101,10 @@ Friend Class DiagramParts
             If IO.File.Exists(path) = False Then
                 Return Nothing
             Else
-                s_imageList.Images.Add(itemIdent, New Bitmap(path))
+                Using bmp As New Bitmap(path)
+                    s_imageList.Images.Add(itemIdent, bmp)
+                    Return s_imageList.Images(itemIdent)
+                End Using
             End If
         End If
         Return s_imageList.Images(itemIdent)
@@ -121,7 +124,10 @@ Friend Class DiagramParts
             If IO.File.Exists(path) = False Then
                 Return Nothing
             Else
-                s_imageListNG.Images.Add(itemIdent, New Bitmap(path))
+                Using bmp As New Bitmap(path)
+                    s_imageListNG.Images.Add(itemIdent, bmp)
+                    Return s_imageListNG.Images(itemIdent)
+                End Using
             End If
         End If
         Return s_imageListNG.Images(itemIdent)
