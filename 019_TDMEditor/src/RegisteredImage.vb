@@ -156,10 +156,9 @@ Public Class RegisteredImage
     ''' <param name="index">インデックス</param>
     Public Shared Sub SetRegisteredSubDir(ByVal sceneNo As Integer, ByVal subDir As String, Optional ByVal index As Integer = -1)
 
-        ' A negative index means the current one. It is looked up with scene -1, not with the
-        ' sceneNo passed in.
+        ' A negative index means the current one. It is looked up with the sceneNo passed in.
         If index < 0 Then
-            index = GetRegisteredImageRootIndex(-1)
+            index = GetRegisteredImageRootIndex(sceneNo)
         End If
         SetRegisteredImagePath(sceneNo, index, subDir)
     End Sub
