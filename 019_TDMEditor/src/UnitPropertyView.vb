@@ -125,6 +125,8 @@ Public Class UnitPropertyView
             dgvOutput.Rows.Clear()
             lblInputNoData.Visible = True
             lblOutputNoData.Visible = True
+            dgvInput.ResumeLayout()
+            dgvOutput.ResumeLayout()
             Exit Sub
         End If
 
@@ -844,7 +846,7 @@ Public Class UnitPropertyView
             End If
             If e.ColumnIndex = colOutputExpandSub.Index Then
                 e.CellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-            ElseIf e.ColumnIndex = colInputName.Index Then
+            ElseIf e.ColumnIndex = colOutputName.Index Then
                 e.CellStyle.Font = m_groupHeaderFont
             End If
         Else
