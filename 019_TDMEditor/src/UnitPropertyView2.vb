@@ -14,6 +14,8 @@ Public Class UnitPropertyView2
 
     Private m_resizing As Boolean = False
 
+    Private m_switchTabItems As New System.Collections.Generic.List(Of ToolStripItem)
+
     ''' <summary>
     ''' 
     ''' </summary>
@@ -183,9 +185,13 @@ Public Class UnitPropertyView2
         'ページの生成.
         Dim i As Integer
 
-        ' Only the tab pages are cleared here. The menu items below are added to whatever
-        ' cmenuSwitchTab already holds.
+        ' The tab pages and the menu items added here on an earlier init are cleared here.
         tabMain.TabPages.Clear()
+        For Each added As ToolStripItem In m_switchTabItems
+            cmenuSwitchTab.Items.Remove(added)
+            added.Dispose()
+        Next
+        m_switchTabItems.Clear()
         For i = 0 To Presenter.PageCount - 1
 
             Dim page As TabPage
@@ -220,12 +226,15 @@ Public Class UnitPropertyView2
             AddHandler item.Click, AddressOf MenuItem_Click
 
             cmenuSwitchTab.Items.Add(item)
+            m_switchTabItems.Add(item)
 
         Next
 
         If Presenter.IsTemplate Then
 
-            cmenuSwitchTab.Items.Add(New ToolStripSeparator)
+            Dim separator As New ToolStripSeparator
+            cmenuSwitchTab.Items.Add(separator)
+            m_switchTabItems.Add(separator)
 
             Dim item As ToolStripMenuItem = New ToolStripMenuItem
 
@@ -233,6 +242,7 @@ Public Class UnitPropertyView2
             AddHandler item.Click, AddressOf MenuEditableSetting_Click
 
             cmenuSwitchTab.Items.Add(item)
+            m_switchTabItems.Add(item)
 
         End If
 
