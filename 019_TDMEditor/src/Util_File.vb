@@ -152,10 +152,10 @@ Friend Class FileInfoNameComparer : Implements System.Collections.IComparer, Sys
         If y Is Nothing Then
             Return 1
         End If
-        If TypeOf (x) Is ImageFile = False Then
+        If TypeOf (x) Is FileInfo = False Then
             Throw New ArgumentException("FileMeasure型でなければなりません。", "x")
         End If
-        If TypeOf (y) Is ImageFile = False Then
+        If TypeOf (y) Is FileInfo = False Then
             Throw New ArgumentException("FileMeasure型でなければなりません。", "y")
         End If
 
