@@ -293,7 +293,7 @@ Public Class ActiveLearnProc
         ByVal dwDesiredAccess As UInteger, ByVal dwFileOffsetHigh As UInteger, _
         ByVal dwFileOffsetLow As UInteger, _
         ByVal dwNumberOfBytesToMap As UInteger) As UInteger
-    Public Declare Auto Function UnmapViewOfFile Lib "kernel32.dll" Alias "UnmapViewOfFile" (ByRef lpBaseAddress As UInteger) As UInteger
+    Public Declare Auto Function UnmapViewOfFile Lib "kernel32.dll" Alias "UnmapViewOfFile" (ByVal lpBaseAddress As UInteger) As UInteger
     Public Declare Auto Function CloseHandle Lib "kernel32.dll" Alias "CloseHandle" (ByVal hObject As UInteger) As UInteger
 
 
