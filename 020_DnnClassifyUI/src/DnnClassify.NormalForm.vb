@@ -21,9 +21,9 @@ Partial Public Class NormalForm
             End If
         Else
             If (UnitDataN("reduction") = 8) Then
-                cmbReduction.SelectedIndex = 2
-            Else
                 cmbReduction.SelectedIndex = 3
+            Else
+                cmbReduction.SelectedIndex = 4
             End If
         End If
     End Sub
@@ -223,12 +223,17 @@ Partial Public Class NormalForm
     End Function
 
     Public Function GetCpuName() As String
-        Dim ms As ManagementObjectSearcher = New ManagementObjectSearcher("SELECT Name FROM Win32_Processor")
+        Using ms As ManagementObjectSearcher = New ManagementObjectSearcher("SELECT Name FROM Win32_Processor")
 
-        ' Returns the first processor's name, or "Unknown" when the query returns nothing.
-        For Each item As ManagementObject In ms.Get()
-            Return item("Name").ToString()
-        Next
+            ' Returns the first processor's name, or "Unknown" when the query returns nothing.
+            Using results As ManagementObjectCollection = ms.Get()
+                For Each item As ManagementObject In results
+                    Using item
+                        Return item("Name").ToString()
+                    End Using
+                Next
+            End Using
+        End Using
 
         Return "Unknown"
     End Function
@@ -261,7 +266,9 @@ Partial Public Class NormalForm
         Dim remeasureMode As Integer
 
 
-        timer(0) = timer(1) = timer(2) = 0
+        timer(0) = 0
+        timer(1) = 0
+        timer(2) = 0
 
         ' The checks run cheapest first, and each failure shows its message and stops before
         ' training starts.
@@ -331,6 +338,7 @@ Partial Public Class NormalForm
 
         learnform = New LearnProcForm(Me)
         button = learnform.ShowDialog()
+        learnform.Dispose()
         ' Training counts as done only when the dialog returns OK; the list is then rebuilt and
         ' image 0 is remeasured.
         If button = Windows.Forms.DialogResult.OK Then
