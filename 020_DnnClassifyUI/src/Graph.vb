@@ -74,6 +74,7 @@ Public Module Graph
             End If
             Dim sf As New StringFormat(StringFormatFlags.DirectionVertical)
             g.DrawString(form.GetText("graphFaslsePositiveRatio"), fnt, Brushes.Black, pictMargin - 20, vertMargin + 20, sf)
+            sf.Dispose()
             g.DrawString(form.GetText("graphIterationCount"), fnt, Brushes.Black, pictMargin + 150, vertMargin + graphHgt + 3)
 
         ElseIf dispHistoryType = 1 Then
@@ -109,6 +110,7 @@ Public Module Graph
             End If
             Dim sf As New StringFormat(StringFormatFlags.DirectionVertical)
             g.DrawString(form.GetText("graphDefectClassificationAccuracy"), fnt, Brushes.Black, pictMargin - 20, vertMargin + 20, sf)
+            sf.Dispose()
             g.DrawString(form.GetText("graphIterationCount"), fnt, Brushes.Black, pictMargin + 150, vertMargin + graphHgt + 3)
         Else
             Dim segSuccessRatioHistoryCnt As Integer
@@ -143,6 +145,7 @@ Public Module Graph
             End If
             Dim sf As New StringFormat(StringFormatFlags.DirectionVertical)
             g.DrawString(form.GetText("graphDefectSegmentationSuccess"), fnt, Brushes.Black, pictMargin - 20, vertMargin + 20, sf)
+            sf.Dispose()
             g.DrawString(form.GetText("graphIterationCount"), fnt, Brushes.Black, pictMargin + 150, vertMargin + graphHgt + 3)
         End If
         ' The axis ends are labelled 100 and 0 for every history type, so the 0 to 1 values read
@@ -151,9 +154,14 @@ Public Module Graph
         g.DrawString("0", fnt, Brushes.Black, 0, vertMargin + graphHgt - 10)
         myPenBlack.Dispose()
         myPenMagenta.Dispose()
+        fnt.Dispose()
         g.Dispose()
         ' The bitmap is not disposed because it becomes the box image.
+        Dim oldImage As System.Drawing.Image = pictBox.Image
         pictBox.Image = bmp
+        If oldImage IsNot Nothing Then
+            oldImage.Dispose()
+        End If
     End Sub
     ''' <summary>
     ''' Draws a histogram of NG scores in coral and OK scores in green between scoreMin and
@@ -196,10 +204,10 @@ Public Module Graph
         Dim OKhistgram(histCnt) As Integer
         For i As Integer = 0 To histCnt - 1
             Dim scoreStart As Double = (scoreMax - scoreMin) / histCnt * i + scoreMin
-            ' The 0.0001 pad puts a score equal to scoreMax into the last bin. Inner edges overlap
-            ' by the same amount: with range 0 to 1 and 4 bins, bin 1 is [0.25, 0.5001), so 0.5
-            ' counts in bins 1 and 2. Scores outside the range are not counted.
-            Dim scoreEnd As Double = (scoreMax - scoreMin) / histCnt * (i + 1) + scoreMin + 0.0001
+            ' The 0.0001 pad on the last bin puts a score equal to scoreMax into it. Inner edges
+            ' do not overlap: with range 0 to 1 and 4 bins, bin 1 is [0.25, 0.5), so 0.5 counts
+            ' in bin 2 only. Scores outside the range are not counted.
+            Dim scoreEnd As Double = (scoreMax - scoreMin) / histCnt * (i + 1) + scoreMin + If(i = histCnt - 1, 0.0001, 0.0)
             NGhistgram(i) = 0
             For ngInd As Integer = 0 To NGdataCnt - 1
                 If NGscoreNG(ngInd) >= scoreStart And NGscoreNG(ngInd) < scoreEnd Then
@@ -242,6 +250,7 @@ Public Module Graph
                 Dim penLine As New Pen(Color.LightGreen, 1)
                 penLine.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash
                 g.DrawLine(penLine, okMaxPosX, vertMargin, okMaxPosX, vertMargin + graphHgt)
+                penLine.Dispose()
             End If
             Dim OKpoints(histCnt + 2) As Point
             Dim NGpoints(histCnt + 2) As Point
@@ -285,7 +294,12 @@ Public Module Graph
         g.DrawString(textOK, fnt, Brushes.LightGreen, pictMargin + graphWid / 2 - 100, vertMargin + graphHgt + 3)
         g.DrawString(textNG, fnt, Brushes.LightCoral, pictMargin + graphWid / 2 + 0, vertMargin + graphHgt + 3)
         myPenBlack.Dispose()
+        fnt.Dispose()
         g.Dispose()
+        Dim oldImage As System.Drawing.Image = pictBox.Image
         pictBox.Image = bmp
+        If oldImage IsNot Nothing Then
+            oldImage.Dispose()
+        End If
     End Sub
 End Module
