@@ -10,6 +10,7 @@ Partial Public Class NormalForm
         sw.Start()
 
         ListViewNGImages.BeginUpdate()
+        ListViewNGImages.Items.Clear()
         Dim n = CInt(UnitDataN("NGDataCnt"))
         Dim fileNames = UnitDataS("allImageFileName").Split("|"c)
         Dim modes = UnitDataS("allImageFileMode").Split("|"c)
