@@ -98,6 +98,8 @@ Module RemoteLoader
         If Not IO.Directory.Exists(localDirectoryPath) Then
             IO.Directory.CreateDirectory(localDirectoryPath)
         End If
+        Dim ftpRes As Net.FtpWebResponse = Nothing
+        Dim responseReader As IO.StreamReader = Nothing
         Try
             'FTPサーバーにリクエストを送る
             Dim ftpReq As Net.FtpWebRequest = Net.WebRequest.Create(ftpDirectoryUrl)
@@ -105,9 +107,9 @@ Module RemoteLoader
             ftpReq.KeepAlive = True
             ftpReq.UsePassive = True
             'FTPサーバーからのレスポンスを受け取る
-            Dim ftpRes As Net.FtpWebResponse = ftpReq.GetResponse()
+            ftpRes = ftpReq.GetResponse()
             'ディレクトリの一覧を取得する
-            Dim responseReader As New IO.StreamReader(ftpRes.GetResponseStream())
+            responseReader = New IO.StreamReader(ftpRes.GetResponseStream())
             Dim fileNames As New List(Of String)
             Dim currentFileName As String = responseReader.ReadLine()
             While currentFileName IsNot Nothing
@@ -139,6 +141,8 @@ Module RemoteLoader
             webClient.Dispose()
 
         Catch ex As Exception
+            If responseReader IsNot Nothing Then responseReader.Close()
+            If ftpRes IsNot Nothing Then ftpRes.Close()
             Return False
         End Try
         Return True
