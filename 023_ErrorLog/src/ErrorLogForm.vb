@@ -399,7 +399,7 @@ Public Class ErrorLogForm
                 End If
             Next
         Catch
-            Return 0
+            Throw
         End Try
 
         Return _result
