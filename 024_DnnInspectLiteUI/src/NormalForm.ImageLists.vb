@@ -248,9 +248,9 @@ Partial Public Class NormalForm
                 ListViewNGImages.Items(n).SubItems(4).Text = UnitDataN("imageFileNgScore").ToString("0.000")
                 ' Column 5 shows "x (score)" only when the non-NG score is above scoreThresh.
                 If UnitDataN("imageFileNonNgScore") > UnitDataN("scoreThresh") Then
-                    ListViewNGImages.FocusedItem.SubItems.Item(5).Text = "x (" & UnitDataN("imageFileNonNgScore").ToString("0.000") & ")"
+                    ListViewNGImages.Items(n).SubItems.Item(5).Text = "x (" & UnitDataN("imageFileNonNgScore").ToString("0.000") & ")"
                 Else
-                    ListViewNGImages.FocusedItem.SubItems.Item(5).Text = "  "
+                    ListViewNGImages.Items(n).SubItems.Item(5).Text = "  "
                 End If
                 ListViewNGImages.Items(n).SubItems(6).Text = UnitDataS("DefectAreaKindStr")
                 If UnitDataN("classifyDefKind") <> 0 Then
@@ -482,11 +482,13 @@ Partial Public Class NormalForm
             ' measured.
             If UnitDataN("JG") = 0 Then
                 MsgBox(GetText("MeasureProcSkipped"))
+                DisableSetDefect = False
                 CheckNGImages = False
                 Exit Function
             End If
             If UnitDataN("JG") = -12 Then
                 MsgBox(GetText("RunOutOfMemory"))
+                DisableSetDefect = False
                 CheckNGImages = False
                 Exit Function
             End If
