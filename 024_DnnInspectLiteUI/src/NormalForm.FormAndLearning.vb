@@ -18,6 +18,7 @@ Partial Public Class NormalForm
                     ' Column 2 holds the file name. Only the first matching row is selected. With
                     ' no match nothing is selected and the last selection is left as it was.
                     If ListViewNGImages.Items.Item(i).SubItems(2).Text = imgFileName Then
+                        ListViewNGImages.Items.Item(i).Focused = True
                         ListViewNGImages.Items.Item(i).Selected = True
                         lastSelectedLabel = E_NG
                         lastSelectedImageN = i
@@ -27,6 +28,7 @@ Partial Public Class NormalForm
             Else
                 For i As Integer = 0 To ListViewOKImages.Items.Count - 1
                     If ListViewOKImages.Items.Item(i).SubItems(2).Text = imgFileName Then
+                        ListViewOKImages.Items.Item(i).Focused = True
                         ListViewOKImages.Items.Item(i).Selected = True
                         lastSelectedLabel = E_OK
                         lastSelectedImageN = i
@@ -222,6 +224,7 @@ Partial Public Class NormalForm
 
             bRet = True
         End If
+        frm.Dispose()
 
 
         ' The guidance is reset for both outcomes.
@@ -344,6 +347,8 @@ Partial Public Class NormalForm
                     deleteAllOKNGImages()
                 End If
 
+                ListViewNGImages.Items.Clear()
+                ListViewOKImages.Items.Clear()
                 UpdateImageLists(True, True)
             End If
             UnitDataN("initSettingFlg") = 0
