@@ -583,7 +583,7 @@ Partial Public Class NormalForm
                 Dim nimg As Integer = FZ_FormBase.FZ_FormBase.GetImageLogInfo(FZ_FormBase.FZ_FormBase.ImageLogInfoKind.LogImageNum)
                 If listLoggingImages.SelectedIndex >= 0 And listLoggingImages.SelectedIndex < nimg Then
                     ' テンプレート準備
-                    Dim templatePath As String = "E:\TrainTmp"
+                    Dim templatePath As String = UnitDataS("tmpDirPath")
                     If Not IsExistDirectory(templatePath) Then
                         MsgBox(templatePath + " can't be created")
                         Return
@@ -615,6 +615,9 @@ Partial Public Class NormalForm
                 btnLogImg2OK.Enabled = True
             End If
         Catch ex As Exception
+            btnLogImg2NG.Enabled = False
+            btnLogImg2OK.Enabled = False
+            MsgBox(ex.Message)
         End Try
     End Sub
 
