@@ -211,14 +211,16 @@ Module RemoteLoader
             Directory.CreateDirectory(localDirectoryPath)
         End If
 
+        Dim ftpResponse As System.Net.FtpWebResponse = Nothing
+        Dim responseStreamReader As StreamReader = Nothing
         Try
             Dim ftpRequest As System.Net.FtpWebRequest = System.Net.FtpWebRequest.Create(ftpDirectoryUrl)
             ftpRequest.Method = System.Net.WebRequestMethods.Ftp.ListDirectory
             ftpRequest.KeepAlive = True
             ' Passive mode makes the client open the data connection.
             ftpRequest.UsePassive = True
-            Dim ftpResponse As System.Net.FtpWebResponse = ftpRequest.GetResponse()
-            Dim responseStreamReader As New StreamReader(ftpResponse.GetResponseStream())
+            ftpResponse = ftpRequest.GetResponse()
+            responseStreamReader = New StreamReader(ftpResponse.GetResponseStream())
             Dim filePaths As New List(Of String)()
             Dim line As String = responseStreamReader.ReadLine()
             While (Not line Is Nothing)
@@ -257,6 +259,11 @@ Module RemoteLoader
             Next filePath
             downloader.Dispose()
         Catch ex As Exception
+            Try
+                If (Not ftpResponse Is Nothing) Then ftpResponse.Close()
+                If (Not responseStreamReader Is Nothing) Then responseStreamReader.Close()
+            Catch
+            End Try
             Return False
         End Try
         Return True
