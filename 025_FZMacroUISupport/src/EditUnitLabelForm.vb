@@ -121,7 +121,7 @@ Public Class EditUnitLabelForm
         Me.lstUnitLabel.Items.Clear()
 
         'データがない場合、リターン
-        If (procGroup.Length < 1) Then Exit Sub
+        If (Count < 1) Then Exit Sub
 
         With lstUnitLabel
             'データ作成
