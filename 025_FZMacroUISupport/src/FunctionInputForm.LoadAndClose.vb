@@ -20,6 +20,7 @@ Partial Public Class FunctionInputForm
             MessageDialog.Show(Me.GetText("ErrorFailedFileLoad"), Me.GetText("ErrorTitle"))
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
+            Exit Sub
         End If
         ' 画面が表示している時はシャットダウン不可とする
         Select Case Environment.OSVersion.Platform
@@ -499,9 +500,10 @@ Partial Public Class FunctionInputForm
 
             ' Append is False, so the temp file is overwritten each time. Encoding.UTF8 writes a
             ' byte order mark. Any exception shows the access message and returns -1.
-            Dim sw As StreamWriter = New StreamWriter(_macroTempFile, False, System.Text.Encoding.UTF8)
-            sw.Write(txtMacro.Text)
-            sw.Close()
+            Using sw As StreamWriter = New StreamWriter(_macroTempFile, False, System.Text.Encoding.UTF8)
+                sw.Write(txtMacro.Text)
+                sw.Close()
+            End Using
 
         Catch ex As Exception
             ' エラーメッセージ
