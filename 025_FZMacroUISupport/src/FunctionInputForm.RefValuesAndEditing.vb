@@ -63,7 +63,7 @@ Partial Public Class FunctionInputForm
             End With
         End If
 
-        ReDim txtMacro.RefValue(_refValue.Length)
+        ReDim txtMacro.RefValue(_refValue.Length - 1)
         For index As Integer = 0 To _refValue.Length - 1
             txtMacro.RefValue(index) = _refValue(index).Name
         Next index
@@ -162,7 +162,7 @@ Partial Public Class FunctionInputForm
             ' actually filled.
             If startRefCount <> refValueStr.Length Then
                 refListCount = -1
-                If startRefCount > 0 Then ReDim Preserve _refValue(startRefCount - 1)
+                ReDim Preserve _refValue(startRefCount - 1)
             End If
         End If
 
@@ -533,9 +533,10 @@ Partial Public Class FunctionInputForm
             Try
                 Dim macroFile As String = dialog.SelectedFolder + "\" + dialog.SelectedFile
                 ' Encoding.UTF8 writes a byte order mark. Reading back uses UTF-8 as well.
-                Dim writer As New System.IO.StreamWriter(macroFile, False, System.Text.Encoding.UTF8)
+                Using writer As New System.IO.StreamWriter(macroFile, False, System.Text.Encoding.UTF8)
                 writer.Write(txtMacro.Text)
                 writer.Close()
+                End Using
 
             Catch ex As Exception
                 Dim errorTitle As String = GetText("ErrorTitle")
@@ -568,7 +569,7 @@ Partial Public Class FunctionInputForm
                 If Not System.IO.File.Exists(macroFile) Then
                     Throw New System.IO.IOException
                 End If
-                Dim reader As New System.IO.StreamReader(macroFile, System.Text.Encoding.UTF8)
+                Using reader As New System.IO.StreamReader(macroFile, System.Text.Encoding.UTF8)
 
 
                 Me.txtMacro.DoSubClass = False
@@ -581,6 +582,7 @@ Partial Public Class FunctionInputForm
 
 
                 reader.Close()
+                End Using
 
             Catch ex As Exception
                 ' On any failure, the text from before the load is put back.
