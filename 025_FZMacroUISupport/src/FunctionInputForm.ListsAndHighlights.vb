@@ -607,6 +607,7 @@ Partial Public Class FunctionInputForm
         If editLabel.ShowDialog() = DialogResult.OK Then
             RefreshLabelListView()
         End If
+        editLabel.Dispose()
     End Sub
 #End Region
 
