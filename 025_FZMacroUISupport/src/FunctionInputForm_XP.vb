@@ -42,6 +42,7 @@ Partial Public Class FunctionInputForm
             ' 適用せず
             isSaveEdit = False
         End If
+        setEditableStateForm.Dispose()
     End Sub
 
     Private Sub txtMacro_Change(ByVal sender As Object, ByVal e As EventArgs) Handles txtMacro.TextChanged
