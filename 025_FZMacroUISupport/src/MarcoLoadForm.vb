@@ -58,11 +58,11 @@ Partial Public Class MarcoLoadForm
     '
     '------------------------------------------------------------------------------
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Only the folder is checked, not the file. A nonzero result counts as True.
+        ' Both the folder and the file are checked. A nonzero result counts as True.
         Dim existResult As Integer = IsExistDirectory(filePath)
 
         '存在するファイルフォルダーが指定されていたか判定
-        If existResult Then
+        If existResult <> 0 AndAlso IsExistFile(fileName) <> 0 Then
             ' DialogResultプロパティOKに設定
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
