@@ -291,7 +291,9 @@ Public Class RefValueEditForm
 
                 If selRdo.Checked = True Then
 
-                    refIdent = SysDataInfo(SystemDataList.SelectedIndex)
+                    If SystemDataList.SelectedIndex >= 0 Then
+                        refIdent = SysDataInfo(SystemDataList.SelectedIndex)
+                    End If
 
                 Else
                     sysName = systemDataName.TextString
