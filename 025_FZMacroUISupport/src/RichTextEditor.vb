@@ -740,6 +740,7 @@ Public Class RichTextEditor
 
     ''' <summary>コントロールサイズ変更</summary>
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
+        MyBase.OnResize(e)
         'ダブルバッファサイズも更新
         RefreshDoubleBuffer()
         UpdateTextStyle()
@@ -807,6 +808,7 @@ Public Class RichTextEditor
 
     ''' <summary>キーコントロールを押し上げる</summary>
     Protected Overrides Sub OnKeyUp(ByVal e As KeyEventArgs)
+        MyBase.OnKeyUp(e)
         'Up Down Left Right Home End PgUp PgDow
         ShowGuideOnKeyUp()
         If Not m_beforeSelectionLength = Me.SelectionLength Then
@@ -1007,7 +1009,7 @@ Public Class RichTextEditor
                     MyBase.SelectionLength = lastIndex - firstIndex
                 End If
                 'コンテキストメニュー表示
-                m_IntellisenseMenu.Show(Me, PointToScreen(PointToClient(menuShowPos)))
+                m_IntellisenseMenu.Show(Me, New Point(menuShowPos.X - Me.Location.X, menuShowPos.Y - Me.Location.Y))
             End If
         End If
     End Sub
@@ -1359,7 +1361,9 @@ Public Class RichTextEditor
     ''' </summary>
     Private Sub PaintRichEditorBorder(ByVal g As Graphics, ByVal rect As Rectangle)
         ' Width - 1 and Height - 1 keep the 1 px frame inside the client area.
-        g.DrawRectangle(New Pen(Color.Black, 1), rect.Left, rect.Top, rect.Width - 1, rect.Height - 1)
+        Using borderPen As New Pen(Color.Black, 1)
+            g.DrawRectangle(borderPen, rect.Left, rect.Top, rect.Width - 1, rect.Height - 1)
+        End Using
     End Sub
 
     ''' <summary>
@@ -1520,7 +1524,8 @@ Public Class RichTextEditor
         Dim g2 As IntPtr
         g2 = g.GetHdc()
         Dim oldFontHdc As IntPtr
-        oldFontHdc = TextRenderer.SetFont(g2, New Font(Me.Font.Name, Me.Font.Size, FontStyle.Regular))
+        Dim highlightFont As Font = New Font(Me.Font.Name, Me.Font.Size, FontStyle.Regular)
+        oldFontHdc = TextRenderer.SetFont(g2, highlightFont)
         TextRenderer.SetColor(g2, currentColor)
         If (Me.Text <> "") And Not (m_highLightInfo Is Nothing) Then
             Dim firstCharIndex As Integer = GetFirstCharIndexFromLine(GetFirstVisibleLine)
@@ -1542,6 +1547,8 @@ Public Class RichTextEditor
                         newFont = New Font(Me.Font.Name, Me.Font.Size, FontStyle.Regular)
                     End If
                     TextRenderer.ReleaseFont(oldFontHdc)
+                    highlightFont.Dispose()
+                    highlightFont = newFont
                     oldFontHdc = TextRenderer.SetFont(g2, newFont)
                 End If
 
@@ -1596,6 +1603,7 @@ Public Class RichTextEditor
             Next
         End If
         TextRenderer.ReleaseFont(oldFontHdc)
+        highlightFont.Dispose()
         g.ReleaseHdc(g2)
     End Sub
 
@@ -2096,6 +2104,7 @@ Public Class RichTextEditor
             pGraphics.Dispose()
         End Try
         pGraphics.Dispose()
+        c.Dispose()
 
         'このノード情報のインデント要求
         Dim pp As Point
@@ -2477,7 +2486,7 @@ Public Class RichTextEditor
         '最初の行にカーソルの位置が表示されている場合、行のいずれかの位置を定義し、
         '最初からカーソルの位置が検索条件を満たしているかどうか
         selectLine = GetLineFromCharIndex(GetFirstCharIndexOfCurrentLine())
-        nCnt = GetFirstCharIndexOfCurrentLine() + 1
+        nCnt = GetFirstCharIndexFromLine(GetLineFromCharIndex(selectPos))
 
         ' Moving to a different line from the one where the last guide was recorded clears all
         ' guides.
