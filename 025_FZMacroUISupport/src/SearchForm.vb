@@ -26,7 +26,7 @@ Public Class SearchForm
             Return Me._kind
         End Get
         Set(ByVal value As Integer)
-            Me._kind = -1
+            Me._kind = value
         End Set
     End Property
 
