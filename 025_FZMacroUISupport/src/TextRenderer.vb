@@ -55,15 +55,23 @@ Public Class TextRenderer
     End Function
 
     Public Shared Function MeasureText(ByVal text As String, ByVal font As Font) As Size
-        Dim temp As New System.Windows.Forms.Control
-        Dim g As Graphics = temp.CreateGraphics()
-        Dim hdc As IntPtr = g.GetHdc()
-        Dim hFont As Integer = font.ToHfont()
-        Win32.SelectObject(hdc, hFont)
-        Dim size As Size = MeasureTextRect(hdc, text)
-        Win32.DeleteObject(hFont)
-        g.ReleaseHdc(hdc)
-        g.Dispose()
+        Dim size As Size
+        Using temp As New System.Windows.Forms.Control
+            Using g As Graphics = temp.CreateGraphics()
+                Dim hdc As IntPtr = g.GetHdc()
+                Try
+                    Dim hFont As Integer = font.ToHfont()
+                    Try
+                        Win32.SelectObject(hdc, hFont)
+                        size = MeasureTextRect(hdc, text)
+                    Finally
+                        Win32.DeleteObject(hFont)
+                    End Try
+                Finally
+                    g.ReleaseHdc(hdc)
+                End Try
+            End Using
+        End Using
 
         Return size
     End Function
