@@ -132,8 +132,10 @@ Public Class ValuePanel
     Public Sub UpdateVariableList()
 
         Me.rbtnConst.Checked = True
-        ' Matches the enabled state that rbtnConst_Click sets for the combo box.
+        ' Matches the enabled state that rbtnConst_Click sets.
         Me.cboxVariable.Enabled = Not Me.rbtnConst.Checked
+        Me.txtConst.Enabled = Me.rbtnConst.Checked
+        valIndex.Enabled = False
         For Each item As IValueInfo In _variableList
             cboxVariable.Items.Add(item)
         Next
