@@ -178,8 +178,8 @@ Public Class Win32
     ''' Declare Unicode marshals strings as UTF-16 and lets the runtime bind the W entry point
     ''' for each alias.
     ''' </summary>
-    Public Declare Unicode Function GetScrollInfo_XP Lib "user32" Alias "GetScrollInfo" (ByVal hWnd As Long, ByVal nBar As Long, ByRef si As SCROLLINFO) As Long
-    Public Declare Unicode Function SetScrollInfo_XP Lib "user32" Alias "SetScrollInfo" (ByVal hWnd As Long, ByVal nBar As Long, ByRef si As SCROLLINFO, ByVal blnRedraw As Boolean) As Long
+    Public Declare Unicode Function GetScrollInfo_XP Lib "user32" Alias "GetScrollInfo" (ByVal hWnd As IntPtr, ByVal nBar As Integer, ByRef si As SCROLLINFO) As Integer
+    Public Declare Unicode Function SetScrollInfo_XP Lib "user32" Alias "SetScrollInfo" (ByVal hWnd As IntPtr, ByVal nBar As Integer, ByRef si As SCROLLINFO, ByVal blnRedraw As Boolean) As Integer
     Private Declare Unicode Function BeginPaint_XP Lib "user32" Alias "BeginPaint" (ByVal hwnd As Integer, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.Struct)> ByRef lpPaint As PAINTSTRUCT) As Integer
     Private Declare Unicode Function EndPaint_XP Lib "user32" Alias "EndPaint" (ByVal hwnd As Integer, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.Struct)> ByRef lpPaint As PAINTSTRUCT) As Integer
     Private Declare Unicode Function DrawText_XP Lib "user32" Alias "DrawText" (ByVal hdc As Integer, ByVal lpStr As String, ByVal nCount As Integer, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.Struct)> ByRef lpRect As Rect, ByVal wFormat As TextFormatFlags) As Integer
@@ -208,8 +208,8 @@ Public Class Win32
     ''' The default False keeps calls on the desktop libraries when Initialize is never called.
     ''' </summary>
     Private Shared Flag_CE As Boolean = False
-    Public Declare Unicode Function GetScrollInfo_CE Lib "coredll" Alias "GetScrollInfo" (ByVal hWnd As Long, ByVal nBar As Long, ByRef si As SCROLLINFO) As Long
-    Public Declare Unicode Function SetScrollInfo_CE Lib "coredll" Alias "SetScrollInfo" (ByVal hWnd As Long, ByVal nBar As Long, ByRef si As SCROLLINFO, ByVal blnRedraw As Boolean) As Long
+    Public Declare Unicode Function GetScrollInfo_CE Lib "coredll" Alias "GetScrollInfo" (ByVal hWnd As IntPtr, ByVal nBar As Integer, ByRef si As SCROLLINFO) As Integer
+    Public Declare Unicode Function SetScrollInfo_CE Lib "coredll" Alias "SetScrollInfo" (ByVal hWnd As IntPtr, ByVal nBar As Integer, ByRef si As SCROLLINFO, ByVal blnRedraw As Boolean) As Integer
     Private Declare Unicode Function BeginPaint_CE Lib "coredll" Alias "BeginPaint" (ByVal hwnd As Integer, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.Struct)> ByRef lpPaint As PAINTSTRUCT) As Integer
     Private Declare Unicode Function EndPaint_CE Lib "coredll" Alias "EndPaint" (ByVal hwnd As Integer, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.Struct)> ByRef lpPaint As PAINTSTRUCT) As Integer
     Private Declare Unicode Function DrawText_CE Lib "coredll" Alias "DrawText" (ByVal hdc As Integer, ByVal lpStr As String, ByVal nCount As Integer, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.Struct)> ByRef lpRect As Rect, ByVal wFormat As TextFormatFlags) As Integer
@@ -229,21 +229,21 @@ Public Class Win32
     Private Declare Unicode Function GetMenuItemCount_CE Lib "coredll" Alias "GetMenuItemCount" (ByVal hMenu As IntPtr) As Integer
     Private Declare Unicode Function GetMenuItemID_CE Lib "coredll" Alias "GetMenuItemID" (ByVal hMenu As IntPtr, ByVal nPos As Integer) As Integer
 
-    Public Declare Function PostMessage_CE Lib "coredll" Alias "PostMessageA" (ByVal hwnd As IntPtr, ByVal msg As UInteger, ByVal wParam As UInteger, ByVal lParam As Integer) As Integer
+    Public Declare Function PostMessage_CE Lib "coredll" Alias "PostMessageW" (ByVal hwnd As IntPtr, ByVal msg As UInteger, ByVal wParam As UInteger, ByVal lParam As Integer) As Integer
 
     Public Shared Function GetScrollInfo(ByVal hWnd As Long, ByVal nBar As Long, ByRef si As SCROLLINFO) As Long
         If Flag_CE Then
-            Return GetScrollInfo_CE(hWnd, nBar, si)
+            Return GetScrollInfo_CE(New IntPtr(hWnd), CInt(nBar), si)
         Else
-            Return GetScrollInfo_XP(hWnd, nBar, si)
+            Return GetScrollInfo_XP(New IntPtr(hWnd), CInt(nBar), si)
         End If
     End Function
 
     Public Shared Function SetScrollInfo(ByVal hWnd As Long, ByVal nBar As Long, ByRef si As SCROLLINFO, ByVal blnRedraw As Boolean) As Long
         If Flag_CE Then
-            Return SetScrollInfo_CE(hWnd, nBar, si, blnRedraw)
+            Return SetScrollInfo_CE(New IntPtr(hWnd), CInt(nBar), si, blnRedraw)
         Else
-            Return SetScrollInfo_XP(hWnd, nBar, si, blnRedraw)
+            Return SetScrollInfo_XP(New IntPtr(hWnd), CInt(nBar), si, blnRedraw)
         End If
     End Function
     Public Shared Function SetScrollInfo(ByVal hwnd As Integer, ByRef lpPaint As PAINTSTRUCT) As Integer
