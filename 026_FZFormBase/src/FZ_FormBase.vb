@@ -1523,6 +1523,7 @@ Public Class FZ_FormBase
 
         While endFlag = 0
             res = GetFileList1(hFind, mode, endFlag, count, workPtr)
+            If res Then Exit While
             listLength += count
             ReDim Preserve fileList(listLength - 1)
             address = workPtr
@@ -1571,7 +1572,7 @@ Public Class FZ_FormBase
         If res Then
             Dim bitmap As New Bitmap(sizeX, sizeY, Imaging.PixelFormat.Format24bppRgb)
             Dim g As Graphics = Graphics.FromImage(bitmap)
-            g.FillRectangle(New SolidBrush(System.Drawing.Color.Black), 0, 0, sizeX, sizeY)
+            g.FillRectangle(Brushes.Black, 0, 0, sizeX, sizeY)
             g.Dispose()
             Return bitmap
         End If
@@ -1591,7 +1592,7 @@ Public Class FZ_FormBase
             Try
                 GetBitmapImage = New Bitmap(sizeX, sizeY, Imaging.PixelFormat.Format24bppRgb)
                 Dim g As Graphics = Graphics.FromImage(GetBitmapImage)
-                g.FillRectangle(New SolidBrush(System.Drawing.Color.Black), 0, 0, sizeX, sizeY)
+                g.FillRectangle(Brushes.Black, 0, 0, sizeX, sizeY)
                 g.Dispose()
             Catch
                 ' If even the placeholder cannot be built, for example because the size is zero or
