@@ -388,6 +388,7 @@ Public Class Macro_UI
         Catch
             ' Any failure sets data to Integer 0, replacing whatever the caller passed in.
             data = 0
+            If ret = Macro_UIError.success Then ret = Macro_UIError.fatal_error
         End Try
 
         If hAnyType <> IntPtr.Zero Then DeleteAnyType(hAnyType)
