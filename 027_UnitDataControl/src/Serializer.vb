@@ -58,6 +58,7 @@ Public Class Serializer
                 temp = _xml.CreateElement(Str)
                 element.AppendChild(temp)
             End If
+            element = temp
         Next Str
 
     End Sub
@@ -94,10 +95,11 @@ Public Class Serializer
 
         Dim elem As XmlElement
         Dim names As New List(Of String)
-        ' Every child node must be an element; a comment or text node throws InvalidCastException
-        ' here.
-        For Each elem In parentElem.ChildNodes
-            names.Add(elem.Name)
+        ' Only element children are listed; comment and text nodes are skipped.
+        For Each node As XmlNode In parentElem.ChildNodes
+            If node.NodeType = XmlNodeType.Element Then
+                names.Add(node.Name)
+            End If
         Next
 
         Return names.ToArray
@@ -142,10 +144,10 @@ Public Class Serializer
             Return False
         End If
 
-        ' XmlElement.GetAttribute returns "" for a missing attribute, so a missing name on an
-        ' element with other attributes still returns True.
+        ' XmlElement.GetAttribute returns "" for a missing attribute, so presence is checked
+        ' separately.
         Dim strValue As String = GetAttribute(elem, paramName)
-        If strValue Is Nothing Then
+        If strValue Is Nothing OrElse Not elem.HasAttribute(paramName) Then
             Return False
         End If
         'GetConvertedObject是根据type的值，将strValue进行转换，
