@@ -655,11 +655,14 @@ Public Class UnitDataInfo
 
     ''' <summary>
     ''' Empty or missing data gives a one-element array that holds Ident. Otherwise the text is
-    ''' split on ";". For example, "a;b" gives {"a","b"}, and "a;" gives {"a",""}. Unlike the other
-    ''' properties, this one never reads from the XML element.
+    ''' split on ";". For example, "a;b" gives {"a","b"}, and "a;" gives {"a",""}. Like the other
+    ''' properties, this one reads lazily from the XML element.
     ''' </summary>
     Public ReadOnly Property EditableData() As String()
         Get
+            If _editableData Is Nothing AndAlso Not (_xmlElement Is Nothing) Then
+                _editableData = _xmlElement.GetAttribute("editableData")
+            End If
             If String.IsNullOrEmpty(_editableData) Then
                 Dim defVals(0) As String
                 defVals(0) = Ident
