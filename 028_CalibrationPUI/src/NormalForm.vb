@@ -940,7 +940,7 @@ Public Class NormalForm
                 imgMain.subNo = SUBNO_CURSOR
 
             Case 1
-                imgMain.subNo = SUBNO_COMMON
+                imgMain.subNo = SUBNO_CURSOR
 
             Case 2
                 If UnitDataN("correctSetting") = 0 Then
