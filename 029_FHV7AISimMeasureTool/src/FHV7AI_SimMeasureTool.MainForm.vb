@@ -303,7 +303,11 @@ Public Class MessageDialog
         lbl.Text = msg.Replace("{crlf}", vbNewLine)
 
         'ダイアログ表示
-        Return dlg.ShowDialog(owner)
+        Try
+            Return dlg.ShowDialog(owner)
+        Finally
+            dlg.Dispose()
+        End Try
 
     End Function
 
