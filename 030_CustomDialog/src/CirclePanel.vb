@@ -74,13 +74,19 @@ Public Class CirclePanel
         If Me.Focused Then
             ' Bounds are inset by LineWidth on each side, minus one pixel. Example: Width 100 and
             ' LineWidth 2 give x = 2 and width 95.
-            e.Graphics.FillEllipse(New SolidBrush(InsideColorFocused), LineWidth, LineWidth, Me.Width - (LineWidth * 2) - 1, Me.Height - (LineWidth * 2) - 1)
+            Using b As New SolidBrush(InsideColorFocused)
+                e.Graphics.FillEllipse(b, LineWidth, LineWidth, Me.Width - (LineWidth * 2) - 1, Me.Height - (LineWidth * 2) - 1)
+            End Using
         Else
-            e.Graphics.FillEllipse(New SolidBrush(InsideColor), LineWidth, LineWidth, Me.Width - (LineWidth * 2) - 1, Me.Height - (LineWidth * 2) - 1)
+            Using b As New SolidBrush(InsideColor)
+                e.Graphics.FillEllipse(b, LineWidth, LineWidth, Me.Width - (LineWidth * 2) - 1, Me.Height - (LineWidth * 2) - 1)
+            End Using
         End If
 
         ' The border uses the same bounds as the fill, so it traces the fill's edge.
-        e.Graphics.DrawEllipse(New Pen(LineColor, _lineWidth), LineWidth, LineWidth, Me.Width - (LineWidth * 2) - 1, Me.Height - (LineWidth * 2) - 1)
+        Using p As New Pen(LineColor, _lineWidth)
+            e.Graphics.DrawEllipse(p, LineWidth, LineWidth, Me.Width - (LineWidth * 2) - 1, Me.Height - (LineWidth * 2) - 1)
+        End Using
     End Sub
 #End Region
 End Class
