@@ -210,6 +210,7 @@ Partial Public Class ColorExtractForm
      ByVal param As ColorExtractParam)
 
         OpenTextData("CustomDialog")
+        m_dialogID = dialogId
         Me.Text = dialogTitle
         Me.lblDialogKindName.Text = GetDialogKindName(DIALOG_TYPE.ColorExtract)
 
