@@ -982,6 +982,7 @@ Module Common
         ' A form that sets Error while it is being built is dropped. The caller then receives
         ' Nothing, just as for an unknown kind.
         If mainForm IsNot Nothing AndAlso mainForm.Error Then
+            CType(mainForm, Form).Dispose()
             mainForm = Nothing
         End If
         ' The text data opened at the start is closed on every return path. Any new early return
