@@ -449,9 +449,9 @@ Partial Public Class CustomDesignForm
 
         ' The average gap is computed in Double and rounded by CInt to the nearest even
         ' integer on a tie. For example, gaps of 10 and 15 give 25 / 2 = 12.5, which becomes
-        ' 12. With one checked part the division is 0 / 0, which gives NaN, and CInt of NaN
-        ' throws OverflowException. With none checked the divisor is -1 and nothing moves.
-        part_cnt = CInt(gap_wid / (list.Length - 1))
+        ' 12. With one checked part the divisor would be 0, so the average is skipped and
+        ' nothing moves. With none checked the divisor is -1 and nothing moves.
+        If list.Length <> 1 Then part_cnt = CInt(gap_wid / (list.Length - 1))
 
         For i = 0 To list.Length - 2
             TabControl.TabPages(sTab).Controls(b_i(i + 1)).Location = New Point( _
@@ -506,7 +506,7 @@ Partial Public Class CustomDesignForm
             gap_wid = gap_wid + w
         Next
 
-        part_cnt = CInt(gap_wid / (list.Length - 1))
+        If list.Length <> 1 Then part_cnt = CInt(gap_wid / (list.Length - 1))
 
         For i = 0 To list.Length - 2
             TabControl.TabPages(sTab).Controls(b_i(i + 1)).Location = New Point( _
