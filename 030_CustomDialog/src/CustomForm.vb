@@ -151,7 +151,9 @@ Public Class CustomForm
     Public Sub ClearDialogView()
 
         For Each tab As TabPage In TabControl.TabPages
-            For Each ctrl As Control In tab.Controls
+            Dim tabCtrls(tab.Controls.Count - 1) As Control
+            tab.Controls.CopyTo(tabCtrls, 0)
+            For Each ctrl As Control In tabCtrls
                 If ctrl.GetType Is GetType(RadioButton) Then
                     Dim ctrl_rb As RadioButton = CType(ctrl, RadioButton)
                     RemoveHandler ctrl_rb.CheckedChanged, AddressOf Me.rdoCheckedChanged
