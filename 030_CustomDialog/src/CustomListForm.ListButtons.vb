@@ -151,11 +151,13 @@ Partial Public Class CustomListForm
             ' file chosen in SelectDialog. If the add fails, this form is closed.
             If dlg.SelectedDialogKind < 7 Then
                 If Not DialogAddProc(0, Nothing) Then
+                    dlg.Dispose()
                     Me.Close()
                     Return
                 End If
             Else
                 If Not AddDialogGalleryProc(dlg.SelectedDialogFileName, 0, Nothing) Then
+                    dlg.Dispose()
                     Me.Close()
                     Return
                 End If
