@@ -69,8 +69,9 @@ Partial Public Class CustomListForm
                         ' Needs a focused list item; the title comes from its second column, not
                         ' from the settings.
                         Dim dialogTitle As String = Me.listDialog.FocusedItem.SubItems(1).Text
-                        Dim titleFont As New Font("ＭＳ ゴシック", 10, FontStyle.Regular)
-                        g.DrawString(dialogTitle, titleFont, btextBrush, 12, 8)
+                        Using titleFont As New Font("ＭＳ ゴシック", 10, FontStyle.Regular)
+                            g.DrawString(dialogTitle, titleFont, btextBrush, 12, 8)
+                        End Using
 
                         If tc.TabPages.Count > 0 Then
                             ' Drawn from last to first because a Controls collection is in z-order
@@ -221,6 +222,7 @@ Partial Public Class CustomListForm
             Case 2
 
                 Me.Serializer.SetValue(fileID, "TargetPositionXDataNo", GetType(Integer), -1)
+                Me.Serializer.SetValue(fileID, "TargetPositionYDataNo", GetType(Integer), -1)
 
             Case 3
 
@@ -579,6 +581,10 @@ Partial Public Class CustomListForm
             Else
 
                 Me.Serializer.SetValue("Dialog_" & skbDialogID.TextString, "DisplayTargetSceneNo", GetType(String), "")
+                SetButtonControl()
+                Me.Serializer.Save(tempFolder & Common.GetTempFileName(), True)
+                Me.flagDataChanged = True
+                Exit Sub
 
             End If
 
@@ -660,14 +666,13 @@ Partial Public Class CustomListForm
     Private Sub cmbDisplayTargetUnitNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDisplayTargetUnitNo.SelectedIndexChanged
 
         Dim figFlg As Integer = 0
-        ' This runs before the slctFlg check, so a unit must be selected whenever the selection
-        ' changes.
-        Dim tempStr As String() = cmbDisplayTargetUnitNo.SelectedItem.ToString().Split("."c)
+        ' This runs before the slctFlg check; with no unit selected the head is an empty string.
+        Dim tempStr As String() = If(cmbDisplayTargetUnitNo.SelectedItem Is Nothing, New String() {""}, cmbDisplayTargetUnitNo.SelectedItem.ToString().Split("."c))
 
         Dim strHead As String = tempStr(0)
         ' An item may start with "*". figFlg skips it when the number is parsed, e.g. "*3.xxx"
         ' gives unit 3.
-        If strHead.Substring(0, 1) = "*" Then
+        If strHead.StartsWith("*") Then
             figFlg = 1
         End If
 
@@ -685,8 +690,10 @@ Partial Public Class CustomListForm
                     sceneNo = GetSceneNo()
                 End If
 
-                unitNo = CInt(strHead.Substring(figFlg, strHead.Length - figFlg))
-                CreateSettingTargetFigureNoList(sceneNo, unitNo)
+                If strHead <> "" Then
+                    unitNo = CInt(strHead.Substring(figFlg, strHead.Length - figFlg))
+                    CreateSettingTargetFigureNoList(sceneNo, unitNo)
+                End If
 
                 If Me.cmbSettingTargetFigureNo.Items.Count <> 0 Then
                     cmbSettingTargetFigureNo.SelectedIndex = 0
