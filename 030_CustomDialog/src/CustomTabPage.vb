@@ -54,6 +54,7 @@ Public Class CustomTabPage
         For i = 0 To ClientRectangle.Height Step GridSize
             e.Graphics.DrawLine(gridPen, 0, i, ClientRectangle.Width, i)
         Next
+        gridPen.Dispose()
 
     End Sub
 
