@@ -223,7 +223,7 @@ Public Class DataSetControl
 #Region "イベントハンドラー"
 
     Private Sub cmbDataType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDataType.SelectedIndexChanged
-        If m_isSuspend Then Exit Sub
+        If m_isSuspend OrElse m_parts Is Nothing Then Exit Sub
         m_parts.DataType1 = cmbDataType.SelectedValue
         pnlUnitData.Visible = False
         pnlSystemData.Visible = False
