@@ -161,7 +161,7 @@ Public Class ItemSettingForm
         ' A non-zero selection count is treated as True. With a row selected, text replaces that
         ' row and empty text deletes it.
         If listDisplayer.SelectedIndices.Count() Then
-            index = listDisplayer.FocusedItem.Index
+            index = listDisplayer.SelectedIndices(0)
             If Not txtItems.TextString Is Nothing And Not txtItems.TextString = "" Then
                 listDisplayer.Items(index).Text = txtItems.TextString
             Else
