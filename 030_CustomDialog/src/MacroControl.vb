@@ -30,10 +30,12 @@ Public Class MacroControl
 
     End Function
     Public Function LoadProgram(ByVal macroFilePath As String) As Integer
+        If _hMacro IsNot Nothing Then _hMacro.Dispose()
         _hMacro = New FZ_FormBase.Macro_UI(macroFilePath, 1)
     End Function
 
     Public Function LoadProgram(ByVal macroFilePath As String, ByVal dialogID As String) As Integer
+        If _hMacro IsNot Nothing Then _hMacro.Dispose()
         _hMacro = New FZ_FormBase.Macro_UI(macroFilePath, dialogID, 1)
     End Function
 
