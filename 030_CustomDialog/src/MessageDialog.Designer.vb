@@ -19,9 +19,10 @@ Partial Class MessageDialog
     'コード エディタを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
         Me.lblMessage = New FZ_CustomControl.LabelEx
         Me.btnOK = New FZ_CustomControl.ImageButton
-        Me.TimTopMost = New System.Windows.Forms.Timer
+        Me.TimTopMost = New System.Windows.Forms.Timer(Me.components)
         Me.SuspendLayout()
         '
         'lblMessage
