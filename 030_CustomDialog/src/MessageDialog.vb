@@ -27,6 +27,7 @@ Public Class MessageDialog
         Dim AllMinSize As Integer = 100
         Graphic = Me.CreateGraphics
         Dim Size As SizeF = Graphic.MeasureString(message, lblMessage.Font)
+        Graphic.Dispose()
         Size.Height = Size.Height * 1.1 'フォントの大きさに少し余裕を持たせる
         lblMessage.Size = Size.ToSize 'サイズを変える
         ' Width is at least 120; height reserves 90 for margins and the button, so a 200x22 label
