@@ -114,6 +114,7 @@ Partial Public Class ModelDictionaryForm
         m_initialCurrentScnNo = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo
 
         '' 初期化
+        Me.m_dialogID = dialogId
         Me.InitializeForm(sceneNo, unitNo, unitLabel, unitIdent, dialogId, dialogTitle)
 
     End Sub
