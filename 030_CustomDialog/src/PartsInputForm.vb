@@ -93,6 +93,10 @@ Public Class PartsInputForm
     Private Sub listItem_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listItem.SelectedIndexChanged
         ' PartIdent keeps the last selected identifier even when the dialog is cancelled, so
         ' callers should check DialogResult first.
-        _selectPartIdent = listItem.FocusedItem.SubItems(CInt(PartListItemIndex.Ident)).Text
+        If listItem.SelectedItems.Count > 0 Then
+            _selectPartIdent = listItem.SelectedItems(0).SubItems(CInt(PartListItemIndex.Ident)).Text
+        Else
+            _selectPartIdent = ""
+        End If
     End Sub
 End Class
