@@ -75,7 +75,7 @@ Public Class PictureBox
     End Sub
     Public Overrides Sub SetMessageText()
         ' 汎用テキストからローカルテキストへ変換
-        PictureBox1.Text = m_universalText
+        PictureBox1.Text = MessageManager.ConvertToLocalizedText(m_universalText)
     End Sub
 
     Public Overrides Sub GetSetupImage(ByVal imageWindow As SetupImageManager)
@@ -127,6 +127,7 @@ Public Class PictureBox
             ' SizeMode is applied before the image. It therefore takes effect even when loading
             ' fails.
             PictureBox1.SizeMode = m_sizeMode
+            Dim oldImage As Image = PictureBox1.Image
 
             If String.IsNullOrEmpty(m_filePath) Then
                 ' ファイル名が指定されていない場合は、設定をクリアする
@@ -135,6 +136,9 @@ Public Class PictureBox
                 ' ファイルオンリー
 
                 PictureBox1.Image = CreateImage(m_filePath)
+            End If
+            If oldImage IsNot Nothing AndAlso oldImage IsNot PictureBox1.Image Then
+                oldImage.Dispose()
             End If
         Catch ex As Exception
             ' Any failure, such as a missing or unreadable file, returns False and leaves the
@@ -170,14 +174,14 @@ Public Class PictureBox
 
         ' Only a GetFile result of 0 leads to a load. Any other code returns Nothing without
         ' throwing.
+        Try
         If (ret = 0) Then
             ' ローカルの作業ファイルからのロード。
 
-            Using imageStream = New System.IO.FileStream(tempName, IO.FileMode.Open, IO.FileAccess.Read)
-                retVal = System.Drawing.Image.FromStream(imageStream)
-            End Using
+            retVal = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(tempName)))
         End If
 
+        Finally
         ' The temp file is removed whether or not the fetch succeeded. A local source file is
         ' never deleted, because tempName is then the source path itself.
         If (IsRemoteOperation() = 1) Then
@@ -186,6 +190,7 @@ Public Class PictureBox
                 System.IO.File.Delete(tempName)
             End If
         End If
+        End Try
 
         Return retVal
     End Function
