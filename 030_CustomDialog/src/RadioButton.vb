@@ -264,12 +264,14 @@ Public Class RadioButton
 
     Private Sub rdoCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim rdo As RadioButtonExFixed = CType(sender, RadioButtonExFixed)
-        ' m_beforeValue starts at -1, so checking a button whose Value is -1 for the first time
-        ' raises no data change. Unchecking never raises one, but CheckedChanged below is always
-        ' raised.
+        ' m_beforeValue starts at -1 and returns to -1 on unchecking, so checking a button whose
+        ' Value is -1 raises no data change. Unchecking never raises one, but CheckedChanged below
+        ' is always raised.
         If rdo.Checked AndAlso m_beforeValue <> rdo.Value Then
             m_beforeValue = rdo.Value
             OnDataChaged(New EventArgs)
+        ElseIf Not rdo.Checked Then
+            m_beforeValue = -1
         End If
         RaiseEvent CheckedChanged(Me, e)
     End Sub
