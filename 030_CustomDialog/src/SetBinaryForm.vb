@@ -106,6 +106,7 @@ Public Class SetBinaryForm
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
+        m_dialogID = dialogId
 
         m_initialCurrentScnNo = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo
 
