@@ -145,6 +145,7 @@ Public Class SetPositionForm
         'この呼び出しは ﾃﾞｻﾞｲﾅで必要です。
         InitializeComponent()
 
+        m_dialogID = dialogId
         m_initialCurrentScnNo = GetSceneNo()
         Call InitializeForm(sceneNo, unitNo, unitLabel, unitIdent, dialogId, dialogTitle, param)
     End Sub
