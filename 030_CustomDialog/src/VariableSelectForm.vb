@@ -119,7 +119,7 @@ Public Class VariableSelectForm
         Set(ByVal value As String)
             m_arrayElem = value
 
-            If value <> "" AndAlso Not m_selectedVar Is Nothing Then
+            If Not m_selectedVar Is Nothing Then
                 lblAssignText.Text = String.Format( _
                     MessageManager.GetText("FZ-Flow", "VariableAssignSetting"), _
                     m_selectedVar.ScopedDataText(m_arrayElem))
