@@ -149,6 +149,7 @@ Public Class SetRegionForm
         ' Here the figure index and targets come only from the arguments. The serializer and
         ' the part cache are never set up, so m_partsCtrl stays Nothing and the part load and
         ' save methods do nothing.
+        m_dialogID = dialogId
         InitializeForm(sceneNo, unitNo, unitLabel, unitIdent, dialogId, dialogTitle, param)
     End Sub
 
