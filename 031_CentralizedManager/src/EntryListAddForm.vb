@@ -146,6 +146,7 @@ Public Class EntryListAddForm
             proc.Kill()
             proc.WaitForExit()
         End If
+        proc = Nothing
 
         ' Commits a pending checkbox edit so that the Value read below matches what is shown.
         DgvRealList.EndEdit()
@@ -212,6 +213,18 @@ Public Class EntryListAddForm
 #Region "キャンセル"
     Private Sub BtnCansel_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCansel.Click
         Close()
+    End Sub
+
+    Private Sub EntryListAddForm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If proc IsNot Nothing Then
+            Try
+                If Not proc.HasExited Then
+                    proc.Kill()
+                End If
+            Catch ex As Exception
+            End Try
+            proc.Dispose()
+        End If
     End Sub
 #End Region
 
@@ -346,6 +359,7 @@ Public Class EntryListAddForm
         ' Searching runs off the UI thread, and rows are filled in through Invoke as each line
         ' arrives.
         workerThread = New System.Threading.Thread(AddressOf Me.ExecSearchRemoteFZ)
+        workerThread.IsBackground = True
         workerThread.Start()
     End Sub
 #End Region
@@ -368,20 +382,21 @@ Public Class EntryListAddForm
                 Return
             End If
             Me.addListCount = 0
-            proc = Process.Start(psi)
+            Dim p As Process = Process.Start(psi)
+            proc = p
             While True
                 ' EndInvoke waits for the line, so output is read one line at a time.
-                Dim calc As New ReadLine(AddressOf proc.StandardOutput.ReadLine)
+                Dim calc As New ReadLine(AddressOf p.StandardOutput.ReadLine)
                 Dim ar As IAsyncResult = calc.BeginInvoke(Nothing, Nothing)
                 Dim line As String = calc.EndInvoke(ar)
                 ' A null line means standard output has ended. If the process is still running at
                 ' that point, it is killed so the loop can finish.
                 If line Is Nothing Then
-                    If proc.HasExited Then
+                    If p.HasExited Then
                         Exit While
                     Else
-                        proc.Kill()
-                        proc.WaitForExit()
+                        p.Kill()
+                        p.WaitForExit()
                         Exit While
                     End If
                 Else
@@ -390,12 +405,18 @@ Public Class EntryListAddForm
 
                 Dim updateDataGridView As New dlgUpdateDataGridView(AddressOf Me.UpdateDataGridView)
                 ' Invoke runs the row update on the UI thread and makes this worker wait until the
-                ' row is written. Only non-null lines get this far.
-                Me.Invoke(updateDataGridView, line)
+                ' row is written. Only non-null lines get this far, and only the current search writes.
+                Me.Invoke(New Action(Of dlgUpdateDataGridView, String, Process)(AddressOf Me.UpdateIfCurrent), updateDataGridView, line, p)
             End While
 
         Catch ex As Exception
         End Try
+    End Sub
+
+    Private Sub UpdateIfCurrent(ByVal update As dlgUpdateDataGridView, ByVal line As String, ByVal p As Process)
+        If proc Is p Then
+            update(line)
+        End If
     End Sub
 #End Region
 
@@ -452,6 +473,7 @@ Public Class EntryListAddForm
 #Region "一括解除"
     Private Sub btnAlloff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlloff.Click
         IPAddressRecentList.Clear()
+        CIniFile.ReadIPAddress(IPAddressRecentList)
         Dim Rowdt As DataGridViewRow
         For Each Rowdt In DgvRealList.Rows
             If Rowdt.Cells("IPAddress").Value.ToString <> "" Then
