@@ -175,13 +175,15 @@ Public Class MainWindow
                 ' by hasHandle.
                 objMutex.ReleaseMutex()
             End If
-            ' After the handle is closed, the Finally activates a window titled CentralizedManager
-            ' on every exit, including the duplicate-launch path. AppActivate matches by title and
-            ' throws ArgumentException when no window has that title.
+            ' After the handle is closed, the duplicate-launch path activates the window titled
+            ' CentralizedManager. AppActivate matches by title and throws ArgumentException when
+            ' no window has that title.
             Call objMutex.Close()
 
             'すでに起動しているタスクをアクティブにする
-            Call AppActivate("CentralizedManager")
+            If Not hasHandle Then
+                Call AppActivate("CentralizedManager")
+            End If
         End Try
     End Sub
 
@@ -526,7 +528,8 @@ Public Class MainWindow
                 End If
 
                 ' Stop is checked only after each row, so the row in progress always finishes
-                ' first.
+                ' first. Pending window messages, including a Stop click, are handled here.
+                Call Application.DoEvents()
                 If Not runnigFlag Then
                     Exit Try
                 End If
@@ -1169,7 +1172,7 @@ Public Class MainWindow
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, MessageManager.GetText("caption8"))
         End Try
     End Sub
 
@@ -1378,7 +1381,7 @@ Public Class MainWindow
     End Sub
 
     ''' <summary>バックアップタブ ターゲットシーン選択処理(カレントシーンチェックボタン)</summary>
-    Private Sub BackCurrentSceneChk(sender As System.Object, e As System.EventArgs) Handles BackCurrentScn.CheckedChanged
+    Private Sub BackCurrentSceneChk(sender As System.Object, e As System.EventArgs) Handles BackCurrentScn.Click
         BackSceneNoNum.Enabled = False
         selScnSelect = 0
     End Sub
@@ -1768,8 +1771,9 @@ Public Class MainWindow
             startInfo.Arguments = ""
 
             ' Without the search tool the method returns before touching the grid. Rows keep their
-            ' current state and addListCount is not reset.
+            ' current state, and addListCount is reset so the next listInitDisp starts at row 0.
             If Not File.Exists(startInfo.FileName) Then
+                addListCount = 0
                 Exit Sub
             End If
 
@@ -1790,20 +1794,21 @@ Public Class MainWindow
                 dispLine = String.Format("{0} (Line{1}) ----------- ------- --------", ipAddress, lineNo)
 
                 'ステータスセット
-                DGV_List.Rows(i).Cells("IPAddress").Value = dispLine
-                DGV_List.Rows(i).Cells("ConnectState").Value = MessageManager.GetText("NetDisconnect")
+                Call SetSearchRowCells(i, dispLine, MessageManager.GetText("NetDisconnect"))
             Next
 
             addListCount = 0                                                                    'ステータス用カウンタ
 
-            ' proc is shared with the UI handlers that kill it.
-            proc = System.Diagnostics.Process.Start(startInfo)                                  '検索ファイルから実行
+            ' proc is shared with the UI handlers that kill it. This thread keeps its own
+            ' reference in searchProc.
+            Dim searchProc As System.Diagnostics.Process = System.Diagnostics.Process.Start(startInfo)                                  '検索ファイルから実行
+            proc = searchProc
             Do
                 ' BeginInvoke followed at once by EndInvoke waits for the read, so this is a
                 ' blocking ReadLine. bCancel is only seen after the next line or the end of
                 ' output. The handlers that set bCancel also kill the process, which ends its
                 ' output and lets the read return.
-                readLineFunc = New ReadLine(AddressOf proc.StandardOutput.ReadLine)
+                readLineFunc = New ReadLine(AddressOf searchProc.StandardOutput.ReadLine)
                 Dim r As IAsyncResult = readLineFunc.BeginInvoke(Nothing, Nothing)
                 Dim read As String = readLineFunc.EndInvoke(r)
 
@@ -1811,11 +1816,11 @@ Public Class MainWindow
                 ' normally. Otherwise this is a cancel while it still runs, so it is killed here.
                 ' Or evaluates both operands; only the combined value matters.
                 If read Is Nothing Or bCancel = True Then                                          '標準出力が終了したら抜ける
-                    If proc.HasExited Then
+                    If searchProc.HasExited Then
                         Exit Do
                     Else
-                        proc.Kill()
-                        proc.WaitForExit()
+                        searchProc.Kill()
+                        searchProc.WaitForExit()
                         Exit Sub
                     End If
                 End If
@@ -1835,8 +1840,7 @@ Public Class MainWindow
                     If ipAddressLine = tmpipAddressLine Then                                        '同じ値の場合
                         ' The whole output line replaces the placeholder text, so the dashed
                         ' fields show whatever the tool reported for that unit.
-                        DGV_List.Rows(i).Cells("IPAddress").Value = read                            '現在走っているエリアだけを表示する。
-                        DGV_List.Rows(i).Cells("ConnectState").Value = MessageManager.GetText("Connect")
+                        Call SetSearchRowCells(i, read, MessageManager.GetText("Connect"))                            '現在走っているエリアだけを表示する。
                     End If
                 Next
             Loop
@@ -1844,6 +1848,16 @@ Public Class MainWindow
         Catch ex As Exception
 
         End Try
+    End Sub
+
+    ''' <summary>検索結果の行表示更新（UIスレッドで実施）</summary>
+    Private Sub SetSearchRowCells(ByVal row As Integer, ByVal ipText As String, ByVal stateText As String)
+        If InvokeRequired Then
+            Invoke(New Action(Of Integer, String, String)(AddressOf SetSearchRowCells), row, ipText, stateText)
+        Else
+            DGV_List.Rows(row).Cells("IPAddress").Value = ipText
+            DGV_List.Rows(row).Cells("ConnectState").Value = stateText
+        End If
     End Sub
 
     ''' <summary>アドレスリストの表示更新処理（一行ずつ実施)</summary>
@@ -3134,6 +3148,7 @@ Public Class MainWindow
             RefRunStop.Enabled = True
             CollRunStop.Enabled = True
             BackRunStop.Enabled = True
+            btnVersionUpStop.Enabled = True
             runnigFlag = True
         End If
     End Sub
