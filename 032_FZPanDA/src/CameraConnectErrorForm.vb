@@ -138,7 +138,7 @@ Partial Public Class CameraConnectErrorForm
                     ' The second field is read as hexadecimal; the first and third are read as
                     ' decimal.
                     nClkStatus(nChNo) = Convert.ToInt32(strList(1), 16)
-                    nDMA(nChNo) = Convert.ToInt32(strList(2))
+                    If strList.Length > 2 Then nDMA(nChNo) = Convert.ToInt32(strList(2)) Else nDMA(nChNo) = -1
                 Else
                     ' A channel with a single field is set to -1 in all three rows, which shows as
                     ' "--".
