@@ -316,15 +316,19 @@ Public Class LayoutSetting
 			End If
 			Dim Layout_Coexistence As Integer
 			Layout_Coexistence = oldLayoutSetting.GetLayoutDataInt("Layout_Coexistence", 0)
-			If ((LayoutNo_To = 8) AndAlso (Layout_Coexistence <> 1)) Then
-				Return -1
-			End If
-			If ((LayoutNo_To <> 8) AndAlso (Layout_Coexistence = 1)) Then
-				Return -1
-			End If
-
 			strData = ""
 			oldLayoutSetting.GetLayoutData("Layout_Gallery", strData)
+			' A gallery reference carries no flag of its own: SetLayoutGallery below checks the
+			' gallery file's flag against the slot.
+			If String.IsNullOrEmpty(strData) Then
+				If ((LayoutNo_To = 8) AndAlso (Layout_Coexistence <> 1)) Then
+					Return -1
+				End If
+				If ((LayoutNo_To <> 8) AndAlso (Layout_Coexistence = 1)) Then
+					Return -1
+				End If
+			End If
+
 			' A file with no Layout_Gallery holds the data itself. Otherwise only its gallery
 			' name is stored for the slot.
 			If String.IsNullOrEmpty(strData) Then
