@@ -149,11 +149,11 @@ Partial Public Class MainWindow
 
 	Private Sub MainWindow_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-		' A local MeasureStop still runs even after an open editor has already cancelled the
-		' close.
+		' When an open editor cancels the close, the local MeasureStop is skipped.
 		If Me.EditorExists() Then
 			MessageDialog.Show(Me.GetText("MessageErrorLayoutEditModeClosing").Replace(";", ControlChars.NewLine), Me.GetText("ErrorTitle"))
 			e.Cancel = True
+			Return
 		End If
 		If IsRemoteOperation() = 0 Then
 			If MeasureStop(0) <> 0 Then
