@@ -257,6 +257,8 @@ Partial Public Class MainWindow
         ' stopped measurement, so the restart at the end never starts a measurement this method
         ' did not stop.
         Static flgStop As Boolean = False
+        ' True when an outer call of this method already holds measurement stopped.
+        Dim stopHeldByOuter As Boolean = flgStop
 
         Dim errorText As String = ""
         Dim errorMst As String = ""
@@ -396,7 +398,7 @@ Partial Public Class MainWindow
         End If
 
         ' Every path that paused measurement above ends here, after its dialog has closed.
-        If flgStop Then
+        If flgStop AndAlso Not stopHeldByOuter Then
             MeasureStart()
             flgStop = False
         End If
