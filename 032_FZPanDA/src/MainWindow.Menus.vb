@@ -423,12 +423,12 @@ Partial Public Class MainWindow
 
             Dim list As String() = strData.Split(","c)
 
-            Dim mi As MenuItem = CType(FindControlByFieldName(frm, list(0)), MenuItem)
+            Dim mi As ToolStripMenuItem = TryCast(FindControlByFieldName(frm, list(0)), ToolStripMenuItem)
 
             Dim at As Integer = Integer.Parse(list(1))
 
             Try
-                CType(mi.MenuItems, IList).Insert(at, MakeAdinMenuItem(list(2)))
+                mi.DropDownItems.Insert(at, MakeAdinMenuItem(list(2)))
             Catch
             End Try
 
