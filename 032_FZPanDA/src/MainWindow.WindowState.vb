@@ -87,24 +87,29 @@ Partial Public Class MainWindow
 
     Private Function LoadFile(ByVal LoadFileName As String) As Boolean
         Dim ret As Integer = 0
+        Dim measureStopped As Boolean = False
         Try
             Dim ext As String = Path.GetExtension(LoadFileName).ToLower()
             If ext = FZ_SharedClass.GetFileExtension(FZ_SharedClass.FILE_EXT.INI) Then
                 MeasureStop()
+                measureStopped = True
                 FZ_CustomControl.MessageDialog.Show(Me.GetText("LoadSYSCaution1"), Me.GetText("LoadProgressTitle"))
                 Application.DoEvents()
                 ret = SaveLoad.LoadSystemDataFile(LoadFileName)
                 MeasureStart()
             ElseIf ext = FZ_SharedClass.GetFileExtension(FZ_SharedClass.FILE_EXT.SCN) Then
                 MeasureStop()
+                measureStopped = True
                 ret = LoadScene(GetSceneNo(), LoadFileName)
                 MeasureStart()
             ElseIf ext = FZ_SharedClass.GetFileExtension(FZ_SharedClass.FILE_EXT.SGP) Then
                 MeasureStop()
+                measureStopped = True
                 ret = LoadSceneGroup(GetSceneGroupNo(), LoadFileName)
                 MeasureStart()
             ElseIf ext = FZ_SharedClass.GetFileExtension(FZ_SharedClass.FILE_EXT.BKD) Then
                 MeasureStop()
+                measureStopped = True
                 FZ_CustomControl.MessageDialog.Show(Me.GetText("LoadBKDCaution1") & vbCrLf & Me.GetText("LoadBKDCaution2") & vbCrLf & Me.GetText("LoadBKDCaution3"), Me.GetText("LoadProgressTitle"))
                 Application.DoEvents()
                 ret = SaveLoad.LoadBackupDataFile(LoadFileName)
@@ -128,6 +133,8 @@ Partial Public Class MainWindow
                         End If
                     End Using
                 Catch ex As Exception
+                    MsgBox(ex.ToString())
+                    Return False
                 End Try
             Else
                 Return False
@@ -137,6 +144,8 @@ Partial Public Class MainWindow
             End If
         Catch ex As Exception
             MsgBox(ex.ToString())
+            If measureStopped Then MeasureStart()
+            Return False
         End Try
         Return True
     End Function
