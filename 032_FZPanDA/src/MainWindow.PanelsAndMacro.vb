@@ -128,7 +128,7 @@ Partial Public Class MainWindow
                 For y As Integer = 0 To ClientRectangle.Height Step mc.GridSize
                     e.Graphics.DrawLine(pen, 0, y, ClientRectangle.Width, y)
                 Next
-                pen = Nothing
+                pen.Dispose()
             End If
         End Sub
 
