@@ -80,6 +80,10 @@ Partial Public Class MainWindow
             End If
 
             Dim MDIList() As String = GetMDIWindowList(form_full)
+            If MDIList Is Nothing Then
+                'return Code = -2 沒有對應的DLL可載入 return PanDAData.RC_LoadError
+                Return -2
+            End If
             Dim FormFind As Boolean = False
             ' A copy is possible only if the file exports at least one numbered class formID_1 to
             ' formID_99. Otherwise -1 is returned.
@@ -181,7 +185,7 @@ Partial Public Class MainWindow
 
             Next
         Catch
-
+            Return Nothing
         End Try
 
         Return windowList.ToArray()
