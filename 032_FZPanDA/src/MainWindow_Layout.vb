@@ -411,11 +411,15 @@ Partial Public Class MainWindow
 
         Dim LayoutData As LayoutSetting = New LayoutSetting(layout)
         LayoutData.GetLayoutData("LayoutSetting_" & formno, strTemp)
+        Dim len As Integer = strTemp.IndexOf("\ExData\")
+        If len > 0 Then
+            strTemp = strTemp.Substring(0, len)
+        End If
 
         strArr = strTemp.Split("\".ToCharArray)
-        ' Exactly seven fields are required, and the ExData part is not removed first. Any other
-        ' count leaves both outputs empty.
-        If strArr.Length <> 7 Then
+        ' At least seven fields are required after the ExData part is removed. Fewer leave both
+        ' outputs empty.
+        If strArr.Length < 7 Then
             Exit Sub
         End If
         Asm = strArr(0)
