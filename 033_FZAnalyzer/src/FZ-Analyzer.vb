@@ -266,9 +266,9 @@ Friend Class ReMeasureData
     ' returns True without moving.
     Select Case PreJudge
       Case JUDGE_KIND.NG
-        MoveFolder(RemeasureFolder, JUDGE_KIND.OK)
+        FunctionReturnValue = MoveFolder(RemeasureFolder, JUDGE_KIND.OK)
       Case JUDGE_KIND.OK
-        MoveFolder(RemeasureFolder, JUDGE_KIND.NG)
+        FunctionReturnValue = MoveFolder(RemeasureFolder, JUDGE_KIND.NG)
       Case Else
         Return True
     End Select
@@ -328,7 +328,7 @@ Friend Class ReMeasureData
       If System.IO.Path.GetExtension(frfolder).ToUpper = ".BFZ" Then
         result = (0 <> _CopyBFZDirectory(frfolder, tofolder))
       End If
-      _preJudge = ToJudge
+      If result Then _preJudge = ToJudge
     End If
     ' _filename follows the file only on success, so a later move starts from the new location.
     If result Then
