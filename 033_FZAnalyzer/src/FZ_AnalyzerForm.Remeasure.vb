@@ -607,13 +607,13 @@ Partial Public Class FZ_AnalyzerForm
         ' are drawn.
         itemWidth = magnificationX
         Try
-            ' With no data or no valid selection this throws. The label then keeps its previous
-            ' text.
+            ' With no data or no valid selection this throws. The label is then cleared.
             ld = rmData(DispRemeasreDataNo)
             '項目についての値
             lblValue.Text = ld.Data(cmbUnit.SelectedIndex, cmbData.SelectedIndex).ToString("0.0000")
             SetLabelMeasureing()
         Catch
+            lblValue.Text = ""
         End Try
         Try
             ' Drawing goes into an off-screen bitmap that is copied in one step, so the partly
@@ -621,7 +621,9 @@ Partial Public Class FZ_AnalyzerForm
             Using bmp As New Bitmap(pictGraph.Width, pictGraph.Height)
                 Using g As Graphics = Graphics.FromImage(bmp)
                     ' 背景塗りつぶし
-                    g.FillRectangle(New SolidBrush(Color.White), 0, 0, pictGraph.Width, pictGraph.Height)
+                    Using wb As New SolidBrush(Color.White)
+                        g.FillRectangle(wb, 0, 0, pictGraph.Width, pictGraph.Height)
+                    End Using
 
                     ' 最大最小表示の描画
                     DrawInitialFrame(g)
@@ -670,6 +672,7 @@ Partial Public Class FZ_AnalyzerForm
         Dim labelw As Single
         Dim f As Font
         Dim p As New Pen(Color.Black)
+        Dim br As New SolidBrush(Color.Black)
         p.DashStyle = Drawing2D.DashStyle.Solid
         f = New Font(Me.Font.Name, 8, FontStyle.Regular)
         strh = g.MeasureString("A", f).Height
@@ -710,16 +713,16 @@ Partial Public Class FZ_AnalyzerForm
             ' the end labels that show the first and last visible index.
             If (sx + (step2x * magnificationX) <= x And (ex - (step2x * magnificationX)) >= x) Then
                 labelw = g.MeasureString(itemW, f).Width
-                g.DrawString(itemW, f, New SolidBrush(Color.Black), New RectangleF(x - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
+                g.DrawString(itemW, f, br, New RectangleF(x - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
             End If
         Next
 
         labelw = g.MeasureString(scrollValue, f).Width
-        g.DrawString(scrollValue, f, New SolidBrush(Color.Black), New RectangleF(sx - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
+        g.DrawString(scrollValue, f, br, New RectangleF(sx - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
         g.DrawLine(p, sx, rectFrame.Top - 5, sx, rectFrame.Top)
 
         labelw = g.MeasureString(scrollValue + rectInner.Width \ magnificationX - 1, f).Width
-        g.DrawString(scrollValue + rectInner.Width \ magnificationX - 1, f, New SolidBrush(Color.Black), New RectangleF(ex - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
+        g.DrawString(scrollValue + rectInner.Width \ magnificationX - 1, f, br, New RectangleF(ex - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
         g.DrawLine(p, ex, rectFrame.Top - 5, ex, rectFrame.Top)
 
         '項目名（0～NG材質まで）
@@ -756,6 +759,11 @@ Partial Public Class FZ_AnalyzerForm
 
         hScrGraph.BringToFront()
         If TabControl1.SelectedIndex = 0 Then vScrGraph.BringToFront()
+
+        br.Dispose()
+        sf.Dispose()
+        f.Dispose()
+        p.Dispose()
     End Sub
 
 End Class
