@@ -39,6 +39,7 @@ Partial Public Class FZ_AnalyzerForm
 
         ' Labels are drawn even while events are disabled; the judgement cells are not.
         If EnableEvents = False Then
+            backPen.Dispose()
             Exit Sub
         End If
 
@@ -65,23 +66,27 @@ Partial Public Class FZ_AnalyzerForm
                         ' at the column's right edge.
                         dWidth = itemWidth - 1
                     End If
-                    g.FillRectangle(New SolidBrush(JColor(rm(subIndex + topIndex))), _
-                                    rectInner.Left + (index * itemWidth), _
-                                    rectInner.Top + (subIndex * itemCharHeight) + 1, _
-                                    dWidth, _
-                                    itemCharHeight)
-                    If (rectInner.Left + ((index + 1) * itemWidth) - 1) < rectInner.Right Then
-                        g.DrawLine(New Pen(JFrameColor(rm(subIndex + topIndex))), _
-                                   rectInner.Left + ((index + 1) * itemWidth) - 1, _
-                                   rectInner.Top + (subIndex * itemCharHeight), _
-                                   rectInner.Left + ((index + 1) * itemWidth) - 1, _
+                    Using cellBrush As New SolidBrush(JColor(rm(subIndex + topIndex)))
+                        g.FillRectangle(cellBrush, _
+                                        rectInner.Left + (index * itemWidth), _
+                                        rectInner.Top + (subIndex * itemCharHeight) + 1, _
+                                        dWidth, _
+                                        itemCharHeight)
+                    End Using
+                    Using framePen As New Pen(JFrameColor(rm(subIndex + topIndex)))
+                        If (rectInner.Left + ((index + 1) * itemWidth) - 1) < rectInner.Right Then
+                            g.DrawLine(framePen, _
+                                       rectInner.Left + ((index + 1) * itemWidth) - 1, _
+                                       rectInner.Top + (subIndex * itemCharHeight), _
+                                       rectInner.Left + ((index + 1) * itemWidth) - 1, _
+                                       rectInner.Top + ((subIndex + 1) * itemCharHeight))
+                        End If
+                        g.DrawLine(framePen, _
+                                   rectInner.Left + (index * itemWidth), _
+                                   rectInner.Top + ((subIndex + 1) * itemCharHeight), _
+                                   rectInner.Left + (index * itemWidth) - 1 + dWidth, _
                                    rectInner.Top + ((subIndex + 1) * itemCharHeight))
-                    End If
-                    g.DrawLine(New Pen(JFrameColor(rm(subIndex + topIndex))), _
-                               rectInner.Left + (index * itemWidth), _
-                               rectInner.Top + ((subIndex + 1) * itemCharHeight), _
-                               rectInner.Left + (index * itemWidth) - 1 + dWidth, _
-                               rectInner.Top + ((subIndex + 1) * itemCharHeight))
+                    End Using
                 Else
                     g.FillRectangle(New SolidBrush(JColor(rm(subIndex + topIndex))), _
                                     rectInner.Left + (index * magnificationX), _
@@ -159,9 +164,13 @@ Partial Public Class FZ_AnalyzerForm
             g.DrawString(piinfo.datainfo(index).Title, Me.Font, New SolidBrush(Color.Black), 10, rectInner.Top + (index * itemCharHeight) + 3 + 1)
         Next
 
-        If EnableEvents = False Then Exit Sub
+        If EnableEvents = False Then
+            backPen.Dispose()
+            Exit Sub
+        End If
         ' With no data items, neither the cells nor the selection lines are drawn.
         If cmbData.Items.Count = 0 Then
+            backPen.Dispose()
             Exit Sub
         End If
 
@@ -514,6 +523,8 @@ Partial Public Class FZ_AnalyzerForm
 
         basePen.Dispose()
         gridPen.Dispose()
+        formatTrendgraph.Dispose()
+        sf.Dispose()
     End Sub
 
     Private Sub DrawSelection(ByVal g As Graphics)
@@ -537,6 +548,7 @@ Partial Public Class FZ_AnalyzerForm
                 g.DrawLine(gridPen, rectInner.Left + index + itemWidth, rectInner.Top, rectInner.Left + index + itemWidth, itemCharHeight * (unitMax + 1) + 25)
             End If
         End If
+        gridPen.Dispose()
     End Sub
 
     ''' <summary>
