@@ -27,12 +27,13 @@ Public Class CameraSettingAnalogForm
 
         Catch ex As Exception
             ' The text table is reopened so that GetText works for the message, even if the
-            ' failure happened before SetupMenuLabel opened it. Unlike the out-of-memory path, the
-            ' form stays open after this message.
+            ' failure happened before SetupMenuLabel opened it. As on the out-of-memory path, the
+            ' form is closed after this message.
             Call OpenTextData("FZ-PanDASupport")
             Call FZ_SharedClass.ShowMsg(GetText("ErrorTitle"), _
-            GetText("ErrorMemory1") & vbCrLf & GetText("ErrorMemory2"), _
+            ex.Message, _
             ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
 
