@@ -361,7 +361,7 @@ Partial Class CameraSettingForm
         Me.numThree.RefreshWindow = Nothing
         Me.numThree.Size = New System.Drawing.Size(120, 20)
         Me.numThree.StopChangeEvent = True
-        Me.numThree.TabIndex = 0
+        Me.numThree.TabIndex = 17
         Me.numThree.TextIdent = ""
         Me.numThree.TransparentBackground = False
         Me.numThree.UnitNo = -1
