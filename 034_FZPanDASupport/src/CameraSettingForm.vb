@@ -36,8 +36,9 @@ Public Class CameraSettingForm
             Call Me.OpenTextData("FZ-PanDASupport")
             Dim strMessage As String
             Dim strTitle As String = Me.GetText("ErrorTitle")                                                                   '「エラー」
-            strMessage = Me.GetText("ErrorMemory1") + vbCrLf + Me.GetText("ErrorMemory2")       'メモリ不足のエラーメッセージ
+            strMessage = exp.Message       '発生したエラーのメッセージ
             Call FZ_SharedClass.ShowMsg(strTitle, strMessage, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
 
         End Try
     End Sub
