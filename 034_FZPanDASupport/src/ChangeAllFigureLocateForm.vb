@@ -432,6 +432,7 @@ Public Class ChangeAllFigureLocateForm
     ''' <remarks></remarks>
     Private Sub RollBackData()
         Dim FigData(0) As Integer
+        Dim WriteFailed As Boolean = False
         mMovePoint.X = 0    '移動位置をクリア
         mMovePoint.Y = 0
         PointSetControl.PositionX = 0.0
@@ -447,12 +448,18 @@ Public Class ChangeAllFigureLocateForm
 
             'データセット(DB用)
             FigGroup.GetFigureData(FigData)
-            ' The restored figures are written back to the unit. The return value is not checked
-            ' here.
-            FZ_FormBase.FZ_FormBase.SetUnitFigure(FigGroup.UnitNo, FigGroup.FigureGroupNo, FigData)
+            ' The restored figures are written back to the unit. A failed write is reported
+            ' once after the loop.
+            If FZ_FormBase.FZ_FormBase.SetUnitFigure(FigGroup.UnitNo, FigGroup.FigureGroupNo, FigData).Equals(0) = False Then
+                WriteFailed = True
+            End If
         Next
 
         imgMain.Refresh()
+
+        If WriteFailed Then
+            FZ_SharedClass.ShowMsg(Me.GetText("ErrorTitle"), Me.GetText("ErrorFailedExec6"), ConfirmForm.BUTTON_TYPE.OK, False)
+        End If
     End Sub
 
 #Region " 内部クラス:図形(エリア)を構成する図形要素を保持するクラス "
