@@ -51,7 +51,9 @@ Public Class ChangeImageModeForm
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' The combo position indexes modevalue directly, so item order in SetComboItem must match
         ' the order filled in Load.
-        m_mode = modevalue(cmbImageMode.SelectedIndex)
+        If cmbImageMode.SelectedIndex >= 0 Then
+            m_mode = modevalue(cmbImageMode.SelectedIndex)
+        End If
 
         DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
