@@ -79,6 +79,9 @@ Public Class CheckMemoryForm
 
         lblDriveCapacityHeader.Visible = True
 
+        For idx As Integer = pnlDriveCapacity.Controls.Count - 1 To 0 Step -1
+            pnlDriveCapacity.Controls(idx).Dispose()
+        Next
         pnlDriveCapacity.Controls.Clear()
         pnlDriveCapacity.Location = New Point(20, lblDriveCapacityHeader.Top + lblDriveCapacityHeader.Height)
         pnlDriveCapacity.Width = Me.Width - 40
