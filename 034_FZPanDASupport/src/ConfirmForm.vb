@@ -123,6 +123,7 @@ Public Class ConfirmForm
             Me.SuspendLayout()
             Dim g As Graphics = Me.lblMessage.CreateGraphics
             Dim Size As SizeF = g.MeasureString(Me.lblMessage.Text, Me.lblMessage.Font)
+            g.Dispose()
             ' Pads the measured height by 15%, so 20 becomes 23.
             Size.Height = Size.Height * 1.15
             ' 220 is the label's designer width, so short messages keep the default layout.
