@@ -42,7 +42,7 @@ Public Class EtherNetIPForm
     ''' タブコントロールイベント(選択されたタブが変わった後)
     ''' </summary>
     Private Sub tabEtherNetIP_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabEtherNetIP.SelectedIndexChanged
-        If tabEtherNetIP.SelectedIndex = 1 Then
+        If tabEtherNetIP.SelectedIndex = 1 AndAlso PeriodCheck() Then
             SaveEtherNetIPData()
         End If
     End Sub
