@@ -467,8 +467,14 @@ Public Class EtherPLCLinkForm
 
 		localHostName = Net.Dns.GetHostName()
 		localHostEntry = Net.Dns.GetHostEntry(localHostName)
-		' Only the first address in the host entry is shown.
+		' The first IPv4 address in the host entry is shown, or the first address if there is none.
 		ipAddress = localHostEntry.AddressList(0).ToString()
+		For Each addr As System.Net.IPAddress In localHostEntry.AddressList
+			If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+				ipAddress = addr.ToString()
+				Exit For
+			End If
+		Next
 
 		Return ipAddress
 	End Function
