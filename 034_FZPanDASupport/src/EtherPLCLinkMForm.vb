@@ -360,9 +360,15 @@ Public Class EtherPLCLinkMForm
         Dim sHostName As String = System.Net.Dns.GetHostName()
 
         Dim iphostentry As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(sHostName)
-        ' Only the first address returned for the host name is shown. An empty address list throws
-        ' here.
+        ' The first IPv4 address returned for the host name is shown, or the first address if there
+        ' is no IPv4 address. An empty address list throws here.
         sRetString = iphostentry.AddressList(0).ToString()
+        For Each oAddress As System.Net.IPAddress In iphostentry.AddressList
+            If oAddress.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+                sRetString = oAddress.ToString()
+                Exit For
+            End If
+        Next
 
         Return sRetString
     End Function
