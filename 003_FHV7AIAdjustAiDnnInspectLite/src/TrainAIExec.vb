@@ -260,10 +260,13 @@ Jpt1:   Threading.Thread.Sleep(200)
             alp.Close()
         End If
         i = FZ_FormBase.FZ_FormBase.GetUnitData(UnitNo, "activeLearnFinish", n)
-        ' Only JUDGE_MODELERROR from activeLearnFinish is treated as a failure. Other codes
-        ' continue to saving.
+        ' JUDGE_MODELERROR from activeLearnFinish gives FileReadError and any other nonzero code
+        ' InternalError. Zero continues to saving.
         If i = JUDGE_MODELERROR Then
             TrainAITest = TrainResult.FileReadError
+            Exit Function
+        ElseIf i <> 0 Then
+            TrainAITest = TrainResult.InternalError
             Exit Function
         End If
 
