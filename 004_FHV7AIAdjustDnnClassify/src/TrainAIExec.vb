@@ -224,6 +224,9 @@ Module TrainAIExec
             Return TrainResult.InternalError
         Else
             Dim saveSuccessful As Integer = UnitDataN(UnitNo, "activeLearnSaveResult")
+            If (saveSuccessful <> 0) Then
+                Return TrainResult.FileWriteError
+            End If
             Try
                 ' Success is reported only after the work folder has been emptied. A nonzero
                 ' result or an exception both give FileWriteError.
