@@ -528,13 +528,17 @@ Public Class TrainAI
                 FHV7AI_Adjust_AiDnnInspectLite.FHV7AI_MessageDialog.Show(False, False, False, True, False, txtConfirm, txtImageAlreadyRegistered, Me.Theme, FindForm(), Nothing)
             Else
                 Try
-                    ' The move is a copy followed by a delete. Success is judged only by
-                    ' whether the destination exists afterwards.
+                    ' The move is a copy followed by a delete. Success is judged by the file
+                    ' checks below.
                     CopyFile(_TargetImagePath, DstPath)
                     RemoveFile(_TargetImagePath)
                 Catch ex As Exception
 
                 End Try
+                ' If the source is still present, the copy is removed so the image stays in one folder.
+                If IsExistFile(_TargetImagePath) > 0 AndAlso IsExistFile(DstPath) > 0 Then
+                    RemoveFile(DstPath)
+                End If
                 If IsExistFile(DstPath) = 0 Then
                     DispLabelFileOperationError()
                 Else
@@ -596,6 +600,10 @@ Public Class TrainAI
                 Catch ex As Exception
 
                 End Try
+                ' If the source is still present, the copy is removed so the image stays in one folder.
+                If IsExistFile(_TargetImagePath) > 0 AndAlso IsExistFile(DstPath) > 0 Then
+                    RemoveFile(DstPath)
+                End If
                 If IsExistFile(DstPath) = 0 Then
                     DispLabelFileOperationError()
                 Else
