@@ -366,4 +366,47 @@ Public Class AdjustTests
                 End Try
             End Sub)
     End Sub
+    <Fact>
+    Public Sub DeletingAnImageOfTheOKGalleryRemovesItWithoutCopyingItBack()
+        InNewDataRoot(2,
+            Sub(root)
+                Dim train As String = Path.Combine(root, "IMAGES", "2", "TRAIN")
+                WriteImage(Path.Combine(train, "OK", "a.ifz"), 100)
+                Dim form As Form = OpenAdjust()
+                Try
+                    GoToStep(form, 4)
+                    SelectThumbnail(Find(Of ThumbnailGallery)(form, "tnImageOK"), 0)
+                    OnDialog(Of NDialog)(Sub(d) Click(d.btnOK))
+                    Click(Find(Of Control)(form, "btnDeleteImageOK"))
+                    Assert.False(File.Exists(Path.Combine(train, "OK", "a.ifz")))
+                    Assert.False(File.Exists(Path.Combine(train, "a.ifz")))
+                    Assert.Empty(Find(Of ThumbnailGallery)(form, "tnUncategorised").PathImages)
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+    <Fact>
+    Public Sub ExitKeepsTheProgramOpenAndSaysSoWhenTheSaveFails()
+        InNewDataRoot(2,
+            Sub(root)
+                Dim form As Form = OpenAdjust()
+                Try
+                    GoToStep(form, 6)
+                    ' the system data file can't be written
+                    Directory.CreateDirectory(Path.Combine(root, "path1", "SystemData.ini"))
+                    Dim message As String = Nothing
+                    OnDialog(Of NDialog)(
+                        Sub(d)
+                            message = FindAll(Of FHV7AI_Common.NLabel)(d)(0).Text
+                            Click(d.btnOK)
+                        End Sub)
+                    Click(FindAll(Of NButton)(FindAll(Of FHV7AI_Adjust_AiDnnInspectLite.ExitAdjust)(form)(0))(0))
+                    Assert.Equal("A file could not be written.", message)
+                    Assert.False(form.IsDisposed)
+                Finally
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
 End Class
