@@ -37,7 +37,7 @@ Partial Class ImageViewControl
         'NToolTip1
         '
         Me.NToolTip1.Font = New System.Drawing.Font("Meiryo UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.NToolTip1.IsBalloon = True
+        Me.NToolTip1.IsBalloon = False
         Me.NToolTip1.OwnerDraw = True
         '
         'Panel1
