@@ -251,7 +251,7 @@ Partial Class CommonHeader
         'NToolTip1
         '
         Me.NToolTip1.Font = New System.Drawing.Font("Meiryo UI", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.NToolTip1.IsBalloon = True
+        Me.NToolTip1.IsBalloon = False
         Me.NToolTip1.OwnerDraw = True
         '
         'CommonHeader
