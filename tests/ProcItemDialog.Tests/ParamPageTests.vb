@@ -60,6 +60,19 @@ Public Class ParamPageTests
         Assert.Equal("<RAMDisk>", Text("diskFolder"))
     End Sub
 
+    ''' <summary>A variable pasted onto the storage folder, whose parameter takes none, assigns nothing.</summary>
+    <Fact>
+    Public Sub APastedVariableLeavesARowThatTakesNoneAlone()
+        Dim assigned As String = Nothing
+        Edit(UNIT, DialogResult.Cancel, Sub(f)
+                                            Dim grid As ProcItemDialog.ParamDataGridView = FindControl(Of ProcItemDialog.ParamDataGridView)(Page(0))
+                                            Clipboard.SetText("SC.TESTVAR&")
+                                            grid.PasteCopiedData(New Integer() {1})
+                                            assigned = grid.DataTable.GetRow(1).AssignedVariable
+                                        End Sub)
+        Assert.Equal("", assigned)
+    End Sub
+
     ''' <summary>A file dialog whose setting gives no filter lists all files; the chosen file is the unit's until Cancel.</summary>
     <Fact>
     Public Sub FileDialogWithoutFilterSetsTheUnitsFile()
