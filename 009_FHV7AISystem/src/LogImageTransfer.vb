@@ -199,7 +199,7 @@ Public Class LogImageTransfer
         End If
         For Each file As String In files
             'ファイルサイズ加算
-            totleSize += Convert.ToInt32(file.Split("\"c)(1))
+            totleSize += Convert.ToInt64(file.Split("\"c)(1))
         Next
 
         '現在のディレクトリの直下のディレクトリを調べる
