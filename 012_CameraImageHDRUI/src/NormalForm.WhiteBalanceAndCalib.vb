@@ -409,11 +409,9 @@ Partial Public Class NormalForm
         Dim dResult As Double
 
         Try
-            If Me.lstPointSet.Items.Count = 0 Or Me.bInit = False Then
+            If Me.lstPointSet.Items.Count = 0 Or Me.bInit = False Or lstPointSet.FocusedItem Is Nothing Then
                 Exit Sub
             End If
-            ' If no row has focus, FocusedItem is Nothing. The exception is caught below and
-            ' the list is left unchanged.
             index = lstPointSet.FocusedItem.Index
 
             'サンプリング選択中は、サンプリング点削除
@@ -446,6 +444,7 @@ Partial Public Class NormalForm
                 End If
             End If
         Catch ex As Exception
+            FZ_CustomControl.MessageDialog.Show(ex.Message, GetText("MsgboxTitle"), MessageBoxButtons.OK)
         End Try
 
         ' These updates sit outside the Try, so the buttons reflect the list even when the
