@@ -163,6 +163,12 @@ Public Class SecuritySetting
                 FZ_FormBase.FZ_FormBase.SetSystemData("macro_sy", ENABLE_VARIABLE, "0")
             End If
         End If
+        ' The label, toggle and text boxes are fields, reused by the next opening.
+        dlg.pnlMain.Controls.Remove(labelEnableOn)
+        dlg.pnlMain.Controls.Remove(tglEnable)
+        dlg.pnlMain.Controls.Remove(txtInputPassword)
+        dlg.pnlMain.Controls.Remove(txtReInputPassword)
+        dlg.Dispose()
     End Sub
 
     ''' <summary>
@@ -241,6 +247,7 @@ Public Class SecuritySetting
         FZ_FormBase.FZ_FormBase.CloseTextData(handle)
 
         dlg.ShowDialog(Me.TopLevelControl)
+        dlg.Dispose()
     End Sub
 
     Private Sub DispFailedMessage()
