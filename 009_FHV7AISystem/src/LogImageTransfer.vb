@@ -131,6 +131,7 @@ Public Class LogImageTransfer
             End If
 
         End If
+        pickupJobDialog.Dispose()
     End Sub
     ''' <summary>
     ''' そのシリアル番号のjob名
