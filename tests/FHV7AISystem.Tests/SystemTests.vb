@@ -209,6 +209,25 @@ Public Class SystemTests
     End Sub
 
     <Fact>
+    Public Sub APortOutOfRangeIsNotStoredOnLeavingTheBox()
+        InNewDataRoot(
+            Sub(root)
+                Dim form As FHV7AI_System.MainForm = OpenSettings()
+                Dim port As TextBox = Nothing
+                Try
+                    ShowPage(form, "Communication")
+                    port = Find(Of TextBox)(FindAll(Of FHV7AI_System.CommSetting)(form)(0), "txtBoxPortNo")
+                    port.Text = "70000"
+                    GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(port, New Object() {EventArgs.Empty})
+                    Assert.Equal("9600", SystemData("TcpNormal", "portNo"))
+                Finally
+                    If port IsNot Nothing Then port.Text = "9600"
+                    form.Close()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DateAndTimePageSetsTheControllerClock()
         InNewDataRoot(
             Sub(root)
