@@ -109,4 +109,17 @@ Public Class SettingManagerTests
         SystemReset()
         Assert.Equal("Saved group", GetSceneGroupTitle(0))
     End Sub
+
+    <Fact>
+    Public Sub CopyingSettingsIntoTheirParentKeepsTheirValuesAndComments()
+        Dim file As String = Path.Combine(root, "copy.xml")
+        IO.File.WriteAllText(file, "<?xml version=""1.0""?><R><A><B v=""1""><!-- note --><C w=""2""/></B></A></R>")
+        Dim s As New Serializer(file, "R")
+        s.CopyElements("A.B", "A")
+        Dim v As Object = Nothing
+        Assert.True(s.GetValue("A", "v", GetType(String), v))
+        Assert.Equal("1", v)
+        Assert.True(s.GetValue("A.C", "w", GetType(String), v))
+        Assert.Equal("2", v)
+    End Sub
 End Class
