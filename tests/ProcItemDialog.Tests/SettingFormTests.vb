@@ -109,6 +109,22 @@ Public Class SettingFormTests
         Assert.Equal(97, Datum(8, "saveDataNum"))
     End Sub
 
+    ''' <summary>Moving the display range down by a step wider than the range shifts both of its limits.</summary>
+    <Fact>
+    Public Sub StatisticsMoveDownShiftsTheDisplayRange()
+        SetDatum(8, "dataNo", 0)
+        SetDatum(8, "minVertical0", 0)
+        SetDatum(8, "maxVertical0", 10)
+        SetDatum(8, "unitVertical0", 20)
+        Dim shown As Double() = Nothing
+        Edit(8, DialogResult.OK, Sub(f)
+                                     Click(Named(f, "btnMoveDown"))
+                                     shown = {Named(f, "limGraphArea").LowValue, Named(f, "limGraphArea").UppValue}
+                                 End Sub)
+        Assert.Equal({-20.0, -10.0}, shown)
+        Assert.Equal({-20.0, -10.0}, {Datum(8, "minVertical0"), Datum(8, "maxVertical0")})
+    End Sub
+
     <Fact>
     Public Sub ResultDisplayScale()
         OkWritesCancelRestores(9, "0.dispScale", 0, Function(f) If(Named(f, "chkScaleFlag").Checked, 1, 0), _
