@@ -99,7 +99,7 @@ Partial Public Class NormalForm
                 imgNum = GetImageLogInfo(FZ_FormBase.FZ_FormBase.ImageLogInfoKind.IMGLOGINFO_IMGNUM)
                 ' An index at or past the log count is ignored, and the buttons stay as they were.
                 If listLoggingImages.SelectedIndex >= 0 And listLoggingImages.SelectedIndex < imgNum Then
-                    Dim imageDirPath As String = "E:\TrainTmp"
+                    Dim imageDirPath As String = UnitDataS("tmpDirPath")
                     If Not IsExistDirectory(imageDirPath) Then
                         MsgBox(imageDirPath + " can't be created")
                         Return
@@ -113,7 +113,7 @@ Partial Public Class NormalForm
                 End If
             Else
                 Dim imageDirPath As String = UnitDataS("imageDirPath")
-                ' With no selection SelectedItem is Nothing. The exception is swallowed and
+                ' With no selection SelectedItem is Nothing. The exception is reported and
                 ' nothing is measured.
                 Dim imgFileName As String = listLoggingImages.SelectedItem.ToString()
                 Dim ng(100) As Integer
@@ -122,6 +122,8 @@ Partial Public Class NormalForm
                 enableBtnsLogImg(True)
             End If
         Catch ex As Exception
+            enableBtnsLogImg(False)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
