@@ -925,7 +925,7 @@ Public Class CameraSettingControlDigitalFH
             Dim camBaseData1() As String = camBaseDataArray(3).Split(",".ToCharArray())
             Dim camBaseData2() As String = camBaseDataArray(4).Split(",".ToCharArray())
             ' カメラの接続状況を判定
-            If camBaseData1(3) <> "0" And camBaseData2(3) <> "" Then
+            If camBaseData1(3) <> "0" And camBaseData1(3) <> "" Then
                 startYMin = CInt(camBaseData1(1))
                 startYMax = CInt(camBaseData1(2))
                 endYMin = CInt(camBaseData2(1))
@@ -990,7 +990,7 @@ Public Class CameraSettingControlDigitalFH
             Dim camBaseData1() As String = camBaseDataArray(3).Split(",".ToCharArray())
             Dim camBaseData2() As String = camBaseDataArray(4).Split(",".ToCharArray())
             ' カメラの接続状況を判定
-            If camBaseData1(3) <> "0" And camBaseData2(3) <> "" Then
+            If camBaseData1(3) <> "0" And camBaseData1(3) <> "" Then
                 startYMin = CInt(camBaseData1(1))
                 startYMax = CInt(camBaseData1(2))
                 endYMin = CInt(camBaseData2(1))
