@@ -102,6 +102,26 @@ Public Class ErrorLogTests
     End Sub
 
     <Fact>
+    Public Sub AnExportWhoseCopyFailsSaysSo()
+        Dim target = Path.Combine(root, "RAMDisk", "saved")
+        ' A folder of a log's name in the chosen folder: that log cannot be copied there.
+        Directory.CreateDirectory(Path.Combine(target, "20261201100000.Log"))
+        Open()
+        Dim message As String = Nothing
+        Answer(Of FZ_CustomControl.FolderExplorer)(Sub(explorer)
+                                                       explorer.SelectedFolder = target
+                                                       explorer.DialogResult = DialogResult.OK
+                                                   End Sub)
+        Answer(Of FZ_CustomControl.MessageDialog)(Sub(dialog)
+                                                      message = String.Join("|", Texts(dialog))
+                                                      dialog.Close()
+                                                  End Sub)
+        Menu("menuExportLog")
+        ' The failure message; a successful export shows none.
+        Assert.NotNull(message)
+    End Sub
+
+    <Fact>
     Public Sub ClearDeletesEveryLogOnlyWhenConfirmed()
         Open()
         Answer(Of FZ_CustomControl.MessageDialog)(Sub(dialog) dialog.DialogResult = DialogResult.Cancel)
