@@ -61,4 +61,25 @@ Public Class ProcItemFormTests
         End Using
     End Sub
 
+    ''' <summary>A camera model box of a camera-image form: opening it changes no model, and the model chosen is read while the form is hidden.</summary>
+    <Fact>
+    Public Sub ACameraModelBoxOpensWithoutAChangeAndGivesTheChosenModelWhileHidden()
+        Using form As New SettingForm(), box As New CameraImageSupport.CameraModelSelectBox()
+            form.unitNo = 1
+            form.UnitDataS("cameraModelList0") = "ModelA,ModelB,ModelC"
+            form.UnitDataS("cameraModel0") = "ModelB"
+            form.Controls.Add(box)
+            form.Show()
+            Dim changes As New List(Of String)
+            AddHandler box.CameraModelChanged, Sub(sender, before, after) changes.Add(after.Model)
+            box.InitControl(form, 0)
+            Assert.Empty(changes)
+            Assert.Equal("ModelB", form.UnitDataS("cameraModel0"))
+            form.Hide()
+            CType(box.Controls.Find("cmbCameraModel", True)(0), ComboBox).SelectedIndex = 2
+            Assert.Equal({"ModelC"}, changes.ToArray())
+            Assert.Equal("ModelC", box.SelectedCameraModel.Model)
+        End Using
+    End Sub
+
 End Class
