@@ -111,10 +111,11 @@ Public Class Serializer
             Return New XmlElement() {}
         End If
 
-        Dim elem As XmlElement
         Dim elements As New List(Of XmlElement)
-        For Each elem In parentElem.ChildNodes
-            elements.Add(elem)
+        For Each node As XmlNode In parentElem.ChildNodes
+            If node.NodeType = XmlNodeType.Element Then
+                elements.Add(node)
+            End If
         Next
 
         Return elements.ToArray
