@@ -169,7 +169,7 @@ Public Class Serializer
         End If
 
         Dim strValue As String = GetAttribute(elem, paramName)
-        If strValue Is Nothing Then
+        If strValue Is Nothing OrElse Not elem.HasAttribute(paramName) Then
             Return False
         End If
 
