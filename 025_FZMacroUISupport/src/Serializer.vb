@@ -91,12 +91,9 @@ Public Class Serializer
         End If
 
         Dim result As Generic.List(Of String) = New Generic.List(Of String)
-        Dim c As XmlElement
-
-        ' Every child node is cast to XmlElement, so this expects the element to hold only
-        ' element children.
-        For Each c In e.ChildNodes
-            result.Add(c.Name)
+        ' Only element children are listed; comment and text nodes are skipped.
+        For Each c As XmlNode In e.ChildNodes
+            If c.NodeType = XmlNodeType.Element Then result.Add(c.Name)
         Next
 
         Return result.ToArray
