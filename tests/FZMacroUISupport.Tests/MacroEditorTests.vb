@@ -243,6 +243,19 @@ Public Class MacroEditorTests
         Assert.Equal(1, code)
     End Sub
 
+    <Fact>
+    Public Sub AReferenceWithTooLongANameIsLeftOutAndOkStillWrites()
+        Scene.SetSceneData("refVar:" & New String("R"c, 25), "U0.X")
+        Dim listed As Integer = -1
+        OnDialog(Of MessageDialog)(Sub(m) m.Close())
+        Dim code As Integer = Edit(Sub(f)
+                                       listed = Find(Of ListView)(f, "RefValueListView").Items.Count
+                                       Click(f, "btnOk")
+                                   End Sub)
+        Assert.Equal(0, listed)
+        Assert.Equal(0, code)
+    End Sub
+
     ''' <summary>Starts the editor on the file as its callers do; act works the editor's dialog.</summary>
     Private Function Edit(ByVal act As Action(Of FunctionInputForm)) As Integer
         OnDialog(act)
