@@ -122,6 +122,7 @@ Partial Public Class ClassificationModelForm
         '(二通り：*パーツ登録ダイアログを新規に作成した場合　、*FigureList格納先のDialosgGalleryを開いた場合 )
 
         '画面の初期化
+        m_dialogID = dialogId
         InitializeForm(sceneNo, unitNo, unitLabel, dialogId, dialogTitle)
 
     End Sub
