@@ -215,6 +215,10 @@ Public Class CustomDialogTests
         Assert.Equal(2, count)
         Assert.Equal(DIALOG_TYPE.PositionSet, CType(kind, DIALOG_TYPE))
         Assert.Equal(-1, target)
+        ' The Y data number is not set either.
+        target = 0
+        saved.GetValue("Dialog_Dialog1", "TargetPositionYDataNo", GetType(Integer), target)
+        Assert.Equal(-1, target)
     End Sub
 
     <Fact>
@@ -273,6 +277,27 @@ Public Class CustomDialogTests
         Next
         ' the last part listed (P0) went to the top, the others keep their order
         Assert.Equal({0, 2, 1}, order)
+    End Sub
+
+    <Fact>
+    Public Sub TheDesignersEvenSpacingLeavesASingleCheckedPartWhereItIs()
+        Dim temp As String = Path.Combine(GetFzPath(FzPathKind.VarFolder), "RAMDisk", "temp")
+        Directory.CreateDirectory(temp)
+        Dim file As String = Path.Combine(temp, CStr(GetType(CustomForm).Assembly.GetType("CustomDialog.Common").GetMethod("GetTempFileName").Invoke(Nothing, Nothing)))
+        Dim s As New Serializer("CustomDialog", False)
+        Dim page As String = "Dialog_D.Panel1.TabControl.DialogNormal"
+        s.SetValue("Dialog_D", "DialogKind", GetType(Integer), 0)
+        s.SetValue(page, "Name", GetType(String), "DialogNormal")
+        s.SetValue(page & ".P0", "TypeName", GetType(String), "CustomDialog.NumericBox")
+        s.SetValue(page & ".P0", "Location", GetType(Point), New Point(30, 40))
+        s.Save(file)
+        Using designer As New CustomDesignForm(New String() {}, -1, 0, "D", "D")
+            designer.Show()
+            Find(Of ListView)(designer, "listItem").Items(0).Checked = True
+            Invoke(designer, "btnOffsetV_Click", designer, EventArgs.Empty)
+            Invoke(designer, "btnOffsetH_Click", designer, EventArgs.Empty)
+            Assert.Equal(New Point(30, 40), Find(Of Control)(designer, "P0").Location)
+        End Using
     End Sub
 
     <Fact>
@@ -394,6 +419,19 @@ Public Class CustomDialogTests
                 Invoke(dialog, "btnDelete_Click", dialog, EventArgs.Empty)
                 Assert.Equal("", models.Items(0).SubItems(1).Text)
                 Assert.Equal("0", Find(Of ListView)(dialog, "listIndex").Items(0).SubItems(1).Text)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TheModelDialogsOfTheListEditorsPreviewPublishTheirWindowUnderTheirId()
+        WriteModelDialogs()
+        For Each dialog As Form In {DirectCast(New ClassificationModelForm(-1, 11, "", "C", "C"), Form), New ModelDictionaryForm(-1, 12, "", Nothing, "M", "M")}
+            Using dialog
+                dialog.Show()
+                Dim handle As Object = Nothing
+                Assert.Equal(0, GetDialogData(dialog.Text, "_handle", handle))
+                Assert.Equal(dialog.Handle.ToString(), CStr(handle))
             End Using
         Next
     End Sub
