@@ -437,6 +437,12 @@ Public Class EtherPLCLinkYForm
 
         'IPアドレス
         IPAddress = oIPHostEntry.AddressList(0).ToString
+        For Each addr As System.Net.IPAddress In oIPHostEntry.AddressList
+            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+                IPAddress = addr.ToString
+                Exit For
+            End If
+        Next
         Return IPAddress
     End Function
 
