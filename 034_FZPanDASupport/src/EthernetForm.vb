@@ -17,8 +17,8 @@ Public Class EthernetForm
             ' イーサネットの設定を取得
             SetEthernetData()
 
-            ' AddressList(0) is whichever address the resolver lists first, and it may be an IPv6
-            ' address. Only OutOfMemoryException is caught in this handler.
+            ' The first IPv4 address the resolver lists is shown. Only OutOfMemoryException is
+            ' caught in this handler.
             lblDHCPIPAddress.Text = GetLocalIPAddress()
             ' Setting Checked to the value it already has raises no CheckedChanged, so the label's
             ' visibility is set here directly.
@@ -252,6 +252,12 @@ Public Class EthernetForm
         ipHostEntry = System.Net.Dns.GetHostEntry(hostName)
 
         outIP = ipHostEntry.AddressList(0).ToString()
+        For Each addr As System.Net.IPAddress In ipHostEntry.AddressList
+            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+                outIP = addr.ToString()
+                Exit For
+            End If
+        Next
 
         Return outIP
     End Function
