@@ -253,6 +253,12 @@ Public Class EthernetFormTCP
 
         'AddressList(0)で、IPアドレスを取得
         ip = ipHostEntry.AddressList(0).ToString()
+        For Each addr As System.Net.IPAddress In ipHostEntry.AddressList
+            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+                ip = addr.ToString()
+                Exit For
+            End If
+        Next
 
         Return ip
 
