@@ -241,8 +241,14 @@ Public Class EthernetFormTcpClient
         localIpAddress = System.Net.Dns.GetHostName()
         Dim ipHostEntry As IPHostEntry = System.Net.Dns.GetHostEntry(localIpAddress)
 
-        ' Only the first address in the host's list is shown, whatever its address family.
+        ' The first IPv4 address in the host's list is shown, or the first address if there is none.
         castData = ipHostEntry.AddressList(0).ToString()
+        For Each addr As System.Net.IPAddress In ipHostEntry.AddressList
+            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+                castData = addr.ToString()
+                Exit For
+            End If
+        Next
         Return castData
     End Function
     Private Sub SetItemEnabled()
