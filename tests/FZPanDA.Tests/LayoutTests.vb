@@ -197,4 +197,18 @@ Public Class LayoutTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ASlotEightLayoutThatUsesAGalleryIsSavedAndLoadedBack()
+        WithNewController(
+            Sub(root)
+                Directory.CreateDirectory(root & "LayoutGallery")
+                Assert.Equal(0, LayoutSetting.SaveLayoutSettingData(8, root & "LayoutGallery/eight.lod"))
+                Assert.Equal(0, LayoutSetting.SetLayoutGallery(8, "eight.lod"))
+                Assert.Equal(0, LayoutSetting.SaveLayoutSettingData(8, root & "saved.lod"))
+                Assert.Equal(0, LayoutSetting.ClearLayoutGallery(8))
+                Assert.Equal(0, LayoutSetting.LoadLayoutSettingData(root & "saved.lod", 8))
+                Assert.Equal("eight.lod", SystemData("PanDA", "Layout8_Gallery"))
+            End Sub)
+    End Sub
+
 End Class
