@@ -934,7 +934,7 @@ Public Class TrainAI
         ' as the TrainResult.
         Using dialog As New FHV7AI_Common.ProgressForm(BackgroundWorker1, Nothing)
             dialog.Tag = txtProgress
-            dialog.ShowDialog(Me)
+            If dialog.ShowDialog(Me) = DialogResult.Abort Then dialog.WorkResult = TrainAIExec.TrainResult.InternalError
             Result = dialog.WorkResult
         End Using
         StorageCapacity1.UpdateInfo()

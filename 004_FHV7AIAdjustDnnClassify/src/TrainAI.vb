@@ -830,7 +830,7 @@ Public Class TrainAI
                 }
                 ' The dialog drives BackgroundWorker1. The result is read from WorkResult only
                 ' after the modal dialog closes.
-                processing.ShowDialog(Me)
+                If processing.ShowDialog(Me) = Windows.Forms.DialogResult.Abort Then processing.WorkResult = TrainAIExec.TrainResult.InternalError
                 trainResult = processing.WorkResult
             End Using
             StorageCapacity1.UpdateInfo()

@@ -276,7 +276,7 @@ Public Class LogImageTransfer
             'ダウンロードする
             Using progress As ProgressForm = New ProgressForm(Me.BackgroundWorker_Save, args)
                 progress.Tag = GetText(hText, "LogImageTransfer_SaveLogImageProgressMessage")
-                progress.ShowDialog(Me)
+                If progress.ShowDialog(Me) = DialogResult.Abort Then progress.WorkResult = TransferResult.Failed
                 ' DoWork sets e.Result to Failed or Sucess on every path. Only Failed picks the
                 ' error message, and anything else is reported as completed.
                 result = CType(progress.WorkResult, TransferResult)
