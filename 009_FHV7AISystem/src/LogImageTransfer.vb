@@ -131,6 +131,7 @@ Public Class LogImageTransfer
             End If
 
         End If
+        pickupJobDialog.Dispose()
     End Sub
     ''' <summary>
     ''' そのシリアル番号のjob名
@@ -199,7 +200,7 @@ Public Class LogImageTransfer
         End If
         For Each file As String In files
             'ファイルサイズ加算
-            totleSize += Convert.ToInt32(file.Split("\"c)(1))
+            totleSize += Convert.ToInt64(file.Split("\"c)(1))
         Next
 
         '現在のディレクトリの直下のディレクトリを調べる
@@ -275,7 +276,7 @@ Public Class LogImageTransfer
             'ダウンロードする
             Using progress As ProgressForm = New ProgressForm(Me.BackgroundWorker_Save, args)
                 progress.Tag = GetText(hText, "LogImageTransfer_SaveLogImageProgressMessage")
-                progress.ShowDialog(Me)
+                If progress.ShowDialog(Me) = DialogResult.Abort Then progress.WorkResult = TransferResult.Failed
                 ' DoWork sets e.Result to Failed or Sucess on every path. Only Failed picks the
                 ' error message, and anything else is reported as completed.
                 result = CType(progress.WorkResult, TransferResult)

@@ -864,6 +864,8 @@ Public Class CameraSettingControlDigitalFH
 
             Me.tmpGrpCameraSetHeight = grpCameraSetting.Height
             Me.tmpLblCameraGainTop = lblCameraGainTitle.Top
+            tmpLblResetModeTitleTop = lblResetModeTitle.Top
+            tmpRdoResetModeTop = rdoResetModeRollingShutter.Top
             Me.tmpGrpFrameFieldTop = grpBinning.Top
             Me.tmpGrpPartialTop = grpPartial.Top
             Me.tmpGrpStrobeSetTop = grpStrobeSetting.Top
@@ -884,6 +886,16 @@ Public Class CameraSettingControlDigitalFH
         If hideShutterSpeedFlag = 1 Then
             Me.lblShutterSpeedTitle.Visible = True
             Me.numShutterSpeedDirect.Visible = True
+            Me.lblDirectUnit2.Visible = True
+            Me.lblMultiSlopeTitle.Visible = True
+            Me.chbMultiSlopeEnable.Visible = True
+            Me.sldMultiSlope.Visible = True
+            Me.grpCameraSetting.Visible = True
+
+            Dim moveHeight As Integer = tmpLblCameraGainTop - lblCameraGainTitle.Top
+            lblMirrorImageTitle.Top = lblMirrorImageTitle.Top + moveHeight
+            chbMirrorImageUD.Top = chbMirrorImageUD.Top + moveHeight
+            chbMirrorImageLR.Top = chbMirrorImageLR.Top + moveHeight
 
             Me.grpCameraSetting.Height = tmpGrpCameraSetHeight
             Me.lblCameraGainTitle.Top = tmpLblCameraGainTop
@@ -913,7 +925,7 @@ Public Class CameraSettingControlDigitalFH
             Dim camBaseData1() As String = camBaseDataArray(3).Split(",".ToCharArray())
             Dim camBaseData2() As String = camBaseDataArray(4).Split(",".ToCharArray())
             ' カメラの接続状況を判定
-            If camBaseData1(3) <> "0" And camBaseData2(3) <> "" Then
+            If camBaseData1(3) <> "0" And camBaseData1(3) <> "" Then
                 startYMin = CInt(camBaseData1(1))
                 startYMax = CInt(camBaseData1(2))
                 endYMin = CInt(camBaseData2(1))
@@ -978,7 +990,7 @@ Public Class CameraSettingControlDigitalFH
             Dim camBaseData1() As String = camBaseDataArray(3).Split(",".ToCharArray())
             Dim camBaseData2() As String = camBaseDataArray(4).Split(",".ToCharArray())
             ' カメラの接続状況を判定
-            If camBaseData1(3) <> "0" And camBaseData2(3) <> "" Then
+            If camBaseData1(3) <> "0" And camBaseData1(3) <> "" Then
                 startYMin = CInt(camBaseData1(1))
                 startYMax = CInt(camBaseData1(2))
                 endYMin = CInt(camBaseData2(1))
