@@ -28,7 +28,7 @@ Public Class EtherPLCLinkForm
             'データロード
             Call DataLoad()
             ' Shows the address this machine reports for itself, not the stored ipAddress.
-            lblDHCPIPAddress.Text = GetLocalIPAddress()
+            lblDHCPIPAddress.Text = FZ_SharedClass.GetLocalIPAddress()
             ' The designer checks rdoIPAuto already. If DataLoad checks it again, no
             ' CheckedChanged event fires, so the label's visibility is set here directly.
             If (Me.rdoIPAuto.Checked = True) Then
@@ -460,24 +460,6 @@ Public Class EtherPLCLinkForm
         End Select
     End Function
 
-	Private Function GetLocalIPAddress() As String
-		Dim ipAddress = ""
-		Dim localHostName As String
-		Dim localHostEntry As System.Net.IPHostEntry
-
-		localHostName = Net.Dns.GetHostName()
-		localHostEntry = Net.Dns.GetHostEntry(localHostName)
-		' The first IPv4 address in the host entry is shown, or the first address if there is none.
-		ipAddress = localHostEntry.AddressList(0).ToString()
-		For Each addr As System.Net.IPAddress In localHostEntry.AddressList
-			If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
-				ipAddress = addr.ToString()
-				Exit For
-			End If
-		Next
-
-		Return ipAddress
-	End Function
 	''' <summary>
 	''' Disables the TCP/IP panel only when GetCoreRANo is nonzero and the mode is manual. Nothing
 	''' here enables it again.

@@ -17,7 +17,7 @@ Public Class EtherPLCLinkMForm
             ' This runs after DataLoad so the label matches the loaded DHCP flag. If DataLoad
             ' checks rdoIPAuto while it is already checked, no CheckedChanged is raised and the
             ' handlers never set the label.
-            Me.lblDHCPIPAddress.Text = GetLocalIPAddress()
+            Me.lblDHCPIPAddress.Text = FZ_SharedClass.GetLocalIPAddress()
             If Me.rdoIPAuto.Checked = True Then
                 Me.lblDHCPIPAddress.Visible = True
             Else
@@ -352,25 +352,6 @@ Public Class EtherPLCLinkMForm
         End Select
 
 
-    End Function
-
-    Private Function GetLocalIPAddress() As String
-        Dim sRetString As String = ""
-
-        Dim sHostName As String = System.Net.Dns.GetHostName()
-
-        Dim iphostentry As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(sHostName)
-        ' The first IPv4 address returned for the host name is shown, or the first address if there
-        ' is no IPv4 address. An empty address list throws here.
-        sRetString = iphostentry.AddressList(0).ToString()
-        For Each oAddress As System.Net.IPAddress In iphostentry.AddressList
-            If oAddress.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
-                sRetString = oAddress.ToString()
-                Exit For
-            End If
-        Next
-
-        Return sRetString
     End Function
 
     Private Sub SetItemEnabled()

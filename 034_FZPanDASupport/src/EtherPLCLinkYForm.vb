@@ -24,7 +24,7 @@ Public Class EtherPLCLinkYForm
             '読込
             DataLoad()
 
-            lblDHCPIPAddress.Text = GetLocalIPAddress()
+            lblDHCPIPAddress.Text = FZ_SharedClass.GetLocalIPAddress()
 
 
             ' CheckedChanged does not fire when DataLoad leaves the selection as it was, so the
@@ -425,25 +425,6 @@ Public Class EtherPLCLinkYForm
         Next
 
         Return 0
-    End Function
-
-    Private Function GetLocalIPAddress() As String
-        Dim IPAddress As String = ""
-        Dim sHostName As String
-
-        'ホスト名を取得する
-        sHostName = System.Net.Dns.GetHostName
-        Dim oIPHostEntry As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(sHostName) 'IPホストエントリオブジェクト取得
-
-        'IPアドレス
-        IPAddress = oIPHostEntry.AddressList(0).ToString
-        For Each addr As System.Net.IPAddress In oIPHostEntry.AddressList
-            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
-                IPAddress = addr.ToString
-                Exit For
-            End If
-        Next
-        Return IPAddress
     End Function
 
 #End Region

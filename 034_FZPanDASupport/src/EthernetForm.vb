@@ -19,7 +19,7 @@ Public Class EthernetForm
 
             ' The first IPv4 address the resolver lists is shown. Only OutOfMemoryException is
             ' caught in this handler.
-            lblDHCPIPAddress.Text = GetLocalIPAddress()
+            lblDHCPIPAddress.Text = FZ_SharedClass.GetLocalIPAddress()
             ' Setting Checked to the value it already has raises no CheckedChanged, so the label's
             ' visibility is set here directly.
             If rdoIPAuto.Checked Then
@@ -237,29 +237,6 @@ Public Class EthernetForm
         str = num1.ToString + "." + num2.ToString + "." + num3.ToString + "." + num4.ToString
 
         Return str
-    End Function
-
-    Private Function GetLocalIPAddress() As String
-
-        Dim outIP As String = ""
-        Dim hostName As String
-        Dim ipHostEntry As IPHostEntry
-
-        '本機のホスト名を取得
-        hostName = System.Net.Dns.GetHostName()
-
-        'ホスト名からIPHostEntryを取得
-        ipHostEntry = System.Net.Dns.GetHostEntry(hostName)
-
-        outIP = ipHostEntry.AddressList(0).ToString()
-        For Each addr As System.Net.IPAddress In ipHostEntry.AddressList
-            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
-                outIP = addr.ToString()
-                Exit For
-            End If
-        Next
-
-        Return outIP
     End Function
 
     ' 機能選択されていない項目を使用不可に

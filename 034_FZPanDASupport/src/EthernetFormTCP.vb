@@ -20,7 +20,7 @@ Public Class EthernetFormTCP
             ' read and written under this section name.
             FZ_FormBase.FZ_FormBase.GetSystemData("IoModule", "ioIdent2", IoModuleName)
             SetEthernetData()
-            lblDHCPIPAddress.Text = GetLocalIPAddress()
+            lblDHCPIPAddress.Text = FZ_SharedClass.GetLocalIPAddress()
             ' Set explicitly because rdoIPAuto starts checked, so selecting it again in
             ' SetEthernetData raises no CheckedChanged to do this.
             If rdoIPAuto.Checked = True Then
@@ -239,29 +239,6 @@ Public Class EthernetFormTCP
     ' "."区切りのIPアドレスの文字列を返す関数
     Private Function makeIPstr(ByVal num1 As Integer, ByVal num2 As Integer, ByVal num3 As Integer, ByVal num4 As Integer) As String
         Return num1.ToString & "." & num2.ToString & "." & num3.ToString & "." & num4.ToString
-    End Function
-
-    Private Function GetLocalIPAddress() As String
-
-        Dim ip As String = ""
-
-        '自分のホスト名を取得（_strHost）
-        Dim strHost As String = System.Net.Dns.GetHostName()
-
-        '自分のホスト名からIPアドレスの情報を取得（_ipHostEntry）
-        Dim ipHostEntry As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(strHost)
-
-        'AddressList(0)で、IPアドレスを取得
-        ip = ipHostEntry.AddressList(0).ToString()
-        For Each addr As System.Net.IPAddress In ipHostEntry.AddressList
-            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
-                ip = addr.ToString()
-                Exit For
-            End If
-        Next
-
-        Return ip
-
     End Function
 
     Private Sub SetItemEnabled()

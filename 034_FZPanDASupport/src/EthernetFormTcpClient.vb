@@ -27,7 +27,7 @@ Public Class EthernetFormTcpClient
 
             ' The local address label is shown only in automatic mode, matching the radio
             ' handlers.
-            lblDHCPIPAddress.Text = GetLocalIPAddress()
+            lblDHCPIPAddress.Text = FZ_SharedClass.GetLocalIPAddress()
             If rdoIPAuto.Checked = True Then
                 lblDHCPIPAddress.Visible = True
             Else
@@ -234,22 +234,6 @@ Public Class EthernetFormTcpClient
     End Sub
     Private Function makeIPstr(ByVal num1 As Integer, ByVal num2 As Integer, ByVal num3 As Integer, ByVal num4 As Integer) As String
         Return num1.ToString + "." + num2.ToString + "." + num3.ToString + "." + num4.ToString
-    End Function
-    Private Function GetLocalIPAddress() As String
-        Dim localIpAddress As String
-        Dim castData As String = ""
-        localIpAddress = System.Net.Dns.GetHostName()
-        Dim ipHostEntry As IPHostEntry = System.Net.Dns.GetHostEntry(localIpAddress)
-
-        ' The first IPv4 address in the host's list is shown, or the first address if there is none.
-        castData = ipHostEntry.AddressList(0).ToString()
-        For Each addr As System.Net.IPAddress In ipHostEntry.AddressList
-            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
-                castData = addr.ToString()
-                Exit For
-            End If
-        Next
-        Return castData
     End Function
     Private Sub SetItemEnabled()
         Dim operMode As OperatingMode = GetOperatingMode()

@@ -416,6 +416,20 @@ Public Class FZ_SharedClass
         Return str & "\"
     End Function
 
+    ''' <summary>
+    ''' The DHCP address the Ethernet setting dialogs show: the local host's first IPv4 address, or
+    ''' its first address if it has none (an empty list throws).
+    ''' </summary>
+    Public Shared Function GetLocalIPAddress() As String
+        Dim addresses As System.Net.IPAddress() = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList
+        For Each addr As System.Net.IPAddress In addresses
+            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+                Return addr.ToString()
+            End If
+        Next
+        Return addresses(0).ToString()
+    End Function
+
 #Region "ファイルタイプ"
 
     Public Enum FILE_EXT
