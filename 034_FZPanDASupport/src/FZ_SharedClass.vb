@@ -20,7 +20,7 @@ Public Class FZ_SharedClass
 
 #Region "USBディスクの排出"
 
-    Private Shared ReadOnly INVALID_HANDLE_VALUE As IntPtr
+    Private Shared ReadOnly INVALID_HANDLE_VALUE As IntPtr = New IntPtr(-1)
     Private Const GENERIC_READ As Integer = &H80000000
     Private Const FILE_SHARE_READ As Integer = 1
     Private Const OPEN_EXISTING As Integer = 3
@@ -366,12 +366,11 @@ Public Class FZ_SharedClass
     Public Shared Function IsUsbDrive(ByVal DriveLetter As String) As Boolean
         Dim type As Long
         type = GetDriveType(DriveLetter)
-        ' This test must come before the removable one. 6 has the bit of 2 set too, so a RAM disk
-        ' would otherwise count as removable.
+        ' A RAM disk is never counted as a USB drive.
         If (type And DRIVE_RAMDISK) = DRIVE_RAMDISK Then
             Return False
         End If
-        If (type And DRIVE_REMOVABLE) = DRIVE_REMOVABLE Then
+        If type = DRIVE_REMOVABLE Then
             Return True
         End If
         Return False
@@ -1194,7 +1193,7 @@ Public Class FZ_SharedClass
     Private Const DEFAULT_USER0_PASS As String = "Administrator"
 
     Public Shared Function CheckSecurityConvert() As Boolean
-        If PasswordCompatibilityMode() Then Return False
+        If Not PasswordCompatibilityMode() Then Return False
         Dim param As New Password_SystemData
         param.Load()
         If Not param.passwordUsed Then Return False
