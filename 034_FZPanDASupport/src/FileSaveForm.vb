@@ -678,6 +678,8 @@ Public Class FileSaveForm
             'プログレスフォームのセット
             Dim prgs As New SaveProgressForm(AddressOf LoggingImgSaveProcess2, Nothing, SaveFileName.Count, 0)
             checkRet = CType(0, CONFIRM_RETURN)
+            ' Clears any apply-to-all choice left over from an earlier run.
+            blnSameProc = False
 
             'セーブ処理
             If prgs.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
