@@ -28,13 +28,18 @@ Public Class LoggingSettingForm
             End Try
 
         Catch ex As Exception 'その他のエラーをキャッチ
-            ' Other errors show the memory error text and leave the form open.
+            ' Other errors show the error text and close the form.
             Dim strMsg As String
             Dim strMsgTitle As String
             OpenTextData("FZ-PanDASupport")
             strMsgTitle = GetText("ErrorTitle")
-            strMsg = GetText("ErrorMemory1") + vbCrLf + GetText("ErrorMemory2")
+            strMsg = ex.Message
             FZ_SharedClass.ShowMsg(strMsgTitle, strMsg, ConfirmForm.BUTTON_TYPE.OK, False)
+            Try
+                Me.Close()
+            Catch
+
+            End Try
             Exit Sub
         End Try
 
@@ -126,8 +131,11 @@ Public Class LoggingSettingForm
 
         '保存先Pathの設定
         If sysData.imageLoggingDirectory = "" Then
-            ' With no stored folder, WinCE shows the RAMDisk folder and other platforms show "?".
-            If System.Environment.OSVersion.Platform <> PlatformID.WinCE Then
+            ' With no stored folder, the stored sub-folder is shown if there is one; otherwise
+            ' WinCE shows the RAMDisk folder and other platforms show "?".
+            If sysData.imageLoggingDirectorySub <> "" Then
+                Me.fldImagePath.FolderName = sysData.imageLoggingDirectorySub
+            ElseIf System.Environment.OSVersion.Platform <> PlatformID.WinCE Then
                 Me.fldImagePath.FolderName = "?"
             Else
                 Me.fldImagePath.FolderName = FZ_SharedClass.GetFolderPath(FZ_SharedClass.FOLDERNAME.RAMDisk)
@@ -256,7 +264,7 @@ Public Class LoggingSettingForm
         strFolderpath = Me.fldDataPath.FolderName
 
         ' On WinCE, folder names are kept rooted with a leading backslash.
-        If System.Environment.OSVersion.Platform = PlatformID.WinCE And Not strFolderpath.Chars(0) = "\" Then
+        If System.Environment.OSVersion.Platform = PlatformID.WinCE AndAlso Not String.IsNullOrEmpty(strFolderpath) AndAlso Not strFolderpath.Chars(0) = "\" Then
             Me.fldDataPath.FolderName = "\" & strFolderpath
         End If
     End Sub
@@ -268,7 +276,7 @@ Public Class LoggingSettingForm
         strFolderpath = Me.fldImagePath.FolderName
 
         ' On WinCE, folder names are kept rooted with a leading backslash.
-        If System.Environment.OSVersion.Platform = PlatformID.WinCE And Not strFolderpath.Chars(0) = "\" Then
+        If System.Environment.OSVersion.Platform = PlatformID.WinCE AndAlso Not String.IsNullOrEmpty(strFolderpath) AndAlso Not strFolderpath.Chars(0) = "\" Then
             Me.fldImagePath.FolderName = "\" & strFolderpath
         End If
 
