@@ -82,9 +82,9 @@ Public Class OperationLogSettingForm
 
         '自動起動設定の読込み
         Call GetSystemData("OperationLog", "autoEnabled", data)
-        ' Any nonzero integer checks the box. Integer.Parse throws on an empty or non-numeric
-        ' value, and the Load handler only catches OutOfMemoryException.
-        If Integer.Parse(data) = 0 Then
+        Dim autoValue As Integer = 0
+        ' Any nonzero integer checks the box. An empty or non-numeric value leaves it unchecked.
+        If Not Integer.TryParse(data, autoValue) OrElse autoValue = 0 Then
             chkStartedBoot.Checked = False
         Else
             chkStartedBoot.Checked = True
