@@ -375,7 +375,7 @@ Public Class OperationViewSettingForm
             SelectCtl.Height = CInt(s.Height)
 
             '幅の超過を計算
-            If PointSetControl.PositionX > 750 - SelectCtl.Width OrElse _
+            If PointSetControl.PositionX > pnlStatus.Width - SelectCtl.Width OrElse _
                PointSetControl.PositionY > 80 - SelectCtl.Height Then
                 PointSetControl.PositionX = Math.Min(PointSetControl.PositionX, pnlStatus.Width - SelectCtl.Width)
                 PointSetControl.PositionY = Math.Min(PointSetControl.PositionY, pnlStatus.Height - SelectCtl.Height)
@@ -662,6 +662,8 @@ Public Class OperationViewSettingForm
         lblErrorPLC.Width = CInt(s.Width)
         lblErrorPLC.Height = CInt(s.Height)
         lblErrorPLC.Text = GetText("OperationViewSampleErrorPLC")
+
+        g.Dispose()
     End Sub
 
 
@@ -847,6 +849,8 @@ Public Class OperationViewSettingForm
         lblImageMode3.Width = CInt(s.Width)
         lblImageMode3.Height = CInt(s.Height)
         lblImageMode3.Text = GetText("OperationViewSampleImage3")
+
+        g.Dispose()
     End Sub
 
     ''' <summary>
