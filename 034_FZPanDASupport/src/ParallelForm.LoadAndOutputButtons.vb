@@ -23,6 +23,7 @@ Partial Public Class ParallelForm
             ' Sizes the check box to fit its caption in the current font. If the text measures
             ' 85.6 pixels wide, CInt rounds it to 86 and the box becomes 106 by 20.
             siz = g.MeasureString(chkOneshot.Text, chkOneshot.Font)
+            g.Dispose()
             chkOneshot.Size = New System.Drawing.Size(CInt(siz.Width) + 20, 20)
 
             ' Settings are loaded before the outputs are driven and before the controls are
