@@ -216,6 +216,7 @@ Partial Public Class ParallelForm
 
         Catch ex As Exception
             'エラー
+            Timer1.Enabled = False
             MsgBox(ex.ToString)
         Finally
 
@@ -244,6 +245,7 @@ Partial Public Class ParallelForm
             Dim MSG As String = GetText("ParallelErrorRead")
 
             FZ_SharedClass.ShowMsg(Title, MSG, ConfirmForm.BUTTON_TYPE.OK, False)
+            Timer1.Enabled = True
         End If
     End Sub
 
