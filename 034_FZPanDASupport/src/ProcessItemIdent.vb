@@ -303,21 +303,33 @@ Public Class ProcItemIdentManager
             ' SubFolder must end in a backslash, as both callers pass, because it is joined
             ' straight to the file name, giving ICON\OK\<ident>.png.
             Dim path As String = FZ_FormBase.FZ_FormBase.GetCoreRAPath() + "ICON\"
+            Dim itemError As Exception = Nothing
 
             For Each ItemIdent As ProcItemIdent In Items
                 Dim filename As String = path + SubFolder + ItemIdent.ItemImage
                 ' A missing icon falls back to dummy.bmp so the item still takes its slot and
-                ' later indices stay aligned. If a Bitmap cannot be created, the pass stops at the
-                ' catch and the remaining items of that sub folder get no image.
-                If (IO.File.Exists(filename) = True) Then
-                    ' プロセス項目イメージファイルがある場合
-                    list.Images.Add(New System.Drawing.Bitmap(filename))
-                Else
-                    ' プロセス項目イメージファイルがない場合
-                    ' ダミーを設定する
-                    list.Images.Add(New System.Drawing.Bitmap(path + "dummy.bmp"))
-                End If
+                ' later indices stay aligned. If a Bitmap cannot be created, a blank image takes
+                ' the slot and the pass goes on with the remaining items; the first such error is
+                ' shown once the pass ends.
+                Try
+                    If (IO.File.Exists(filename) = True) Then
+                        ' プロセス項目イメージファイルがある場合
+                        Using bmp As New System.Drawing.Bitmap(filename)
+                            list.Images.Add(New System.Drawing.Bitmap(bmp))
+                        End Using
+                    Else
+                        ' プロセス項目イメージファイルがない場合
+                        ' ダミーを設定する
+                        Using bmp As New System.Drawing.Bitmap(path + "dummy.bmp")
+                            list.Images.Add(New System.Drawing.Bitmap(bmp))
+                        End Using
+                    End If
+                Catch itemEx As Exception
+                    list.Images.Add(New System.Drawing.Bitmap(list.ImageSize.Width, list.ImageSize.Height))
+                    If itemError Is Nothing Then itemError = itemEx
+                End Try
             Next
+            If itemError IsNot Nothing Then MsgBox(itemError.ToString())
 
         Catch ex As Exception
             ' The error is only shown, and the caller still receives the list as filled so far.
