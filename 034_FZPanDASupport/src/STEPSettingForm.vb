@@ -129,7 +129,9 @@ Public Class STEPSettingForm
     Friend Sub SaveCameraSettingData()
         ' Stores the raw value paired with the selected item, not its displayed text. For example,
         ' picking "300" stores "18".
-        FZ_FormBase.FZ_FormBase.SetSystemData("Trigger", "digitalFilter", FiltValue(cmbDigitalFilter.SelectedIndex).ToString)
+        If cmbDigitalFilter.SelectedIndex >= 0 Then
+            FZ_FormBase.FZ_FormBase.SetSystemData("Trigger", "digitalFilter", FiltValue(cmbDigitalFilter.SelectedIndex).ToString)
+        End If
     End Sub
 
 
