@@ -387,6 +387,8 @@ Public Class SceneMaintenanceForm
 
         End If
 
+        frmWindow.Dispose()
+
     End Sub
 
     Private Sub btnSgpNameEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSgpNameEdit.Click
@@ -403,6 +405,8 @@ Public Class SceneMaintenanceForm
             ' dropped.
             CopySceneNo = -1
         End If
+
+        frmWindow.Dispose()
 
     End Sub
 End Class
