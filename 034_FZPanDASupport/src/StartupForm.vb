@@ -358,8 +358,10 @@ Partial Public Class StartupForm
             Dim ffTypeArray() As String = {"0", "1", "0", "3", "2"}
             Dim parallelArray() As String = {"1", "0", "0", "0", "0"}
 
-            SetSystemData("Configuration", "operatingMode", ffTypeArray(Me.cmbOperationMode.SelectedIndex))
-            SetSystemData("Configuration", "parallelExecute", parallelArray(Me.cmbOperationMode.SelectedIndex))
+            If Me.cmbOperationMode.SelectedIndex <> -1 Then
+                SetSystemData("Configuration", "operatingMode", ffTypeArray(Me.cmbOperationMode.SelectedIndex))
+                SetSystemData("Configuration", "parallelExecute", parallelArray(Me.cmbOperationMode.SelectedIndex))
+            End If
         End If
     End Sub
 
