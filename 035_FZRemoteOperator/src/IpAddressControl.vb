@@ -194,7 +194,7 @@ Partial Public Class IpAddressControl
                     End If
                 End If
 
-                Return String.Format("{0}.{1}.{2}.{3}", Me.txtIP1.Text, Me.txtIP2.Text, Me.txtIP3.Text, Me.txtIP4.Text)
+                Return String.Format("{0}.{1}.{2}.{3}", Int32.Parse(Me.txtIP1.Text.Trim()), Int32.Parse(Me.txtIP2.Text.Trim()), Int32.Parse(Me.txtIP3.Text.Trim()), Int32.Parse(Me.txtIP4.Text.Trim()))
             Else
                 Return ""
             End If
