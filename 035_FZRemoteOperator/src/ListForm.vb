@@ -29,7 +29,7 @@ Public Class ListForm
     Private procReset As Process
     Private procClrData As Process
 
-    Private Delegate Sub dlgUpdateDataGridView(ByVal str As String)
+    Private Delegate Sub dlgUpdateDataGridView(ByVal worker As Threading.Thread, ByVal str As String)
     Private Delegate Function ReadLine() As String
 
     '***************************************************************************************************************
@@ -411,6 +411,7 @@ Public Class ListForm
     '*************************************************
     Private Sub ExecSearchRemoteFZ()
 
+        Dim proc As Process = Nothing
         Try
             Dim psiSearchRemoteFZ As New System.Diagnostics.ProcessStartInfo()
             psiSearchRemoteFZ.FileName = My.Application.Info.DirectoryPath.ToString() + "\" + SearchRemoteFZ
@@ -431,7 +432,8 @@ Public Class ListForm
             ' Reset before the tool starts so that the new list is written from the first row.
             addListCount = 0
 
-            procGetList = Process.Start(psiSearchRemoteFZ)
+            proc = Process.Start(psiSearchRemoteFZ)
+            procGetList = proc
 
             Dim readLineFunc As ReadLine
             Dim asyncResult As IAsyncResult
@@ -442,17 +444,17 @@ Public Class ListForm
             ' that would otherwise wait.
             Do
                 ' 一行読み込む処理を非同期で行う
-                readLineFunc = New ReadLine(AddressOf procGetList.StandardOutput.ReadLine)
+                readLineFunc = New ReadLine(AddressOf proc.StandardOutput.ReadLine)
                 asyncResult = readLineFunc.BeginInvoke(Nothing, Nothing)
                 line = readLineFunc.EndInvoke(asyncResult)
                 ' ファイルの末尾、またはキャンセル時
                 If line Is Nothing Or bCancelGetList Then
-                    If procGetList.HasExited = True Then
+                    If proc.HasExited = True Then
                         Exit Do
                     Else
                         ' 動作中
-                        procGetList.Kill()
-                        procGetList.WaitForExit()
+                        proc.Kill()
+                        proc.WaitForExit()
                         Exit Do
                     End If
                 End If
@@ -463,18 +465,22 @@ Public Class ListForm
                 Dim lsLine As New dlgUpdateDataGridView(AddressOf UpdateDataGridView)
                 ' Invoke runs the grid update on the UI thread that owns DataGridView1, and the
                 ' worker waits until that update has finished.
-                Invoke(lsLine, New Object() {line})
+                Invoke(lsLine, New Object() {Threading.Thread.CurrentThread, line})
 
             Loop
 
-            If Not procGetList Is Nothing Then
-                If procGetList.HasExited = False Then
-                    procGetList.WaitForExit()
+            If Not proc Is Nothing Then
+                If proc.HasExited = False Then
+                    proc.WaitForExit()
                 End If
             End If
 
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+        Finally
+            If proc IsNot Nothing Then
+                ReleaseProcess(proc)
+            End If
         End Try
 
     End Sub
@@ -540,12 +546,14 @@ Public Class ListForm
                 Exit Sub
             End If
 
-            procReset = Process.Start(psiSearchRemoteFZ)
+            Dim proc As Process = Process.Start(psiSearchRemoteFZ)
+            procReset = proc
 
-            If Not procReset Is Nothing Then
-                If procReset.HasExited = False Then
-                    procReset.WaitForExit()
+            If Not proc Is Nothing Then
+                If proc.HasExited = False Then
+                    proc.WaitForExit()
                 End If
+                ReleaseProcess(proc)
             End If
 
         Catch ex As Exception
@@ -614,12 +622,14 @@ Public Class ListForm
                 Exit Sub
             End If
 
-            procClrData = Process.Start(psiSearchRemoteFZ)
+            Dim proc As Process = Process.Start(psiSearchRemoteFZ)
+            procClrData = proc
 
-            If Not procClrData Is Nothing Then
-                If procClrData.HasExited = False Then
-                    procClrData.WaitForExit()
+            If Not proc Is Nothing Then
+                If proc.HasExited = False Then
+                    proc.WaitForExit()
                 End If
+                ReleaseProcess(proc)
             End If
 
         Catch ex As Exception
@@ -632,10 +642,15 @@ Public Class ListForm
     '* Update the DataGridView
     '*
     ' * @return N/A
+    ' * @param  worker : Thread that read the line
     ' * @param  line : Character string of line
     ' * @throws N/A
     '*************************************************
-    Private Sub UpdateDataGridView(ByVal line As String)
+    Private Sub UpdateDataGridView(ByVal worker As Threading.Thread, ByVal line As String)
+        ' Lines from a listing that a later refresh has replaced are dropped.
+        If worker IsNot workerThreadGetList Then
+            Exit Sub
+        End If
         Try
             ' Past the placeholder rows, each new line gets a row appended.
             If addListCount >= DataGridView1.Rows.Count Then
@@ -772,6 +787,20 @@ Public Class ListForm
             lineNo = line.Substring(startLineNoLen, endLineNo - startLineNoLen)
         End If
 
+    End Sub
+
+    ' Clears the process's field on the UI thread, where the kills read it, then releases it.
+    Private Sub ReleaseProcess(ByVal proc As Process)
+        Try
+            Invoke(New MethodInvoker(Sub()
+                                         If procGetList Is proc Then procGetList = Nothing
+                                         If procReset Is proc Then procReset = Nothing
+                                         If procClrData Is proc Then procClrData = Nothing
+                                     End Sub))
+        Catch ex As Exception
+            Console.WriteLine(ex.Message)
+        End Try
+        proc.Dispose()
     End Sub
 
 
