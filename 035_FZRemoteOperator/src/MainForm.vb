@@ -98,6 +98,7 @@ Public Class MainForm
         frm.Owner = Me
         frm.ShowInTaskbar = False
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 
