@@ -137,8 +137,14 @@ Public Class NetworkSettingForm
             ' True means the helper was started and has ended.
             Return True
         Catch ex As Exception
-            ' Exceptions are only written to the console, and the caller sees False.
+            ' Exceptions are written to the console and shown to the user, and the caller sees False.
             Console.WriteLine(ex.Message)
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If proc IsNot Nothing Then
+                proc.Dispose()
+                proc = Nothing
+            End If
         End Try
 
         Return False
