@@ -89,6 +89,7 @@ Partial Public Class SimpleDataGrid
         MyBase.SettingDataChange()
 
         Dim settingVal As DataDef = StringToObj(SettingData)
+        If settingVal Is Nothing Then Return
 
         DataGridView1.SuspendLayout()
         ' Auto sizing is off while widths are applied, so the stored widths are not overridden
@@ -157,9 +158,11 @@ Partial Public Class SimpleDataGrid
                 'セル
                 If dataTypeLine.Length > j AndAlso dataLine.Length > j _
                     AndAlso foreColorLine.Length > j AndAlso foreColorVarLine.Length > j _
-                    AndAlso backColorLine.Length > j AndAlso backColorVarLine.Length > j Then
+                    AndAlso backColorLine.Length > j AndAlso backColorVarLine.Length > j _
+                    AndAlso fontSizeLine.Length > j AndAlso fontStyleLine.Length > j _
+                    AndAlso alignLine.Length > j AndAlso formatLine.Length > j Then
 
-                    ' A cell is filled only when the six value and colour lists reach column j. A
+                    ' A cell is filled only when all ten per-cell lists reach column j. A
                     ' cell whose lists are shorter keeps its previous value and style.
                     Dim cData As New CellData(dataTypeLine(j), dataLine(j) _
                                             , foreColorLine(j), foreColorVarLine(j) _
