@@ -76,6 +76,8 @@ Public Class SimpleDataGrid_setting
 
         data.columnCount = CInt(valColumnCount.Value)
         data.rowCount = CInt(valRowCount.Value)
+        data.width = dgvMain.Width
+        data.height = dgvMain.Height
         ' The count controls have a minimum of 1, so these arrays always have at least one
         ' element.
         ReDim data.rowSize(data.rowCount - 1)
