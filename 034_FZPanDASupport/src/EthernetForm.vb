@@ -158,35 +158,54 @@ Public Class EthernetForm
             Else
                 rdoIPAuto.Checked = True
             End If
+        Catch ex As Exception
+        End Try
 
+        Try
             outStr = ""
             GetSystemData(IoModuleName, "ipAddress", outStr)
             ' If a stored address has fewer than four dot-separated parts, indexing throws and the
-            ' empty Catch stops loading, so this field and all later ones keep their designer
-            ' values.
+            ' empty Catch for that field skips it, so its boxes keep their designer values; the
+            ' later fields still load.
             splitstr = outStr.Split(".")
             numIP1.Value = splitstr(0)
             numIP2.Value = splitstr(1)
             numIP3.Value = splitstr(2)
             numIP4.Value = splitstr(3)
+        Catch ex As Exception
+        End Try
+
+        Try
             GetSystemData(IoModuleName, "subnetMask", outStr)
             splitstr1 = outStr.Split(".")
             numMask1.Value = splitstr1(0)
             numMask2.Value = splitstr1(1)
             numMask3.Value = splitstr1(2)
             numMask4.Value = splitstr1(3)
+        Catch ex As Exception
+        End Try
+
+        Try
             GetSystemData(IoModuleName, "defaultGateway", outStr)
             splitstr2 = outStr.Split(".")
             numGateway1.Value = splitstr2(0)
             numGateway2.Value = splitstr2(1)
             numGateway3.Value = splitstr2(2)
             numGateway4.Value = splitstr2(3)
+        Catch ex As Exception
+        End Try
+
+        Try
             GetSystemData(IoModuleName, "dns", outStr)
             splitstr3 = outStr.Split(".")
             numServer1.Value = splitstr3(0)
             numServer2.Value = splitstr3(1)
             numServer3.Value = splitstr3(2)
             numServer4.Value = splitstr3(3)
+        Catch ex As Exception
+        End Try
+
+        Try
             GetSystemData(IoModuleName, "destIpAddress", outStr)
             splitstr4 = outStr.Split(".")
             numDestination1.Value = splitstr4(0)
