@@ -155,29 +155,38 @@ Public Class EthernetFormTCP
             Dim strData As String = ""
             FZ_FormBase.FZ_FormBase.GetSystemData(IoModuleName, "ipAddress", strData)
             Dim splStr() As String
-            ' If the stored value has fewer than four parts, the index throws. The empty Catch
-            ' then ends loading, so this group and every later one keep their current values.
-            splStr = strData.Split(New [Char]() {"."c})
-            numIP1.Value = splStr(0)
-            numIP2.Value = splStr(1)
-            numIP3.Value = splStr(2)
-            numIP4.Value = splStr(3)
+            ' If the stored value has fewer than four parts, the index throws. This group then
+            ' keeps its current values and loading goes on with the next group.
+            Try
+                splStr = strData.Split(New [Char]() {"."c})
+                numIP1.Value = splStr(0)
+                numIP2.Value = splStr(1)
+                numIP3.Value = splStr(2)
+                numIP4.Value = splStr(3)
+            Catch ex_ip As Exception
+            End Try
 
             FZ_FormBase.FZ_FormBase.GetSystemData(IoModuleName, "subnetMask", strData)
             Dim splMask() As String
-            splMask = strData.Split(New [Char]() {"."c})
-            numMask1.Value = splMask(0)
-            numMask2.Value = splMask(1)
-            numMask3.Value = splMask(2)
-            numMask4.Value = splMask(3)
+            Try
+                splMask = strData.Split(New [Char]() {"."c})
+                numMask1.Value = splMask(0)
+                numMask2.Value = splMask(1)
+                numMask3.Value = splMask(2)
+                numMask4.Value = splMask(3)
+            Catch ex_mask As Exception
+            End Try
 
             FZ_FormBase.FZ_FormBase.GetSystemData(IoModuleName, "defaultGateway", strData)
             Dim splGate() As String
-            splGate = strData.Split(New [Char]() {"."c})
-            numGateway1.Value = splGate(0)
-            numGateway2.Value = splGate(1)
-            numGateway3.Value = splGate(2)
-            numGateway4.Value = splGate(3)
+            Try
+                splGate = strData.Split(New [Char]() {"."c})
+                numGateway1.Value = splGate(0)
+                numGateway2.Value = splGate(1)
+                numGateway3.Value = splGate(2)
+                numGateway4.Value = splGate(3)
+            Catch ex_gate As Exception
+            End Try
 
             FZ_FormBase.FZ_FormBase.GetSystemData(IoModuleName, "dns", strData)
 
