@@ -156,34 +156,46 @@ Public Class EthernetFormTcpClient
             End If
             Dim val As String = ""
             GetSystemData(IoModuleName, "ipAddress", val)
-            ' A value with fewer than four dot-separated parts throws here. The empty Catch then
-            ' ends loading, so this and every later box keep their current values.
-            Dim sIP() As String = val.Split(".")
-            numIP1.Value = sIP(0)
-            numIP2.Value = sIP(1)
-            numIP3.Value = sIP(2)
-            numIP4.Value = sIP(3)
+            ' A value with fewer than four dot-separated parts throws here. Only this group's
+            ' boxes then keep their current values; the later groups still load.
+            Try
+                Dim sIP() As String = val.Split(".")
+                numIP1.Value = sIP(0)
+                numIP2.Value = sIP(1)
+                numIP3.Value = sIP(2)
+                numIP4.Value = sIP(3)
+            Catch ex As Exception
+            End Try
 
             GetSystemData(IoModuleName, "subnetMask", val)
-            Dim sMask() As String = val.Split(".")
-            numMask1.Value = sMask(0)
-            numMask2.Value = sMask(1)
-            numMask3.Value = sMask(2)
-            numMask4.Value = sMask(3)
+            Try
+                Dim sMask() As String = val.Split(".")
+                numMask1.Value = sMask(0)
+                numMask2.Value = sMask(1)
+                numMask3.Value = sMask(2)
+                numMask4.Value = sMask(3)
+            Catch ex As Exception
+            End Try
 
             GetSystemData(IoModuleName, "defaultGateway", val)
-            Dim sGWay() As String = val.Split(".")
-            numGateway1.Value = sGWay(0)
-            numGateway2.Value = sGWay(1)
-            numGateway3.Value = sGWay(2)
-            numGateway4.Value = sGWay(3)
+            Try
+                Dim sGWay() As String = val.Split(".")
+                numGateway1.Value = sGWay(0)
+                numGateway2.Value = sGWay(1)
+                numGateway3.Value = sGWay(2)
+                numGateway4.Value = sGWay(3)
+            Catch ex As Exception
+            End Try
 
             GetSystemData(IoModuleName, "dns", val)
-            Dim sDns() As String = val.Split(".")
-            numServer1.Value = sDns(0)
-            numServer2.Value = sDns(1)
-            numServer3.Value = sDns(2)
-            numServer4.Value = sDns(3)
+            Try
+                Dim sDns() As String = val.Split(".")
+                numServer1.Value = sDns(0)
+                numServer2.Value = sDns(1)
+                numServer3.Value = sDns(2)
+                numServer4.Value = sDns(3)
+            Catch ex As Exception
+            End Try
 
             GetSystemData(IoModuleName, "serverIpAddress", val)
             Dim sDstip() As String = val.Split(".")
@@ -206,8 +218,8 @@ Public Class EthernetFormTcpClient
 
     Friend Sub SaveEthernetData()
 
-        ' While this panel is locked, only the port is written. The DHCP flag, the local addresses
-        ' and serverIpAddress are all skipped, even though the destination boxes sit in pnlInput.
+        ' While this panel is locked, only the port and serverIpAddress (its boxes sit in pnlInput)
+        ' are written. The DHCP flag and the local addresses are skipped.
         ' The lock is asked as SetItemEnabled sets it: pnlTCPIP.Enabled reads False while the
         ' save-progress dialog is open.
         If Not (GetCoreRANo() <> 0 AndAlso GetOperatingMode() = OperatingMode.User) Then
@@ -224,9 +236,9 @@ Public Class EthernetFormTcpClient
             SetSystemData(IoModuleName, "defaultGateway", makeIPstr(numGateway1.Value, numGateway2.Value, numGateway3.Value, numGateway4.Value))
 
             SetSystemData(IoModuleName, "dns", makeIPstr(numServer1.Value, numServer2.Value, numServer3.Value, numServer4.Value))
-
-            SetSystemData(IoModuleName, "serverIpAddress", makeIPstr(numDestination1.Value, numDestination2.Value, numDestination3.Value, numDestination4.Value))
         End If
+
+        SetSystemData(IoModuleName, "serverIpAddress", makeIPstr(numDestination1.Value, numDestination2.Value, numDestination3.Value, numDestination4.Value))
 
         ' The port is saved whether or not the TCP/IP panel is locked.
         SetSystemData(IoModuleName, "portNo", numPortNumber.Measurement.ToString())
