@@ -205,13 +205,18 @@ Public Class EtherPLCLinkYForm
             Tmp = "192.168.100.100"
         End If
 
-        ' A stored address must have four dot-separated parts. Fewer parts make Splitter(3) throw.
-        Splitter = Tmp.Split("."c)
+        ' A stored address with fewer than four dot-separated parts, or a part that is not a
+        ' number, throws; that address's remaining boxes keep their designer values and loading
+        ' goes on.
+        Try
+            Splitter = Tmp.Split("."c)
 
-        numIP1.Value = CDbl(Splitter(0))
-        numIP2.Value = CDbl(Splitter(1))
-        numIP3.Value = CDbl(Splitter(2))
-        numIP4.Value = CDbl(Splitter(3))
+            numIP1.Value = CDbl(Splitter(0))
+            numIP2.Value = CDbl(Splitter(1))
+            numIP3.Value = CDbl(Splitter(2))
+            numIP4.Value = CDbl(Splitter(3))
+        Catch
+        End Try
 
         'SubnetMask
         GetSystemData(IoModuleIdent, "subnetMask", Tmp)
@@ -220,12 +225,15 @@ Public Class EtherPLCLinkYForm
             Tmp = "255.255.255.0"
         End If
 
-        Splitter = Tmp.Split("."c)
+        Try
+            Splitter = Tmp.Split("."c)
 
-        numMask1.Value = CDbl(Splitter(0))
-        numMask2.Value = CDbl(Splitter(1))
-        numMask3.Value = CDbl(Splitter(2))
-        numMask4.Value = CDbl(Splitter(3))
+            numMask1.Value = CDbl(Splitter(0))
+            numMask2.Value = CDbl(Splitter(1))
+            numMask3.Value = CDbl(Splitter(2))
+            numMask4.Value = CDbl(Splitter(3))
+        Catch
+        End Try
 
         'gateway
         GetSystemData(IoModuleIdent, "defaultGateway", Tmp)
@@ -234,12 +242,15 @@ Public Class EtherPLCLinkYForm
             Tmp = "192.168.100.1"
         End If
 
-        Splitter = Tmp.Split("."c)
+        Try
+            Splitter = Tmp.Split("."c)
 
-        numGateway1.Value = CDbl(Splitter(0))
-        numGateway2.Value = CDbl(Splitter(1))
-        numGateway3.Value = CDbl(Splitter(2))
-        numGateway4.Value = CDbl(Splitter(3))
+            numGateway1.Value = CDbl(Splitter(0))
+            numGateway2.Value = CDbl(Splitter(1))
+            numGateway3.Value = CDbl(Splitter(2))
+            numGateway4.Value = CDbl(Splitter(3))
+        Catch
+        End Try
 
         'server
         GetSystemData(IoModuleIdent, "dns", Tmp)
@@ -248,12 +259,15 @@ Public Class EtherPLCLinkYForm
             Tmp = "10.5.5.1"
         End If
 
-        Splitter = Tmp.Split("."c)
+        Try
+            Splitter = Tmp.Split("."c)
 
-        numServer1.Value = CDbl(Splitter(0))
-        numServer2.Value = CDbl(Splitter(1))
-        numServer3.Value = CDbl(Splitter(2))
-        numServer4.Value = CDbl(Splitter(3))
+            numServer1.Value = CDbl(Splitter(0))
+            numServer2.Value = CDbl(Splitter(1))
+            numServer3.Value = CDbl(Splitter(2))
+            numServer4.Value = CDbl(Splitter(3))
+        Catch
+        End Try
 
         numPortNumber.Value = GetSystemDataInt(IoModuleIdent, "portNo", 9600)
 
@@ -263,12 +277,15 @@ Public Class EtherPLCLinkYForm
             Tmp = "0.0.0.0"
         End If
 
-        Splitter = Tmp.Split("."c)
+        Try
+            Splitter = Tmp.Split("."c)
 
-        numDestination1.Value = CDbl(Splitter(0))
-        numDestination2.Value = CDbl(Splitter(1))
-        numDestination3.Value = CDbl(Splitter(2))
-        numDestination4.Value = CDbl(Splitter(3))
+            numDestination1.Value = CDbl(Splitter(0))
+            numDestination2.Value = CDbl(Splitter(1))
+            numDestination3.Value = CDbl(Splitter(2))
+            numDestination4.Value = CDbl(Splitter(3))
+        Catch
+        End Try
 
         'エリア番号
         cmbAreaOpeType.SelectedIndex = MemAreaCode2Index(GetSystemDataInt(IoModuleIdent, "commandArea", InitAreaType(0)))
