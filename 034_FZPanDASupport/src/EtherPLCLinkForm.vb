@@ -187,50 +187,63 @@ Public Class EtherPLCLinkForm
 
         'IPアドレス
         GetSystemData("UdpPlcLink", "ipAddress", ipAddress)
-        ' An empty stored value falls back to a fixed default. The stored string must have four
-        ' dot-separated numeric parts, or the indexing or CDbl below throws.
+        ' An empty stored value falls back to a fixed default. A stored string without four
+        ' dot-separated numeric parts leaves that address's remaining boxes as they are, and
+        ' loading goes on.
         If ipAddress = "" Then
             ipAddress = "192.168.100.100"
         End If
         Dim ipArray(3) As String
-        ipArray = ipAddress.Split("."c)
-        Me.numIP1.Value = CDbl(ipArray(0))
-        Me.numIP2.Value = CDbl(ipArray(1))
-        Me.numIP3.Value = CDbl(ipArray(2))
-        Me.numIP4.Value = CDbl(ipArray(3))
+        Try
+            ipArray = ipAddress.Split("."c)
+            Me.numIP1.Value = CDbl(ipArray(0))
+            Me.numIP2.Value = CDbl(ipArray(1))
+            Me.numIP3.Value = CDbl(ipArray(2))
+            Me.numIP4.Value = CDbl(ipArray(3))
+        Catch
+        End Try
         'サブネットマスク
         GetSystemData("UdpPlcLink", "subnetMask", subnetMask)
         If subnetMask = "" Then
             subnetMask = "255.255.255.0"
         End If
         Dim maskArray(3) As String
-        maskArray = subnetMask.Split("."c)
-        Me.numMask1.Value = CDbl(maskArray(0))
-        Me.numMask2.Value = CDbl(maskArray(1))
-        Me.numMask3.Value = CDbl(maskArray(2))
-        Me.numMask4.Value = CDbl(maskArray(3))
+        Try
+            maskArray = subnetMask.Split("."c)
+            Me.numMask1.Value = CDbl(maskArray(0))
+            Me.numMask2.Value = CDbl(maskArray(1))
+            Me.numMask3.Value = CDbl(maskArray(2))
+            Me.numMask4.Value = CDbl(maskArray(3))
+        Catch
+        End Try
         'デフォルトゲートウェイ
         GetSystemData("UdpPlcLink", "defaultGateway", defaultGateway)
         If defaultGateway = "" Then
             defaultGateway = "192.168.100.1"
         End If
         Dim gatewayArray(3) As String
-        gatewayArray = defaultGateway.Split("."c)
-        Me.numGateway1.Value = CDbl(gatewayArray(0))
-        Me.numGateway2.Value = CDbl(gatewayArray(1))
-        Me.numGateway3.Value = CDbl(gatewayArray(2))
-        Me.numGateway4.Value = CDbl(gatewayArray(3))
+        Try
+            gatewayArray = defaultGateway.Split("."c)
+            Me.numGateway1.Value = CDbl(gatewayArray(0))
+            Me.numGateway2.Value = CDbl(gatewayArray(1))
+            Me.numGateway3.Value = CDbl(gatewayArray(2))
+            Me.numGateway4.Value = CDbl(gatewayArray(3))
+        Catch
+        End Try
         'DNSサーバー
         GetSystemData("UdpPlcLink", "dns", dnsServer)
         If dnsServer = "" Then
             dnsServer = "10.5.5.1"
         End If
         Dim dnsArray(3) As String
-        dnsArray = dnsServer.Split("."c)
-        Me.numServer1.Value = CDbl(dnsArray(0))
-        Me.numServer2.Value = CDbl(dnsArray(1))
-        Me.numServer3.Value = CDbl(dnsArray(2))
-        Me.numServer4.Value = CDbl(dnsArray(3))
+        Try
+            dnsArray = dnsServer.Split("."c)
+            Me.numServer1.Value = CDbl(dnsArray(0))
+            Me.numServer2.Value = CDbl(dnsArray(1))
+            Me.numServer3.Value = CDbl(dnsArray(2))
+            Me.numServer4.Value = CDbl(dnsArray(3))
+        Catch
+        End Try
         'ポートNo
         Me.numPortNumber.Value = FZ_SharedClass.GetSystemDataInt("UdpPlcLink", "portNo", 9600)
 
@@ -240,11 +253,14 @@ Public Class EtherPLCLinkForm
             destIpAddress = "0.0.0.0"
         End If
         Dim destIpArray(3) As String
-        destIpArray = destIpAddress.Split("."c)
-        Me.numDestination1.Value = CDbl(destIpArray(0))
-        Me.numDestination2.Value = CDbl(destIpArray(1))
-        Me.numDestination3.Value = CDbl(destIpArray(2))
-        Me.numDestination4.Value = CDbl(destIpArray(3))
+        Try
+            destIpArray = destIpAddress.Split("."c)
+            Me.numDestination1.Value = CDbl(destIpArray(0))
+            Me.numDestination2.Value = CDbl(destIpArray(1))
+            Me.numDestination3.Value = CDbl(destIpArray(2))
+            Me.numDestination4.Value = CDbl(destIpArray(3))
+        Catch
+        End Try
 
         'PLC 動作指示エリア
         Me.cmbAreaOpeType.SelectedIndex = MemAreaCode2Index(FZ_SharedClass.GetSystemDataInt("UdpPlcLink", "commandArea", 176))
