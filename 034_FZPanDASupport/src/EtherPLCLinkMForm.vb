@@ -128,41 +128,53 @@ Public Class EtherPLCLinkMForm
         ''IPAddress
         FZ_FormBase.FZ_FormBase.GetSystemData("UdpPlcLinkM", "ipAddress", sValue)
         ' An empty stored value falls back to a default. A value with fewer than four
-        ' dot-separated parts, or with a part CDbl cannot parse, throws from the lines below, and
-        ' Load does not catch that.
+        ' dot-separated parts, or with a part CDbl cannot parse, leaves that address's remaining
+        ' boxes as they are, and loading goes on.
         If sValue = "" Then sValue = "192.168.100.100"
-        asValue = sValue.Split("."c)
-        numIP1.Value = CDbl(asValue(0))
-        numIP2.Value = CDbl(asValue(1))
-        numIP3.Value = CDbl(asValue(2))
-        numIP4.Value = CDbl(asValue(3))
+        Try
+            asValue = sValue.Split("."c)
+            numIP1.Value = CDbl(asValue(0))
+            numIP2.Value = CDbl(asValue(1))
+            numIP3.Value = CDbl(asValue(2))
+            numIP4.Value = CDbl(asValue(3))
+        Catch
+        End Try
 
         ''SubnetMaks
         FZ_FormBase.FZ_FormBase.GetSystemData("UdpPlcLinkM", "subnetMask", sValue)
         If sValue = "" Then sValue = "255.255.255.0"
-        asValue = sValue.Split("."c)
-        numMask1.Value = CDbl(asValue(0))
-        numMask2.Value = CDbl(asValue(1))
-        numMask3.Value = CDbl(asValue(2))
-        numMask4.Value = CDbl(asValue(3))
+        Try
+            asValue = sValue.Split("."c)
+            numMask1.Value = CDbl(asValue(0))
+            numMask2.Value = CDbl(asValue(1))
+            numMask3.Value = CDbl(asValue(2))
+            numMask4.Value = CDbl(asValue(3))
+        Catch
+        End Try
 
         ''DefaultGateway
         FZ_FormBase.FZ_FormBase.GetSystemData("UdpPlcLinkM", "defaultGateway", sValue)
         If sValue = "" Then sValue = "192.168.100.1"
-        asValue = sValue.Split("."c)
-        numGateway1.Value = CDbl(asValue(0))
-        numGateway2.Value = CDbl(asValue(1))
-        numGateway3.Value = CDbl(asValue(2))
-        numGateway4.Value = CDbl(asValue(3))
+        Try
+            asValue = sValue.Split("."c)
+            numGateway1.Value = CDbl(asValue(0))
+            numGateway2.Value = CDbl(asValue(1))
+            numGateway3.Value = CDbl(asValue(2))
+            numGateway4.Value = CDbl(asValue(3))
+        Catch
+        End Try
 
         ''DNSServer
         FZ_FormBase.FZ_FormBase.GetSystemData("UdpPlcLinkM", "dns", sValue)
         If sValue = "" Then sValue = "10.5.5.1"
-        asValue = sValue.Split("."c)
-        numServer1.Value = CDbl(asValue(0))
-        numServer2.Value = CDbl(asValue(1))
-        numServer3.Value = CDbl(asValue(2))
-        numServer4.Value = CDbl(asValue(3))
+        Try
+            asValue = sValue.Split("."c)
+            numServer1.Value = CDbl(asValue(0))
+            numServer2.Value = CDbl(asValue(1))
+            numServer3.Value = CDbl(asValue(2))
+            numServer4.Value = CDbl(asValue(3))
+        Catch
+        End Try
 
         ''SocketServicePort
         Me.numPortNumber.Value = FZ_SharedClass.GetSystemDataInt("UdpPlcLinkM", "portNo", 9600)
@@ -170,11 +182,14 @@ Public Class EtherPLCLinkMForm
         ''NT-LinkDestinationAddress
         FZ_FormBase.FZ_FormBase.GetSystemData("UdpPlcLinkM", "destIpAddress", sValue)
         If sValue = "" Then sValue = "0.0.0.0"
-        asValue = sValue.Split("."c)
-        numDestination1.Value = CDbl(asValue(0))
-        numDestination2.Value = CDbl(asValue(1))
-        numDestination3.Value = CDbl(asValue(2))
-        numDestination4.Value = CDbl(asValue(3))
+        Try
+            asValue = sValue.Split("."c)
+            numDestination1.Value = CDbl(asValue(0))
+            numDestination2.Value = CDbl(asValue(1))
+            numDestination3.Value = CDbl(asValue(2))
+            numDestination4.Value = CDbl(asValue(3))
+        Catch
+        End Try
 
         ''基本エリア
         iValue = FZ_SharedClass.GetSystemDataInt("UdpPlcLinkM", "commandArea", &HB0)
