@@ -417,16 +417,20 @@ Public Class FZ_SharedClass
 
     ''' <summary>
     ''' The DHCP address the Ethernet setting dialogs show: the local host's first IPv4 address, or
-    ''' its first address if it has none (an empty list throws).
+    ''' its first address if it has none, or "" when its name does not resolve to any address.
     ''' </summary>
     Public Shared Function GetLocalIPAddress() As String
-        Dim addresses As System.Net.IPAddress() = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList
-        For Each addr As System.Net.IPAddress In addresses
-            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
-                Return addr.ToString()
-            End If
-        Next
-        Return addresses(0).ToString()
+        Try
+            Dim addresses As System.Net.IPAddress() = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList
+            For Each addr As System.Net.IPAddress In addresses
+                If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+                    Return addr.ToString()
+                End If
+            Next
+            Return addresses(0).ToString()
+        Catch
+            Return ""
+        End Try
     End Function
 
 #Region "ファイルタイプ"
