@@ -78,4 +78,30 @@ Public Class SettingDialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheEthernetDialogsKeepTheStoredMaskGatewayAndDnsOnOKWhenNoFixedAddressIsStored()
+        Dim forms As Tuple(Of String, Type)() = {
+            Tuple.Create("UdpNormal", GetType(EthernetForm)),
+            Tuple.Create("TcpNormal", GetType(EthernetFormTCP)),
+            Tuple.Create("TcpClient", GetType(EthernetFormTcpClient))}
+        For Each m As Tuple(Of String, Type) In forms
+            WithNewController(
+                Sub(root)
+                    ' a unit that obtains its address automatically and has no fixed one stored
+                    FZ_FormBase.FZ_FormBase.SetSystemData("IoModule", "ioIdent2", m.Item1)
+                    FZ_FormBase.FZ_FormBase.SetSystemData(m.Item1, "enableDhcp", "1")
+                    FZ_FormBase.FZ_FormBase.SetSystemData(m.Item1, "ipAddress", "")
+                    FZ_FormBase.FZ_FormBase.SetSystemData(m.Item1, "subnetMask", "255.255.0.0")
+                    FZ_FormBase.FZ_FormBase.SetSystemData(m.Item1, "defaultGateway", "10.1.1.1")
+                    FZ_FormBase.FZ_FormBase.SetSystemData(m.Item1, "dns", "10.1.1.2")
+                    Using steps As DialogSteps = New DialogSteps().Add(m.Item2, Sub(f) Press(f, "btnOK")),
+                          dialog As Form = CType(Activator.CreateInstance(m.Item2), Form)
+                        dialog.ShowDialog()
+                        Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                    End Using
+                    Assert.Equal({"1", "255.255.0.0", "10.1.1.1", "10.1.1.2"}, {SystemData(m.Item1, "enableDhcp"), SystemData(m.Item1, "subnetMask"), SystemData(m.Item1, "defaultGateway"), SystemData(m.Item1, "dns")})
+                End Sub)
+        Next
+    End Sub
+
 End Class
