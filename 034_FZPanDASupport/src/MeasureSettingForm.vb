@@ -44,9 +44,9 @@ Public Class MeasureSettingForm
             ' The language file was reopened just above, so these keys resolve even when setup
             ' stopped before SetupMenuLabel finished.
             Dim sTitle As String = GetText("ErrorTitle")
-            Dim sMsg As String = GetText("ErrorMemory1") & vbCrLf & _
-                                            GetText("ErrorMemory2")
+            Dim sMsg As String = ex.Message
             Call ShowMsg(sTitle, sMsg, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
 
