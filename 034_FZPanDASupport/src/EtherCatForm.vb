@@ -33,9 +33,10 @@ Public Class EtherCatForm
             OpenTextData("FZ-PanDASupport")
 
             tit = GetText("ErrorTitle")
-            msg = GetText("ErrorMemory1") & vbNewLine & GetText("ErrorMemory2")
+            msg = ex.Message
 
             FZ_SharedClass.ShowMsg(tit, msg, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
 
