@@ -33,8 +33,9 @@ Public Class EtherNetIPForm
             Me.OpenTextData("FZ-PanDASupport")
             Dim buf As String
             Dim caption As String = Me.GetText("ErrorTitle")
-            buf = Me.GetText("ErrorMemory1") & vbCrLf & Me.GetText("ErrorMemory2")
+            buf = ex.Message
             FZ_SharedClass.ShowMsg(caption, buf, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
 
