@@ -44,8 +44,9 @@ Public Class SerialForm
             ' SetupMenuLabel loaded it.
             Me.OpenTextData("FZ-PanDASupport")
             Dim str As String = Me.GetText("ErrorTitle")
-            Dim msg As String = Me.GetText("ErrorMemory1") & vbCrLf & Me.GetText("ErrorMemory2")
+            Dim msg As String = ex.Message
             FZ_SharedClass.ShowMsg(str, msg, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
     '=================================================
