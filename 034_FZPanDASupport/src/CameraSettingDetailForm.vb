@@ -48,12 +48,13 @@ Public Class CameraSettingDetailForm
             Catch ex As Exception
             End Try
         Catch ex As Exception
-            ' Text data is reopened in case the failure came before it was loaded. The form stays
-            ' open with whatever was set.
+            ' Text data is reopened in case the failure came before it was loaded. The form is
+            ' then closed, so OK cannot store what was not loaded.
             OpenTextData("FZ-PanDASupport")
             Dim Title As String = GetText("ErrorTitle")
-            Dim Msg As String = GetText("ErrorMemory1") & vbNewLine & GetText("ErrorMemory2")
+            Dim Msg As String = ex.Message
             FZ_SharedClass.ShowMsg(Title, Msg, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
 
