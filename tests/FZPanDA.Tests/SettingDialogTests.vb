@@ -104,4 +104,18 @@ Public Class SettingDialogTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub ALoggingSettingThatCannotBeReadClosesTheLoggingDialogAfterItsMessage()
+        WithNewController(
+            Sub(root)
+                SystemDataManager.Instance.SetDefaultPanDASetting()
+                FZ_FormBase.FZ_FormBase.SetSystemData("Logging", "imageLoggingJudge", "")
+                Using dialog As New LoggingSettingForm(),
+                      steps As DialogSteps = New DialogSteps().Add(Of FZ_CustomControl.MessageDialog)(Answer(DialogResult.OK))
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+            End Sub)
+    End Sub
+
 End Class
