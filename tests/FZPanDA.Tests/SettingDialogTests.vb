@@ -118,4 +118,20 @@ Public Class SettingDialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ImageLoggingToMemoryKeepsItsFolderWhenTheLoggingDialogIsClosedWithOKAgain()
+        WithNewController(
+            Sub(root)
+                SystemDataManager.Instance.SetDefaultPanDASetting()
+                FZ_FormBase.FZ_FormBase.SetSystemData("Logging", "imageLoggingDirectory", "")
+                FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "imageLoggingDirectorySub", "\RAMDisk\imgs\")
+                Using dialog As New LoggingSettingForm(),
+                      steps As DialogSteps = New DialogSteps().Add(Of LoggingSettingForm)(Sub(f) Press(f, "btnOK"))
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+                Assert.Equal({"", "\RAMDisk\imgs\"}, {SystemData("Logging", "imageLoggingDirectory"), SystemData("PanDA", "imageLoggingDirectorySub")})
+            End Sub)
+    End Sub
+
 End Class
