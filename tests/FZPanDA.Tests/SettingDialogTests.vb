@@ -134,4 +134,18 @@ Public Class SettingDialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheOperationLogDialogOpensOnAnEmptyAutoStartSettingAndStoresItOnOK()
+        WithNewController(
+            Sub(root)
+                FZ_FormBase.FZ_FormBase.SetSystemData("OperationLog", "autoEnabled", "")
+                Using dialog As New OperationLogSettingForm(),
+                      steps As DialogSteps = New DialogSteps().Add(Of OperationLogSettingForm)(Sub(f) Press(f, "btnOK"))
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+                Assert.Equal("0", SystemData("OperationLog", "autoEnabled"))
+            End Sub)
+    End Sub
+
 End Class
