@@ -148,4 +148,35 @@ Public Class SettingDialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SavingAllLoggingImagesAsksAgainAfterACancelThatWasTickedForAllFiles()
+        WithNewController(
+            Sub(root)
+                Directory.CreateDirectory(root & "saved")
+                FZ_FormBase.FZ_FormBase.SetSystemData("Logging", "imageLogging", "2")
+                For i As Integer = 0 To 1
+                    File.WriteAllText(root & "RAMDisk/work" & i & ".ifz", "BM image " & i)
+                    Assert.Equal(0, FZ_PanDAForm.FZ_PanDAForm.Measure(root & "RAMDisk/work" & i & ".ifz", FZ_PanDAForm.FZ_PanDAForm.MeasureWait.NoWait))
+                    File.WriteAllText(root & "saved/LoggingImage00" & i & ".ifz", "old")
+                Next
+                Dim save As Action(Of FileSaveForm) =
+                    Sub(f)
+                        Find(Of TabControl)(f, "tabFileSave").SelectedIndex = 1
+                        Find(Of RadioButton)(f, "rdoLogAll").Checked = True
+                        Find(Of FZ_CustomControl.FolderBrowser)(f, "fldLogFolder").FolderName = root & "saved"
+                        Press(f, "btnOK")
+                    End Sub
+                Using dialog As New FileSaveForm(),
+                      steps As DialogSteps = New DialogSteps().Add(save).Add(Of FZ_CustomControl.MessageDialog)(
+                          Sub(d)
+                              d.Controls.OfType(Of CheckBox)().Single().Checked = True
+                              d.DialogResult = DialogResult.Cancel
+                          End Sub).Add(save).Add(Of FZ_CustomControl.MessageDialog)(Answer(DialogResult.Yes)).Add(Of FZ_CustomControl.MessageDialog)(Answer(DialogResult.Yes))
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+                Assert.Equal({"BM image 1", "BM image 0"}, {File.ReadAllText(root & "saved/LoggingImage000.ifz"), File.ReadAllText(root & "saved/LoggingImage001.ifz")})
+            End Sub)
+    End Sub
+
 End Class
