@@ -179,4 +179,19 @@ Public Class SettingDialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheStartupDialogClosesOnOKAndKeepsAStoredOperatingModeThatItDoesNotList()
+        WithNewController(
+            Sub(root)
+                SystemDataManager.Instance.SetDefaultPanDASetting()
+                FZ_FormBase.FZ_FormBase.SetSystemData("Configuration", "operatingMode", "9")
+                Using dialog As New StartupForm(),
+                      steps As DialogSteps = New DialogSteps().Add(Of StartupForm)(Sub(f) Press(f, "btnOK")).Add(Of FZ_CustomControl.MessageDialog)(Answer(DialogResult.OK))
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+                Assert.Equal("9", SystemData("Configuration", "operatingMode"))
+            End Sub)
+    End Sub
+
 End Class
