@@ -194,4 +194,19 @@ Public Class SettingDialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheSTEPDialogClosesOnOKAndKeepsAStoredFilterThatItDoesNotList()
+        WithNewController(
+            Sub(root)
+                SystemDataManager.Instance.SetDefaultPanDASetting()
+                FZ_FormBase.FZ_FormBase.SetSystemData("Trigger", "digitalFilter", "7")
+                Using dialog As New STEPSettingForm(),
+                      steps As DialogSteps = New DialogSteps().Add(Of STEPSettingForm)(Sub(f) Press(f, "btnOK"))
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+                Assert.Equal("7", SystemData("Trigger", "digitalFilter"))
+            End Sub)
+    End Sub
+
 End Class
