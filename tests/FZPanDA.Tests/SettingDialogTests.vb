@@ -209,4 +209,36 @@ Public Class SettingDialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheParallelMonitorStillShowsTheInputsAfterOKRefusedAPeriodShorterThanTheOutput()
+        WithNewController(
+            Sub(root)
+                SystemDataManager.Instance.SetDefaultPanDASetting()
+                Dim shown As Drawing.Color = Drawing.Color.Empty
+                Using dialog As New ParallelForm(),
+                      steps As DialogSteps = New DialogSteps().Add(Of ParallelForm)(
+                          Sub(f)
+                              Type(f, "numPeriod", "2")
+                              Press(f, "btnOK")
+                          End Sub).Add(Of FZ_CustomControl.MessageDialog)(Answer(DialogResult.OK)).Add(Of ParallelForm)(
+                          Sub(f)
+                              CType(f.Controls.Find("tabParallel", True)(0), TabControl).SelectedIndex = 1
+                              FZ_FormBase.FZ_FormBase.PutPort("ParallelIo", 101, 1)
+                              Dim panel As Control = f.Controls.Find("ipnlStep", True)(0)
+                              Dim until As DateTime = DateTime.Now.AddSeconds(3)
+                              While panel.BackColor <> Drawing.Color.Red AndAlso DateTime.Now < until
+                                  Application.DoEvents()
+                                  Threading.Thread.Sleep(20)
+                              End While
+                              shown = panel.BackColor
+                              FZ_FormBase.FZ_FormBase.PutPort("ParallelIo", 101, 0)
+                              Press(f, "btnCancel")
+                          End Sub)
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+                Assert.Equal(Drawing.Color.Red, shown)
+            End Sub)
+    End Sub
+
 End Class
