@@ -116,6 +116,7 @@ Public Class SerialForm
             End If
 
         Catch ex As Exception
+            Timer1.Enabled = False
             MsgBox(ex.ToString)
         Finally
             ' Polling restarts even after an error has been shown.
