@@ -185,4 +185,37 @@ Public Class RemoteOperatorTests
         File.Delete(IniPath)
     End Sub
 
+    <Fact>
+    Public Sub RefreshWhileTheSearchIsStillListingShowsOnlyTheNewList()
+        RunInProgram(NameOf(RefreshJob))
+    End Sub
+
+    Private Shared Sub RefreshJob()
+        Dim config = Path.Combine(BinDir, "SearchRemoteFZ.exe.config")
+        Dim saved = File.ReadAllText(config)
+        Dim newList = {"127.0.0.1 (Line0)", "127.0.0.1 (Line1)", "127.0.0.2 (Line0)"}
+        Try
+            ' So many controllers that the first search is still being listed when Refresh is pressed.
+            File.WriteAllText(config, saved.Replace(String.Join(";", newList), String.Join(";", Enumerable.Range(0, 500).Select(Function(i) "127.0.0.9 (Line" & i & ")"))))
+            Using list As New FZ_RemoteOperator.ListForm()
+                list.Show()
+                Dim grid = Find(Of DataGridView)(list, "DataGridView1")
+                Dim shown = Function() grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).Where(Function(v) Not String.IsNullOrEmpty(v)).ToArray()
+                WaitFor(Function() shown().Length >= 3)
+                File.WriteAllText(config, saved)
+                Find(Of Button)(list, "btnRefresh").PerformClick()
+                WaitFor(Function() shown().SequenceEqual(newList))
+                Dim settle = DateTime.Now.AddSeconds(3)
+                While DateTime.Now < settle
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(5)
+                End While
+                Assert.Equal(newList, shown())
+                Find(Of Button)(list, "btnCancel").PerformClick()
+            End Using
+        Finally
+            File.WriteAllText(config, saved)
+        End Try
+    End Sub
+
 End Class
