@@ -301,8 +301,10 @@ Partial Public Class SimpleDataGrid
     ''' </summary>
     Protected Overrides Sub MakeSettingData()
         ' Only the Z-order variable and the panel size are taken from the live control. Every
-        ' other field is carried over from the current SettingData.
+        ' other field is carried over from the current SettingData. A SettingData that cannot be
+        ' read is kept as it is.
         Dim sData As DataDef = StringToObj(SettingData)
+        If sData Is Nothing Then Return
 
         sData.stateZOrder = m_stateZorder
 
