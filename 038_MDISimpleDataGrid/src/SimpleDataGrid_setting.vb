@@ -192,6 +192,8 @@ Public Class SimpleDataGrid_setting
         ' default height. Saved heights then overwrite it in UpdateCellSize.
         dgvMain.RowTemplate.Height = SimpleDataGrid.DEF_CellHeight
         Dim data As SimpleDataGrid.DataDef = SimpleDataGrid.StringToObj(SettingData)
+        ' A setting that cannot be read opens as the default setting.
+        If data Is Nothing Then data = SimpleDataGrid.StringToObj(SimpleDataGrid.DefaultSetting)
 
         ' isSuspend stops the count, colour and check box handlers from rebuilding the grid or
         ' writing back while saved values are put into the controls.
