@@ -148,4 +148,28 @@ Public Class DataGridTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AWindowWhoseLayoutEntryHasNoSettingsOpensAndIsSetUpThroughItsDialog()
+        InNewDataRoot(
+            Sub()
+                Dim window As FZ_PanDA_MDIBase = AddWindow(DLL, TYPE_NAME, "")
+                Try
+                    Dim rows As Integer = -1
+                    OnDialog(Of SimpleDataGrid_setting)(
+                        Sub(d)
+                            rows = Find(Of DataGridView)(d, "dgvMain").RowCount
+                            SetUpTwoCells(d)
+                            Click(Find(Of Button)(d, "btnOK"))
+                        End Sub)
+                    Assert.True(window.ShowSettingForm())
+
+                    Assert.Equal(1, rows)
+                    Assert.Equal(3, Grid(window).ColumnCount)
+                    Assert.Equal("Count", Grid(window)(0, 0).Value)
+                Finally
+                    Shell.Close(window)
+                End Try
+            End Sub)
+    End Sub
+
 End Class
