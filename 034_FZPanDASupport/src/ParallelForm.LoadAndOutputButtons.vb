@@ -5,7 +5,7 @@ Partial Public Class ParallelForm
 
     ''' <summary>
     ''' Runs once when the form loads. If memory runs out, it reports the error and closes the form.
-    ''' Any other failure shows a message and leaves the form open.
+    ''' Any other failure shows its message and closes the form too.
     ''' </summary>
     Private Sub ParallelForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -50,8 +50,9 @@ Partial Public Class ParallelForm
             ' Loads the message text set before the GetText lookups below.
             OpenTextData("FZ-PanDASupport")
             Dim Caption As String = GetText("ErrorTitle")
-            Dim Msg As String = GetText("ErrorMemory1") & vbCrLf & GetText("ErrorMemory2")
+            Dim Msg As String = ex.Message
             FZ_SharedClass.ShowMsg(Caption, Msg, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
 
