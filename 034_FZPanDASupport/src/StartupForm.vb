@@ -65,8 +65,9 @@ Partial Public Class StartupForm
             Me.OpenTextData("FZ-PanDASupport")
 
             Dim caption As String = Me.GetText("ErrorTitle")
-            Dim msg As String = Me.GetText("ErrorMemory1") & vbCrLf & Me.GetText("ErrorMemory2")
+            Dim msg As String = ex.Message
             ShowMsg(caption, msg, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
 
