@@ -119,7 +119,7 @@ Public Class SetEncoderDataForm
     ''' <summary>
     ''' Order matters here. Texts and lists come first, then DataClear so that keys loading never
     ''' reaches stay at zero, then loading, then display. Any exception other than
-    ''' OutOfMemoryException shows a memory error and leaves the dialog open. After
+    ''' OutOfMemoryException shows its message and closes the dialog. After
     ''' OutOfMemoryException the dialog closes, and a second failure there is ignored.
     ''' </summary>
     Private Sub NormalForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -162,9 +162,9 @@ Public Class SetEncoderDataForm
         Catch ex As Exception
             OpenTextData("FZ-PanDASupport")
             Dim errorTitle As String = GetText("ErrorTitle")
-            Dim errorMessage As String = GetText("ErrorMemory1") + ControlChars.CrLf + _
-                                         GetText("ErrorMemory2")
+            Dim errorMessage As String = ex.Message
             FZ_SharedClass.ShowMsg(errorTitle, errorMessage, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
 
     End Sub
