@@ -39,9 +39,10 @@ Public Class ShortCutSettingForm
             ' opened.
             OpenTextData("LORLANIA-PanDASupport")
             Dim m_Title As String = GetText("ErrorTitle")
-            Dim m_Message As String = GetText("ErrorMemory1") + ControlChars.CrLf + GetText("ErrorMemory2")
+            Dim m_Message As String = ex.Message
             ShowMsg(m_Title, m_Message, _
                     ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
 
     End Sub
