@@ -20,13 +20,14 @@ Public Class PasswordSettingForm
                 Me.Close()
             Catch
             End Try
-        Catch
-            ' Any other failure only shows an error message; the form stays open with whatever was
-            ' loaded.
+        Catch ex As Exception
+            ' Any other failure shows its message and closes the form, so OK cannot store what was
+            ' not loaded.
             OpenTextData("FZ-PanDASupport")
             Dim msg_title As String = GetText("ErrorTitle")
-            Dim msg_text As String = GetText("ErrorMemory1") + ControlChars.NewLine + GetText("ErrorMemory2")
+            Dim msg_text As String = ex.Message
             Call FZ_SharedClass.ShowMsg(msg_title, msg_text, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
 
     End Sub
