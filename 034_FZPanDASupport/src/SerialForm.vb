@@ -44,8 +44,9 @@ Public Class SerialForm
             ' SetupMenuLabel loaded it.
             Me.OpenTextData("FZ-PanDASupport")
             Dim str As String = Me.GetText("ErrorTitle")
-            Dim msg As String = Me.GetText("ErrorMemory1") & vbCrLf & Me.GetText("ErrorMemory2")
+            Dim msg As String = ex.Message
             FZ_SharedClass.ShowMsg(str, msg, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
     '=================================================
@@ -115,6 +116,7 @@ Public Class SerialForm
             End If
 
         Catch ex As Exception
+            Timer1.Enabled = False
             MsgBox(ex.ToString)
         Finally
             ' Polling restarts even after an error has been shown.

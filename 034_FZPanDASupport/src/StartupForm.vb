@@ -65,8 +65,9 @@ Partial Public Class StartupForm
             Me.OpenTextData("FZ-PanDASupport")
 
             Dim caption As String = Me.GetText("ErrorTitle")
-            Dim msg As String = Me.GetText("ErrorMemory1") & vbCrLf & Me.GetText("ErrorMemory2")
+            Dim msg As String = ex.Message
             ShowMsg(caption, msg, ConfirmForm.BUTTON_TYPE.OK, False)
+            Me.Close()
         End Try
     End Sub
 
@@ -358,8 +359,10 @@ Partial Public Class StartupForm
             Dim ffTypeArray() As String = {"0", "1", "0", "3", "2"}
             Dim parallelArray() As String = {"1", "0", "0", "0", "0"}
 
-            SetSystemData("Configuration", "operatingMode", ffTypeArray(Me.cmbOperationMode.SelectedIndex))
-            SetSystemData("Configuration", "parallelExecute", parallelArray(Me.cmbOperationMode.SelectedIndex))
+            If Me.cmbOperationMode.SelectedIndex <> -1 Then
+                SetSystemData("Configuration", "operatingMode", ffTypeArray(Me.cmbOperationMode.SelectedIndex))
+                SetSystemData("Configuration", "parallelExecute", parallelArray(Me.cmbOperationMode.SelectedIndex))
+            End If
         End If
     End Sub
 

@@ -76,6 +76,8 @@ Public Class SimpleDataGrid_setting
 
         data.columnCount = CInt(valColumnCount.Value)
         data.rowCount = CInt(valRowCount.Value)
+        data.width = dgvMain.Width
+        data.height = dgvMain.Height
         ' The count controls have a minimum of 1, so these arrays always have at least one
         ' element.
         ReDim data.rowSize(data.rowCount - 1)
@@ -190,6 +192,8 @@ Public Class SimpleDataGrid_setting
         ' default height. Saved heights then overwrite it in UpdateCellSize.
         dgvMain.RowTemplate.Height = SimpleDataGrid.DEF_CellHeight
         Dim data As SimpleDataGrid.DataDef = SimpleDataGrid.StringToObj(SettingData)
+        ' A setting that cannot be read opens as the default setting.
+        If data Is Nothing Then data = SimpleDataGrid.StringToObj(SimpleDataGrid.DefaultSetting)
 
         ' isSuspend stops the count, colour and check box handlers from rebuilding the grid or
         ' writing back while saved values are put into the controls.
