@@ -2412,7 +2412,7 @@ Public Class MainWindow
                             m_ftpUri = "ftp://" & address & "/RAMDisk/" & ramdiskName
                             result = FTPControl.DownloadFile(m_ftpUri, "anonymous", "", destFolder & iniFileName, True)
                             If result = False Then
-                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)       'post.Step5NG
+                                errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                                 If errResult = 0 Then
                                     result = False
                                     Exit Try
@@ -2645,7 +2645,7 @@ Public Class MainWindow
                         'システムリセット
                         retCode = FZ_PanDAForm.FZ_PanDAForm.SystemReset()                                                    'SystemReset
                         If retCode <> 0 Then
-                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)              'post.Step11NG
+                            errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 1)
                             If errResult = 0 Then
                                 result = False
                                 Exit Try
@@ -2653,7 +2653,7 @@ Public Class MainWindow
                                 pointer = pointer - 1
                                 Continue For
                             End If
-                        Else 'post.Step11OK
+                        Else
                             'ユーザーがEscapeキーを押したときに次にスキップ
                             If RunStopJugeProc(MessageManager.GetText("ReflectLbl")) = True Then
                                 Exit Try
@@ -2833,7 +2833,7 @@ Public Class MainWindow
                         End If
                         'dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
-                        If retCode <> 0 Then                                        'post.Step7NG
+                        If retCode <> 0 Then
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
                             If errResult = 0 Then
                                 result = False
@@ -2845,7 +2845,7 @@ Public Class MainWindow
                             Continue For
                         End If
                         '設定をフラッシュに焼く
-                        If RefSaveChk.Checked Then  'post.Step8
+                        If RefSaveChk.Checked Then
                             retCode = SaveSettingToFlash()
                             If (retCode <> 0) Then
                                 errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
@@ -2858,7 +2858,7 @@ Public Class MainWindow
                                 End If
                                 Continue For
                             End If
-                        End If 'post.Step8OK
+                        End If
                     Else
                         errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
                         If errResult = 0 Then
@@ -3047,7 +3047,7 @@ Public Class MainWindow
                         End If
                         'dETAでMeasure関連サービスのうちMeasure-Query制御機能状態の起動をする。
                         retCode = FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
-                        If retCode <> 0 Then                                                    'Step7NG
+                        If retCode <> 0 Then
                             errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
                             If errResult = 0 Then
                                 result = False
@@ -3060,7 +3060,7 @@ Public Class MainWindow
                         End If
 
                         '設定をフラッシュに焼く
-                        If RefSaveChk.Checked Then  'post.Step8
+                        If RefSaveChk.Checked Then
                             retCode = SaveSettingToFlash()
                             If (retCode <> 0) Then
                                 errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
@@ -3073,7 +3073,7 @@ Public Class MainWindow
                                 End If
                                 Continue For
                             End If
-                        End If 'post.Step8OK
+                        End If
                     Else
                         errResult = RunerrProc(pointer, MessageManager.GetText("caption6"), 0)
                         If errResult = 0 Then
