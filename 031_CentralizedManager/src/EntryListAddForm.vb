@@ -386,9 +386,9 @@ Public Class EntryListAddForm
             proc = p
             While True
                 ' EndInvoke waits for the line, so output is read one line at a time.
-                Dim calc As New ReadLine(AddressOf p.StandardOutput.ReadLine)
-                Dim ar As IAsyncResult = calc.BeginInvoke(Nothing, Nothing)
-                Dim line As String = calc.EndInvoke(ar)
+                Dim readLineFunc As New ReadLine(AddressOf p.StandardOutput.ReadLine)
+                Dim ar As IAsyncResult = readLineFunc.BeginInvoke(Nothing, Nothing)
+                Dim line As String = readLineFunc.EndInvoke(ar)
                 ' A null line means standard output has ended. If the process is still running at
                 ' that point, it is killed so the loop can finish.
                 If line Is Nothing Then
