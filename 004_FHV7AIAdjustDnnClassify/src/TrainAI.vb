@@ -272,8 +272,8 @@ Public Class TrainAI
         ' and pnlHideImage covers the image window.
         If tnUncategorised.PathImages.Length > 0 Then
             _TargetImagePath = lstUncategorized(0)
-            Dim retc() As Integer = {}
-            TestMeasure(_TargetImagePath, 0, retc)
+            Dim result() As Integer = {}
+            TestMeasure(_TargetImagePath, 0, result)
             SetupImageWindow1.Refresh()
         End If
 
@@ -436,8 +436,8 @@ Public Class TrainAI
                     ' When the new image was refused, this can still hold the previously shown
                     ' path, and that image is measured again.
                     If Not String.IsNullOrEmpty(_TargetImagePath) Then
-                        Dim lret() As Integer = {}
-                        TestMeasure(_TargetImagePath, 0, lret)
+                        Dim result() As Integer = {}
+                        TestMeasure(_TargetImagePath, 0, result)
                         SetupImageWindow1.Refresh()
                     End If
                 End If
@@ -492,8 +492,8 @@ Public Class TrainAI
     Private Sub tnImageNG_ThumbnailClicked() Handles tnImageNG.ThumbnailClicked
         SetControlsState(SelectedControl.ImageNG)
         _TargetImagePath = tnImageNG.SelectedImage
-        Dim retc() As Integer = {}
-        TestMeasure(_TargetImagePath, 0, retc)
+        Dim result() As Integer = {}
+        TestMeasure(_TargetImagePath, 0, result)
         Me.SetupImageWindow1.Refresh()
     End Sub
 
@@ -556,8 +556,8 @@ Public Class TrainAI
                     If tnUncategorised.PathImages.Length > 0 Then
                         _TargetImagePath = tnUncategorised.SelectedImage
                         If Not String.IsNullOrEmpty(_TargetImagePath) AndAlso IsExistFile(_TargetImagePath) > 0 Then
-                            Dim retc() As Integer = {}
-                            TestMeasure(_TargetImagePath, 0, retc)
+                            Dim result() As Integer = {}
+                            TestMeasure(_TargetImagePath, 0, result)
                             SetupImageWindow1.unitNo = UnitNo
                             SetupImageWindow1.Invalidate()
                         End If
@@ -616,8 +616,8 @@ Public Class TrainAI
                     If tnUncategorised.PathImages.Length > 0 Then
                         _TargetImagePath = tnUncategorised.SelectedImage
                         If Not String.IsNullOrEmpty(_TargetImagePath) AndAlso IsExistFile(_TargetImagePath) > 0 Then
-                            Dim retc() As Integer = {}
-                            TestMeasure(_TargetImagePath, 0, retc)
+                            Dim result() As Integer = {}
+                            TestMeasure(_TargetImagePath, 0, result)
                             SetupImageWindow1.unitNo = UnitNo
                             SetupImageWindow1.Refresh()
                         End If
@@ -770,8 +770,8 @@ Public Class TrainAI
         End Select
         SetControlsState(sel)
         If Not String.IsNullOrEmpty(_TargetImagePath) Then
-            Dim lret() As Integer = {}
-            TestMeasure(_TargetImagePath, 0, lret)
+            Dim result() As Integer = {}
+            TestMeasure(_TargetImagePath, 0, result)
             SetupImageWindow1.unitNo = UnitNo
             SetupImageWindow1.Refresh()
         End If
@@ -984,8 +984,8 @@ Public Class TrainAI
         Dim lstZlist As New List(Of Double)
         lstZlist.Clear()
         For Each filePath As String In tnImageOK.PathImages
-            Dim retc() As Integer = New Integer() {}
-            TestMeasure(filePath, 0, retc)
+            Dim result() As Integer = New Integer() {}
+            TestMeasure(filePath, 0, result)
             ' Runs on the UI thread and repaints after every image, so the window steps
             ' through each measured image while the scores are gathered.
             SetupImageWindow1.Refresh()
@@ -1006,8 +1006,8 @@ Public Class TrainAI
         Dim lstNgList As New List(Of Double)
         lstNgList.Clear()
         For Each filePath As String In tnImageNG.PathImages
-            Dim retc() As Integer = New Integer() {}
-            TestMeasure(filePath, 0, retc)
+            Dim result() As Integer = New Integer() {}
+            TestMeasure(filePath, 0, result)
             SetupImageWindow1.Refresh()
             Dim judge As Integer = CInt(TrainAIExec.UnitDataN(UnitNo, "judge"))
 
