@@ -105,10 +105,10 @@ Module TrainAIExec
         End If
 
         Dim figureType As Integer
-        Dim f() As Integer = New Integer(0) {}
-        FZ_FormBase.FZ_FormBase.GetUnitFigure(UnitNo, 0, figureType, f)
+        Dim figureData() As Integer = New Integer(0) {}
+        FZ_FormBase.FZ_FormBase.GetUnitFigure(UnitNo, 0, figureType, figureData)
         ' A figure array of one element or fewer means no region is defined.
-        If f.Length <= 1 Then
+        If figureData.Length <= 1 Then
             TrainAITest = TrainResult.BadRegionDef
             Exit Function
         End If

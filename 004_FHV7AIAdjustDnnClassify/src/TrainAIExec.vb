@@ -92,11 +92,11 @@ Module TrainAIExec
         Call SetUnitData(UnitNo, 15001, -1)
         ret = 0
         Call SetUnitData(UnitNo, "startLearnProcFrmmUI", 0)
-        Dim abs_len = New Integer(0) {}
-        Dim abs_ord As Integer
-        Call GetUnitFigure(UnitNo, 0, abs_ord, abs_len)
+        Dim figureData = New Integer(0) {}
+        Dim figureType As Integer
+        Call GetUnitFigure(UnitNo, 0, figureType, figureData)
         ' Fewer than two entries filled in by GetUnitFigure counts as no usable region.
-        If abs_len.Length <= 1 Then
+        If figureData.Length <= 1 Then
             Return TrainResult.BadRegionDef
         End If
 
