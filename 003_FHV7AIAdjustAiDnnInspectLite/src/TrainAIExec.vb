@@ -199,7 +199,7 @@ Jpt1:   Threading.Thread.Sleep(200)
             Exit Function
         End If
 
-        Dim a_st As ActiveLearnProc.ACTIVE_LEARN_PROGRESS
+        Dim progress As ActiveLearnProc.ACTIVE_LEARN_PROGRESS
 
         If alp IsNot Nothing Then
             If Not alp.BeginTrainProcess(groupNo) Then
@@ -219,12 +219,12 @@ Jpt1:   Threading.Thread.Sleep(200)
         Do
             Threading.Thread.Sleep(200)
             If alp IsNot Nothing Then
-                If Not alp.getActiveLearnProgress(a_st, groupNo) Then
+                If Not alp.getActiveLearnProgress(progress, groupNo) Then
                     alp.Close()
                     TrainAITest = TrainResult.FtpError
                     Exit Function
                 End If
-                status = a_st.status
+                status = progress.status
             Else
                 i = FZ_FormBase.FZ_FormBase.GetUnitData(UnitNo, "activeLearnProcCheck", status)
                 If i <> 0 Then
