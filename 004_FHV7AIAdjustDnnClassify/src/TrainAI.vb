@@ -1050,7 +1050,7 @@ Public Class TrainAI
             ' imageWise is set and the threshold is fixed at 0 to match the sign convention of
             ' the scores above. The counts come from the galleries, so they equal the lengths
             ' of the two score arrays.
-            Dim hgr = New ChartHistogram With {
+            Dim ctrlChartHistogram = New ChartHistogram With {
                 .okDataCnt = tnImageOK.PathImages.Length,
                 .ngDataCnt = tnImageNG.PathImages.Length,
                 .imageWise = True,
@@ -1066,7 +1066,7 @@ Public Class TrainAI
             }
 
             tlp.Controls.Add(lbl, 0, 0)
-            tlp.Controls.Add(hgr, 0, 1)
+            tlp.Controls.Add(ctrlChartHistogram, 0, 1)
 
             dlg.pnlMain.Controls.Add(tlp)
             dlg.ShowDialog(FindForm())
