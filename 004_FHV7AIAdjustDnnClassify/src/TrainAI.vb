@@ -981,8 +981,8 @@ Public Class TrainAI
         ' chart that way.
         Dim maxScore As Double = Double.MinValue
         Dim minScore As Double = Double.MaxValue
-        Dim lstZlist As New List(Of Double)
-        lstZlist.Clear()
+        Dim lstOkList As New List(Of Double)
+        lstOkList.Clear()
         For Each filePath As String In tnImageOK.PathImages
             Dim result() As Integer = New Integer() {}
             TestMeasure(filePath, 0, result)
@@ -1000,7 +1000,7 @@ Public Class TrainAI
             If (score00 < minScore) Then
                 minScore = score00
             End If
-            lstZlist.Add(score00)
+            lstOkList.Add(score00)
         Next
 
         Dim lstNgList As New List(Of Double)
@@ -1055,7 +1055,7 @@ Public Class TrainAI
                 .ngDataCnt = tnImageNG.PathImages.Length,
                 .imageWise = True,
                 .NGscoreNG = lstNgList.ToArray(),
-                .nonNGScoreOK = lstZlist.ToArray(),
+                .nonNGScoreOK = lstOkList.ToArray(),
                 .scoreMax = maxScore,
                 .scoreMin = minScore,
                 .scoreThresh = 0,
