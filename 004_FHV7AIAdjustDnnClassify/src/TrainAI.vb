@@ -992,7 +992,7 @@ Public Class TrainAI
             Dim judge As Integer = CInt(TrainAIExec.UnitDataN(UnitNo, "judge"))
 
             Dim clsID00 As Integer = CInt(TrainAIExec.UnitDataN(UnitNo, "clsID00"))
-            Dim conf00 As Double = CDbl(TrainAIExec.UnitDataN(UnitNo, "conf00"))
+            Dim conf00 As Double = TrainAIExec.UnitDataN(UnitNo, "conf00")
             Dim score00 As Double = (-1 * (1 - clsID00 * 2)) * conf00
             If score00 > maxScore Then
                 maxScore = score00
@@ -1012,7 +1012,7 @@ Public Class TrainAI
             Dim judge As Integer = CInt(TrainAIExec.UnitDataN(UnitNo, "judge"))
 
             Dim clsID00 As Integer = CInt(TrainAIExec.UnitDataN(UnitNo, "clsID00"))
-            Dim conf00 As Double = CDbl(TrainAIExec.UnitDataN(UnitNo, "conf00"))
+            Dim conf00 As Double = TrainAIExec.UnitDataN(UnitNo, "conf00")
             Dim score00 As Double = (-1 * (1 - clsID00 * 2)) * conf00
             If score00 > maxScore Then
                 maxScore = score00
