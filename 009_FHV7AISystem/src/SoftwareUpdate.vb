@@ -11,9 +11,9 @@ Public Class SoftwareUpdate
         btnSoftwareUpdate.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "SoftwareUpdate_btnSoftwareUpdate")
         FZ_FormBase.FZ_FormBase.CloseTextData(textData)
         If FZ_FormBase.FZ_FormBase.GetSystemInfo(FZ_FormBase.FZ_FormBase.SystemInfoKind.VirtualErr) = -1 Then
-            lblCurrentVer_Value.Text = FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(1) + " " + FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(0) + " " + FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(2)
+            lblCurrentVer_Value.Text = FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(FZ_PanDAForm.FZ_PanDAForm.FileVersionType_Index.FullPreview) + " " + FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(FZ_PanDAForm.FZ_PanDAForm.FileVersionType_Index.VerNo) + " " + FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(FZ_PanDAForm.FZ_PanDAForm.FileVersionType_Index.VerUpDate)
         Else
-            lblCurrentVer_Value.Text = FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(101) + " " + FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(100) + " " + FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(102)
+            lblCurrentVer_Value.Text = FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(FZ_PanDAForm.FZ_PanDAForm.FileVersionType_Index.FullActual) + " " + FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(FZ_PanDAForm.FZ_PanDAForm.FileVersionType_Index.FullCustom1) + " " + FZ_PanDAForm.FZ_PanDAForm.GetApplicationVersion(FZ_PanDAForm.FZ_PanDAForm.FileVersionType_Index.FullCustom2)
         End If
         Me.BackColor = theme.BackColor
         btnSoftwareUpdate.BackColor = theme.ButtonColor
