@@ -308,7 +308,7 @@ Public Class CommSetting
     End Sub
     Private Sub btnSetIPAddr_Click(sender As Object, e As EventArgs) Handles btnSetIPAddr.Click
 
-        If (FZ_FormBase.FZ_FormBase.GetSystemInfo(4) = -1) Then
+        If (FZ_FormBase.FZ_FormBase.GetSystemInfo(FZ_FormBase.FZ_FormBase.SystemInfoKind.VirtualErr) = -1) Then
             MessageDialog.Show(False, False, False, True, False, "Error", "SIMError_Message", SystemTheme, Me.TopLevelControl, New Size(0, 0))
             Return
         End If
@@ -630,7 +630,7 @@ Public Class CommSetting
     End Function
     Private Sub btnSetDataOutput_Click(sender As Object, e As EventArgs) Handles btnSetDataOutput.Click
 
-        If (FZ_FormBase.FZ_FormBase.GetSystemInfo(4) = -1) Then
+        If (FZ_FormBase.FZ_FormBase.GetSystemInfo(FZ_FormBase.FZ_FormBase.SystemInfoKind.VirtualErr) = -1) Then
             MessageDialog.Show(False, False, False, True, False, "Error", "SIMError_Message", SystemTheme, Me.TopLevelControl, New Size(0, 0))
             Return
         End If
