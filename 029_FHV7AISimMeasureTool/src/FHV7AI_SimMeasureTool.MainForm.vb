@@ -47,10 +47,10 @@ Public Class MainForm
         ApplyThemeSetting()
 
         '画面全体を取得（タスクバーを含む）
-        Dim prc As System.Drawing.Rectangle = Screen.PrimaryScreen.Bounds
+        Dim screenBounds As System.Drawing.Rectangle = Screen.PrimaryScreen.Bounds
 
         '明示的に最下部に移動
-        Me.Location = New Point(0, prc.Bottom - Me.Height)
+        Me.Location = New Point(0, screenBounds.Bottom - Me.Height)
 
         '常に最前面
         Try
