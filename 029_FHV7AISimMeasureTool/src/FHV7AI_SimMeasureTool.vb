@@ -84,18 +84,18 @@ Public Class FileInfo
 
     Public Shared Function GetFzFileList(ByVal dirPath As String, ByVal searchPattern As String, ByVal mode As GetFileMode) As FileInfo()
         Dim fList As New List(Of FileInfo)
-        Dim fList0(-1) As String
+        Dim infoTexts(-1) As String
         ' A nonzero result is treated as failure and yields an empty array.
-        If FZ_FormBase.FZ_FormBase.GetFileList(IO.Path.Combine(dirPath, searchPattern), mode, fList0) <> 0 Then
+        If FZ_FormBase.FZ_FormBase.GetFileList(IO.Path.Combine(dirPath, searchPattern), mode, infoTexts) <> 0 Then
             Return fList.ToArray
         End If
-        For n As Integer = 0 To fList0.Length - 1
-            fList.Add(New FileInfo(dirPath, fList0(n)))
+        For n As Integer = 0 To infoTexts.Length - 1
+            fList.Add(New FileInfo(dirPath, infoTexts(n)))
         Next
-        Dim list2 = fList.ToArray
+        Dim sortedFiles = fList.ToArray
         ' Entries share one folder, so sorting by path case-insensitively orders them by name.
-        Array.Sort(list2, New FileInfoNameComparer)
-        Return list2
+        Array.Sort(sortedFiles, New FileInfoNameComparer)
+        Return sortedFiles
     End Function
 
 End Class
