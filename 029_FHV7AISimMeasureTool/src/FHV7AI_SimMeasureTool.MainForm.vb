@@ -10,7 +10,7 @@ Public Class MainForm
     Private m_fileManager As New ImageFileManager()
     Private Message_Filter As String
     'メッセージ
-    Private Message_DlgTite As String
+    Private Message_DlgTitle As String
     Private Message_DlgText As String
 
     ''' <summary>
@@ -76,7 +76,7 @@ Public Class MainForm
 
         Message_Filter = GetText(h, "loggingImage")
 
-        Message_DlgTite = GetText(h, "Dlg_ErrorTitle")
+        Message_DlgTitle = GetText(h, "Dlg_ErrorTitle")
         Message_DlgText = GetText(h, "Dlg_ErrorText")
 
         ' The text data handle opened above is released here.
@@ -175,7 +175,7 @@ Public Class MainForm
         ' measurement runs.
         If file.isExist = False Then
 
-            MessageDialog.Show(Me, Message_DlgTite, Message_DlgText, MessageDialog.Buttons.OK, Me.ThemeComponent1)
+            MessageDialog.Show(Me, Message_DlgTitle, Message_DlgText, MessageDialog.Buttons.OK, Me.ThemeComponent1)
 
             m_fileManager.RemoveFile(file)
             'リーフ更新
