@@ -194,7 +194,7 @@ Public Class CommonHeader
     ''' テキストをロード
     ''' </summary>
     Private Sub LoadText()
-        Dim className = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+        Dim assemblyName = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
         ' This is matched by CloseTextData at the end, so read every text between the two.
         Dim handleId = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
         Me.NToolTip1.SetToolTip(btnHelpDetail, FZ_FormBase.FZ_FormBase.GetText(handleId, "DetailHelp"))      '詳細ヘルプ
