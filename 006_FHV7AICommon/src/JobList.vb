@@ -86,16 +86,16 @@ Public Class JobList
         lvJobList.Items.Clear()
 
         ' --- Get Maximum Number of SceneGroupMenus
-        Dim getSceneGroupCount As Integer = 32
+        Dim sceneGroupCount As Integer = 32
         ' Falls back to 32 groups when the count can't be read.
         Try
-            getSceneGroupCount = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupCount
+            sceneGroupCount = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupCount
         Catch
         End Try
 
         Dim imageFolder As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.FzMainPath) + "IMAGES"
 
-        For count As Integer = 0 To getSceneGroupCount - 1
+        For count As Integer = 0 To sceneGroupCount - 1
 
             ' A title with at least three ";"-separated fields counts as an in-use group. Field 0
             ' is the job name and field 1 the program identifier.
