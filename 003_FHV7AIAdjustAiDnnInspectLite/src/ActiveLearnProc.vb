@@ -11,7 +11,7 @@ Public Class ActiveLearnProc
         Dim imageFileDataID As Integer
         Dim score As Single
         Dim defKind As Byte
-        Dim defKindScore As Single '特徴量が属するクラスの確率。2023/12/12 Add
+        Dim defKindScore As Single '特徴量が属するクラスの確率。
         Dim recall As Single
     End Structure
 
@@ -92,7 +92,7 @@ Public Class ActiveLearnProc
         Dim trainProgressRatio, testProgressRatio As Single
         Dim intermOutput As ACTIVE_LEARN_OUTPUT                                  'ユーザ確認用の中間結果
 
-        Dim error_status As Integer                                         'エラーステータス（元_APP_Common.UI_PROC_ERROR）Add 2024/11/04 
+        Dim error_status As Integer                                         'エラーステータス（元_APP_Common.UI_PROC_ERROR）
     End Structure
 
     ''' <summary>

@@ -79,7 +79,7 @@ Public Class SettingReset
             Dim Path As String
             ' CF参照フォルダ
             Path = GetFzPath(FzPathKind.CF)
-            ' 格納先未設定時は正常に処理が完了する  2010/07/02
+            ' 格納先未設定時は正常に処理が完了する
             If Path <> "" AndAlso Path.EndsWith("\") Then
                 ' This drops one trailing backslash, e.g. "X:\CF\" becomes "X:\CF". An empty path
                 ' is passed on unchanged.
@@ -102,14 +102,14 @@ Public Class SettingReset
             strFolder(1) = System.IO.Path.Combine(GetFzPath(FzPathKind.Picture), "LOGGING")
             ' ファイル削除
             RemoveFile(strFolder(0))
-            ' 2012/11/01 間欠運転追加 間欠運転以外の場合のみ、削除
+            ' 間欠運転以外の場合のみ、削除
             Dim intIntermittent As Int32 = GetSystemInfo(SystemInfoKind.GetIntermittenMeasuringMode)
             ' Only a result of -1 keeps the LOGGING folder. Any other value removes it, while
             ' IMAGES is always removed.
             If intIntermittent <> -1 Then
                 RemoveFile(strFolder(1))
             End If
-            ' 初期化処理を知らせる 2012/06/21
+            ' 初期化処理を知らせる
             MessageDialog.Show(True, False, False, False, False, "Confirm", "SettingReset_RestartMessage", SystemTheme, TopLevelControl, Nothing)
             ' システムをリセットする
             SystemReset()
