@@ -70,7 +70,6 @@ Public Class JobList
         lvHeaderProgram.Text = FZ_FormBase.FZ_FormBase.GetText(handle, "JobType")
         lvHeaderFileSize.Text = FZ_FormBase.FZ_FormBase.GetText(handle, "JobSize")
         lvHeaderFileDate.Text = FZ_FormBase.FZ_FormBase.GetText(handle, "JobDate")
-        ' - Added
         textJobNotSet = FZ_FormBase.FZ_FormBase.GetText(handle, "JobNotSet")
         textJobNameEmpty = FZ_FormBase.FZ_FormBase.GetText(handle, "JobNameEmpty")
 
@@ -113,7 +112,7 @@ Public Class JobList
                 FZ_FormBase.FZ_FormBase.GetFileList(sceneGroupPath, 1, sceneGroupFileList)
 
                 If sceneGroupFileList.Count > 0 Then
-                    ' --- quick fix. getting folder size froms "IMAGES" folder.
+                    ' --- getting folder size from the "IMAGES" folder.
                     Dim correctFolderSize = GetFolderFileSize(imageFolder & "\" & count.ToString)
 
                     Dim fileProperty As String() = sceneGroupFileList(0).Split(New Char() {"\"c})
@@ -159,7 +158,7 @@ Public Class JobList
         AddHandler lvJobList.SelectedIndexChanged, AddressOf lvJobList_SelectedIndexChanged
     End Sub
 
-    ' --- Added for getting EXACT foder size
+    ' --- getting the EXACT folder size
     Public Function GetFolderFileSize(ByVal folderPath As String) As Long
         ' Sums all file sizes under folderPath, recursing into subfolders. If the file listing
         ' fails the result is 0. If only the folder listing fails, the result is the sum of the
