@@ -54,14 +54,14 @@ Public Class ThumbnailGallery
       imageCacheIndex.Clear()
       imagePaths.AddRange(values)
       'サイズをlstThumbnail.Sizeから取得してセットする。
-      Dim hei As Integer = lstThumbnail.Size.Height - 40
+      Dim tileHeight As Integer = lstThumbnail.Size.Height - 40
       ' The tile height is the list height less 40, capped at 111, and the width is 4:3 of that.
       ' For example, a list height of 200 gives 160, capped to 111, so the tile is 148x111.
-      If hei > 111 Then
-        hei = 111
+      If tileHeight > 111 Then
+        tileHeight = 111
       End If
 
-      Dim sz As New Size(CInt(hei * 4 / 3), hei)
+      Dim sz As New Size(CInt(tileHeight * 4 / 3), tileHeight)
       lstThumbnail.TileSize = sz
       imglstThumbnail.ImageSize = sz
       'リスト項目数
