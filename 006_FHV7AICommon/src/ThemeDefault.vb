@@ -45,35 +45,35 @@ Public Class ThemeDefault
     Private Shared Sub GetLanguageInfo(ByRef fontName As String, ByRef offsetFontSize As Integer)
 
         'フレームワークのdllをロード
-        Dim h1 As IntPtr = LoadLibrary("FZ-SharedData.dll")
+        Dim hModule As IntPtr = LoadLibrary("FZ-SharedData.dll")
         ' If FZ-SharedData.dll cannot be loaded, use Meiryo UI with no size change.
-        If h1 = IntPtr.Zero Then
+        If hModule = IntPtr.Zero Then
             fontName = "Meiryo UI"
             offsetFontSize = 0
             Return
         End If
 
         'GetLanguageIdent関数のアドレスを取得
-        Dim p1 As IntPtr = GetProcAddress(h1, "GetLanguageIdent")
+        Dim procAddress As IntPtr = GetProcAddress(hModule, "GetLanguageIdent")
         ' A missing export also falls back to the defaults, and the library handle is released
         ' before returning.
-        If p1 = IntPtr.Zero Then
+        If procAddress = IntPtr.Zero Then
             fontName = "Meiryo UI"
             offsetFontSize = 0
-            FreeLibrary(h1)
+            FreeLibrary(hModule)
             Return
         End If
 
         'アドレスをデリゲートに変換
         Dim getLanguageIdent As GetLanguageIdentDelegate =
-            System.Runtime.InteropServices.Marshal.GetDelegateForFunctionPointer(p1, GetType(GetLanguageIdentDelegate))
+            System.Runtime.InteropServices.Marshal.GetDelegateForFunctionPointer(procAddress, GetType(GetLanguageIdentDelegate))
 
         '言語ID取得
         Dim idPtr As IntPtr = getLanguageIdent()
         ' A zero pointer gives Nothing, which matches no case and ends up in Case Else.
         Dim idStr As String = System.Runtime.InteropServices.Marshal.
             PtrToStringUni(idPtr)
-        FreeLibrary(h1)
+        FreeLibrary(hModule)
 
         ' Any ident not listed here gets Arial. Every branch sets the offset to 0, so font sizes
         ' are currently the same in all languages.
