@@ -783,20 +783,20 @@ Public Class CommSetting
     ''' </summary>
     Private Sub txtBoxPortNo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBoxPortNo.TextChanged
 
-        Dim stx As TextBox = CType(sender, TextBox)
+        Dim senderBox As TextBox = CType(sender, TextBox)
         Dim validText As String = ""
 
-        For Each c As Char In stx.Text
+        For Each c As Char In senderBox.Text
             If Char.IsDigit(c) Then
                 validText &= c
             End If
         Next
 
-        If stx.Text <> validText Then
-            Dim selectStart As Integer = stx.SelectionStart - 1
-            stx.Text = validText
+        If senderBox.Text <> validText Then
+            Dim selectStart As Integer = senderBox.SelectionStart - 1
+            senderBox.Text = validText
 
-            stx.SelectionStart = Math.Max(0, selectStart)
+            senderBox.SelectionStart = Math.Max(0, selectStart)
         End If
     End Sub
     ''' <summary>
