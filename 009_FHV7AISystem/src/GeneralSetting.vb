@@ -70,7 +70,7 @@ Public Class GeneralSetting
         '一旦すべてのアイテムを消す
         cmbBox.Items.Clear()
 
-        Dim c As Integer = 1
+        Dim languageNo As Integer = 1
         ' Resets the abbreviation list to a single empty entry. Each accepted language below
         ' overwrites or grows it, so index i always matches combo item i.
         ReDim Preserve abbrevLanguage(0)
@@ -98,9 +98,9 @@ Public Class GeneralSetting
                 cmbBox.Items.Add(bufStr)
 
                 '省略名を記録
-                ReDim Preserve abbrevLanguage(c - 1)
-                abbrevLanguage(c - 1) = value(value.Length - 1)
-                c += 1
+                ReDim Preserve abbrevLanguage(languageNo - 1)
+                abbrevLanguage(languageNo - 1) = value(value.Length - 1)
+                languageNo += 1
 
             End If
         Next itm
