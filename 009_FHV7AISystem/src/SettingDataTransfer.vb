@@ -57,19 +57,19 @@ Public Class SettingDataTransfer
 
         FZ_FormBase.FZ_FormBase.CloseTextData(td)
 
-        Dim th As ThemeBase = SystemTheme.Theme
+        Dim theme As ThemeBase = SystemTheme.Theme
 
-        Me.BackColor = th.BackColor
-        rdoLoad.BackColor = th.BackColor
-        rdoSave.BackColor = th.BackColor
+        Me.BackColor = theme.BackColor
+        rdoLoad.BackColor = theme.BackColor
+        rdoSave.BackColor = theme.BackColor
 
-        btnSaveFileDialog.BackColor = th.ButtonColor
-        btnSave.BackColor = th.ButtonColor
-        btnLoadFileDialog.BackColor = th.ButtonColor
-        btnLoad.BackColor = th.ButtonColor
+        btnSaveFileDialog.BackColor = theme.ButtonColor
+        btnSave.BackColor = theme.ButtonColor
+        btnLoadFileDialog.BackColor = theme.ButtonColor
+        btnLoad.BackColor = theme.ButtonColor
 
-        flpAction.BackColor = th.PanelColor
-        FlowLayoutPanel2.BackColor = th.PanelColor
+        flpAction.BackColor = theme.PanelColor
+        FlowLayoutPanel2.BackColor = theme.PanelColor
 
         flpAction.BorderStyle = BorderStyle.None
         flpLoad.BorderStyle = BorderStyle.None
