@@ -393,10 +393,10 @@ Public Class SettingDataTransfer
     End Function
 
     Private Function DownloadFTP() As Boolean
-        Dim dicDevStr As String = FZ_PanDAForm.FZ_PanDAForm.GetRemoteOperationInfo(FZ_PanDAForm.FZ_PanDAForm.RemoteOperationInfoKind.IpAddress)
+        Dim remoteOpeInfo As String = FZ_PanDAForm.FZ_PanDAForm.GetRemoteOperationInfo(FZ_PanDAForm.FZ_PanDAForm.RemoteOperationInfoKind.IpAddress)
         ' Only the first space-separated token of the remote operation info is used as the host
         ' address.
-        Dim myAddress As String = dicDevStr.Split(" "c)(0)
+        Dim myAddress As String = remoteOpeInfo.Split(" "c)(0)
         Dim hostName As String = "ftp://" + myAddress
         Dim userName As String = "anonymous"
         Dim password As String = ""
@@ -424,8 +424,8 @@ Public Class SettingDataTransfer
     End Sub
 
     Private Function UploadFTP(directoryName As String) As Boolean
-        Dim dicDevStr As String = FZ_PanDAForm.FZ_PanDAForm.GetRemoteOperationInfo(FZ_PanDAForm.FZ_PanDAForm.RemoteOperationInfoKind.IpAddress)
-        Dim myAddress As String = dicDevStr.Split(" "c)(0)
+        Dim remoteOpeInfo As String = FZ_PanDAForm.FZ_PanDAForm.GetRemoteOperationInfo(FZ_PanDAForm.FZ_PanDAForm.RemoteOperationInfoKind.IpAddress)
+        Dim myAddress As String = remoteOpeInfo.Split(" "c)(0)
         Dim hostName As String = "ftp://" + myAddress
         Dim userName As String = "anonymous"
         Dim password As String = ""
