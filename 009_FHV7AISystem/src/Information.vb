@@ -15,7 +15,7 @@ Public Class Information
     Private Sub Information_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         'テーマの取得を行う
-        Dim t As ThemeBase = SystemTheme.Theme
+        Dim theme As ThemeBase = SystemTheme.Theme
 
         'メッセージデーターの読込
         Dim hData As IntPtr = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
@@ -67,10 +67,10 @@ Public Class Information
         End If
 
         'コントロールへテーマを適用する
-        Me.BackColor = t.BackColor
-        flpSoftInfo.BackColor = t.PanelColor
-        flpDeviceInfo.BackColor = t.PanelColor
-        flpController.BackColor = t.PanelColor
+        Me.BackColor = theme.BackColor
+        flpSoftInfo.BackColor = theme.PanelColor
+        flpDeviceInfo.BackColor = theme.PanelColor
+        flpController.BackColor = theme.PanelColor
         flpSoftInfo.BorderStyle = BorderStyle.None
         flpDeviceInfo.BorderStyle = BorderStyle.None
         flpController.BorderStyle = BorderStyle.None
