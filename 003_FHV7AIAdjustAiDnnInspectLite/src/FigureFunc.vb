@@ -74,14 +74,14 @@ Module FigureFunc
         Dim center As Point = GetDrawCenter(imgWindow, drawPosition, rect)
 
         ' The box spans half the visible width and half the visible height around the center. A
-        ' 512 x 320 view gives h = 256 and w = 160, so the corners sit 128 and 80 from the center.
-        Dim h As Integer = rect.Width \ 2
-        Dim w As Integer = rect.Height \ 2
+        ' 512 x 320 view gives boxWidth = 256 and boxHeight = 160, so the corners sit 128 and 80 from the center.
+        Dim boxWidth As Integer = rect.Width \ 2
+        Dim boxHeight As Integer = rect.Height \ 2
         Dim fig As New Figure(FIG_TYPE.BOX, mode, lineColor)
-        fig.Box.x1 = center.X - h \ 2
-        fig.Box.y1 = center.Y - w \ 2
-        fig.Box.x2 = center.X + h \ 2
-        fig.Box.y2 = center.Y + w \ 2
+        fig.Box.x1 = center.X - boxWidth \ 2
+        fig.Box.y1 = center.Y - boxHeight \ 2
+        fig.Box.x2 = center.X + boxWidth \ 2
+        fig.Box.y2 = center.Y + boxHeight \ 2
         fig.Width = lineWidth
         Return fig
     End Function
