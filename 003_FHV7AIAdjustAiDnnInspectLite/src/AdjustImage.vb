@@ -13,7 +13,7 @@ Public Class AdjustImage
     Private figure As New FigureList
 
     ' Language.IniからOLD読込処理
-    Dim p As IntPtr
+    Dim hText As IntPtr
 
     Private AdvancedSettingText As String
     Private ExposureTimeText As String
@@ -158,31 +158,31 @@ Public Class AdjustImage
 
     ' 言語設定読込
     Private Sub RefreshLabelText()
-        p = FZ_FormBase.FZ_FormBase.OpenTextData(Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
+        hText = FZ_FormBase.FZ_FormBase.OpenTextData(Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
 
         ' デフォルト設定
-        Dim Guidance As String = GetTextEx(p, $"Guidance_{Me.GetType().Name()}")
+        Dim Guidance As String = GetTextEx(hText, $"Guidance_{Me.GetType().Name()}")
         RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, Guidance))
 
-        btnFocus.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnFocus")
-        AdvancedSettingText = FZ_FormBase.FZ_FormBase.GetText(p, "btnAdvancedSetting")
+        btnFocus.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "btnFocus")
+        AdvancedSettingText = FZ_FormBase.FZ_FormBase.GetText(hText, "btnAdvancedSetting")
         btnAdvancedSetting.Text = AdvancedSettingText
-        ExposureTimeText = FZ_FormBase.FZ_FormBase.GetText(p, "lblExposureTime")
-        AdvancedText1 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced1")
-        AdvancedText2 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced2")
-        AdvancedText3 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced3")
-        AdvancedText4 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced4")
-        AdvancedText5 = FZ_FormBase.FZ_FormBase.GetText(p, "lblAdjustImageAdvanced5")
+        ExposureTimeText = FZ_FormBase.FZ_FormBase.GetText(hText, "lblExposureTime")
+        AdvancedText1 = FZ_FormBase.FZ_FormBase.GetText(hText, "lblAdjustImageAdvanced1")
+        AdvancedText2 = FZ_FormBase.FZ_FormBase.GetText(hText, "lblAdjustImageAdvanced2")
+        AdvancedText3 = FZ_FormBase.FZ_FormBase.GetText(hText, "lblAdjustImageAdvanced3")
+        AdvancedText4 = FZ_FormBase.FZ_FormBase.GetText(hText, "lblAdjustImageAdvanced4")
+        AdvancedText5 = FZ_FormBase.FZ_FormBase.GetText(hText, "lblAdjustImageAdvanced5")
 
 
-        Dialog_ErrorTitle = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_ErrorTitle")
-        Dialog_UnavailableForSimulation = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_UnavailableForSimulation")
-        Dialog_Caution = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_Caution")
+        Dialog_ErrorTitle = FZ_FormBase.FZ_FormBase.GetText(hText, "Dialog_ErrorTitle")
+        Dialog_UnavailableForSimulation = FZ_FormBase.FZ_FormBase.GetText(hText, "Dialog_UnavailableForSimulation")
+        Dialog_Caution = FZ_FormBase.FZ_FormBase.GetText(hText, "Dialog_Caution")
         ' メッセージ
-        Dialog_CautionMessage1 = GetTextEx(p, "Dialog_CautionMessage1")
+        Dialog_CautionMessage1 = GetTextEx(hText, "Dialog_CautionMessage1")
         ' The text handle is valid only inside this method, so it is closed and cleared here.
-        FZ_FormBase.FZ_FormBase.CloseTextData(p)
-        p = Nothing
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
+        hText = Nothing
 
     End Sub
 

@@ -7,7 +7,7 @@ Public Class CaptureImages
     Dim unInspection As Integer
     Dim unDispScroll As Integer
     Public Event CustomEvent(ByVal sender As Object, ByVal e As FHV7AI_Common.CustomEventArgs)
-    Private p As IntPtr
+    Private hText As IntPtr
     Dim Dialog_ErrorTitle As String
     Dim Dialog_UnavailableForSimulation As String
     Dim txtImageNumOver As String
@@ -53,35 +53,35 @@ Public Class CaptureImages
 
         'テキストリソースデータまたはIAiC内のテキストデータを読み込む
         'open textresource data in IAiC
-        p = FZ_FormBase.FZ_FormBase.OpenTextData(Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
+        hText = FZ_FormBase.FZ_FormBase.OpenTextData(Reflection.Assembly.GetExecutingAssembly().GetName().Name, 0)
         'ガイダンス(テキストリソースデータ)
         'Guiance(text resource data)
         Dim guidance As String
-        guidance = GetTextEx(p, String.Format("Guidance_{0}", Me.GetType().Name))
+        guidance = GetTextEx(hText, String.Format("Guidance_{0}", Me.GetType().Name))
         RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, guidance))
 
-        Dialog_ErrorTitle = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_ErrorTitle")
-        Dialog_UnavailableForSimulation = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_UnavailableForSimulation")
-        NLabel2.Text = FZ_FormBase.FZ_FormBase.GetText(p, "lblCaptureImages2")
-        rdoManualSingle.Text = FZ_FormBase.FZ_FormBase.GetText(p, "rdoManualSingle")
-        rdoExternalSingle.Text = FZ_FormBase.FZ_FormBase.GetText(p, "rdoExternalSingle")
-        rdoManualMultiple.Text = FZ_FormBase.FZ_FormBase.GetText(p, "rdoManualMultiple")
-        lblRegisterLiveImage.Text = FZ_FormBase.FZ_FormBase.GetText(p, "lblRegisterLiveImage")
-        btnRegistOk.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnRegistOk")
-        btnRegistNg.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnRegistNg")
-        btnRegistNoJudge.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnRegistNoJudge")
-        btnRegistUncat.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnRegistUncat")
-        NLabel7.Text = FZ_FormBase.FZ_FormBase.GetText(p, "lblCaptureImages7")
-        NLabel5.Text = FZ_FormBase.FZ_FormBase.GetText(p, "lblCaptureImages5")
-        btnRegistStart.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnRegistStart")
-        NLabel8.Text = GetTextEx(p, "lblCaptureImages8")
-        NLabel4.Text = FZ_FormBase.FZ_FormBase.GetText(p, "lblRegisterLiveImage")
+        Dialog_ErrorTitle = FZ_FormBase.FZ_FormBase.GetText(hText, "Dialog_ErrorTitle")
+        Dialog_UnavailableForSimulation = FZ_FormBase.FZ_FormBase.GetText(hText, "Dialog_UnavailableForSimulation")
+        NLabel2.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "lblCaptureImages2")
+        rdoManualSingle.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "rdoManualSingle")
+        rdoExternalSingle.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "rdoExternalSingle")
+        rdoManualMultiple.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "rdoManualMultiple")
+        lblRegisterLiveImage.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "lblRegisterLiveImage")
+        btnRegistOk.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "btnRegistOk")
+        btnRegistNg.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "btnRegistNg")
+        btnRegistNoJudge.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "btnRegistNoJudge")
+        btnRegistUncat.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "btnRegistUncat")
+        NLabel7.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "lblCaptureImages7")
+        NLabel5.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "lblCaptureImages5")
+        btnRegistStart.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "btnRegistStart")
+        NLabel8.Text = GetTextEx(hText, "lblCaptureImages8")
+        NLabel4.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "lblRegisterLiveImage")
         ' "{crlf}" markers in the text resource become line breaks for the multi-line warning.
-        txtImageNumOver = FZ_FormBase.FZ_FormBase.GetText(p, "AiTrain_ImageNumOver").Replace("{crlf}", vbCrLf)
-        FZ_FormBase.FZ_FormBase.CloseTextData(p)
-        ' The text data handle is closed above. Clearing p keeps the closed handle from being
+        txtImageNumOver = FZ_FormBase.FZ_FormBase.GetText(hText, "AiTrain_ImageNumOver").Replace("{crlf}", vbCrLf)
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
+        ' The text data handle is closed above. Clearing hText keeps the closed handle from being
         ' reused.
-        p = Nothing
+        hText = Nothing
 
         Dim remoteOperation As Integer = FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation()
 

@@ -10,7 +10,7 @@ Public Class ExitAdjust
 
     Public Event CustomEvent(sender As Object, e As CustomEventArgs)
 
-    Private p As IntPtr
+    Private hText As IntPtr
 
     Public Overrides Sub Open()
         '一時的な調整ログを停止する
@@ -27,16 +27,16 @@ Public Class ExitAdjust
     Private Sub RefreshLabelText()
         ' The text table handle lives only for this refresh and is closed below, so no handle is
         ' held between calls.
-        p = FZ_FormBase.FZ_FormBase.OpenTextData(Assembly.GetExecutingAssembly.GetName().Name, 0)
+        hText = FZ_FormBase.FZ_FormBase.OpenTextData(Assembly.GetExecutingAssembly.GetName().Name, 0)
 
         Dim Guidance As String
-        Guidance = GetTextEx(p, String.Format("Guidance_{0}", Me.GetType.Name))
+        Guidance = GetTextEx(hText, String.Format("Guidance_{0}", Me.GetType.Name))
         RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, Guidance))
 
-        NButton1.Text = FZ_FormBase.FZ_FormBase.GetText(p, "ExitAdjust")
+        NButton1.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "ExitAdjust")
 
-        FZ_FormBase.FZ_FormBase.CloseTextData(p)
-        p = Nothing
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
+        hText = Nothing
     End Sub
 
     Private Function GetTextEx(p As IntPtr, textIdent As String) As String
@@ -54,10 +54,10 @@ Public Class ExitAdjust
 
         If SaveSettingToFlash() <> 0 Then
             Call LoggingSettingManager.LoggingStop()
-            p = FZ_FormBase.FZ_FormBase.OpenTextData(Assembly.GetExecutingAssembly.GetName().Name, 0)
-            FHV7AI_MessageDialog.Show(True, False, False, False, False, FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_ErrorTitle"), GetTextEx(p, "AiTrain_FileWriteError"), Theme, TopLevelControl)
-            FZ_FormBase.FZ_FormBase.CloseTextData(p)
-            p = Nothing
+            hText = FZ_FormBase.FZ_FormBase.OpenTextData(Assembly.GetExecutingAssembly.GetName().Name, 0)
+            FHV7AI_MessageDialog.Show(True, False, False, False, False, FZ_FormBase.FZ_FormBase.GetText(hText, "Dialog_ErrorTitle"), GetTextEx(hText, "AiTrain_FileWriteError"), Theme, TopLevelControl)
+            FZ_FormBase.FZ_FormBase.CloseTextData(hText)
+            hText = Nothing
             Return
         End If
         Application.Exit()

@@ -21,7 +21,7 @@ Public Class StandardImage
     Private figure As New FigureList
 
     ''' <summary>テキストデータファイルへのポインタ</summary>
-    Private p As IntPtr
+    Private hText As IntPtr
 
     Private AdvancedSettingText As String
     Private StandardImageAdvancedText5 As String
@@ -180,42 +180,42 @@ Public Class StandardImage
 
     ''' <summary>操作画面内の文字列を表示する</summary>
     Private Sub RefreshLabelText()
-        ' The text handle is opened for this assembly and closed at the end of this method. p is
+        ' The text handle is opened for this assembly and closed at the end of this method. hText is
         ' valid only between these calls.
-        p = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName.Name, 0)
+        hText = OpenTextData(System.Reflection.Assembly.GetExecutingAssembly().GetName.Name, 0)
 
         Dim guidanceTextIdent As String = $"Guidance_{Me.GetType().Name}"
-        Dim guidance As String = GetTextEx(p, guidanceTextIdent)
+        Dim guidance As String = GetTextEx(hText, guidanceTextIdent)
         ' The guidance text is passed to the host through CustomEvent each time the step opens.
         RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, guidance))
 
-        MSG_DialogTitle = GetTextEx(p, "Dialog_Confirm")
-        MSG_DialogMessage = GetTextEx(p, "Dialog_ClearFigure")
+        MSG_DialogTitle = GetTextEx(hText, "Dialog_Confirm")
+        MSG_DialogMessage = GetTextEx(hText, "Dialog_ClearFigure")
 
-        btnRegisterStandardImage.Text = GetText(p, "btnRegisterStandardImage")
-        btnRegisterImageFile.Text = GetText(p, "btnRegisterImageFile")
-        btnDeleteMasterImage.Text = GetText(p, "btnDeleteMasterImage")
-        AdvancedSettingText = GetText(p, "btnAdvancedSetting")
+        btnRegisterStandardImage.Text = GetText(hText, "btnRegisterStandardImage")
+        btnRegisterImageFile.Text = GetText(hText, "btnRegisterImageFile")
+        btnDeleteMasterImage.Text = GetText(hText, "btnDeleteMasterImage")
+        AdvancedSettingText = GetText(hText, "btnAdvancedSetting")
         btnAdvancedSetting.Text = AdvancedSettingText
-        NLabel2.Text = GetText(p, "lblMeasurementAreaType")
-        lbDispStandardImage.Text = GetText(p, "lbDispStandardImage")
-        StandardImageAdvancedText5 = GetText(p, "lblStandardImageAdvanced5")
+        NLabel2.Text = GetText(hText, "lblMeasurementAreaType")
+        lbDispStandardImage.Text = GetText(hText, "lbDispStandardImage")
+        StandardImageAdvancedText5 = GetText(hText, "lblStandardImageAdvanced5")
 
-        StandardImage_FailedToRegister = GetText(p, "StandardImage_FailedToRegister")
-        StandardImage_ConfirmDeleteImage = GetText(p, "StandardImage_ConfirmDeleteImage")
-        StandardImage_FailedToDelete = GetText(p, "StandardImage_FailedToDelete")
-        StandardImage_Filter = GetText(p, "StandardImage_Filter")
-        StandardImage_ExSupportFolderName = GetText(p, "StandardImage_ExSupportFolderName")
+        StandardImage_FailedToRegister = GetText(hText, "StandardImage_FailedToRegister")
+        StandardImage_ConfirmDeleteImage = GetText(hText, "StandardImage_ConfirmDeleteImage")
+        StandardImage_FailedToDelete = GetText(hText, "StandardImage_FailedToDelete")
+        StandardImage_Filter = GetText(hText, "StandardImage_Filter")
+        StandardImage_ExSupportFolderName = GetText(hText, "StandardImage_ExSupportFolderName")
 
-        Dialog_ErrorTitle = GetText(p, "Dialog_ErrorTitle")
-        Dialog_UnavailableForSimulation = GetText(p, "Dialog_UnavailableForSimulation")
-        Dialog_ConfirmDelete = GetText(p, "Dialog_ConfirmDelete")
-        Dialog_Caution = GetText(p, "Dialog_Caution")
-        Dialog_CautionMessage2 = GetTextEx(p, "Dialog_CautionMessage2")
+        Dialog_ErrorTitle = GetText(hText, "Dialog_ErrorTitle")
+        Dialog_UnavailableForSimulation = GetText(hText, "Dialog_UnavailableForSimulation")
+        Dialog_ConfirmDelete = GetText(hText, "Dialog_ConfirmDelete")
+        Dialog_Caution = GetText(hText, "Dialog_Caution")
+        Dialog_CautionMessage2 = GetTextEx(hText, "Dialog_CautionMessage2")
 
-        lblErrorText.Text = GetText(p, "StandardImage_AreaTooSmall")
-        CloseTextData(p)
-        p = Nothing
+        lblErrorText.Text = GetText(hText, "StandardImage_AreaTooSmall")
+        CloseTextData(hText)
+        hText = Nothing
     End Sub
 
     ''' <summary>置換文字を展開して文字列を返す</summary>

@@ -6,7 +6,7 @@ Public Class StartAdjust
     Public Event CustomEvent(ByVal sender As Object, ByVal e As FHV7AI_Common.CustomEventArgs)
 
 #Region "初期化"
-    Private p As IntPtr
+    Private hText As IntPtr
     Private PositionCorrectText1 As String
     Private PositionCorrectText2 As String
     Private FocusText1 As String
@@ -56,20 +56,20 @@ Public Class StartAdjust
     '返り値    :なし
     '***********************************************************************************
     Private Sub RefreshLabelText()
-        p = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
+        hText = FZ_FormBase.FZ_FormBase.OpenTextData(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)
 
-        Dim guide As String = GetTextEx(p, $"Guidance_{MyBase.GetType.Name}")
+        Dim guide As String = GetTextEx(hText, $"Guidance_{MyBase.GetType.Name}")
         RaiseEvent CustomEvent(Me, New CustomEventArgs(CustomEventType.GuidanceMessageText, guide))
 
 
-        Dim countAdditionalText As String = FZ_FormBase.FZ_FormBase.GetText(p, "lblCount")
+        Dim countAdditionalText As String = FZ_FormBase.FZ_FormBase.GetText(hText, "lblCount")
 
         ' These four texts must be loaded before GetFocusLabel and GetPositionCorrect run below,
         ' because both read them.
-        PositionCorrectText1 = FZ_FormBase.FZ_FormBase.GetText(p, "lblPositionCorrect1")
-        PositionCorrectText2 = FZ_FormBase.FZ_FormBase.GetText(p, "lblPositionCorrect2")
-        FocusText1 = FZ_FormBase.FZ_FormBase.GetText(p, "lblFocus1")
-        FocusText2 = FZ_FormBase.FZ_FormBase.GetText(p, "lblFocus2")
+        PositionCorrectText1 = FZ_FormBase.FZ_FormBase.GetText(hText, "lblPositionCorrect1")
+        PositionCorrectText2 = FZ_FormBase.FZ_FormBase.GetText(hText, "lblPositionCorrect2")
+        FocusText1 = FZ_FormBase.FZ_FormBase.GetText(hText, "lblFocus1")
+        FocusText2 = FZ_FormBase.FZ_FormBase.GetText(hText, "lblFocus2")
 
         Dim buf As String = ""
         FZ_FormBase.FZ_FormBase.GetSceneData("BRIGHTLEVEL&&", buf)
@@ -92,16 +92,16 @@ Public Class StartAdjust
         Dim ResultNgImageNum = sArray.Length
 
         ' ラベルの設定
-        lblImageAdjust.Text = FormatLabel(p, "ImageAdjust")
-        lblBrightness.Text = FormatLabel(p, "Brightness", Brightlevel)
-        lblFocus.Text = FormatLabel(p, "Focus", Focus)
-        lblMasterImage.Text = FormatLabel(p, "MasterImage")
-        lblPositionCorrect.Text = FormatLabel(p, "PositionCorrect", GetPositionCorrect)
-        lblTrainingImage.Text = FormatLabel(p, "TrainingImage")
-        lblPreSortImage.Text = FormatLabel(p, "PreSortImage", UncatImageNum) & countAdditionalText
-        lblSortedOkImage.Text = FormatLabel(p, "SortedOkImage", ResultOkImageNum) & countAdditionalText
-        lblSortedNgImage.Text = FormatLabel(p, "SortedNgImage", ResultNgImageNum) & countAdditionalText
-        lblAiTraining.Text = FormatLabel(p, "AiTraining")
+        lblImageAdjust.Text = FormatLabel(hText, "ImageAdjust")
+        lblBrightness.Text = FormatLabel(hText, "Brightness", Brightlevel)
+        lblFocus.Text = FormatLabel(hText, "Focus", Focus)
+        lblMasterImage.Text = FormatLabel(hText, "MasterImage")
+        lblPositionCorrect.Text = FormatLabel(hText, "PositionCorrect", GetPositionCorrect)
+        lblTrainingImage.Text = FormatLabel(hText, "TrainingImage")
+        lblPreSortImage.Text = FormatLabel(hText, "PreSortImage", UncatImageNum) & countAdditionalText
+        lblSortedOkImage.Text = FormatLabel(hText, "SortedOkImage", ResultOkImageNum) & countAdditionalText
+        lblSortedNgImage.Text = FormatLabel(hText, "SortedNgImage", ResultNgImageNum) & countAdditionalText
+        lblAiTraining.Text = FormatLabel(hText, "AiTraining")
 
         FZ_FormBase.FZ_FormBase.GetUnitData(CommonFunctions.GetUnitNoFromLabel("INSPECTION"), "IsTrained", buf)
 
@@ -109,15 +109,15 @@ Public Class StartAdjust
         ' Values other than 0 or 1 leave lblAIModel's previous text in place.
         Select Case IsTrained
             Case 0
-                lblAIModel.Text = FormatLabel(p, "AIModel", (FZ_FormBase.FZ_FormBase.GetText(p, "lblAIModel1")))
+                lblAIModel.Text = FormatLabel(hText, "AIModel", (FZ_FormBase.FZ_FormBase.GetText(hText, "lblAIModel1")))
             Case 1
-                lblAIModel.Text = FormatLabel(p, "AIModel", (FZ_FormBase.FZ_FormBase.GetText(p, "lblAIModel2")))
+                lblAIModel.Text = FormatLabel(hText, "AIModel", (FZ_FormBase.FZ_FormBase.GetText(hText, "lblAIModel2")))
         End Select
 
         ' The handle opened at the top of this method is used by every text lookup above, so it is
         ' closed only after all labels are set.
-        FZ_FormBase.FZ_FormBase.CloseTextData(p)
-        p = Nothing
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
+        hText = Nothing
     End Sub
 
     Private Function FormatLabel(ByVal p As Object, ByVal prefix As String, ParamArray value() As Object) As String

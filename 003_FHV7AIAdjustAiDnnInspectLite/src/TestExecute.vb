@@ -6,7 +6,7 @@ Public Class TestExecute
 
     Public Event CustomEvent(sender As Object, e As FHV7AI_Common.CustomEventArgs)
 
-    Private p As IntPtr
+    Private hText As IntPtr
 
 #Region "Measure Start / Stop"
 
@@ -35,38 +35,38 @@ Public Class TestExecute
         MeasureImageWindow1.ImageVisible = MeasureImageWindowBase.IMAGE_VISIBLE.BlueChecked
 
 
-        ' p is valid only until CloseTextData below.
-        p = FZ_FormBase.FZ_FormBase.OpenTextData(Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)  'To reduce memory usage, the dictionary file to be read is that of each form in respective modules.
+        ' hText is valid only until CloseTextData below.
+        hText = FZ_FormBase.FZ_FormBase.OpenTextData(Reflection.Assembly.GetExecutingAssembly.GetName.Name, 0)  'To reduce memory usage, the dictionary file to be read is that of each form in respective modules.
 
-        GuideTextIdent = GetTextEx(p, String.Format("Guidance_{0}", MyBase.GetType().Name))
+        GuideTextIdent = GetTextEx(hText, String.Format("Guidance_{0}", MyBase.GetType().Name))
         RaiseEvent CustomEvent(Me, New FHV7AI_Common.CustomEventArgs(FHV7AI_Common.CustomEventType.GuidanceMessageText, GuideTextIdent))
 
-        btnMeasureLive.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnMeasureLive")
-        btnMeasureFile.Text = FZ_FormBase.FZ_FormBase.GetText(p, "btnMeasureFile")
-        NLabel6.Text = FZ_FormBase.FZ_FormBase.GetText(p, "lblTestExecute6")
-        NLabel2.Text = FZ_FormBase.FZ_FormBase.GetText(p, "lblTestExecute2")
+        btnMeasureLive.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "btnMeasureLive")
+        btnMeasureFile.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "btnMeasureFile")
+        NLabel6.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "lblTestExecute6")
+        NLabel2.Text = FZ_FormBase.FZ_FormBase.GetText(hText, "lblTestExecute2")
 
-        AdvancedSettingText = FZ_FormBase.FZ_FormBase.GetText(p, "btnAdvancedSetting")
+        AdvancedSettingText = FZ_FormBase.FZ_FormBase.GetText(hText, "btnAdvancedSetting")
         btnAdvancedSetting.Text = AdvancedSettingText
 
-        TestExecuteAdvanced = GetTextEx(p, "lblTestExecuteAdvanced")
+        TestExecuteAdvanced = GetTextEx(hText, "lblTestExecuteAdvanced")
 
-        ConsMessage_Filter = FZ_FormBase.FZ_FormBase.GetText(p, "loggingImage")
+        ConsMessage_Filter = FZ_FormBase.FZ_FormBase.GetText(hText, "loggingImage")
 
-        UnmeasuredText = FZ_FormBase.FZ_FormBase.GetText(p, "lblUnmeasured")
-        PositionText = FZ_FormBase.FZ_FormBase.GetText(p, "lblPos")
-        DefectDetectionText = FZ_FormBase.FZ_FormBase.GetText(p, "lblDefectDetection")
+        UnmeasuredText = FZ_FormBase.FZ_FormBase.GetText(hText, "lblUnmeasured")
+        PositionText = FZ_FormBase.FZ_FormBase.GetText(hText, "lblPos")
+        DefectDetectionText = FZ_FormBase.FZ_FormBase.GetText(hText, "lblDefectDetection")
 
-        Dialog_ErrorTitle = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_ErrorTitle")
-        Dialog_UnavailableForSimulation = FZ_FormBase.FZ_FormBase.GetText(p, "Dialog_UnavailableForSimulation")
+        Dialog_ErrorTitle = FZ_FormBase.FZ_FormBase.GetText(hText, "Dialog_ErrorTitle")
+        Dialog_UnavailableForSimulation = FZ_FormBase.FZ_FormBase.GetText(hText, "Dialog_UnavailableForSimulation")
 
-        strLogging1 = FZ_FormBase.FZ_FormBase.GetText(p, "strLogging1")
-        strLogging2 = FZ_FormBase.FZ_FormBase.GetText(p, "strLogging2")
-        strLogging3 = FZ_FormBase.FZ_FormBase.GetText(p, "strLogging3")
-        LoggingPathName = FZ_FormBase.FZ_FormBase.GetText(p, "loggingImage")
-        TrainPathName = FZ_FormBase.FZ_FormBase.GetText(p, "TrainPathName")
-        SortedOkImage_Label = FZ_FormBase.FZ_FormBase.GetText(p, "SortedOkImage_Label")
-        SortedNgImage_Label = FZ_FormBase.FZ_FormBase.GetText(p, "SortedNgImage_Label")
+        strLogging1 = FZ_FormBase.FZ_FormBase.GetText(hText, "strLogging1")
+        strLogging2 = FZ_FormBase.FZ_FormBase.GetText(hText, "strLogging2")
+        strLogging3 = FZ_FormBase.FZ_FormBase.GetText(hText, "strLogging3")
+        LoggingPathName = FZ_FormBase.FZ_FormBase.GetText(hText, "loggingImage")
+        TrainPathName = FZ_FormBase.FZ_FormBase.GetText(hText, "TrainPathName")
+        SortedOkImage_Label = FZ_FormBase.FZ_FormBase.GetText(hText, "SortedOkImage_Label")
+        SortedNgImage_Label = FZ_FormBase.FZ_FormBase.GetText(hText, "SortedNgImage_Label")
 
         nvpPosScroll.NameText = PositionText & "："
 
@@ -83,8 +83,8 @@ Public Class TestExecute
         nvpInspection.NameText = groupname & "："
 
 
-        FZ_FormBase.FZ_FormBase.CloseTextData(p)
-        p = Nothing
+        FZ_FormBase.FZ_FormBase.CloseTextData(hText)
+        hText = Nothing
 
 
         lblFileName.Text = ""
