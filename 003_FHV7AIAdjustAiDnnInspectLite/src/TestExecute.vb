@@ -766,8 +766,8 @@ Public Class TestExecute
     Private Sub btnAdvancedSetting_Click(sender As Object, e As System.EventArgs) Handles btnAdvancedSetting.Click
         ' The image is frozen while the dialog is open. Finally restores the previous mode,
         ' including on Cancel.
-        Dim temp As MeasureImageWindowBase.UPDATE_IMAGE = MeasureImageWindow1.UpdateImage
-        If temp <> MeasureImageWindowBase.UPDATE_IMAGE.FREEZE Then
+        Dim previousUpdateImage As MeasureImageWindowBase.UPDATE_IMAGE = MeasureImageWindow1.UpdateImage
+        If previousUpdateImage <> MeasureImageWindowBase.UPDATE_IMAGE.FREEZE Then
             MeasureImageWindow1.UpdateImage = MeasureImageWindowBase.UPDATE_IMAGE.FREEZE
         End If
 
@@ -797,8 +797,8 @@ Public Class TestExecute
                 OutputData = ctrl.OutputData : FZ_FormBase.FZ_FormBase.SetSceneData("OUTPUTDATA&&", OutputData)
             End Using
         Finally
-            If temp <> MeasureImageWindowBase.UPDATE_IMAGE.FREEZE Then
-                MeasureImageWindow1.UpdateImage = temp
+            If previousUpdateImage <> MeasureImageWindowBase.UPDATE_IMAGE.FREEZE Then
+                MeasureImageWindow1.UpdateImage = previousUpdateImage
             End If
             MeasureImageWindow1.Invalidate()
         End Try
