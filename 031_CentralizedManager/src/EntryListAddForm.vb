@@ -171,11 +171,11 @@ Public Class EntryListAddForm
     Private Sub BtnOk_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
 
         Dim gridcheck As Boolean
-        Dim strtmp As String
+        Dim cellStr As String
         Dim strIPAddress As String = ""
         Dim strLineNo As String = ""
 
-        strtmp = ""
+        cellStr = ""
 
         If RBtnManual.Checked = True Then          '個別登録
             ' Each part comes from a spinner limited to 0–255.
@@ -185,19 +185,19 @@ Public Class EntryListAddForm
         Else                                     'ネットワーク登録
 
             Dim Rowdt As DataGridViewRow
-            Dim intIndex As Integer
-            Dim intIndex2 As Integer
+            Dim startNo As Integer
+            Dim endNo As Integer
             ' Commits a pending checkbox edit so that the last click is counted.
             DgvRealList.EndEdit()
             For Each Rowdt In DgvRealList.Rows
                 gridcheck = CBool(Rowdt.Cells("checkBox").Value)
                 If gridcheck = True Then
-                    strtmp = Rowdt.Cells("IPAddress").Value.ToString
-                    strIPAddress = strtmp.Substring(0, strtmp.IndexOf("("))
+                    cellStr = Rowdt.Cells("IPAddress").Value.ToString
+                    strIPAddress = cellStr.Substring(0, cellStr.IndexOf("("))
                     strIPAddress = strIPAddress.Trim
-                    intIndex = strtmp.IndexOf("Line") + 4
-                    intIndex2 = (strtmp.IndexOf(")"))
-                    strLineNo = strtmp.Substring(intIndex, intIndex2 - intIndex)
+                    startNo = cellStr.IndexOf("Line") + 4
+                    endNo = (cellStr.IndexOf(")"))
+                    strLineNo = cellStr.Substring(startNo, endNo - startNo)
                     AddIPAddress(strIPAddress, strLineNo)
                 End If
             Next
