@@ -11,10 +11,10 @@ Public Class Common
     Public Shared Function isSqCamera(ByVal nCameraNo As Integer) As Boolean
         Dim retIsSq As Boolean = False
         Dim type As Integer = FZ_FormBase.FZ_FormBase.GetCameraInfo(nCameraNo, FZ_FormBase.FZ_FormBase.CameraInfoKind.CI_Type, -1)
-        If (type = 14) _
-           OrElse (type = 15) _
-           OrElse (type = 16) _
-           OrElse (type = 17) Then
+        If (type = CameraKind.FZ_SQ010F) _
+           OrElse (type = CameraKind.FZ_SQ050F) _
+           OrElse (type = CameraKind.FZ_SQ100F) _
+           OrElse (type = CameraKind.FZ_SQ100N) Then
             retIsSq = True
         End If
         Return retIsSq
