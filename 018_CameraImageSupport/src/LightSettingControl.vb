@@ -35,21 +35,21 @@ Public Class LightSettingControl
         Dim selectedImageIndex As Integer
         Select Case iLightKind
             ' Kinds 1 and 2 share one image list. Any kind not listed ends the click.
-            Case 1 To 2
+            Case LightKind.Intel_8 To LightKind.Intel_4
                 imglst = imglstIntel
-            Case 10
+            Case LightKind.MG_WAVE
                 imglst = imglstMG
-            Case 100
+            Case LightKind.LTC20
                 imglst = imglstLTC20
-            Case 101
+            Case LightKind.LTC50
                 imglst = imglstLTC50
-            Case 50
+            Case LightKind.Storobe_4x1
                 imglst = imglstLTA100
-            Case 51
+            Case LightKind.Storobe_4x2
                 imglst = imglstLTA200
-            Case 16
+            Case LightKind.TCC1
                 imglst = imglstTCC1
-            Case 17
+            Case LightKind.TCC4
                 imglst = imglstTCC4
             Case Else
                 Return
@@ -85,7 +85,7 @@ Public Class LightSettingControl
 
             ' For kind 51 the slider is enabled only for parts in the chosen channel group: index
             ' 0 covers parts 0-3, index 1 parts 4-7, and index 2 all parts.
-            If iLightKind = 51 Then
+            If iLightKind = LightKind.Storobe_4x2 Then
                 If cmbStroboCh.SelectedIndex = 0 Then
                     If iNum <= 3 Then
                         sldPartsValue.Enabled = True
@@ -297,7 +297,7 @@ Public Class LightSettingControl
         ComposeNo = FZ_FormBase.FZ_FormBase.GetCameraInfo(iCameraNo, FZ_FormBase.FZ_FormBase.CameraInfoKind.Compose, -1)
         ' Sq cameras are set to light kind 14 instead of the composed camera type.
         If Common.isSqCamera(iCameraNo) Then
-            iLightKind = 14
+            iLightKind = LightKind.FZ_SQXXX
         Else
             iLightKind = FZ_FormBase.FZ_FormBase.GetCameraInfo(iCameraNo, FZ_FormBase.FZ_FormBase.CameraInfoKind.ComposeCameraType, -1)
         End If
@@ -436,7 +436,7 @@ Public Class LightSettingControl
 				' ignores the change and the pattern is not reset.
 				cmbStroboCh.Enabled = False
 				cmbStroboCh.SelectedIndex = 0
-				If iLightKind = 51 Then
+				If iLightKind = LightKind.Storobe_4x2 Then
 					cmbStroboCh.Enabled = True
 
 					Dim maxPartsNum As Integer = 0
@@ -547,7 +547,7 @@ Public Class LightSettingControl
 			End If
 		End With
 
-        If iLightKind = 51 Then Call Storobe_4x2Setting()
+        If iLightKind = LightKind.Storobe_4x2 Then Call Storobe_4x2Setting()
 
         ' Writing back makes the stored string hold the clamped values. A light without gain
         ' editing keeps its stored gains.
@@ -682,7 +682,7 @@ Public Class LightSettingControl
         ' Skipped while the stored value is being shown, and before the first DataLoad completes.
         If loading Then Return
         Dim channels As Integer
-        If iLightKind = 51 Then
+        If iLightKind = LightKind.Storobe_4x2 Then
             ' Inverse of LoadEnabledChannel. Light kinds other than 51 always store 0.
             Select Case cmbStroboCh.SelectedIndex
                 Case 0
@@ -703,7 +703,7 @@ Public Class LightSettingControl
 
     Private Sub LoadEnabledChannel()
         Dim channels As Integer
-        If iLightKind = 51 Then
+        If iLightKind = LightKind.Storobe_4x2 Then
             channels = CInt(parentForm.UnitDataN("lightEnabledChannel" & iCameraNo))
         Else
             channels = 0
