@@ -252,7 +252,7 @@ Public Class LightSettingControl
     Public Sub InitControl(ByRef parentForm As ProcItemForm.ProcItemForm)
         Me.parentForm = parentForm
 
-        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(225, Byte), Integer))
+        Me.BackColor = System.Drawing.Color.FromArgb(230, 230, 225)
 
         Me.grpLightSetting.TitleText = parentForm.GetText("LightingSet")
         Me.btnTurn.Text = parentForm.GetText("Turn")

@@ -166,7 +166,7 @@ Public Class LightSettingControlFH
     Public Sub InitControl(ByRef parentForm As ProcItemForm.ProcItemForm)
         Me.parentForm = parentForm
 
-        Me.BackColor = Color.FromArgb(CType(230, Integer), CType(230, Integer), CType(225, Integer))
+        Me.BackColor = Color.FromArgb(230, 230, 225)
 
         ' 照明調整
         Me.grpLightSetting.TitleText = parentForm.GetText("LightingSet")
