@@ -670,13 +670,13 @@ Public Class LightSettingControlFH
     ''' modes 1 and 2 gives &amp;H21.
     ''' </summary>
     Private Sub SaveGainMode()
-        Dim d As UInteger = 0
-        For a As Integer = 0 To 7
-            If a < part Then
-                d = d Or (CUInt(gainMode(a)) << (a * 4))
+        Dim modes As UInteger = 0
+        For i As Integer = 0 To 7
+            If i < part Then
+                modes = modes Or (CUInt(gainMode(i)) << (i * 4))
             End If
         Next
-        parentForm.UnitDataN("lightGainMode" & strCameraNo) = d
+        parentForm.UnitDataN("lightGainMode" & strCameraNo) = modes
     End Sub
 
     ''' <summary>
@@ -685,17 +685,17 @@ Public Class LightSettingControlFH
     ''' item count falls back to 0, so it can be used as SelectedIndex.
     ''' </summary>
     Private Sub LoadGainMode()
-        Dim ret As UInteger
+        Dim oneMode As UInteger
         Dim ind As Integer
-        Dim value As UInteger
-        Dim d As UInteger = parentForm.UnitDataN("lightGainMode" & strCameraNo)
-        value = &HF
+        Dim mask As UInteger
+        Dim modes As UInteger = parentForm.UnitDataN("lightGainMode" & strCameraNo)
+        mask = &HF
         For ind = 0 To 7
-            ret = (d And (value << (ind * 4))) >> (ind * 4)
-            If ret = 0 Then
+            oneMode = (modes And (mask << (ind * 4))) >> (ind * 4)
+            If oneMode = 0 Then
                 gainMode(ind) = 0
             Else
-                gainMode(ind) = ret
+                gainMode(ind) = oneMode
                 If gainMode(ind) >= cmbGainMode.Items.Count Then
                     gainMode(ind) = 0
                 End If
