@@ -595,8 +595,8 @@ Partial Public Class NormalForm
         GetUnitData(unitNo, "editableData", str)
         ' editableData is a semicolon-separated list of identifiers. Only an exact element match
         ' counts, so "calcSetting" does not match "calcSetting2".
-        Dim ar() As String = str.Split(";"c)
-        If ar.Contains(Ident) Then
+        Dim editableParams() As String = str.Split(";"c)
+        If editableParams.Contains(Ident) Then
             Return True
         End If
         Return False
