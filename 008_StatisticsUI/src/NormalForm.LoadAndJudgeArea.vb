@@ -134,7 +134,6 @@ Partial Public Class NormalForm
     End Function
 
     Private Sub valDataNo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles valDataNo.ValueChanged
-        ' i is already a string, so the later i.ToString calls return the same text.
         Dim i As String = valDataNo.Value.ToString
         '判定上下限エリアの設定
         limJudgeArea.DataIdentUpp = "upperJudge" & i
@@ -150,9 +149,9 @@ Partial Public Class NormalForm
         limJudgeArea.UppValue = Me.UnitDataN(limJudgeArea.DataIdentUpp)
         numButton.Value = Me.UnitDataN(numButton.DataIdent)
         '部品点推移
-        lblMax.Text = Format(Me.UnitDataN("saveDataMax" & i.ToString), "0.0000")
-        lblMin.Text = Format(Me.UnitDataN("saveDataMin" & i.ToString), "0.0000")
-        lblResultDataNum.Text = CStr(Me.UnitDataN("resultDataNum" & i.ToString))
+        lblMax.Text = Format(Me.UnitDataN("saveDataMax" & i), "0.0000")
+        lblMin.Text = Format(Me.UnitDataN("saveDataMin" & i), "0.0000")
+        lblResultDataNum.Text = CStr(Me.UnitDataN("resultDataNum" & i))
         TrackBarValueSet(sldWarningMax, limJudgeArea.UppValue, limJudgeArea.MinValue, limJudgeArea.MaxValue)
         TrackBarValueSet(sldWarningMin, limJudgeArea.LowValue, limJudgeArea.MinValue, limJudgeArea.MaxValue)
         TrackBarValueSet(sldAreaMax, limGraphArea.UppValue, limGraphArea.MinValue, limGraphArea.MaxValue)
