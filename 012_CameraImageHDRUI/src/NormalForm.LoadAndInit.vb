@@ -281,9 +281,9 @@ Partial Public Class NormalForm
             Select Case iMachineKind
                 ' Machine kind 1 and 2 each initialize their own camera control. Every other
                 ' value, including 0, falls through to the digital one.
-                Case 1
+                Case MachineKind.Analog
                     ctrlCameraSettingAnalog.InitControl(Me)
-                Case 2
+                Case MachineKind.IEEE1394
                     ctrlCameraSettingIEEE1394.InitControl(Me)
                 Case Else
                     ctrlCameraSettingDigital.InitControl(Me)
