@@ -345,10 +345,10 @@ Partial Public Class NormalForm
 
 
         'ホワイトバランスがない場合に、ボタンを無効にする
-        tcNormal2.TabPages(0).Tag = ""
-        tcNormal2.TabPages(3).Tag = ""
-        tcNormal2.TabPages(4).Tag = ""
-        tcNormal2.TabPages(5).Tag = ""
+        tcNormal2.TabPages(CAMERA_SET_INDEX).Tag = ""
+        tcNormal2.TabPages(ADJUST_SET_INDEX).Tag = ""
+        tcNormal2.TabPages(WHITEBALANCE_INDEX).Tag = ""
+        tcNormal2.TabPages(CALIBRATION_INDEX).Tag = ""
 
         'ホワイトバランス調整が無かったら、他の設定をグレー表示にする
         haveWhiteBalance = False
@@ -371,7 +371,7 @@ Partial Public Class NormalForm
         If haveWhiteBalance = False Then
             ' Tab 4 is tagged NODISP when there is no white balance. The tags are cleared above on
             ' every call, so an earlier NODISP does not persist.
-            tcNormal2.TabPages(4).Tag = "NODISP"
+            tcNormal2.TabPages(WHITEBALANCE_INDEX).Tag = "NODISP"
         End If
 
         tsbNormal2.TabControl = tcNormal2

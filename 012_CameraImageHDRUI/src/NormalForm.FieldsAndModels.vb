@@ -68,15 +68,15 @@ Partial Public Class NormalForm
         Select Case iMachineKind
             Case MachineKind.Analog
                 ctrlCameraSettingAnalog = New CameraSettingControlAnalog
-                tcNormal2.TabPages(0).Controls.Add(ctrlCameraSettingAnalog)
+                tcNormal2.TabPages(CAMERA_SET_INDEX).Controls.Add(ctrlCameraSettingAnalog)
                 ctrlCameraSettingAnalog.Location = New Point(grpSelectSet.Left, grpSelectSet.Bottom + 5)
             Case MachineKind.IEEE1394
                 ctrlCameraSettingIEEE1394 = New CameraSettingControlIEEE1394
-                tcNormal2.TabPages(0).Controls.Add(ctrlCameraSettingIEEE1394)
+                tcNormal2.TabPages(CAMERA_SET_INDEX).Controls.Add(ctrlCameraSettingIEEE1394)
                 ctrlCameraSettingIEEE1394.Location = New Point(grpSelectSet.Left, grpSelectSet.Bottom + 5)
             Case Else
                 ctrlCameraSettingDigital = New CameraImageSupport.CameraSettingControlDigitalFH
-                tcNormal2.TabPages(0).Controls.Add(ctrlCameraSettingDigital)
+                tcNormal2.TabPages(CAMERA_SET_INDEX).Controls.Add(ctrlCameraSettingDigital)
                 ' The digital panel sits at a fixed point. The analog and IEEE1394 panels sit 5
                 ' pixels below grpSelectSet.
                 ctrlCameraSettingDigital.Location = New Point(13, 15)

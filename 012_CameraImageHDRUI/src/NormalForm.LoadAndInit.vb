@@ -201,7 +201,7 @@ Partial Public Class NormalForm
             grppnlCombineState.Top = grpPnlAdjustBright2.Bottom + 4
         ElseIf tabindex = HDR_INDEX Then
             grppnlBrightRange.Controls.Add(imgHistgram)
-            tcNormal2.TabPages(1).Controls.Add(grppnlCombineState)
+            tcNormal2.TabPages(HDR_INDEX).Controls.Add(grppnlCombineState)
             grppnlCombineState.Top = grppnlCombineSetting.Bottom + 4
         End If
 
