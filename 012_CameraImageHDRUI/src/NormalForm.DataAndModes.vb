@@ -666,9 +666,9 @@ Partial Public Class NormalForm
     Private Sub figSetArea_FigureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles figSetArea.FigureChanged, figSetArea.FigureCanceled
 
         ' Only figure slot 0 is checked against the stored figure.
-        If figSetArea.DataIdentNum_Figure = 0 Then
+        If figSetArea.DataIdentNum_Figure = FIGURE_MODEL Then
             ' 図形が登録された場合
-            CheckFigureRegister(0, figSetArea, GetText("FailedRegisterModel"))
+            CheckFigureRegister(FIGURE_MODEL, figSetArea, GetText("FailedRegisterModel"))
         End If
 
     End Sub

@@ -112,7 +112,7 @@ Partial Public Class NormalForm
         Me.UnitDataN("operateSamplingNo") = -1.0
 
         ' Samplingモードの変更①
-        Me.figSetArea.DataIdentNum_Figure = 0  ' SamplingKindプロパティは不要。
+        Me.figSetArea.DataIdentNum_Figure = FIGURE_MODEL  ' SamplingKindプロパティは不要。
 
         Me.figSetArea.DeleteDisable = True
         Me.figSetArea.SwitchEditMode()
@@ -192,7 +192,7 @@ Partial Public Class NormalForm
         Me.UnitDataN("operateSamplingNo") = -1.0
 
         ' Samplingモードの変更②
-        Me.figSetArea.DataIdentNum_Figure = 1  ' SamplingKindプロパティは不要。
+        Me.figSetArea.DataIdentNum_Figure = FIGURE_REGION  ' SamplingKindプロパティは不要。
 
         Me.figSetArea.DeleteDisable = True
         Me.figSetArea.SwitchEditMode()
@@ -202,7 +202,7 @@ Partial Public Class NormalForm
 
         Dim dmyIdent As Integer
         Dim dmyPrimitive(6) As Integer
-        GetUnitFigure(0, dmyIdent, dmyPrimitive)
+        GetUnitFigure(FIGURE_MODEL, dmyIdent, dmyPrimitive)
 
         ' The sampling button is enabled only while figure 0 reports a first primitive value above
         ' &H10000. Even then it is disabled once 9 points are listed.
