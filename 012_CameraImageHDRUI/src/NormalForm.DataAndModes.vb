@@ -777,10 +777,8 @@ Partial Public Class NormalForm
 
     End Sub
     Private Sub figSetArea_ModeChanged(ByVal sender As Object, ByVal e As FigEditModeEventArgs) Handles figSetArea.ModeChanged
-        Const modeChangedFigureEdit As Integer = 1
-
         ' Mode 1 counts as figure edit. Any other mode ends editing.
-        If e.Mode = CType(modeChangedFigureEdit, FigEditMode) Then
+        If e.Mode = FigEditMode.EDIT Then
             imgMain.throughDisp = False
             imgHistgram.throughDisp = False
             Me.figSetArea.ImageWindow = Me.imgMain
