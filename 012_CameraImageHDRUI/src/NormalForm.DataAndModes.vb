@@ -168,7 +168,7 @@ Partial Public Class NormalForm
             'Load LTM-IR setting.
             lightMode = CInt(UnitDataN("lightMode" & iCameraNo.ToString))
             ' Light mode 0 takes the outside light name. Any other value takes the internal one.
-            If lightMode = 0 Then
+            If lightMode = OUTSIDE_LIGHT Then
                 lightTypeName(iCameraNo) = GetOutsideLightTypeName(iCameraNo)
             Else
                 lightTypeName(iCameraNo) = GetInternalLightTypeName(iCameraNo)
@@ -189,7 +189,7 @@ Partial Public Class NormalForm
                     ctrlLightSettingLTMSingle.Visible = False
                     ctrlLightSettingLTMFull.DataLoad(iCameraNo, False)
                 Case Else
-                    If lightMode = 1 Then
+                    If lightMode = INTERNAL_LIGHT Then
                         ctrlLightSetting.Visible = False                    '照明設定（単・複）コントロール
                         ctrlLightSettingLTMFull.Visible = False             '照明設定(FHV-LTM-FULL) コントロール
                         ctrlLightSettingLTMSingle.Visible = True
@@ -275,7 +275,7 @@ Partial Public Class NormalForm
         'Add start 2016.05.31
         'UpdataTargetData LightModel.
         lightMode = CInt(UnitDataN("lightMode" & iCameraNo.ToString))
-        If lightMode = 0 Then
+        If lightMode = OUTSIDE_LIGHT Then
             lightTypeName(iCameraNo) = GetOutsideLightTypeName(iCameraNo)
         Else
             lightTypeName(iCameraNo) = GetInternalLightTypeName(iCameraNo)
@@ -293,7 +293,7 @@ Partial Public Class NormalForm
                 ctrlLightSettingLTMSingle.Visible = False
                 ctrlLightSettingLTMFull.DataLoad(iCameraNo, False)
             Case Else
-                If lightMode = 1 Then
+                If lightMode = INTERNAL_LIGHT Then
                     ctrlLightSetting.Visible = False                    '照明設定（単・複）コントロール
                     ctrlLightSettingLTMFull.Visible = False             '照明設定(FHV-LTM-FULL) コントロール
                     ctrlLightSettingLTMSingle.Visible = True

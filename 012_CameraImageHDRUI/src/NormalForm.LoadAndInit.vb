@@ -624,7 +624,7 @@ Partial Public Class NormalForm
                 lightMode = UnitDataN("lightMode" & iCameraNo.ToString)
                 ' A lightMode of 0 selects the first item, OutLight. Any other value selects
                 ' InLight, following the order in which the items were added.
-                If lightMode = 0 Then
+                If lightMode = OUTSIDE_LIGHT Then
                     cmbBoxLightMode.SelectedIndex = 0
                     cmbBoxLightMode.Refresh()
                 Else

@@ -91,11 +91,11 @@ Partial Public Class NormalForm
             ' Light mode is stored per camera under "lightMode" plus the camera number.
             lightMode = CInt(Me.UnitDataN("lightMode" & iCameraNo.ToString))
 
-            If lightMode = 0 Then    '外部光源
+            If lightMode = OUTSIDE_LIGHT Then    '外部光源
                 grpLenSet3.Visible = False
                 lbcLineBright.Location = New System.Drawing.Point(13, 314)
             End If
-            If lightMode = 1 Then    '内部光源
+            If lightMode = INTERNAL_LIGHT Then    '内部光源
                 Select Case lightTypeName(iCameraNo)
                     Case "FHV-LTM-MC"
                         grpLenSet3.Visible = False
@@ -143,7 +143,7 @@ Partial Public Class NormalForm
                 grpLenSet2.Visible = False
                 grpLenSet3.Visible = False
 
-                If lightMode = 0 Then    '外部光源
+                If lightMode = OUTSIDE_LIGHT Then    '外部光源
                     lbcLineBright.Location = New System.Drawing.Point(13, 314)
                 End If
 
@@ -167,12 +167,12 @@ Partial Public Class NormalForm
             Case 0
                 ' The new mode is written before DataLoad and DispCommonParam. DispCommonParam
                 ' reads it back for the current camera.
-                Me.UnitDataN("lightMode" & iCameraNo) = 0
+                Me.UnitDataN("lightMode" & iCameraNo) = OUTSIDE_LIGHT
                 For ipoint = 0 To 0
                     Me.lightTypeName(ipoint) = Me.GetOutsideLightTypeName(ipoint)
                 Next ipoint
             Case 1
-                Me.UnitDataN("lightMode" & iCameraNo) = 1
+                Me.UnitDataN("lightMode" & iCameraNo) = INTERNAL_LIGHT
                 For ipoint = 0 To 0
                     Me.lightTypeName(ipoint) = Me.GetInternalLightTypeName(ipoint)
                 Next ipoint
