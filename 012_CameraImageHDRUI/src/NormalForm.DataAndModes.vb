@@ -106,7 +106,7 @@ Partial Public Class NormalForm
             End Select
             grpSelectSet.Visible = False
 
-            'Start 2022/03/29  【Boost:RD煮詰め】20220324_03.FRH&HDR setsumon
+            'Start 2022/03/29
             If actMode < 0 Then
                 ' With actMode below 0, the type and serial labels are hidden. The model combos
                 ' show the first comma field of the stored info. Split always returns at least one
@@ -162,7 +162,7 @@ Partial Public Class NormalForm
                 cmbLensModel.Visible = False
 
             End If
-            'End 2022/03/29  【Boost:RD煮詰め】20220324_03.FRH&HDR setsumon
+            'End 2022/03/29
 
             'add start 2016.05.30
             'Load LTM-IR setting.
