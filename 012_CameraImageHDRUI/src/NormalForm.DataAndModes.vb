@@ -335,13 +335,13 @@ Partial Public Class NormalForm
     End Function
 
     Private Sub ChangeTabDispay()
-        Dim iAlgorithmMode As Integer
+        Dim cameraNo As Integer
         Dim whiteBalance As String
         Dim da() As String
         Dim haveWhiteBalance As Boolean
 
         'カメラ毎に画面データ設定
-        iAlgorithmMode = CInt(UnitDataN("cameraNo"))
+        cameraNo = CInt(UnitDataN("cameraNo"))
 
 
         'ホワイトバランスがない場合に、ボタンを無効にする
