@@ -54,7 +54,7 @@ Partial Public Class NormalForm
             ' データロード
             DataLoad()
 
-            Dim oldSamplingPointNum As Double = UnitDataN("SetupSampling") '[S-1550]
+            Dim oldSamplingPointNum As Double = UnitDataN("SetupSampling")
 
             Dim i As Integer
             ' One entry per camera, 0 to 3. Both arrays must hold at least four elements.
@@ -95,7 +95,7 @@ Partial Public Class NormalForm
         If bInit = False Then Exit Sub          ' 初期化終了後処理
 
         DataSave()
-        Dim oldSamplingPointNum As Double = UnitDataN("initialSampling") '[S-1550]
+        Dim oldSamplingPointNum As Double = UnitDataN("initialSampling")
         ' Hide the line profile before the dialog closes.
         lbcLineBright.VisibleChanged(False)
         Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -116,7 +116,7 @@ Partial Public Class NormalForm
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
         If bInit = False Then Exit Sub          ' 初期化終了後処理
-        Dim oldSamplingPointNum As Double = UnitDataN("initialSampling") '[S-1550]
+        Dim oldSamplingPointNum As Double = UnitDataN("initialSampling")
         lbcLineBright.VisibleChanged(False)
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         ' フォームを閉じます。
@@ -150,13 +150,13 @@ Partial Public Class NormalForm
         If DialogResult = Windows.Forms.DialogResult.OK Then
             If bInit = False Then Exit Sub          ' 初期化終了後処理
             DataSave()
-            Dim oldSamplingPointNum As Double = UnitDataN("initialSampling") '[S-1505]
+            Dim oldSamplingPointNum As Double = UnitDataN("initialSampling")
             lbcLineBright.VisibleChanged(False)
             ' 画像更新
             ImageUpdate()
         Else
             If bInit = False Then Exit Sub          ' 初期化終了後処理
-            Dim oldSamplingPointNum As Double = UnitDataN("initialSampling") '[S-1505]
+            Dim oldSamplingPointNum As Double = UnitDataN("initialSampling")
             lbcLineBright.VisibleChanged(False)
         End If
 
@@ -309,12 +309,12 @@ Partial Public Class NormalForm
             ' operateSamplingNo is 0 only on sub tab 3 with sampling selected. Every other page
             ' and point mode write -1.
             If rdoSampling.Checked = True Then
-                UnitDataN("operateSamplingNo") = 0 ' S-596
+                UnitDataN("operateSamplingNo") = 0
             Else
-                UnitDataN("operateSamplingNo") = -1 ' S-596
+                UnitDataN("operateSamplingNo") = -1
             End If
         Else
-            UnitDataN("operateSamplingNo") = -1 ' S-596
+            UnitDataN("operateSamplingNo") = -1
         End If
 
     End Sub
