@@ -343,7 +343,7 @@ Partial Public Class NormalForm
                 UpdateWhiteBalanceState()
                 lblDensityComment1.Visible = False
                 lblIrisDensity.Visible = False
-                If iMachineKind = 2 Then
+                If iMachineKind = MachineKind.IEEE1394 Then
                     lblAreaComment1.Text = GetText("AreaComment3")
                     lblAreaComment2.Text = GetText("AreaComment4")
                     grpLenSet3.Height = 92

@@ -41,7 +41,7 @@ Partial Public Class NormalForm
             prevCameraNo = 0
 
             ' フォーム上の各コントロールの初期設定
-            If iMachineKind = 0 AndAlso _
+            If iMachineKind = MachineKind.Digital AndAlso _
                 Common.isSqCamera(iCameraNo) = True Then
                 ckGainSetting.CheckState = CheckState.Unchecked
                 ckGainSetting.Visible = True
