@@ -162,13 +162,13 @@ Partial Public Class NormalForm
     Private Sub figSetArea_EditFinished(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If bInit Then
             Select Case tcNormal2.SelectedIndex
-                Case 1
+                Case ADJUST_SET_INDEX
                     grppnlFigureSetC.Visible = False
                     grppnlImageSetC.Visible = True
-                Case 2
+                Case WHITEBALANCE_INDEX
                     grppnlFigureSetI.Visible = False
                     grppnlImageSetI.Visible = True
-                Case 3
+                Case CALIBRATION_INDEX
                     GroupPanel6.Visible = True
                     grpCalib.Visible = True
                     grpPointSet.Visible = True
@@ -251,7 +251,7 @@ Partial Public Class NormalForm
 
         If bInit Then
             Select Case tcNormal2.SelectedIndex
-                Case 1
+                Case ADJUST_SET_INDEX
                     ' Controls.Add moves the one shared figSetArea control into this tab's group.
                     ' The toolbar and lens group stay disabled until figSetArea_EditFinished
                     ' enables them again.
@@ -260,7 +260,7 @@ Partial Public Class NormalForm
                     grppnlImageSetC.Visible = False
                     tsbNormal2.Enabled = False
                     grpLenSet3.Enabled = False
-                Case 2
+                Case WHITEBALANCE_INDEX
                     grppnlFigureSetI.Controls.Add(figSetArea)
                     grppnlFigureSetI.Visible = True
                     grppnlImageSetI.Visible = False
@@ -339,7 +339,7 @@ Partial Public Class NormalForm
 #Region "画像輝度値処理グループ"
     Private Sub DispCommonParam()
         Select Case tcNormal2.SelectedIndex
-            Case 2
+            Case WHITEBALANCE_INDEX
                 UpdateWhiteBalanceState()
                 lblDensityComment1.Visible = False
                 lblIrisDensity.Visible = False
@@ -355,7 +355,7 @@ Partial Public Class NormalForm
                 ' grpLenSet3 is one shared group that is moved to whichever tab is shown.
                 tcNormal2.TabPages(tcNormal2.SelectedIndex).Controls.Add(grpLenSet3)
                 grpLenSet3.Visible = True
-            Case 1
+            Case ADJUST_SET_INDEX
                 Dim blnLens As Boolean = False
                 Dim lenScale As String, arrScale() As String
                 lenScale = UnitDataS("_lens" & iCameraNo)

@@ -70,15 +70,15 @@ Partial Public Class NormalForm
             ' Nothing.
             Case MachineKind.Analog
                 ctrlCameraSettingAnalog = New CameraSettingControlAnalog
-                tcNormal2.TabPages(0).Controls.Add(ctrlCameraSettingAnalog)
+                tcNormal2.TabPages(CAMERA_SET_INDEX).Controls.Add(ctrlCameraSettingAnalog)
                 ctrlCameraSettingAnalog.Location = New System.Drawing.Point(13, 20)
             Case MachineKind.IEEE1394
                 ctrlCameraSettingIEEE1394 = New CameraSettingControlIEEE1394
-                tcNormal2.TabPages(0).Controls.Add(ctrlCameraSettingIEEE1394)
+                tcNormal2.TabPages(CAMERA_SET_INDEX).Controls.Add(ctrlCameraSettingIEEE1394)
                 ctrlCameraSettingIEEE1394.Location = New System.Drawing.Point(13, 20)
             Case Else
                 ctrlCameraSettingDigital = New CameraSettingControlDigital
-                tcNormal2.TabPages(0).Controls.Add(ctrlCameraSettingDigital)
+                tcNormal2.TabPages(CAMERA_SET_INDEX).Controls.Add(ctrlCameraSettingDigital)
                 ctrlCameraSettingDigital.Location = New System.Drawing.Point(13, 20)
         End Select
 

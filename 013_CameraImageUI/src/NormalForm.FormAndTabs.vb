@@ -266,7 +266,7 @@ Partial Public Class NormalForm
 
         ' Each timer runs only while its own sub tab is shown: 1 for zoom and line profile, 2 for
         ' white balance, 3 for calibration.
-        If i = 2 Then           ' WB調整の場合
+        If i = WHITEBALANCE_INDEX Then           ' WB調整の場合
             ' Refresh the state once now so the page is filled before the first timer tick.
             UpdateWhiteBalanceState()
             tmrWhiteBalance.Enabled = True
@@ -275,7 +275,7 @@ Partial Public Class NormalForm
         End If
 
         ' The calibration cursor is only redrawn in point mode.
-        If i = 3 And rdoPoint.Checked = True Then
+        If i = CALIBRATION_INDEX And rdoPoint.Checked = True Then
             ' Redraw every 100 ms.
             tmrCalibCursor.Interval = 100
             tmrCalibCursor.Enabled = True
@@ -283,7 +283,7 @@ Partial Public Class NormalForm
             tmrCalibCursor.Enabled = False
         End If
 
-        If i = 1 Then
+        If i = ADJUST_SET_INDEX Then
             tmrUpdateZoom.Interval = 100
             tmrUpdateZoom.Enabled = True
 
@@ -305,7 +305,7 @@ Partial Public Class NormalForm
         DispCommonParam()
 
         ' サンプル点照合、キャリブカーソルのONOFFを決める
-        If i = 3 Then
+        If i = CALIBRATION_INDEX Then
             ' operateSamplingNo is 0 only on sub tab 3 with sampling selected. Every other page
             ' and point mode write -1.
             If rdoSampling.Checked = True Then

@@ -596,10 +596,10 @@ Partial Public Class NormalForm
 
         '0 画面調節  1 ホワイトバランス  2 較正   3 カメラセッティング
 
-        tcNormal2.TabPages(0).Tag = ""
-        tcNormal2.TabPages(1).Tag = ""
-        tcNormal2.TabPages(2).Tag = ""
-        tcNormal2.TabPages(3).Tag = ""
+        tcNormal2.TabPages(CAMERA_SET_INDEX).Tag = ""
+        tcNormal2.TabPages(ADJUST_SET_INDEX).Tag = ""
+        tcNormal2.TabPages(WHITEBALANCE_INDEX).Tag = ""
+        tcNormal2.TabPages(CALIBRATION_INDEX).Tag = ""
 
         'Default ..
         iSelectProc = selectIndex
@@ -624,24 +624,24 @@ Partial Public Class NormalForm
         ' step is zero. Every other type hides tab 2 when the step is zero. When the remembered
         ' tab is hidden, selection falls back to tab 0.
         If iMachineKind = MachineKind.Analog Then
-            tcNormal2.TabPages(2).Tag = "NODISP"
-            If iSelectProc = 2 Then
-                iSelectProc = 0
+            tcNormal2.TabPages(WHITEBALANCE_INDEX).Tag = "NODISP"
+            If iSelectProc = WHITEBALANCE_INDEX Then
+                iSelectProc = CAMERA_SET_INDEX
             End If
         ElseIf iMachineKind = MachineKind.IEEE1394 Then
-            tcNormal2.TabPages(1).Tag = "NODISP"
-            If iSelectProc = 1 Then iSelectProc = 0
+            tcNormal2.TabPages(ADJUST_SET_INDEX).Tag = "NODISP"
+            If iSelectProc = ADJUST_SET_INDEX Then iSelectProc = CAMERA_SET_INDEX
             If brightAdj = False Then
-                tcNormal2.TabPages(2).Tag = "NODISP"
-                If iSelectProc = 2 Then
-                    iSelectProc = 0
+                tcNormal2.TabPages(WHITEBALANCE_INDEX).Tag = "NODISP"
+                If iSelectProc = WHITEBALANCE_INDEX Then
+                    iSelectProc = CAMERA_SET_INDEX
                 End If
             End If
         Else
             If brightAdj = False Then
-                tcNormal2.TabPages(2).Tag = "NODISP"
-                If iSelectProc = 2 Then
-                    iSelectProc = 0
+                tcNormal2.TabPages(WHITEBALANCE_INDEX).Tag = "NODISP"
+                If iSelectProc = WHITEBALANCE_INDEX Then
+                    iSelectProc = CAMERA_SET_INDEX
                 End If
             End If
         End If
