@@ -106,7 +106,7 @@ Partial Public Class NormalForm
 
             Try
 
-                Dim x As Integer
+                Dim index As Integer
                 Dim actualX As Double
                 Dim actualY As Double
                 Dim stdX As Double
@@ -116,14 +116,14 @@ Partial Public Class NormalForm
 
                 ' If no row has focus, FocusedItem is Nothing and the outer Try ends the edit with
                 ' nothing changed.
-                x = .FocusedItem.Index
+                index = .FocusedItem.Index
                 stdX = 0
                 stdY = 0
                 actualX = 0
                 actualY = 0
 
                 'Index
-                str1 = lstPointSet.Items(x).SubItems(1).Text.Replace("(", "")
+                str1 = lstPointSet.Items(index).SubItems(1).Text.Replace("(", "")
                 str2 = str1.Replace(")", "")
                 ' InStr is 1-based and Substring is 0-based. For "12.5,30", InStr gives 5, so this
                 ' takes Substring(0,4) = "12.5" and the next line takes Substring(5,2) = "30".
@@ -131,7 +131,7 @@ Partial Public Class NormalForm
                 stdY = Val(str2.Substring(InStr(str2, ","), str2.Length - InStr(str2, ",")))  '入力データを座標Ｙに取得
 
                 '実際座標
-                str1 = lstPointSet.Items(x).SubItems(2).Text.Replace("(", "")
+                str1 = lstPointSet.Items(index).SubItems(2).Text.Replace("(", "")
                 str2 = str1.Replace(")", "")
                 actualX = Val(str2.Substring(0, InStr(str2, ",") - 1)) '入力データを座標Ｘに取得
                 actualY = Val(str2.Substring(InStr(str2, ","), str2.Length - InStr(str2, ",")))  '入力データを座標Ｙに取得
@@ -144,8 +144,8 @@ Partial Public Class NormalForm
                         Try
                             ' PointSetting is given this form, and after OK the entered values are
                             ' read back from gpointX, gpointY, gActualX and gActualY.
-                            lstPointSet.Items(x).SubItems(1).Text = "(" & gpointX.ToString(ci) & "," & gpointY.ToString(ci) & ")"
-                            lstPointSet.Items(x).SubItems(2).Text = "(" & gActualX.ToString(ci) & "," & gActualY.ToString(ci) & ")"
+                            lstPointSet.Items(index).SubItems(1).Text = "(" & gpointX.ToString(ci) & "," & gpointY.ToString(ci) & ")"
+                            lstPointSet.Items(index).SubItems(2).Text = "(" & gActualX.ToString(ci) & "," & gActualY.ToString(ci) & ")"
 
                             If lstPointSet.Items.Count < 2 Then
                                 btnMakeCalib.Enabled = False
@@ -175,8 +175,8 @@ Partial Public Class NormalForm
                         UnitDataN("realPositionY") = samplingDlg.positionY
                         ' The row text is rebuilt from the values read back from UnitDataN, not
                         ' from the dialog fields.
-                        lstPointSet.Items(x).SubItems(1).Text = "(" & UnitDataN("samplingPositionX").ToString(ci) & "," & UnitDataN("samplingPositionY").ToString(ci) & ")"
-                        lstPointSet.Items(x).SubItems(2).Text = "(" & UnitDataN("realPositionX").ToString(ci) & "," & UnitDataN("realPositionY").ToString(ci) & ")"
+                        lstPointSet.Items(index).SubItems(1).Text = "(" & UnitDataN("samplingPositionX").ToString(ci) & "," & UnitDataN("samplingPositionY").ToString(ci) & ")"
+                        lstPointSet.Items(index).SubItems(2).Text = "(" & UnitDataN("realPositionX").ToString(ci) & "," & UnitDataN("realPositionY").ToString(ci) & ")"
                     End If
                     samplingDlg.Dispose()
                     CheckSamplingFase()
@@ -184,8 +184,8 @@ Partial Public Class NormalForm
                 End If
 
                 ' The edited row is focused again, because the next edit reads FocusedItem.
-                .Items(x).Selected = True
-                .Items(x).Focused = True
+                .Items(index).Selected = True
+                .Items(index).Focused = True
 
             Catch exp As Exception
 
