@@ -402,9 +402,9 @@ Partial Public Class NormalForm
     Private Sub DataLoad()
         Try
             ' flowView for 1394 -- V3.30
-            Dim img3(0) As Integer
-            img3(0) = 4
-            Me.SetUnitFigure(0, img3)
+            Dim itemKind(0) As Integer
+            itemKind(0) = 4
+            Me.SetUnitFigure(0, itemKind)
 
             ' カメラ設定画面各コントロールにデータをロード
             Select Case Me.iMachineKind
