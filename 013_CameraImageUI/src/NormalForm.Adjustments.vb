@@ -421,40 +421,40 @@ Partial Public Class NormalForm
     End Sub
 
     Private Sub tmrWhiteBalance_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrWhiteBalance.Tick
-        Dim g_nWbAuto As Integer
+        Dim newState As Integer
         ' The value starts at 1, which is none of the handled states, so the first tick that reads
         ' 0, -1 or -2 sets the label. After that the label only changes when the status changes.
         ' Unlike UpdateWhiteBalanceState, -3 is remembered here but does not change the label.
         Static nWbAuto As Integer = 1
 
-        g_nWbAuto = CType(UnitDataN("checkWhiteBalance" & iCameraNo), Integer)
+        newState = CType(UnitDataN("checkWhiteBalance" & iCameraNo), Integer)
 
-        If nWbAuto = g_nWbAuto Then
+        If nWbAuto = newState Then
             Return
         Else
-            If g_nWbAuto = 0 Then
+            If newState = 0 Then
                 lblAutoSetting.Text = GetText("AutoSetPossible")
-            ElseIf g_nWbAuto = -1 Then
+            ElseIf newState = -1 Then
                 lblAutoSetting.Text = GetText("AutoSetBright")
-            ElseIf g_nWbAuto = -2 Then
+            ElseIf newState = -2 Then
                 lblAutoSetting.Text = GetText("AutoSetDark")
             End If
-            nWbAuto = g_nWbAuto
+            nWbAuto = newState
 
         End If
 
     End Sub
 
     Private Sub UpdateWhiteBalanceState()
-        Dim g_nWbAuto As Integer
-        g_nWbAuto = CType(UnitDataN("checkWhiteBalance" & iCameraNo), Integer)
-        If g_nWbAuto = 0 Then
+        Dim newState As Integer
+        newState = CType(UnitDataN("checkWhiteBalance" & iCameraNo), Integer)
+        If newState = 0 Then
             lblAutoSetting.Text = GetText("AutoSetPossible")
-        ElseIf g_nWbAuto = -1 Then
+        ElseIf newState = -1 Then
             lblAutoSetting.Text = GetText("AutoSetBright")
-        ElseIf g_nWbAuto = -2 Then
+        ElseIf newState = -2 Then
             lblAutoSetting.Text = GetText("AutoSetDark")
-        ElseIf g_nWbAuto = -3 Then
+        ElseIf newState = -3 Then
             lblAutoSetting.Text = GetText("AutoSetError")
         End If
     End Sub
