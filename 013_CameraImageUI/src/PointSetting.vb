@@ -4,7 +4,7 @@
 Public Class PointSetting
     Inherits FZ_FormBase.FZ_FormBase
 
-    Dim childForm As Object
+    Dim callerForm As Object
 
     ''' <summary>
     ''' Image coordinates run from 0 to MaxsizeX/MaxsizeY; actual coordinates keep the designer
@@ -13,7 +13,7 @@ Public Class PointSetting
     Public Sub New(ByRef form As ProcItemForm.ProcItemForm, ByVal pointX As Double, ByVal pointY As Double, ByVal ActualX As Double, ByVal ActualY As Double, ByVal MaxsizeX As Double, ByVal MaxsizeY As Double)
         InitializeComponent()
         Try
-            childForm = form
+            callerForm = form
 
             Me.Text = form.GetText("CoordinateSet")
             btnCancel.Text = form.GetText("Cancel")
@@ -46,10 +46,10 @@ Public Class PointSetting
         '画像座標
         Try
 
-            childForm.gpointX = stdPoint.PositionX
-            childForm.gpointY = stdPoint.PositionY
-            childForm.gActualX = stdActual.PositionX
-            childForm.gActualY = stdActual.PositionY
+            callerForm.gpointX = stdPoint.PositionX
+            callerForm.gpointY = stdPoint.PositionY
+            callerForm.gActualX = stdActual.PositionX
+            callerForm.gActualY = stdActual.PositionY
         Catch ex As Exception
 
         End Try
