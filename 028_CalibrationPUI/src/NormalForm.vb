@@ -807,14 +807,14 @@ Public Class NormalForm
 
     ' ステータス色、メッセージ設定
     Private Sub StatusChanged()
-        Dim flg As Integer = UnitDataN("updateFlag")
+        Dim updateFlag As Integer = UnitDataN("updateFlag")
 
         ' The max values are cleared on every call and filled only when a new parameter was
         ' created (flag 2).
         lblMaxX.Text = Format(0, "0.0000")
         lblMaxY.Text = Format(0, "0.0000")
 
-        Select Case flg
+        Select Case updateFlag
             Case 0
                 ' 記録物存在しない場合
                 lbStatusMessage.Text = GetText("CalibMsgNotParam")
