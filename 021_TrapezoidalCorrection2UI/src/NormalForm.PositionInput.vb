@@ -748,19 +748,19 @@ Partial Public Class NormalForm
         UnitDataN("convExpToVal") = 0
         UnitDataN("convExpToVal") = 1
 
-        Dim x As Integer
-        Dim y As Integer
-        For x = 0 To MAX_POINT_NUM - 1
-            Dim posX As Integer = Int(UnitDataN("getValueDataRefX" & x) + 0.5)
-            Dim posY As Integer = Int(UnitDataN("getValueDataRefY" & x) + 0.5)
-            lvReferencePos.Items(x).SubItems(1).Text = posX.ToString & "," & posY.ToString
+        Dim pointNo As Integer
+        Dim vertexNo As Integer
+        For pointNo = 0 To MAX_POINT_NUM - 1
+            Dim posX As Integer = Int(UnitDataN("getValueDataRefX" & pointNo) + 0.5)
+            Dim posY As Integer = Int(UnitDataN("getValueDataRefY" & pointNo) + 0.5)
+            lvReferencePos.Items(pointNo).SubItems(1).Text = posX.ToString & "," & posY.ToString
         Next
 
         ' This restores the 4-vertex rule before the polygon is refilled from referenceX/Y.
         referenceFigure.Polygon.PCount = 4
-        For y = 0 To MAX_POINT_NUM - 1
-            referenceFigure.Polygon.x(y) = UnitDataN("referenceX" & y)
-            referenceFigure.Polygon.y(y) = UnitDataN("referenceY" & y)
+        For vertexNo = 0 To MAX_POINT_NUM - 1
+            referenceFigure.Polygon.x(vertexNo) = UnitDataN("referenceX" & vertexNo)
+            referenceFigure.Polygon.y(vertexNo) = UnitDataN("referenceY" & vertexNo)
         Next
 
         Dim checkCount As Integer = UnitDataN("testProc")
@@ -788,19 +788,19 @@ Partial Public Class NormalForm
         UnitDataN("convExpToVal") = 2
         UnitDataN("convExpToVal") = 3
 
-        Dim x As Integer
-        Dim y As Integer
-        For x = 0 To MAX_POINT_NUM - 1
-            Dim posX As Integer = Int(UnitDataN("getValueDataMeasX" & x) + 0.5)
-            Dim posY As Integer = Int(UnitDataN("getValueDataMeasY" & x) + 0.5)
-            lvMeasurePos.Items(x).SubItems(1).Text = posX.ToString & "," & posY.ToString
+        Dim pointNo As Integer
+        Dim vertexNo As Integer
+        For pointNo = 0 To MAX_POINT_NUM - 1
+            Dim posX As Integer = Int(UnitDataN("getValueDataMeasX" & pointNo) + 0.5)
+            Dim posY As Integer = Int(UnitDataN("getValueDataMeasY" & pointNo) + 0.5)
+            lvMeasurePos.Items(pointNo).SubItems(1).Text = posX.ToString & "," & posY.ToString
         Next
 
         ' This restores the 4-vertex rule before the polygon is refilled from measureX/Y.
         measureFigure.Polygon.PCount = 4
-        For y = 0 To MAX_POINT_NUM - 1
-            measureFigure.Polygon.x(y) = UnitDataN("measureX" & y)
-            measureFigure.Polygon.y(y) = UnitDataN("measureY" & y)
+        For vertexNo = 0 To MAX_POINT_NUM - 1
+            measureFigure.Polygon.x(vertexNo) = UnitDataN("measureX" & vertexNo)
+            measureFigure.Polygon.y(vertexNo) = UnitDataN("measureY" & vertexNo)
         Next
 
         Dim checkCount As Integer = UnitDataN("testProc")
