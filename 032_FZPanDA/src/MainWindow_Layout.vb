@@ -27,10 +27,10 @@ Partial Public Class MainWindow
         Dim mblnShowMenu As Boolean
         Dim LayoutData As LayoutSetting
 
-        Dim DisplayWidth As Integer
-        Dim DisplayHeight As Integer
-        Dim MoveFormNo As Integer
-        Dim TopOfScreen As Integer
+        Dim windowLeft As Integer
+        Dim windowTop As Integer
+        Dim windowWidth As Integer
+        Dim windowHeight As Integer
         Dim FormSettingData As String
         Dim SetLayoutName As String
         Dim macroname As String
@@ -111,28 +111,28 @@ Partial Public Class MainWindow
         SetControlBox(False)
         Me.Maximize = False
 
-        DisplayWidth = LayoutSet(0)
-        DisplayHeight = LayoutSet(1)
-        MoveFormNo = LayoutSet(2)
-        TopOfScreen = LayoutSet(3)
-        Dim flg As Boolean = False
+        windowLeft = LayoutSet(0)
+        windowTop = LayoutSet(1)
+        windowWidth = LayoutSet(2)
+        windowHeight = LayoutSet(3)
+        Dim onScreen As Boolean = False
         ' The saved position is kept only if it lies on some screen. Y must be more than 10 pixels
         ' above the bottom and no higher than one caption height above the top. X must be left of
         ' the right edge and no further left than the saved width. Example on a 1920-wide screen
         ' at the origin with width 320: X = -300 is kept, while X = -400 falls back to 0,0.
         For Each wk_Screen As Screen In System.Windows.Forms.Screen.AllScreens
             With wk_Screen.Bounds
-                If (DisplayHeight < .Bottom - 10 And DisplayHeight > .Top - SystemInformation.CaptionHeight) _
-                    AndAlso (DisplayWidth < .Right And DisplayWidth >= .Left - MoveFormNo) Then
-                    flg = True
+                If (windowTop < .Bottom - 10 And windowTop > .Top - SystemInformation.CaptionHeight) _
+                    AndAlso (windowLeft < .Right And windowLeft >= .Left - windowWidth) Then
+                    onScreen = True
                 End If
             End With
         Next
-        If False = flg Then
-            DisplayWidth = 0
-            DisplayHeight = 0
+        If False = onScreen Then
+            windowLeft = 0
+            windowTop = 0
         End If
-        Me.Location = New Point(DisplayWidth, DisplayHeight)
+        Me.Location = New Point(windowLeft, windowTop)
         If LayoutSet.Length = 5 Then
             mblnShowMenu = LayoutSet(4)
         ElseIf LayoutSet.Length = 7 Then
@@ -149,11 +149,11 @@ Partial Public Class MainWindow
         ' Client fields are 0\0\Width\Height, then optionally lock and no-title-bar. With four or
         ' fewer fields, the window size is taken from the window setting instead.
         If DisplaySet.Length > 3 Then
-            MoveFormNo = CInt(DisplaySet(2)) + 4
+            windowWidth = CInt(DisplaySet(2)) + 4
             ' Menu visibility must be set above first, because its height is added here. Example:
             ' a saved display of 640x480 with a 24-pixel menu gives a client size of 644x508.
-            TopOfScreen = CInt(DisplaySet(3)) + 4 + (IIf(MenuStripMain.Visible, MenuStripMain.Height, 0))
-            Me.ClientSize = New Size(MoveFormNo, TopOfScreen)
+            windowHeight = CInt(DisplaySet(3)) + 4 + (IIf(MenuStripMain.Visible, MenuStripMain.Height, 0))
+            Me.ClientSize = New Size(windowWidth, windowHeight)
             If DisplaySet.Length > 4 Then
                 lock = DisplaySet(4)
             Else
@@ -165,7 +165,7 @@ Partial Public Class MainWindow
                 NoTitleBar = False
             End If
         Else
-            Me.Size = New Size(MoveFormNo, TopOfScreen)
+            Me.Size = New Size(windowWidth, windowHeight)
             lock = False
             NoTitleBar = False
         End If
