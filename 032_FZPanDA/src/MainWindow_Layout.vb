@@ -32,9 +32,9 @@ Partial Public Class MainWindow
         Dim windowWidth As Integer
         Dim windowHeight As Integer
         Dim FormSettingData As String
-        Dim SetLayoutName As String
+        Dim settingText As String
         Dim macroname As String
-        Dim strTemp As String = ""
+        Dim exData As String = ""
 
         Dim bCanTransparentTemp As Boolean
         Dim bTransparentTemp As Boolean
@@ -56,7 +56,7 @@ Partial Public Class MainWindow
         With pnlLayout
             .Size = New Size(0, 0)
         End With
-        SetLayoutName = ""  '現在のレイアウト設定取得
+        settingText = ""  '現在のレイアウト設定取得
 
         mblnShowMenu = True
         DisplaySet = New String(-1) {}
@@ -99,14 +99,14 @@ Partial Public Class MainWindow
             End If
         End If
 
-        LayoutData.GetLayoutData("Layout_WindowSetting", SetLayoutName)
+        LayoutData.GetLayoutData("Layout_WindowSetting", settingText)
         ' Fields are X\Y\Width\Height, then optionally menu visible, then with seven fields
         ' maximized and control box, in the order SaveSettingForm writes them. The first four must
         ' be numeric.
-        LayoutSet = SetLayoutName.Split("\".ToCharArray)
-        SetLayoutName = LayoutData.GetLayoutDataStr("Layout_ClientSetting", "")
-        If Not String.IsNullOrEmpty(SetLayoutName) Then
-            DisplaySet = SetLayoutName.Split("\".ToCharArray)
+        LayoutSet = settingText.Split("\".ToCharArray)
+        settingText = LayoutData.GetLayoutDataStr("Layout_ClientSetting", "")
+        If Not String.IsNullOrEmpty(settingText) Then
+            DisplaySet = settingText.Split("\".ToCharArray)
         End If
         SetControlBox(False)
         Me.Maximize = False
@@ -197,11 +197,11 @@ Partial Public Class MainWindow
             End If
         End If
 
-        Dim LocateY2 As Integer = FZ_SharedClass.LayoutProperty(LayoutNo).Output
+        Dim layoutOutput As Integer = FZ_SharedClass.LayoutProperty(LayoutNo).Output
         ' The default 2 from the loop above skips the call and leaves the measurement output as it
         ' is.
-        If LocateY2 <> 2 Then
-            FZ_PanDAForm.FZ_PanDAForm.SetMeasureOut(LocateY2)
+        If layoutOutput <> 2 Then
+            FZ_PanDAForm.FZ_PanDAForm.SetMeasureOut(layoutOutput)
         End If
 
 
@@ -248,9 +248,9 @@ Partial Public Class MainWindow
             ' Reset on every pass. The ten-argument getLayoutData writes exdata only when the
             ' entry has an ExData part, so without this reset an entry lacking it would reuse the
             ' previous entry's transparency.
-            strTemp = ""
+            exData = ""
 
-            getLayoutData(_layoutno, i, defMacroName, TaskName, LocateX, LocateY, MeasureFormWidth, MeasureFormHeight, FormSettingData, strTemp)
+            getLayoutData(_layoutno, i, defMacroName, TaskName, LocateX, LocateY, MeasureFormWidth, MeasureFormHeight, FormSettingData, exData)
 
 
             If TaskName = "" Then Exit For
@@ -258,7 +258,7 @@ Partial Public Class MainWindow
             Dim _ret_bTransparent As Boolean
             ' Returns False when there is no ExData part or it does not parse. In that case a
             ' reused pane keeps its current transparency and AddForm gets none.
-            _ret_bTransparent = getTransparentData(strTemp, bCanTransparentTemp, bTransparentTemp, transparentColorTemp)
+            _ret_bTransparent = getTransparentData(exData, bCanTransparentTemp, bTransparentTemp, transparentColorTemp)
 
             ' The task name must contain a dot. Its second dot-separated part is the key of the
             ' child pane.
