@@ -155,11 +155,11 @@ Partial Public Class MainWindow
     ''' </summary>
     Private Function AddForm(ByVal Name As String, ByVal x As Integer, ByVal y As Integer, ByVal formWidth As Integer, ByVal formHeight As Integer, ByVal settingdata As String) As FZ_PanDA_MDIBase
 
-        Dim [cstr]() As String = Name.Split(":"c)
+        Dim nameParts() As String = Name.Split(":"c)
         Dim dllName As String = ""
         Dim formName As String = ""
-        If [cstr].Length > 0 Then dllName = [cstr](0)
-        If [cstr].Length > 1 Then formName = [cstr](1)
+        If nameParts.Length > 0 Then dllName = nameParts(0)
+        If nameParts.Length > 1 Then formName = nameParts(1)
 
         Return AddForm(dllName, formName, x, y, formWidth, formHeight, settingdata)
     End Function
