@@ -308,18 +308,18 @@ Partial Public Class MainWindow
                 If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 1 Then FZ_PanDAForm.FZ_PanDAForm.RaiseOptionEvent(RemoteExeOptionEvent.ChangeLayoutCoexistenceRemote, 0)
             End If
         ElseIf Me.BeforeLayoutNo <> 8 And _layoutno = 8 Then
-            Dim s1 As String = ""
-            Dim s2 As String = ""
+            Dim otherSideLayout As String = ""
+            Dim initialRemoteLayout As String = ""
             If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 0 Then
                 'リモート
-                FZ_FormBase.FZ_FormBase.GetGlobalData("LayoutNoRemote_IoCommand", s1)
-                FZ_FormBase.FZ_FormBase.GetSystemData("PanDA", "initialRemoteLayoutNo", s2)
-                If s1 = "8" Then
+                FZ_FormBase.FZ_FormBase.GetGlobalData("LayoutNoRemote_IoCommand", otherSideLayout)
+                FZ_FormBase.FZ_FormBase.GetSystemData("PanDA", "initialRemoteLayoutNo", initialRemoteLayout)
+                If otherSideLayout = "8" Then
                     '一旦共存非共存にりなり新たに共存に切り替えようとするとエラーになる
                     MessageDialog.Show(Me.GetText("RemoteLayoutError1") & vbCrLf & Me.GetText("RemoteLayoutError2"))
                     Me.LayoutNo = Me.BeforeLayoutNo
                     result = -1
-                ElseIf s2 = "8" Then
+                ElseIf initialRemoteLayout = "8" Then
                     MessageDialog.Show(Me.GetText("RemoteLayoutError3"))
                     Me.LayoutNo = Me.BeforeLayoutNo
                     result = -1
@@ -331,8 +331,8 @@ Partial Public Class MainWindow
             ' layout 8 does nothing and still returns 0.
             If FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 1 Then
                 'ローカル
-                FZ_FormBase.FZ_FormBase.GetGlobalData("LayoutNoLocal_IoCommand", s1)
-                If s1 = "8" Then
+                FZ_FormBase.FZ_FormBase.GetGlobalData("LayoutNoLocal_IoCommand", otherSideLayout)
+                If otherSideLayout = "8" Then
                     '一旦共存非共存にりなり新たに共存に切り替えようとするとエラーになる
                     MessageDialog.Show(Me.GetText("RemoteLayoutError1") & vbCrLf & Me.GetText("RemoteLayoutError2"))
                     Me.LayoutNo = Me.BeforeLayoutNo
