@@ -285,11 +285,11 @@ Partial Public Class MainWindow
 				If IsRemoteOperation() = 0 Then
 					Me.MeasureStart()
 				Else
-					Dim temp As FZ_PanDA_MDIBase
-					For Each temp In Me.MdiChildren
-						If temp.Visible = False Then
+					Dim child As FZ_PanDA_MDIBase
+					For Each child In Me.MdiChildren
+						If child.Visible = False Then
 						Else
-							temp.MeasureInitProc()
+							child.MeasureInitProc()
 						End If
 					Next
 				End If
@@ -404,11 +404,11 @@ Partial Public Class MainWindow
 
 	Private Sub OptionEventProc(ByVal eventNo As Integer, ByVal parameter As Integer) Handles _OptionEvent.OptionEvent
 
-		Dim temp As FZ_PanDA_MDIBase
-		For Each temp In Me.MdiChildren
-			If temp.Visible = False Then						   'Visible:Falseの場合は処理しない
+		Dim child As FZ_PanDA_MDIBase
+		For Each child In Me.MdiChildren
+			If child.Visible = False Then						   'Visible:Falseの場合は処理しない
 			Else
-				temp.OptionEventProc(eventNo, parameter)
+				child.OptionEventProc(eventNo, parameter)
 			End If
 		Next
 		Select Case eventNo
@@ -639,11 +639,11 @@ Partial Public Class MainWindow
 		ErrorMask = False
 		UnlockMeasureStop()
 
-		Dim temp As FZ_PanDA_MDIBase
-		For Each temp In Me.MdiChildren
-			If temp.Visible = False Then
+		Dim child As FZ_PanDA_MDIBase
+		For Each child In Me.MdiChildren
+			If child.Visible = False Then
 			Else
-				temp.MeasureInitProc()
+				child.MeasureInitProc()
 			End If
 		Next
 
