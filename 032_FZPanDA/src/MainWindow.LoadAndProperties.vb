@@ -603,7 +603,7 @@ Partial Public Class MainWindow
 	''' </summary>
 	Private Sub TimerLockApp_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLockApp.Tick
 
-		Dim isRemote As String
+		Dim remoteLayout As String
 
 		'ロック解除のタイマー初期化'
 		ErrorMask = True
@@ -628,9 +628,9 @@ Partial Public Class MainWindow
 			MessageDialog.ShowCenterScreen(Me.GetText("RemoteReturnError"), Me.GetText("RemoteOperation") + lineNo, False)
 		Loop
 
-		isRemote = ""
-		GetGlobalData("LayoutNoRemote_IoCommand", isRemote)
-		If isRemote <> "8" AndAlso CloseConnectMessage = False Then
+		remoteLayout = ""
+		GetGlobalData("LayoutNoRemote_IoCommand", remoteLayout)
+		If remoteLayout <> "8" AndAlso CloseConnectMessage = False Then
 			RaiseOptionEvent(512, 0)
 		End If
 
