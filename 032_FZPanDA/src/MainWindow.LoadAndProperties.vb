@@ -541,7 +541,7 @@ Partial Public Class MainWindow
 		' Entries read "number,path". For example, "3,D:\Scene" gives borderScgNo 3 and
 		' redirectDestination "D:\Scene". Only the first comma splits the entry, so the path
 		' may contain commas. A line with no comma yields the whole line as the path.
-		Dim path As String = System.IO.Path.Combine(GetFzPath(2), "FZ-Configuration.ini")
+		Dim path As String = System.IO.Path.Combine(GetFzPath(FzPathKind.SettingData), "FZ-Configuration.ini")
 		If IsExistFile(path) Then
 			Dim sectionList As ArrayList = New ArrayList
 			Dim lineList As ArrayList = New ArrayList
@@ -572,7 +572,7 @@ Partial Public Class MainWindow
 					destination = redirectLine.Substring(redirectLine.IndexOf(",") + 1)
 					' The local path itself means no redirection. In that case borderScgNo and
 					' redirectDestination keep their previous values.
-					If destination = GetFzPath(2) Then
+					If destination = GetFzPath(FzPathKind.SettingData) Then
 						scgDataSaveType = 0
 						Return
 					End If
