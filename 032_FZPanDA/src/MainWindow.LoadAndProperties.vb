@@ -464,7 +464,7 @@ Partial Public Class MainWindow
 					Dim accountName As String
 					Dim ret As Integer
 					If mdiWindow Is My.Forms.m_InformationWindow Then
-						Dim pnl As Panel = CType(CObj(mdiWindow), InformationWindow).pnlAccountInfo
+						Dim pnl As Panel = CType(mdiWindow, InformationWindow).pnlAccountInfo
 						accountName = ""
 						ret = FZ_FormBase.FZ_FormBase.GetUserLoginInfo(accountName)
 						' A return of -1 shows the logout image. Only the information window
