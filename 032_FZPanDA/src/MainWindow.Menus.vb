@@ -337,7 +337,7 @@ Partial Public Class MainWindow
         Dim KeyNameList As ArrayList = New ArrayList
         Dim ValueNameList As ArrayList = New ArrayList
 
-        Dim inidir As String = Nothing
+        Dim tempIniFile As String = Nothing
         If (FZ_PanDAForm.FZ_PanDAForm.IsRemoteOperation() = 0) Then
             ' Locally, the settings file section depends on DisplayLocat: 0 reads the simulator
             ' section, anything else the controller section.
@@ -350,16 +350,16 @@ Partial Public Class MainWindow
             ' In remote operation, the file is copied to a temporary file and read from there.
             ' GetTempFileName already creates that file, so the Finally deletes it even when the
             ' copy fails and the method returns early.
-            inidir = System.IO.Path.GetTempFileName()
+            tempIniFile = System.IO.Path.GetTempFileName()
             Try
-                If (0 <> GetFile(filepath, inidir)) Then
+                If (0 <> GetFile(filepath, tempIniFile)) Then
                     '失敗
                     Return
                 End If
-                GetProfileData(inidir, KeyController, KeyNameList, ValueNameList, AppCount)
+                GetProfileData(tempIniFile, KeyController, KeyNameList, ValueNameList, AppCount)
             Finally
-                If IO.File.Exists(inidir) Then
-                    IO.File.Delete(inidir)
+                If IO.File.Exists(tempIniFile) Then
+                    IO.File.Delete(tempIniFile)
                 End If
             End Try
         End If
@@ -369,9 +369,9 @@ Partial Public Class MainWindow
         ' MakeAdinMenuItem returns Nothing, which fails at menuItem.Name.
         For i = 0 To AppCount - 1
             Try
-                Dim temp As String = ValueNameList(i).ToString
+                Dim entry As String = ValueNameList(i).ToString
 
-                Dim menuItem As ToolStripItem = MakeAdinMenuItem(temp)
+                Dim menuItem As ToolStripItem = MakeAdinMenuItem(entry)
                 Dim keyname As String = menuItem.Name
                 Dim j As Integer = 0
                 ' Duplicate names get a counter suffix. If "Foo" and "Foo1" exist, the next one
