@@ -476,8 +476,7 @@ Partial Public Class MainWindow
         Dim applicationName As String
         ' ADINインスペクションキャプチャー,true,NoMeasureStop
 
-        Dim buff As String = filename
-        Dim sp As String() = buff.Split(",".ToCharArray)
+        Dim sp As String() = filename.Split(",".ToCharArray)
         Dim menuTitle As String
         Dim NoMeasureStopFlg As Boolean = False
 
