@@ -639,13 +639,13 @@ Partial Public Class MainWindow
                     End If
 
                     '他にウィドウが開いていない場所に配置
-                    Dim rr As Rectangle
-                    If Not GetNewWindowRectangle(rr) Then
+                    Dim newBounds As Rectangle
+                    If Not GetNewWindowRectangle(newBounds) Then
                         'デフォルトサイズ
-                        rr.X = 0
-                        rr.Y = 0
-                        rr.Width = 320
-                        rr.Height = 240
+                        newBounds.X = 0
+                        newBounds.Y = 0
+                        newBounds.Width = 320
+                        newBounds.Height = 240
                     End If
                     ' The window name is expected in the form ":Namespace.Type", and the lookup
                     ' uses only the type part. For example, ":FZ_PanDA.JudgeWindow" gives
@@ -657,7 +657,7 @@ Partial Public Class MainWindow
                         ' shown.
                         Dim frmCore As FZ_PanDA_MDIBase = CType(existingChild, FZ_PanDA_MDIBase)
 
-                        frmCore.SetBounds(rr.X, rr.Y, rr.Width, rr.Height)
+                        frmCore.SetBounds(newBounds.X, newBounds.Y, newBounds.Width, newBounds.Height)
 
                         Dim t As System.Type = frmCore.GetType()
 
@@ -676,7 +676,7 @@ Partial Public Class MainWindow
                         frmCore.Visible = True
                     Else
                         Dim form As FZ_PanDA_MDIBase
-                        form = AddForm(frm.AddWindowName, rr.X, rr.Y, rr.Width, rr.Height, "GetDefault")
+                        form = AddForm(frm.AddWindowName, newBounds.X, newBounds.Y, newBounds.Width, newBounds.Height, "GetDefault")
                         If Not form Is Nothing Then
                             form.RefreshAnchor()
                             form.MoveEnabled = _layoutmode
@@ -689,20 +689,20 @@ Partial Public Class MainWindow
     End Sub
     ''' <summary>
     ''' Searches for free space around the point where the context menu opened. While looping,
-    ''' rr1.Width and rr1.Height hold the right and bottom edges; they become a width and height at
-    ''' the end. Returns False when no visible window shares the click's row or column. In that case
-    ''' the caller replaces rr with its 320x240 default.
+    ''' freeEdges.Width and freeEdges.Height hold the right and bottom edges; they become a width
+    ''' and height at the end. Returns False when no visible window shares the click's row or
+    ''' column. In that case the caller replaces newBounds with its 320x240 default.
     ''' </summary>
-    Private Function GetNewWindowRectangle(ByRef rr As System.Drawing.Rectangle) As Boolean
+    Private Function GetNewWindowRectangle(ByRef newBounds As System.Drawing.Rectangle) As Boolean
 
         '他にウィドウが開いていない場所に配置
-        Dim formSize As Integer = 0
-        Dim rr1 As System.Drawing.Rectangle = New Rectangle
-        rr1.X = pnlLayout.ClientRectangle.Left
-        rr1.Y = pnlLayout.ClientRectangle.Top
+        Dim sharedSpans As Integer = 0
+        Dim freeEdges As System.Drawing.Rectangle = New Rectangle
+        freeEdges.X = pnlLayout.ClientRectangle.Left
+        freeEdges.Y = pnlLayout.ClientRectangle.Top
 
-        rr1.Width = pnlLayout.ClientRectangle.Right
-        rr1.Height = pnlLayout.ClientRectangle.Bottom
+        freeEdges.Width = pnlLayout.ClientRectangle.Right
+        freeEdges.Height = pnlLayout.ClientRectangle.Bottom
 
         For Each frm As FZ_PanDA_MDIBase In MdiChildren
             If frm Is Nothing Then
@@ -711,45 +711,45 @@ Partial Public Class MainWindow
             If frm.Visible = False Then
                 Continue For
             End If
-            Dim Rectold As System.Drawing.Rectangle = New System.Drawing.Rectangle()
-            Rectold.Location = frm.Location
-            Rectold.Size = frm.Size
+            Dim windowBounds As System.Drawing.Rectangle = New System.Drawing.Rectangle()
+            windowBounds.Location = frm.Location
+            windowBounds.Size = frm.Size
             ' A window whose horizontal span covers the click limits only the top or bottom edge.
             ' For example, on an 800x600 panel with one window at (0,0) size 200x100 and a click
             ' at (100,300), the top moves to 100 and the result is (0,100,800,500).
-            If Rectold.Left <= m_ContextMousePoint.X AndAlso m_ContextMousePoint.X <= Rectold.Right Then
-                If m_ContextMousePoint.Y > Rectold.Bottom Then
-                    If (rr1.Y < Rectold.Bottom) Then
-                        rr1.Y = Rectold.Bottom
+            If windowBounds.Left <= m_ContextMousePoint.X AndAlso m_ContextMousePoint.X <= windowBounds.Right Then
+                If m_ContextMousePoint.Y > windowBounds.Bottom Then
+                    If (freeEdges.Y < windowBounds.Bottom) Then
+                        freeEdges.Y = windowBounds.Bottom
                     End If
-                ElseIf m_ContextMousePoint.Y < Rectold.Top Then
-                    If (rr1.Height > Rectold.Top) Then
-                        rr1.Height = Rectold.Top
+                ElseIf m_ContextMousePoint.Y < windowBounds.Top Then
+                    If (freeEdges.Height > windowBounds.Top) Then
+                        freeEdges.Height = windowBounds.Top
                     End If
                 End If
-                formSize = formSize Or 1
+                sharedSpans = sharedSpans Or 1
             End If
             ' A window whose vertical span covers the click limits only the left or right edge. A
             ' window that contains the click changes no edge but still sets a bit, so the result
             ' is True.
-            If Rectold.Top <= m_ContextMousePoint.Y AndAlso m_ContextMousePoint.Y <= Rectold.Bottom Then
-                If m_ContextMousePoint.X > Rectold.Right Then
-                    If (rr1.X < Rectold.Right) Then
-                        rr1.X = Rectold.Right
+            If windowBounds.Top <= m_ContextMousePoint.Y AndAlso m_ContextMousePoint.Y <= windowBounds.Bottom Then
+                If m_ContextMousePoint.X > windowBounds.Right Then
+                    If (freeEdges.X < windowBounds.Right) Then
+                        freeEdges.X = windowBounds.Right
                     End If
-                ElseIf m_ContextMousePoint.X < Rectold.Left Then
-                    If (rr1.Width > Rectold.Left) Then
-                        rr1.Width = Rectold.Left
+                ElseIf m_ContextMousePoint.X < windowBounds.Left Then
+                    If (freeEdges.Width > windowBounds.Left) Then
+                        freeEdges.Width = windowBounds.Left
                     End If
                 End If
-                formSize = formSize Or 2
+                sharedSpans = sharedSpans Or 2
             End If
         Next
-        rr.X = rr1.X
-        rr.Y = rr1.Y
-        rr.Width = rr1.Width - rr1.X
-        rr.Height = rr1.Height - rr1.Y
-        Return IIf(formSize <> 0, True, False)
+        newBounds.X = freeEdges.X
+        newBounds.Y = freeEdges.Y
+        newBounds.Width = freeEdges.Width - freeEdges.X
+        newBounds.Height = freeEdges.Height - freeEdges.Y
+        Return IIf(sharedSpans <> 0, True, False)
 
     End Function
 
