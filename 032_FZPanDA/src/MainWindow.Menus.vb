@@ -831,10 +831,10 @@ Partial Public Class MainWindow
     Public Sub DragDropFile(ByVal sender As Object, ByVal e As DragEventArgs) Handles Me.DragDrop
         Dim data As Object = e.Data.GetData(DataFormats.FileDrop)
 
-        Dim sfp As String() = CType(data, String())
+        Dim droppedFiles As String() = CType(data, String())
 
         ' Only the first dropped path is loaded; any further files are ignored.
-        Dim path As String = sfp(0)
+        Dim path As String = droppedFiles(0)
 
         LoadFile(path)
     End Sub
