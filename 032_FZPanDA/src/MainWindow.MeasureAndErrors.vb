@@ -373,7 +373,7 @@ Partial Public Class MainWindow
                             cameraConnectErrorFrm.Text = GetText("ErrorTitle")
                             cameraConnectErrorFrm.ErrorMessage = GetText("Line") & LNo.ToString & ControlChars.NewLine + frmmessage + clearText
                             cameraConnectErrorFrm.Owner = Me
-                            Dim ret As DialogResult = cameraConnectErrorFrm.ShowDialog()
+                            cameraConnectErrorFrm.ShowDialog()
                         End Using
                     Case Else
                         If Not flgStop Then
