@@ -36,15 +36,14 @@ Partial Public Class MainWindow
             .Insert(8, MenuLayoutSettingToolStripMenuItem)
             .Insert(9, ToolStripSeparator3)
             If viewAddMDISecondMenu Then
-                ' The three constants are used as insertion positions, so they must resolve to
-                ' indexes after the ten fixed entries and in rising order, or the items land out
+                ' These three follow the ten fixed entries, in rising order, or the items land out
                 ' of sequence or Insert throws.
-                .Insert(HTLEFT, MenuAddMDIWindowToolStripMenuItem)
+                .Insert(10, MenuAddMDIWindowToolStripMenuItem)
             Else
-                .Insert(HTLEFT, tsmiAddMDIWindow)
+                .Insert(10, tsmiAddMDIWindow)
             End If
-            .Insert(HTRIGHT, MenuMDIWindowListToolStripMenuItem)
-            .Insert(HTTOP, ToolStripSeparator4)
+            .Insert(11, MenuMDIWindowListToolStripMenuItem)
+            .Insert(12, ToolStripSeparator4)
         End With
     End Sub
 
