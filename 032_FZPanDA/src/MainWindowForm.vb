@@ -66,19 +66,19 @@ Partial Public Class MainWindow
             'Copy to the other MDI Window from the current MDI Window.
             '複製此視窗至新視窗
             Dim arrStr As String() = mdiwindow.Tag.ToString().Split(New Char() {","c})
-            Dim form_full As String = arrStr(0)
-            Dim form_Base As String = arrStr(1).Split(New Char() {"."c})(1)
-            Dim index As Integer = form_Base.LastIndexOf("_")
+            Dim dllFile As String = arrStr(0)
+            Dim typeName As String = arrStr(1).Split(New Char() {"."c})(1)
+            Dim index As Integer = typeName.LastIndexOf("_")
             Dim formID As String
             ' An underscore at position 0, or no underscore at all, keeps the whole name as
             ' formID.
             If index > 0 Then
-                formID = form_Base.Substring(0, index)
+                formID = typeName.Substring(0, index)
             Else
-                formID = form_Base
+                formID = typeName
             End If
 
-            Dim MDIList() As String = GetMDIWindowList(form_full)
+            Dim MDIList() As String = GetMDIWindowList(dllFile)
             If MDIList Is Nothing Then
                 'return Code = -2 沒有對應的DLL可載入 return PanDAData.RC_LoadError
                 Return -2
@@ -127,7 +127,7 @@ Partial Public Class MainWindow
 
                 ' The copy is offset 30 pixels right and down so it doesn't cover the source
                 ' exactly. Size and setting data are taken from the source.
-                Dim newMDI As FZ_PanDA_MDIBase = AddForm(form_full, Path.GetFileNameWithoutExtension(form_full) & "." & nowFormName, mdiwindow.Left + 30, mdiwindow.Top + 30,
+                Dim newMDI As FZ_PanDA_MDIBase = AddForm(dllFile, Path.GetFileNameWithoutExtension(dllFile) & "." & nowFormName, mdiwindow.Left + 30, mdiwindow.Top + 30,
                                                          mdiwindow.Width, mdiwindow.Height, mdiwindow.SettingData)
                 If newMDI Is Nothing Then
                     'return Code = -2 沒有對應的DLL可載入 return PanDAData.RC_LoadError
