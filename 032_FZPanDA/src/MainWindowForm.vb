@@ -164,10 +164,10 @@ Partial Public Class MainWindow
         Try
             ' An empty name falls back to the main executable.
             Dim dllPath As String = Path.Combine(GetCoreRAPath(), IIf(dllName = "", "LORLANIA-PanDA.exe", dllName))
-            Dim rRA As Assembly = Assembly.LoadFrom(dllPath)
+            Dim dllAssembly As Assembly = Assembly.LoadFrom(dllPath)
 
 
-            For Each exportedType As Type In rRA.GetExportedTypes()
+            For Each exportedType As Type In dllAssembly.GetExportedTypes()
                 ' The base window class is excluded by name. Only concrete subclasses are listed,
                 ' by short type name.
                 If exportedType.FullName = "FZ_PanDA.FZ_PanDA_MDIBase" Then
@@ -205,14 +205,14 @@ Partial Public Class MainWindow
             If IsExistProcess("CustomDialog") Then
                 Exit Sub
             End If
-            Dim rRA As System.Reflection.Assembly
-            rRA = System.Reflection.Assembly.LoadFrom(System.IO.Path.Combine(GetCoreRAPath(), "Intervention_UI.dll"))
+            Dim dialogAssembly As System.Reflection.Assembly
+            dialogAssembly = System.Reflection.Assembly.LoadFrom(System.IO.Path.Combine(GetCoreRAPath(), "Intervention_UI.dll"))
 
-            If rRA IsNot Nothing Then
+            If dialogAssembly IsNot Nothing Then
                 ' CreateInstance ignores case and returns Nothing when the type is absent, so the
                 ' Nothing check below covers a missing class. Using disposes the dialog after it
                 ' closes.
-                Using Dialog As Form = DirectCast(rRA.CreateInstance("Intervention_UI.Intervention_UI", True), Form)
+                Using Dialog As Form = DirectCast(dialogAssembly.CreateInstance("Intervention_UI.Intervention_UI", True), Form)
 
                     If Dialog IsNot Nothing Then
                         Dialog.Owner = Me
