@@ -139,10 +139,8 @@ Public Class LayoutManagerForm
 
     Private ReadOnly Property Layout_Gallery(ByVal Index As Integer) As String
         Get
-            Dim ret As String
             Dim layoutset As New LayoutSetting(Index)
-            ret = layoutset.LayoutSettingFileName
-            Return ret
+            Return layoutset.LayoutSettingFileName
         End Get
     End Property
 
@@ -206,10 +204,7 @@ Public Class LayoutManagerForm
     Private Property Layout_Program(ByVal Index As Integer) As String
         Get
             Dim Data As New LayoutSetting(Index)
-            Dim strVal As String
-            strVal = Data.GetLayoutDataStr("Layout_Program", "")
-
-            Return strVal
+            Return Data.GetLayoutDataStr("Layout_Program", "")
         End Get
         Set(ByVal value As String)
             Try
