@@ -121,8 +121,8 @@ Partial Public Class CameraConnectErrorForm
         GetSystemData("CameraInfo", "cameraError", strCamData)
 
         Dim strList() As String
-        Dim nChNos(7) As Integer
-        Dim nClkStatus(7) As Integer
+        Dim nClk(7) As Integer
+        Dim nLvalDval(7) As Integer
         Dim nDMA(7) As Integer
 
         For Each strItem As String In strCamData.Split(";")
@@ -134,16 +134,16 @@ Partial Public Class CameraConnectErrorForm
             If Integer.TryParse(strItems(0), nChNo) Then
                 strList = strItems(1).Split(",")
                 If strList.Length > 1 Then
-                    nChNos(nChNo) = Convert.ToInt32(strList(0))
+                    nClk(nChNo) = Convert.ToInt32(strList(0))
                     ' The second field is read as hexadecimal; the first and third are read as
                     ' decimal.
-                    nClkStatus(nChNo) = Convert.ToInt32(strList(1), 16)
+                    nLvalDval(nChNo) = Convert.ToInt32(strList(1), 16)
                     If strList.Length > 2 Then nDMA(nChNo) = Convert.ToInt32(strList(2)) Else nDMA(nChNo) = -1
                 Else
                     ' A channel with a single field is set to -1 in all three rows, which shows as
                     ' "--".
-                    nChNos(nChNo) = -1
-                    nClkStatus(nChNo) = -1
+                    nClk(nChNo) = -1
+                    nLvalDval(nChNo) = -1
                     nDMA(nChNo) = -1
                 End If
             End If
@@ -152,8 +152,8 @@ Partial Public Class CameraConnectErrorForm
         For ch As Integer = 0 To 7
             ' Column 0 holds the row label, so channel ch is shown in column ch + 1.
             Dim col As Integer = ch + 1
-            dgvErrorDetail.Rows(0).Cells(col).Value = DisplayData(nChNos(ch))
-            dgvErrorDetail.Rows(1).Cells(col).Value = DisplayData(nClkStatus(ch))
+            dgvErrorDetail.Rows(0).Cells(col).Value = DisplayData(nClk(ch))
+            dgvErrorDetail.Rows(1).Cells(col).Value = DisplayData(nLvalDval(ch))
             dgvErrorDetail.Rows(2).Cells(col).Value = DisplayData(nDMA(ch))
         Next
         dgvErrorDetail.ClearSelection()
