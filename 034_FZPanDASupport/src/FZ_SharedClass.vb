@@ -598,10 +598,10 @@ Public Class FZ_SharedClass
     End Function
 
     ''' <summary>
-    ''' 14 is also the numeric value of SC_FUNC.COUNT.
+    ''' The number of shortcut functions: the non-negative SC_FUNC entries.
     ''' </summary>
     Public Shared Function GetShortcutCount() As Integer
-        Return PORT_DO14
+        Return SC_FUNC.COUNT
     End Function
 
 #End Region
