@@ -608,14 +608,14 @@ Public Class FZ_SharedClass
 
 #Region "SystemData 関連"
 
-    Public Shared Function GetSystemDataInt(ByVal str1 As String, ByVal str2 As String, ByVal def As Integer) As Integer
-        Dim b As String = ""
+    Public Shared Function GetSystemDataInt(ByVal section As String, ByVal key As String, ByVal def As Integer) As Integer
+        Dim value As String = ""
         Dim rc As Integer
 
-        FZ_FormBase.FZ_FormBase.GetSystemData(str1, str2, b)
+        FZ_FormBase.FZ_FormBase.GetSystemData(section, key, value)
         Try
             ' Empty, non-numeric or out-of-range text gives def.
-            rc = Integer.Parse(b)
+            rc = Integer.Parse(value)
         Catch
             Return def
         End Try
