@@ -13,15 +13,15 @@ Public Class UserLoginInfoForm
             ' from.
             Me.SetMessageText()
 
-            Dim lLen As Integer
-            Dim sBuf As String = "UserLoginNoInfo"
+            Dim userGroup As Integer
+            Dim userName As String = "UserLoginNoInfo"
 
-            lLen = FZ_FormBase.FZ_FormBase.GetUserLoginInfo(sBuf)
-            ' A return of -1 means nobody is logged in. Otherwise sBuf is shown as the name and
+            userGroup = FZ_FormBase.FZ_FormBase.GetUserLoginInfo(userName)
+            ' A return of -1 means nobody is logged in. Otherwise userName is shown as the name and
             ' the return value is formatted into the group text.
-            If lLen <> -1 Then
-                Me.lblUserName.Text = sBuf
-                Me.lblUserGroup.Text = String.Format(Me.GetText("UserLoginGroupFormat"), lLen)
+            If userGroup <> -1 Then
+                Me.lblUserName.Text = userName
+                Me.lblUserGroup.Text = String.Format(Me.GetText("UserLoginGroupFormat"), userGroup)
             Else
                 Me.lblUserName.Text = Me.GetText("UserLoginNoInfo")
                 Me.lblUserGroup.Text = Me.GetText("UserLoginNoInfo")
