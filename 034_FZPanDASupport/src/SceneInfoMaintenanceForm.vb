@@ -52,10 +52,10 @@ Public Class SceneInfoMaintenanceForm
         Catch ex As Exception
             'システムがメモリ不足です。PC を再起動しても問題が解決しない場合は、弊社サービスマンにご連絡ください。
             Call OpenTextData("LORLANIA-PanDASupport")
-            Dim tS, tM As String
-            tS = GetText("ErrorTitle")
-            tM = GetText("ErrorMemory1") & vbNewLine & GetText("ErrorMemory2")
-            FZ_SharedClass.ShowMsg(tS, tM, ConfirmForm.BUTTON_TYPE.OK, False)
+            Dim title, message As String
+            title = GetText("ErrorTitle")
+            message = GetText("ErrorMemory1") & vbNewLine & GetText("ErrorMemory2")
+            FZ_SharedClass.ShowMsg(title, message, ConfirmForm.BUTTON_TYPE.OK, False)
         End Try
     End Sub
 
