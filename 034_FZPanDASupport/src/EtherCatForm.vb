@@ -28,14 +28,14 @@ Public Class EtherCatForm
 
         Catch ex As Exception
             Dim msg As String = ""
-            Dim tit As String = ""
+            Dim title As String = ""
 
             OpenTextData("FZ-PanDASupport")
 
-            tit = GetText("ErrorTitle")
+            title = GetText("ErrorTitle")
             msg = ex.Message
 
-            FZ_SharedClass.ShowMsg(tit, msg, ConfirmForm.BUTTON_TYPE.OK, False)
+            FZ_SharedClass.ShowMsg(title, msg, ConfirmForm.BUTTON_TYPE.OK, False)
             Me.Close()
         End Try
     End Sub
@@ -73,14 +73,14 @@ Public Class EtherCatForm
         End If
 
         Dim msg As String = ""
-        Dim tit As String = ""
+        Dim title As String = ""
 
         OpenTextData("FZ-PanDASupport")
 
-        tit = GetText("EtherCatTitle")
+        title = GetText("EtherCatTitle")
         msg = GetText("EtherCatErrorRead")
 
-        FZ_SharedClass.ShowMsg(tit, msg, ConfirmForm.BUTTON_TYPE.OK, False)
+        FZ_SharedClass.ShowMsg(title, msg, ConfirmForm.BUTTON_TYPE.OK, False)
     End Sub
 
     ''' <summary>
