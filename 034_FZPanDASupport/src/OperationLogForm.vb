@@ -27,12 +27,12 @@ Public Class OperationLogForm
         ' メニュー名の設定
         Me.Text = GetText("MenuOperationLog")
 
-        Dim tmp_Flag As String = ""
+        Dim enabledValue As String = ""
         ' from LORLANIA-FormBase
-        GetSystemData("OperationLog", "enabled", tmp_Flag)
+        GetSystemData("OperationLog", "enabled", enabledValue)
         ' An empty value and "0" both mean stopped; any other value, not only "1", counts as
         ' running.
-        If tmp_Flag = "" OrElse tmp_Flag = "0" Then
+        If enabledValue = "" OrElse enabledValue = "0" Then
             ' stop
             blnLogging = False
             ' operation log stopped
