@@ -86,8 +86,8 @@ Public Class FileLoadForm
 
             If IsExistFile(LoadFileName) <> 0 Then
 
-                Dim fd As New SaveProgressForm(AddressOf SettingFileLoadProcess, Nothing, 1, 2)
-                If fd.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+                Dim progress As New SaveProgressForm(AddressOf SettingFileLoadProcess, Nothing, 1, 2)
+                If progress.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                     ' Only a Cancel result from the progress form counts as failure. Any other
                     ' dialog result is treated as success.
                     LoadSettingData = -1 'キャンセル処理
@@ -95,7 +95,7 @@ Public Class FileLoadForm
 
                 ' A form shown with ShowDialog is not disposed when it closes, so it is disposed
                 ' here.
-                fd.Dispose()
+                progress.Dispose()
             Else
                 Dim sTitle As String = Me.GetText("LoadTitle")
                 Dim sMessage As String = Me.GetText("LoadErrorNoFile")
@@ -119,15 +119,15 @@ Public Class FileLoadForm
     Private Function SettingFileLoadProcess(ByVal Count As Integer) As Boolean
         Dim extstr As String
         Dim lret As Integer = 0
-        Dim stbuf As String
+        Dim caution As String
         Try
             'ファイル拡張子判断
             extstr = System.IO.Path.GetExtension(LoadFileName).ToLower
             ' Any extension other than ini, scn or sgp falls through to the backup branch.
             If extstr = GetFileExtension(FILE_EXT.INI) Then
                 'ini
-                stbuf = Me.GetText("LoadSYSCaution1")
-                MessageDialog.Show(stbuf, Me.GetText("LoadProgressTitle"))
+                caution = Me.GetText("LoadSYSCaution1")
+                MessageDialog.Show(caution, Me.GetText("LoadProgressTitle"))
                 ' This lets pending window messages run after the caution dialog and before the
                 ' load begins.
                 Application.DoEvents()
@@ -145,8 +145,8 @@ Public Class FileLoadForm
                 Kind = FILE_EXT.SGP
             Else
                 'bkd
-                stbuf = Me.GetText("LoadBKDCaution1") & vbCrLf & Me.GetText("LoadBKDCaution2") & vbCrLf & Me.GetText("LoadBKDCaution3")
-                MessageDialog.Show(stbuf, Me.GetText("LoadProgressTitle"))
+                caution = Me.GetText("LoadBKDCaution1") & vbCrLf & Me.GetText("LoadBKDCaution2") & vbCrLf & Me.GetText("LoadBKDCaution3")
+                MessageDialog.Show(caution, Me.GetText("LoadProgressTitle"))
                 Application.DoEvents()
                 lret = SaveLoad.LoadBackupDataFile(LoadFileName)   'バックアップデータ読込
                 Kind = FILE_EXT.BKD
