@@ -149,7 +149,7 @@ Public Class PasswordSettingForm
         End If
 
         ''チェックボックスデータの設定
-        If (sysData.passwordBit And 1) = 1 Then
+        If (sysData.passwordBit And PASSWORD_BIT.SwitchAdjust) = PASSWORD_BIT.SwitchAdjust Then
             ' One bit per operation: 1 mode switching, 2 simple adjustment, 4 layout change, 8
             ' toolbox. For example, 5 checks mode switching and layout change only.
             chkAdjustmentSettingChange.Checked = True
@@ -157,19 +157,19 @@ Public Class PasswordSettingForm
             chkAdjustmentSettingChange.Checked = False
         End If
 
-        If (sysData.passwordBit And 2) = 2 Then
+        If (sysData.passwordBit And PASSWORD_BIT.NonStopAdjust) = PASSWORD_BIT.NonStopAdjust Then
             chkSimpleAdjustment.Checked = True
         Else
             chkSimpleAdjustment.Checked = False
         End If
 
-        If (sysData.passwordBit And 4) = 4 Then
+        If (sysData.passwordBit And PASSWORD_BIT.ChangeLayout) = PASSWORD_BIT.ChangeLayout Then
             chkDisplayLayoutChange.Checked = True
         Else
             chkDisplayLayoutChange.Checked = False
         End If
 
-        If (sysData.passwordBit And 8) = 8 Then
+        If (sysData.passwordBit And PASSWORD_BIT.ToolBox) = PASSWORD_BIT.ToolBox Then
             chkToolBoxDisplay.Checked = True
         Else
             chkToolBoxDisplay.Checked = False
@@ -193,26 +193,26 @@ Public Class PasswordSettingForm
         If chkAdjustmentSettingChange.Checked = True Then
             ' Each bit is set or cleared on its own, so other bits already loaded into passwordBit
             ' keep their value. For example, 10 with this box checked becomes 11.
-            sysData.passwordBit = sysData.passwordBit Or 1
+            sysData.passwordBit = sysData.passwordBit Or PASSWORD_BIT.SwitchAdjust
         Else
             ' Masks with only this bit cleared, e.g. 13 And &HFFFE = 12.
             sysData.passwordBit = sysData.passwordBit And &HFFFE
         End If
 
         If chkSimpleAdjustment.Checked = True Then
-            sysData.passwordBit = sysData.passwordBit Or 2
+            sysData.passwordBit = sysData.passwordBit Or PASSWORD_BIT.NonStopAdjust
         Else
             sysData.passwordBit = sysData.passwordBit And &HFFFD
         End If
 
         If chkDisplayLayoutChange.Checked = True Then
-            sysData.passwordBit = sysData.passwordBit Or 4
+            sysData.passwordBit = sysData.passwordBit Or PASSWORD_BIT.ChangeLayout
         Else
             sysData.passwordBit = sysData.passwordBit And &HFFFB
         End If
 
         If chkToolBoxDisplay.Checked = True Then
-            sysData.passwordBit = sysData.passwordBit Or 8
+            sysData.passwordBit = sysData.passwordBit Or PASSWORD_BIT.ToolBox
         Else
             sysData.passwordBit = sysData.passwordBit And &HFFF7
         End If
