@@ -111,13 +111,13 @@ Partial Public Class ParallelForm
 
             ' Port numbers for the control buttons: Gate 100, Busy 101, Or 102, Err 103, Run 104,
             ' Ready 105, Gate1 108, Or1 110, Ready1 113.
-            PutPort("ParallelIo", 104, 1)
+            PutPort("ParallelIo", PORT_RUN, PORT_SIGNAL_ON)
         Else
             btnRun.ImageEnabledOFF = lstButtonImage.Images(1)
             btnRun.Text = "OFF"
             btnRun.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 104, 0)
+            PutPort("ParallelIo", PORT_RUN, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -127,13 +127,13 @@ Partial Public Class ParallelForm
             btnGate.Text = "ON"
             btnGate.ForeColor = Color.White
 
-            PutPort("ParallelIo", 100, 1)
+            PutPort("ParallelIo", PORT_GATE0, PORT_SIGNAL_ON)
         Else
             btnGate.ImageEnabledOFF = lstButtonImage.Images(1)
             btnGate.Text = "OFF"
             btnGate.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 100, 0)
+            PutPort("ParallelIo", PORT_GATE0, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -146,13 +146,13 @@ Partial Public Class ParallelForm
             btnGate1.Text = "ON"
             btnGate1.ForeColor = Color.White
 
-            PutPort("ParallelIo", 108, 1)
+            PutPort("ParallelIo", PORT_GATE1, PORT_SIGNAL_ON)
         Else
             btnGate1.ImageEnabledOFF = lstButtonImage.Images(1)
             btnGate1.Text = "OFF"
             btnGate1.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 108, 0)
+            PutPort("ParallelIo", PORT_GATE1, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -162,13 +162,13 @@ Partial Public Class ParallelForm
             btnBusy.Text = "ON"
             btnBusy.ForeColor = Color.White
 
-            PutPort("ParallelIo", 101, 1)
+            PutPort("ParallelIo", PORT_BUSY, PORT_SIGNAL_ON)
         Else
             btnBusy.ImageEnabledOFF = lstButtonImage.Images(1)
             btnBusy.Text = "OFF"
             btnBusy.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 101, 0)
+            PutPort("ParallelIo", PORT_BUSY, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -178,13 +178,13 @@ Partial Public Class ParallelForm
             btnOr.Text = "ON"
             btnOr.ForeColor = Color.White
 
-            PutPort("ParallelIo", 102, 1)
+            PutPort("ParallelIo", PORT_OR0, PORT_SIGNAL_ON)
         Else
             btnOr.ImageEnabledOFF = lstButtonImage.Images(1)
             btnOr.Text = "OFF"
             btnOr.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 102, 0)
+            PutPort("ParallelIo", PORT_OR0, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -194,13 +194,13 @@ Partial Public Class ParallelForm
             btnOr1.Text = "ON"
             btnOr1.ForeColor = Color.White
 
-            PutPort("ParallelIo", 110, 1)
+            PutPort("ParallelIo", PORT_OR1, PORT_SIGNAL_ON)
         Else
             btnOr1.ImageEnabledOFF = lstButtonImage.Images(1)
             btnOr1.Text = "OFF"
             btnOr1.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 110, 0)
+            PutPort("ParallelIo", PORT_OR1, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -210,13 +210,13 @@ Partial Public Class ParallelForm
             btnErr.Text = "ON"
             btnErr.ForeColor = Color.White
 
-            PutPort("ParallelIo", 103, 1)
+            PutPort("ParallelIo", PORT_ERROR, PORT_SIGNAL_ON)
         Else
             btnErr.ImageEnabledOFF = lstButtonImage.Images(1)
             btnErr.Text = "OFF"
             btnErr.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 103, 0)
+            PutPort("ParallelIo", PORT_ERROR, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -226,13 +226,13 @@ Partial Public Class ParallelForm
             btnReady.Text = "ON"
             btnReady.ForeColor = Color.White
 
-            PutPort("ParallelIo", 105, 1)
+            PutPort("ParallelIo", PORT_READY0, PORT_SIGNAL_ON)
         Else
             btnReady.ImageEnabledOFF = lstButtonImage.Images(1)
             btnReady.Text = "OFF"
             btnReady.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 105, 0)
+            PutPort("ParallelIo", PORT_READY0, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -242,13 +242,13 @@ Partial Public Class ParallelForm
             btnReady1.Text = "ON"
             btnReady1.ForeColor = Color.White
 
-            PutPort("ParallelIo", 113, 1)
+            PutPort("ParallelIo", PORT_READY1, PORT_SIGNAL_ON)
         Else
             btnReady1.ImageEnabledOFF = lstButtonImage.Images(1)
             btnReady1.Text = "OFF"
             btnReady1.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 113, 0)
+            PutPort("ParallelIo", PORT_READY1, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -262,13 +262,13 @@ Partial Public Class ParallelForm
             btnDo0.Text = "ON"
             btnDo0.ForeColor = Color.White
 
-            PutPort("ParallelIo", 0, 1)
+            PutPort("ParallelIo", PORT_DO0, PORT_SIGNAL_ON)
         Else
             btnDo0.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo0.Text = "OFF"
             btnDo0.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 0, 0)
+            PutPort("ParallelIo", PORT_DO0, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -278,13 +278,13 @@ Partial Public Class ParallelForm
             btnDo1.Text = "ON"
             btnDo1.ForeColor = Color.White
 
-            PutPort("ParallelIo", 1, 1)
+            PutPort("ParallelIo", PORT_DO1, PORT_SIGNAL_ON)
         Else
             btnDo1.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo1.Text = "OFF"
             btnDo1.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 1, 0)
+            PutPort("ParallelIo", PORT_DO1, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -294,13 +294,13 @@ Partial Public Class ParallelForm
             btnDo2.Text = "ON"
             btnDo2.ForeColor = Color.White
 
-            PutPort("ParallelIo", 2, 1)
+            PutPort("ParallelIo", PORT_DO2, PORT_SIGNAL_ON)
         Else
             btnDo2.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo2.Text = "OFF"
             btnDo2.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 2, 0)
+            PutPort("ParallelIo", PORT_DO2, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -310,13 +310,13 @@ Partial Public Class ParallelForm
             btnDo3.Text = "ON"
             btnDo3.ForeColor = Color.White
 
-            PutPort("ParallelIo", 3, 1)
+            PutPort("ParallelIo", PORT_DO3, PORT_SIGNAL_ON)
         Else
             btnDo3.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo3.Text = "OFF"
             btnDo3.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 3, 0)
+            PutPort("ParallelIo", PORT_DO3, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -326,13 +326,13 @@ Partial Public Class ParallelForm
             btnDo4.Text = "ON"
             btnDo4.ForeColor = Color.White
 
-            PutPort("ParallelIo", 4, 1)
+            PutPort("ParallelIo", PORT_DO4, PORT_SIGNAL_ON)
         Else
             btnDo4.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo4.Text = "OFF"
             btnDo4.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 4, 0)
+            PutPort("ParallelIo", PORT_DO4, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -342,13 +342,13 @@ Partial Public Class ParallelForm
             btnDo5.Text = "ON"
             btnDo5.ForeColor = Color.White
 
-            PutPort("ParallelIo", 5, 1)
+            PutPort("ParallelIo", PORT_DO5, PORT_SIGNAL_ON)
         Else
             btnDo5.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo5.Text = "OFF"
             btnDo5.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 5, 0)
+            PutPort("ParallelIo", PORT_DO5, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -358,13 +358,13 @@ Partial Public Class ParallelForm
             btnDo6.Text = "ON"
             btnDo6.ForeColor = Color.White
 
-            PutPort("ParallelIo", 6, 1)
+            PutPort("ParallelIo", PORT_DO6, PORT_SIGNAL_ON)
         Else
             btnDo6.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo6.Text = "OFF"
             btnDo6.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 6, 0)
+            PutPort("ParallelIo", PORT_DO6, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -374,13 +374,13 @@ Partial Public Class ParallelForm
             btnDo7.Text = "ON"
             btnDo7.ForeColor = Color.White
 
-            PutPort("ParallelIo", 7, 1)
+            PutPort("ParallelIo", PORT_DO7, PORT_SIGNAL_ON)
         Else
             btnDo7.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo7.Text = "OFF"
             btnDo7.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 7, 0)
+            PutPort("ParallelIo", PORT_DO7, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -390,13 +390,13 @@ Partial Public Class ParallelForm
             btnDo8.Text = "ON"
             btnDo8.ForeColor = Color.White
 
-            PutPort("ParallelIo", 8, 1)
+            PutPort("ParallelIo", PORT_DO8, PORT_SIGNAL_ON)
         Else
             btnDo8.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo8.Text = "OFF"
             btnDo8.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 8, 0)
+            PutPort("ParallelIo", PORT_DO8, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -406,13 +406,13 @@ Partial Public Class ParallelForm
             btnDo9.Text = "ON"
             btnDo9.ForeColor = Color.White
 
-            PutPort("ParallelIo", 9, 1)
+            PutPort("ParallelIo", PORT_DO9, PORT_SIGNAL_ON)
         Else
             btnDo9.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo9.Text = "OFF"
             btnDo9.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 9, 0)
+            PutPort("ParallelIo", PORT_DO9, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -422,13 +422,13 @@ Partial Public Class ParallelForm
             btnDo10.Text = "ON"
             btnDo10.ForeColor = Color.White
 
-            PutPort("ParallelIo", 10, 1)
+            PutPort("ParallelIo", PORT_DO10, PORT_SIGNAL_ON)
         Else
             btnDo10.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo10.Text = "OFF"
             btnDo10.ForeColor = Color.Black
 
-            PutPort("ParallelIo", 10, 0)
+            PutPort("ParallelIo", PORT_DO10, PORT_SIGNAL_OFF)
         End If
     End Sub
 

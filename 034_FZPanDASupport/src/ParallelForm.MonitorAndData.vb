@@ -15,12 +15,12 @@ Partial Public Class ParallelForm
             btnDo11.ImageEnabledOFF = lstButtonImage.Images(0)
             btnDo11.Text = "ON"
             btnDo11.ForeColor = Color.White
-            PutPort("ParallelIo", 11, 1)
+            PutPort("ParallelIo", PORT_DO11, PORT_SIGNAL_ON)
         Else
             btnDo11.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo11.Text = "OFF"
             btnDo11.ForeColor = Color.Black
-            PutPort("ParallelIo", 11, 0)
+            PutPort("ParallelIo", PORT_DO11, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -30,12 +30,12 @@ Partial Public Class ParallelForm
             btnDo12.ImageEnabledOFF = lstButtonImage.Images(0)
             btnDo12.Text = "ON"
             btnDo12.ForeColor = Color.White
-            PutPort("ParallelIo", 12, 1)
+            PutPort("ParallelIo", PORT_DO12, PORT_SIGNAL_ON)
         Else
             btnDo12.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo12.Text = "OFF"
             btnDo12.ForeColor = Color.Black
-            PutPort("ParallelIo", 12, 0)
+            PutPort("ParallelIo", PORT_DO12, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -45,12 +45,12 @@ Partial Public Class ParallelForm
             btnDo13.ImageEnabledOFF = lstButtonImage.Images(0)
             btnDo13.Text = "ON"
             btnDo13.ForeColor = Color.White
-            PutPort("ParallelIo", 13, 1)
+            PutPort("ParallelIo", PORT_DO13, PORT_SIGNAL_ON)
         Else
             btnDo13.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo13.Text = "OFF"
             btnDo13.ForeColor = Color.Black
-            PutPort("ParallelIo", 13, 0)
+            PutPort("ParallelIo", PORT_DO13, PORT_SIGNAL_OFF)
         End If
     End Sub
     Private Sub btnDo14_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDo14.Click
@@ -59,12 +59,12 @@ Partial Public Class ParallelForm
             btnDo14.ImageEnabledOFF = lstButtonImage.Images(0)
             btnDo14.Text = "ON"
             btnDo14.ForeColor = Color.White
-            PutPort("ParallelIo", 14, 1)
+            PutPort("ParallelIo", PORT_DO14, PORT_SIGNAL_ON)
         Else
             btnDo14.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo14.Text = "OFF"
             btnDo14.ForeColor = Color.Black
-            PutPort("ParallelIo", 14, 0)
+            PutPort("ParallelIo", PORT_DO14, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -74,12 +74,12 @@ Partial Public Class ParallelForm
             btnDo15.ImageEnabledOFF = lstButtonImage.Images(0)
             btnDo15.Text = "ON"
             btnDo15.ForeColor = Color.White
-            PutPort("ParallelIo", 15, 1)
+            PutPort("ParallelIo", PORT_DO15, PORT_SIGNAL_ON)
         Else
             btnDo15.ImageEnabledOFF = lstButtonImage.Images(1)
             btnDo15.Text = "OFF"
             btnDo15.ForeColor = Color.Black
-            PutPort("ParallelIo", 15, 0)
+            PutPort("ParallelIo", PORT_DO15, PORT_SIGNAL_OFF)
         End If
     End Sub
 
@@ -108,7 +108,7 @@ Partial Public Class ParallelForm
             End If
 
             '--- STEP ---
-            If GetPort("ParallelIo", 101) = 1 Then
+            If GetPort("ParallelIo", PORT_STEP0) = PORT_SIGNAL_ON Then
                 ipnlStep.BackColor = Color.Red
                 lblStep.ForeColor = Color.White
             Else
@@ -117,7 +117,7 @@ Partial Public Class ParallelForm
             End If
 
             '--- STEP(Slot2) ---
-            If GetPort("ParallelIo", 109) = 1 Then
+            If GetPort("ParallelIo", PORT_STEP1) = PORT_SIGNAL_ON Then
                 ipnlStep1.BackColor = Color.Red
                 lblStep1.ForeColor = Color.White
             Else
@@ -127,7 +127,7 @@ Partial Public Class ParallelForm
 
             ' Port 100 drives the first DSA panel and port 108 drives the Slot2 one, in the same
             ' way as the STEP pair above.
-            If GetPort("ParallelIo", 100) = 1 Then
+            If GetPort("ParallelIo", PORT_DSA0) = PORT_SIGNAL_ON Then
                 ipnlDsa.BackColor = Color.Red
                 lblDsa.ForeColor = Color.White
 
@@ -136,7 +136,7 @@ Partial Public Class ParallelForm
                 lblDsa.ForeColor = Color.Black
             End If
             '--- DSA(Slot2) ---
-            If GetPort("ParallelIo", 108) = 1 Then
+            If GetPort("ParallelIo", PORT_DSA1) = PORT_SIGNAL_ON Then
                 ipnlDsa1.BackColor = Color.Red
                 lblDsa1.ForeColor = Color.White
 
@@ -402,20 +402,20 @@ Partial Public Class ParallelForm
         Dim SlotNo As Integer = GetCoreRANo()
 
         If OpeMode <> FZ_FormBase.FZ_FormBase.OperatingMode.ExpertMode Then
-            PutPort("ParallelIo", &H68, 0)
-            PutPort("ParallelIo", &H64, 0)
-            PutPort("ParallelIo", &H6C, 0)
+            PutPort("ParallelIo", PORT_RUN, PORT_SIGNAL_OFF)
+            PutPort("ParallelIo", PORT_GATE0, PORT_SIGNAL_OFF)
+            PutPort("ParallelIo", PORT_GATE1, PORT_SIGNAL_OFF)
 
-            PutPort("ParallelIo", &H66, 0)
-            PutPort("ParallelIo", &H6E, 0)
-            PutPort("ParallelIo", &H67, 0)
-            PutPort("ParallelIo", &H69, 0)
-            PutPort("ParallelIo", &H71, 0)
+            PutPort("ParallelIo", PORT_OR0, PORT_SIGNAL_OFF)
+            PutPort("ParallelIo", PORT_OR1, PORT_SIGNAL_OFF)
+            PutPort("ParallelIo", PORT_ERROR, PORT_SIGNAL_OFF)
+            PutPort("ParallelIo", PORT_READY0, PORT_SIGNAL_OFF)
+            PutPort("ParallelIo", PORT_READY1, PORT_SIGNAL_OFF)
 
             PutAll("ParallelIo", 0)
 
             ' STEPLED
-            PutPort("ParallelIo", 101, 1)
+            PutPort("ParallelIo", PORT_BUSY, PORT_SIGNAL_ON)
             btnBusy.ImageEnabledOFF = lstButtonImage.Images(0)
             btnBusy.Text = "ON"
             btnBusy.ForeColor = Color.White
@@ -424,42 +424,42 @@ Partial Public Class ParallelForm
             ' to 15 and ends by setting port 104. This split matches the buttons SetItemEnabled
             ' leaves enabled for each slot.
             If SlotNo = 0 Then
-                PutPort("ParallelIo", 100, 0)
-                PutPort("ParallelIo", 102, 0)
-                PutPort("ParallelIo", 103, 0)
-                PutPort("ParallelIo", 105, 0)
+                PutPort("ParallelIo", PORT_GATE0, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_OR0, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_ERROR, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_READY0, PORT_SIGNAL_OFF)
 
-                PutPort("ParallelIo", &H0, 0)
-                PutPort("ParallelIo", &H1, 0)
-                PutPort("ParallelIo", &H2, 0)
-                PutPort("ParallelIo", &H3, 0)
-                PutPort("ParallelIo", &H4, 0)
-                PutPort("ParallelIo", &H5, 0)
-                PutPort("ParallelIo", &H6, 0)
-                PutPort("ParallelIo", &H7, 0)
+                PutPort("ParallelIo", PORT_DO0, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO1, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO2, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO3, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO4, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO5, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO6, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO7, PORT_SIGNAL_OFF)
 
-                PutPort("ParallelIo", 101, 1) 'STEP LED
+                PutPort("ParallelIo", PORT_BUSY, PORT_SIGNAL_ON) 'STEP LED
                 btnBusy.ImageEnabledOFF = lstButtonImage.Images(0)
                 btnBusy.Text = "ON"
                 btnBusy.ForeColor = Color.White
 
             Else
 
-                PutPort("ParallelIo", &H6C, 0)
-                PutPort("ParallelIo", &H6E, 0)
-                PutPort("ParallelIo", &H67, 0)
-                PutPort("ParallelIo", &H71, 0)
+                PutPort("ParallelIo", PORT_GATE1, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_OR1, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_ERROR, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_READY1, PORT_SIGNAL_OFF)
 
-                PutPort("ParallelIo", &H8, 0)
-                PutPort("ParallelIo", &H9, 0)
-                PutPort("ParallelIo", &HA, 0)
-                PutPort("ParallelIo", &HB, 0)
-                PutPort("ParallelIo", &HC, 0)
-                PutPort("ParallelIo", &HD, 0)
-                PutPort("ParallelIo", &HE, 0)
-                PutPort("ParallelIo", &HF, 0)
+                PutPort("ParallelIo", PORT_DO8, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO9, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO10, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO11, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO12, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO13, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO14, PORT_SIGNAL_OFF)
+                PutPort("ParallelIo", PORT_DO15, PORT_SIGNAL_OFF)
 
-                PutPort("ParallelIo", 104, 1) 'RUN LED
+                PutPort("ParallelIo", PORT_RUN, PORT_SIGNAL_ON) 'RUN LED
                 btnRun.ImageEnabledOFF = lstButtonImage.Images(0)
                 btnRun.Text = "ON"
                 btnRun.ForeColor = Color.White
