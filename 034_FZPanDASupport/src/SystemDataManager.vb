@@ -409,12 +409,12 @@ Public Class SystemDataManager
     '　　　：strName(In)            -> SystemData名
     '　戻値：読み込んだSystemData値 True、False
     '------------------------------------------------------------------------------
-    Public Shared Function GetSystemDataBool(ByVal str1 As String, ByVal str2 As String) As Boolean
+    Public Shared Function GetSystemDataBool(ByVal section As String, ByVal key As String) As Boolean
 
         ' sData starts empty, so a value that GetSystemData leaves unchanged gives False.
         Dim sData As String = ""
 
-        FZ_FormBase.FZ_FormBase.GetSystemData(str1, str2, sData)
+        FZ_FormBase.FZ_FormBase.GetSystemData(section, key, sData)
         ' Only the exact text "True" counts; "1", "yes" or an empty value give False.
         If sData = "True" Then
             Return True
@@ -432,12 +432,12 @@ Public Class SystemDataManager
     '   引数：キー1、キー2、デフォルト値
     '  戻数:int型変換した値
     '------------------------------------------------------------------------------
-    Public Shared Function GetSystemDataInt(ByVal str1 As String, ByVal str2 As String, ByVal def As Integer) As Integer
+    Public Shared Function GetSystemDataInt(ByVal section As String, ByVal key As String, ByVal def As Integer) As Integer
 
         Dim sData As String = ""
         Dim RetVal As Integer
 
-        FZ_FormBase.FZ_FormBase.GetSystemData(str1, str2, sData)
+        FZ_FormBase.FZ_FormBase.GetSystemData(section, key, sData)
         ' Empty, non-numeric or out-of-range text makes Parse throw, and def is returned
         ' instead. For example, "24" gives 24 and "" gives def.
         Try
