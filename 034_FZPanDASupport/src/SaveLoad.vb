@@ -82,9 +82,9 @@ Public Class SaveLastLoggingImage
     '''	<summary>View数描画用ファイル保存</summary>
     ''' -----------------------------------------------------------------------------
     Public Shared Sub SaveImage(ByVal [form] As Form)
-        Dim msg As String
+        Dim errorTitle As String
         Dim saveRet As SAVE_RETURN
-        Dim s As String
+        Dim errorMessage As String
         Try
             'メッセージテキスト設定
             SetupMenuLabel()
@@ -163,9 +163,9 @@ Public Class SaveLastLoggingImage
             End Using
         Catch ex As Exception
             ' Any exception during selection or saving shows the same text as a failed save.
-            msg = msgSaveTitle
-            s = msgSaveErrorAccess4 + vbCrLf + msgSaveErrorAccess5
-            FZ_SharedClass.ShowMsg(msg, s, ConfirmForm.BUTTON_TYPE.OK, False)
+            errorTitle = msgSaveTitle
+            errorMessage = msgSaveErrorAccess4 + vbCrLf + msgSaveErrorAccess5
+            FZ_SharedClass.ShowMsg(errorTitle, errorMessage, ConfirmForm.BUTTON_TYPE.OK, False)
         End Try
     End Sub
 
