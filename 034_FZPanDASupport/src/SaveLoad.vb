@@ -289,9 +289,7 @@ Public Module SaveLoad
     Public Function SaveBackupDataFile(ByVal str As String) As Integer
 
         ' データを保存
-        Dim iRet As Integer = FZ_PanDAForm.FZ_PanDAForm.SaveBackupData(str)
-
-        Return iRet
+        Return FZ_PanDAForm.FZ_PanDAForm.SaveBackupData(str)
     End Function
 
     ''' <summary>
@@ -326,9 +324,7 @@ Public Module SaveLoad
     Public Function SaveSystemDataFile(ByVal str As String) As Integer
 
         ' データを保存
-        Dim iRet As Integer = FZ_PanDAForm.FZ_PanDAForm.SaveSystemData(str)
-
-        Return iRet
+        Return FZ_PanDAForm.FZ_PanDAForm.SaveSystemData(str)
     End Function
 
     ''' <summary>
