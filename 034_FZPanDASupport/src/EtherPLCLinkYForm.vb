@@ -188,7 +188,7 @@ Public Class EtherPLCLinkYForm
 
     Private Sub DataLoad()
         Dim Splitter() As String = Nothing
-        Dim Tmp As String = ""
+        Dim address As String = ""
 
 
         ' When the key is missing the default is 0, so a fixed address is chosen.
@@ -199,17 +199,17 @@ Public Class EtherPLCLinkYForm
         End If
 
         'IPAddress
-        GetSystemData(IoModuleIdent, "ipAddress", Tmp)
+        GetSystemData(IoModuleIdent, "ipAddress", address)
 
-        If Tmp = "" Then
-            Tmp = "192.168.100.100"
+        If address = "" Then
+            address = "192.168.100.100"
         End If
 
         ' A stored address with fewer than four dot-separated parts, or a part that is not a
         ' number, throws; that address's remaining boxes keep their designer values and loading
         ' goes on.
         Try
-            Splitter = Tmp.Split("."c)
+            Splitter = address.Split("."c)
 
             numIP1.Value = CDbl(Splitter(0))
             numIP2.Value = CDbl(Splitter(1))
@@ -219,14 +219,14 @@ Public Class EtherPLCLinkYForm
         End Try
 
         'SubnetMask
-        GetSystemData(IoModuleIdent, "subnetMask", Tmp)
+        GetSystemData(IoModuleIdent, "subnetMask", address)
 
-        If Tmp = "" Then
-            Tmp = "255.255.255.0"
+        If address = "" Then
+            address = "255.255.255.0"
         End If
 
         Try
-            Splitter = Tmp.Split("."c)
+            Splitter = address.Split("."c)
 
             numMask1.Value = CDbl(Splitter(0))
             numMask2.Value = CDbl(Splitter(1))
@@ -236,14 +236,14 @@ Public Class EtherPLCLinkYForm
         End Try
 
         'gateway
-        GetSystemData(IoModuleIdent, "defaultGateway", Tmp)
+        GetSystemData(IoModuleIdent, "defaultGateway", address)
 
-        If Tmp = "" Then
-            Tmp = "192.168.100.1"
+        If address = "" Then
+            address = "192.168.100.1"
         End If
 
         Try
-            Splitter = Tmp.Split("."c)
+            Splitter = address.Split("."c)
 
             numGateway1.Value = CDbl(Splitter(0))
             numGateway2.Value = CDbl(Splitter(1))
@@ -253,14 +253,14 @@ Public Class EtherPLCLinkYForm
         End Try
 
         'server
-        GetSystemData(IoModuleIdent, "dns", Tmp)
+        GetSystemData(IoModuleIdent, "dns", address)
 
-        If Tmp = "" Then
-            Tmp = "10.5.5.1"
+        If address = "" Then
+            address = "10.5.5.1"
         End If
 
         Try
-            Splitter = Tmp.Split("."c)
+            Splitter = address.Split("."c)
 
             numServer1.Value = CDbl(Splitter(0))
             numServer2.Value = CDbl(Splitter(1))
@@ -271,14 +271,14 @@ Public Class EtherPLCLinkYForm
 
         numPortNumber.Value = GetSystemDataInt(IoModuleIdent, "portNo", 9600)
 
-        GetSystemData(IoModuleIdent, "destIpAddress", Tmp)
+        GetSystemData(IoModuleIdent, "destIpAddress", address)
 
-        If Tmp = "" Then
-            Tmp = "0.0.0.0"
+        If address = "" Then
+            address = "0.0.0.0"
         End If
 
         Try
-            Splitter = Tmp.Split("."c)
+            Splitter = address.Split("."c)
 
             numDestination1.Value = CDbl(Splitter(0))
             numDestination2.Value = CDbl(Splitter(1))
@@ -366,8 +366,8 @@ Public Class EtherPLCLinkYForm
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         ' The text data is reopened before GetText is called.
         Call OpenTextData("FZ-PanDASupport")
-        Dim Tmp As String = GetText("HelpEthernetPLC")
-        ShowHelp(Tmp)
+        Dim helpFile As String = GetText("HelpEthernetPLC")
+        ShowHelp(helpFile)
     End Sub
 
     Private Sub rdoIPAuto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoIPAuto.CheckedChanged
