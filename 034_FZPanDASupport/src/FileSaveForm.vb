@@ -634,11 +634,11 @@ Public Class FileSaveForm
         SaveFileName = New ArrayList
 
         '保存可能チェック
-        Dim f As Boolean = True
+        Dim hasImages As Boolean = True
         ' Checked after the folder check and the name building, so an inaccessible folder is
         ' reported before "no images".
         If imgCount = 0 Then
-            f = False
+            hasImages = False
         End If
 
         If CheckFolderPath(fldLogFolder.FolderName) = False Then
@@ -663,7 +663,7 @@ Public Class FileSaveForm
             SaveFileName.Add(fldLogFolder.FolderName & "\LoggingImage" & String.Format("{0:D3}", cmbLogging.SelectedIndex) & FZ_SharedClass.GetFileExtension(FZ_SharedClass.FILE_EXT.IFZ))
         End If
 
-        If f = False Then
+        If hasImages = False Then
             Dim title As String = Me.GetText("SaveTitle")
             Dim msg As String = Me.GetText("SaveErrorAccess6")
             FZ_SharedClass.ShowMsg(title, msg, ConfirmForm.BUTTON_TYPE.OK, False)
