@@ -727,7 +727,7 @@ Public Class FileSaveForm
     ''' <remarks></remarks>
     Friend Function SaveFiles() As Integer
         Dim foldr As String
-        Dim drives As String
+        Dim extension As String
         Dim flg As Boolean
         Dim ret As Integer = 0
         ' 転送元確認済みファイルリストを作成
@@ -755,8 +755,8 @@ Public Class FileSaveForm
             ' without changing this list gives the wrong filter or an index out of range.
             Dim GapCodeList() As Integer = {0, 9, 3, 4, 5, 6, 7, 8, 10}
             foldr = fldFile.FolderName
-            drives = "*" & FZ_SharedClass.GetFileExtension(CType(GapCodeList(cmbFileExt.SelectedIndex), FZ_SharedClass.FILE_EXT))
-            flg = GetFileName(TargetFileName, SaveFileName, foldr, fldFileFolder.FolderName, drives)
+            extension = "*" & FZ_SharedClass.GetFileExtension(CType(GapCodeList(cmbFileExt.SelectedIndex), FZ_SharedClass.FILE_EXT))
+            flg = GetFileName(TargetFileName, SaveFileName, foldr, fldFileFolder.FolderName, extension)
         Else
             'ファイル指定の場合はデータをそのまま入れる
             foldr = dlgFile.FileName
