@@ -36,45 +36,45 @@ Public Class IoMenuItem : Inherits System.Windows.Forms.MenuItem
   End Sub
 
   Friend Sub ShowEthernetWindow()
-    Dim c As System.Windows.Forms.Form = Nothing
+    Dim dialog As System.Windows.Forms.Form = Nothing
     Select Case ioModuleIdent
       Case "UdpNormal", "UdpNormal2"
-        c = New EthernetForm()
+        dialog = New EthernetForm()
       Case "UdpPlcLink"
-        c = New EtherPLCLinkForm()
+        dialog = New EtherPLCLinkForm()
       Case "UdpPlcLinkM"
-        c = New EtherPLCLinkMForm()
+        dialog = New EtherPLCLinkMForm()
       Case "UdpPlcLinkY"
-        c = New EtherPLCLinkYForm()
+        dialog = New EtherPLCLinkYForm()
       Case "TcpNormal"
-        c = New EthernetFormTCP()
+        dialog = New EthernetFormTCP()
       Case "TcpClient"
-        c = New EthernetFormTcpClient()
+        dialog = New EthernetFormTcpClient()
     End Select
-    ' An unknown ident leaves c Nothing, so no dialog opens and measurement is not paused.
+    ' An unknown ident leaves dialog Nothing, so no dialog opens and measurement is not paused.
     ' ShowDialog is modal, so measurement stays stopped until the dialog closes.
-    If c IsNot Nothing Then
+    If dialog IsNot Nothing Then
       FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
-      c.ShowDialog()
-      c.Dispose()
+      dialog.ShowDialog()
+      dialog.Dispose()
       FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
     End If
   End Sub
 
   Friend Sub ShowSerialWindow()
-    Dim c As System.Windows.Forms.Form = Nothing
+    Dim dialog As System.Windows.Forms.Form = Nothing
     Select Case ioModuleIdent
       Case "SerialNormal", "SerialNormal2"
-        c = New SerialForm()
+        dialog = New SerialForm()
       Case "SerialPlcLink"
-        c = New SerialPLCLinkForm()
+        dialog = New SerialPLCLinkForm()
       Case "SerialPlcLinkM"
-        c = New SerialPLCLinkMForm()
+        dialog = New SerialPLCLinkMForm()
     End Select
-    If c IsNot Nothing Then
+    If dialog IsNot Nothing Then
       FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
-      c.ShowDialog()
-      c.Dispose()
+      dialog.ShowDialog()
+      dialog.Dispose()
       FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
     End If
   End Sub
@@ -84,26 +84,26 @@ Public Class IoMenuItem : Inherits System.Windows.Forms.MenuItem
   ''' measurement restarts.
   ''' </summary>
   Friend Sub ShowParallelWindow()
-    Dim c As New ParallelForm()
+    Dim dialog As New ParallelForm()
     FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
-    c.ShowDialog()
-    c.Dispose()
+    dialog.ShowDialog()
+    dialog.Dispose()
     FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
     FZ_FormBase.FZ_FormBase.RunOut(String.Empty, 0)
   End Sub
 
   Friend Sub ShowEtherCatWindow()
-    Dim c As System.Windows.Forms.Form = Nothing
+    Dim dialog As System.Windows.Forms.Form = Nothing
     Select Case ioModuleIdent
       Case "EtherCAT"
-        c = New EtherCatForm()
+        dialog = New EtherCatForm()
       Case "EtherNetIP"
-        c = New EtherNetIPForm()
+        dialog = New EtherNetIPForm()
     End Select
-    If c IsNot Nothing Then
+    If dialog IsNot Nothing Then
       FZ_PanDAForm.FZ_PanDAForm.MeasureStop()
-      c.ShowDialog()
-      c.Dispose()
+      dialog.ShowDialog()
+      dialog.Dispose()
       FZ_PanDAForm.FZ_PanDAForm.MeasureStart()
     End If
   End Sub
