@@ -102,10 +102,10 @@ Public Class JudgeMonitorForm
 
     Private Function GetFileName(ByVal FullPath As String) As String
         ' "D:\in\a.bmp" gives "a.bmp", and a name without "\" comes back unchanged.
-        Dim Sp() As String = FullPath.Split("\".ToCharArray())
+        Dim parts() As String = FullPath.Split("\".ToCharArray())
 
         Try
-            Return Sp(Sp.Length - 1)
+            Return parts(parts.Length - 1)
         Catch
         End Try
 
