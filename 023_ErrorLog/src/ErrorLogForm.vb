@@ -55,13 +55,13 @@ Public Class ErrorLogForm
     Private Sub ErrorLogForm_Load(ByVal sender As System.Object, _
                                   ByVal e As System.EventArgs) _
             Handles MyBase.Load
-        Dim _mask As String
+        Dim _textDataName As String
 
         'テキストデータを読み込む
-        _mask = My.Application.Info.AssemblyName
+        _textDataName = My.Application.Info.AssemblyName
         ' GetText reads from this text data, so it must be opened before LoadSetting. It is closed
         ' in FormClosed.
-        Me.OpenTextData(_mask)
+        Me.OpenTextData(_textDataName)
 
         ' 設定の読込を行う
         LoadSetting()
