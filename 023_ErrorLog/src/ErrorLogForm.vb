@@ -113,21 +113,21 @@ Public Class ErrorLogForm
                                     ByVal e As System.EventArgs) _
             Handles menuExportLog.Click
         ' フォルダ選択ダイアログ
-        Using _changer As New FolderExplorer
-            _changer.IsLocalPC = True
-            _changer.IsUSBMemory = True
-            _changer.ExSupportFolder = New String() {"RAMDisk"}
-            _changer.RootFolder = GetFzPath(FzPathKind.Data)
-            _changer.ShowInTaskbar = False
-            _changer.MinimizeBox = False
-            _changer.MaximizeBox = False
-            _changer.ControlBox = False
+        Using _folderExplorer As New FolderExplorer
+            _folderExplorer.IsLocalPC = True
+            _folderExplorer.IsUSBMemory = True
+            _folderExplorer.ExSupportFolder = New String() {"RAMDisk"}
+            _folderExplorer.RootFolder = GetFzPath(FzPathKind.Data)
+            _folderExplorer.ShowInTaskbar = False
+            _folderExplorer.MinimizeBox = False
+            _folderExplorer.MaximizeBox = False
+            _folderExplorer.ControlBox = False
             ' The dialog starts in RAMDisk under the data root. ExSupportFolder lets that folder
             ' be offered.
-            _changer.SelectedFolder = GetFzPath(FzPathKind.Data) & "RAMDisk\"
-            If _changer.ShowDialog(Me) = DialogResult.OK Then
+            _folderExplorer.SelectedFolder = GetFzPath(FzPathKind.Data) & "RAMDisk\"
+            If _folderExplorer.ShowDialog(Me) = DialogResult.OK Then
                 ' ログファイルの退避を行う
-                ExportLogFiles(_changer.SelectedFolder)
+                ExportLogFiles(_folderExplorer.SelectedFolder)
             End If
         End Using
     End Sub
