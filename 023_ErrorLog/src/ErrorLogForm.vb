@@ -247,12 +247,12 @@ Public Class ErrorLogForm
     ''' <remarks></remarks>
     Private Function GetFileName(ByVal _fileInfo As String, _
                                  Optional ByVal withoutExtension As Boolean = False) As String
-        Dim _pos As String()
+        Dim _fields As String()
         Dim _file As String
 
-        _pos = _fileInfo.Split("\"c)
+        _fields = _fileInfo.Split("\"c)
         ' Only the part before the first "\" is the file name. An entry with no "\" is used whole.
-        _file = _pos(0)
+        _file = _fields(0)
 
         Return If(withoutExtension, Path.GetFileNameWithoutExtension(_file), _file)
     End Function
@@ -375,7 +375,7 @@ Public Class ErrorLogForm
 
     Private Function ExportLogDirectory(ByVal fromDir As String, _
                                         ByVal toDir As String) As Integer
-        Dim _wrArray As String()
+        Dim _fields As String()
         Dim _logFiles As String()
         Dim _logName As String
         Dim _logNameOnly As String
@@ -388,8 +388,8 @@ Public Class ErrorLogForm
             ' Windows matches "*.log" and "*.Log" alike, so this finds the same files as the list.
             GetFileList(IO.Path.Combine(fromDir, "*.log"), 1, _logFiles)
             For Each _logName In _logFiles
-                _wrArray = _logName.Split("\".ToCharArray)
-                _logNameOnly = _wrArray(0)
+                _fields = _logName.Split("\".ToCharArray)
+                _logNameOnly = _fields(0)
                 ' The first failed copy stops the loop. Files already copied stay in the target
                 ' folder.
                 If CopyFile(IO.Path.Combine(fromDir, _logNameOnly), _
@@ -409,13 +409,13 @@ Public Class ErrorLogForm
         Dim _logFiles As String()
         Dim _logName As String
         Dim _logNameOnly As String
-        Dim _wrArray As String()
+        Dim _fields As String()
 
         _logFiles = Nothing
         GetFileList(IO.Path.Combine(LOG_FOLDER, "*.log"), 1, _logFiles)
         For Each _logName In _logFiles
-            _wrArray = _logName.Split("\".ToCharArray)
-            _logNameOnly = _wrArray(0)
+            _fields = _logName.Split("\".ToCharArray)
+            _logNameOnly = _fields(0)
             RemoveFile(IO.Path.Combine(LOG_FOLDER, _logNameOnly))
         Next
     End Sub
