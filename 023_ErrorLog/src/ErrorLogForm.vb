@@ -271,7 +271,7 @@ Public Class ErrorLogForm
     Private Function ReadLogFile(ByVal fileName As String) As String
         Dim _readFileName As String = fileName
         Dim _retCode As Integer = 0
-        Dim _tempText As String = ""
+        Dim _logText As String = ""
 
         ' When operated remotely, the file is fetched into a local temp file. That file is read
         ' here and deleted below, while the existence check still uses the original path.
@@ -282,7 +282,7 @@ Public Class ErrorLogForm
         End If
         Try
             If IsExistFile(fileName) <> 0 Then
-                _tempText = File.ReadAllText(_readFileName)
+                _logText = File.ReadAllText(_readFileName)
             Else
                 Dim _msg As String
 
@@ -301,7 +301,7 @@ Public Class ErrorLogForm
             File.Delete(_readFileName)
         End If
         ' Holds "" when the file is missing or unreadable; the message has already been shown.
-        Return _tempText
+        Return _logText
     End Function
 #End Region
 
