@@ -95,7 +95,7 @@ namespace FZ_CustomControl
         private double _zoomGapPosY;
         private double _rawMagnification;
 
-        private bool Construlting = true;
+        private bool constructing = true;
         private bool RefreshEnabled = true;
         private Dictionary<CustomWindowProcTargets, CustomWindowProcInfo> _customWindowProcInfoMap = new Dictionary<CustomWindowProcTargets, CustomWindowProcInfo>();
         private Point _prevMouseMovePos = Point.Empty;
@@ -110,7 +110,7 @@ namespace FZ_CustomControl
         {
             InitializeComponent();
             imgThumbnail.Height = this.Height;
-            Construlting = false;
+            constructing = false;
             // isXP is true on every platform but Windows CE; on those an extra two-pixel line is
             // drawn at the frame corner.
             isXP = Environment.OSVersion.Platform != PlatformID.WinCE;
@@ -341,7 +341,7 @@ namespace FZ_CustomControl
 
         private void ThumbnailRefresh()
         {
-            if ((ImageWindow != null) && (!Construlting))
+            if ((ImageWindow != null) && (!constructing))
             {
                 if (this.Site == null || this.Site.DesignMode == false)
                 {
