@@ -19,7 +19,7 @@ namespace FZ_CustomControl
         private System.Drawing.Color frame_color = Color.LightBlue;
         private uint frame_width = 2;
         private bool frame_visible = false;
-        private bool forcused = false;
+        private bool focused = false;
 
         protected override void Dispose( bool disposing )
         {
@@ -99,11 +99,11 @@ namespace FZ_CustomControl
             // focus.
             get
             {
-                return forcused;
+                return focused;
             }
             set
             {
-                forcused = value;
+                focused = value;
                 this.Refresh();
             }
         }
@@ -113,7 +113,7 @@ namespace FZ_CustomControl
             try
             {
                 base.OnPaint( e );
-                if( frame_visible && forcused )
+                if( frame_visible && focused )
                 {
                     using( Pen p = new Pen( frame_color ) )
                     {
