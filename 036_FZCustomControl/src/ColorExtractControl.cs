@@ -959,7 +959,7 @@ namespace FZ_CustomControl {
 		}
 
 		private void redrawVpad() {
-			Pen drowpen = new Pen(Color.White);
+			Pen drawPen = new Pen(Color.White);
 			double tmpH = (limH_Upp.Value + limH_Low.Value) / 2;
 			// Saturation is turned into a 0-1 fraction to shade the V bar with the current average
 			// hue and saturation.
@@ -1010,40 +1010,40 @@ namespace FZ_CustomControl {
 						break;
 				}
 
-				drowpen.Color = Color.FromArgb(iR, iG, iB);
-				GxOff.DrawLine(drowpen, boxV.Left, boxV.Top + 127 - j, boxV.Left + boxV.Width, boxV.Top + 127 - j);
+				drawPen.Color = Color.FromArgb(iR, iG, iB);
+				GxOff.DrawLine(drawPen, boxV.Left, boxV.Top + 127 - j, boxV.Left + boxV.Width, boxV.Top + 127 - j);
 			}
 
-			drowpen.Color = Color.White;
+			drawPen.Color = Color.White;
 
 			// Same mapping as the slider handles: value 255 maps to the top row and 0 to row 127,
 			// clamped into the box.
 			int y_limS = Math.Min(boxV.Height - 1, (int)((256 - limV.UppValue) / 2)) + boxV.Top;
 			int y_limT = Math.Min(boxV.Height - 1, (int)((256 - limV.LowValue) / 2)) + boxV.Top;
-			GxOff.DrawLine(drowpen, boxV.Left, y_limS, boxV.Left + boxV.Width, y_limS);
-			GxOff.DrawLine(drowpen, boxV.Left, y_limT, boxV.Left + boxV.Width, y_limT);
+			GxOff.DrawLine(drawPen, boxV.Left, y_limS, boxV.Left + boxV.Width, y_limS);
+			GxOff.DrawLine(drawPen, boxV.Left, y_limT, boxV.Left + boxV.Width, y_limT);
 
 			// Each PlotV byte covers 8 rows bottom-up; rows are drawn in progressively darker
 			// grey, up to a step of 150 at j = 15.
 			for (int j = 0; j < 16; j++) {
 				int c = PlotV[j];
-				drowpen.Color = Color.FromArgb(255 - j * 10, 255 - j * 10, 255 - j * 10);
+				drawPen.Color = Color.FromArgb(255 - j * 10, 255 - j * 10, 255 - j * 10);
 				for (int i = 0; i < 8; i++) {
 					if ((c & 0x01) != 0) {
-						GxOff.DrawLine(drowpen, boxV.Left + boxV.Width / 2 - 1, boxV.Top + boxV.Height - (j * 8 + (8 - i)), boxV.Left + boxV.Width / 2 + 1, boxV.Top + boxV.Height - (j * 8 + (8 - i)));
+						GxOff.DrawLine(drawPen, boxV.Left + boxV.Width / 2 - 1, boxV.Top + boxV.Height - (j * 8 + (8 - i)), boxV.Left + boxV.Width / 2 + 1, boxV.Top + boxV.Height - (j * 8 + (8 - i)));
 					}
 					c >>= 1;
 				}
 			}
 
-			drowpen.Dispose();
+			drawPen.Dispose();
 		}
 
 		private void ColorExtractControl_Paint() {
 			try {
-				Pen drowpen = new Pen(Color.Azure);
+				Pen drawPen = new Pen(Color.Azure);
 				GxOff.DrawImage(boxHS.Image, new Rectangle(boxHS.Left, boxHS.Top, boxHS.Width, boxHS.Height), new Rectangle(0, 0, boxHS.Image.Width, boxHS.Image.Height), GraphicsUnit.Pixel);
-				drowpen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash;
+				drawPen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash;
 				// Limit lines are taken from the slider positions, the handle centre being 7 px
 				// right of its Left.
 				int x_limH = Math.Min(boxHS.Width - 1, Math.Max(0, picSlider_H_High.Left - boxHS.Left + 7)) + boxHS.Left;
@@ -1051,44 +1051,44 @@ namespace FZ_CustomControl {
 				int y_limS = Math.Min(boxHS.Height - 1, Math.Max(0, picSlider_S_High.Top - boxHS.Top + picSlider_S_High.Height)) + boxHS.Top;
 				int y_limT = Math.Min(boxHS.Height - 1, Math.Max(0, picSlider_S_Low.Top - boxHS.Top)) + boxHS.Top;
 
-				GxOff.DrawLine(drowpen, boxHS.Left, y_limS, boxHS.Left + boxHS.Width, y_limS);
-				GxOff.DrawLine(drowpen, boxHS.Left, y_limT, boxHS.Left + boxHS.Width, y_limT);
-				GxOff.DrawLine(drowpen, x_limH, boxHS.Top, x_limH, boxHS.Height + boxHS.Top);
-				GxOff.DrawLine(drowpen, x_limT, boxHS.Top, x_limT, boxHS.Height + boxHS.Top);
+				GxOff.DrawLine(drawPen, boxHS.Left, y_limS, boxHS.Left + boxHS.Width, y_limS);
+				GxOff.DrawLine(drawPen, boxHS.Left, y_limT, boxHS.Left + boxHS.Width, y_limT);
+				GxOff.DrawLine(drawPen, x_limH, boxHS.Top, x_limH, boxHS.Height + boxHS.Top);
+				GxOff.DrawLine(drawPen, x_limT, boxHS.Top, x_limT, boxHS.Height + boxHS.Top);
 
-				drowpen.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid;
-				drowpen.Width = 2.0f;
-				GxOff.DrawLine(drowpen, x_limH, y_limS, x_limH, y_limT);
-				GxOff.DrawLine(drowpen, x_limT, y_limS, x_limT, y_limT);
+				drawPen.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid;
+				drawPen.Width = 2.0f;
+				GxOff.DrawLine(drawPen, x_limH, y_limS, x_limH, y_limT);
+				GxOff.DrawLine(drawPen, x_limT, y_limS, x_limT, y_limT);
 
 				// Handles in normal order draw one box; otherwise the hue range wraps and the box
 				// is drawn as two pieces running to the pad edges.
 				if (picSlider_H_Low.Left < picSlider_H_High.Left) {
-					GxOff.DrawLine(drowpen, x_limH, y_limS, x_limT, y_limS);
-					GxOff.DrawLine(drowpen, x_limH, y_limT, x_limT, y_limT);
+					GxOff.DrawLine(drawPen, x_limH, y_limS, x_limT, y_limS);
+					GxOff.DrawLine(drawPen, x_limH, y_limT, x_limT, y_limT);
 				} else {
-					GxOff.DrawLine(drowpen, boxHS.Left, y_limS, x_limH, y_limS);
-					GxOff.DrawLine(drowpen, boxHS.Left, y_limT, x_limH, y_limT);
-					GxOff.DrawLine(drowpen, x_limT, y_limS, boxHS.Width + boxHS.Left, y_limS);
-					GxOff.DrawLine(drowpen, x_limT, y_limT, boxHS.Width + boxHS.Left, y_limT);
+					GxOff.DrawLine(drawPen, boxHS.Left, y_limS, x_limH, y_limS);
+					GxOff.DrawLine(drawPen, boxHS.Left, y_limT, x_limH, y_limT);
+					GxOff.DrawLine(drawPen, x_limT, y_limS, boxHS.Width + boxHS.Left, y_limS);
+					GxOff.DrawLine(drawPen, x_limT, y_limT, boxHS.Width + boxHS.Left, y_limT);
 				}
 
-				drowpen.Color = Color.White;
+				drawPen.Color = Color.White;
 				for (int j = 0; j < 128; j++) {
-					drowpen.Color = Color.FromArgb(j * 2, j * 2, j * 2);
+					drawPen.Color = Color.FromArgb(j * 2, j * 2, j * 2);
 					for (int i = 0; i < 23; i++) {
 						byte pat = PlotHS[j, i];
 
 						for (int k = 0; k < 8; k++) {
 							if ((pat & 0x80) != 0) {
-								GxOff.DrawLine(drowpen, i * 8 + k + boxHS.Left, boxHS.Height - j + boxHS.Top, i * 8 + k + 1 + boxHS.Left, boxHS.Height - j + 1 + boxHS.Top);
+								GxOff.DrawLine(drawPen, i * 8 + k + boxHS.Left, boxHS.Height - j + boxHS.Top, i * 8 + k + 1 + boxHS.Left, boxHS.Height - j + 1 + boxHS.Top);
 							}
 							pat <<= 1;
 						}
 					}
 				}
 
-				drowpen.Dispose();
+				drawPen.Dispose();
 
 				// Lets the host draw on the HS pad after the plot and before the V pad.
 				OnPaintColorPad(null, new PaintEventArgs(GxOff, new Rectangle(boxHS.Left, boxHS.Top, boxHS.Width, boxHS.Height)));
