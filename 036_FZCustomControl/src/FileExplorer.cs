@@ -2145,11 +2145,11 @@ namespace FZ_CustomControl
         /// ファイル名のソートのためのクイックソート
         /// </summary>
         /// <param name="lv">lv</param>
-        /// <param name="columun">ファイル名の列</param>
+        /// <param name="column">ファイル名の列</param>
         /// <param name="mode">true->降順/false->昇順</param>
         /// <param name="left">leftから順にソート</param>
         /// <param name="right">rightから順にソート</param>
-        private static void quicksort(ref ListView lv, int columun, bool mode, int left, int right)
+        private static void quicksort(ref ListView lv, int column, bool mode, int left, int right)
         {
             if (right - left > 450 && Environment.OSVersion.Platform == PlatformID.WinCE)
                 return;
@@ -2161,7 +2161,7 @@ namespace FZ_CustomControl
                 int j = left;
                 for (int i = left + 1; i <= right; i++)
                 {
-                    if (compare(lv.Items[i], tmp, columun, mode))
+                    if (compare(lv.Items[i], tmp, column, mode))
                     {
                         j++;
                         swapListViewItem(lv, j, i);
@@ -2169,8 +2169,8 @@ namespace FZ_CustomControl
                 }
                 swapListViewItem(lv, left, j);
                 lv.Items[j] = tmp;
-                quicksort(ref lv, columun, mode, left, j - 1);
-                quicksort(ref lv, columun, mode, j + 1, right);
+                quicksort(ref lv, column, mode, left, j - 1);
+                quicksort(ref lv, column, mode, j + 1, right);
             }
         }
 
@@ -2178,9 +2178,9 @@ namespace FZ_CustomControl
         /// ファイル名のソートのための挿入ソート
         /// </summary>
         /// <param name="lv">lv</param>
-        /// <param name="columun">ファイル名の列</param>
+        /// <param name="column">ファイル名の列</param>
         /// <param name="mode">true->昇順/false->降順</param>
-        private void InsertSort(ListView lv, int columun, bool mode)
+        private void InsertSort(ListView lv, int column, bool mode)
         {
             int high = lv.Items.Count;
             for (int i = 0; i < high - 1; i++)
@@ -2188,7 +2188,7 @@ namespace FZ_CustomControl
                 int tmp_index = i;
                 for (int j = i + 1; j < high; j++)
                 {
-                    if (compare(lv.Items[tmp_index], lv.Items[j], columun, mode))
+                    if (compare(lv.Items[tmp_index], lv.Items[j], column, mode))
                     {
                         tmp_index = j;
                     }
