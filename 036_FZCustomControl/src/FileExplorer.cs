@@ -2272,11 +2272,11 @@ namespace FZ_CustomControl
             {
                 if (ret == 0)
                 {
-                    int tmp01 = 0;
-                    int tmp02 = 0;
-                    if (li1.SubItems[column].Text.Trim() != "") { tmp01 = int.Parse(li1.SubItems[column].Text); }
-                    if (li2.SubItems[column].Text.Trim() != "") { tmp02 = int.Parse(li2.SubItems[column].Text); }
-                    ret = (tmp01 > tmp02) ? 1 : -1;
+                    int size1 = 0;
+                    int size2 = 0;
+                    if (li1.SubItems[column].Text.Trim() != "") { size1 = int.Parse(li1.SubItems[column].Text); }
+                    if (li2.SubItems[column].Text.Trim() != "") { size2 = int.Parse(li2.SubItems[column].Text); }
+                    ret = (size1 > size2) ? 1 : -1;
                 }
             }
             else
