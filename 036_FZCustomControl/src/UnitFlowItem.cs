@@ -682,15 +682,15 @@ namespace FZ_CustomControl
                     if (ident == name)
                     {
                         // 既に登録されているならスキップ
-                        int idx_xxx = 0;
+                        int index = 0;
                         foreach (string Item in list_item_ident)
                         {
                             if (Item == ident)
                             {
-                                return (idx_xxx);
+                                return (index);
                             }
 
-                            idx_xxx++;
+                            index++;
                         }
 
 
