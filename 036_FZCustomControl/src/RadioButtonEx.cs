@@ -162,15 +162,15 @@ namespace FZ_CustomControl
                 bool before = propertyLock;
                 propertyLock = true;
 
-                int intTemp = -1;
+                int readValue = -1;
                 this.menuDataIdent.DataIdent = dataIdent;
                 try
                 {
                     // The stored value is read with -1 as the default, and this button becomes
                     // checked only when the value equals its own Value. Failures are ignored, for
                     // example when no data is bound yet.
-                    intTemp = GetData(intTemp);
-                    if (intTemp == Value)
+                    readValue = GetData(readValue);
+                    if (readValue == Value)
                     {
                         this.Checked = true;
                         this.Focus();
@@ -311,11 +311,11 @@ namespace FZ_CustomControl
         {
             if (dataType == DATATYPE.UnitData)
             {
-                int intTemp = -1;
-                intTemp = GetData(intTemp);
+                int readValue = -1;
+                readValue = GetData(readValue);
                 // The button is only ever checked here, never unchecked, and the radio group
                 // unchecks the others.
-                if (intTemp == Value && !Checked)
+                if (readValue == Value && !Checked)
                 {
                     this.Checked = true;
                 }
@@ -411,12 +411,12 @@ namespace FZ_CustomControl
                     {
                         bool before = propertyLock;
                         propertyLock = true;
-                        int intTemp = -1;
-                        intTemp = GetData(0);
+                        int readValue = -1;
+                        readValue = GetData(0);
 
                         RefreshStateBackColor();
                         RefreshDefaultBackColor(true);
-                        if (intTemp == Value)
+                        if (readValue == Value)
                         {
                             this.Checked = true;
                         }
@@ -431,7 +431,7 @@ namespace FZ_CustomControl
 
                                 before = rnb.propertyLock;
                                 rnb.propertyLock = true;
-                                if (rnb.Value == intTemp)
+                                if (rnb.Value == readValue)
                                 {
                                     rnb.Checked = true;
                                     rnb.propertyLock = before;
@@ -446,9 +446,9 @@ namespace FZ_CustomControl
                         // button's current color, which is the state color just applied.
                         bool before = propertyLock;
                         propertyLock = true;
-                        int intTemp = -1;
-                        intTemp = GetData(intTemp);
-                        if (intTemp == Value)
+                        int readValue = -1;
+                        readValue = GetData(readValue);
+                        if (readValue == Value)
                         {
                             this.Checked = true;
                         }
