@@ -489,16 +489,16 @@ namespace FZ_CustomControl
                 {
                     if (parentForm != null)
                     {
-                        int int_since = -1;
+                        int lastIndex = -1;
                         foreach (Control cntr in this.Parent.Controls)
                         {
                             RadioButtonEx rnb = cntr as RadioButtonEx;
                             if (rnb != null)
                             {
-                                int_since++;
+                                lastIndex++;
                             }
                         }
-                        this.value = int_since;
+                        this.value = lastIndex;
                     }
                 }
             }
