@@ -339,21 +339,21 @@ namespace FZ_CustomControl
                 // The flag is raised around the re-read because setting SelectedIndex inside
                 // GetDataProc or RestoreDataProc re-enters this method; without it a rejected
                 // value could loop back into TrySetData.
-                bool temp = StopChangeEvent;
+                bool before = StopChangeEvent;
                 StopChangeEvent = true;
                 RestoreDataProc();
                 // Runs after RestoreDataProc on purpose, because RestoreDataProc ends by applying
                 // the normal colour and this call overrides it with red.
                 RefreshDefaultBackColor(true);
-                StopChangeEvent = temp;
+                StopChangeEvent = before;
             }
             else
             {
-                bool temp = StopChangeEvent;
+                bool before = StopChangeEvent;
                 StopChangeEvent = true;
                 GetDataProc();
                 RefreshDefaultBackColor(false);
-                StopChangeEvent = temp;
+                StopChangeEvent = before;
             }
 
             base.OnSelectedIndexChanged(e);

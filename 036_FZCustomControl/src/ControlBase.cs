@@ -474,10 +474,10 @@ namespace FZ_CustomControl {
 			try{
 				// Saves and restores the flag so a DataIdent change reloads data without raising
 				// write-back, leaving the caller's event state as it was.
-				bool tmp=stop_changeevent;
+				bool before=stop_changeevent;
 				stop_changeevent=true;
 				GetDataProc();
-				stop_changeevent=tmp;
+				stop_changeevent=before;
 			}catch{}
 		}
 		protected virtual void OnChangeDataType(){}

@@ -51,11 +51,11 @@ namespace FZ_CustomControl
                 // Both axes are written with events held back, so listeners get one ValueChanged
                 // after both are set rather than one per axis. The caller's StopChangeEvent
                 // setting is restored before that notification, so it still applies to it.
-                bool tmp = StopChangeEvent;
+                bool before = StopChangeEvent;
                 StopChangeEvent = true;
                 PositionX = value.X;
                 PositionY = value.Y;
-                StopChangeEvent = tmp;
+                StopChangeEvent = before;
                 OnValueChanged(new EventArgs());
             }
         }

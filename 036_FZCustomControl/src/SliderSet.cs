@@ -952,7 +952,7 @@ namespace FZ_CustomControl
         {
             // The flag is restored to its saved value rather than to true, so a call made while it
             // is already off leaves it off.
-            bool eventenabled_temp = this.eventenabled;
+            bool before = this.eventenabled;
 
             this.eventenabled = false;
 
@@ -978,7 +978,7 @@ namespace FZ_CustomControl
                 this.BtnUp.Enabled = MeasmentBox.Enabled;
             }
 
-            this.eventenabled = eventenabled_temp;
+            this.eventenabled = before;
         }
         #endregion
 
