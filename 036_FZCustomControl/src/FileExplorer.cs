@@ -244,27 +244,27 @@ namespace FZ_CustomControl
         {
             set
             {
-                string[] filter_tmp;
+                string[] filterParts;
                 int j = 0;
                 // The value has the form "description|pattern|description|pattern". For example,
                 // "Bitmap|*.bmp|All|*.*" puts "Bitmap" and "All" in the combo box, "*.bmp" in
                 // filter[0] and "*.*" in filter[1]. Combo index i always pairs with filter[i].
-                filter_tmp = value.Split('|');
+                filterParts = value.Split('|');
                 // An odd number of parts cannot be paired, so the whole value is replaced with a
                 // single all-files entry.
-                if (filter_tmp.Length % 2 != 0)
+                if (filterParts.Length % 2 != 0)
                 {
-                    filter_tmp = new string[2];
-                    filter_tmp[0] = ControlBase.GetControlText("FILEEX_ALLFILE");
-                    filter_tmp[1] = "*.*";
+                    filterParts = new string[2];
+                    filterParts[0] = ControlBase.GetControlText("FILEEX_ALLFILE");
+                    filterParts[1] = "*.*";
                 }
                 cmbType.Items.Clear();
-                for (int i = 0; i < filter_tmp.Length; i += 2)
-                    cmbType.Items.Add(filter_tmp[i]);
+                for (int i = 0; i < filterParts.Length; i += 2)
+                    cmbType.Items.Add(filterParts[i]);
                 this.filter.Initialize();
-                for (int i = 1; i < filter_tmp.Length; i += 2)
+                for (int i = 1; i < filterParts.Length; i += 2)
                 {
-                    this.filter[j] = filter_tmp[i];
+                    this.filter[j] = filterParts[i];
                     j++;
                 }
             }
