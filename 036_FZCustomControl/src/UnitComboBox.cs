@@ -379,9 +379,9 @@ namespace FZ_CustomControl
             refreshing = false;
 
             int res;
-            int cme;
+            int disabled;
 
-            cme = 0;
+            disabled = 0;
 
             IntPtr buff;
             IntPtr buffwk = new IntPtr(0);
@@ -418,7 +418,7 @@ namespace FZ_CustomControl
 
                 try
                 {
-                    res = getUnitTitleIdent(ref buff, out title, out ident, out cme);
+                    res = getUnitTitleIdent(ref buff, out title, out ident, out disabled);
                 }
                 catch
                 {
@@ -481,7 +481,7 @@ namespace FZ_CustomControl
                     {
                         // Disabled units get a leading '*'. ItemNo and its setter strip this mark
                         // before reading the number.
-                        if (cme == 1)
+                        if (disabled == 1)
                         {
                             this.cmbUnit.Items.Add("*" + i.ToString() + "." + title);
                         }
