@@ -215,9 +215,9 @@ namespace FZ_CustomControl
 					{
 						// The localized header text is looked up only when the column is shown
 						// again; a failed lookup keeps the previous text.
-						IntPtr pKey = FZ_FormBase.FZ_FormBase.OpenTextData( "FZ_CustomControl", 0 );
-						listCalcucate.Columns[ 1 ].Text	= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_COMMENT_COLUMN" );
-						FZ_FormBase.FZ_FormBase.CloseTextData( pKey );
+						IntPtr textData = FZ_FormBase.FZ_FormBase.OpenTextData( "FZ_CustomControl", 0 );
+						listCalcucate.Columns[ 1 ].Text	= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_COMMENT_COLUMN" );
+						FZ_FormBase.FZ_FormBase.CloseTextData( textData );
 					}
 					catch
 					{
@@ -914,15 +914,15 @@ namespace FZ_CustomControl
 		protected override void ParentForm_Load(object sender, System.EventArgs e)
 		{
 			//文字置き換え		表記が変わる可能性のある文字はここ
-			IntPtr pKey = FZ_FormBase.FZ_FormBase.OpenTextData( "FZ_CustomControl", 0 );
-			lblCalclate.Text		= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_CALC" );
-			lblResultCaption.Text	= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_RESULTCAPTION" );
-			lblJudgePara.Text		= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_JUDGE" );
-			lblComment.Text			= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_COMMENT" );
-			SetCalcText				= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_SETCALC" );
-			Comment.Text			= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_COMMENT_COLUMN" );
-			ExpStr.Text				= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_CALC_COLUMN" );
-			FZ_FormBase.FZ_FormBase.CloseTextData( pKey );
+			IntPtr textData = FZ_FormBase.FZ_FormBase.OpenTextData( "FZ_CustomControl", 0 );
+			lblCalclate.Text		= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_CALC" );
+			lblResultCaption.Text	= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_RESULTCAPTION" );
+			lblJudgePara.Text		= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_JUDGE" );
+			lblComment.Text			= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_COMMENT" );
+			SetCalcText				= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_SETCALC" );
+			Comment.Text			= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_COMMENT_COLUMN" );
+			ExpStr.Text				= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_CALC_COLUMN" );
+			FZ_FormBase.FZ_FormBase.CloseTextData( textData );
 
 			//親メソッド呼び出し
 			base.ParentForm_Load(sender, e);

@@ -402,12 +402,12 @@ namespace FZ_CustomControl
             numGG.RefreshWindow = this.RefreshWindow;
             numGB.RefreshWindow = this.RefreshWindow;
 
-            IntPtr p = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 1);
-            lblGR.Text = FZ_FormBase.FZ_FormBase.GetText(p, "COLSET_GR");
-            lblGG.Text = FZ_FormBase.FZ_FormBase.GetText(p, "COLSET_GG");
-            lblGB.Text = FZ_FormBase.FZ_FormBase.GetText(p, "COLSET_GB");
+            IntPtr textData = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 1);
+            lblGR.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "COLSET_GR");
+            lblGG.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "COLSET_GG");
+            lblGB.Text = FZ_FormBase.FZ_FormBase.GetText(textData, "COLSET_GB");
             // The text data handle is closed before the base handler runs.
-            FZ_FormBase.FZ_FormBase.CloseTextData(p);
+            FZ_FormBase.FZ_FormBase.CloseTextData(textData);
 
             base.ParentForm_Load(sender, e);
         }

@@ -323,9 +323,9 @@ namespace FZ_CustomControl {
 			// "\n" in the resource becomes a real newline.
 			string str = "#ERROR";
 			try{
-				IntPtr text = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
-				str = FZ_FormBase.FZ_FormBase.GetText(text, TEXT_ID).Replace("\\n", "\n");
-				FZ_FormBase.FZ_FormBase.CloseTextData(text);
+				IntPtr textData = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
+				str = FZ_FormBase.FZ_FormBase.GetText(textData, TEXT_ID).Replace("\\n", "\n");
+				FZ_FormBase.FZ_FormBase.CloseTextData(textData);
 			}catch{
 
 			}

@@ -43,28 +43,28 @@ namespace FZ_CustomControl
 			// The result starts as Cancel, so any close other than a successful OK reports Cancel.
 			this.DialogResult = System.Windows.Forms.DialogResult.Cancel;
 
-			IntPtr di;
+			IntPtr textData;
 			// Initialize
-			di = OpenTextData("FZ_CustomControl", 0);
+			textData = OpenTextData("FZ_CustomControl", 0);
 			// The line number is added to the title only when there is more than one line.
 			if (FZ_PanDAForm.FZ_PanDAForm.GetCoreRACount() > 1)
-				this.Text = GetText(di,"LOGIN_TITLE") + " (Line " + FZ_PanDAForm.FZ_PanDAForm.GetCoreRANo().ToString() + ")";
+				this.Text = GetText(textData,"LOGIN_TITLE") + " (Line " + FZ_PanDAForm.FZ_PanDAForm.GetCoreRANo().ToString() + ")";
 			else
-				this.Text = GetText(di,"LOGIN_TITLE");
-			lblUser.Text = GetText(di,"LOGIN_USER");
-			lblPass.Text = GetText(di,"LOGIN_PASS");
-			lblPassConf.Text = GetText(di,"LOGIN_PASS_CONF");
-			btnOK.Text = GetText(di,"OK");
-			btnCancel.Text = GetText(di,"CANCEL");
-			msgPasswordChangeError = GetText(di, "LOGIN_ERR4");
-			msgPasswordChangeError2 = GetText(di, "LOGIN_ERR5");
-			msgPasswordChangeError3 = GetText(di, "LOGIN_ERR6");
-			msgPasswordChangeError4 = GetText(di, "LOGIN_ERR7");
-			msgPasswordChangeError5 = GetText(di, "LOGIN_ERR8");
+				this.Text = GetText(textData,"LOGIN_TITLE");
+			lblUser.Text = GetText(textData,"LOGIN_USER");
+			lblPass.Text = GetText(textData,"LOGIN_PASS");
+			lblPassConf.Text = GetText(textData,"LOGIN_PASS_CONF");
+			btnOK.Text = GetText(textData,"OK");
+			btnCancel.Text = GetText(textData,"CANCEL");
+			msgPasswordChangeError = GetText(textData, "LOGIN_ERR4");
+			msgPasswordChangeError2 = GetText(textData, "LOGIN_ERR5");
+			msgPasswordChangeError3 = GetText(textData, "LOGIN_ERR6");
+			msgPasswordChangeError4 = GetText(textData, "LOGIN_ERR7");
+			msgPasswordChangeError5 = GetText(textData, "LOGIN_ERR8");
 			// Semicolons are removed from the first notice text before the change request is
 			// appended on a new line.
-			lblNotice.Text = GetText(di,"LOGIN_ERR3").Replace(";","") + "\n" + GetText(di,"LOGIN_CHANGEPASSWORD");
-			CloseTextData( di);
+			lblNotice.Text = GetText(textData,"LOGIN_ERR3").Replace(";","") + "\n" + GetText(textData,"LOGIN_CHANGEPASSWORD");
+			CloseTextData( textData);
 
 			// Key layout: '\n' starts a new row and '\t' leaves one empty cell. For example, row 0
 			// has nine symbol keys in columns 0 to 8, the tab skips column 9, and '7' lands in
