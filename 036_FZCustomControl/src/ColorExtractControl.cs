@@ -738,10 +738,10 @@ namespace FZ_CustomControl {
 		//-----------------------------------------------------
 		private void picSlider_H_MouseMove(object sender, MouseEventArgs e) {
 			if (HandleMove) {
-				int tmp = (((PictureBox)sender).Left);
-				tmp = tmp + e.X - HandleOrigin;
+				int newLeft = (((PictureBox)sender).Left);
+				newLeft = newLeft + e.X - HandleOrigin;
 
-				((PictureBox)sender).Left = Math.Min(Math.Max(tmp, boxHS.Left - 7), boxHS.Left + boxHS.Width - 7);
+				((PictureBox)sender).Left = Math.Min(Math.Max(newLeft, boxHS.Left - 7), boxHS.Left + boxHS.Width - 7);
 
 				if (((PictureBox)sender).Name == "picSlider_H_Low") {
 					limH_Low.Value = 2 * (picSlider_H_Low.Left + 7 - boxHS.Left);
@@ -800,20 +800,20 @@ namespace FZ_CustomControl {
 		//-----------------------------------------------------
 		private void picSlider_V_MouseMove(object sender, MouseEventArgs e) {
 			if (HandleMove) {
-				int tmp = (((PictureBox)sender).Top);
-				tmp = tmp + e.Y - HandleOrigin;
+				int newTop = (((PictureBox)sender).Top);
+				newTop = newTop + e.Y - HandleOrigin;
 
 				if (((PictureBox)sender).Tag.ToString() == "HIGH") {
 					// V and S high handles stay above their low handle; the derived value is also
 					// kept no lower than the low value.
-					tmp = Math.Min(Math.Max(tmp, boxHS.Top - picSlider_V_High.Height), boxHS.Top + boxHS.Height - picSlider_V_High.Height);
-					((PictureBox)sender).Top = Math.Min(tmp, picSlider_V_Low.Top - picSlider_V_High.Height);
+					newTop = Math.Min(Math.Max(newTop, boxHS.Top - picSlider_V_High.Height), boxHS.Top + boxHS.Height - picSlider_V_High.Height);
+					((PictureBox)sender).Top = Math.Min(newTop, picSlider_V_Low.Top - picSlider_V_High.Height);
 
 					// Clamped against boxHS, which shares its top and height with boxV.
 					limV.UppValue = Math.Max(255 - 2 * (picSlider_V_High.Top + picSlider_V_High.Height - boxV.Top), limV.LowValue);
 				} else {
-					tmp = Math.Min(Math.Max(tmp, boxHS.Top), boxHS.Top + boxHS.Height);
-					((PictureBox)sender).Top = Math.Max(tmp, picSlider_V_High.Top + picSlider_V_High.Height);
+					newTop = Math.Min(Math.Max(newTop, boxHS.Top), boxHS.Top + boxHS.Height);
+					((PictureBox)sender).Top = Math.Max(newTop, picSlider_V_High.Top + picSlider_V_High.Height);
 
 					// The low value is capped at the upper value and floored at 0.
 					limV.LowValue = Math.Max(Math.Min(255 - 2 * (picSlider_V_Low.Top - boxV.Top), limV.UppValue), 0);
@@ -870,18 +870,18 @@ namespace FZ_CustomControl {
 		//-----------------------------------------------------
 		private void picSlider_S_MouseMove(object sender, MouseEventArgs e) {
 			if (HandleMove) {
-				int tmp = ((PictureBox)sender).Top;
+				int newTop = ((PictureBox)sender).Top;
 
-				tmp = tmp + e.Y - HandleOrigin;
+				newTop = newTop + e.Y - HandleOrigin;
 
 				if (((PictureBox)sender).Tag.ToString() == "HIGH") {
-					tmp = Math.Min(Math.Max(tmp, boxHS.Top - picSlider_S_High.Height), boxHS.Top + boxHS.Height - picSlider_S_High.Height);
-					((PictureBox)sender).Top = Math.Min(tmp, picSlider_S_Low.Top - picSlider_S_High.Height);
+					newTop = Math.Min(Math.Max(newTop, boxHS.Top - picSlider_S_High.Height), boxHS.Top + boxHS.Height - picSlider_S_High.Height);
+					((PictureBox)sender).Top = Math.Min(newTop, picSlider_S_Low.Top - picSlider_S_High.Height);
 
 					limS.UppValue = Math.Max(255 - 2 * (picSlider_S_High.Top + picSlider_S_High.Height - boxHS.Top), limS.LowValue);
 				} else {
-					tmp = Math.Min(Math.Max(tmp, boxHS.Top), boxHS.Top + boxHS.Height);
-					((PictureBox)sender).Top = Math.Max(tmp, picSlider_S_High.Top + picSlider_S_High.Height);
+					newTop = Math.Min(Math.Max(newTop, boxHS.Top), boxHS.Top + boxHS.Height);
+					((PictureBox)sender).Top = Math.Max(newTop, picSlider_S_High.Top + picSlider_S_High.Height);
 
 					limS.LowValue = Math.Max(Math.Min(255 - 2 * (picSlider_S_Low.Top - boxHS.Top), limS.UppValue), 0);
 				}
