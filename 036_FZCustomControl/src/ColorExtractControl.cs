@@ -960,20 +960,20 @@ namespace FZ_CustomControl {
 
 		private void redrawVpad() {
 			Pen drawPen = new Pen(Color.White);
-			double tmpH = (limH_Upp.Value + limH_Low.Value) / 2;
+			double averageH = (limH_Upp.Value + limH_Low.Value) / 2;
 			// Saturation is turned into a 0-1 fraction to shade the V bar with the current average
 			// hue and saturation.
-			double tmpS = (limS.UppValue + limS.LowValue) / 2 / 255;
+			double averageS = (limS.UppValue + limS.LowValue) / 2 / 255;
 			if (limH_Upp.Value < limH_Low.Value) {
-				tmpH = (tmpH + 180) % 360;
+				averageH = (averageH + 180) % 360;
 			}
-			int Hi = (Int32)(tmpH / 60);
-			double Aa = tmpH / 60 - Hi;
+			int Hi = (Int32)(averageH / 60);
+			double Aa = averageH / 60 - Hi;
 			for (int j = 0; j < 128; j++) {
 				int i = j * 2;
-				int p = (Int32)(i * (1 - tmpS));
-				int q = (Int32)(i * (1 - Aa * tmpS));
-				int t = (Int32)(i * (1 - (1 - Aa) * tmpS));
+				int p = (Int32)(i * (1 - averageS));
+				int q = (Int32)(i * (1 - Aa * averageS));
+				int t = (Int32)(i * (1 - (1 - Aa) * averageS));
 				int iR = 0;
 				int iG = 0;
 				int iB = 0;
