@@ -911,12 +911,12 @@ namespace FZ_CustomControl {
 			iS = iS / 255;
 
 			Int32 Hi = (Int32)(iH / 60);
-			double Aa = iH / 60 - Hi;
+			double Hf = iH / 60 - Hi;
 
 			Int32 p, q, t;
 			p = (Int32)(iV * (1 - iS));
-			q = (Int32)(iV * (1 - Aa * iS));
-			t = (Int32)(iV * (1 - (1 - Aa) * iS));
+			q = (Int32)(iV * (1 - Hf * iS));
+			t = (Int32)(iV * (1 - (1 - Hf) * iS));
 
 			Int32 iR = 0;
 			Int32 iG = 0;
@@ -968,12 +968,12 @@ namespace FZ_CustomControl {
 				averageH = (averageH + 180) % 360;
 			}
 			int Hi = (Int32)(averageH / 60);
-			double Aa = averageH / 60 - Hi;
+			double Hf = averageH / 60 - Hi;
 			for (int j = 0; j < 128; j++) {
 				int i = j * 2;
 				int p = (Int32)(i * (1 - averageS));
-				int q = (Int32)(i * (1 - Aa * averageS));
-				int t = (Int32)(i * (1 - (1 - Aa) * averageS));
+				int q = (Int32)(i * (1 - Hf * averageS));
+				int t = (Int32)(i * (1 - (1 - Hf) * averageS));
 				int iR = 0;
 				int iG = 0;
 				int iB = 0;
