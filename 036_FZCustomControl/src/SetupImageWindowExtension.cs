@@ -35,7 +35,7 @@ namespace FZ_CustomControl
             int aw_size = 50;
             double th;
             double cwm, sqm;
-            int GAP, lenght;
+            int gapX, gapY;
 
             switch (fig.type)
             {
@@ -72,7 +72,7 @@ namespace FZ_CustomControl
                 case FIG_TYPE.LINEW:
                     int offset2;
                     offset2 = (int)Math.Sqrt(Math.Pow(fig.LineW.y2 - fig.LineW.y1, 2) + Math.Pow(fig.LineW.x2 - fig.LineW.x1, 2));
-                    // th is perpendicular to the line, so GAP and lenght are the x and y offsets
+                    // th is perpendicular to the line, so gapX and gapY are the x and y offsets
                     // of a point w pixels away at right angles to it. This gives the two side
                     // lines and the end caps of the band.
                     th = Math.Atan2(fig.LineW.y2 - fig.LineW.y1, fig.LineW.x2 - fig.LineW.x1) - Math.PI / 2;
@@ -80,8 +80,8 @@ namespace FZ_CustomControl
                     sqm = Math.Sin(th);
                     // These offsets are cut to ints in image pixels before scaling, so on a zoomed
                     // view a band's edges move in steps of the magnification.
-                    GAP = (int)(fig.LineW.w * cwm);
-                    lenght = (int)(fig.LineW.w * sqm);
+                    gapX = (int)(fig.LineW.w * cwm);
+                    gapY = (int)(fig.LineW.w * sqm);
 
                     gr.DrawLine(
                         pen,
@@ -92,31 +92,31 @@ namespace FZ_CustomControl
 
                     gr.DrawLine(
                         pen,
-                        fixpos_x(img, fig.LineW.x1 - GAP),
-                        fixpos_y(img, fig.LineW.y1 - lenght),
-                        fixpos_x(img, fig.LineW.x2 - GAP),
-                        fixpos_y(img, fig.LineW.y2 - lenght));
+                        fixpos_x(img, fig.LineW.x1 - gapX),
+                        fixpos_y(img, fig.LineW.y1 - gapY),
+                        fixpos_x(img, fig.LineW.x2 - gapX),
+                        fixpos_y(img, fig.LineW.y2 - gapY));
 
                     gr.DrawLine(
                         pen,
-                        fixpos_x(img, fig.LineW.x1 + GAP),
-                        fixpos_y(img, fig.LineW.y1 + lenght),
-                        fixpos_x(img, fig.LineW.x2 + GAP),
-                        fixpos_y(img, fig.LineW.y2 + lenght));
+                        fixpos_x(img, fig.LineW.x1 + gapX),
+                        fixpos_y(img, fig.LineW.y1 + gapY),
+                        fixpos_x(img, fig.LineW.x2 + gapX),
+                        fixpos_y(img, fig.LineW.y2 + gapY));
 
                     gr.DrawLine(
                         pen,
-                        fixpos_x(img, fig.LineW.x1 - GAP),
-                        fixpos_y(img, fig.LineW.y1 - lenght),
-                        fixpos_x(img, fig.LineW.x1 + GAP),
-                        fixpos_y(img, fig.LineW.y1 + lenght));
+                        fixpos_x(img, fig.LineW.x1 - gapX),
+                        fixpos_y(img, fig.LineW.y1 - gapY),
+                        fixpos_x(img, fig.LineW.x1 + gapX),
+                        fixpos_y(img, fig.LineW.y1 + gapY));
 
                     gr.DrawLine(
                         pen,
-                        fixpos_x(img, fig.LineW.x2 - GAP),
-                        fixpos_y(img, fig.LineW.y2 - lenght),
-                        fixpos_x(img, fig.LineW.x2 + GAP),
-                        fixpos_y(img, fig.LineW.y2 + lenght));
+                        fixpos_x(img, fig.LineW.x2 - gapX),
+                        fixpos_y(img, fig.LineW.y2 - gapY),
+                        fixpos_x(img, fig.LineW.x2 + gapX),
+                        fixpos_y(img, fig.LineW.y2 + gapY));
 
                     if (fig.LineW.arrow == true)
                     {
