@@ -34,7 +34,7 @@ namespace FZ_CustomControl
             // Arrow shaft length in image pixels, so the on-screen size grows with zoom.
             int aw_size = 50;
             double th;
-            double cwm, sqm;
+            double cosTh, sinTh;
             int gapX, gapY;
 
             switch (fig.type)
@@ -76,12 +76,12 @@ namespace FZ_CustomControl
                     // of a point w pixels away at right angles to it. This gives the two side
                     // lines and the end caps of the band.
                     th = Math.Atan2(fig.LineW.y2 - fig.LineW.y1, fig.LineW.x2 - fig.LineW.x1) - Math.PI / 2;
-                    cwm = Math.Cos(th);
-                    sqm = Math.Sin(th);
+                    cosTh = Math.Cos(th);
+                    sinTh = Math.Sin(th);
                     // These offsets are cut to ints in image pixels before scaling, so on a zoomed
                     // view a band's edges move in steps of the magnification.
-                    gapX = (int)(fig.LineW.w * cwm);
-                    gapY = (int)(fig.LineW.w * sqm);
+                    gapX = (int)(fig.LineW.w * cosTh);
+                    gapY = (int)(fig.LineW.w * sinTh);
 
                     gr.DrawLine(
                         pen,
