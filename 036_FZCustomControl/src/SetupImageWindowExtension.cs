@@ -282,49 +282,49 @@ namespace FZ_CustomControl
         private static void DrawArrow(this SetupImageWindow img, Graphics g, Pen pen, Point StartPos, double offset, double angle, double length, int ArrowHead)
         {
             double pos_start_x, pos_start_y, pos_end_x, pos_end_y;
-            double pos_temp_x, pos_temp_y;
+            double pos_barb_x, pos_barb_y;
             // Adding pi/2 undoes the caller's -pi/2, so the shaft runs along the original line
             // direction. It starts offset along the line and ends offset+length along it, in image
             // coordinates.
-            double ctgm = Math.Cos(angle + Math.PI / 2);
-            double sqgm = Math.Sin(angle + Math.PI / 2);
-            pos_start_x = StartPos.X + ctgm * offset;
-            pos_start_y = StartPos.Y + sqgm * offset;
-            pos_end_x = StartPos.X + ctgm * (length + offset);
-            pos_end_y = StartPos.Y + sqgm * (length + offset);
+            double cosAngle = Math.Cos(angle + Math.PI / 2);
+            double sinAngle = Math.Sin(angle + Math.PI / 2);
+            pos_start_x = StartPos.X + cosAngle * offset;
+            pos_start_y = StartPos.Y + sinAngle * offset;
+            pos_end_x = StartPos.X + cosAngle * (length + offset);
+            pos_end_y = StartPos.Y + sinAngle * (length + offset);
 
             // Bit 1 draws a head at the far end of the shaft and bit 2 a head at the near end;
             // both bits can be set. The two-argument overload passes 1.
             if ((ArrowHead & 1) != 0)
             {
                 g.DrawLine(pen, fixpos_x(img, pos_start_x), fixpos_y(img, pos_start_y), fixpos_x(img, pos_end_x), fixpos_y(img, pos_end_y));
-                ctgm = Math.Cos(angle - 1.1938052083641213);
-                sqgm = Math.Sin(angle - 1.1938052083641213);
+                cosAngle = Math.Cos(angle - 1.1938052083641213);
+                sinAngle = Math.Sin(angle - 1.1938052083641213);
                 // Each barb is a third of the shaft length, so with aw_size 50 the barbs are about
                 // 16.7 image pixels.
-                pos_temp_x = pos_end_x + ctgm * length / 3;
-                pos_temp_y = pos_end_y + sqgm * length / 3;
-                g.DrawLine(pen, fixpos_x(img, pos_temp_x), fixpos_y(img, pos_temp_y), fixpos_x(img, pos_end_x), fixpos_y(img, pos_end_y));
+                pos_barb_x = pos_end_x + cosAngle * length / 3;
+                pos_barb_y = pos_end_y + sinAngle * length / 3;
+                g.DrawLine(pen, fixpos_x(img, pos_barb_x), fixpos_y(img, pos_barb_y), fixpos_x(img, pos_end_x), fixpos_y(img, pos_end_y));
 
-                ctgm = Math.Cos(angle - 1.9477874452256718);
-                sqgm = Math.Sin(angle - 1.9477874452256718);
-                pos_temp_x = pos_end_x + ctgm * length / 3;
-                pos_temp_y = pos_end_y + sqgm * length / 3;
-                g.DrawLine(pen, fixpos_x(img, pos_temp_x), fixpos_y(img, pos_temp_y), fixpos_x(img, pos_end_x), fixpos_y(img, pos_end_y));
+                cosAngle = Math.Cos(angle - 1.9477874452256718);
+                sinAngle = Math.Sin(angle - 1.9477874452256718);
+                pos_barb_x = pos_end_x + cosAngle * length / 3;
+                pos_barb_y = pos_end_y + sinAngle * length / 3;
+                g.DrawLine(pen, fixpos_x(img, pos_barb_x), fixpos_y(img, pos_barb_y), fixpos_x(img, pos_end_x), fixpos_y(img, pos_end_y));
             }
             if ((ArrowHead & 2) != 0)
             {
                 g.DrawLine(pen, fixpos_x(img, pos_start_x), fixpos_y(img, pos_start_y), fixpos_x(img, pos_end_x), fixpos_y(img, pos_end_y));
-                ctgm = Math.Cos(angle + 1.1938052083641213);
-                sqgm = Math.Sin(angle + 1.1938052083641213);
-                pos_temp_x = pos_start_x + ctgm * length / 3;
-                pos_temp_y = pos_start_y + sqgm * length / 3;
-                g.DrawLine(pen, fixpos_x(img, pos_temp_x), fixpos_y(img, pos_temp_y), fixpos_x(img, pos_start_x), fixpos_y(img, pos_start_y));
-                ctgm = Math.Cos(angle + 1.9477874452256718);
-                sqgm = Math.Sin(angle + 1.9477874452256718);
-                pos_temp_x = pos_start_x + ctgm * length / 3;
-                pos_temp_y = pos_start_y + sqgm * length / 3;
-                g.DrawLine(pen, fixpos_x(img, pos_temp_x), fixpos_y(img, pos_temp_y), fixpos_x(img, pos_start_x), fixpos_y(img, pos_start_y));
+                cosAngle = Math.Cos(angle + 1.1938052083641213);
+                sinAngle = Math.Sin(angle + 1.1938052083641213);
+                pos_barb_x = pos_start_x + cosAngle * length / 3;
+                pos_barb_y = pos_start_y + sinAngle * length / 3;
+                g.DrawLine(pen, fixpos_x(img, pos_barb_x), fixpos_y(img, pos_barb_y), fixpos_x(img, pos_start_x), fixpos_y(img, pos_start_y));
+                cosAngle = Math.Cos(angle + 1.9477874452256718);
+                sinAngle = Math.Sin(angle + 1.9477874452256718);
+                pos_barb_x = pos_start_x + cosAngle * length / 3;
+                pos_barb_y = pos_start_y + sinAngle * length / 3;
+                g.DrawLine(pen, fixpos_x(img, pos_barb_x), fixpos_y(img, pos_barb_y), fixpos_x(img, pos_start_x), fixpos_y(img, pos_start_y));
             }
         }
         /// <summary>
