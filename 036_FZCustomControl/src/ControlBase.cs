@@ -625,13 +625,13 @@ namespace FZ_CustomControl {
 			if(parentForm==null){
 				parentCtrl=Parent;
 				while(parentCtrl!=null){
-					Form tmpForm=parentCtrl as Form;
-					if(tmpForm!=null){
+					Form ancestorForm=parentCtrl as Form;
+					if(ancestorForm!=null){
 						EventInfo info;
-						info.eventObj=tmpForm;
+						info.eventObj=ancestorForm;
 						info.eventStr="Load";
 						info.funcAddr=new EventHandler(ParentForm_Load);
-						tmpForm.Load+=info.funcAddr;
+						ancestorForm.Load+=info.funcAddr;
 						EventList.Add(info);
 						
 					}
