@@ -2185,15 +2185,15 @@ namespace FZ_CustomControl
             int high = lv.Items.Count;
             for (int i = 0; i < high - 1; i++)
             {
-                int tmp_index = i;
+                int swapIndex = i;
                 for (int j = i + 1; j < high; j++)
                 {
-                    if (compare(lv.Items[tmp_index], lv.Items[j], column, mode))
+                    if (compare(lv.Items[swapIndex], lv.Items[j], column, mode))
                     {
-                        tmp_index = j;
+                        swapIndex = j;
                     }
                 }
-                swapListViewItem(lv, i, tmp_index);
+                swapListViewItem(lv, i, swapIndex);
             }
         }
 
