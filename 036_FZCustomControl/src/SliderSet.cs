@@ -681,7 +681,6 @@ namespace FZ_CustomControl
 						Slider.Height = 26;
 					}
 				}
-					// ++== へんな修正 ここから ==++
 					// オプションボタンの場所が変わらないように工夫
 
 				else if(!trackbar_only) {
@@ -693,7 +692,6 @@ namespace FZ_CustomControl
 				else {
 					Height = Slider.Height;
 				}
-					// ++== へんな修正 ここまで ==++
 
                 // ラベル配置
                 LabelText.Location = new Point(0, 0);
