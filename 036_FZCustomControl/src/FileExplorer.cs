@@ -1518,17 +1518,17 @@ namespace FZ_CustomControl
                 if (folder_str.Length == 2 && folder_str[1] == ':')
                     folder_str = FileControl.AddYenMark(folder_str);
 
-                foreach (TreeNode tmp in col)
+                foreach (TreeNode node in col)
                 {
                     // A name in "<key>" form is looked up by tag. This covers both quick-access
                     // children and root folders tagged this way.
                     if (folder_str[0] == '<')
                     {
                         //クイックアクセスの場合はキーを検索してフォルダ名の解決を行う
-                        if (tmp.Tag.ToString() == "*QuickAccess")
+                        if (node.Tag.ToString() == "*QuickAccess")
                         {
                             //QuickAccess内の親を検索
-                            foreach (TreeNode parent in tmp.Nodes)
+                            foreach (TreeNode parent in node.Nodes)
                             {
                                 if (parent.Tag.ToString().ToUpper() == folder_str.ToUpper())
                                 {
@@ -1542,10 +1542,10 @@ namespace FZ_CustomControl
                             }
                         }
                         // Tags are compared without regard to case.
-                        if (tmp.Tag.ToString().ToUpper() == folder_str.ToUpper())
+                        if (node.Tag.ToString().ToUpper() == folder_str.ToUpper())
                         {
-                            col = tmp.Nodes;
-                            ret = tmp;
+                            col = node.Nodes;
+                            ret = node;
                             _GetFolder(ref ret, false);
                             if (ret != null) ret.Expand();  //常設ディレクトリを有効化
                             found = true;
@@ -1555,10 +1555,10 @@ namespace FZ_CustomControl
                     else
                     {
                         //第一階層目
-                        if (tmp.Text.ToUpper() == folder_str.ToUpper())
+                        if (node.Text.ToUpper() == folder_str.ToUpper())
                         {
-                            col = tmp.Nodes;
-                            ret = tmp;
+                            col = node.Nodes;
+                            ret = node;
                             _GetFolder(ref ret, false);
                             if (ret != null) ret.Expand();  //常設ディレクトリを有効化
                             found = true;
