@@ -1383,9 +1383,9 @@ namespace FZ_CustomControl
                 else
                     min_drive = this.MinimumDriveLetter;
 
-                foreach (string tmp in drv)
+                foreach (string letter in drv)
                 {
-                    string dr = tmp + ":\\";
+                    string dr = letter + ":\\";
                     if (dr[0] >= min_drive)
                     {
                         TreeNode Drive = new TreeNode(dr);
