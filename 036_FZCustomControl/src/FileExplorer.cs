@@ -1926,13 +1926,13 @@ namespace FZ_CustomControl
             node.Nodes.Clear();
             try
             {
-                string[] tmp = null;
+                string[] filelist = null;
                 // The listing is sorted in descending order, like the root.
-                FZ_FormBase.FZ_FormBase.GetFileList(curr + "*", 0x0002, ref tmp);
-                quicksort(ref tmp, true, 0, tmp.Length - 1);
+                FZ_FormBase.FZ_FormBase.GetFileList(curr + "*", 0x0002, ref filelist);
+                quicksort(ref filelist, true, 0, filelist.Length - 1);
                 bool continueFlag = true;
                 long pretime = DateTime.Now.Ticks;
-                foreach (string file in tmp)
+                foreach (string file in filelist)
                 {
                     string name = "";
                     int size = 0;
