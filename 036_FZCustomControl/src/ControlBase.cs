@@ -527,8 +527,7 @@ namespace FZ_CustomControl {
 		}
 
 		protected bool IsEditableFigure(int dataid_fig){
-			bool _bret=FZInterface.IsEditableFigure(parentForm, dataType, dataid_fig);
-			return _bret;
+			return FZInterface.IsEditableFigure(parentForm, dataType, dataid_fig);
 		}
 
 
