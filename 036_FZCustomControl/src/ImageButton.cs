@@ -298,9 +298,7 @@ namespace FZ_CustomControl
 			Point pt7 = new Point( rc.X, rc.Y + rc.Height-2 );
 			Point pt8 = new Point( rc.X, rc.Y + 2 );
 
-			Point[] rt = new Point[]{ pt1, pt2, pt3, pt4, pt5, pt6, pt7, pt8 };
-
-			return rt;
+			return new Point[]{ pt1, pt2, pt3, pt4, pt5, pt6, pt7, pt8 };
 		}
 
 
@@ -315,9 +313,7 @@ namespace FZ_CustomControl
 			Point pt2 = new Point( pt.X+TRIANGLE_SIDE, pt.Y-(TRIANGLE_SIDE/2) );
 			Point pt3 = new Point( pt.X, pt.Y+TRIANGLE_SIDE );
 
-			Point[] rt = new Point[]{ pt1, pt2, pt3 };
-
-			return rt;
+			return new Point[]{ pt1, pt2, pt3 };
 		}
 
 		//  透過色（標準は(255, 0, 255)を返す。）
