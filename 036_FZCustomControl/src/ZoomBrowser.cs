@@ -1087,8 +1087,7 @@ namespace FZ_CustomControl
             uint val = unchecked( IntPtr.Size == 8? (uint)xyLParam.ToInt64(): (uint)xyLParam.ToInt32() );
             int x = (int)( (short)(val & 0xffff) );
             int y = (int)( (short)(val >> 16) );
-            Point pos = new Point(x, y);
-            return pos;
+            return new Point(x, y);
         }
 
         #region AutoScroll methods
