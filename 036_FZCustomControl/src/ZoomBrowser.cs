@@ -1085,8 +1085,8 @@ namespace FZ_CustomControl
             // Screen coordinates are signed 16-bit values; the short casts keep negative positions
             // on monitors left of or above the primary one, so 0xFFF6 becomes -10.
             uint val = unchecked( IntPtr.Size == 8? (uint)xyLParam.ToInt64(): (uint)xyLParam.ToInt32() );
-            int x = (int)( (short)(val & 0xffff) );
-            int y = (int)( (short)(val >> 16) );
+            int x = (short)(val & 0xffff);
+            int y = (short)(val >> 16);
             return new Point(x, y);
         }
 
