@@ -147,8 +147,8 @@ namespace FZ_CustomControl
 				{
 					// An out-of-range index throws and is swallowed, leaving the selection
 					// unchanged.
-					listCalcucate.Items[(int)value].Selected = true;
-					listCalcucate.Items[(int)value].Focused = true;
+					listCalcucate.Items[value].Selected = true;
+					listCalcucate.Items[value].Focused = true;
 				}
 				catch
 				{
@@ -535,7 +535,7 @@ namespace FZ_CustomControl
 					listCalcucate.Items.Add(listitem);
 					index++;
 				}
-				this.SelectedIndex	= (int)nListIndex;
+				this.SelectedIndex	= nListIndex;
 
 				//スクロール位置変更
 				if( nListIndex < listCalcucate.Items.Count )
@@ -563,7 +563,7 @@ namespace FZ_CustomControl
 			{
 				if( SelectedIndex >= 0 )
 				{
-					int		index	= (int)SelectedIndex;
+					int		index	= SelectedIndex;
 					//選択表示を元に戻す
 					if( BeforeSelection < listCalcucate.Items.Count )
 					{
@@ -705,7 +705,7 @@ namespace FZ_CustomControl
 				if(StopChangeEvent) return;
 				//表示反映
 				ExpData			item = (ExpData)expdata_array[ SelectedIndex ];
-				int index	= (int)SelectedIndex;
+				int index	= SelectedIndex;
 				item.Expstr	= calcboxEdit.CalculateStr;
 				expdata_array[ SelectedIndex ]	= item;
 				this.RefreshList( SelectedIndex );
@@ -730,7 +730,7 @@ namespace FZ_CustomControl
 				if(StopChangeEvent) return;
 				//表示反映
 				ExpData			item		= (ExpData)expdata_array[ SelectedIndex ];
-				int				index		= (int)SelectedIndex;
+				int				index		= SelectedIndex;
 				item.Comment				= txtCalcComment.TextString;
 				expdata_array[ SelectedIndex ]	= item;
 				RefreshList( SelectedIndex );
@@ -756,7 +756,7 @@ namespace FZ_CustomControl
 
 			//表示反映
 			ExpData			item		= (ExpData)expdata_array[ SelectedIndex ];
-			int				index		= (int)SelectedIndex;
+			int				index		= SelectedIndex;
 			item.UpperLimit				= limitJudge.UppValue;
 			item.LowerLimit				= limitJudge.LowValue;
 			expdata_array[ SelectedIndex ]	= item;
