@@ -725,7 +725,7 @@ namespace FZ_CustomControl
                             RefreshArcMidHandle();
                             break;
                         case 6:
-                            r1 = (double)20 / (ArcW.r * 2 * Math.PI) * 360;
+                            r1 = 20 / (ArcW.r * 2 * Math.PI) * 360;
                             ArcW.start_th = (int)(Math.Atan2(DestPoint.Y - ArcW.cy, DestPoint.X - ArcW.cx) * 180 / Math.PI - r1);
                             RefreshArcMidHandle();
                             break;
@@ -733,7 +733,7 @@ namespace FZ_CustomControl
                             // The 20-unit offset that HandlePoint added to place handles 5 and 6
                             // is taken back out, so the arc end follows the cursor instead of
                             // creeping each move.
-                            r1 = (double)20 / (ArcW.r * 2 * Math.PI) * 360;
+                            r1 = 20 / (ArcW.r * 2 * Math.PI) * 360;
                             ArcW.end_th = (int)(Math.Atan2(DestPoint.Y - ArcW.cy, DestPoint.X - ArcW.cx) * 180 / Math.PI + r1);
                             RefreshArcMidHandle();
                             break;
@@ -947,7 +947,7 @@ namespace FZ_CustomControl
                         case 5:
                             // Converts an arc length of 20 units into degrees. Example: r=100
                             // gives 20/(628.3)*360, about 11.5 degrees.
-                            double r = (double)20 / (ArcW.r * 2 * Math.PI) * 360;
+                            double r = 20 / (ArcW.r * 2 * Math.PI) * 360;
                             x = Math.Cos((double)(ArcW.start_th + r) / 180.0 * Math.PI) * (double)(ArcW.r) + (double)ArcW.cx;
                             y = Math.Sin((double)(ArcW.start_th + r) / 180.0 * Math.PI) * (double)(ArcW.r) + (double)ArcW.cy;
                             ret = new Point((int)x, (int)y);
@@ -956,7 +956,7 @@ namespace FZ_CustomControl
                             // Handles 5 and 6 sit 20 units of arc length inside the start and end.
                             // This keeps them apart from handles 0 and 1, which lie exactly on the
                             // ends.
-                            r = (double)-20 / (ArcW.r * 2 * Math.PI) * 360;
+                            r = -20 / (ArcW.r * 2 * Math.PI) * 360;
                             x = Math.Cos((double)(ArcW.end_th + r) / 180.0 * Math.PI) * (double)(ArcW.r) + (double)ArcW.cx;
                             y = Math.Sin((double)(ArcW.end_th + r) / 180.0 * Math.PI) * (double)(ArcW.r) + (double)ArcW.cy;
                             ret = new Point((int)x, (int)y);
