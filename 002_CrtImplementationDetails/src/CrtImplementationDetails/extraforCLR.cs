@@ -30,10 +30,10 @@ namespace CrtImplementationDetails
 				Monitor.Enter(ModuleUninitializer.@lock, ref lockTaken);
 				// Prepares the handler ahead of time so it can still run in the constrained region
 				// at shutdown.
-				RuntimeHelpers.PrepareDelegate((Delegate)handler);
+				RuntimeHelpers.PrepareDelegate(handler);
 				// Handlers are pushed onto a stack, so the stack enumerator runs them in reverse
 				// order of registration.
-				Push((object)handler);
+				Push(handler);
 			}
 			finally
 			{
