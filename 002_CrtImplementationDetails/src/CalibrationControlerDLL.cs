@@ -26,12 +26,12 @@ public int GetTouchDeviceCountCLR()
 	{
 		// A null type means the component was not loaded, and -1 tells callers that no count could
 		// be read.
-		if (this.type == (Type)null)
+		if (this.type == null)
 		{
 			return -1;
 		}
 		// Invoked as a static method with no arguments, and the result is unboxed straight to int.
-		return (int)this.type.GetMethod("GetTouchDeviceCountCLR").Invoke((object)null, (object[])null);
+		return (int)this.type.GetMethod("GetTouchDeviceCountCLR").Invoke(null, null);
 	}
 
 	protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)
@@ -41,6 +41,6 @@ public int GetTouchDeviceCountCLR()
 	public void Dispose()
 	{
 		this.Dispose(true);
-		GC.SuppressFinalize((object)this);
+		GC.SuppressFinalize(this);
 	}
 }
