@@ -26,16 +26,16 @@ internal class TouchDeviceClass: IDisposable
 	{
 		object[] arguments;
 		MethodInfo method;
-		if (this.type == (Type)null)
+		if (this.type == null)
 		{
 			return string.Empty;
 		}
 		method = this.type.GetMethod("GetComPortDeviceInstancePath");
 		arguments = new object[1];
-		arguments[0] = (object)no;
+		arguments[0] = no;
 		// Whatever the component returns is cast to string, so a null result passes through to the
 		// caller unchanged.
-		return (string)method.Invoke((object)null, arguments);
+		return (string)method.Invoke(null, arguments);
 	}
 
 	/// <summary>
@@ -50,14 +50,14 @@ internal class TouchDeviceClass: IDisposable
 		str = new string(DeviceInstancePath);
 		// Like GetPortName, this checks the type for null first and returns -1 when the
 		// component is not loaded.
-		if (this.type == (Type)null)
+		if (this.type == null)
 		{
 			return -1;
 		}
 		method = this.type.GetMethod("GetComPortNo");
 		arguments = new object[1];
-		arguments[0] = (object)str;
-		return (int)method.Invoke((object)null, arguments);
+		arguments[0] = str;
+		return (int)method.Invoke(null, arguments);
 	}
 
 	protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)
@@ -67,6 +67,6 @@ internal class TouchDeviceClass: IDisposable
 	public void Dispose()
 	{
 		this.Dispose(true);
-		GC.SuppressFinalize((object)this);
+		GC.SuppressFinalize(this);
 	}
 }
