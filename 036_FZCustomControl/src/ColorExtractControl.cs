@@ -378,7 +378,7 @@ namespace FZ_CustomControl {
 			limV.LowBox.EnabledChanged += new EventHandler(limV_Low_EnabledChanged);
 			limV.UppBox.EnabledChanged += new EventHandler(limV_Upp_EnabledChanged);
 
-			UpdateHandlePosision();
+			UpdateHandlePosition();
 
 			picSlider_H_High.BackColor = BackColor;
 			picSlider_H_Low.BackColor = BackColor;
@@ -670,7 +670,7 @@ namespace FZ_CustomControl {
 		}
 
 		// スライダーの位置をセットする
-		private void UpdateHandlePosision() {
+		private void UpdateHandlePosition() {
 			// 色相
 			picSlider_H_Low.Left = boxHS.Left + (int)limH_Low.Value / 2 - 7;
 			picSlider_H_High.Left = boxHS.Left + (int)limH_Upp.Value / 2 - 7;
@@ -1476,7 +1476,7 @@ namespace FZ_CustomControl {
 		}
 
 		private void OnDrawUpdate(object sender, EventArgs e) {
-			UpdateHandlePosision();
+			UpdateHandlePosition();
 		}
 
 		#region 各値の編集可不可によるスライダーの有効無効
