@@ -245,7 +245,7 @@ namespace FZ_CustomControl
             }
         }
 
-        private void SetButttonImage(ImageButton btn, ImageList imglist)
+        private void SetButtonImage(ImageButton btn, ImageList imglist)
         {
             btn.ImageEnabledOFF = imglist.Images[0];	//マウスを離したとき
             btn.ImageEnabledON = imglist.Images[1];	//マウスを押したとき
