@@ -448,10 +448,10 @@ namespace FZ_CustomControl
                         // FilterItemName can hold several substrings separated by '|', matched
                         // against the ident without regard to case. A unit is listed if any of
                         // them matches.
-                        string[] ar = FilterItemName.Split('|');
-                        for (int j = 0; j < ar.Length; j++)
+                        string[] filterNames = FilterItemName.Split('|');
+                        for (int j = 0; j < filterNames.Length; j++)
                         {
-                            if (ident.ToUpper().IndexOf(ar[j].ToUpper()) >= 0)
+                            if (ident.ToUpper().IndexOf(filterNames[j].ToUpper()) >= 0)
                             {
                                 flag = true;
                             }
