@@ -737,12 +737,12 @@ namespace FZ_CustomControl
             DialogResult dlgResult = DialogResult.None;
             int dlgcnt = 0;
 
-            // A single copied item starts the shared counter at 4096 and several items start it at
+            // A single copied item starts the shared overwrite flags at NO_DISP and several items at
             // 0. dlgcnt and dlgResult are passed by reference to every copy call, so their state
             // carries from one item to the next.
             if (copyItems.Length < 2)
             {
-                dlgcnt = 4096;
+                dlgcnt = OverWriteFlag.NO_DISP;
             }
             for (i = 0; i < copyItems.Length; i++)
             {
