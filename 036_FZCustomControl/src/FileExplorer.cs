@@ -735,14 +735,14 @@ namespace FZ_CustomControl
             if (!SharedClass.verifyMouseButtons(e, MouseButtons.Left)) return;
             int i;
             DialogResult dlgResult = DialogResult.None;
-            int dlgcnt = 0;
+            int overwriteFlags = 0;
 
             // A single copied item starts the shared overwrite flags at NO_DISP and several items at
-            // 0. dlgcnt and dlgResult are passed by reference to every copy call, so their state
+            // 0. overwriteFlags and dlgResult are passed by reference to every copy call, so their state
             // carries from one item to the next.
             if (copyItems.Length < 2)
             {
-                dlgcnt = OverWriteFlag.NO_DISP;
+                overwriteFlags = OverWriteFlag.NO_DISP;
             }
             for (i = 0; i < copyItems.Length; i++)
             {
@@ -752,12 +752,12 @@ namespace FZ_CustomControl
                     // 12 and 15 are copied as directories, and every other index as a file.
                     if ((copyType[i] == 0 || copyType[i] == 12 || copyType[i] == 15))
                     {
-                        if (!FileControl.CopyDirectory(copyPath + copyItems[i], FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder) + "\\", true, ref dlgcnt, ref dlgResult))
+                        if (!FileControl.CopyDirectory(copyPath + copyItems[i], FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder) + "\\", true, ref overwriteFlags, ref dlgResult))
                             break;
                     }
                     else
                     {
-                        if (!FileControl.CopyFile(copyPath + copyItems[i], FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder) + "\\" + copyItems[i], true, ref dlgcnt, ref dlgResult))
+                        if (!FileControl.CopyFile(copyPath + copyItems[i], FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder) + "\\" + copyItems[i], true, ref overwriteFlags, ref dlgResult))
                             break;
                     }
                 }
