@@ -874,21 +874,21 @@ namespace FZ_CustomControl
 				if( DataIdentHeader_JdgUpp != "" )
 				{
 					this.DataIdent	= this.DataIdentHeader_JdgUpp + i.ToString();
-					data_jdgupp		= (double)GetData( data_jdgupp );
+					data_jdgupp		= GetData( data_jdgupp );
 					eventgetflg		= true;
 				}
 				//判定値・下限 取り込み
 				if( dataidentheader_jdglow != "" )
 				{
 					this.DataIdent	= this.DataIdentHeader_JdgLow + i.ToString();
-					data_jdglow		= (double)GetData( data_jdglow );
+					data_jdglow		= GetData( data_jdglow );
 					eventgetflg		= true;
 				}
 				//計算結果値 取り込み
 				if( dataidentheadder_res != "" )
 				{
 					this.DataIdent	= dataidentheadder_res + i.ToString();
-					data_res		= (double)GetData( data_res );
+					data_res		= GetData( data_res );
 					eventgetflg		= true;
 				}
 
