@@ -231,12 +231,10 @@ namespace FZ_CustomControl
 		private Rectangle CalcTextArea(System.Drawing.Graphics gx, Rectangle rc, string text, Font font)
 		{
 			SizeF szText = gx.MeasureString(text, font);
-			Rectangle rt = new Rectangle(rc.X, 
+			return new Rectangle(rc.X, 
 				rc.Y+(rc.Height-(int)szText.Height)/2, 
 				rc.Width, 
 				(int)szText.Height);
-			
-			return rt;
 		}
 		/// <summary>
 		/// 투명하게 처리할 색을 구한다.
