@@ -26,13 +26,13 @@ namespace FZ_CustomControl
             InitializeComponent();
             editKeys = new ImageButton[] { btnUp, btnRight, btnDown, btnLeft, btnSpace, btnReturn, btnCLR, btnDEL, btnBS };
             // Small kana and their full size forms, both ways (the JChange key swaps them).
-            hashCode = new Hashtable();
+            kanaPairs = new Hashtable();
             string big = "あいうえおつやゆよわかけアイウエオツヤユヨワカケ";
             string small = "ぁぃぅぇぉっゃゅょゎゕゖァィゥェォッャュョヮヵヶ";
             for (int i = 0; i < big.Length; i++)
             {
-                hashCode[big[i]] = small[i];
-                hashCode[small[i]] = big[i];
+                kanaPairs[big[i]] = small[i];
+                kanaPairs[small[i]] = big[i];
             }
             foreach (TabPage page in tabControl.TabPages)
             {
@@ -175,9 +175,9 @@ namespace FZ_CustomControl
             if (!SharedClass.verifyMouseButtons(e, MouseButtons.Left))
                 return;
             char prev = CharBeforeCaret();
-            smallJapanese = hashCode.ContainsKey(prev);
+            smallJapanese = kanaPairs.ContainsKey(prev);
             if (smallJapanese)
-                ReplaceLastChar((char)hashCode[prev]);
+                ReplaceLastChar((char)kanaPairs[prev]);
         }
 
         /// <summary>Conversion and its confirmation go to the input method, as its keys.</summary>

@@ -201,7 +201,7 @@ namespace FZ_CustomControl
 
         #region 変数
         //ハッシュテーブル
-        private Hashtable hashCode;
+        private Hashtable kanaPairs;
 
         //捨て仮名の14文字へのチェック
         private bool smallJapanese;
