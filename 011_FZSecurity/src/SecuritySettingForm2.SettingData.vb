@@ -226,7 +226,7 @@ Partial Public Class SecuritySettingForm2
     End Sub
 
     Private Sub SecurityConvert()
-        Dim TgtType As ApplicationPanDAMode
+        Dim sourceType As ApplicationPanDAMode
         Dim message As String
         Dim res As Integer
 
@@ -236,20 +236,20 @@ Partial Public Class SecuritySettingForm2
         End If
         ' The source type comes from legacy keys. Only three source and running-mode pairs
         ' convert; every other pair, UNKNOWN included, ends with res = -1 and the error message.
-        TgtType = GetConvertDataType()
+        sourceType = GetConvertDataType()
         message = ""
         res = -1
         '暫定処理　変換できるのは FJtoFJ.FZtoFJ.FZtoFZのみ
-        If TgtType = ApplicationPanDAMode.FJ And pandaMode = ApplicationPanDAMode.FJ Then
+        If sourceType = ApplicationPanDAMode.FJ And pandaMode = ApplicationPanDAMode.FJ Then
             res = ConvertSecuritySettingFJtoFJ()
             message = GetText("DataTransError2")
-        ElseIf TgtType = ApplicationPanDAMode.FZ And pandaMode = ApplicationPanDAMode.FJ Then
+        ElseIf sourceType = ApplicationPanDAMode.FZ And pandaMode = ApplicationPanDAMode.FJ Then
             res = ConvertSecuritySettingFZtoFJ()
             message = GetText("DataTransError2")
-        ElseIf TgtType = ApplicationPanDAMode.FJ And pandaMode = ApplicationPanDAMode.FZ Then
+        ElseIf sourceType = ApplicationPanDAMode.FJ And pandaMode = ApplicationPanDAMode.FZ Then
             ' No converter exists for this pair.
             res = -1  'FJをFZへ変換する物はない
-        ElseIf TgtType = ApplicationPanDAMode.FZ And pandaMode = ApplicationPanDAMode.FZ Then
+        ElseIf sourceType = ApplicationPanDAMode.FZ And pandaMode = ApplicationPanDAMode.FZ Then
             res = ConvertSecuritySettingFZtoFZ()
         Else
             res = -1
