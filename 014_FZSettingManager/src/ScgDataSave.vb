@@ -148,8 +148,8 @@ Partial Public Class ScgDataSave
 
         For Each filename In stringList
             targetStr = filename
-            Dim splitX As String() = targetStr.Split("\"c)
-            targetStr = splitX(0)
+            Dim fields As String() = targetStr.Split("\"c)
+            targetStr = fields(0)
             reg_result = reg.Matches(targetStr)
 
             If 0 < reg_result.Count Then
