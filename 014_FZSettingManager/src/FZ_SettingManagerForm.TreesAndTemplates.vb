@@ -272,10 +272,10 @@ Partial Public Class FZ_SettingManagerForm
             Dim Values As New ArrayList
             Dim Keys As New ArrayList
             Dim Value As String = ""
-            Dim values1() As String
+            Dim valueFields() As String
             Dim m As Integer
             Dim keyCount As Integer
-            Dim str1 As String
+            Dim valueText As String
 
             ctrlPath = System.IO.Path.Combine(System.IO.Path.Combine(FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.CommonData), "CommonData"), "CommonSetting.Ini")       '★Commonデータフォルダのパス
 
@@ -284,10 +284,10 @@ Partial Public Class FZ_SettingManagerForm
             ' starts at 0, so nothing is added if the call fills nothing.
             Program.GetProfileDataEx(ctrlPath, "QuickAccess", Keys, Values, keyCount, m_isRemote)
             For i As Integer = 0 To keyCount - 1
-                str1 = Values(i).ToString
-                values1 = str1.Split(",")
+                valueText = Values(i).ToString
+                valueFields = valueText.Split(",")
                 ' A key whose value has an empty first comma field is skipped and takes no slot.
-                If String.IsNullOrEmpty(values1(0)) Then
+                If String.IsNullOrEmpty(valueFields(0)) Then
                     Continue For
                 End If
 
