@@ -20,13 +20,13 @@ Public Class TextRenderer
 
     Public Shared Sub DrawText(ByVal hdc As IntPtr, ByVal text As String, ByVal location As Point, ByVal backColor As Color)
         ' Calculate bounding box
-        Dim bouns As Win32.Rect
+        Dim bounds As Win32.Rect
         ' Measuring uses the font already selected into hdc, so SetFont must come first.
         Dim size As Size = MeasureTextRect(hdc, text)
-        bouns.Left = location.X
-        bouns.Top = location.Y
-        bouns.Width = size.Width
-        bouns.Height = size.Height
+        bounds.Left = location.X
+        bounds.Top = location.Y
+        bounds.Width = size.Width
+        bounds.Height = size.Height
 
         ' Output text
         Win32.SetBkMode(hdc, 1)     ' TRANSPARENT
@@ -34,11 +34,11 @@ Public Class TextRenderer
         ' Transparent. Alpha is dropped below, so that color fills opaque white.
         If backColor <> Drawing.Color.Transparent Then
             Dim brush As Integer = Win32.CreateSolidBrush(ColorTranslatorToWin32(backColor))
-            Win32.FillRect(hdc, bouns, brush)
+            Win32.FillRect(hdc, bounds, brush)
             Win32.DeleteObject(brush)
         End If
         ' A count of -1 makes DrawText measure the null-terminated string itself.
-        Win32.DrawText(hdc, text, -1, bouns, Win32.TextFormatFlags.DT_TOP Or Win32.TextFormatFlags.DT_NOPREFIX)
+        Win32.DrawText(hdc, text, -1, bounds, Win32.TextFormatFlags.DT_TOP Or Win32.TextFormatFlags.DT_NOPREFIX)
     End Sub
 
     Public Shared Sub DrawText(ByVal hdc As IntPtr, ByVal text As String, ByVal location As Point)
@@ -46,11 +46,11 @@ Public Class TextRenderer
     End Sub
 
     Private Shared Function MeasureTextRect(ByVal hdc As IntPtr, ByVal text As String) As Size
-        Dim bouns As Win32.Rect
-        ' bouns starts all zero, so Right and Bottom come back equal to the text's width and
+        Dim bounds As Win32.Rect
+        ' bounds starts all zero, so Right and Bottom come back equal to the text's width and
         ' height.
-        Win32.DrawText(hdc, text, -1, bouns, Win32.TextFormatFlags.DT_CALCRECT Or Win32.TextFormatFlags.DT_NOPREFIX)
-        Dim size As New Size(bouns.Width, bouns.Height)
+        Win32.DrawText(hdc, text, -1, bounds, Win32.TextFormatFlags.DT_CALCRECT Or Win32.TextFormatFlags.DT_NOPREFIX)
+        Dim size As New Size(bounds.Width, bounds.Height)
         Return size
     End Function
 
