@@ -1392,14 +1392,14 @@ Public Class RichTextEditor
         '行数を描く
         Dim rowCount = (Me.ClientSize.Height - Me.m_clientSizeOffset - Me.m_textPadding.Vertical - RulerHeight) \ Me.m_fontSize.Height
 
-        Dim g2 As IntPtr = g.GetHdc()
-        Dim oldFontHdc As Integer = TextRenderer.SetFont(g2, Me.Font)
-        TextRenderer.SetColor(g2, Me.m_RowHeaderForeColor)
+        Dim hdc As IntPtr = g.GetHdc()
+        Dim oldFontHdc As Integer = TextRenderer.SetFont(hdc, Me.Font)
+        TextRenderer.SetColor(hdc, Me.m_RowHeaderForeColor)
         For i As Integer = 0 To rowCount - 1
-            TextRenderer.DrawText(g2, ((i + firstRow + Me.m_RowLineNumOffset) * 10).ToString(), New Point(2, (Me.m_fontSize.Height * i) + firstPoint.Y), Me.RowHeaderBackColor)
+            TextRenderer.DrawText(hdc, ((i + firstRow + Me.m_RowLineNumOffset) * 10).ToString(), New Point(2, (Me.m_fontSize.Height * i) + firstPoint.Y), Me.RowHeaderBackColor)
         Next
         TextRenderer.ReleaseFont(oldFontHdc)
-        g.ReleaseHdc(g2)
+        g.ReleaseHdc(hdc)
 
         InvalidateRowHeader()
     End Sub
@@ -1458,9 +1458,9 @@ Public Class RichTextEditor
         If (Me.SelectionLength <> 0) Then
             Dim begin As Integer = Me.SelectionStart
             Dim last As Integer = Me.SelectionStart + Me.SelectionLength - 1
-            Dim g2 As IntPtr = g.GetHdc()
-            Dim oldFontHdc As Integer = TextRenderer.SetFont(g2, Me.Font)
-            TextRenderer.SetColor(g2, SystemColors.HighlightText)
+            Dim hdc As IntPtr = g.GetHdc()
+            Dim oldFontHdc As Integer = TextRenderer.SetFont(hdc, Me.Font)
+            TextRenderer.SetColor(hdc, SystemColors.HighlightText)
             For i As Integer = 0 To visibleLines.Length - 1 Step 1
                 Dim lineIndex = firstRow + i
                 Dim offset = GetFirstCharIndexFromLine(lineIndex)
@@ -1476,11 +1476,11 @@ Public Class RichTextEditor
                     ' the redrawn text lines up with PaintText.
                     Dim realText = Replace(Me.Text.Substring(realOffset, realEndOffset - realOffset + 1), vbCrLf, "  ")
                     realText = ReplaceTabs(realText, GetLineIndexByte(realOffset))
-                    TextRenderer.DrawText(g2, realText, realPos, SystemColors.Highlight)
+                    TextRenderer.DrawText(hdc, realText, realPos, SystemColors.Highlight)
                 End If
             Next
             TextRenderer.ReleaseFont(oldFontHdc)
-            g.ReleaseHdc(g2)
+            g.ReleaseHdc(hdc)
         End If
     End Sub
 
@@ -1497,18 +1497,18 @@ Public Class RichTextEditor
         '表示領域内の最初の行を取得する
         Dim firstRow As Integer = GetFirstVisibleLine()
 
-        Dim g2 As IntPtr = g.GetHdc()
-        Dim oldFontHdc As Integer = TextRenderer.SetFont(g2, Me.Font)
-        TextRenderer.SetColor(g2, MyBase.ForeColor)
+        Dim hdc As IntPtr = g.GetHdc()
+        Dim oldFontHdc As Integer = TextRenderer.SetFont(hdc, Me.Font)
+        TextRenderer.SetColor(hdc, MyBase.ForeColor)
 
         For i As Integer = 0 To visibleLines.Length - 1
             Dim firstPoint As Point = GetPositionFromCharIndex(GetFirstCharIndexFromLine(i + firstRow))
             ' Each visible line is drawn at the pixel position of its first character, with tabs
             ' expanded from column 0.
-            TextRenderer.DrawText(g2, ReplaceTabs(visibleLines(i), 0), firstPoint, BackColor)
+            TextRenderer.DrawText(hdc, ReplaceTabs(visibleLines(i), 0), firstPoint, BackColor)
         Next
         TextRenderer.ReleaseFont(oldFontHdc)
-        g.ReleaseHdc(g2)
+        g.ReleaseHdc(hdc)
     End Sub
 
     ''' <summary>
@@ -1521,12 +1521,12 @@ Public Class RichTextEditor
         Dim currentState As Boolean
         currentState = False
         '画筆の作成
-        Dim g2 As IntPtr
-        g2 = g.GetHdc()
+        Dim hdc As IntPtr
+        hdc = g.GetHdc()
         Dim oldFontHdc As IntPtr
         Dim highlightFont As Font = New Font(Me.Font.Name, Me.Font.Size, FontStyle.Regular)
-        oldFontHdc = TextRenderer.SetFont(g2, highlightFont)
-        TextRenderer.SetColor(g2, currentColor)
+        oldFontHdc = TextRenderer.SetFont(hdc, highlightFont)
+        TextRenderer.SetColor(hdc, currentColor)
         If (Me.Text <> "") And Not (m_highLightInfo Is Nothing) Then
             Dim firstCharIndex As Integer = GetFirstCharIndexFromLine(GetFirstVisibleLine)
             Dim visibleText = GetVisibleText()
@@ -1549,12 +1549,12 @@ Public Class RichTextEditor
                     TextRenderer.ReleaseFont(oldFontHdc)
                     highlightFont.Dispose()
                     highlightFont = newFont
-                    oldFontHdc = TextRenderer.SetFont(g2, newFont)
+                    oldFontHdc = TextRenderer.SetFont(hdc, newFont)
                 End If
 
                 If currentColor <> pHighLight.color Then
                     currentColor = pHighLight.color
-                    TextRenderer.SetColor(g2, currentColor)
+                    TextRenderer.SetColor(hdc, currentColor)
                 End If
 
                 Dim l As Integer
@@ -1581,7 +1581,7 @@ Public Class RichTextEditor
                         If Not drawString.IndexOf(vbCrLf) = -1 Then
                             drawString = drawString.Replace(vbCrLf, "")
                         End If
-                        TextRenderer.DrawText(g2, drawString, pos, BackColor)
+                        TextRenderer.DrawText(hdc, drawString, pos, BackColor)
                     Next
                 Else
                     k = 0
@@ -1595,7 +1595,7 @@ Public Class RichTextEditor
                         Else
                             drawString = ReplaceTabs(pHighLight.replaceText, GetLineIndexByte(firstCharIndex + l))
                         End If
-                        TextRenderer.DrawText(g2, drawString, pos)
+                        TextRenderer.DrawText(hdc, drawString, pos)
                         k = l + pHighLight.target.Length
                         l = visibleText.IndexOf(pHighLight.target, k, StringComparison.CurrentCultureIgnoreCase)
                     End While
@@ -1604,7 +1604,7 @@ Public Class RichTextEditor
         End If
         TextRenderer.ReleaseFont(oldFontHdc)
         highlightFont.Dispose()
-        g.ReleaseHdc(g2)
+        g.ReleaseHdc(hdc)
     End Sub
 
     ''' <summary>
