@@ -1557,8 +1557,8 @@ Public Class RichTextEditor
                     TextRenderer.SetColor(hdc, currentColor)
                 End If
 
-                Dim l As Integer
-                Dim k As Integer
+                Dim foundIndex As Integer
+                Dim searchStart As Integer
                 Dim pos As Point
 
                 If pHighLight.isRegex Then
@@ -1584,20 +1584,20 @@ Public Class RichTextEditor
                         TextRenderer.DrawText(hdc, drawString, pos, BackColor)
                     Next
                 Else
-                    k = 0
+                    searchStart = 0
                     ' Plain targets are found ignoring case under the current culture. The search
                     ' resumes right after each hit, so hits never overlap.
-                    l = visibleText.IndexOf(pHighLight.target, k, StringComparison.CurrentCultureIgnoreCase)
-                    While l >= 0
-                        pos = GetPositionFromCharIndex(firstCharIndex + l)
+                    foundIndex = visibleText.IndexOf(pHighLight.target, searchStart, StringComparison.CurrentCultureIgnoreCase)
+                    While foundIndex >= 0
+                        pos = GetPositionFromCharIndex(firstCharIndex + foundIndex)
                         If pHighLight.replaceText = "" Then
-                            drawString = ReplaceTabs(visibleText.Substring(l, pHighLight.target.Length), GetLineIndexByte(firstCharIndex + l))
+                            drawString = ReplaceTabs(visibleText.Substring(foundIndex, pHighLight.target.Length), GetLineIndexByte(firstCharIndex + foundIndex))
                         Else
-                            drawString = ReplaceTabs(pHighLight.replaceText, GetLineIndexByte(firstCharIndex + l))
+                            drawString = ReplaceTabs(pHighLight.replaceText, GetLineIndexByte(firstCharIndex + foundIndex))
                         End If
                         TextRenderer.DrawText(hdc, drawString, pos)
-                        k = l + pHighLight.target.Length
-                        l = visibleText.IndexOf(pHighLight.target, k, StringComparison.CurrentCultureIgnoreCase)
+                        searchStart = foundIndex + pHighLight.target.Length
+                        foundIndex = visibleText.IndexOf(pHighLight.target, searchStart, StringComparison.CurrentCultureIgnoreCase)
                     End While
                 End If
             Next
