@@ -958,7 +958,7 @@ Public Class RichTextEditor
             '機能セットに語句がある場合、コンテキストメニュー表示
             '機能名称テーブル（自励関数名称テーブル＋設定値の関数名称リスト）を作成する
             m_IntellisenseMenu.MenuItems.Clear()
-            Dim fx As New List(Of String)
+            Dim candidates As New List(Of String)
             For n As Integer = 0 To FunctionNames.Length - 1
                 If FunctionNames(n) <> Nothing Then
                     Dim FirstIStrFC As String
@@ -969,7 +969,7 @@ Public Class RichTextEditor
                         FirstIStrFC = FunctionNames(n).ToUpper
                     End If
                     If m_CompareString.CompareTo(FirstIStrFC) = 0 Then
-                        fx.Add(FunctionNames(n))
+                        candidates.Add(FunctionNames(n))
                     End If
                 End If
             Next
@@ -985,17 +985,17 @@ Public Class RichTextEditor
                         FirstIStr = m_RefValue(n).ToUpper
                     End If
                     If m_CompareString.CompareTo(FirstIStr) = 0 Then
-                        fx.Add(m_RefValue(n))
+                        candidates.Add(m_RefValue(n))
                     End If
                 End If
             Next
-            fx.Sort()
-            For n As Integer = 0 To fx.Count - 1
+            candidates.Sort()
+            For n As Integer = 0 To candidates.Count - 1
                 Dim mItem As MenuItem
                 mItem = New MenuItem()
                 AddHandler mItem.Click, AddressOf item_Click
                 mItem.Checked = False
-                mItem.Text = fx(n)
+                mItem.Text = candidates(n)
                 m_IntellisenseMenu.MenuItems.Add(mItem)
             Next
             '機能検索時、候補を存在する場合、候補メニューを表示する。
