@@ -949,9 +949,9 @@ Public Class RichTextEditor
                 End If
             End If
             'このノード情報のインデント要求
-            Dim pp As Point
-            pp = GetPositionFromCharIndex(MyBase.SelectionStart + MyBase.SelectionLength - 1)
-            menuShowPos = New Point(pp.X, GetPositionFromCharIndex(MyBase.SelectionStart + MyBase.SelectionLength - 1).Y)
+            Dim charPoint As Point
+            charPoint = GetPositionFromCharIndex(MyBase.SelectionStart + MyBase.SelectionLength - 1)
+            menuShowPos = New Point(charPoint.X, GetPositionFromCharIndex(MyBase.SelectionStart + MyBase.SelectionLength - 1).Y)
             menuShowPos.X = menuShowPos.X + Me.Location.X
             menuShowPos.Y = menuShowPos.Y + Me.Location.Y
             ''''''''マウスズムを移して機能位置を与える。
@@ -2107,9 +2107,9 @@ Public Class RichTextEditor
         c.Dispose()
 
         'このノード情報のインデント要求
-        Dim pp As Point
-        pp = GetPositionFromCharIndex(selectPos - 1)
-        Dim menuShowPos As New Point(pp.X, GetPositionFromCharIndex(selectPos - 1).Y)
+        Dim charPoint As Point
+        charPoint = GetPositionFromCharIndex(selectPos - 1)
+        Dim menuShowPos As New Point(charPoint.X, GetPositionFromCharIndex(selectPos - 1).Y)
 
         ' The label goes one character right of the caret character. If it would end within 20 px
         ' of the right edge it is moved to the left of that character instead, never below x 0.
