@@ -183,12 +183,12 @@ Public Class FunctionInfo
 		Dim ios() As String
 		' Maps each DisplayOrder entry's "type" value to that entry's position in the list. A
 		' repeated type makes Add throw.
-		Dim dic As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+		Dim orderByType As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
 		If orders.Length > 0 Then
 			For i As Integer = 0 To orders.Length - 1
 				Dim order As Integer
 				serializer.GetValue("DisplayOrder" + Serializer.Delimiter + orders(i), "type", GetType(Integer), order)
-				dic.Add(order, i)
+				orderByType.Add(order, i)
 			Next
 		End If
 
@@ -249,7 +249,7 @@ Public Class FunctionInfo
 				' -1 when the type is not listed. For DisplayOrder types 3 then 7, type 7 gets 1
 				' and type 5 gets -1.
 				Dim value As Integer
-				If dic.TryGetValue(CType(macroType, Integer), value) Then
+				If orderByType.TryGetValue(CType(macroType, Integer), value) Then
 				Else
 					value = -1
 				End If
