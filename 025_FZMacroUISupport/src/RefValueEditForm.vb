@@ -54,8 +54,8 @@ Public Class RefValueEditForm
     ''' </summary>
     Dim groupDispType As String = "0"
 
-    Dim uCTR As UnitDataControl.UnitDataControl = New UnitDataControl.UnitDataControl()
-    Dim lst As UnitDataControl.UnitDataControl.UnitData = New UnitDataControl.UnitDataControl.UnitDataRef()
+    Dim unitDataCtrl As UnitDataControl.UnitDataControl = New UnitDataControl.UnitDataControl()
+    Dim unitData As UnitDataControl.UnitDataControl.UnitData = New UnitDataControl.UnitDataControl.UnitDataRef()
 
 #Region " Const "
     ''' <summary>
@@ -435,9 +435,9 @@ Public Class RefValueEditForm
     ''' <param name="unitIdent">ユニットの識別子</param>
     ''' <param name="ident1">選択するユニットデータ</param>
     Private Sub MakeUnitDataList(ByVal unitIdent As String, ByVal ident1 As String)
-        lst.p_unitIdent = unitIdent
-        uCTR.unitChanged(lst)
-        If lst Is Nothing Then
+        unitData.p_unitIdent = unitIdent
+        unitDataCtrl.unitChanged(unitData)
+        If unitData Is Nothing Then
             Exit Sub
         End If
 
