@@ -70,17 +70,17 @@ Friend Class FileMeasureControl : Implements IMeasureControl
     Public Overridable Sub SetCurrentFile(ByVal [file] As String)
         ' GetFullPath turns a relative path absolute and throws on an empty or invalid path before
         ' any listing.
-        Dim p As String = System.IO.Path.GetFullPath([file])
+        Dim fullPath As String = System.IO.Path.GetFullPath([file])
         ' The directory is listed again on every call, and the index refers into this new list.
-        Me.m_fileList = FileInfo.GetImageFileList(System.IO.Path.GetDirectoryName(p))
+        Me.m_fileList = FileInfo.GetImageFileList(System.IO.Path.GetDirectoryName(fullPath))
         Me.m_index = -1
 
-        Dim q As String
+        Dim listedPath As String
         For i As Integer = 0 To Me.m_fileList.Length - 1
-            q = System.IO.Path.GetFullPath(Me.m_fileList(i).Path)
+            listedPath = System.IO.Path.GetFullPath(Me.m_fileList(i).Path)
             ' The path match ignores case. A file missing from the listing, such as one with
             ' another extension, leaves the index at -1.
-            If String.Compare(p, q, True) = 0 Then
+            If String.Compare(fullPath, listedPath, True) = 0 Then
                 Me.m_index = i
                 Exit For
             End If
