@@ -54,8 +54,7 @@ Public Class LatestImageMeasure
     Public Function IsExistRegisteredImage(ByVal fileNameWithoutExtension As String) As Boolean Implements IMeasure.IsExistRegisteredImage
         Dim path As String = GetRegisterImagePath(fileNameWithoutExtension)
 
-        Dim ret As Boolean = FileControl.IsExistFile(path)
-        Return ret
+        Return FileControl.IsExistFile(path)
     End Function
 
     ''' <summary>

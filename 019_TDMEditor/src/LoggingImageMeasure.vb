@@ -94,8 +94,7 @@ Public Class LoggingImageMeasure
     Public Function IsExistRegisteredImage(ByVal fileNameWithoutExtension As String) As Boolean Implements IMeasure.IsExistRegisteredImage
         Dim path As String = GetRegisterImagePath(fileNameWithoutExtension)
 
-        Dim ret As Boolean = FileControl.IsExistFile(path)
-        Return ret
+        Return FileControl.IsExistFile(path)
     End Function
 
     ''' <summary>

@@ -11,8 +11,7 @@ Public Class ReadOnlyRitchText
     'キャレットを表示しない
     Public Function HideCaret() As Boolean
         ' Reading Me.Handle creates the window handle if it does not exist yet.
-        Dim ret As Boolean = ReadOnlyRitchText.HideCaret(Me.Handle)  'キャレットを非表示に
-        Return ret
+        Return ReadOnlyRitchText.HideCaret(Me.Handle)  'キャレットを非表示に
     End Function
 
     <DllImport("user32")>

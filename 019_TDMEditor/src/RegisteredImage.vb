@@ -25,8 +25,7 @@ Public Class RegisteredImage
     Public Shared Function GetCommonDataDir() As String
         Dim fzpath As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.ParaData)
         ' "CommonData" sits directly under the ParaData path.
-        Dim path As String = System.IO.Path.Combine(fzpath, "CommonData")
-        Return path
+        Return System.IO.Path.Combine(fzpath, "CommonData")
     End Function
 
 
@@ -74,8 +73,7 @@ Public Class RegisteredImage
     ''' <returns>保存ディレクトリのパス</returns>
     Public Shared Function GetRegisteredImageDir() As String
 
-        Dim path As String = GetRegisteredImagePath()
-        Return path
+        Return GetRegisteredImagePath()
     End Function
 
     ''' <summary>
@@ -85,8 +83,7 @@ Public Class RegisteredImage
     ''' <returns>保存ディレクトリのパス</returns>
     Public Shared Function GetRegisteredImageDir(ByVal sceneNo As Integer) As String
 
-        Dim path As String = GetRegisteredImagePath(sceneNo)
-        Return path
+        Return GetRegisteredImagePath(sceneNo)
     End Function
 
     ''' <summary>
