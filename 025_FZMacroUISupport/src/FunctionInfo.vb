@@ -92,8 +92,7 @@ Public Class FunctionInfo
 		For i As Integer = 0 To args.Length - 1
 			args(i) = Argments(i).ToString(ArgmentType(i))
 		Next
-		Dim text As String = String.Format(_format, args)
-		Return text
+		Return String.Format(_format, args)
 	End Function
 
 	Public ReadOnly Property Name() As String

@@ -654,8 +654,7 @@ Partial Public Class FunctionInputForm
     End Function
 
     Function checkRefSum(ByRef refLst() As RefValue, ByRef refChange As RefValue, Optional ByVal Index As Integer = -1) As Integer
-        Dim ret As Integer = 0
-        Return ret
+        Return 0
     End Function
 
     ''' <summary>
