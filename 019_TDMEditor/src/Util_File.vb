@@ -109,8 +109,7 @@ Public Class FileInfo
 
         Dim fs() As String = New String() {}
         Dim ret As Integer
-        Dim fp As String = System.IO.Path.Combine(dirPath, searchPattern)
-        ret = GetFileList(fp, mode, fs)
+        ret = GetFileList(System.IO.Path.Combine(dirPath, searchPattern), mode, fs)
         ' Any nonzero result from GetFileList gives an empty array, the same as an empty
         ' directory.
         If ret <> 0 Then
