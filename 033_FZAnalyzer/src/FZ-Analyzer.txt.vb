@@ -62,7 +62,6 @@ Partial Public Class FZ_AnalyzerForm
         End Try
 
         Dim bRet As Integer = 0
-        '[2015/06/19 FTC5D01_çHíˆÉÇÉjÉ^Å[ÇÊÇËÇÃçHíˆï™ÉfÅ[É^èoóÕëŒâûÇÃÇΩÇﬂèCê≥]
         Try
           Using fWriter As New IO.StreamWriter(tempfile, False, System.Text.Encoding.GetEncoding("UTF-8"))
             fWriter.WriteLine(GetText("SceneGroupe") & "," & FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupNo.ToString)

@@ -4,7 +4,7 @@ Imports UnitDataControl
 Imports FZ_PanDASupport
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FZ_AnalyzerForm
-    Inherits FZ_PanDAForm.FZ_PanDAForm     '0615mod 追加
+    Inherits FZ_PanDAForm.FZ_PanDAForm
 
     'Windows フォーム デザイナで必要です。
     Private components As System.ComponentModel.IContainer
@@ -93,8 +93,8 @@ Partial Public Class FZ_AnalyzerForm
     ''' </summary>
     Private continueReMeasure As Boolean
     Private pdInfo As ProcItemDataInfo
-    Private flowInfo As FlowInfo   '<--- Edit 2012.03.05
-    Private Const HELPFILE As String = "fz008-02.html"                                       '<--- Edit 2011.11.02
+    Private flowInfo As FlowInfo
+    Private Const HELPFILE As String = "fz008-02.html"
 
     Private rectInner As Rectangle  '矩形内側
     Private rectFrame As Rectangle  '矩形外枠
@@ -117,7 +117,7 @@ Partial Public Class FZ_AnalyzerForm
     Private BaseImagePath As String = ""
     Private txtFilter As String
     Private txtSendOK As String
-    Private txtSendNG As String                                                          '<--- Add 2011.10.18
+    Private txtSendNG As String
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _
