@@ -12,13 +12,11 @@ Public Class FigureDialog
     ''' This stays -1 until LoadSettings runs.
     ''' </summary>
     Private m_multiNo As Integer = -1
-    '2010/4/28↓
     '共通関数内で値格納
     Private m_actionType As String = ""
     Private m_actionIdent As String = ""
     Private m_actionValue As String = ""
     Private m_actions As Action() = Nothing
-    '2010/4/28↑
 
 #Region " プロパティ "
     Public Property FigureNo() As String
@@ -239,7 +237,6 @@ Public Class FigureDialog
         GetUnitFigure(figFigureSetting.DataIdentNum_Figure, kind, figure)
         figFigureSetting.FigureKind = kind
 
-        '2010/4/28↓
         '共通関数内で値格納
         m_actions = Action.CreateActionList(unitNo, m_actionType, m_actionIdent, m_actionValue)
     End Sub
