@@ -48,7 +48,7 @@ Class FlowInfo
                 ReDim _DataName(n)(dc)
                 ReDim _DataMax(n)(dc)
                 ReDim _DataMin(n)(dc)
-                For m As Integer = 0 To CInt(dc - 1)
+                For m As Integer = 0 To dc - 1
                     '下限・上限に設定するデータが未設定の場合、defaultとしてdouble.MinValueとdouble.MaxValue
                     ' として計算します。
                     _JudgeLower(n)(m) = GetJudgeData(n, pd.datainfo(m).LowerDataIdent, Double.MinValue)
@@ -71,7 +71,7 @@ Class FlowInfo
         Dim ident As String = FZ_FormBase.FZ_FormBase.GetUnitItemIdent(unitno).ToUpper
         Dim pd As ProcItemInfo = CType(pdInfo.ProcItemData(ident), ProcItemInfo)
         Dim dc As Integer = pd.DataCount
-        For m As Integer = 0 To CInt(dc - 1)
+        For m As Integer = 0 To dc - 1
             _JudgeLower(unitno)(m) = GetJudgeData(unitno, pd.datainfo(m).LowerDataIdent, Double.MinValue)
             _JudgeUpper(unitno)(m) = GetJudgeData(unitno, pd.datainfo(m).UpperDataIdent, Double.MaxValue)
         Next m
