@@ -535,7 +535,7 @@ Public Class UnitDataInfo
             If SetEnable = "1" And GetEnable = "1" Then
                 num = ControlTypeEnum.WDOWN
             End If
-            Return CInt(num)
+            Return num
         End Get
     End Property
     ''' <summary>
