@@ -1130,7 +1130,7 @@ Public Class ShapeModelWindow
     Private Sub btnRegist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegist.Click
         ' Every click writes 1 to the re-register key. No local field changes, and there is no
         ' suspend check, so a click always reaches the unit data.
-        FZ_FormBase.FZ_FormBase.SetUnitData(UnitNo, IDENT_REGIST, CInt(1))
+        FZ_FormBase.FZ_FormBase.SetUnitData(UnitNo, IDENT_REGIST, 1)
     End Sub
 
     ''' <summary>
