@@ -99,8 +99,7 @@ Public Class FileDialog
     Set(value As String)
       ' The value is a colon-separated list. An empty string gives one empty entry, not an empty
       ' array.
-      Dim tmp As String() = Split(value, ":")
-      ExSupportFolder = tmp
+      ExSupportFolder = Split(value, ":")
     End Set
   End Property
 

@@ -90,8 +90,7 @@ Public Class FolderDialog
   Public WriteOnly Property ExSupportFolderList() As String
     Set(value As String)
       ' The value is a colon-separated list, and an empty string gives a single empty entry.
-      Dim tmp As String() = Split(value, ":")
-      ExSupportFolder = tmp
+      ExSupportFolder = Split(value, ":")
     End Set
   End Property
 
