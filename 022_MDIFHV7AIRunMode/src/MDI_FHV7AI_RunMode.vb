@@ -136,7 +136,7 @@ Public Class MDI_FHV7AI_RunMode
         Select Case eventNo
             ' Re-attaches image window 0 to MeasureImageWindow1 whenever this event arrives with
             ' parameter 0.
-            Case 513
+            Case FZ_PanDAForm.FZ_PanDAForm.RemoteExeOptionEvent.ChangeLayoutCoexistenceLocal
                 Select Case parameter
                     Case 0
 
