@@ -477,12 +477,12 @@ Partial Public Class MDI_FHV7AI_RunMode
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function chkSettingLen(ByVal str As String) As Boolean
-        Dim mod_Name = Path.GetFileName(Reflection.Assembly.GetExecutingAssembly.Location)
-        Dim clst = GetType(Global.MDI_FHV7AI_RunMode.MDI_FHV7AI_RunMode)
+        Dim moduleName = Path.GetFileName(Reflection.Assembly.GetExecutingAssembly.Location)
+        Dim typeIns = GetType(Global.MDI_FHV7AI_RunMode.MDI_FHV7AI_RunMode)
         ' Estimates the full stored setting line: the "LayoutSettingX_X=" prefix, the module file
         ' name, the namespace and the class name with one separator each, 20 more characters, and
         ' the JSON itself. The sum must stay below 1000.
-        Dim setData_len As Integer = "LayoutSettingX_X=".Length + mod_Name.Length + 1 + clst.Namespace.Length + 1 + clst.Name.Length + 1
+        Dim setData_len As Integer = "LayoutSettingX_X=".Length + moduleName.Length + 1 + typeIns.Namespace.Length + 1 + typeIns.Name.Length + 1
         setData_len = setData_len + 20 + str.Length
 
         If (setData_len < 1000) Then
