@@ -660,8 +660,8 @@ Partial Public Class MDI_FHV7AI_RunMode
     Private Sub CheckPasswordByEnterKey(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim p As FHV7AI_Common.PasswordControl = CType(sender, FHV7AI_Common.PasswordControl)
 
-        Dim tmp As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
-        If (tmp <> 0) Then
+        Dim loginResult As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
+        If (loginResult <> 0) Then
 
             e.Cancel = True
 
@@ -679,8 +679,8 @@ Partial Public Class MDI_FHV7AI_RunMode
         For Each ctrl In d.pnlMain.Controls
             If (TypeOf ctrl Is FHV7AI_Common.PasswordControl) Then
                 Dim p As FHV7AI_Common.PasswordControl = CType(ctrl, FHV7AI_Common.PasswordControl)
-                Dim tmp As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
-                If (tmp <> 0) Then
+                Dim loginResult As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
+                If (loginResult <> 0) Then
                     p.PasswordText = ""
                     p.DispError = True
                     e.Cancel = True
