@@ -214,7 +214,7 @@ Public Class MDI_FHV7AI_RunMode
             ' program key, and field 2 is checked in the Shown handler.
             Dim jobTitles As String() = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupTitle(jobNo).Split(";"c)
             ' An empty name field shows the JobNameEmpty text instead.
-            fullJobName = jobNo.ToString() + "." + CObj(IIf(String.IsNullOrEmpty(jobTitles(0)), Me.m_txtJobNameEmpty, jobTitles(0))).ToString()
+            fullJobName = jobNo.ToString() + "." + IIf(String.IsNullOrEmpty(jobTitles(0)), Me.m_txtJobNameEmpty, jobTitles(0)).ToString()
             If (jobTitles.Length > 1) Then
                 progJobName = ProgramName(jobTitles(1))
             End If
