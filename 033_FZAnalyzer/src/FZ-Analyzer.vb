@@ -86,20 +86,20 @@ Friend Class ProcItemDataInfo
   ''' </summary>
   Private Function GetDataName(ByVal exp As String, ByVal datastr As String, ByVal fix As String) As String
     Dim val As String
-    Dim a1() As String
-    Dim a2 As String
-    Dim val2() As Char = {";"c}
+    Dim entries() As String
+    Dim entry As String
+    Dim separators() As Char = {";"c}
     val = ""
 
-    a1 = exp.Split(val2)
-    If a1.Length < 1 Then
+    entries = exp.Split(separators)
+    If entries.Length < 1 Then
       Return "---"
     End If
-    For Each a2 In a1
+    For Each entry In entries
       ' An entry without a space makes Substring throw; it is skipped.
       Try
-        If datastr = a2.Substring(a2.LastIndexOf(" ")).Trim.ToUpper Then
-          val = a2.Substring(0, a2.LastIndexOf(" "))
+        If datastr = entry.Substring(entry.LastIndexOf(" ")).Trim.ToUpper Then
+          val = entry.Substring(0, entry.LastIndexOf(" "))
           val = val & fix
           Exit For
         End If
