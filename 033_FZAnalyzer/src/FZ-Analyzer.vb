@@ -258,22 +258,16 @@ Friend Class ReMeasureData
   End Property
 
   Public Function MoveOtherFolder(ByVal RemeasureFolder As String) As Boolean
-    Dim FunctionReturnValue As Boolean
-
-    Dim result As Boolean
-    result = False
     ' Moves the image to the opposite folder (NG to OK, OK to NG); any other previous judge
     ' returns True without moving.
     Select Case PreJudge
       Case JUDGE_KIND.NG
-        FunctionReturnValue = MoveFolder(RemeasureFolder, JUDGE_KIND.OK)
+        Return MoveFolder(RemeasureFolder, JUDGE_KIND.OK)
       Case JUDGE_KIND.OK
-        FunctionReturnValue = MoveFolder(RemeasureFolder, JUDGE_KIND.NG)
+        Return MoveFolder(RemeasureFolder, JUDGE_KIND.NG)
       Case Else
         Return True
     End Select
-
-    Return FunctionReturnValue
   End Function
 
   Public Function MoveFolder(ByVal RemeasureFolder As String, ByVal ToJudge As JUDGE_KIND) As Boolean
