@@ -28,18 +28,18 @@ Partial Public Class FZ_AnalyzerForm
 
     Public Shared Function Main(ByVal CmdArgs() As String) As Integer
         Dim Inst As New FZ_AnalyzerForm
-        Dim it As New ProcItemDataInfo
-        Dim fti As New FlowInfo(it)
+        Dim itemInfo As New ProcItemDataInfo
+        Dim flow As New FlowInfo(itemInfo)
 
         ' The form runs only when the flow has at least one unit. Otherwise an error text is
         ' shown, and the text handle is closed after use.
-        If fti.UnitCount > 0 Then
+        If flow.UnitCount > 0 Then
             Application.Run(Inst)
         Else
-            Dim ScnInfo As IntPtr
-            ScnInfo = FZ_FormBase.FZ_FormBase.OpenTextData("FZ-Analyzer", 0)
-            MessageDialog.Show(FZ_FormBase.FZ_FormBase.GetText(ScnInfo, "ErrorFailedExec6"), FZ_FormBase.FZ_FormBase.GetText(ScnInfo, "ErrorTitle"), MessageBoxButtons.OK)
-            FZ_FormBase.FZ_FormBase.CloseTextData(ScnInfo)
+            Dim textData As IntPtr
+            textData = FZ_FormBase.FZ_FormBase.OpenTextData("FZ-Analyzer", 0)
+            MessageDialog.Show(FZ_FormBase.FZ_FormBase.GetText(textData, "ErrorFailedExec6"), FZ_FormBase.FZ_FormBase.GetText(textData, "ErrorTitle"), MessageBoxButtons.OK)
+            FZ_FormBase.FZ_FormBase.CloseTextData(textData)
         End If
 
         Return 0
