@@ -309,8 +309,8 @@ Partial Public Class FZ_AnalyzerForm
     End Function
     '指定パスの配下にある全ての画像ファイルの名前を取得する
     Private Function GetImageFiles(ByVal path As String, ByRef files As String()) As Integer
-        Dim tmp() As String = Nothing
-        Dim tmpcnt As Integer = 0
+        Dim found() As String = Nothing
+        Dim foundCount As Integer = 0
         Dim cnt As Integer = 0
         Dim errmsg As String
         Dim lp As Integer
@@ -322,48 +322,48 @@ Partial Public Class FZ_AnalyzerForm
             files = Nothing
 
             ' ifz
-            GetFileList(path & "\*.ifz", 1, tmp)
-            tmpcnt = tmp.Length
+            GetFileList(path & "\*.ifz", 1, found)
+            foundCount = found.Length
 
-            If (tmpcnt > 0) Then
-                ReDim Preserve files(tmpcnt - 1)
-                For lp = 0 To tmpcnt - 1
+            If (foundCount > 0) Then
+                ReDim Preserve files(foundCount - 1)
+                For lp = 0 To foundCount - 1
                     ' Only the part of each entry before the first "\" is kept. The caller
                     ' prepends the folder path.
-                    files(cnt + lp) = tmp(lp).Split("\"c)(0)
+                    files(cnt + lp) = found(lp).Split("\"c)(0)
                 Next
-                cnt += tmpcnt
+                cnt += foundCount
             End If
 
             ' byr
-            GetFileList(path & "\*.byr", 1, tmp)
-            tmpcnt = tmp.Length
-            If (tmpcnt > 0) Then
-                ReDim Preserve files(cnt + tmpcnt - 1)
-                For lp = 0 To tmpcnt - 1
-                    files(cnt + lp) = tmp(lp).Split("\"c)(0)
+            GetFileList(path & "\*.byr", 1, found)
+            foundCount = found.Length
+            If (foundCount > 0) Then
+                ReDim Preserve files(cnt + foundCount - 1)
+                For lp = 0 To foundCount - 1
+                    files(cnt + lp) = found(lp).Split("\"c)(0)
                 Next
-                cnt += tmpcnt
+                cnt += foundCount
             End If
 
             ' bmp
-            GetFileList(path & "\*.bmp", 1, tmp)
-            tmpcnt = tmp.Length
-            If (tmpcnt > 0) Then
-                ReDim Preserve files(cnt + tmpcnt - 1)
-                For lp = 0 To tmpcnt - 1
-                    files(cnt + lp) = tmp(lp).Split("\"c)(0)
+            GetFileList(path & "\*.bmp", 1, found)
+            foundCount = found.Length
+            If (foundCount > 0) Then
+                ReDim Preserve files(cnt + foundCount - 1)
+                For lp = 0 To foundCount - 1
+                    files(cnt + lp) = found(lp).Split("\"c)(0)
                 Next
-                cnt += tmpcnt
+                cnt += foundCount
             End If
 
             ' bfz
-            GetFileList(path & "\*.bfz", 2, tmp)
-            tmpcnt = tmp.Length
-            If (tmpcnt > 0) Then
-                ReDim Preserve files(cnt + tmpcnt - 1)
-                For lp = 0 To tmpcnt - 1
-                    files(cnt + lp) = tmp(lp).Split("\"c)(0)
+            GetFileList(path & "\*.bfz", 2, found)
+            foundCount = found.Length
+            If (foundCount > 0) Then
+                ReDim Preserve files(cnt + foundCount - 1)
+                For lp = 0 To foundCount - 1
+                    files(cnt + lp) = found(lp).Split("\"c)(0)
                 Next
             End If
         Catch ex As Exception
