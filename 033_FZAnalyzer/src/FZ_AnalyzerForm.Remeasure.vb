@@ -314,10 +314,8 @@ Partial Public Class FZ_AnalyzerForm
         Dim cnt As Integer = 0
         Dim errmsg As String
         Dim lp As Integer
-        Dim num As Integer
 
         Try
-            num = 0
             cnt = 0
             files = Nothing
 
