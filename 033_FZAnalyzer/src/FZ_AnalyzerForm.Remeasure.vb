@@ -599,16 +599,16 @@ Partial Public Class FZ_AnalyzerForm
     End Function
     Private Sub pictGraph_Paint(ByVal sender As System.Object, _
                                 ByVal e As System.Windows.Forms.PaintEventArgs) Handles pictGraph.Paint
-        Dim ld As ReMeasureData
+        Dim shownData As ReMeasureData
 
         ' Each item is one magnification step wide. This must be set before the frame and lists
         ' are drawn.
         itemWidth = magnificationX
         Try
             ' With no data or no valid selection this throws. The label is then cleared.
-            ld = rmData(DispRemeasreDataNo)
+            shownData = rmData(DispRemeasreDataNo)
             '項目についての値
-            lblValue.Text = ld.Data(cmbUnit.SelectedIndex, cmbData.SelectedIndex).ToString("0.0000")
+            lblValue.Text = shownData.Data(cmbUnit.SelectedIndex, cmbData.SelectedIndex).ToString("0.0000")
             SetLabelMeasureing()
         Catch
             lblValue.Text = ""
@@ -642,18 +642,18 @@ Partial Public Class FZ_AnalyzerForm
             End Using
 
             ' 再測定時の判定変更件数をカウント
-            Dim nmcnt As Integer = 0
-            Dim nfcnt As Integer = 0
+            Dim okToNgCount As Integer = 0
+            Dim ngToOkCount As Integer = 0
             Dim rm As ReMeasureData
             For Each rm In rmData
                 Select Case rm.PreJudge
                     Case JUDGE_KIND.NG
                         If rm.Judge = JUDGE_KIND.OK Then
-                            nfcnt += 1
+                            ngToOkCount += 1
                         End If
                     Case JUDGE_KIND.OK
                         If rm.Judge = JUDGE_KIND.NG Then
-                            nmcnt += 1
+                            okToNgCount += 1
                         End If
                 End Select
             Next
