@@ -662,11 +662,11 @@ Partial Public Class FZ_AnalyzerForm
         End Try
     End Sub
     Private Sub DrawInitialFrame(ByVal g As Graphics)
-        Dim itemW As Integer
+        Dim itemNo As Integer
         Dim x, sx, ex As Integer
         Dim sf As StringFormat
         Dim strh As Single
-        Dim step2x As Integer
+        Dim tickStep As Integer
         Dim labelw As Single
         Dim f As Font
         Dim p As New Pen(Color.Black)
@@ -680,19 +680,19 @@ Partial Public Class FZ_AnalyzerForm
         ' For example, magnification 2 with step 25 gives 50 px. Any other value falls back to 50.
         Select Case Me.magnificationX
             Case 1
-                step2x = 50
+                tickStep = 50
             Case 2
-                step2x = 25
+                tickStep = 25
             Case 3 To 5
-                step2x = 10
+                tickStep = 10
             Case 6 To 12
-                step2x = 5
+                tickStep = 5
             Case 13 To 19
-                step2x = 2
+                tickStep = 2
             Case Is >= 20
-                step2x = 1
+                tickStep = 1
             Case Else
-                step2x = 50
+                tickStep = 50
         End Select
 
         ' sx and ex are the centres of the first and last visible columns. For example, with left
@@ -701,17 +701,17 @@ Partial Public Class FZ_AnalyzerForm
         ex = rectInner.Left + (rectInner.Width \ magnificationX - 1) * magnificationX + itemWidth \ 2
         ' The loop runs to the larger of the item count and the pixel width, so ticks cover every
         ' item even when there are more items than columns.
-        For itemW = 0 To Math.Max(rmData.Count, rectInner.Width) Step step2x
-            x = rectInner.Left + (itemW - scrollValue) * magnificationX + itemWidth \ 2
+        For itemNo = 0 To Math.Max(rmData.Count, rectInner.Width) Step tickStep
+            x = rectInner.Left + (itemNo - scrollValue) * magnificationX + itemWidth \ 2
             ' Ticks are drawn strictly between the two end ticks drawn below at sx and ex.
             If (sx < x And ex > x) Then
                 g.DrawLine(p, x, rectFrame.Top - 5, x, rectFrame.Top)
             End If
             ' A label is drawn only at least one step away from either end, so it cannot overlap
             ' the end labels that show the first and last visible index.
-            If (sx + (step2x * magnificationX) <= x And (ex - (step2x * magnificationX)) >= x) Then
-                labelw = g.MeasureString(itemW, f).Width
-                g.DrawString(itemW, f, br, New RectangleF(x - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
+            If (sx + (tickStep * magnificationX) <= x And (ex - (tickStep * magnificationX)) >= x) Then
+                labelw = g.MeasureString(itemNo, f).Width
+                g.DrawString(itemNo, f, br, New RectangleF(x - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
             End If
         Next
 
