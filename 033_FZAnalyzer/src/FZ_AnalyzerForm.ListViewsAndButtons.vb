@@ -324,9 +324,9 @@ Partial Public Class FZ_AnalyzerForm
         Dim total As Integer = 0
         Dim totalOK As Integer = 0 'OK
         Dim totalNG As Integer = 0 'OK
-        Dim total_NG As Integer = 0 'NG
+        Dim totalNG_OK As Integer = 0 'NG
         Dim totalNG_NG As Integer = 0 'NG
-        Dim totalUC As Integer = 0
+        Dim totalPreNG As Integer = 0
         Dim totalMea_UC As Integer = 0
         Dim totalMea_UC_NG As Integer = 0
         Dim totalMea_UC_OK As Integer = 0
@@ -343,7 +343,7 @@ Partial Public Class FZ_AnalyzerForm
             End If
 
             If data.PreJudge = JUDGE_KIND.NG AndAlso data.Judge = JUDGE_KIND.OK Then ' NG < OK
-                total_NG += 1
+                totalNG_OK += 1
             End If
 
             If data.PreJudge = JUDGE_KIND.NG AndAlso data.Judge < 0 Then ' NG < NG
@@ -360,28 +360,28 @@ Partial Public Class FZ_AnalyzerForm
         Next
 
         total = totalOK + totalNG
-        ' Despite its name, totalUC holds the count of images whose earlier verdict was NG. It is
-        ' the denominator of the NG rate.
-        totalUC = total_NG + totalNG_NG
+        ' totalPreNG counts the images whose earlier verdict was NG. It is the denominator of the NG
+        ' rate.
+        totalPreNG = totalNG_OK + totalNG_NG
         totalMea_UC = totalMea_UC_OK + totalMea_UC_NG
 
         ' A zero denominator shows 0.00% instead of dividing by zero.
         Dim Rate_OK_OK As Double = CDbl(IIf(total > 0, totalOK * 100.0 / total, 0)) '判定OK OK精度
-        Dim Rate_UC_NG As Double = CDbl(IIf(totalUC > 0, totalNG_NG * 100.0 / totalUC, 0)) 'NG精度
+        Dim Rate_NG_NG As Double = CDbl(IIf(totalPreNG > 0, totalNG_NG * 100.0 / totalPreNG, 0)) 'NG精度
         ' Overall rate = (OK kept OK + NG kept NG) / (pre-OK + pre-NG). Images with a UC verdict
         ' are left out. With 8 OK->OK, 2 OK->NG, 3 NG->OK and 7 NG->NG, row 0 shows 80.00%, row 1
         ' shows 70.00% and the sum row shows 75.00%.
-        Dim Rate_All As Double = CDbl(IIf(total + totalUC > 0, (totalOK + totalNG_NG) * 100.0 / (total + totalUC), 0)) '総合精度
+        Dim Rate_All As Double = CDbl(IIf(total + totalPreNG > 0, (totalOK + totalNG_NG) * 100.0 / (total + totalPreNG), 0)) '総合精度
 
         ListViewFlow.Items(0).SubItems(1).Text = totalOK.ToString
         ListViewFlow.Items(0).SubItems(2).Text = totalNG.ToString
         ListViewFlow.Items(0).SubItems(3).Text = Rate_OK_OK.ToString("0.00") & "%"
 
-        ListViewFlow.Items(1).SubItems(1).Text = total_NG.ToString
+        ListViewFlow.Items(1).SubItems(1).Text = totalNG_OK.ToString
         ListViewFlow.Items(1).SubItems(2).Text = totalNG_NG.ToString
-        ListViewFlow.Items(1).SubItems(3).Text = Rate_UC_NG.ToString("0.00") & "%"
+        ListViewFlow.Items(1).SubItems(3).Text = Rate_NG_NG.ToString("0.00") & "%"
 
-        ListViewFlow.Items(2).SubItems(1).Text = (totalOK + total_NG).ToString
+        ListViewFlow.Items(2).SubItems(1).Text = (totalOK + totalNG_OK).ToString
         ListViewFlow.Items(2).SubItems(2).Text = (totalNG + totalNG_NG).ToString
         ListViewFlow.Items(2).SubItems(3).Text = Rate_All.ToString("0.00") & "%"
 
@@ -395,9 +395,9 @@ Partial Public Class FZ_AnalyzerForm
         Dim total As Integer = 0
         Dim totalOK As Integer = 0 'OK
         Dim totalNG As Integer = 0 'OK
-        Dim total_NG As Integer = 0 'NG
+        Dim totalNG_OK As Integer = 0 'NG
         Dim totalNG_NG As Integer = 0 'NG
-        Dim totalUC As Integer = 0
+        Dim totalPreNG As Integer = 0
         Dim totalMea_UC As Integer = 0
         Dim totalMea_UC_NG As Integer = 0
         Dim totalMea_UC_OK As Integer = 0
@@ -414,7 +414,7 @@ Partial Public Class FZ_AnalyzerForm
             End If
 
             If data.PreJudge = JUDGE_KIND.NG AndAlso data(unitno) = JUDGE_KIND.OK Then ' NG < OK
-                total_NG += 1
+                totalNG_OK += 1
             End If
 
             If data.PreJudge = JUDGE_KIND.NG AndAlso data(unitno) < 0 Then ' NG < NG
@@ -430,23 +430,23 @@ Partial Public Class FZ_AnalyzerForm
             End If
         Next
         total = totalOK + totalNG
-        totalUC = total_NG + totalNG_NG
+        totalPreNG = totalNG_OK + totalNG_NG
         totalMea_UC = totalMea_UC_OK + totalMea_UC_NG
 
 
         Dim Rate_OK_OK As Double = CDbl(IIf(total > 0, totalOK * 100.0 / total, 0)) '判定OK OK精度
-        Dim Rate_UC_NG As Double = CDbl(IIf(totalUC > 0, totalNG_NG * 100.0 / totalUC, 0)) 'NG精度
-        Dim Rate_All As Double = CDbl(IIf(total + totalUC > 0, (totalOK + totalNG_NG) * 100.0 / (total + totalUC), 0)) '総合精度
+        Dim Rate_NG_NG As Double = CDbl(IIf(totalPreNG > 0, totalNG_NG * 100.0 / totalPreNG, 0)) 'NG精度
+        Dim Rate_All As Double = CDbl(IIf(total + totalPreNG > 0, (totalOK + totalNG_NG) * 100.0 / (total + totalPreNG), 0)) '総合精度
 
         ListViewUnit.Items(0).SubItems(1).Text = totalOK.ToString
         ListViewUnit.Items(0).SubItems(2).Text = totalNG.ToString
         ListViewUnit.Items(0).SubItems(3).Text = Rate_OK_OK.ToString("0.00") & "%"
 
-        ListViewUnit.Items(1).SubItems(1).Text = total_NG.ToString
+        ListViewUnit.Items(1).SubItems(1).Text = totalNG_OK.ToString
         ListViewUnit.Items(1).SubItems(2).Text = totalNG_NG.ToString
-        ListViewUnit.Items(1).SubItems(3).Text = Rate_UC_NG.ToString("0.00") & "%"
+        ListViewUnit.Items(1).SubItems(3).Text = Rate_NG_NG.ToString("0.00") & "%"
 
-        ListViewUnit.Items(2).SubItems(1).Text = (totalOK + total_NG).ToString
+        ListViewUnit.Items(2).SubItems(1).Text = (totalOK + totalNG_OK).ToString
         ListViewUnit.Items(2).SubItems(2).Text = (totalNG + totalNG_NG).ToString
         ListViewUnit.Items(2).SubItems(3).Text = Rate_All.ToString("0.00") & "%"
 
