@@ -458,7 +458,6 @@ Partial Public Class FZ_AnalyzerForm
     Private Function Division(ByVal data() As Double) As Double
         Dim sum1 As Double = 0
         Dim sum2 As Double = 0
-        Dim mean As Double
         Dim N As Int32 = 0
 
         N = data.Length
@@ -473,8 +472,7 @@ Partial Public Class FZ_AnalyzerForm
         ' Population standard deviation as the square root of the mean of squares minus the
         ' squared mean. For {1, 3}: sum1 = 10, sum2 = 4, N = 2, so 10/2 - 16/2/2 = 1 and the
         ' result is 1. An empty array returns 0.
-        mean = Math.Sqrt((sum1 / N) - (sum2 * sum2 / N) / N)
-        Return mean
+        Return Math.Sqrt((sum1 / N) - (sum2 * sum2 / N) / N)
     End Function
 
     Private Sub UpdateListViewData(unitno As Integer, datano As Integer)
