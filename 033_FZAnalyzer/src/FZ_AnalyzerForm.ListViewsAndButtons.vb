@@ -455,7 +455,7 @@ Partial Public Class FZ_AnalyzerForm
         ListViewUnit.Items(3).SubItems(3).Text = "--"
     End Sub
 
-    Private Function Division(ByVal data() As Double) As Double
+    Private Function StandardDeviation(ByVal data() As Double) As Double
         Dim sum1 As Double = 0
         Dim sum2 As Double = 0
         Dim N As Int32 = 0
@@ -511,7 +511,7 @@ Partial Public Class FZ_AnalyzerForm
             mean = sum / totalData.Count
             MeanData = mean
 
-            DivData = Division(totalData.ToArray())
+            DivData = StandardDeviation(totalData.ToArray())
 
             ListViewData.Items(0).SubItems(1).Text = max.ToString("0.0000")
             ListViewData.Items(1).SubItems(1).Text = min.ToString("0.0000")
