@@ -285,7 +285,7 @@ Partial Public Class FZ_AnalyzerForm
         Dim rangeMeasure As Double
         Dim formatTrendgraph As Font
         Dim rectSelection As Rectangle
-        Dim rectDummy As Rectangle
+        Dim rectHistogram As Rectangle
         Dim basePen As Pen
         Dim gridPen As Pen
         Dim str As String
@@ -353,8 +353,8 @@ Partial Public Class FZ_AnalyzerForm
         g.DrawString(str, Me.Font, New SolidBrush(Color.Black), 10, 10)
 
         ' The histogram area sits 10 pixels right of the frame, 135 wide and as tall as the plot.
-        rectDummy = New Rectangle(rectFrame.Left + rectFrame.Width + 10, rectFrame.Top + 1, 135, rectInner.Height)
-        rectSelection = New Rectangle(rectDummy.Left - 1, rectFrame.Top, rectDummy.Width + 2, rectFrame.Height)
+        rectHistogram = New Rectangle(rectFrame.Left + rectFrame.Width + 10, rectFrame.Top + 1, 135, rectInner.Height)
+        rectSelection = New Rectangle(rectHistogram.Left - 1, rectFrame.Top, rectHistogram.Width + 2, rectFrame.Height)
 
         ' This is measure units per pixel, e.g. a range of 100 over 200 pixels gives 0.5. Every
         ' value-to-y conversion below divides by it.
@@ -491,12 +491,12 @@ Partial Public Class FZ_AnalyzerForm
             End If
         Next
         ' ヒストグラム描画
-        histSummaryX = CSng(rectDummy.Width / histMaxCount)
-        histSummaryY = CSng(rectDummy.Height / histRate)
+        histSummaryX = CSng(rectHistogram.Width / histMaxCount)
+        histSummaryY = CSng(rectHistogram.Height / histRate)
         For gridIndex = 0 To histRate
             If histList(gridIndex).Summary <> 0 Then
-                gridLast = rectDummy.Left
-                index = CInt(rectDummy.Top + Math.Floor(CSng(histSummaryY * (gridIndex))))
+                gridLast = rectHistogram.Left
+                index = CInt(rectHistogram.Top + Math.Floor(CSng(histSummaryY * (gridIndex))))
 
                 histWidth = 0
                 ' One pixel shorter than the row pitch, so neighbouring bins stay visually
