@@ -283,7 +283,7 @@ Partial Public Class FZ_AnalyzerForm
         Dim rangeMeasureHalf As Int32
         Dim gridCount As Int32
         Dim rangeMeasure As Double
-        Dim formatTrendgraph As Font
+        Dim fontTrendgraph As Font
         Dim rectSelection As Rectangle
         Dim rectHistogram As Rectangle
         Dim basePen As Pen
@@ -341,11 +341,11 @@ Partial Public Class FZ_AnalyzerForm
             rangeMeasureLow = ToRoundUp(histMin - 2, 0)
         End If
         rangeMeasure = rangeMeasureHigh - rangeMeasureLow
-        formatTrendgraph = New Font(Me.Font.Name, 8, FontStyle.Regular)
+        fontTrendgraph = New Font(Me.Font.Name, 8, FontStyle.Regular)
         sf = New StringFormat()
         sf.Alignment = StringAlignment.Far
 
-        tHeight = g.MeasureString("A", formatTrendgraph).Height     '// データの高さ
+        tHeight = g.MeasureString("A", fontTrendgraph).Height     '// データの高さ
         ' Labels are right-aligned in a column rangeWidth * 2 - 10 = 180 pixels wide.
         rangeWidth = 95             '// データの幅
 
@@ -373,7 +373,7 @@ Partial Public Class FZ_AnalyzerForm
             ' gridCount 5 gives six labels from high down to low, e.g. 200, 160, 120, 80, 40, 0
             ' for a 0 to 200 range.
             g.DrawString(ToHalfAdjust(rangeMeasureHigh - (rangeMeasure / gridCount * i), 4), _
-                         formatTrendgraph, New SolidBrush(Color.Black), New RectangleF(0, rectFrame.Top - tHeight / 3 + ((rectInner.Height / gridCount) * i), rangeWidth * 2 - 10, tHeight), sf)
+                         fontTrendgraph, New SolidBrush(Color.Black), New RectangleF(0, rectFrame.Top - tHeight / 3 + ((rectInner.Height / gridCount) * i), rangeWidth * 2 - 10, tHeight), sf)
             g.DrawLine(basePen, _
                        rectFrame.Left - 5, _
                        CInt(rectFrame.Top + ((rectInner.Height / gridCount) * i)), _
@@ -398,7 +398,7 @@ Partial Public Class FZ_AnalyzerForm
         ' データ
         rm = rmData(CInt(numDataIndex.Value))
         centerMeasure = rm.Data(cmbUnit.SelectedIndex, cmbData.SelectedIndex)
-        tWidth = g.MeasureString(ToHalfAdjust(centerMeasure, 4), formatTrendgraph).Width
+        tWidth = g.MeasureString(ToHalfAdjust(centerMeasure, 4), fontTrendgraph).Width
 
         ' Maps a value to a y pixel by its distance below rangeMeasureHigh, scaled by
         ' unitDataHeight and offset by half a cell rounded up. For example, high 200, value 150,
@@ -407,7 +407,7 @@ Partial Public Class FZ_AnalyzerForm
         g.FillRectangle(New SolidBrush(JColor(rm.PreJudge)), CInt(rangeWidth * 2 - 10 - tWidth), CInt(index - tHeight / 2), CInt(tWidth), CInt(tHeight))
         g.DrawRectangle(New Pen(JFrameColor(rm.PreJudge)), CInt(rangeWidth * 2 - 10 - tWidth), CInt(index - tHeight / 2), CInt(tWidth), CInt(tHeight))
 
-        g.DrawString(ToHalfAdjust(centerMeasure, 4), formatTrendgraph, New SolidBrush(Color.Black), New RectangleF(0, index - tHeight / 3, rangeWidth * 2 - 10, tHeight), sf)
+        g.DrawString(ToHalfAdjust(centerMeasure, 4), fontTrendgraph, New SolidBrush(Color.Black), New RectangleF(0, index - tHeight / 3, rangeWidth * 2 - 10, tHeight), sf)
         g.DrawLine(basePen, rectFrame.Left - 5, index, rectFrame.Left, index)
 
         ' データ中央
@@ -523,7 +523,7 @@ Partial Public Class FZ_AnalyzerForm
 
         basePen.Dispose()
         gridPen.Dispose()
-        formatTrendgraph.Dispose()
+        fontTrendgraph.Dispose()
         sf.Dispose()
     End Sub
 
