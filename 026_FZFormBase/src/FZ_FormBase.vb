@@ -1539,13 +1539,13 @@ Public Class FZ_FormBase
     End Function
     Private Declare Unicode Function GetDriveList Lib "FZ-VBSupport.dll" Alias "GetDriveList" () As Integer
     Public Shared Function GetDriveList(ByRef driveList As String()) As Integer
-        Dim flag As Integer = GetDriveList()
+        Dim driveMask As Integer = GetDriveList()
         Dim n As Integer = 0
         ReDim driveList(25)
         For i As Integer = 0 To 26
             ' Bit i of the native mask stands for drive letter "A" + i. A mask of 13 (binary 1101)
             ' yields A, C and D.
-            If flag And (1 << i) Then
+            If driveMask And (1 << i) Then
                 driveList(n) = Convert.ToChar(Convert.ToInt32("A"c) + i)
                 n += 1
             End If
