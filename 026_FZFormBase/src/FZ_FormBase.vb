@@ -71,7 +71,7 @@ Public Class FZ_FormBase
     Private setFontFlag As Boolean = False
     Private Declare Unicode Function SetShowInTaskbar Lib "Win32API.dll" Alias "SetShowInTaskbar" () As Integer
     Private Const WM_SHOWWINDOW As Integer = &H18
-    Private flag As Boolean = False
+    Private activatedFlag As Boolean = False
     Private Declare Unicode Function GetOwnerWindow Lib "Win32API.dll" Alias "GetOwnerWindow" (ByVal hWnd As IntPtr, ByRef locationX As Integer, ByRef locationY As Integer, ByRef width As Integer, ByRef height As Integer) As IntPtr
     Private Declare Unicode Function GetMonitorInfoFromWindow Lib "Win32API.dll" Alias "GetMonitorInfoFromWindow" (ByVal hWnd As IntPtr, ByRef left As Integer, ByRef top As Integer, ByRef right As Integer, ByRef bottom As Integer) As Integer
     Private Declare Unicode Function SetWindowPos Lib "Win32API.dll" Alias "SetWindowPos" (ByVal hWnd As IntPtr, ByVal hWndInsertAfter As IntPtr, ByVal x As IntPtr, ByVal y As IntPtr, ByVal cx As IntPtr, ByVal cy As IntPtr, ByVal uFlags As Integer) As Boolean
@@ -216,10 +216,10 @@ Public Class FZ_FormBase
     Protected Overrides Sub OnActivated(ByVal e As System.EventArgs)
         MyBase.OnActivated(e)
         If Me.Site Is Nothing OrElse Not Me.Site.DesignMode Then
-            ' Runs once per instance, on the first activation. flag is not reset in OnClosed, so a
+            ' Runs once per instance, on the first activation. activatedFlag is not reset in OnClosed, so a
             ' reopened instance skips this block.
-            If Not flag Then
-                flag = True
+            If Not activatedFlag Then
+                activatedFlag = True
                 If Environment.OSVersion.Platform = PlatformID.WinCE Then
                     Call SetTopWindowX()
                 End If
