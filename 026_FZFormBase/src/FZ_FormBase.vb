@@ -175,11 +175,11 @@ Public Class FZ_FormBase
                 Else
                     Dim h As Integer
                     Dim w As Integer
-                    Dim tmp As IntPtr
+                    Dim ownerHandle As IntPtr
                     ' Returns the owner's handle and fills x, y, w and h with its bounds. Zero
                     ' means there is no owner, and the position is left unchanged.
-                    tmp = GetOwnerWindow(Me.Handle, x, y, w, h)
-                    If tmp <> System.IntPtr.Zero Then
+                    ownerHandle = GetOwnerWindow(Me.Handle, x, y, w, h)
+                    If ownerHandle <> System.IntPtr.Zero Then
                         Dim monitorLeft As Integer
                         Dim monitorTop As Integer
                         Dim monitorRight As Integer
@@ -188,7 +188,7 @@ Public Class FZ_FormBase
                         y = CType(y + (h - Me.Height) / 2, Integer)
                         ' Clamping uses the monitor that holds the owner, so on several monitors
                         ' the form stays on the owner's screen.
-                        Call GetMonitorInfoFromWindow(tmp, monitorLeft, monitorTop, monitorRight, monitorBottom)
+                        Call GetMonitorInfoFromWindow(ownerHandle, monitorLeft, monitorTop, monitorRight, monitorBottom)
                         '画面からのはみだし防止
                         x = Math.Min(x, monitorRight - Me.Width)
                         ' Same 40 px bottom margin and Min-then-Max order as the Windows CE
