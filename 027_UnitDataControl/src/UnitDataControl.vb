@@ -733,24 +733,24 @@ Public Class UnitDataControl
         ''' items.
         ''' </summary>
         Private Sub MacroRefValueSort()
-            Dim temp_list1 As List(Of UnitDataInfo) = New List(Of UnitDataInfo)
-            Dim temp_list2 As List(Of UnitDataInfo) = New List(Of UnitDataInfo)
+            Dim numberedItems As List(Of UnitDataInfo) = New List(Of UnitDataInfo)
+            Dim unnumberedItems As List(Of UnitDataInfo) = New List(Of UnitDataInfo)
             For i As Integer = 0 To resultList.Count - 1 Step 1
                 If resultList(i).No <> -1 Then
-                    temp_list1.Add(resultList(i))
+                    numberedItems.Add(resultList(i))
                 Else
-                    temp_list2.Add(resultList(i))
+                    unnumberedItems.Add(resultList(i))
                 End If
             Next
 
-            temp_list1.Sort(AddressOf CompareByNo)
+            numberedItems.Sort(AddressOf CompareByNo)
 
             resultList.Clear()
-            For i As Integer = 0 To temp_list1.Count - 1 Step 1
-                resultList.Add(temp_list1(i))
+            For i As Integer = 0 To numberedItems.Count - 1 Step 1
+                resultList.Add(numberedItems(i))
             Next
-            For i As Integer = 0 To temp_list2.Count - 1 Step 1
-                resultList.Add(temp_list2(i))
+            For i As Integer = 0 To unnumberedItems.Count - 1 Step 1
+                resultList.Add(unnumberedItems(i))
             Next
 
         End Sub
