@@ -214,7 +214,7 @@ Partial Public Class ParamDataGridView
     Dim m_columnCollapse2 As Boolean = False
 
     Dim MSG_ERROR_VAR As String = ""
-    Dim MSG_RROR_PARAM As String = ""
+    Dim MSG_ERROR_PARAM As String = ""
 
     Public Sub New()
 
@@ -233,7 +233,7 @@ Partial Public Class ParamDataGridView
     Protected Overrides Sub OnLoad(e As EventArgs)
         If Not Me.DesignMode Then
             MSG_ERROR_VAR = Common.GetText("MessageAssignSettingError")
-            MSG_RROR_PARAM = Common.GetText("MessageErrorParam")
+            MSG_ERROR_PARAM = Common.GetText("MessageErrorParam")
 
             colParamName.HeaderText = Common.GetText("ColumnParam")
             colParamName.ToolTipText = Common.GetText("ColumnParam")
@@ -581,7 +581,7 @@ Partial Public Class ParamDataGridView
                 End If
             Case colParamName.Index
                 If r.IsError Then
-                    e.ErrorText = MSG_RROR_PARAM
+                    e.ErrorText = MSG_ERROR_PARAM
                 End If
         End Select
 
