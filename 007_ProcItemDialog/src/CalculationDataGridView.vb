@@ -354,28 +354,28 @@ Public Class CalculationDataGridView
                     m_type = WordType.SystemVar
                     m_word = "SY"
                 Else
-                    Dim s1 As String = ""
+                    Dim digits As String = ""
                     Dim index As Integer
                     index = selectionStart - 1
                     Dim j As Integer
                     ' This scans backward over the digits just before the caret. It stops at index
                     ' 1 so that position 0 can still hold the "U". For example, in "A+U12" with
-                    ' the caret at 5, s1 becomes "12", index is 2, and text(2) is "U", which gives
+                    ' the caret at 5, digits becomes "12", index is 2, and text(2) is "U", which gives
                     ' Unit, word "U12" and unitNo 12.
                     For j = selectionStart - 1 To 1 Step -1
                         If Not Char.IsNumber(text(j)) Then
                             Exit For
                         End If
-                        s1 = text(j) & s1
+                        digits = text(j) & digits
                         index = j - 1
                     Next
 
-                    ' If there are no digits, s1 is "" and IsNumeric fails, so the type stays
+                    ' With no digits, digits is "" and IsNumeric fails, so the type stays
                     ' Other with unitNo -1.
-                    If index >= 0 AndAlso text(index) = "U" AndAlso IsNumeric(s1) Then
+                    If index >= 0 AndAlso text(index) = "U" AndAlso IsNumeric(digits) Then
                         m_type = WordType.Unit
-                        m_word = "U" & s1
-                        m_unitNo = CInt(s1)
+                        m_word = "U" & digits
+                        m_unitNo = CInt(digits)
                     End If
                 End If
             End If
