@@ -628,9 +628,7 @@ Public Class MaskEditorWindow
             ' needs at least one stored seed figure.
             Select Case m_maskType
                 Case MaskType.Dynamic
-                    Dim exitMask As Integer = Me.GetUnitDataInt("GetImageFormate", -1)
-
-                    Return (0 = exitMask)
+                    Return (0 = Me.GetUnitDataInt("GetImageFormate", -1))
                 Case MaskType.Static_Manual
                     Dim res As Integer = 0
 
@@ -646,9 +644,7 @@ Public Class MaskEditorWindow
 
                     Return figList.Count > 0
                 Case MaskType.Static_Unit
-                    Dim exitMask As Integer = Me.GetUnitDataInt("CheckModelData", -1)
-
-                    Return (0 = exitMask)
+                    Return (0 = Me.GetUnitDataInt("CheckModelData", -1))
             End Select
         End Get
     End Property
