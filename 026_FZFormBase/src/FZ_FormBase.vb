@@ -1438,9 +1438,9 @@ Public Class FZ_FormBase
     Public Declare Unicode Function SetSecurityParameter Lib "FZ-VBSupport.dll" Alias "SetSecurityParameter" (ByVal _userName As String, ByVal _password As String, ByVal dataIdent As String, ByVal data As String) As Integer
     Private Declare Unicode Function GetSecurityParameter Lib "FZ-VBSupport.dll" Alias "GetSecurityParameter" (ByVal _userName As String, ByVal _password As String, ByVal dataIdent As String, ByVal data As System.Text.StringBuilder) As Integer
     Public Shared Function GetSecurityParameter(ByVal _userName As String, ByVal _password As String, ByVal dataIdent As String, ByRef data As String) As Integer
-        Dim data2 As New System.Text.StringBuilder(1024)
-        Dim res As Integer = GetSecurityParameter(_userName, _password, dataIdent, data2)
-        data = data2.ToString
+        Dim buffer As New System.Text.StringBuilder(1024)
+        Dim res As Integer = GetSecurityParameter(_userName, _password, dataIdent, buffer)
+        data = buffer.ToString
         Return res
     End Function
     Public Declare Unicode Function ClearSecurityData Lib "FZ-VBSupport.dll" Alias "ClearSecurityData" (ByVal _userName As String, ByVal _password As String, ByVal mode As Integer) As Integer
