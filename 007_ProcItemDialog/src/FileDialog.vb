@@ -235,11 +235,11 @@ Public Class FileDialog
     If String.IsNullOrEmpty(path) Then
       Return ""
     End If
-    Dim sv As String() = Split(path, "\")
+    Dim segments As String() = Split(path, "\")
     Dim value As String = ""
 
-    For i As Integer = 0 To sv.Length - 2
-      value = value & sv(i) & "\"
+    For i As Integer = 0 To segments.Length - 2
+      value = value & segments(i) & "\"
     Next
 
     Return value.TrimEnd("\")
@@ -253,8 +253,8 @@ Public Class FileDialog
     If String.IsNullOrEmpty(path) Then
       Return ""
     End If
-    Dim sv As String() = Split(path, "\")
-    Return sv.Last
+    Dim segments As String() = Split(path, "\")
+    Return segments.Last
   End Function
 
 #End Region
