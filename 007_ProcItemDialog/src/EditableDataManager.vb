@@ -24,7 +24,7 @@ Public Class EditableDataManager
         ' True for every ident.
         If ret <> 0 Then Return
 
-        Dim sp() As String = Split(editableData, ";")
+        Dim entries() As String = Split(editableData, ";")
         If String.Compare(editableData, "allEditable", True) = 0 Then
             m_allEditable = True
             m_allUneditable = False
@@ -39,7 +39,7 @@ Public Class EditableDataManager
 
         ' A keyword anywhere in the list wins and discards the idents read before it. Keyword
         ' matching ignores case. Empty segments, as in "a;;b", are skipped.
-        For Each data In sp
+        For Each data In entries
             If Not String.IsNullOrEmpty(data) Then
                 If String.Compare(data, "allEditable", True) = 0 Then
                     m_allEditable = True
@@ -70,16 +70,16 @@ Public Class EditableDataManager
         If m_allEditable Then Return False
         If m_allUneditable Then Return True
 
-        Dim sp() As String = Split(ident, ".")
-        If sp.Length <= 0 Then Return False
+        Dim segments() As String = Split(ident, ".")
+        If segments.Length <= 0 Then Return False
 
-        Dim work As String = sp(0)
-        If m_editableIdents.Contains(work) Then Return False
+        Dim prefix As String = segments(0)
+        If m_editableIdents.Contains(prefix) Then Return False
 
-        For i As Integer = 1 To sp.Length - 1
-            work &= "." & sp(i)
+        For i As Integer = 1 To segments.Length - 1
+            prefix &= "." & segments(i)
 
-            If m_editableIdents.Contains(work) Then Return False
+            If m_editableIdents.Contains(prefix) Then Return False
         Next
 
         Return True
