@@ -299,28 +299,28 @@ Public Class ToolWindow
     End Function
     Protected Function SetUnitData(ByVal ident As String, ByVal value As String) As Boolean
 
-        Dim dat As Integer = 0
+        Dim rtn As Integer = 0
 
-        dat = FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, ident, value)
+        rtn = FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, ident, value)
 
         ' A return code of 0 means the write succeeded.
-        Return dat = 0
+        Return rtn = 0
     End Function
     Protected Function SetUnitData(ByVal ident As String, ByVal value As Integer) As Boolean
 
-        Dim dat As Integer = 0
+        Dim rtn As Integer = 0
 
-        dat = FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, ident, CDbl(value))
+        rtn = FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, ident, CDbl(value))
 
-        Return dat = 0
+        Return rtn = 0
     End Function
     Protected Function SetUnitData(ByVal ident As String, ByVal value As Double) As Boolean
 
-        Dim dat As Integer = 0
+        Dim rtn As Integer = 0
 
-        dat = FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, ident, value)
+        rtn = FZ_FormBase.FZ_FormBase.SetUnitData(m_unitNo, ident, value)
 
-        Return dat = 0
+        Return rtn = 0
     End Function
     Protected Function SetUnitData(ByVal ident As String, ByVal value As Boolean) As Boolean
 
