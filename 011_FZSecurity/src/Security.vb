@@ -38,9 +38,9 @@ Public Class Security
         Return True
     End Function
 
-    Public Shared Function GetSystemDataStr(ByVal dataIdent0 As String, ByVal dataIdent1 As String, ByVal def As String) As String
+    Public Shared Function GetSystemDataStr(ByVal section As String, ByVal key As String, ByVal def As String) As String
         Dim val As String = ""
-        FZ_FormBase.FZ_FormBase.GetSystemData(dataIdent0, dataIdent1, val)
+        FZ_FormBase.FZ_FormBase.GetSystemData(section, key, val)
 
         ' An empty value counts as unset and yields def.
         If val <> "" Then
@@ -50,10 +50,10 @@ Public Class Security
         Return def
     End Function
 
-    Public Shared Function GetSystemDataInt(ByVal dataIdent0 As String, ByVal dataIdent1 As String, ByVal def As Integer) As Integer
+    Public Shared Function GetSystemDataInt(ByVal section As String, ByVal key As String, ByVal def As Integer) As Integer
         Dim result As Integer
         Dim val As String = ""
-        FZ_FormBase.FZ_FormBase.GetSystemData(dataIdent0, dataIdent1, val)
+        FZ_FormBase.FZ_FormBase.GetSystemData(section, key, val)
 
         ' Empty, non-numeric or out-of-range text all fall back to def.
         Try
@@ -65,10 +65,10 @@ Public Class Security
         Return result
     End Function
 
-    Public Shared Function GetSystemDataBool(ByVal dataIdent0 As String, ByVal dataIdent1 As String, ByVal def As Boolean) As Boolean
+    Public Shared Function GetSystemDataBool(ByVal section As String, ByVal key As String, ByVal def As Boolean) As Boolean
         Dim result As Boolean
         Dim val As String = ""
-        FZ_FormBase.FZ_FormBase.GetSystemData(dataIdent0, dataIdent1, val)
+        FZ_FormBase.FZ_FormBase.GetSystemData(section, key, val)
 
         ' Boolean.Parse accepts only "True" or "False" in any case, so "1" or "0" falls back to
         ' def.

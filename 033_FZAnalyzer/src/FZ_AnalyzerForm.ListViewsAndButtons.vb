@@ -289,9 +289,9 @@ Partial Public Class FZ_AnalyzerForm
     ''' <summary>
     ''' Accepts "true"/"false" in any letter case. Any other stored text returns def.
     ''' </summary>
-    Public Shared Function GetSystemDataBool(ByVal str1 As String, ByVal str2 As String, ByVal def As Boolean) As Boolean
+    Public Shared Function GetSystemDataBool(ByVal section As String, ByVal key As String, ByVal def As Boolean) As Boolean
         Dim buff As String = ""
-        FZ_FormBase.FZ_FormBase.GetSystemData(str1, str2, buff)
+        FZ_FormBase.FZ_FormBase.GetSystemData(section, key, buff)
         If buff.ToUpper = "TRUE" Then Return True
         If buff.ToUpper = "FALSE" Then Return False
         Return def
