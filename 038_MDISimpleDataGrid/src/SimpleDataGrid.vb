@@ -275,14 +275,14 @@ Partial Public Class SimpleDataGrid
 
         Dim result As Integer
         Dim resultValue As Integer
-        Dim vName As String = "0"
+        Dim valueText As String = "0"
 
-        result = VariableManager.Variable.GetValue(stateVar, vName)
+        result = VariableManager.Variable.GetValue(stateVar, valueText)
         ' Only a zero result with numeric text is used, and only its sign matters. For example, 5
         ' brings the panel to the front, -2 sends it to the back, and "0.4" rounds to 0, which
         ' means no action.
-        If result = 0 AndAlso IsNumeric(vName) Then
-            resultValue = CInt(vName)
+        If result = 0 AndAlso IsNumeric(valueText) Then
+            resultValue = CInt(valueText)
             If resultValue < 0 Then
                 Return State_Zorder.SendToBack
             ElseIf resultValue > 0 Then
