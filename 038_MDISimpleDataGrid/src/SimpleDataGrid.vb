@@ -398,15 +398,15 @@ Partial Public Class SimpleDataGrid
             If obj.alignLine Is Nothing Then
                 '前のバージョンの配置設定[ver,1,5]までの対応
                 ReDim obj.alignLine(obj.rowCount - 1)
-                Dim temp As String = ""
+                Dim defaultRow As String = ""
                 For i As Integer = 0 To obj.columnCount - 1
-                    temp &= "16"
+                    defaultRow &= "16"
                     If i <> obj.columnCount - 1 Then
-                        temp &= ";"
+                        defaultRow &= ";"
                     End If
                 Next
                 For i As Integer = 0 To obj.rowCount - 1
-                    obj.alignLine(i) = temp
+                    obj.alignLine(i) = defaultRow
                 Next
             End If
             ' Older JSON without formatLine is filled in the same way, using tab as the separator.
@@ -414,15 +414,15 @@ Partial Public Class SimpleDataGrid
             If obj.formatLine Is Nothing Then
                 '前のバージョンのフォーマット設定[ver,1,5]までの対応
                 ReDim obj.formatLine(obj.rowCount - 1)
-                Dim temp As String = ""
+                Dim defaultRow As String = ""
                 For i As Integer = 0 To obj.columnCount - 1
-                    temp &= "{0}"
+                    defaultRow &= "{0}"
                     If i <> obj.columnCount - 1 Then
-                        temp &= vbTab
+                        defaultRow &= vbTab
                     End If
                 Next
                 For i As Integer = 0 To obj.rowCount - 1
-                    obj.formatLine(i) = temp
+                    obj.formatLine(i) = defaultRow
                 Next
             End If
 
