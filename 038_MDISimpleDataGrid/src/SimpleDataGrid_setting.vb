@@ -82,16 +82,16 @@ Public Class SimpleDataGrid_setting
         ' element.
         ReDim data.rowSize(data.rowCount - 1)
         ReDim data.columnSize(data.columnCount - 1)
-        Dim ptr As Integer = 0
-        For ptr = 0 To data.rowCount - 1
+        Dim i As Integer = 0
+        For i = 0 To data.rowCount - 1
             ' Reads the grid directly. It assumes dgvMain has as many rows and columns as the
             ' count controls, which the count ValueChanged handler and LoadSettingData keep in
             ' step.
-            data.rowSize(ptr) = dgvMain.Rows(ptr).Height
+            data.rowSize(i) = dgvMain.Rows(i).Height
         Next
-        ptr = 0
-        For ptr = 0 To data.columnCount - 1
-            data.columnSize(ptr) = dgvMain.Columns(ptr).Width
+        i = 0
+        For i = 0 To data.columnCount - 1
+            data.columnSize(i) = dgvMain.Columns(i).Width
         Next
 
         data.autoRowSize = chkAutoRowSize.Checked
@@ -351,21 +351,21 @@ Public Class SimpleDataGrid_setting
     End Sub
 
     Private Sub UpdateCellSize(ByVal columnSize As Integer(), ByVal rowSize As Integer())
-        Dim ptr As Integer = 0
+        Dim i As Integer = 0
         ' Rows or columns without a saved size keep their current size, and extra saved sizes are
         ' ignored.
-        For ptr = 0 To dgvMain.RowCount - 1
-            If (rowSize.Length <= ptr) Then
+        For i = 0 To dgvMain.RowCount - 1
+            If (rowSize.Length <= i) Then
                 Exit For
             End If
-            dgvMain.Rows(ptr).Height = rowSize(ptr)
+            dgvMain.Rows(i).Height = rowSize(i)
         Next
-        ptr = 0
-        For ptr = 0 To dgvMain.ColumnCount - 1
-            If columnSize.Length <= ptr Then
+        i = 0
+        For i = 0 To dgvMain.ColumnCount - 1
+            If columnSize.Length <= i Then
                 Exit For
             End If
-            dgvMain.Columns(ptr).Width = columnSize(ptr)
+            dgvMain.Columns(i).Width = columnSize(i)
         Next
     End Sub
 
@@ -501,13 +501,13 @@ Public Class SimpleDataGrid_setting
             cbFontStyleStrikeout.Checked = If((data.FontStyle And FontStyle.Strikeout) = 0, False, True)
             cbFontStyleUnderLine.Checked = If((data.FontStyle And FontStyle.Underline) = 0, False, True)
 
-            Dim ptr As Integer = 0
+            Dim i As Integer = 0
             ' The loop does not stop at the first match. If no item matches, the previous
             ' selection stays.
-            For ptr = 0 To cboxCellAlign.Items.Count - 1
-                Dim ca As ContentAligment = DirectCast(cboxCellAlign.Items(ptr), ContentAligment)
+            For i = 0 To cboxCellAlign.Items.Count - 1
+                Dim ca As ContentAligment = DirectCast(cboxCellAlign.Items(i), ContentAligment)
                 If ca.Value = data.TextAlign Then
-                    cboxCellAlign.SelectedIndex = ptr
+                    cboxCellAlign.SelectedIndex = i
                 End If
             Next
 
