@@ -339,8 +339,7 @@ Public Class SimpleDataGrid_setting
                 ' Only new cells get a fresh CellData. Every handler later does a DirectCast on
                 ' Tag and depends on this fill.
                 If dgvMain.Rows(row).Cells(col).Tag Is Nothing Then
-                    Dim d As New CellData
-                    dgvMain.Rows(row).Cells(col).Tag = d
+                    dgvMain.Rows(row).Cells(col).Tag = New CellData
                     UpdateCellValue(dgvMain.Rows(row).Cells(col))
                 End If
             Next
