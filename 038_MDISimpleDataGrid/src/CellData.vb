@@ -15,7 +15,7 @@ Public Class CellData
     Private m_foreColorVar As String = ""
     Private m_backColor As Integer = Color.White.ToArgb
     Private m_backColorVar As String = ""
-    Private m_fontSize As Integer = 12
+    Private m_fontSize As Integer = SimpleDataGrid.DEF_FontSize
     Private m_fontStyle As System.Drawing.FontStyle = System.Drawing.FontStyle.Regular
     Private m_textAlign As DataGridViewContentAlignment = DataGridViewContentAlignment.MiddleLeft
     Private m_format As String = "{0}"

@@ -527,7 +527,7 @@ Public Class SimpleDataGrid_setting
             valCellBackColorVariable.Variable = ""
 
 
-            sldFontSize.Measurement = 12
+            sldFontSize.Measurement = SimpleDataGrid.DEF_FontSize
             cbFontStyleBold.Checked = False
             cbFontStyleItalic.Checked = False
             cbFontStyleStrikeout.Checked = False
