@@ -36,7 +36,7 @@ Public Class IniFile
     <System.Runtime.InteropServices.DllImportAttribute _
      ("Kernel32.dll", CharSet:=System.Runtime.InteropServices.CharSet.Ansi, _
      EntryPoint:="GetPrivateProfileSectionNamesA")> _
-    Private Shared Function GetPrivateProfileSectionNamesW( _
+    Private Shared Function GetPrivateProfileSectionNamesA( _
     ByVal lpReturnedBuffer() As Byte, _
     ByVal nSize As Integer, _
     ByVal lpFileName As String _
@@ -108,7 +108,7 @@ Public Class IniFile
 
         Dim ret As Integer
 
-        ret = GetPrivateProfileSectionNamesW(buf, buf.Length, ini)
+        ret = GetPrivateProfileSectionNamesA(buf, buf.Length, ini)
         If ret > 0 Then
             sv = System.Text.Encoding.Default.GetString(buf, 0, ret - 1)
             strSection = sv.Split(New Char() {vbNullChar})
