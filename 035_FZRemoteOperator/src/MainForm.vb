@@ -141,7 +141,7 @@ Public Class MainForm
         For i As Integer = 0 To IPAddressRecentList.Count - 1
             Dim s = IPAddressRecentList(i)
             If s.IndexOf(":") < 0 Then
-                s = s & ":" & "0"
+                s = s & ":" & DefaultLineNo
             End If
             If Trim(strIPAddress + ":" + strLineNo) <> Trim(s) Then
                 CIniFile.SetStrValue("Recent", "ipAddress" + number.ToString(), s)
