@@ -169,11 +169,11 @@ Public Class MainForm
         ' Blank slots are skipped, so gaps in the file do not show up in the list.
         For i = 0 To MAX_IP_ADDRESS - 1
             'Get the saved IP addresses and add them to the list
-            Dim strTmp As String = CIniFile.GetValue("Recent", "ipAddress" + i.ToString())
+            Dim strRecentEntry As String = CIniFile.GetValue("Recent", "ipAddress" + i.ToString())
 
-            If Trim(strTmp).Length > 0 Then
-                IPAddressRecentList.Add(strTmp)
-                cmbIPAddress.Items.Add(strTmp)
+            If Trim(strRecentEntry).Length > 0 Then
+                IPAddressRecentList.Add(strRecentEntry)
+                cmbIPAddress.Items.Add(strRecentEntry)
             End If
         Next
 
