@@ -9,7 +9,7 @@ Public Class SettingForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SettingForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The INI file sits in the program's own folder.
         IniFileNamePath = My.Application.Info.DirectoryPath.ToString + "\" + INI_FILE_NAME
 
