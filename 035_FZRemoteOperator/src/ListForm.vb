@@ -313,14 +313,14 @@ Public Class ListForm
     ' * @throws N/A
     '*************************************************
     Private Sub SetDataGridViewWidth()
-        Dim vscrText As VScrollBar = Nothing
+        Dim verticalBar As VScrollBar = Nothing
 
-        ' The empty loop only leaves vscrText holding the last vertical scroll bar inside the
+        ' The empty loop only leaves verticalBar holding the last vertical scroll bar inside the
         ' grid, or Nothing if there is none.
-        For Each vscrText In DataGridView1.Controls.OfType(Of VScrollBar)()
+        For Each verticalBar In DataGridView1.Controls.OfType(Of VScrollBar)()
         Next
 
-        If vscrText IsNot Nothing AndAlso vscrText.Visible Then
+        If verticalBar IsNot Nothing AndAlso verticalBar.Visible Then
             ' The frame border is taken off once here and once more below. For example, a
             ' 388-pixel grid with a 17-pixel bar and a 3-pixel border gives 388 - 17 - 3 - 3 =
             ' 365.
