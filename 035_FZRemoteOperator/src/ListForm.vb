@@ -781,10 +781,10 @@ Public Class ListForm
             ipAddress = line
             lineNo = "0"
         Else
-            Dim startLineNoLen As Integer = startLineNo + " (Line".Length
+            Dim lineNoStart As Integer = startLineNo + " (Line".Length
             endLineNo = line.IndexOf(")")
             ipAddress = line.Substring(0, startLineNo)
-            lineNo = line.Substring(startLineNoLen, endLineNo - startLineNoLen)
+            lineNo = line.Substring(lineNoStart, endLineNo - lineNoStart)
         End If
 
     End Sub
