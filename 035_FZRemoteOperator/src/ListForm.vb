@@ -462,10 +462,10 @@ Public Class ListForm
                 Console.WriteLine(line)
 
                 'Add DataGridView List
-                Dim lsLine As New dlgUpdateDataGridView(AddressOf UpdateDataGridView)
+                Dim updateGrid As New dlgUpdateDataGridView(AddressOf UpdateDataGridView)
                 ' Invoke runs the grid update on the UI thread that owns DataGridView1, and the
                 ' worker waits until that update has finished.
-                Invoke(lsLine, New Object() {Threading.Thread.CurrentThread, line})
+                Invoke(updateGrid, New Object() {Threading.Thread.CurrentThread, line})
 
             Loop
 
