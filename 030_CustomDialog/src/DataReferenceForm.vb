@@ -7,9 +7,9 @@ Public Class DataReferenceForm
     Private m_unitNo As Integer = 0
     Public dataNo As Integer = 0
     ''' <summary>
-    ''' flg is 1 while ItemCheck is rewriting rows, and 0 otherwise.
+    ''' rewritingRows is 1 while ItemCheck is rewriting rows, and 0 otherwise.
     ''' </summary>
-    Private flg As Integer = 0
+    Private rewritingRows As Integer = 0
 
     '----------------------------------------------------------------------
     ' コンストラクタ
@@ -175,7 +175,7 @@ Public Class DataReferenceForm
 
 
         ' 選択されたユニットのデータリストを作成
-        If flg = 0 Then
+        If rewritingRows = 0 Then
             ' Checking the focused row raises ItemCheck, which grays the units with a different
             ' ident.
             listUnitReference.FocusedItem.Checked = True
@@ -189,8 +189,8 @@ Public Class DataReferenceForm
     ''' </summary>
     Private Sub listUnitReference_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles listUnitReference.ItemCheck
         ' ItemCheck fires before Checked changes, so Not Checked means this row is being checked.
-        ' The flg test keeps the Checked changes made below from re-entering this handler.
-        If Not IsNothing(listUnitReference.Items(e.Index)) And Not listUnitReference.Items(e.Index).Checked And flg = 0 Then
+        ' The rewritingRows test keeps the Checked changes made below from re-entering this handler.
+        If Not IsNothing(listUnitReference.Items(e.Index)) And Not listUnitReference.Items(e.Index).Checked And rewritingRows = 0 Then
 
             If listUnitReference.Items(e.Index).SubItems(1).Text IsNot Nothing Then
                 Dim flg2 As Integer = 0
@@ -221,12 +221,12 @@ Public Class DataReferenceForm
                         ' stays checked.
                         If Common.GetUnitItemIdent(m_sceneNo, unitNo) = usid Then
 
-                            flg = 1
+                            rewritingRows = 1
                             listUnitReference.Items(i).ForeColor = Color.Black
 
                         Else
 
-                            flg = 1
+                            rewritingRows = 1
                             listUnitReference.Items(i).Checked = False
                             listUnitReference.Items(i).Selected = False
                             listUnitReference.Items(i).ForeColor = Color.Gray
@@ -243,8 +243,8 @@ Public Class DataReferenceForm
             listUnitReference.Items(e.Index).Selected = True
             listUnitReference.Items(e.Index).ForeColor = Color.Black
 
-            ' Clear flg only after all rows are updated, so later user checks are handled again.
-            flg = 0
+            ' Clear rewritingRows only after all rows are updated, so later user checks are handled again.
+            rewritingRows = 0
 
         End If
 
