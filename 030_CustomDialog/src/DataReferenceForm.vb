@@ -193,15 +193,15 @@ Public Class DataReferenceForm
         If Not IsNothing(listUnitReference.Items(e.Index)) And Not listUnitReference.Items(e.Index).Checked And rewritingRows = 0 Then
 
             If listUnitReference.Items(e.Index).SubItems(1).Text IsNot Nothing Then
-                Dim flg2 As Integer = 0
-                Dim usid As String
+                Dim numberStart As Integer = 0
+                Dim checkedIdent As String
                 ' The row text begins with the unit number, optionally prefixed by "*", before the
                 ' first ".". For example, "*3.Title" gives 3. A text that is empty or not numeric
                 ' there throws.
                 Dim val As String = listUnitReference.Items(e.Index).SubItems(1).Text.Split(".".ToCharArray)(0)
-                If val.Substring(0, 1) = "*" Then flg2 = 1
-                m_unitNo = CType(val.Substring(flg2, val.Length - flg2), Integer)
-                usid = Common.GetUnitItemIdent(m_sceneNo, m_unitNo)
+                If val.Substring(0, 1) = "*" Then numberStart = 1
+                m_unitNo = CType(val.Substring(numberStart, val.Length - numberStart), Integer)
+                checkedIdent = Common.GetUnitItemIdent(m_sceneNo, m_unitNo)
 
 
                 Dim i As Integer
@@ -211,15 +211,15 @@ Public Class DataReferenceForm
 
                     If listUnitReference.Items(i).SubItems(1).Text IsNot Nothing Then
 
-                        flg2 = 0
+                        numberStart = 0
                         val = listUnitReference.Items(i).SubItems(1).Text.Split(".".ToCharArray)(0)
-                        If val.Substring(0, 1) = "*" Then flg2 = 1
-                        unitNo = CType(val.Substring(flg2, val.Length - flg2), Integer)
+                        If val.Substring(0, 1) = "*" Then numberStart = 1
+                        unitNo = CType(val.Substring(numberStart, val.Length - numberStart), Integer)
 
                         ' Rows whose unit has the same item ident as the checked unit stay black.
                         ' All other rows are unchecked, deselected and grayed, so only one ident
                         ' stays checked.
-                        If Common.GetUnitItemIdent(m_sceneNo, unitNo) = usid Then
+                        If Common.GetUnitItemIdent(m_sceneNo, unitNo) = checkedIdent Then
 
                             rewritingRows = 1
                             listUnitReference.Items(i).ForeColor = Color.Black
