@@ -448,10 +448,10 @@ Partial Public Class CustomListForm
                 Try
                     Serializer.SaveSingle(FileName, "CustomDialog", "Dialog_" & listDialog.FocusedItem.SubItems(0).Text)
                 Catch ex As Exception
-                    Dim tt As String = GetText("ErrorTitle")
+                    Dim errorTitle As String = GetText("ErrorTitle")
                     Dim err As String = GetText("SaveErrorAccess1") & vbCrLf & _
                        GetText("SaveErrorAccess2")
-                    FZ_CustomControl.MessageDialog.Show(err, tt)
+                    FZ_CustomControl.MessageDialog.Show(err, errorTitle)
                     Return
                 End Try
             Else
