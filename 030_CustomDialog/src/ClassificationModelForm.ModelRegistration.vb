@@ -413,9 +413,9 @@ Partial Public Class ClassificationModelForm
     End Sub
 
     Private Sub DataLoad()
-        Dim dat As Double
-        Dim dat2 As Double
-        Dim dat3 As Double
+        Dim searchModeValue As Double
+        Dim rotationValue As Double
+        Dim smartModeValue As Double
         If bColorVGA Then
             rdoSou1.Enabled = True
             rdoKei1.Enabled = True
@@ -427,8 +427,8 @@ Partial Public Class ClassificationModelForm
             SetUnitData(m_unitNo, "searchMode", 0)
         End If
 
-        GetUnitData(m_unitNo, "rotation", dat2)
-        If CInt(dat2) = 1 Then
+        GetUnitData(m_unitNo, "rotation", rotationValue)
+        If CInt(rotationValue) = 1 Then
             chkTurn1.Checked = True
             grpTurn1.Enabled = True
         Else
@@ -437,15 +437,15 @@ Partial Public Class ClassificationModelForm
         End If
 
 
-        GetUnitData(m_unitNo, "searchMode", dat)
-        If dat = 0 Then
+        GetUnitData(m_unitNo, "searchMode", searchModeValue)
+        If searchModeValue = 0 Then
             rdoSou1.Checked = True
             grpPanelPage1.Visible = True
             grpPanelPage2.Visible = False
         Else
             GetUnitData(m_unitNo, "startAngle", limTurnRange2.LowValue)
             GetUnitData(m_unitNo, "endAngle", limTurnRange2.UppValue)
-            If dat2 = 1 Then
+            If rotationValue = 1 Then
                 chkTurn2.Checked = True
             Else
                 chkTurn2.Checked = False
@@ -465,8 +465,8 @@ Partial Public Class ClassificationModelForm
 
         GetUnitData(m_unitNo, "angleSkip", valRotdeg.Value)
 
-        GetUnitData(m_unitNo, "smartMode", dat3)
-        If dat3 = 0 Then
+        GetUnitData(m_unitNo, "smartMode", smartModeValue)
+        If smartModeValue = 0 Then
             chkSerch1.Checked = False
         Else
             chkSerch1.Checked = True
