@@ -382,15 +382,15 @@ Partial Public Class ModelDictionaryForm
         End If
 
         '' 文字列条件(データは12文字４つ)
-        Dim szWork As String
-        szWork = ""
-        GetUnitData(m_unitNo, "string", szWork)
+        Dim unitString As String
+        unitString = ""
+        GetUnitData(m_unitNo, "string", unitString)
         ' The unit string must be at least 36 characters (3 × 12); a shorter one makes Substring
         ' throw ArgumentOutOfRangeException. Only the first three 12-character fields are shown
         ' here.
-        Me.string1.TextString = szWork.Substring(0, StringLength)
-        Me.string2.TextString = szWork.Substring(StringLength, StringLength)
-        Me.string3.TextString = szWork.Substring(StringLength * 2, StringLength)
+        Me.string1.TextString = unitString.Substring(0, StringLength)
+        Me.string2.TextString = unitString.Substring(StringLength, StringLength)
+        Me.string3.TextString = unitString.Substring(StringLength * 2, StringLength)
         Me.string1.Caption = Me.GetText("lblstring0")
         Me.string2.Caption = Me.GetText("lblstring1")
         Me.string3.Caption = Me.GetText("lblstring2")
