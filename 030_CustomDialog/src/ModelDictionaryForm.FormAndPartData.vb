@@ -400,11 +400,11 @@ Partial Public Class ModelDictionaryForm
     Private Sub DataLoad()
 
         '' 回転サーチの設定
-        Dim dataTemp As Double
-        GetUnitData(m_unitNo, "rotation", dataTemp)
+        Dim rotationValue As Double
+        GetUnitData(m_unitNo, "rotation", rotationValue)
         ' The stored double is rounded by CInt, so only a value that rounds to 1 turns rotation
         ' search on.
-        If CInt(dataTemp) = 1 Then
+        If CInt(rotationValue) = 1 Then
             chkTurn.Checked = True
             grpTurn.Enabled = True
         Else
