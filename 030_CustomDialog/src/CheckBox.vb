@@ -101,12 +101,12 @@ Public Class CheckBox
     ''' <remarks></remarks>
     Public Overrides Function GetData() As Boolean
         Dim linkinfo As DataLinkInfo = Me.CreateLinkInfo(DataIndex.Main)
-        Dim valu As Double = GetDoubleValue(linkinfo)
+        Dim linkedValue As Double = GetDoubleValue(linkinfo)
         ' Only exactly 0 or 1 change the check box. Any other value, such as 2 or 0.5, leaves the
         ' current state as it is, and the method still returns True.
-        If valu = 0 Then
+        If linkedValue = 0 Then
             CheckBoxEx.Checked = False
-        ElseIf valu = 1 Then
+        ElseIf linkedValue = 1 Then
             CheckBoxEx.Checked = True
         End If
         Return True

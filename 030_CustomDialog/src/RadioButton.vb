@@ -43,16 +43,16 @@ Public Class RadioButton
     End Function
 
     Public Overrides Function GetData() As Boolean
-        Dim temp As Double = MyBase.GetDoubleValue(CreateLinkInfo(DataIndex.Main))
+        Dim linkedValue As Double = MyBase.GetDoubleValue(CreateLinkInfo(DataIndex.Main))
         ' CInt throws OverflowException outside the Integer range, so such values clear the check
         ' instead of being converted. A value like 1e10 can never match any button.
-        If temp > Integer.MaxValue OrElse temp < Integer.MinValue Then
+        If linkedValue > Integer.MaxValue OrElse linkedValue < Integer.MinValue Then
             ' Integerの範囲を超えている場合は、選択状態を解除
             radioButtonEx.Checked = False
         Else
             ' CInt rounds to the nearest integer, with halves going to the even one. So 2.6 checks
             ' the button whose Value is 3, and 2.5 checks the one whose Value is 2.
-            If radioButtonEx.Value = CInt(temp) Then
+            If radioButtonEx.Value = CInt(linkedValue) Then
                 radioButtonEx.Checked = True
             Else
                 radioButtonEx.Checked = False
