@@ -399,13 +399,13 @@ Partial Public Class CustomDesignForm
         Dim j As Integer
         Dim ix As Integer
         ' The arrays hold indexes 0 to 128, so at most 129 checked parts fit.
-        Dim b_l(128) As Integer
-        Dim b_i(128) As Integer
-        Dim part_cnt As Integer
-        Dim gap_wid As Integer
+        Dim positions(128) As Integer
+        Dim controlIndexes(128) As Integer
+        Dim averageGap As Integer
+        Dim totalGap As Integer
         Dim ofs, w As Integer
 
-        gap_wid = 0 : part_cnt = 0
+        totalGap = 0 : averageGap = 0
 
         Dim sTab As Integer = Me.TabControl.SelectedIndex      '選択されているタブインデックスを取得
 
@@ -413,21 +413,21 @@ Partial Public Class CustomDesignForm
 
         For i = 0 To list.Length - 1
             j = list(i)
-            b_l(i) = TabControl.TabPages(sTab).Controls(j).Location.X
-            b_i(i) = j
+            positions(i) = TabControl.TabPages(sTab).Controls(j).Location.X
+            controlIndexes(i) = j
         Next
 
-        ' Bubble sort by position that swaps b_l and b_i together, so each control index stays
+        ' Bubble sort by position that swaps positions and controlIndexes together, so each control index stays
         ' paired with its coordinate.
         For i = 0 To list.Length - 1
             For j = 0 To list.Length - 2
-                If b_l(j) > b_l(j + 1) Then
-                    ofs = b_l(j + 1)
-                    ix = b_i(j + 1)
-                    b_l(j + 1) = b_l(j)
-                    b_l(j) = ofs
-                    b_i(j + 1) = b_i(j)
-                    b_i(j) = ix
+                If positions(j) > positions(j + 1) Then
+                    ofs = positions(j + 1)
+                    ix = controlIndexes(j + 1)
+                    positions(j + 1) = positions(j)
+                    positions(j) = ofs
+                    controlIndexes(j + 1) = controlIndexes(j)
+                    controlIndexes(j) = ix
                 End If
             Next
         Next
@@ -437,26 +437,26 @@ Partial Public Class CustomDesignForm
             ' Spacing runs along X. The leftmost part stays put, and each later part is placed
             ' right after the previous part's right edge plus the average gap. Y is left
             ' unchanged.
-            w = TabControl.TabPages(sTab).Controls(b_i(i + 1)).Location.X - _
-            (TabControl.TabPages(sTab).Controls(b_i(i)).Location.X + TabControl.TabPages(sTab).Controls(b_i(i)).Size.Width)
+            w = TabControl.TabPages(sTab).Controls(controlIndexes(i + 1)).Location.X - _
+            (TabControl.TabPages(sTab).Controls(controlIndexes(i)).Location.X + TabControl.TabPages(sTab).Controls(controlIndexes(i)).Size.Width)
             ' Overlapping neighbours add 0 rather than a negative width. This keeps a pile of
             ' overlapping parts from pulling the average gap below zero.
             If w < 0 Then
                 w = 0
             End If
-            gap_wid = gap_wid + w
+            totalGap = totalGap + w
         Next
 
         ' The average gap is computed in Double and rounded by CInt to the nearest even
         ' integer on a tie. For example, gaps of 10 and 15 give 25 / 2 = 12.5, which becomes
         ' 12. With one checked part the divisor would be 0, so the average is skipped and
         ' nothing moves. With none checked the divisor is -1 and nothing moves.
-        If list.Length <> 1 Then part_cnt = CInt(gap_wid / (list.Length - 1))
+        If list.Length <> 1 Then averageGap = CInt(totalGap / (list.Length - 1))
 
         For i = 0 To list.Length - 2
-            TabControl.TabPages(sTab).Controls(b_i(i + 1)).Location = New Point( _
-                    TabControl.TabPages(sTab).Controls(b_i(i)).Location.X + TabControl.TabPages(sTab).Controls(b_i(i)).Size.Width + part_cnt, _
-                        TabControl.TabPages(sTab).Controls(b_i(i + 1)).Location.Y)
+            TabControl.TabPages(sTab).Controls(controlIndexes(i + 1)).Location = New Point( _
+                    TabControl.TabPages(sTab).Controls(controlIndexes(i)).Location.X + TabControl.TabPages(sTab).Controls(controlIndexes(i)).Size.Width + averageGap, _
+                        TabControl.TabPages(sTab).Controls(controlIndexes(i + 1)).Location.Y)
         Next
 
         multiFlg = False
@@ -467,30 +467,30 @@ Partial Public Class CustomDesignForm
         Dim i As Integer
         Dim j As Integer
         Dim ix As Integer
-        Dim b_l(128) As Integer
-        Dim b_i(128) As Integer
-        Dim part_cnt As Integer
-        Dim gap_wid As Integer
+        Dim positions(128) As Integer
+        Dim controlIndexes(128) As Integer
+        Dim averageGap As Integer
+        Dim totalGap As Integer
         Dim ofs, w As Integer
 
-        gap_wid = 0 : part_cnt = 0
+        totalGap = 0 : averageGap = 0
 
         Dim sTab As Integer = Me.TabControl.SelectedIndex      '選択されているタブインデックスを取得
         Dim list() As Integer = GetSelectedItemIndexs()
         For i = 0 To list.Length - 1
             j = list(i)
-            b_l(i) = TabControl.TabPages(sTab).Controls(j).Location.Y
-            b_i(i) = j
+            positions(i) = TabControl.TabPages(sTab).Controls(j).Location.Y
+            controlIndexes(i) = j
         Next
         For i = 0 To list.Length - 1
             For j = 0 To list.Length - 2
-                If b_l(j) > b_l(j + 1) Then
-                    ofs = b_l(j + 1)
-                    ix = b_i(j + 1)
-                    b_l(j + 1) = b_l(j)
-                    b_l(j) = ofs
-                    b_i(j + 1) = b_i(j)
-                    b_i(j) = ix
+                If positions(j) > positions(j + 1) Then
+                    ofs = positions(j + 1)
+                    ix = controlIndexes(j + 1)
+                    positions(j + 1) = positions(j)
+                    positions(j) = ofs
+                    controlIndexes(j + 1) = controlIndexes(j)
+                    controlIndexes(j) = ix
                 End If
             Next
         Next
@@ -498,20 +498,20 @@ Partial Public Class CustomDesignForm
         For i = 0 To list.Length - 2
             ' This is the vertical form of the spacing above. Parts are sorted by Y and keep
             ' their X, and the same zero-divisor and rounding rules apply.
-            w = TabControl.TabPages(sTab).Controls(b_i(i + 1)).Location.Y - _
-            (TabControl.TabPages(sTab).Controls(b_i(i)).Location.Y + TabControl.TabPages(sTab).Controls(b_i(i)).Size.Height)
+            w = TabControl.TabPages(sTab).Controls(controlIndexes(i + 1)).Location.Y - _
+            (TabControl.TabPages(sTab).Controls(controlIndexes(i)).Location.Y + TabControl.TabPages(sTab).Controls(controlIndexes(i)).Size.Height)
             If w < 0 Then
                 w = 0
             End If
-            gap_wid = gap_wid + w
+            totalGap = totalGap + w
         Next
 
-        If list.Length <> 1 Then part_cnt = CInt(gap_wid / (list.Length - 1))
+        If list.Length <> 1 Then averageGap = CInt(totalGap / (list.Length - 1))
 
         For i = 0 To list.Length - 2
-            TabControl.TabPages(sTab).Controls(b_i(i + 1)).Location = New Point( _
-                TabControl.TabPages(sTab).Controls(b_i(i + 1)).Location.X, _
-                TabControl.TabPages(sTab).Controls(b_i(i)).Location.Y + TabControl.TabPages(sTab).Controls(b_i(i)).Size.Height + part_cnt)
+            TabControl.TabPages(sTab).Controls(controlIndexes(i + 1)).Location = New Point( _
+                TabControl.TabPages(sTab).Controls(controlIndexes(i + 1)).Location.X, _
+                TabControl.TabPages(sTab).Controls(controlIndexes(i)).Location.Y + TabControl.TabPages(sTab).Controls(controlIndexes(i)).Size.Height + averageGap)
         Next
 
         multiFlg = False
