@@ -312,15 +312,15 @@ Partial Public Class CustomDesignForm
         If listItem.Items.Count > 0 And listItem.Items.Count < MAX_ITEM_NUM Then
             '設計プレビューエリアで選択された項目をセレクト表示にする'
             For i As Integer = 0 To Me.TabControl.TabPages(pageIndex).Controls.Count - 1
-                Dim parts3 As FormParts_Base = DirectCast(TabControl.TabPages(pageIndex).Controls(i), FormParts_Base)
-                parts3.EditMode = MODE.Custom
+                Dim pagePart As FormParts_Base = DirectCast(TabControl.TabPages(pageIndex).Controls(i), FormParts_Base)
+                pagePart.EditMode = MODE.Custom
             Next
 
-            Dim parts2 As FormParts_Base = DirectCast(TabControl.TabPages(pageIndex).Controls(listItem.FocusedItem.Index), FormParts_Base)
+            Dim focusedPart As FormParts_Base = DirectCast(TabControl.TabPages(pageIndex).Controls(listItem.FocusedItem.Index), FormParts_Base)
 
-            parts2.EditMode = MODE.Focused
+            focusedPart.EditMode = MODE.Focused
             firstSelectedIndex = listItem.FocusedItem.Index
-            Me.SetControlVisible(parts2)
+            Me.SetControlVisible(focusedPart)
         End If
 
         '各種機能の再設定'
