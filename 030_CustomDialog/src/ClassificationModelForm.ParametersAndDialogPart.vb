@@ -23,12 +23,12 @@ Partial Public Class ClassificationModelForm
         flag = True
         ' The low 16 bits of the first element hold the data length. Unequal lengths count as
         ' a mismatch without comparing further.
-        Dim n1 As Integer = dataTarget(0) And &HFFFF
-        Dim n2 As Integer = buf(0) And &HFFFF
-        If n1 = n2 Then
-            ' Compares Ceiling(n2 / 4) elements from element 0. For n2 = 10 that is elements 0
+        Dim targetLength As Integer = dataTarget(0) And &HFFFF
+        Dim storedLength As Integer = buf(0) And &HFFFF
+        If targetLength = storedLength Then
+            ' Compares Ceiling(storedLength / 4) elements from element 0. For storedLength = 10 that is elements 0
             ' to 2.
-            For i As Integer = 0 To Math.Ceiling(n2 / 4) - 1
+            For i As Integer = 0 To Math.Ceiling(storedLength / 4) - 1
                 If dataTarget(i) <> buf(i) Then
                     flag = False
                     Exit For
