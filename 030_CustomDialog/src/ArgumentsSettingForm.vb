@@ -172,7 +172,7 @@ Public Class ArgumentsSettingForm
             'DialogID　=> DialogData生成
             Dim fname As String
             Dim fpath As String
-            Dim wstr As String
+            Dim macroFilePath As String
             Dim dataFlg As Boolean
             Dim dirFlg As Boolean
 
@@ -206,8 +206,8 @@ Public Class ArgumentsSettingForm
             End If
 
             'データロード
-            wstr = fpath & fname & ".mcr"
-            _hMacro.LoadProgram(wstr)
+            macroFilePath = fpath & fname & ".mcr"
+            _hMacro.LoadProgram(macroFilePath)
 
             ' Only the file and directory created in this method are removed.
             If dataFlg = True Then
