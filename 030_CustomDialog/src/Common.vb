@@ -461,7 +461,7 @@ Module Common
         Dim targetStartIndex As Integer = 0 '対象文字列の開始インデックス
         Dim unitStringS As String()         '単一タイトル群
         Dim index As Integer                'ループ用カウンタ変数
-        Dim tmp As String
+        Dim unitNoText As String
         ' For example "*3.Search;4.Edge" gives unitNo "3;4" and unitIdent "<ident of 3>;<ident of
         ' 4>". A leading "*" is stripped from every entry, and the text after "." is ignored.
         If unitStr.Substring(0, 1) = "*" Then   '先頭が「*」の場合
@@ -484,14 +484,14 @@ Module Common
             For index = 1 To unitStringS.Length - 1
                 If unitStringS(index) Is Nothing Then Return False
                 targetStartIndex = 0
-                tmp = unitStringS(index).Split(".")(0)
-                If tmp.Substring(0, 1) = "*" Then   '先頭が「*」の場合
+                unitNoText = unitStringS(index).Split(".")(0)
+                If unitNoText.Substring(0, 1) = "*" Then   '先頭が「*」の場合
                     targetStartIndex = 1
                 End If
                 'タイトル群中の「*」を除く
-                tmp = tmp.Substring(targetStartIndex, tmp.Length - targetStartIndex)
-                unitNo = unitNo.Insert(unitNo.Length, ";" & tmp)
-                unitIdent = unitIdent.Insert(unitIdent.Length, ";" & GetUnitItemIdent(scnNo, CInt(tmp)))
+                unitNoText = unitNoText.Substring(targetStartIndex, unitNoText.Length - targetStartIndex)
+                unitNo = unitNo.Insert(unitNo.Length, ";" & unitNoText)
+                unitIdent = unitIdent.Insert(unitIdent.Length, ";" & GetUnitItemIdent(scnNo, CInt(unitNoText)))
             Next index
         Else
             Return False
@@ -754,14 +754,14 @@ Module Common
             Return ret
         End If
 
-        Dim tmp As String
+        Dim unitNoText As String
 
         ' For example "*12.Search" gives 12. Every "*" in the number part is removed. Text that is
         ' still not an integer makes Integer.Parse throw instead of returning -1.
-        tmp = title.Split(".")(0)
+        unitNoText = title.Split(".")(0)
         '先頭が「*」の場合
-        tmp = tmp.Replace("*", "")
-        ret = Integer.Parse(tmp)
+        unitNoText = unitNoText.Replace("*", "")
+        ret = Integer.Parse(unitNoText)
 
         Return ret
     End Function
@@ -779,12 +779,12 @@ Module Common
             Return ret
         End If
 
-        Dim tmp As String
+        Dim sceneNoText As String
 
         ' Unlike GetUnitNoFromTitle, this does not strip "*", so a marked title makes
         ' Integer.Parse throw.
-        tmp = title.Split(".")(0)
-        ret = Integer.Parse(tmp)
+        sceneNoText = title.Split(".")(0)
+        ret = Integer.Parse(sceneNoText)
 
         Return ret
     End Function
@@ -839,13 +839,13 @@ Module Common
         If sceneNo < 0 Then
             Return title
         End If
-        Dim tmp As String
-        tmp = FZ_PanDAForm.FZ_PanDAForm.GetSceneTitle(sceneNo)
-        If tmp <> Nothing Then
-            tmp = sceneNo.ToString & "." & tmp
+        Dim titleWithNo As String
+        titleWithNo = FZ_PanDAForm.FZ_PanDAForm.GetSceneTitle(sceneNo)
+        If titleWithNo <> Nothing Then
+            titleWithNo = sceneNo.ToString & "." & titleWithNo
         End If
         '****************************************************
-        Return tmp
+        Return titleWithNo
     End Function
 
     ''' <summary>
@@ -855,21 +855,21 @@ Module Common
     ''' <param name="unitNo">部品No</param>
     ''' <returns>部品名称</returns>
     Public Function GetUnitTitleWithNo(ByVal sceneNo As Integer, ByVal unitNo As Integer) As String
-        Dim tmp As String
+        Dim titleWithNo As String
         '****************************************************
         If sceneNo < 0 Then
             sceneNo = FZ_PanDAForm.FZ_PanDAForm.GetSceneNo
         End If
-        tmp = FZ_FormBase.FZ_FormBase.GetUnitTitle(sceneNo, unitNo)
+        titleWithNo = FZ_FormBase.FZ_FormBase.GetUnitTitle(sceneNo, unitNo)
         '****************************************************
-        tmp = unitNo.ToString & "." & FZ_FormBase.FZ_FormBase.GetUnitTitle(sceneNo, unitNo)
+        titleWithNo = unitNo.ToString & "." & FZ_FormBase.FZ_FormBase.GetUnitTitle(sceneNo, unitNo)
         ' A nonzero Is_ItemChecked adds a "*" prefix, for example "5.Search" becomes "*5.Search".
         ' The title parsers strip this marker again.
         If FZ_FormBase.FZ_FormBase.GetUnitInfo(sceneNo, unitNo, FZ_FormBase.FZ_FormBase.UnitInfoKind.Is_ItemChecked) <> 0 Then
-            tmp = "*" + tmp
+            titleWithNo = "*" + titleWithNo
         End If
         '****************************************************
-        Return tmp
+        Return titleWithNo
     End Function
 
     ''' <summary>
