@@ -246,14 +246,14 @@ Partial Public Class CustomDesignForm
         If Not IsNothing(listItem.FocusedItem) Then
             Dim index As Integer = listItem.FocusedItem.Index
 
-            Dim tmp As FormParts_Base
+            Dim sourcePart As FormParts_Base
 
             Dim pageIndex = TabControl.SelectedIndex
-            tmp = DirectCast(TabControl.TabPages(pageIndex).Controls(index), FormParts_Base)
+            sourcePart = DirectCast(TabControl.TabPages(pageIndex).Controls(index), FormParts_Base)
 
             ' Only a reference is kept. The values are taken by CopyTo at paste time, so changes
             ' made to the source after Copy also reach the pasted item.
-            copyItem = tmp
+            copyItem = sourcePart
             ' Paste is offered only while there are fewer than 128 items.
             If listItem.Items.Count < MAX_ITEM_NUM Then
                 btnPaste.Enabled = True
@@ -335,9 +335,9 @@ Partial Public Class CustomDesignForm
         ' Moves the item above below the focused one, and the focus stays on the focused item.
         ' Example: focusNo=3 on A,B,C,D,E: C is taken out at 2 and put back at 3, giving
         ' A,B,D,C,E. Needs FocusedItem set and focusNo at least 1.
-        Dim tmp As ListViewItem = listItem.Items(focusNo - 1)
+        Dim movedItem As ListViewItem = listItem.Items(focusNo - 1)
         listItem.Items.RemoveAt(focusNo - 1)
-        listItem.Items.Insert(focusNo, tmp)
+        listItem.Items.Insert(focusNo, movedItem)
         listItem.Items(focusNo - 1).Focused = True
 
         For i = 0 To listItem.Items.Count - 1
@@ -366,9 +366,9 @@ Partial Public Class CustomDesignForm
 
         ' Mirror of btnUp: the item below is taken out and put back in front of the focused item.
         ' Example: focusNo=1 on A,B,C,D gives A,C,B,D. Needs focusNo below Count-1.
-        Dim tmp As ListViewItem = listItem.Items(focusNo + 1)
+        Dim movedItem As ListViewItem = listItem.Items(focusNo + 1)
         listItem.Items.RemoveAt(focusNo + 1)
-        listItem.Items.Insert(focusNo, tmp)
+        listItem.Items.Insert(focusNo, movedItem)
         listItem.Items(focusNo + 1).Focused = True
 
         For i = 0 To listItem.Items.Count - 1
