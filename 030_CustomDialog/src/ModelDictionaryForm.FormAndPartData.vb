@@ -619,13 +619,13 @@ Partial Public Class ModelDictionaryForm
                 If Me.Visible = False Then
                     ret = RetCode.ERR
                 End If
-                value = CType(Me.Location.X, Integer)
+                value = Me.Location.X
 
             Case "Y"
                 If Me.Visible = False Then
                     ret = RetCode.ERR
                 End If
-                value = CType(Me.Location.Y, Integer)
+                value = Me.Location.Y
 
             Case "TargetSceneNo"
                 value = m_sceneNo
