@@ -272,8 +272,8 @@ Public Class TrainAI
         ' and pnlHideImage covers the image window.
         If tnUncategorised.PathImages.Length > 0 Then
             _TargetImagePath = lstUncategorized(0)
-            Dim retc() As Integer = {}
-            TestMeasure(_TargetImagePath, 0, retc)
+            Dim result() As Integer = {}
+            TestMeasure(_TargetImagePath, 0, result)
             SetupImageWindow1.Refresh()
         End If
 
@@ -436,8 +436,8 @@ Public Class TrainAI
                     ' When the new image was refused, this can still hold the previously shown
                     ' path, and that image is measured again.
                     If Not String.IsNullOrEmpty(_TargetImagePath) Then
-                        Dim lret() As Integer = {}
-                        TestMeasure(_TargetImagePath, 0, lret)
+                        Dim result() As Integer = {}
+                        TestMeasure(_TargetImagePath, 0, result)
                         SetupImageWindow1.Refresh()
                     End If
                 End If
@@ -492,8 +492,8 @@ Public Class TrainAI
     Private Sub tnImageNG_ThumbnailClicked() Handles tnImageNG.ThumbnailClicked
         SetControlsState(SelectedControl.ImageNG)
         _TargetImagePath = tnImageNG.SelectedImage
-        Dim retc() As Integer = {}
-        TestMeasure(_TargetImagePath, 0, retc)
+        Dim result() As Integer = {}
+        TestMeasure(_TargetImagePath, 0, result)
         Me.SetupImageWindow1.Refresh()
     End Sub
 
@@ -556,8 +556,8 @@ Public Class TrainAI
                     If tnUncategorised.PathImages.Length > 0 Then
                         _TargetImagePath = tnUncategorised.SelectedImage
                         If Not String.IsNullOrEmpty(_TargetImagePath) AndAlso IsExistFile(_TargetImagePath) > 0 Then
-                            Dim retc() As Integer = {}
-                            TestMeasure(_TargetImagePath, 0, retc)
+                            Dim result() As Integer = {}
+                            TestMeasure(_TargetImagePath, 0, result)
                             SetupImageWindow1.unitNo = UnitNo
                             SetupImageWindow1.Invalidate()
                         End If
@@ -616,8 +616,8 @@ Public Class TrainAI
                     If tnUncategorised.PathImages.Length > 0 Then
                         _TargetImagePath = tnUncategorised.SelectedImage
                         If Not String.IsNullOrEmpty(_TargetImagePath) AndAlso IsExistFile(_TargetImagePath) > 0 Then
-                            Dim retc() As Integer = {}
-                            TestMeasure(_TargetImagePath, 0, retc)
+                            Dim result() As Integer = {}
+                            TestMeasure(_TargetImagePath, 0, result)
                             SetupImageWindow1.unitNo = UnitNo
                             SetupImageWindow1.Refresh()
                         End If
@@ -770,8 +770,8 @@ Public Class TrainAI
         End Select
         SetControlsState(sel)
         If Not String.IsNullOrEmpty(_TargetImagePath) Then
-            Dim lret() As Integer = {}
-            TestMeasure(_TargetImagePath, 0, lret)
+            Dim result() As Integer = {}
+            TestMeasure(_TargetImagePath, 0, result)
             SetupImageWindow1.unitNo = UnitNo
             SetupImageWindow1.Refresh()
         End If
@@ -981,18 +981,18 @@ Public Class TrainAI
         ' chart that way.
         Dim maxScore As Double = Double.MinValue
         Dim minScore As Double = Double.MaxValue
-        Dim lstZlist As New List(Of Double)
-        lstZlist.Clear()
+        Dim lstOkList As New List(Of Double)
+        lstOkList.Clear()
         For Each filePath As String In tnImageOK.PathImages
-            Dim retc() As Integer = New Integer() {}
-            TestMeasure(filePath, 0, retc)
+            Dim result() As Integer = New Integer() {}
+            TestMeasure(filePath, 0, result)
             ' Runs on the UI thread and repaints after every image, so the window steps
             ' through each measured image while the scores are gathered.
             SetupImageWindow1.Refresh()
             Dim judge As Integer = CInt(TrainAIExec.UnitDataN(UnitNo, "judge"))
 
             Dim clsID00 As Integer = CInt(TrainAIExec.UnitDataN(UnitNo, "clsID00"))
-            Dim conf00 As Double = CDbl(TrainAIExec.UnitDataN(UnitNo, "conf00"))
+            Dim conf00 As Double = TrainAIExec.UnitDataN(UnitNo, "conf00")
             Dim score00 As Double = (-1 * (1 - clsID00 * 2)) * conf00
             If score00 > maxScore Then
                 maxScore = score00
@@ -1000,19 +1000,19 @@ Public Class TrainAI
             If (score00 < minScore) Then
                 minScore = score00
             End If
-            lstZlist.Add(score00)
+            lstOkList.Add(score00)
         Next
 
         Dim lstNgList As New List(Of Double)
         lstNgList.Clear()
         For Each filePath As String In tnImageNG.PathImages
-            Dim retc() As Integer = New Integer() {}
-            TestMeasure(filePath, 0, retc)
+            Dim result() As Integer = New Integer() {}
+            TestMeasure(filePath, 0, result)
             SetupImageWindow1.Refresh()
             Dim judge As Integer = CInt(TrainAIExec.UnitDataN(UnitNo, "judge"))
 
             Dim clsID00 As Integer = CInt(TrainAIExec.UnitDataN(UnitNo, "clsID00"))
-            Dim conf00 As Double = CDbl(TrainAIExec.UnitDataN(UnitNo, "conf00"))
+            Dim conf00 As Double = TrainAIExec.UnitDataN(UnitNo, "conf00")
             Dim score00 As Double = (-1 * (1 - clsID00 * 2)) * conf00
             If score00 > maxScore Then
                 maxScore = score00
@@ -1050,12 +1050,12 @@ Public Class TrainAI
             ' imageWise is set and the threshold is fixed at 0 to match the sign convention of
             ' the scores above. The counts come from the galleries, so they equal the lengths
             ' of the two score arrays.
-            Dim hgr = New ChartHistogram With {
+            Dim ctrlChartHistogram = New ChartHistogram With {
                 .okDataCnt = tnImageOK.PathImages.Length,
                 .ngDataCnt = tnImageNG.PathImages.Length,
                 .imageWise = True,
                 .NGscoreNG = lstNgList.ToArray(),
-                .nonNGScoreOK = lstZlist.ToArray(),
+                .nonNGScoreOK = lstOkList.ToArray(),
                 .scoreMax = maxScore,
                 .scoreMin = minScore,
                 .scoreThresh = 0,
@@ -1066,7 +1066,7 @@ Public Class TrainAI
             }
 
             tlp.Controls.Add(lbl, 0, 0)
-            tlp.Controls.Add(hgr, 0, 1)
+            tlp.Controls.Add(ctrlChartHistogram, 0, 1)
 
             dlg.pnlMain.Controls.Add(tlp)
             dlg.ShowDialog(FindForm())

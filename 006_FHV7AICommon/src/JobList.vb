@@ -70,7 +70,6 @@ Public Class JobList
         lvHeaderProgram.Text = FZ_FormBase.FZ_FormBase.GetText(handle, "JobType")
         lvHeaderFileSize.Text = FZ_FormBase.FZ_FormBase.GetText(handle, "JobSize")
         lvHeaderFileDate.Text = FZ_FormBase.FZ_FormBase.GetText(handle, "JobDate")
-        ' - Added
         textJobNotSet = FZ_FormBase.FZ_FormBase.GetText(handle, "JobNotSet")
         textJobNameEmpty = FZ_FormBase.FZ_FormBase.GetText(handle, "JobNameEmpty")
 
@@ -86,16 +85,16 @@ Public Class JobList
         lvJobList.Items.Clear()
 
         ' --- Get Maximum Number of SceneGroupMenus
-        Dim getSceneGroupCount As Integer = 32
+        Dim sceneGroupCount As Integer = 32
         ' Falls back to 32 groups when the count can't be read.
         Try
-            getSceneGroupCount = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupCount
+            sceneGroupCount = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupCount
         Catch
         End Try
 
         Dim imageFolder As String = FZ_FormBase.FZ_FormBase.GetFzPath(FZ_FormBase.FZ_FormBase.FzPathKind.FzMainPath) + "IMAGES"
 
-        For count As Integer = 0 To getSceneGroupCount - 1
+        For count As Integer = 0 To sceneGroupCount - 1
 
             ' A title with at least three ";"-separated fields counts as an in-use group. Field 0
             ' is the job name and field 1 the program identifier.
@@ -113,7 +112,7 @@ Public Class JobList
                 FZ_FormBase.FZ_FormBase.GetFileList(sceneGroupPath, 1, sceneGroupFileList)
 
                 If sceneGroupFileList.Count > 0 Then
-                    ' --- quick fix. getting folder size froms "IMAGES" folder.
+                    ' --- getting folder size from the "IMAGES" folder.
                     Dim correctFolderSize = GetFolderFileSize(imageFolder & "\" & count.ToString)
 
                     Dim fileProperty As String() = sceneGroupFileList(0).Split(New Char() {"\"c})
@@ -159,7 +158,7 @@ Public Class JobList
         AddHandler lvJobList.SelectedIndexChanged, AddressOf lvJobList_SelectedIndexChanged
     End Sub
 
-    ' --- Added for getting EXACT foder size
+    ' --- getting the EXACT folder size
     Public Function GetFolderFileSize(ByVal folderPath As String) As Long
         ' Sums all file sizes under folderPath, recursing into subfolders. If the file listing
         ' fails the result is 0. If only the folder listing fails, the result is the sum of the

@@ -99,8 +99,7 @@ Public Class FileDialog
     Set(value As String)
       ' The value is a colon-separated list. An empty string gives one empty entry, not an empty
       ' array.
-      Dim tmp As String() = Split(value, ":")
-      ExSupportFolder = tmp
+      ExSupportFolder = Split(value, ":")
     End Set
   End Property
 
@@ -236,11 +235,11 @@ Public Class FileDialog
     If String.IsNullOrEmpty(path) Then
       Return ""
     End If
-    Dim sv As String() = Split(path, "\")
+    Dim segments As String() = Split(path, "\")
     Dim value As String = ""
 
-    For i As Integer = 0 To sv.Length - 2
-      value = value & sv(i) & "\"
+    For i As Integer = 0 To segments.Length - 2
+      value = value & segments(i) & "\"
     Next
 
     Return value.TrimEnd("\")
@@ -254,8 +253,8 @@ Public Class FileDialog
     If String.IsNullOrEmpty(path) Then
       Return ""
     End If
-    Dim sv As String() = Split(path, "\")
-    Return sv.Last
+    Dim segments As String() = Split(path, "\")
+    Return segments.Last
   End Function
 
 #End Region

@@ -308,7 +308,7 @@ Public Class CommSetting
     End Sub
     Private Sub btnSetIPAddr_Click(sender As Object, e As EventArgs) Handles btnSetIPAddr.Click
 
-        If (FZ_FormBase.FZ_FormBase.GetSystemInfo(4) = -1) Then
+        If (FZ_FormBase.FZ_FormBase.GetSystemInfo(FZ_FormBase.FZ_FormBase.SystemInfoKind.VirtualErr) = -1) Then
             MessageDialog.Show(False, False, False, True, False, "Error", "SIMError_Message", SystemTheme, Me.TopLevelControl, New Size(0, 0))
             Return
         End If
@@ -630,7 +630,7 @@ Public Class CommSetting
     End Function
     Private Sub btnSetDataOutput_Click(sender As Object, e As EventArgs) Handles btnSetDataOutput.Click
 
-        If (FZ_FormBase.FZ_FormBase.GetSystemInfo(4) = -1) Then
+        If (FZ_FormBase.FZ_FormBase.GetSystemInfo(FZ_FormBase.FZ_FormBase.SystemInfoKind.VirtualErr) = -1) Then
             MessageDialog.Show(False, False, False, True, False, "Error", "SIMError_Message", SystemTheme, Me.TopLevelControl, New Size(0, 0))
             Return
         End If
@@ -783,20 +783,20 @@ Public Class CommSetting
     ''' </summary>
     Private Sub txtBoxPortNo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBoxPortNo.TextChanged
 
-        Dim stx As TextBox = CType(sender, TextBox)
+        Dim senderBox As TextBox = CType(sender, TextBox)
         Dim validText As String = ""
 
-        For Each c As Char In stx.Text
+        For Each c As Char In senderBox.Text
             If Char.IsDigit(c) Then
                 validText &= c
             End If
         Next
 
-        If stx.Text <> validText Then
-            Dim selectStart As Integer = stx.SelectionStart - 1
-            stx.Text = validText
+        If senderBox.Text <> validText Then
+            Dim selectStart As Integer = senderBox.SelectionStart - 1
+            senderBox.Text = validText
 
-            stx.SelectionStart = Math.Max(0, selectStart)
+            senderBox.SelectionStart = Math.Max(0, selectStart)
         End If
     End Sub
     ''' <summary>

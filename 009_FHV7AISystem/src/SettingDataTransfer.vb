@@ -57,19 +57,19 @@ Public Class SettingDataTransfer
 
         FZ_FormBase.FZ_FormBase.CloseTextData(td)
 
-        Dim th As ThemeBase = SystemTheme.Theme
+        Dim theme As ThemeBase = SystemTheme.Theme
 
-        Me.BackColor = th.BackColor
-        rdoLoad.BackColor = th.BackColor
-        rdoSave.BackColor = th.BackColor
+        Me.BackColor = theme.BackColor
+        rdoLoad.BackColor = theme.BackColor
+        rdoSave.BackColor = theme.BackColor
 
-        btnSaveFileDialog.BackColor = th.ButtonColor
-        btnSave.BackColor = th.ButtonColor
-        btnLoadFileDialog.BackColor = th.ButtonColor
-        btnLoad.BackColor = th.ButtonColor
+        btnSaveFileDialog.BackColor = theme.ButtonColor
+        btnSave.BackColor = theme.ButtonColor
+        btnLoadFileDialog.BackColor = theme.ButtonColor
+        btnLoad.BackColor = theme.ButtonColor
 
-        flpAction.BackColor = th.PanelColor
-        FlowLayoutPanel2.BackColor = th.PanelColor
+        flpAction.BackColor = theme.PanelColor
+        FlowLayoutPanel2.BackColor = theme.PanelColor
 
         flpAction.BorderStyle = BorderStyle.None
         flpLoad.BorderStyle = BorderStyle.None
@@ -393,10 +393,10 @@ Public Class SettingDataTransfer
     End Function
 
     Private Function DownloadFTP() As Boolean
-        Dim dicDevStr As String = FZ_PanDAForm.FZ_PanDAForm.GetRemoteOperationInfo(FZ_PanDAForm.FZ_PanDAForm.RemoteOperationInfoKind.IpAddress)
+        Dim remoteOpeInfo As String = FZ_PanDAForm.FZ_PanDAForm.GetRemoteOperationInfo(FZ_PanDAForm.FZ_PanDAForm.RemoteOperationInfoKind.IpAddress)
         ' Only the first space-separated token of the remote operation info is used as the host
         ' address.
-        Dim myAddress As String = dicDevStr.Split(" "c)(0)
+        Dim myAddress As String = remoteOpeInfo.Split(" "c)(0)
         Dim hostName As String = "ftp://" + myAddress
         Dim userName As String = "anonymous"
         Dim password As String = ""
@@ -424,8 +424,8 @@ Public Class SettingDataTransfer
     End Sub
 
     Private Function UploadFTP(directoryName As String) As Boolean
-        Dim dicDevStr As String = FZ_PanDAForm.FZ_PanDAForm.GetRemoteOperationInfo(FZ_PanDAForm.FZ_PanDAForm.RemoteOperationInfoKind.IpAddress)
-        Dim myAddress As String = dicDevStr.Split(" "c)(0)
+        Dim remoteOpeInfo As String = FZ_PanDAForm.FZ_PanDAForm.GetRemoteOperationInfo(FZ_PanDAForm.FZ_PanDAForm.RemoteOperationInfoKind.IpAddress)
+        Dim myAddress As String = remoteOpeInfo.Split(" "c)(0)
         Dim hostName As String = "ftp://" + myAddress
         Dim userName As String = "anonymous"
         Dim password As String = ""

@@ -106,7 +106,7 @@ Partial Public Class NormalForm
             End Select
             grpSelectSet.Visible = False
 
-            'Start 2022/03/29  【Boost:RD煮詰め】20220324_03.FRH&HDR setsumon
+            'Start 2022/03/29
             If actMode < 0 Then
                 ' With actMode below 0, the type and serial labels are hidden. The model combos
                 ' show the first comma field of the stored info. Split always returns at least one
@@ -162,13 +162,13 @@ Partial Public Class NormalForm
                 cmbLensModel.Visible = False
 
             End If
-            'End 2022/03/29  【Boost:RD煮詰め】20220324_03.FRH&HDR setsumon
+            'End 2022/03/29
 
             'add start 2016.05.30
             'Load LTM-IR setting.
             lightMode = CInt(UnitDataN("lightMode" & iCameraNo.ToString))
             ' Light mode 0 takes the outside light name. Any other value takes the internal one.
-            If lightMode = 0 Then
+            If lightMode = OUTSIDE_LIGHT Then
                 lightTypeName(iCameraNo) = GetOutsideLightTypeName(iCameraNo)
             Else
                 lightTypeName(iCameraNo) = GetInternalLightTypeName(iCameraNo)
@@ -189,7 +189,7 @@ Partial Public Class NormalForm
                     ctrlLightSettingLTMSingle.Visible = False
                     ctrlLightSettingLTMFull.DataLoad(iCameraNo, False)
                 Case Else
-                    If lightMode = 1 Then
+                    If lightMode = INTERNAL_LIGHT Then
                         ctrlLightSetting.Visible = False                    '照明設定（単・複）コントロール
                         ctrlLightSettingLTMFull.Visible = False             '照明設定(FHV-LTM-FULL) コントロール
                         ctrlLightSettingLTMSingle.Visible = True
@@ -275,7 +275,7 @@ Partial Public Class NormalForm
         'Add start 2016.05.31
         'UpdataTargetData LightModel.
         lightMode = CInt(UnitDataN("lightMode" & iCameraNo.ToString))
-        If lightMode = 0 Then
+        If lightMode = OUTSIDE_LIGHT Then
             lightTypeName(iCameraNo) = GetOutsideLightTypeName(iCameraNo)
         Else
             lightTypeName(iCameraNo) = GetInternalLightTypeName(iCameraNo)
@@ -293,7 +293,7 @@ Partial Public Class NormalForm
                 ctrlLightSettingLTMSingle.Visible = False
                 ctrlLightSettingLTMFull.DataLoad(iCameraNo, False)
             Case Else
-                If lightMode = 1 Then
+                If lightMode = INTERNAL_LIGHT Then
                     ctrlLightSetting.Visible = False                    '照明設定（単・複）コントロール
                     ctrlLightSettingLTMFull.Visible = False             '照明設定(FHV-LTM-FULL) コントロール
                     ctrlLightSettingLTMSingle.Visible = True
@@ -335,20 +335,20 @@ Partial Public Class NormalForm
     End Function
 
     Private Sub ChangeTabDispay()
-        Dim iAlgorithmMode As Integer
+        Dim cameraNo As Integer
         Dim whiteBalance As String
         Dim da() As String
         Dim haveWhiteBalance As Boolean
 
         'カメラ毎に画面データ設定
-        iAlgorithmMode = CInt(UnitDataN("cameraNo"))
+        cameraNo = CInt(UnitDataN("cameraNo"))
 
 
         'ホワイトバランスがない場合に、ボタンを無効にする
-        tcNormal2.TabPages(0).Tag = ""
-        tcNormal2.TabPages(3).Tag = ""
-        tcNormal2.TabPages(4).Tag = ""
-        tcNormal2.TabPages(5).Tag = ""
+        tcNormal2.TabPages(CAMERA_SET_INDEX).Tag = ""
+        tcNormal2.TabPages(ADJUST_SET_INDEX).Tag = ""
+        tcNormal2.TabPages(WHITEBALANCE_INDEX).Tag = ""
+        tcNormal2.TabPages(CALIBRATION_INDEX).Tag = ""
 
         'ホワイトバランス調整が無かったら、他の設定をグレー表示にする
         haveWhiteBalance = False
@@ -371,7 +371,7 @@ Partial Public Class NormalForm
         If haveWhiteBalance = False Then
             ' Tab 4 is tagged NODISP when there is no white balance. The tags are cleared above on
             ' every call, so an earlier NODISP does not persist.
-            tcNormal2.TabPages(4).Tag = "NODISP"
+            tcNormal2.TabPages(WHITEBALANCE_INDEX).Tag = "NODISP"
         End If
 
         tsbNormal2.TabControl = tcNormal2
@@ -666,9 +666,9 @@ Partial Public Class NormalForm
     Private Sub figSetArea_FigureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles figSetArea.FigureChanged, figSetArea.FigureCanceled
 
         ' Only figure slot 0 is checked against the stored figure.
-        If figSetArea.DataIdentNum_Figure = 0 Then
+        If figSetArea.DataIdentNum_Figure = FIGURE_MODEL Then
             ' 図形が登録された場合
-            CheckFigureRegister(0, figSetArea, GetText("FailedRegisterModel"))
+            CheckFigureRegister(FIGURE_MODEL, figSetArea, GetText("FailedRegisterModel"))
         End If
 
     End Sub
@@ -777,10 +777,8 @@ Partial Public Class NormalForm
 
     End Sub
     Private Sub figSetArea_ModeChanged(ByVal sender As Object, ByVal e As FigEditModeEventArgs) Handles figSetArea.ModeChanged
-        Const modeChangedFigureEdit As Integer = 1
-
         ' Mode 1 counts as figure edit. Any other mode ends editing.
-        If e.Mode = CType(modeChangedFigureEdit, FigEditMode) Then
+        If e.Mode = FigEditMode.EDIT Then
             imgMain.throughDisp = False
             imgHistgram.throughDisp = False
             Me.figSetArea.ImageWindow = Me.imgMain

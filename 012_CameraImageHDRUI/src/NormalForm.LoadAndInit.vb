@@ -201,7 +201,7 @@ Partial Public Class NormalForm
             grppnlCombineState.Top = grpPnlAdjustBright2.Bottom + 4
         ElseIf tabindex = HDR_INDEX Then
             grppnlBrightRange.Controls.Add(imgHistgram)
-            tcNormal2.TabPages(1).Controls.Add(grppnlCombineState)
+            tcNormal2.TabPages(HDR_INDEX).Controls.Add(grppnlCombineState)
             grppnlCombineState.Top = grppnlCombineSetting.Bottom + 4
         End If
 
@@ -281,9 +281,9 @@ Partial Public Class NormalForm
             Select Case iMachineKind
                 ' Machine kind 1 and 2 each initialize their own camera control. Every other
                 ' value, including 0, falls through to the digital one.
-                Case 1
+                Case MachineKind.Analog
                     ctrlCameraSettingAnalog.InitControl(Me)
-                Case 2
+                Case MachineKind.IEEE1394
                     ctrlCameraSettingIEEE1394.InitControl(Me)
                 Case Else
                     ctrlCameraSettingDigital.InitControl(Me)
@@ -624,7 +624,7 @@ Partial Public Class NormalForm
                 lightMode = UnitDataN("lightMode" & iCameraNo.ToString)
                 ' A lightMode of 0 selects the first item, OutLight. Any other value selects
                 ' InLight, following the order in which the items were added.
-                If lightMode = 0 Then
+                If lightMode = OUTSIDE_LIGHT Then
                     cmbBoxLightMode.SelectedIndex = 0
                     cmbBoxLightMode.Refresh()
                 Else

@@ -162,13 +162,13 @@ Partial Public Class NormalForm
     Private Sub figSetArea_EditFinished(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If bInit Then
             Select Case tcNormal2.SelectedIndex
-                Case 1
+                Case ADJUST_SET_INDEX
                     grppnlFigureSetC.Visible = False
                     grppnlImageSetC.Visible = True
-                Case 2
+                Case WHITEBALANCE_INDEX
                     grppnlFigureSetI.Visible = False
                     grppnlImageSetI.Visible = True
-                Case 3
+                Case CALIBRATION_INDEX
                     GroupPanel6.Visible = True
                     grpCalib.Visible = True
                     grpPointSet.Visible = True
@@ -251,7 +251,7 @@ Partial Public Class NormalForm
 
         If bInit Then
             Select Case tcNormal2.SelectedIndex
-                Case 1
+                Case ADJUST_SET_INDEX
                     ' Controls.Add moves the one shared figSetArea control into this tab's group.
                     ' The toolbar and lens group stay disabled until figSetArea_EditFinished
                     ' enables them again.
@@ -260,7 +260,7 @@ Partial Public Class NormalForm
                     grppnlImageSetC.Visible = False
                     tsbNormal2.Enabled = False
                     grpLenSet3.Enabled = False
-                Case 2
+                Case WHITEBALANCE_INDEX
                     grppnlFigureSetI.Controls.Add(figSetArea)
                     grppnlFigureSetI.Visible = True
                     grppnlImageSetI.Visible = False
@@ -339,11 +339,11 @@ Partial Public Class NormalForm
 #Region "画像輝度値処理グループ"
     Private Sub DispCommonParam()
         Select Case tcNormal2.SelectedIndex
-            Case 2
+            Case WHITEBALANCE_INDEX
                 UpdateWhiteBalanceState()
                 lblDensityComment1.Visible = False
                 lblIrisDensity.Visible = False
-                If iMachineKind = 2 Then
+                If iMachineKind = MachineKind.IEEE1394 Then
                     lblAreaComment1.Text = GetText("AreaComment3")
                     lblAreaComment2.Text = GetText("AreaComment4")
                     grpLenSet3.Height = 92
@@ -355,7 +355,7 @@ Partial Public Class NormalForm
                 ' grpLenSet3 is one shared group that is moved to whichever tab is shown.
                 tcNormal2.TabPages(tcNormal2.SelectedIndex).Controls.Add(grpLenSet3)
                 grpLenSet3.Visible = True
-            Case 1
+            Case ADJUST_SET_INDEX
                 Dim blnLens As Boolean = False
                 Dim lenScale As String, arrScale() As String
                 lenScale = UnitDataS("_lens" & iCameraNo)
@@ -421,40 +421,40 @@ Partial Public Class NormalForm
     End Sub
 
     Private Sub tmrWhiteBalance_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrWhiteBalance.Tick
-        Dim g_nWbAuto As Integer
+        Dim newState As Integer
         ' The value starts at 1, which is none of the handled states, so the first tick that reads
         ' 0, -1 or -2 sets the label. After that the label only changes when the status changes.
         ' Unlike UpdateWhiteBalanceState, -3 is remembered here but does not change the label.
         Static nWbAuto As Integer = 1
 
-        g_nWbAuto = CType(UnitDataN("checkWhiteBalance" & iCameraNo), Integer)
+        newState = CType(UnitDataN("checkWhiteBalance" & iCameraNo), Integer)
 
-        If nWbAuto = g_nWbAuto Then
+        If nWbAuto = newState Then
             Return
         Else
-            If g_nWbAuto = 0 Then
+            If newState = 0 Then
                 lblAutoSetting.Text = GetText("AutoSetPossible")
-            ElseIf g_nWbAuto = -1 Then
+            ElseIf newState = -1 Then
                 lblAutoSetting.Text = GetText("AutoSetBright")
-            ElseIf g_nWbAuto = -2 Then
+            ElseIf newState = -2 Then
                 lblAutoSetting.Text = GetText("AutoSetDark")
             End If
-            nWbAuto = g_nWbAuto
+            nWbAuto = newState
 
         End If
 
     End Sub
 
     Private Sub UpdateWhiteBalanceState()
-        Dim g_nWbAuto As Integer
-        g_nWbAuto = CType(UnitDataN("checkWhiteBalance" & iCameraNo), Integer)
-        If g_nWbAuto = 0 Then
+        Dim newState As Integer
+        newState = CType(UnitDataN("checkWhiteBalance" & iCameraNo), Integer)
+        If newState = 0 Then
             lblAutoSetting.Text = GetText("AutoSetPossible")
-        ElseIf g_nWbAuto = -1 Then
+        ElseIf newState = -1 Then
             lblAutoSetting.Text = GetText("AutoSetBright")
-        ElseIf g_nWbAuto = -2 Then
+        ElseIf newState = -2 Then
             lblAutoSetting.Text = GetText("AutoSetDark")
-        ElseIf g_nWbAuto = -3 Then
+        ElseIf newState = -3 Then
             lblAutoSetting.Text = GetText("AutoSetError")
         End If
     End Sub

@@ -41,7 +41,7 @@ Partial Public Class NormalForm
             prevCameraNo = 0
 
             ' フォーム上の各コントロールの初期設定
-            If iMachineKind = 0 AndAlso _
+            If iMachineKind = MachineKind.Digital AndAlso _
                 Common.isSqCamera(iCameraNo) = True Then
                 ckGainSetting.CheckState = CheckState.Unchecked
                 ckGainSetting.Visible = True
@@ -54,7 +54,7 @@ Partial Public Class NormalForm
             ' データロード
             DataLoad()
 
-            Dim oldSamplingPointNum As Double = UnitDataN("SetupSampling") '[S-1550]
+            Dim oldSamplingPointNum As Double = UnitDataN("SetupSampling")
 
             Dim i As Integer
             ' One entry per camera, 0 to 3. Both arrays must hold at least four elements.
@@ -95,7 +95,7 @@ Partial Public Class NormalForm
         If bInit = False Then Exit Sub          ' 初期化終了後処理
 
         DataSave()
-        Dim oldSamplingPointNum As Double = UnitDataN("initialSampling") '[S-1550]
+        Dim oldSamplingPointNum As Double = UnitDataN("initialSampling")
         ' Hide the line profile before the dialog closes.
         lbcLineBright.VisibleChanged(False)
         Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -116,7 +116,7 @@ Partial Public Class NormalForm
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
         If bInit = False Then Exit Sub          ' 初期化終了後処理
-        Dim oldSamplingPointNum As Double = UnitDataN("initialSampling") '[S-1550]
+        Dim oldSamplingPointNum As Double = UnitDataN("initialSampling")
         lbcLineBright.VisibleChanged(False)
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         ' フォームを閉じます。
@@ -150,13 +150,13 @@ Partial Public Class NormalForm
         If DialogResult = Windows.Forms.DialogResult.OK Then
             If bInit = False Then Exit Sub          ' 初期化終了後処理
             DataSave()
-            Dim oldSamplingPointNum As Double = UnitDataN("initialSampling") '[S-1505]
+            Dim oldSamplingPointNum As Double = UnitDataN("initialSampling")
             lbcLineBright.VisibleChanged(False)
             ' 画像更新
             ImageUpdate()
         Else
             If bInit = False Then Exit Sub          ' 初期化終了後処理
-            Dim oldSamplingPointNum As Double = UnitDataN("initialSampling") '[S-1505]
+            Dim oldSamplingPointNum As Double = UnitDataN("initialSampling")
             lbcLineBright.VisibleChanged(False)
         End If
 
@@ -266,7 +266,7 @@ Partial Public Class NormalForm
 
         ' Each timer runs only while its own sub tab is shown: 1 for zoom and line profile, 2 for
         ' white balance, 3 for calibration.
-        If i = 2 Then           ' WB調整の場合
+        If i = WHITEBALANCE_INDEX Then           ' WB調整の場合
             ' Refresh the state once now so the page is filled before the first timer tick.
             UpdateWhiteBalanceState()
             tmrWhiteBalance.Enabled = True
@@ -275,7 +275,7 @@ Partial Public Class NormalForm
         End If
 
         ' The calibration cursor is only redrawn in point mode.
-        If i = 3 And rdoPoint.Checked = True Then
+        If i = CALIBRATION_INDEX And rdoPoint.Checked = True Then
             ' Redraw every 100 ms.
             tmrCalibCursor.Interval = 100
             tmrCalibCursor.Enabled = True
@@ -283,7 +283,7 @@ Partial Public Class NormalForm
             tmrCalibCursor.Enabled = False
         End If
 
-        If i = 1 Then
+        If i = ADJUST_SET_INDEX Then
             tmrUpdateZoom.Interval = 100
             tmrUpdateZoom.Enabled = True
 
@@ -305,16 +305,16 @@ Partial Public Class NormalForm
         DispCommonParam()
 
         ' サンプル点照合、キャリブカーソルのONOFFを決める
-        If i = 3 Then
+        If i = CALIBRATION_INDEX Then
             ' operateSamplingNo is 0 only on sub tab 3 with sampling selected. Every other page
             ' and point mode write -1.
             If rdoSampling.Checked = True Then
-                UnitDataN("operateSamplingNo") = 0 ' S-596
+                UnitDataN("operateSamplingNo") = 0
             Else
-                UnitDataN("operateSamplingNo") = -1 ' S-596
+                UnitDataN("operateSamplingNo") = -1
             End If
         Else
-            UnitDataN("operateSamplingNo") = -1 ' S-596
+            UnitDataN("operateSamplingNo") = -1
         End If
 
     End Sub

@@ -136,7 +136,7 @@ Public Class MDI_FHV7AI_RunMode
         Select Case eventNo
             ' Re-attaches image window 0 to MeasureImageWindow1 whenever this event arrives with
             ' parameter 0.
-            Case 513
+            Case FZ_PanDAForm.FZ_PanDAForm.RemoteExeOptionEvent.ChangeLayoutCoexistenceLocal
                 Select Case parameter
                     Case 0
 
@@ -214,7 +214,7 @@ Public Class MDI_FHV7AI_RunMode
             ' program key, and field 2 is checked in the Shown handler.
             Dim jobTitles As String() = FZ_PanDAForm.FZ_PanDAForm.GetSceneGroupTitle(jobNo).Split(";"c)
             ' An empty name field shows the JobNameEmpty text instead.
-            fullJobName = jobNo.ToString() + "." + CObj(IIf(String.IsNullOrEmpty(jobTitles(0)), Me.m_txtJobNameEmpty, jobTitles(0))).ToString()
+            fullJobName = jobNo.ToString() + "." + IIf(String.IsNullOrEmpty(jobTitles(0)), Me.m_txtJobNameEmpty, jobTitles(0)).ToString()
             If (jobTitles.Length > 1) Then
                 progJobName = ProgramName(jobTitles(1))
             End If
@@ -477,12 +477,12 @@ Partial Public Class MDI_FHV7AI_RunMode
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function chkSettingLen(ByVal str As String) As Boolean
-        Dim mod_Name = Path.GetFileName(Reflection.Assembly.GetExecutingAssembly.Location)
-        Dim clst = GetType(Global.MDI_FHV7AI_RunMode.MDI_FHV7AI_RunMode)
+        Dim moduleName = Path.GetFileName(Reflection.Assembly.GetExecutingAssembly.Location)
+        Dim typeIns = GetType(Global.MDI_FHV7AI_RunMode.MDI_FHV7AI_RunMode)
         ' Estimates the full stored setting line: the "LayoutSettingX_X=" prefix, the module file
         ' name, the namespace and the class name with one separator each, 20 more characters, and
         ' the JSON itself. The sum must stay below 1000.
-        Dim setData_len As Integer = "LayoutSettingX_X=".Length + mod_Name.Length + 1 + clst.Namespace.Length + 1 + clst.Name.Length + 1
+        Dim setData_len As Integer = "LayoutSettingX_X=".Length + moduleName.Length + 1 + typeIns.Namespace.Length + 1 + typeIns.Name.Length + 1
         setData_len = setData_len + 20 + str.Length
 
         If (setData_len < 1000) Then
@@ -660,8 +660,8 @@ Partial Public Class MDI_FHV7AI_RunMode
     Private Sub CheckPasswordByEnterKey(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim p As FHV7AI_Common.PasswordControl = CType(sender, FHV7AI_Common.PasswordControl)
 
-        Dim tmp As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
-        If (tmp <> 0) Then
+        Dim loginResult As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
+        If (loginResult <> 0) Then
 
             e.Cancel = True
 
@@ -679,8 +679,8 @@ Partial Public Class MDI_FHV7AI_RunMode
         For Each ctrl In d.pnlMain.Controls
             If (TypeOf ctrl Is FHV7AI_Common.PasswordControl) Then
                 Dim p As FHV7AI_Common.PasswordControl = CType(ctrl, FHV7AI_Common.PasswordControl)
-                Dim tmp As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
-                If (tmp <> 0) Then
+                Dim loginResult As Integer = FZ_FormBase.FZ_FormBase.UserLogin("User", p.PasswordText)
+                If (loginResult <> 0) Then
                     p.PasswordText = ""
                     p.DispError = True
                     e.Cancel = True

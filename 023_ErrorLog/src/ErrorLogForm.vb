@@ -55,13 +55,13 @@ Public Class ErrorLogForm
     Private Sub ErrorLogForm_Load(ByVal sender As System.Object, _
                                   ByVal e As System.EventArgs) _
             Handles MyBase.Load
-        Dim _mask As String
+        Dim _textDataName As String
 
         'テキストデータを読み込む
-        _mask = My.Application.Info.AssemblyName
+        _textDataName = My.Application.Info.AssemblyName
         ' GetText reads from this text data, so it must be opened before LoadSetting. It is closed
         ' in FormClosed.
-        Me.OpenTextData(_mask)
+        Me.OpenTextData(_textDataName)
 
         ' 設定の読込を行う
         LoadSetting()
@@ -113,21 +113,21 @@ Public Class ErrorLogForm
                                     ByVal e As System.EventArgs) _
             Handles menuExportLog.Click
         ' フォルダ選択ダイアログ
-        Using _changer As New FolderExplorer
-            _changer.IsLocalPC = True
-            _changer.IsUSBMemory = True
-            _changer.ExSupportFolder = New String() {"RAMDisk"}
-            _changer.RootFolder = GetFzPath(FzPathKind.Data)
-            _changer.ShowInTaskbar = False
-            _changer.MinimizeBox = False
-            _changer.MaximizeBox = False
-            _changer.ControlBox = False
+        Using _folderExplorer As New FolderExplorer
+            _folderExplorer.IsLocalPC = True
+            _folderExplorer.IsUSBMemory = True
+            _folderExplorer.ExSupportFolder = New String() {"RAMDisk"}
+            _folderExplorer.RootFolder = GetFzPath(FzPathKind.Data)
+            _folderExplorer.ShowInTaskbar = False
+            _folderExplorer.MinimizeBox = False
+            _folderExplorer.MaximizeBox = False
+            _folderExplorer.ControlBox = False
             ' The dialog starts in RAMDisk under the data root. ExSupportFolder lets that folder
             ' be offered.
-            _changer.SelectedFolder = GetFzPath(FzPathKind.Data) & "RAMDisk\"
-            If _changer.ShowDialog(Me) = DialogResult.OK Then
+            _folderExplorer.SelectedFolder = GetFzPath(FzPathKind.Data) & "RAMDisk\"
+            If _folderExplorer.ShowDialog(Me) = DialogResult.OK Then
                 ' ログファイルの退避を行う
-                ExportLogFiles(_changer.SelectedFolder)
+                ExportLogFiles(_folderExplorer.SelectedFolder)
             End If
         End Using
     End Sub
@@ -247,12 +247,12 @@ Public Class ErrorLogForm
     ''' <remarks></remarks>
     Private Function GetFileName(ByVal _fileInfo As String, _
                                  Optional ByVal withoutExtension As Boolean = False) As String
-        Dim _pos As String()
+        Dim _fields As String()
         Dim _file As String
 
-        _pos = _fileInfo.Split("\"c)
+        _fields = _fileInfo.Split("\"c)
         ' Only the part before the first "\" is the file name. An entry with no "\" is used whole.
-        _file = _pos(0)
+        _file = _fields(0)
 
         Return If(withoutExtension, Path.GetFileNameWithoutExtension(_file), _file)
     End Function
@@ -271,7 +271,7 @@ Public Class ErrorLogForm
     Private Function ReadLogFile(ByVal fileName As String) As String
         Dim _readFileName As String = fileName
         Dim _retCode As Integer = 0
-        Dim _tempText As String = ""
+        Dim _logText As String = ""
 
         ' When operated remotely, the file is fetched into a local temp file. That file is read
         ' here and deleted below, while the existence check still uses the original path.
@@ -282,7 +282,7 @@ Public Class ErrorLogForm
         End If
         Try
             If IsExistFile(fileName) <> 0 Then
-                _tempText = File.ReadAllText(_readFileName)
+                _logText = File.ReadAllText(_readFileName)
             Else
                 Dim _msg As String
 
@@ -301,7 +301,7 @@ Public Class ErrorLogForm
             File.Delete(_readFileName)
         End If
         ' Holds "" when the file is missing or unreadable; the message has already been shown.
-        Return _tempText
+        Return _logText
     End Function
 #End Region
 
@@ -375,7 +375,7 @@ Public Class ErrorLogForm
 
     Private Function ExportLogDirectory(ByVal fromDir As String, _
                                         ByVal toDir As String) As Integer
-        Dim _wrArray As String()
+        Dim _fields As String()
         Dim _logFiles As String()
         Dim _logName As String
         Dim _logNameOnly As String
@@ -388,8 +388,8 @@ Public Class ErrorLogForm
             ' Windows matches "*.log" and "*.Log" alike, so this finds the same files as the list.
             GetFileList(IO.Path.Combine(fromDir, "*.log"), 1, _logFiles)
             For Each _logName In _logFiles
-                _wrArray = _logName.Split("\".ToCharArray)
-                _logNameOnly = _wrArray(0)
+                _fields = _logName.Split("\".ToCharArray)
+                _logNameOnly = _fields(0)
                 ' The first failed copy stops the loop. Files already copied stay in the target
                 ' folder.
                 If CopyFile(IO.Path.Combine(fromDir, _logNameOnly), _
@@ -409,13 +409,13 @@ Public Class ErrorLogForm
         Dim _logFiles As String()
         Dim _logName As String
         Dim _logNameOnly As String
-        Dim _wrArray As String()
+        Dim _fields As String()
 
         _logFiles = Nothing
         GetFileList(IO.Path.Combine(LOG_FOLDER, "*.log"), 1, _logFiles)
         For Each _logName In _logFiles
-            _wrArray = _logName.Split("\".ToCharArray)
-            _logNameOnly = _wrArray(0)
+            _fields = _logName.Split("\".ToCharArray)
+            _logNameOnly = _fields(0)
             RemoveFile(IO.Path.Combine(LOG_FOLDER, _logNameOnly))
         Next
     End Sub

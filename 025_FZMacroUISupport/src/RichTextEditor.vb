@@ -949,16 +949,16 @@ Public Class RichTextEditor
                 End If
             End If
             'このノード情報のインデント要求
-            Dim pp As Point
-            pp = GetPositionFromCharIndex(MyBase.SelectionStart + MyBase.SelectionLength - 1)
-            menuShowPos = New Point(pp.X, GetPositionFromCharIndex(MyBase.SelectionStart + MyBase.SelectionLength - 1).Y)
+            Dim charPoint As Point
+            charPoint = GetPositionFromCharIndex(MyBase.SelectionStart + MyBase.SelectionLength - 1)
+            menuShowPos = New Point(charPoint.X, GetPositionFromCharIndex(MyBase.SelectionStart + MyBase.SelectionLength - 1).Y)
             menuShowPos.X = menuShowPos.X + Me.Location.X
             menuShowPos.Y = menuShowPos.Y + Me.Location.Y
             ''''''''マウスズムを移して機能位置を与える。
             '機能セットに語句がある場合、コンテキストメニュー表示
             '機能名称テーブル（自励関数名称テーブル＋設定値の関数名称リスト）を作成する
             m_IntellisenseMenu.MenuItems.Clear()
-            Dim fx As New List(Of String)
+            Dim candidates As New List(Of String)
             For n As Integer = 0 To FunctionNames.Length - 1
                 If FunctionNames(n) <> Nothing Then
                     Dim FirstIStrFC As String
@@ -969,7 +969,7 @@ Public Class RichTextEditor
                         FirstIStrFC = FunctionNames(n).ToUpper
                     End If
                     If m_CompareString.CompareTo(FirstIStrFC) = 0 Then
-                        fx.Add(FunctionNames(n))
+                        candidates.Add(FunctionNames(n))
                     End If
                 End If
             Next
@@ -985,17 +985,17 @@ Public Class RichTextEditor
                         FirstIStr = m_RefValue(n).ToUpper
                     End If
                     If m_CompareString.CompareTo(FirstIStr) = 0 Then
-                        fx.Add(m_RefValue(n))
+                        candidates.Add(m_RefValue(n))
                     End If
                 End If
             Next
-            fx.Sort()
-            For n As Integer = 0 To fx.Count - 1
+            candidates.Sort()
+            For n As Integer = 0 To candidates.Count - 1
                 Dim mItem As MenuItem
                 mItem = New MenuItem()
                 AddHandler mItem.Click, AddressOf item_Click
                 mItem.Checked = False
-                mItem.Text = fx(n)
+                mItem.Text = candidates(n)
                 m_IntellisenseMenu.MenuItems.Add(mItem)
             Next
             '機能検索時、候補を存在する場合、候補メニューを表示する。
@@ -1392,14 +1392,14 @@ Public Class RichTextEditor
         '行数を描く
         Dim rowCount = (Me.ClientSize.Height - Me.m_clientSizeOffset - Me.m_textPadding.Vertical - RulerHeight) \ Me.m_fontSize.Height
 
-        Dim g2 As IntPtr = g.GetHdc()
-        Dim oldFontHdc As Integer = TextRenderer.SetFont(g2, Me.Font)
-        TextRenderer.SetColor(g2, Me.m_RowHeaderForeColor)
+        Dim hdc As IntPtr = g.GetHdc()
+        Dim oldFontHdc As Integer = TextRenderer.SetFont(hdc, Me.Font)
+        TextRenderer.SetColor(hdc, Me.m_RowHeaderForeColor)
         For i As Integer = 0 To rowCount - 1
-            TextRenderer.DrawText(g2, ((i + firstRow + Me.m_RowLineNumOffset) * 10).ToString(), New Point(2, (Me.m_fontSize.Height * i) + firstPoint.Y), Me.RowHeaderBackColor)
+            TextRenderer.DrawText(hdc, ((i + firstRow + Me.m_RowLineNumOffset) * 10).ToString(), New Point(2, (Me.m_fontSize.Height * i) + firstPoint.Y), Me.RowHeaderBackColor)
         Next
         TextRenderer.ReleaseFont(oldFontHdc)
-        g.ReleaseHdc(g2)
+        g.ReleaseHdc(hdc)
 
         InvalidateRowHeader()
     End Sub
@@ -1458,9 +1458,9 @@ Public Class RichTextEditor
         If (Me.SelectionLength <> 0) Then
             Dim begin As Integer = Me.SelectionStart
             Dim last As Integer = Me.SelectionStart + Me.SelectionLength - 1
-            Dim g2 As IntPtr = g.GetHdc()
-            Dim oldFontHdc As Integer = TextRenderer.SetFont(g2, Me.Font)
-            TextRenderer.SetColor(g2, SystemColors.HighlightText)
+            Dim hdc As IntPtr = g.GetHdc()
+            Dim oldFontHdc As Integer = TextRenderer.SetFont(hdc, Me.Font)
+            TextRenderer.SetColor(hdc, SystemColors.HighlightText)
             For i As Integer = 0 To visibleLines.Length - 1 Step 1
                 Dim lineIndex = firstRow + i
                 Dim offset = GetFirstCharIndexFromLine(lineIndex)
@@ -1476,11 +1476,11 @@ Public Class RichTextEditor
                     ' the redrawn text lines up with PaintText.
                     Dim realText = Replace(Me.Text.Substring(realOffset, realEndOffset - realOffset + 1), vbCrLf, "  ")
                     realText = ReplaceTabs(realText, GetLineIndexByte(realOffset))
-                    TextRenderer.DrawText(g2, realText, realPos, SystemColors.Highlight)
+                    TextRenderer.DrawText(hdc, realText, realPos, SystemColors.Highlight)
                 End If
             Next
             TextRenderer.ReleaseFont(oldFontHdc)
-            g.ReleaseHdc(g2)
+            g.ReleaseHdc(hdc)
         End If
     End Sub
 
@@ -1497,18 +1497,18 @@ Public Class RichTextEditor
         '表示領域内の最初の行を取得する
         Dim firstRow As Integer = GetFirstVisibleLine()
 
-        Dim g2 As IntPtr = g.GetHdc()
-        Dim oldFontHdc As Integer = TextRenderer.SetFont(g2, Me.Font)
-        TextRenderer.SetColor(g2, MyBase.ForeColor)
+        Dim hdc As IntPtr = g.GetHdc()
+        Dim oldFontHdc As Integer = TextRenderer.SetFont(hdc, Me.Font)
+        TextRenderer.SetColor(hdc, MyBase.ForeColor)
 
         For i As Integer = 0 To visibleLines.Length - 1
             Dim firstPoint As Point = GetPositionFromCharIndex(GetFirstCharIndexFromLine(i + firstRow))
             ' Each visible line is drawn at the pixel position of its first character, with tabs
             ' expanded from column 0.
-            TextRenderer.DrawText(g2, ReplaceTabs(visibleLines(i), 0), firstPoint, BackColor)
+            TextRenderer.DrawText(hdc, ReplaceTabs(visibleLines(i), 0), firstPoint, BackColor)
         Next
         TextRenderer.ReleaseFont(oldFontHdc)
-        g.ReleaseHdc(g2)
+        g.ReleaseHdc(hdc)
     End Sub
 
     ''' <summary>
@@ -1521,12 +1521,12 @@ Public Class RichTextEditor
         Dim currentState As Boolean
         currentState = False
         '画筆の作成
-        Dim g2 As IntPtr
-        g2 = g.GetHdc()
+        Dim hdc As IntPtr
+        hdc = g.GetHdc()
         Dim oldFontHdc As IntPtr
         Dim highlightFont As Font = New Font(Me.Font.Name, Me.Font.Size, FontStyle.Regular)
-        oldFontHdc = TextRenderer.SetFont(g2, highlightFont)
-        TextRenderer.SetColor(g2, currentColor)
+        oldFontHdc = TextRenderer.SetFont(hdc, highlightFont)
+        TextRenderer.SetColor(hdc, currentColor)
         If (Me.Text <> "") And Not (m_highLightInfo Is Nothing) Then
             Dim firstCharIndex As Integer = GetFirstCharIndexFromLine(GetFirstVisibleLine)
             Dim visibleText = GetVisibleText()
@@ -1549,16 +1549,16 @@ Public Class RichTextEditor
                     TextRenderer.ReleaseFont(oldFontHdc)
                     highlightFont.Dispose()
                     highlightFont = newFont
-                    oldFontHdc = TextRenderer.SetFont(g2, newFont)
+                    oldFontHdc = TextRenderer.SetFont(hdc, newFont)
                 End If
 
                 If currentColor <> pHighLight.color Then
                     currentColor = pHighLight.color
-                    TextRenderer.SetColor(g2, currentColor)
+                    TextRenderer.SetColor(hdc, currentColor)
                 End If
 
-                Dim l As Integer
-                Dim k As Integer
+                Dim foundIndex As Integer
+                Dim searchStart As Integer
                 Dim pos As Point
 
                 If pHighLight.isRegex Then
@@ -1581,30 +1581,30 @@ Public Class RichTextEditor
                         If Not drawString.IndexOf(vbCrLf) = -1 Then
                             drawString = drawString.Replace(vbCrLf, "")
                         End If
-                        TextRenderer.DrawText(g2, drawString, pos, BackColor)
+                        TextRenderer.DrawText(hdc, drawString, pos, BackColor)
                     Next
                 Else
-                    k = 0
+                    searchStart = 0
                     ' Plain targets are found ignoring case under the current culture. The search
                     ' resumes right after each hit, so hits never overlap.
-                    l = visibleText.IndexOf(pHighLight.target, k, StringComparison.CurrentCultureIgnoreCase)
-                    While l >= 0
-                        pos = GetPositionFromCharIndex(firstCharIndex + l)
+                    foundIndex = visibleText.IndexOf(pHighLight.target, searchStart, StringComparison.CurrentCultureIgnoreCase)
+                    While foundIndex >= 0
+                        pos = GetPositionFromCharIndex(firstCharIndex + foundIndex)
                         If pHighLight.replaceText = "" Then
-                            drawString = ReplaceTabs(visibleText.Substring(l, pHighLight.target.Length), GetLineIndexByte(firstCharIndex + l))
+                            drawString = ReplaceTabs(visibleText.Substring(foundIndex, pHighLight.target.Length), GetLineIndexByte(firstCharIndex + foundIndex))
                         Else
-                            drawString = ReplaceTabs(pHighLight.replaceText, GetLineIndexByte(firstCharIndex + l))
+                            drawString = ReplaceTabs(pHighLight.replaceText, GetLineIndexByte(firstCharIndex + foundIndex))
                         End If
-                        TextRenderer.DrawText(g2, drawString, pos)
-                        k = l + pHighLight.target.Length
-                        l = visibleText.IndexOf(pHighLight.target, k, StringComparison.CurrentCultureIgnoreCase)
+                        TextRenderer.DrawText(hdc, drawString, pos)
+                        searchStart = foundIndex + pHighLight.target.Length
+                        foundIndex = visibleText.IndexOf(pHighLight.target, searchStart, StringComparison.CurrentCultureIgnoreCase)
                     End While
                 End If
             Next
         End If
         TextRenderer.ReleaseFont(oldFontHdc)
         highlightFont.Dispose()
-        g.ReleaseHdc(g2)
+        g.ReleaseHdc(hdc)
     End Sub
 
     ''' <summary>
@@ -2107,9 +2107,9 @@ Public Class RichTextEditor
         c.Dispose()
 
         'このノード情報のインデント要求
-        Dim pp As Point
-        pp = GetPositionFromCharIndex(selectPos - 1)
-        Dim menuShowPos As New Point(pp.X, GetPositionFromCharIndex(selectPos - 1).Y)
+        Dim charPoint As Point
+        charPoint = GetPositionFromCharIndex(selectPos - 1)
+        Dim menuShowPos As New Point(charPoint.X, GetPositionFromCharIndex(selectPos - 1).Y)
 
         ' The label goes one character right of the caret character. If it would end within 20 px
         ' of the right edge it is moved to the left of that character instead, never below x 0.

@@ -71,7 +71,7 @@ Public Class FZ_FormBase
     Private setFontFlag As Boolean = False
     Private Declare Unicode Function SetShowInTaskbar Lib "Win32API.dll" Alias "SetShowInTaskbar" () As Integer
     Private Const WM_SHOWWINDOW As Integer = &H18
-    Private flag As Boolean = False
+    Private activatedFlag As Boolean = False
     Private Declare Unicode Function GetOwnerWindow Lib "Win32API.dll" Alias "GetOwnerWindow" (ByVal hWnd As IntPtr, ByRef locationX As Integer, ByRef locationY As Integer, ByRef width As Integer, ByRef height As Integer) As IntPtr
     Private Declare Unicode Function GetMonitorInfoFromWindow Lib "Win32API.dll" Alias "GetMonitorInfoFromWindow" (ByVal hWnd As IntPtr, ByRef left As Integer, ByRef top As Integer, ByRef right As Integer, ByRef bottom As Integer) As Integer
     Private Declare Unicode Function SetWindowPos Lib "Win32API.dll" Alias "SetWindowPos" (ByVal hWnd As IntPtr, ByVal hWndInsertAfter As IntPtr, ByVal x As IntPtr, ByVal y As IntPtr, ByVal cx As IntPtr, ByVal cy As IntPtr, ByVal uFlags As Integer) As Boolean
@@ -175,11 +175,11 @@ Public Class FZ_FormBase
                 Else
                     Dim h As Integer
                     Dim w As Integer
-                    Dim tmp As IntPtr
+                    Dim ownerHandle As IntPtr
                     ' Returns the owner's handle and fills x, y, w and h with its bounds. Zero
                     ' means there is no owner, and the position is left unchanged.
-                    tmp = GetOwnerWindow(Me.Handle, x, y, w, h)
-                    If tmp <> System.IntPtr.Zero Then
+                    ownerHandle = GetOwnerWindow(Me.Handle, x, y, w, h)
+                    If ownerHandle <> System.IntPtr.Zero Then
                         Dim monitorLeft As Integer
                         Dim monitorTop As Integer
                         Dim monitorRight As Integer
@@ -188,7 +188,7 @@ Public Class FZ_FormBase
                         y = CType(y + (h - Me.Height) / 2, Integer)
                         ' Clamping uses the monitor that holds the owner, so on several monitors
                         ' the form stays on the owner's screen.
-                        Call GetMonitorInfoFromWindow(tmp, monitorLeft, monitorTop, monitorRight, monitorBottom)
+                        Call GetMonitorInfoFromWindow(ownerHandle, monitorLeft, monitorTop, monitorRight, monitorBottom)
                         '画面からのはみだし防止
                         x = Math.Min(x, monitorRight - Me.Width)
                         ' Same 40 px bottom margin and Min-then-Max order as the Windows CE
@@ -216,10 +216,10 @@ Public Class FZ_FormBase
     Protected Overrides Sub OnActivated(ByVal e As System.EventArgs)
         MyBase.OnActivated(e)
         If Me.Site Is Nothing OrElse Not Me.Site.DesignMode Then
-            ' Runs once per instance, on the first activation. flag is not reset in OnClosed, so a
+            ' Runs once per instance, on the first activation. activatedFlag is not reset in OnClosed, so a
             ' reopened instance skips this block.
-            If Not flag Then
-                flag = True
+            If Not activatedFlag Then
+                activatedFlag = True
                 If Environment.OSVersion.Platform = PlatformID.WinCE Then
                     Call SetTopWindowX()
                 End If
@@ -1438,9 +1438,9 @@ Public Class FZ_FormBase
     Public Declare Unicode Function SetSecurityParameter Lib "FZ-VBSupport.dll" Alias "SetSecurityParameter" (ByVal _userName As String, ByVal _password As String, ByVal dataIdent As String, ByVal data As String) As Integer
     Private Declare Unicode Function GetSecurityParameter Lib "FZ-VBSupport.dll" Alias "GetSecurityParameter" (ByVal _userName As String, ByVal _password As String, ByVal dataIdent As String, ByVal data As System.Text.StringBuilder) As Integer
     Public Shared Function GetSecurityParameter(ByVal _userName As String, ByVal _password As String, ByVal dataIdent As String, ByRef data As String) As Integer
-        Dim data2 As New System.Text.StringBuilder(1024)
-        Dim res As Integer = GetSecurityParameter(_userName, _password, dataIdent, data2)
-        data = data2.ToString
+        Dim buffer As New System.Text.StringBuilder(1024)
+        Dim res As Integer = GetSecurityParameter(_userName, _password, dataIdent, buffer)
+        data = buffer.ToString
         Return res
     End Function
     Public Declare Unicode Function ClearSecurityData Lib "FZ-VBSupport.dll" Alias "ClearSecurityData" (ByVal _userName As String, ByVal _password As String, ByVal mode As Integer) As Integer
@@ -1539,13 +1539,13 @@ Public Class FZ_FormBase
     End Function
     Private Declare Unicode Function GetDriveList Lib "FZ-VBSupport.dll" Alias "GetDriveList" () As Integer
     Public Shared Function GetDriveList(ByRef driveList As String()) As Integer
-        Dim flag As Integer = GetDriveList()
+        Dim driveMask As Integer = GetDriveList()
         Dim n As Integer = 0
         ReDim driveList(25)
         For i As Integer = 0 To 26
             ' Bit i of the native mask stands for drive letter "A" + i. A mask of 13 (binary 1101)
             ' yields A, C and D.
-            If flag And (1 << i) Then
+            If driveMask And (1 << i) Then
                 driveList(n) = Convert.ToChar(Convert.ToInt32("A"c) + i)
                 n += 1
             End If

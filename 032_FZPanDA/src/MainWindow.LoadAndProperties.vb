@@ -285,11 +285,11 @@ Partial Public Class MainWindow
 				If IsRemoteOperation() = 0 Then
 					Me.MeasureStart()
 				Else
-					Dim temp As FZ_PanDA_MDIBase
-					For Each temp In Me.MdiChildren
-						If temp.Visible = False Then
+					Dim child As FZ_PanDA_MDIBase
+					For Each child In Me.MdiChildren
+						If child.Visible = False Then
 						Else
-							temp.MeasureInitProc()
+							child.MeasureInitProc()
 						End If
 					Next
 				End If
@@ -404,11 +404,11 @@ Partial Public Class MainWindow
 
 	Private Sub OptionEventProc(ByVal eventNo As Integer, ByVal parameter As Integer) Handles _OptionEvent.OptionEvent
 
-		Dim temp As FZ_PanDA_MDIBase
-		For Each temp In Me.MdiChildren
-			If temp.Visible = False Then						   'Visible:Falseの場合は処理しない
+		Dim child As FZ_PanDA_MDIBase
+		For Each child In Me.MdiChildren
+			If child.Visible = False Then						   'Visible:Falseの場合は処理しない
 			Else
-				temp.OptionEventProc(eventNo, parameter)
+				child.OptionEventProc(eventNo, parameter)
 			End If
 		Next
 		Select Case eventNo
@@ -464,7 +464,7 @@ Partial Public Class MainWindow
 					Dim accountName As String
 					Dim ret As Integer
 					If mdiWindow Is My.Forms.m_InformationWindow Then
-						Dim pnl As Panel = CType(CObj(mdiWindow), InformationWindow).pnlAccountInfo
+						Dim pnl As Panel = CType(mdiWindow, InformationWindow).pnlAccountInfo
 						accountName = ""
 						ret = FZ_FormBase.FZ_FormBase.GetUserLoginInfo(accountName)
 						' A return of -1 shows the logout image. Only the information window
@@ -541,7 +541,7 @@ Partial Public Class MainWindow
 		' Entries read "number,path". For example, "3,D:\Scene" gives borderScgNo 3 and
 		' redirectDestination "D:\Scene". Only the first comma splits the entry, so the path
 		' may contain commas. A line with no comma yields the whole line as the path.
-		Dim path As String = System.IO.Path.Combine(GetFzPath(2), "FZ-Configuration.ini")
+		Dim path As String = System.IO.Path.Combine(GetFzPath(FzPathKind.SettingData), "FZ-Configuration.ini")
 		If IsExistFile(path) Then
 			Dim sectionList As ArrayList = New ArrayList
 			Dim lineList As ArrayList = New ArrayList
@@ -572,7 +572,7 @@ Partial Public Class MainWindow
 					destination = redirectLine.Substring(redirectLine.IndexOf(",") + 1)
 					' The local path itself means no redirection. In that case borderScgNo and
 					' redirectDestination keep their previous values.
-					If destination = GetFzPath(2) Then
+					If destination = GetFzPath(FzPathKind.SettingData) Then
 						scgDataSaveType = 0
 						Return
 					End If
@@ -603,7 +603,7 @@ Partial Public Class MainWindow
 	''' </summary>
 	Private Sub TimerLockApp_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLockApp.Tick
 
-		Dim isRemote As String
+		Dim remoteLayout As String
 
 		'ロック解除のタイマー初期化'
 		ErrorMask = True
@@ -628,9 +628,9 @@ Partial Public Class MainWindow
 			MessageDialog.ShowCenterScreen(Me.GetText("RemoteReturnError"), Me.GetText("RemoteOperation") + lineNo, False)
 		Loop
 
-		isRemote = ""
-		GetGlobalData("LayoutNoRemote_IoCommand", isRemote)
-		If isRemote <> "8" AndAlso CloseConnectMessage = False Then
+		remoteLayout = ""
+		GetGlobalData("LayoutNoRemote_IoCommand", remoteLayout)
+		If remoteLayout <> "8" AndAlso CloseConnectMessage = False Then
 			RaiseOptionEvent(512, 0)
 		End If
 
@@ -639,11 +639,11 @@ Partial Public Class MainWindow
 		ErrorMask = False
 		UnlockMeasureStop()
 
-		Dim temp As FZ_PanDA_MDIBase
-		For Each temp In Me.MdiChildren
-			If temp.Visible = False Then
+		Dim child As FZ_PanDA_MDIBase
+		For Each child In Me.MdiChildren
+			If child.Visible = False Then
 			Else
-				temp.MeasureInitProc()
+				child.MeasureInitProc()
 			End If
 		Next
 

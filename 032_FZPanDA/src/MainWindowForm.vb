@@ -36,15 +36,14 @@ Partial Public Class MainWindow
             .Insert(8, MenuLayoutSettingToolStripMenuItem)
             .Insert(9, ToolStripSeparator3)
             If viewAddMDISecondMenu Then
-                ' The three constants are used as insertion positions, so they must resolve to
-                ' indexes after the ten fixed entries and in rising order, or the items land out
+                ' These three follow the ten fixed entries, in rising order, or the items land out
                 ' of sequence or Insert throws.
-                .Insert(HTLEFT, MenuAddMDIWindowToolStripMenuItem)
+                .Insert(10, MenuAddMDIWindowToolStripMenuItem)
             Else
-                .Insert(HTLEFT, tsmiAddMDIWindow)
+                .Insert(10, tsmiAddMDIWindow)
             End If
-            .Insert(HTRIGHT, MenuMDIWindowListToolStripMenuItem)
-            .Insert(HTTOP, ToolStripSeparator4)
+            .Insert(11, MenuMDIWindowListToolStripMenuItem)
+            .Insert(12, ToolStripSeparator4)
         End With
     End Sub
 
@@ -67,19 +66,19 @@ Partial Public Class MainWindow
             'Copy to the other MDI Window from the current MDI Window.
             '複製此視窗至新視窗
             Dim arrStr As String() = mdiwindow.Tag.ToString().Split(New Char() {","c})
-            Dim form_full As String = arrStr(0)
-            Dim form_Base As String = arrStr(1).Split(New Char() {"."c})(1)
-            Dim index As Integer = form_Base.LastIndexOf("_")
+            Dim dllFile As String = arrStr(0)
+            Dim typeName As String = arrStr(1).Split(New Char() {"."c})(1)
+            Dim index As Integer = typeName.LastIndexOf("_")
             Dim formID As String
             ' An underscore at position 0, or no underscore at all, keeps the whole name as
             ' formID.
             If index > 0 Then
-                formID = form_Base.Substring(0, index)
+                formID = typeName.Substring(0, index)
             Else
-                formID = form_Base
+                formID = typeName
             End If
 
-            Dim MDIList() As String = GetMDIWindowList(form_full)
+            Dim MDIList() As String = GetMDIWindowList(dllFile)
             If MDIList Is Nothing Then
                 'return Code = -2 沒有對應的DLL可載入 return PanDAData.RC_LoadError
                 Return -2
@@ -128,7 +127,7 @@ Partial Public Class MainWindow
 
                 ' The copy is offset 30 pixels right and down so it doesn't cover the source
                 ' exactly. Size and setting data are taken from the source.
-                Dim newMDI As FZ_PanDA_MDIBase = AddForm(form_full, Path.GetFileNameWithoutExtension(form_full) & "." & nowFormName, mdiwindow.Left + 30, mdiwindow.Top + 30,
+                Dim newMDI As FZ_PanDA_MDIBase = AddForm(dllFile, Path.GetFileNameWithoutExtension(dllFile) & "." & nowFormName, mdiwindow.Left + 30, mdiwindow.Top + 30,
                                                          mdiwindow.Width, mdiwindow.Height, mdiwindow.SettingData)
                 If newMDI Is Nothing Then
                     'return Code = -2 沒有對應的DLL可載入 return PanDAData.RC_LoadError
@@ -165,10 +164,10 @@ Partial Public Class MainWindow
         Try
             ' An empty name falls back to the main executable.
             Dim dllPath As String = Path.Combine(GetCoreRAPath(), IIf(dllName = "", "LORLANIA-PanDA.exe", dllName))
-            Dim rRA As Assembly = Assembly.LoadFrom(dllPath)
+            Dim dllAssembly As Assembly = Assembly.LoadFrom(dllPath)
 
 
-            For Each exportedType As Type In rRA.GetExportedTypes()
+            For Each exportedType As Type In dllAssembly.GetExportedTypes()
                 ' The base window class is excluded by name. Only concrete subclasses are listed,
                 ' by short type name.
                 If exportedType.FullName = "FZ_PanDA.FZ_PanDA_MDIBase" Then
@@ -206,14 +205,14 @@ Partial Public Class MainWindow
             If IsExistProcess("CustomDialog") Then
                 Exit Sub
             End If
-            Dim rRA As System.Reflection.Assembly
-            rRA = System.Reflection.Assembly.LoadFrom(System.IO.Path.Combine(GetCoreRAPath(), "Intervention_UI.dll"))
+            Dim dialogAssembly As System.Reflection.Assembly
+            dialogAssembly = System.Reflection.Assembly.LoadFrom(System.IO.Path.Combine(GetCoreRAPath(), "Intervention_UI.dll"))
 
-            If rRA IsNot Nothing Then
+            If dialogAssembly IsNot Nothing Then
                 ' CreateInstance ignores case and returns Nothing when the type is absent, so the
                 ' Nothing check below covers a missing class. Using disposes the dialog after it
                 ' closes.
-                Using Dialog As Form = DirectCast(rRA.CreateInstance("Intervention_UI.Intervention_UI", True), Form)
+                Using Dialog As Form = DirectCast(dialogAssembly.CreateInstance("Intervention_UI.Intervention_UI", True), Form)
 
                     If Dialog IsNot Nothing Then
                         Dialog.Owner = Me

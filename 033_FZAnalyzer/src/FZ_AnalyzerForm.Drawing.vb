@@ -283,9 +283,9 @@ Partial Public Class FZ_AnalyzerForm
         Dim rangeMeasureHalf As Int32
         Dim gridCount As Int32
         Dim rangeMeasure As Double
-        Dim formatTrendgraph As Font
+        Dim fontTrendgraph As Font
         Dim rectSelection As Rectangle
-        Dim rectDummy As Rectangle
+        Dim rectHistogram As Rectangle
         Dim basePen As Pen
         Dim gridPen As Pen
         Dim str As String
@@ -341,11 +341,11 @@ Partial Public Class FZ_AnalyzerForm
             rangeMeasureLow = ToRoundUp(histMin - 2, 0)
         End If
         rangeMeasure = rangeMeasureHigh - rangeMeasureLow
-        formatTrendgraph = New Font(Me.Font.Name, 8, FontStyle.Regular)
+        fontTrendgraph = New Font(Me.Font.Name, 8, FontStyle.Regular)
         sf = New StringFormat()
         sf.Alignment = StringAlignment.Far
 
-        tHeight = g.MeasureString("A", formatTrendgraph).Height     '// データの高さ
+        tHeight = g.MeasureString("A", fontTrendgraph).Height     '// データの高さ
         ' Labels are right-aligned in a column rangeWidth * 2 - 10 = 180 pixels wide.
         rangeWidth = 95             '// データの幅
 
@@ -353,8 +353,8 @@ Partial Public Class FZ_AnalyzerForm
         g.DrawString(str, Me.Font, New SolidBrush(Color.Black), 10, 10)
 
         ' The histogram area sits 10 pixels right of the frame, 135 wide and as tall as the plot.
-        rectDummy = New Rectangle(rectFrame.Left + rectFrame.Width + 10, rectFrame.Top + 1, 135, rectInner.Height)
-        rectSelection = New Rectangle(rectDummy.Left - 1, rectFrame.Top, rectDummy.Width + 2, rectFrame.Height)
+        rectHistogram = New Rectangle(rectFrame.Left + rectFrame.Width + 10, rectFrame.Top + 1, 135, rectInner.Height)
+        rectSelection = New Rectangle(rectHistogram.Left - 1, rectFrame.Top, rectHistogram.Width + 2, rectFrame.Height)
 
         ' This is measure units per pixel, e.g. a range of 100 over 200 pixels gives 0.5. Every
         ' value-to-y conversion below divides by it.
@@ -373,7 +373,7 @@ Partial Public Class FZ_AnalyzerForm
             ' gridCount 5 gives six labels from high down to low, e.g. 200, 160, 120, 80, 40, 0
             ' for a 0 to 200 range.
             g.DrawString(ToHalfAdjust(rangeMeasureHigh - (rangeMeasure / gridCount * i), 4), _
-                         formatTrendgraph, New SolidBrush(Color.Black), New RectangleF(0, rectFrame.Top - tHeight / 3 + ((rectInner.Height / gridCount) * i), rangeWidth * 2 - 10, tHeight), sf)
+                         fontTrendgraph, New SolidBrush(Color.Black), New RectangleF(0, rectFrame.Top - tHeight / 3 + ((rectInner.Height / gridCount) * i), rangeWidth * 2 - 10, tHeight), sf)
             g.DrawLine(basePen, _
                        rectFrame.Left - 5, _
                        CInt(rectFrame.Top + ((rectInner.Height / gridCount) * i)), _
@@ -398,7 +398,7 @@ Partial Public Class FZ_AnalyzerForm
         ' データ
         rm = rmData(CInt(numDataIndex.Value))
         centerMeasure = rm.Data(cmbUnit.SelectedIndex, cmbData.SelectedIndex)
-        tWidth = g.MeasureString(ToHalfAdjust(centerMeasure, 4), formatTrendgraph).Width
+        tWidth = g.MeasureString(ToHalfAdjust(centerMeasure, 4), fontTrendgraph).Width
 
         ' Maps a value to a y pixel by its distance below rangeMeasureHigh, scaled by
         ' unitDataHeight and offset by half a cell rounded up. For example, high 200, value 150,
@@ -407,7 +407,7 @@ Partial Public Class FZ_AnalyzerForm
         g.FillRectangle(New SolidBrush(JColor(rm.PreJudge)), CInt(rangeWidth * 2 - 10 - tWidth), CInt(index - tHeight / 2), CInt(tWidth), CInt(tHeight))
         g.DrawRectangle(New Pen(JFrameColor(rm.PreJudge)), CInt(rangeWidth * 2 - 10 - tWidth), CInt(index - tHeight / 2), CInt(tWidth), CInt(tHeight))
 
-        g.DrawString(ToHalfAdjust(centerMeasure, 4), formatTrendgraph, New SolidBrush(Color.Black), New RectangleF(0, index - tHeight / 3, rangeWidth * 2 - 10, tHeight), sf)
+        g.DrawString(ToHalfAdjust(centerMeasure, 4), fontTrendgraph, New SolidBrush(Color.Black), New RectangleF(0, index - tHeight / 3, rangeWidth * 2 - 10, tHeight), sf)
         g.DrawLine(basePen, rectFrame.Left - 5, index, rectFrame.Left, index)
 
         ' データ中央
@@ -491,12 +491,12 @@ Partial Public Class FZ_AnalyzerForm
             End If
         Next
         ' ヒストグラム描画
-        histSummaryX = CSng(rectDummy.Width / histMaxCount)
-        histSummaryY = CSng(rectDummy.Height / histRate)
+        histSummaryX = CSng(rectHistogram.Width / histMaxCount)
+        histSummaryY = CSng(rectHistogram.Height / histRate)
         For gridIndex = 0 To histRate
             If histList(gridIndex).Summary <> 0 Then
-                gridLast = rectDummy.Left
-                index = CInt(rectDummy.Top + Math.Floor(CSng(histSummaryY * (gridIndex))))
+                gridLast = rectHistogram.Left
+                index = CInt(rectHistogram.Top + Math.Floor(CSng(histSummaryY * (gridIndex))))
 
                 histWidth = 0
                 ' One pixel shorter than the row pitch, so neighbouring bins stay visually
@@ -523,7 +523,7 @@ Partial Public Class FZ_AnalyzerForm
 
         basePen.Dispose()
         gridPen.Dispose()
-        formatTrendgraph.Dispose()
+        fontTrendgraph.Dispose()
         sf.Dispose()
     End Sub
 

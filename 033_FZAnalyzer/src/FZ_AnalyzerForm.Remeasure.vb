@@ -28,18 +28,18 @@ Partial Public Class FZ_AnalyzerForm
 
     Public Shared Function Main(ByVal CmdArgs() As String) As Integer
         Dim Inst As New FZ_AnalyzerForm
-        Dim it As New ProcItemDataInfo
-        Dim fti As New FlowInfo(it)
+        Dim itemInfo As New ProcItemDataInfo
+        Dim flow As New FlowInfo(itemInfo)
 
         ' The form runs only when the flow has at least one unit. Otherwise an error text is
         ' shown, and the text handle is closed after use.
-        If fti.UnitCount > 0 Then
+        If flow.UnitCount > 0 Then
             Application.Run(Inst)
         Else
-            Dim ScnInfo As IntPtr
-            ScnInfo = FZ_FormBase.FZ_FormBase.OpenTextData("FZ-Analyzer", 0)
-            MessageDialog.Show(FZ_FormBase.FZ_FormBase.GetText(ScnInfo, "ErrorFailedExec6"), FZ_FormBase.FZ_FormBase.GetText(ScnInfo, "ErrorTitle"), MessageBoxButtons.OK)
-            FZ_FormBase.FZ_FormBase.CloseTextData(ScnInfo)
+            Dim textData As IntPtr
+            textData = FZ_FormBase.FZ_FormBase.OpenTextData("FZ-Analyzer", 0)
+            MessageDialog.Show(FZ_FormBase.FZ_FormBase.GetText(textData, "ErrorFailedExec6"), FZ_FormBase.FZ_FormBase.GetText(textData, "ErrorTitle"), MessageBoxButtons.OK)
+            FZ_FormBase.FZ_FormBase.CloseTextData(textData)
         End If
 
         Return 0
@@ -309,61 +309,59 @@ Partial Public Class FZ_AnalyzerForm
     End Function
     '指定パスの配下にある全ての画像ファイルの名前を取得する
     Private Function GetImageFiles(ByVal path As String, ByRef files As String()) As Integer
-        Dim tmp() As String = Nothing
-        Dim tmpcnt As Integer = 0
+        Dim found() As String = Nothing
+        Dim foundCount As Integer = 0
         Dim cnt As Integer = 0
         Dim errmsg As String
         Dim lp As Integer
-        Dim num As Integer
 
         Try
-            num = 0
             cnt = 0
             files = Nothing
 
             ' ifz
-            GetFileList(path & "\*.ifz", 1, tmp)
-            tmpcnt = tmp.Length
+            GetFileList(path & "\*.ifz", 1, found)
+            foundCount = found.Length
 
-            If (tmpcnt > 0) Then
-                ReDim Preserve files(tmpcnt - 1)
-                For lp = 0 To tmpcnt - 1
+            If (foundCount > 0) Then
+                ReDim Preserve files(foundCount - 1)
+                For lp = 0 To foundCount - 1
                     ' Only the part of each entry before the first "\" is kept. The caller
                     ' prepends the folder path.
-                    files(cnt + lp) = tmp(lp).Split("\"c)(0)
+                    files(cnt + lp) = found(lp).Split("\"c)(0)
                 Next
-                cnt += tmpcnt
+                cnt += foundCount
             End If
 
             ' byr
-            GetFileList(path & "\*.byr", 1, tmp)
-            tmpcnt = tmp.Length
-            If (tmpcnt > 0) Then
-                ReDim Preserve files(cnt + tmpcnt - 1)
-                For lp = 0 To tmpcnt - 1
-                    files(cnt + lp) = tmp(lp).Split("\"c)(0)
+            GetFileList(path & "\*.byr", 1, found)
+            foundCount = found.Length
+            If (foundCount > 0) Then
+                ReDim Preserve files(cnt + foundCount - 1)
+                For lp = 0 To foundCount - 1
+                    files(cnt + lp) = found(lp).Split("\"c)(0)
                 Next
-                cnt += tmpcnt
+                cnt += foundCount
             End If
 
             ' bmp
-            GetFileList(path & "\*.bmp", 1, tmp)
-            tmpcnt = tmp.Length
-            If (tmpcnt > 0) Then
-                ReDim Preserve files(cnt + tmpcnt - 1)
-                For lp = 0 To tmpcnt - 1
-                    files(cnt + lp) = tmp(lp).Split("\"c)(0)
+            GetFileList(path & "\*.bmp", 1, found)
+            foundCount = found.Length
+            If (foundCount > 0) Then
+                ReDim Preserve files(cnt + foundCount - 1)
+                For lp = 0 To foundCount - 1
+                    files(cnt + lp) = found(lp).Split("\"c)(0)
                 Next
-                cnt += tmpcnt
+                cnt += foundCount
             End If
 
             ' bfz
-            GetFileList(path & "\*.bfz", 2, tmp)
-            tmpcnt = tmp.Length
-            If (tmpcnt > 0) Then
-                ReDim Preserve files(cnt + tmpcnt - 1)
-                For lp = 0 To tmpcnt - 1
-                    files(cnt + lp) = tmp(lp).Split("\"c)(0)
+            GetFileList(path & "\*.bfz", 2, found)
+            foundCount = found.Length
+            If (foundCount > 0) Then
+                ReDim Preserve files(cnt + foundCount - 1)
+                For lp = 0 To foundCount - 1
+                    files(cnt + lp) = found(lp).Split("\"c)(0)
                 Next
             End If
         Catch ex As Exception
@@ -601,16 +599,16 @@ Partial Public Class FZ_AnalyzerForm
     End Function
     Private Sub pictGraph_Paint(ByVal sender As System.Object, _
                                 ByVal e As System.Windows.Forms.PaintEventArgs) Handles pictGraph.Paint
-        Dim ld As ReMeasureData
+        Dim shownData As ReMeasureData
 
         ' Each item is one magnification step wide. This must be set before the frame and lists
         ' are drawn.
         itemWidth = magnificationX
         Try
             ' With no data or no valid selection this throws. The label is then cleared.
-            ld = rmData(DispRemeasreDataNo)
+            shownData = rmData(DispRemeasreDataNo)
             '項目についての値
-            lblValue.Text = ld.Data(cmbUnit.SelectedIndex, cmbData.SelectedIndex).ToString("0.0000")
+            lblValue.Text = shownData.Data(cmbUnit.SelectedIndex, cmbData.SelectedIndex).ToString("0.0000")
             SetLabelMeasureing()
         Catch
             lblValue.Text = ""
@@ -644,18 +642,18 @@ Partial Public Class FZ_AnalyzerForm
             End Using
 
             ' 再測定時の判定変更件数をカウント
-            Dim nmcnt As Integer = 0
-            Dim nfcnt As Integer = 0
+            Dim okToNgCount As Integer = 0
+            Dim ngToOkCount As Integer = 0
             Dim rm As ReMeasureData
             For Each rm In rmData
                 Select Case rm.PreJudge
                     Case JUDGE_KIND.NG
                         If rm.Judge = JUDGE_KIND.OK Then
-                            nfcnt += 1
+                            ngToOkCount += 1
                         End If
                     Case JUDGE_KIND.OK
                         If rm.Judge = JUDGE_KIND.NG Then
-                            nmcnt += 1
+                            okToNgCount += 1
                         End If
                 End Select
             Next
@@ -664,11 +662,11 @@ Partial Public Class FZ_AnalyzerForm
         End Try
     End Sub
     Private Sub DrawInitialFrame(ByVal g As Graphics)
-        Dim itemW As Integer
+        Dim itemNo As Integer
         Dim x, sx, ex As Integer
         Dim sf As StringFormat
         Dim strh As Single
-        Dim step2x As Integer
+        Dim tickStep As Integer
         Dim labelw As Single
         Dim f As Font
         Dim p As New Pen(Color.Black)
@@ -682,19 +680,19 @@ Partial Public Class FZ_AnalyzerForm
         ' For example, magnification 2 with step 25 gives 50 px. Any other value falls back to 50.
         Select Case Me.magnificationX
             Case 1
-                step2x = 50
+                tickStep = 50
             Case 2
-                step2x = 25
+                tickStep = 25
             Case 3 To 5
-                step2x = 10
+                tickStep = 10
             Case 6 To 12
-                step2x = 5
+                tickStep = 5
             Case 13 To 19
-                step2x = 2
+                tickStep = 2
             Case Is >= 20
-                step2x = 1
+                tickStep = 1
             Case Else
-                step2x = 50
+                tickStep = 50
         End Select
 
         ' sx and ex are the centres of the first and last visible columns. For example, with left
@@ -703,17 +701,17 @@ Partial Public Class FZ_AnalyzerForm
         ex = rectInner.Left + (rectInner.Width \ magnificationX - 1) * magnificationX + itemWidth \ 2
         ' The loop runs to the larger of the item count and the pixel width, so ticks cover every
         ' item even when there are more items than columns.
-        For itemW = 0 To Math.Max(rmData.Count, rectInner.Width) Step step2x
-            x = rectInner.Left + (itemW - scrollValue) * magnificationX + itemWidth \ 2
+        For itemNo = 0 To Math.Max(rmData.Count, rectInner.Width) Step tickStep
+            x = rectInner.Left + (itemNo - scrollValue) * magnificationX + itemWidth \ 2
             ' Ticks are drawn strictly between the two end ticks drawn below at sx and ex.
             If (sx < x And ex > x) Then
                 g.DrawLine(p, x, rectFrame.Top - 5, x, rectFrame.Top)
             End If
             ' A label is drawn only at least one step away from either end, so it cannot overlap
             ' the end labels that show the first and last visible index.
-            If (sx + (step2x * magnificationX) <= x And (ex - (step2x * magnificationX)) >= x) Then
-                labelw = g.MeasureString(itemW, f).Width
-                g.DrawString(itemW, f, br, New RectangleF(x - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
+            If (sx + (tickStep * magnificationX) <= x And (ex - (tickStep * magnificationX)) >= x) Then
+                labelw = g.MeasureString(itemNo, f).Width
+                g.DrawString(itemNo, f, br, New RectangleF(x - labelw / 2, rectFrame.Top - 17, labelw, strh), sf)
             End If
         Next
 

@@ -634,11 +634,11 @@ Public Class FileSaveForm
         SaveFileName = New ArrayList
 
         '保存可能チェック
-        Dim f As Boolean = True
+        Dim hasImages As Boolean = True
         ' Checked after the folder check and the name building, so an inaccessible folder is
         ' reported before "no images".
         If imgCount = 0 Then
-            f = False
+            hasImages = False
         End If
 
         If CheckFolderPath(fldLogFolder.FolderName) = False Then
@@ -663,7 +663,7 @@ Public Class FileSaveForm
             SaveFileName.Add(fldLogFolder.FolderName & "\LoggingImage" & String.Format("{0:D3}", cmbLogging.SelectedIndex) & FZ_SharedClass.GetFileExtension(FZ_SharedClass.FILE_EXT.IFZ))
         End If
 
-        If f = False Then
+        If hasImages = False Then
             Dim title As String = Me.GetText("SaveTitle")
             Dim msg As String = Me.GetText("SaveErrorAccess6")
             FZ_SharedClass.ShowMsg(title, msg, ConfirmForm.BUTTON_TYPE.OK, False)
@@ -727,7 +727,7 @@ Public Class FileSaveForm
     ''' <remarks></remarks>
     Friend Function SaveFiles() As Integer
         Dim foldr As String
-        Dim drives As String
+        Dim extension As String
         Dim flg As Boolean
         Dim ret As Integer = 0
         ' 転送元確認済みファイルリストを作成
@@ -755,8 +755,8 @@ Public Class FileSaveForm
             ' without changing this list gives the wrong filter or an index out of range.
             Dim GapCodeList() As Integer = {0, 9, 3, 4, 5, 6, 7, 8, 10}
             foldr = fldFile.FolderName
-            drives = "*" & FZ_SharedClass.GetFileExtension(CType(GapCodeList(cmbFileExt.SelectedIndex), FZ_SharedClass.FILE_EXT))
-            flg = GetFileName(TargetFileName, SaveFileName, foldr, fldFileFolder.FolderName, drives)
+            extension = "*" & FZ_SharedClass.GetFileExtension(CType(GapCodeList(cmbFileExt.SelectedIndex), FZ_SharedClass.FILE_EXT))
+            flg = GetFileName(TargetFileName, SaveFileName, foldr, fldFileFolder.FolderName, extension)
         Else
             'ファイル指定の場合はデータをそのまま入れる
             foldr = dlgFile.FileName

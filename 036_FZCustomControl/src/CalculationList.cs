@@ -147,8 +147,8 @@ namespace FZ_CustomControl
 				{
 					// An out-of-range index throws and is swallowed, leaving the selection
 					// unchanged.
-					listCalcucate.Items[(int)value].Selected = true;
-					listCalcucate.Items[(int)value].Focused = true;
+					listCalcucate.Items[value].Selected = true;
+					listCalcucate.Items[value].Focused = true;
 				}
 				catch
 				{
@@ -215,9 +215,9 @@ namespace FZ_CustomControl
 					{
 						// The localized header text is looked up only when the column is shown
 						// again; a failed lookup keeps the previous text.
-						IntPtr pKey = FZ_FormBase.FZ_FormBase.OpenTextData( "FZ_CustomControl", 0 );
-						listCalcucate.Columns[ 1 ].Text	= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_COMMENT_COLUMN" );
-						FZ_FormBase.FZ_FormBase.CloseTextData( pKey );
+						IntPtr textData = FZ_FormBase.FZ_FormBase.OpenTextData( "FZ_CustomControl", 0 );
+						listCalcucate.Columns[ 1 ].Text	= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_COMMENT_COLUMN" );
+						FZ_FormBase.FZ_FormBase.CloseTextData( textData );
 					}
 					catch
 					{
@@ -535,7 +535,7 @@ namespace FZ_CustomControl
 					listCalcucate.Items.Add(listitem);
 					index++;
 				}
-				this.SelectedIndex	= (int)nListIndex;
+				this.SelectedIndex	= nListIndex;
 
 				//スクロール位置変更
 				if( nListIndex < listCalcucate.Items.Count )
@@ -563,7 +563,7 @@ namespace FZ_CustomControl
 			{
 				if( SelectedIndex >= 0 )
 				{
-					int		index	= (int)SelectedIndex;
+					int		index	= SelectedIndex;
 					//選択表示を元に戻す
 					if( BeforeSelection < listCalcucate.Items.Count )
 					{
@@ -705,7 +705,7 @@ namespace FZ_CustomControl
 				if(StopChangeEvent) return;
 				//表示反映
 				ExpData			item = (ExpData)expdata_array[ SelectedIndex ];
-				int index	= (int)SelectedIndex;
+				int index	= SelectedIndex;
 				item.Expstr	= calcboxEdit.CalculateStr;
 				expdata_array[ SelectedIndex ]	= item;
 				this.RefreshList( SelectedIndex );
@@ -730,7 +730,7 @@ namespace FZ_CustomControl
 				if(StopChangeEvent) return;
 				//表示反映
 				ExpData			item		= (ExpData)expdata_array[ SelectedIndex ];
-				int				index		= (int)SelectedIndex;
+				int				index		= SelectedIndex;
 				item.Comment				= txtCalcComment.TextString;
 				expdata_array[ SelectedIndex ]	= item;
 				RefreshList( SelectedIndex );
@@ -756,7 +756,7 @@ namespace FZ_CustomControl
 
 			//表示反映
 			ExpData			item		= (ExpData)expdata_array[ SelectedIndex ];
-			int				index		= (int)SelectedIndex;
+			int				index		= SelectedIndex;
 			item.UpperLimit				= limitJudge.UppValue;
 			item.LowerLimit				= limitJudge.LowValue;
 			expdata_array[ SelectedIndex ]	= item;
@@ -874,21 +874,21 @@ namespace FZ_CustomControl
 				if( DataIdentHeader_JdgUpp != "" )
 				{
 					this.DataIdent	= this.DataIdentHeader_JdgUpp + i.ToString();
-					data_jdgupp		= (double)GetData( data_jdgupp );
+					data_jdgupp		= GetData( data_jdgupp );
 					eventgetflg		= true;
 				}
 				//判定値・下限 取り込み
 				if( dataidentheader_jdglow != "" )
 				{
 					this.DataIdent	= this.DataIdentHeader_JdgLow + i.ToString();
-					data_jdglow		= (double)GetData( data_jdglow );
+					data_jdglow		= GetData( data_jdglow );
 					eventgetflg		= true;
 				}
 				//計算結果値 取り込み
 				if( dataidentheadder_res != "" )
 				{
 					this.DataIdent	= dataidentheadder_res + i.ToString();
-					data_res		= (double)GetData( data_res );
+					data_res		= GetData( data_res );
 					eventgetflg		= true;
 				}
 
@@ -914,15 +914,15 @@ namespace FZ_CustomControl
 		protected override void ParentForm_Load(object sender, System.EventArgs e)
 		{
 			//文字置き換え		表記が変わる可能性のある文字はここ
-			IntPtr pKey = FZ_FormBase.FZ_FormBase.OpenTextData( "FZ_CustomControl", 0 );
-			lblCalclate.Text		= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_CALC" );
-			lblResultCaption.Text	= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_RESULTCAPTION" );
-			lblJudgePara.Text		= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_JUDGE" );
-			lblComment.Text			= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_COMMENT" );
-			SetCalcText				= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_SETCALC" );
-			Comment.Text			= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_COMMENT_COLUMN" );
-			ExpStr.Text				= FZ_FormBase.FZ_FormBase.GetText( pKey, "CALCLIST_CALC_COLUMN" );
-			FZ_FormBase.FZ_FormBase.CloseTextData( pKey );
+			IntPtr textData = FZ_FormBase.FZ_FormBase.OpenTextData( "FZ_CustomControl", 0 );
+			lblCalclate.Text		= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_CALC" );
+			lblResultCaption.Text	= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_RESULTCAPTION" );
+			lblJudgePara.Text		= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_JUDGE" );
+			lblComment.Text			= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_COMMENT" );
+			SetCalcText				= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_SETCALC" );
+			Comment.Text			= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_COMMENT_COLUMN" );
+			ExpStr.Text				= FZ_FormBase.FZ_FormBase.GetText( textData, "CALCLIST_CALC_COLUMN" );
+			FZ_FormBase.FZ_FormBase.CloseTextData( textData );
 
 			//親メソッド呼び出し
 			base.ParentForm_Load(sender, e);

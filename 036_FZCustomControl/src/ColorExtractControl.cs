@@ -378,7 +378,7 @@ namespace FZ_CustomControl {
 			limV.LowBox.EnabledChanged += new EventHandler(limV_Low_EnabledChanged);
 			limV.UppBox.EnabledChanged += new EventHandler(limV_Upp_EnabledChanged);
 
-			UpdateHandlePosision();
+			UpdateHandlePosition();
 
 			picSlider_H_High.BackColor = BackColor;
 			picSlider_H_Low.BackColor = BackColor;
@@ -670,7 +670,7 @@ namespace FZ_CustomControl {
 		}
 
 		// スライダーの位置をセットする
-		private void UpdateHandlePosision() {
+		private void UpdateHandlePosition() {
 			// 色相
 			picSlider_H_Low.Left = boxHS.Left + (int)limH_Low.Value / 2 - 7;
 			picSlider_H_High.Left = boxHS.Left + (int)limH_Upp.Value / 2 - 7;
@@ -738,10 +738,10 @@ namespace FZ_CustomControl {
 		//-----------------------------------------------------
 		private void picSlider_H_MouseMove(object sender, MouseEventArgs e) {
 			if (HandleMove) {
-				int tmp = (((PictureBox)sender).Left);
-				tmp = tmp + e.X - HandleOrigin;
+				int newLeft = (((PictureBox)sender).Left);
+				newLeft = newLeft + e.X - HandleOrigin;
 
-				((PictureBox)sender).Left = Math.Min(Math.Max(tmp, boxHS.Left - 7), boxHS.Left + boxHS.Width - 7);
+				((PictureBox)sender).Left = Math.Min(Math.Max(newLeft, boxHS.Left - 7), boxHS.Left + boxHS.Width - 7);
 
 				if (((PictureBox)sender).Name == "picSlider_H_Low") {
 					limH_Low.Value = 2 * (picSlider_H_Low.Left + 7 - boxHS.Left);
@@ -800,20 +800,20 @@ namespace FZ_CustomControl {
 		//-----------------------------------------------------
 		private void picSlider_V_MouseMove(object sender, MouseEventArgs e) {
 			if (HandleMove) {
-				int tmp = (((PictureBox)sender).Top);
-				tmp = tmp + e.Y - HandleOrigin;
+				int newTop = (((PictureBox)sender).Top);
+				newTop = newTop + e.Y - HandleOrigin;
 
 				if (((PictureBox)sender).Tag.ToString() == "HIGH") {
 					// V and S high handles stay above their low handle; the derived value is also
 					// kept no lower than the low value.
-					tmp = Math.Min(Math.Max(tmp, boxHS.Top - picSlider_V_High.Height), boxHS.Top + boxHS.Height - picSlider_V_High.Height);
-					((PictureBox)sender).Top = Math.Min(tmp, picSlider_V_Low.Top - picSlider_V_High.Height);
+					newTop = Math.Min(Math.Max(newTop, boxHS.Top - picSlider_V_High.Height), boxHS.Top + boxHS.Height - picSlider_V_High.Height);
+					((PictureBox)sender).Top = Math.Min(newTop, picSlider_V_Low.Top - picSlider_V_High.Height);
 
 					// Clamped against boxHS, which shares its top and height with boxV.
 					limV.UppValue = Math.Max(255 - 2 * (picSlider_V_High.Top + picSlider_V_High.Height - boxV.Top), limV.LowValue);
 				} else {
-					tmp = Math.Min(Math.Max(tmp, boxHS.Top), boxHS.Top + boxHS.Height);
-					((PictureBox)sender).Top = Math.Max(tmp, picSlider_V_High.Top + picSlider_V_High.Height);
+					newTop = Math.Min(Math.Max(newTop, boxHS.Top), boxHS.Top + boxHS.Height);
+					((PictureBox)sender).Top = Math.Max(newTop, picSlider_V_High.Top + picSlider_V_High.Height);
 
 					// The low value is capped at the upper value and floored at 0.
 					limV.LowValue = Math.Max(Math.Min(255 - 2 * (picSlider_V_Low.Top - boxV.Top), limV.UppValue), 0);
@@ -870,18 +870,18 @@ namespace FZ_CustomControl {
 		//-----------------------------------------------------
 		private void picSlider_S_MouseMove(object sender, MouseEventArgs e) {
 			if (HandleMove) {
-				int tmp = ((PictureBox)sender).Top;
+				int newTop = ((PictureBox)sender).Top;
 
-				tmp = tmp + e.Y - HandleOrigin;
+				newTop = newTop + e.Y - HandleOrigin;
 
 				if (((PictureBox)sender).Tag.ToString() == "HIGH") {
-					tmp = Math.Min(Math.Max(tmp, boxHS.Top - picSlider_S_High.Height), boxHS.Top + boxHS.Height - picSlider_S_High.Height);
-					((PictureBox)sender).Top = Math.Min(tmp, picSlider_S_Low.Top - picSlider_S_High.Height);
+					newTop = Math.Min(Math.Max(newTop, boxHS.Top - picSlider_S_High.Height), boxHS.Top + boxHS.Height - picSlider_S_High.Height);
+					((PictureBox)sender).Top = Math.Min(newTop, picSlider_S_Low.Top - picSlider_S_High.Height);
 
 					limS.UppValue = Math.Max(255 - 2 * (picSlider_S_High.Top + picSlider_S_High.Height - boxHS.Top), limS.LowValue);
 				} else {
-					tmp = Math.Min(Math.Max(tmp, boxHS.Top), boxHS.Top + boxHS.Height);
-					((PictureBox)sender).Top = Math.Max(tmp, picSlider_S_High.Top + picSlider_S_High.Height);
+					newTop = Math.Min(Math.Max(newTop, boxHS.Top), boxHS.Top + boxHS.Height);
+					((PictureBox)sender).Top = Math.Max(newTop, picSlider_S_High.Top + picSlider_S_High.Height);
 
 					limS.LowValue = Math.Max(Math.Min(255 - 2 * (picSlider_S_Low.Top - boxHS.Top), limS.UppValue), 0);
 				}
@@ -911,12 +911,12 @@ namespace FZ_CustomControl {
 			iS = iS / 255;
 
 			Int32 Hi = (Int32)(iH / 60);
-			double Aa = iH / 60 - Hi;
+			double Hf = iH / 60 - Hi;
 
 			Int32 p, q, t;
 			p = (Int32)(iV * (1 - iS));
-			q = (Int32)(iV * (1 - Aa * iS));
-			t = (Int32)(iV * (1 - (1 - Aa) * iS));
+			q = (Int32)(iV * (1 - Hf * iS));
+			t = (Int32)(iV * (1 - (1 - Hf) * iS));
 
 			Int32 iR = 0;
 			Int32 iG = 0;
@@ -959,21 +959,21 @@ namespace FZ_CustomControl {
 		}
 
 		private void redrawVpad() {
-			Pen drowpen = new Pen(Color.White);
-			double tmpH = (limH_Upp.Value + limH_Low.Value) / 2;
+			Pen drawPen = new Pen(Color.White);
+			double averageH = (limH_Upp.Value + limH_Low.Value) / 2;
 			// Saturation is turned into a 0-1 fraction to shade the V bar with the current average
 			// hue and saturation.
-			double tmpS = (limS.UppValue + limS.LowValue) / 2 / 255;
+			double averageS = (limS.UppValue + limS.LowValue) / 2 / 255;
 			if (limH_Upp.Value < limH_Low.Value) {
-				tmpH = (tmpH + 180) % 360;
+				averageH = (averageH + 180) % 360;
 			}
-			int Hi = (Int32)(tmpH / 60);
-			double Aa = tmpH / 60 - Hi;
+			int Hi = (Int32)(averageH / 60);
+			double Hf = averageH / 60 - Hi;
 			for (int j = 0; j < 128; j++) {
 				int i = j * 2;
-				int p = (Int32)(i * (1 - tmpS));
-				int q = (Int32)(i * (1 - Aa * tmpS));
-				int t = (Int32)(i * (1 - (1 - Aa) * tmpS));
+				int p = (Int32)(i * (1 - averageS));
+				int q = (Int32)(i * (1 - Hf * averageS));
+				int t = (Int32)(i * (1 - (1 - Hf) * averageS));
 				int iR = 0;
 				int iG = 0;
 				int iB = 0;
@@ -1010,40 +1010,40 @@ namespace FZ_CustomControl {
 						break;
 				}
 
-				drowpen.Color = Color.FromArgb(iR, iG, iB);
-				GxOff.DrawLine(drowpen, boxV.Left, boxV.Top + 127 - j, boxV.Left + boxV.Width, boxV.Top + 127 - j);
+				drawPen.Color = Color.FromArgb(iR, iG, iB);
+				GxOff.DrawLine(drawPen, boxV.Left, boxV.Top + 127 - j, boxV.Left + boxV.Width, boxV.Top + 127 - j);
 			}
 
-			drowpen.Color = Color.White;
+			drawPen.Color = Color.White;
 
 			// Same mapping as the slider handles: value 255 maps to the top row and 0 to row 127,
 			// clamped into the box.
 			int y_limS = Math.Min(boxV.Height - 1, (int)((256 - limV.UppValue) / 2)) + boxV.Top;
 			int y_limT = Math.Min(boxV.Height - 1, (int)((256 - limV.LowValue) / 2)) + boxV.Top;
-			GxOff.DrawLine(drowpen, boxV.Left, y_limS, boxV.Left + boxV.Width, y_limS);
-			GxOff.DrawLine(drowpen, boxV.Left, y_limT, boxV.Left + boxV.Width, y_limT);
+			GxOff.DrawLine(drawPen, boxV.Left, y_limS, boxV.Left + boxV.Width, y_limS);
+			GxOff.DrawLine(drawPen, boxV.Left, y_limT, boxV.Left + boxV.Width, y_limT);
 
 			// Each PlotV byte covers 8 rows bottom-up; rows are drawn in progressively darker
 			// grey, up to a step of 150 at j = 15.
 			for (int j = 0; j < 16; j++) {
 				int c = PlotV[j];
-				drowpen.Color = Color.FromArgb(255 - j * 10, 255 - j * 10, 255 - j * 10);
+				drawPen.Color = Color.FromArgb(255 - j * 10, 255 - j * 10, 255 - j * 10);
 				for (int i = 0; i < 8; i++) {
 					if ((c & 0x01) != 0) {
-						GxOff.DrawLine(drowpen, boxV.Left + boxV.Width / 2 - 1, boxV.Top + boxV.Height - (j * 8 + (8 - i)), boxV.Left + boxV.Width / 2 + 1, boxV.Top + boxV.Height - (j * 8 + (8 - i)));
+						GxOff.DrawLine(drawPen, boxV.Left + boxV.Width / 2 - 1, boxV.Top + boxV.Height - (j * 8 + (8 - i)), boxV.Left + boxV.Width / 2 + 1, boxV.Top + boxV.Height - (j * 8 + (8 - i)));
 					}
 					c >>= 1;
 				}
 			}
 
-			drowpen.Dispose();
+			drawPen.Dispose();
 		}
 
 		private void ColorExtractControl_Paint() {
 			try {
-				Pen drowpen = new Pen(Color.Azure);
+				Pen drawPen = new Pen(Color.Azure);
 				GxOff.DrawImage(boxHS.Image, new Rectangle(boxHS.Left, boxHS.Top, boxHS.Width, boxHS.Height), new Rectangle(0, 0, boxHS.Image.Width, boxHS.Image.Height), GraphicsUnit.Pixel);
-				drowpen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash;
+				drawPen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash;
 				// Limit lines are taken from the slider positions, the handle centre being 7 px
 				// right of its Left.
 				int x_limH = Math.Min(boxHS.Width - 1, Math.Max(0, picSlider_H_High.Left - boxHS.Left + 7)) + boxHS.Left;
@@ -1051,44 +1051,44 @@ namespace FZ_CustomControl {
 				int y_limS = Math.Min(boxHS.Height - 1, Math.Max(0, picSlider_S_High.Top - boxHS.Top + picSlider_S_High.Height)) + boxHS.Top;
 				int y_limT = Math.Min(boxHS.Height - 1, Math.Max(0, picSlider_S_Low.Top - boxHS.Top)) + boxHS.Top;
 
-				GxOff.DrawLine(drowpen, boxHS.Left, y_limS, boxHS.Left + boxHS.Width, y_limS);
-				GxOff.DrawLine(drowpen, boxHS.Left, y_limT, boxHS.Left + boxHS.Width, y_limT);
-				GxOff.DrawLine(drowpen, x_limH, boxHS.Top, x_limH, boxHS.Height + boxHS.Top);
-				GxOff.DrawLine(drowpen, x_limT, boxHS.Top, x_limT, boxHS.Height + boxHS.Top);
+				GxOff.DrawLine(drawPen, boxHS.Left, y_limS, boxHS.Left + boxHS.Width, y_limS);
+				GxOff.DrawLine(drawPen, boxHS.Left, y_limT, boxHS.Left + boxHS.Width, y_limT);
+				GxOff.DrawLine(drawPen, x_limH, boxHS.Top, x_limH, boxHS.Height + boxHS.Top);
+				GxOff.DrawLine(drawPen, x_limT, boxHS.Top, x_limT, boxHS.Height + boxHS.Top);
 
-				drowpen.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid;
-				drowpen.Width = 2.0f;
-				GxOff.DrawLine(drowpen, x_limH, y_limS, x_limH, y_limT);
-				GxOff.DrawLine(drowpen, x_limT, y_limS, x_limT, y_limT);
+				drawPen.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid;
+				drawPen.Width = 2.0f;
+				GxOff.DrawLine(drawPen, x_limH, y_limS, x_limH, y_limT);
+				GxOff.DrawLine(drawPen, x_limT, y_limS, x_limT, y_limT);
 
 				// Handles in normal order draw one box; otherwise the hue range wraps and the box
 				// is drawn as two pieces running to the pad edges.
 				if (picSlider_H_Low.Left < picSlider_H_High.Left) {
-					GxOff.DrawLine(drowpen, x_limH, y_limS, x_limT, y_limS);
-					GxOff.DrawLine(drowpen, x_limH, y_limT, x_limT, y_limT);
+					GxOff.DrawLine(drawPen, x_limH, y_limS, x_limT, y_limS);
+					GxOff.DrawLine(drawPen, x_limH, y_limT, x_limT, y_limT);
 				} else {
-					GxOff.DrawLine(drowpen, boxHS.Left, y_limS, x_limH, y_limS);
-					GxOff.DrawLine(drowpen, boxHS.Left, y_limT, x_limH, y_limT);
-					GxOff.DrawLine(drowpen, x_limT, y_limS, boxHS.Width + boxHS.Left, y_limS);
-					GxOff.DrawLine(drowpen, x_limT, y_limT, boxHS.Width + boxHS.Left, y_limT);
+					GxOff.DrawLine(drawPen, boxHS.Left, y_limS, x_limH, y_limS);
+					GxOff.DrawLine(drawPen, boxHS.Left, y_limT, x_limH, y_limT);
+					GxOff.DrawLine(drawPen, x_limT, y_limS, boxHS.Width + boxHS.Left, y_limS);
+					GxOff.DrawLine(drawPen, x_limT, y_limT, boxHS.Width + boxHS.Left, y_limT);
 				}
 
-				drowpen.Color = Color.White;
+				drawPen.Color = Color.White;
 				for (int j = 0; j < 128; j++) {
-					drowpen.Color = Color.FromArgb(j * 2, j * 2, j * 2);
+					drawPen.Color = Color.FromArgb(j * 2, j * 2, j * 2);
 					for (int i = 0; i < 23; i++) {
 						byte pat = PlotHS[j, i];
 
 						for (int k = 0; k < 8; k++) {
 							if ((pat & 0x80) != 0) {
-								GxOff.DrawLine(drowpen, i * 8 + k + boxHS.Left, boxHS.Height - j + boxHS.Top, i * 8 + k + 1 + boxHS.Left, boxHS.Height - j + 1 + boxHS.Top);
+								GxOff.DrawLine(drawPen, i * 8 + k + boxHS.Left, boxHS.Height - j + boxHS.Top, i * 8 + k + 1 + boxHS.Left, boxHS.Height - j + 1 + boxHS.Top);
 							}
 							pat <<= 1;
 						}
 					}
 				}
 
-				drowpen.Dispose();
+				drawPen.Dispose();
 
 				// Lets the host draw on the HS pad after the plot and before the V pad.
 				OnPaintColorPad(null, new PaintEventArgs(GxOff, new Rectangle(boxHS.Left, boxHS.Top, boxHS.Width, boxHS.Height)));
@@ -1476,7 +1476,7 @@ namespace FZ_CustomControl {
 		}
 
 		private void OnDrawUpdate(object sender, EventArgs e) {
-			UpdateHandlePosision();
+			UpdateHandlePosition();
 		}
 
 		#region 各値の編集可不可によるスライダーの有効無効

@@ -323,9 +323,9 @@ namespace FZ_CustomControl {
 			// "\n" in the resource becomes a real newline.
 			string str = "#ERROR";
 			try{
-				IntPtr text = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
-				str = FZ_FormBase.FZ_FormBase.GetText(text, TEXT_ID).Replace("\\n", "\n");
-				FZ_FormBase.FZ_FormBase.CloseTextData(text);
+				IntPtr textData = FZ_FormBase.FZ_FormBase.OpenTextData("FZ_CustomControl", 0);
+				str = FZ_FormBase.FZ_FormBase.GetText(textData, TEXT_ID).Replace("\\n", "\n");
+				FZ_FormBase.FZ_FormBase.CloseTextData(textData);
 			}catch{
 
 			}
@@ -474,10 +474,10 @@ namespace FZ_CustomControl {
 			try{
 				// Saves and restores the flag so a DataIdent change reloads data without raising
 				// write-back, leaving the caller's event state as it was.
-				bool tmp=stop_changeevent;
+				bool before=stop_changeevent;
 				stop_changeevent=true;
 				GetDataProc();
-				stop_changeevent=tmp;
+				stop_changeevent=before;
 			}catch{}
 		}
 		protected virtual void OnChangeDataType(){}
@@ -527,8 +527,7 @@ namespace FZ_CustomControl {
 		}
 
 		protected bool IsEditableFigure(int dataid_fig){
-			bool _bret=FZInterface.IsEditableFigure(parentForm, dataType, dataid_fig);
-			return _bret;
+			return FZInterface.IsEditableFigure(parentForm, dataType, dataid_fig);
 		}
 
 
@@ -625,13 +624,13 @@ namespace FZ_CustomControl {
 			if(parentForm==null){
 				parentCtrl=Parent;
 				while(parentCtrl!=null){
-					Form tmpForm=parentCtrl as Form;
-					if(tmpForm!=null){
+					Form ancestorForm=parentCtrl as Form;
+					if(ancestorForm!=null){
 						EventInfo info;
-						info.eventObj=tmpForm;
+						info.eventObj=ancestorForm;
 						info.eventStr="Load";
 						info.funcAddr=new EventHandler(ParentForm_Load);
-						tmpForm.Load+=info.funcAddr;
+						ancestorForm.Load+=info.funcAddr;
 						EventList.Add(info);
 						
 					}

@@ -244,27 +244,27 @@ namespace FZ_CustomControl
         {
             set
             {
-                string[] filter_tmp;
+                string[] filterParts;
                 int j = 0;
                 // The value has the form "description|pattern|description|pattern". For example,
                 // "Bitmap|*.bmp|All|*.*" puts "Bitmap" and "All" in the combo box, "*.bmp" in
                 // filter[0] and "*.*" in filter[1]. Combo index i always pairs with filter[i].
-                filter_tmp = value.Split('|');
+                filterParts = value.Split('|');
                 // An odd number of parts cannot be paired, so the whole value is replaced with a
                 // single all-files entry.
-                if (filter_tmp.Length % 2 != 0)
+                if (filterParts.Length % 2 != 0)
                 {
-                    filter_tmp = new string[2];
-                    filter_tmp[0] = ControlBase.GetControlText("FILEEX_ALLFILE");
-                    filter_tmp[1] = "*.*";
+                    filterParts = new string[2];
+                    filterParts[0] = ControlBase.GetControlText("FILEEX_ALLFILE");
+                    filterParts[1] = "*.*";
                 }
                 cmbType.Items.Clear();
-                for (int i = 0; i < filter_tmp.Length; i += 2)
-                    cmbType.Items.Add(filter_tmp[i]);
+                for (int i = 0; i < filterParts.Length; i += 2)
+                    cmbType.Items.Add(filterParts[i]);
                 this.filter.Initialize();
-                for (int i = 1; i < filter_tmp.Length; i += 2)
+                for (int i = 1; i < filterParts.Length; i += 2)
                 {
-                    this.filter[j] = filter_tmp[i];
+                    this.filter[j] = filterParts[i];
                     j++;
                 }
             }
@@ -735,14 +735,14 @@ namespace FZ_CustomControl
             if (!SharedClass.verifyMouseButtons(e, MouseButtons.Left)) return;
             int i;
             DialogResult dlgResult = DialogResult.None;
-            int dlgcnt = 0;
+            int overwriteFlags = 0;
 
-            // A single copied item starts the shared counter at 4096 and several items start it at
-            // 0. dlgcnt and dlgResult are passed by reference to every copy call, so their state
+            // A single copied item starts the shared overwrite flags at NO_DISP and several items at
+            // 0. overwriteFlags and dlgResult are passed by reference to every copy call, so their state
             // carries from one item to the next.
             if (copyItems.Length < 2)
             {
-                dlgcnt = 4096;
+                overwriteFlags = OverWriteFlag.NO_DISP;
             }
             for (i = 0; i < copyItems.Length; i++)
             {
@@ -752,12 +752,12 @@ namespace FZ_CustomControl
                     // 12 and 15 are copied as directories, and every other index as a file.
                     if ((copyType[i] == 0 || copyType[i] == 12 || copyType[i] == 15))
                     {
-                        if (!FileControl.CopyDirectory(copyPath + copyItems[i], FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder) + "\\", true, ref dlgcnt, ref dlgResult))
+                        if (!FileControl.CopyDirectory(copyPath + copyItems[i], FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder) + "\\", true, ref overwriteFlags, ref dlgResult))
                             break;
                     }
                     else
                     {
-                        if (!FileControl.CopyFile(copyPath + copyItems[i], FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder) + "\\" + copyItems[i], true, ref dlgcnt, ref dlgResult))
+                        if (!FileControl.CopyFile(copyPath + copyItems[i], FileControl.GetFullPath(treeFolder.SelectedNode, rootFolder) + "\\" + copyItems[i], true, ref overwriteFlags, ref dlgResult))
                             break;
                     }
                 }
@@ -1383,9 +1383,9 @@ namespace FZ_CustomControl
                 else
                     min_drive = this.MinimumDriveLetter;
 
-                foreach (string tmp in drv)
+                foreach (string letter in drv)
                 {
-                    string dr = tmp + ":\\";
+                    string dr = letter + ":\\";
                     if (dr[0] >= min_drive)
                     {
                         TreeNode Drive = new TreeNode(dr);
@@ -1518,17 +1518,17 @@ namespace FZ_CustomControl
                 if (folder_str.Length == 2 && folder_str[1] == ':')
                     folder_str = FileControl.AddYenMark(folder_str);
 
-                foreach (TreeNode tmp in col)
+                foreach (TreeNode node in col)
                 {
                     // A name in "<key>" form is looked up by tag. This covers both quick-access
                     // children and root folders tagged this way.
                     if (folder_str[0] == '<')
                     {
                         //クイックアクセスの場合はキーを検索してフォルダ名の解決を行う
-                        if (tmp.Tag.ToString() == "*QuickAccess")
+                        if (node.Tag.ToString() == "*QuickAccess")
                         {
                             //QuickAccess内の親を検索
-                            foreach (TreeNode parent in tmp.Nodes)
+                            foreach (TreeNode parent in node.Nodes)
                             {
                                 if (parent.Tag.ToString().ToUpper() == folder_str.ToUpper())
                                 {
@@ -1542,10 +1542,10 @@ namespace FZ_CustomControl
                             }
                         }
                         // Tags are compared without regard to case.
-                        if (tmp.Tag.ToString().ToUpper() == folder_str.ToUpper())
+                        if (node.Tag.ToString().ToUpper() == folder_str.ToUpper())
                         {
-                            col = tmp.Nodes;
-                            ret = tmp;
+                            col = node.Nodes;
+                            ret = node;
                             _GetFolder(ref ret, false);
                             if (ret != null) ret.Expand();  //常設ディレクトリを有効化
                             found = true;
@@ -1555,10 +1555,10 @@ namespace FZ_CustomControl
                     else
                     {
                         //第一階層目
-                        if (tmp.Text.ToUpper() == folder_str.ToUpper())
+                        if (node.Text.ToUpper() == folder_str.ToUpper())
                         {
-                            col = tmp.Nodes;
-                            ret = tmp;
+                            col = node.Nodes;
+                            ret = node;
                             _GetFolder(ref ret, false);
                             if (ret != null) ret.Expand();  //常設ディレクトリを有効化
                             found = true;
@@ -1926,13 +1926,13 @@ namespace FZ_CustomControl
             node.Nodes.Clear();
             try
             {
-                string[] tmp = null;
+                string[] filelist = null;
                 // The listing is sorted in descending order, like the root.
-                FZ_FormBase.FZ_FormBase.GetFileList(curr + "*", 0x0002, ref tmp);
-                quicksort(ref tmp, true, 0, tmp.Length - 1);
+                FZ_FormBase.FZ_FormBase.GetFileList(curr + "*", 0x0002, ref filelist);
+                quicksort(ref filelist, true, 0, filelist.Length - 1);
                 bool continueFlag = true;
                 long pretime = DateTime.Now.Ticks;
-                foreach (string file in tmp)
+                foreach (string file in filelist)
                 {
                     string name = "";
                     int size = 0;
@@ -2145,11 +2145,11 @@ namespace FZ_CustomControl
         /// ファイル名のソートのためのクイックソート
         /// </summary>
         /// <param name="lv">lv</param>
-        /// <param name="columun">ファイル名の列</param>
+        /// <param name="column">ファイル名の列</param>
         /// <param name="mode">true->降順/false->昇順</param>
         /// <param name="left">leftから順にソート</param>
         /// <param name="right">rightから順にソート</param>
-        private static void quicksort(ref ListView lv, int columun, bool mode, int left, int right)
+        private static void quicksort(ref ListView lv, int column, bool mode, int left, int right)
         {
             if (right - left > 450 && Environment.OSVersion.Platform == PlatformID.WinCE)
                 return;
@@ -2161,7 +2161,7 @@ namespace FZ_CustomControl
                 int j = left;
                 for (int i = left + 1; i <= right; i++)
                 {
-                    if (compare(lv.Items[i], tmp, columun, mode))
+                    if (compare(lv.Items[i], tmp, column, mode))
                     {
                         j++;
                         swapListViewItem(lv, j, i);
@@ -2169,8 +2169,8 @@ namespace FZ_CustomControl
                 }
                 swapListViewItem(lv, left, j);
                 lv.Items[j] = tmp;
-                quicksort(ref lv, columun, mode, left, j - 1);
-                quicksort(ref lv, columun, mode, j + 1, right);
+                quicksort(ref lv, column, mode, left, j - 1);
+                quicksort(ref lv, column, mode, j + 1, right);
             }
         }
 
@@ -2178,22 +2178,22 @@ namespace FZ_CustomControl
         /// ファイル名のソートのための挿入ソート
         /// </summary>
         /// <param name="lv">lv</param>
-        /// <param name="columun">ファイル名の列</param>
+        /// <param name="column">ファイル名の列</param>
         /// <param name="mode">true->昇順/false->降順</param>
-        private void InsertSort(ListView lv, int columun, bool mode)
+        private void InsertSort(ListView lv, int column, bool mode)
         {
             int high = lv.Items.Count;
             for (int i = 0; i < high - 1; i++)
             {
-                int tmp_index = i;
+                int swapIndex = i;
                 for (int j = i + 1; j < high; j++)
                 {
-                    if (compare(lv.Items[tmp_index], lv.Items[j], columun, mode))
+                    if (compare(lv.Items[swapIndex], lv.Items[j], column, mode))
                     {
-                        tmp_index = j;
+                        swapIndex = j;
                     }
                 }
-                swapListViewItem(lv, i, tmp_index);
+                swapListViewItem(lv, i, swapIndex);
             }
         }
 
@@ -2272,11 +2272,11 @@ namespace FZ_CustomControl
             {
                 if (ret == 0)
                 {
-                    int tmp01 = 0;
-                    int tmp02 = 0;
-                    if (li1.SubItems[column].Text.Trim() != "") { tmp01 = int.Parse(li1.SubItems[column].Text); }
-                    if (li2.SubItems[column].Text.Trim() != "") { tmp02 = int.Parse(li2.SubItems[column].Text); }
-                    ret = (tmp01 > tmp02) ? 1 : -1;
+                    int size1 = 0;
+                    int size2 = 0;
+                    if (li1.SubItems[column].Text.Trim() != "") { size1 = int.Parse(li1.SubItems[column].Text); }
+                    if (li2.SubItems[column].Text.Trim() != "") { size2 = int.Parse(li2.SubItems[column].Text); }
+                    ret = (size1 > size2) ? 1 : -1;
                 }
             }
             else

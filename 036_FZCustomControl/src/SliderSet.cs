@@ -681,7 +681,6 @@ namespace FZ_CustomControl
 						Slider.Height = 26;
 					}
 				}
-					// ++== へんな修正 ここから ==++
 					// オプションボタンの場所が変わらないように工夫
 
 				else if(!trackbar_only) {
@@ -693,7 +692,6 @@ namespace FZ_CustomControl
 				else {
 					Height = Slider.Height;
 				}
-					// ++== へんな修正 ここまで ==++
 
                 // ラベル配置
                 LabelText.Location = new Point(0, 0);
@@ -952,7 +950,7 @@ namespace FZ_CustomControl
         {
             // The flag is restored to its saved value rather than to true, so a call made while it
             // is already off leaves it off.
-            bool eventenabled_temp = this.eventenabled;
+            bool before = this.eventenabled;
 
             this.eventenabled = false;
 
@@ -978,7 +976,7 @@ namespace FZ_CustomControl
                 this.BtnUp.Enabled = MeasmentBox.Enabled;
             }
 
-            this.eventenabled = eventenabled_temp;
+            this.eventenabled = before;
         }
         #endregion
 

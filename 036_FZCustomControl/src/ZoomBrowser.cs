@@ -95,7 +95,7 @@ namespace FZ_CustomControl
         private double _zoomGapPosY;
         private double _rawMagnification;
 
-        private bool Construlting = true;
+        private bool constructing = true;
         private bool RefreshEnabled = true;
         private Dictionary<CustomWindowProcTargets, CustomWindowProcInfo> _customWindowProcInfoMap = new Dictionary<CustomWindowProcTargets, CustomWindowProcInfo>();
         private Point _prevMouseMovePos = Point.Empty;
@@ -110,7 +110,7 @@ namespace FZ_CustomControl
         {
             InitializeComponent();
             imgThumbnail.Height = this.Height;
-            Construlting = false;
+            constructing = false;
             // isXP is true on every platform but Windows CE; on those an extra two-pixel line is
             // drawn at the frame corner.
             isXP = Environment.OSVersion.Platform != PlatformID.WinCE;
@@ -245,7 +245,7 @@ namespace FZ_CustomControl
             }
         }
 
-        private void SetButttonImage(ImageButton btn, ImageList imglist)
+        private void SetButtonImage(ImageButton btn, ImageList imglist)
         {
             btn.ImageEnabledOFF = imglist.Images[0];	//マウスを離したとき
             btn.ImageEnabledON = imglist.Images[1];	//マウスを押したとき
@@ -341,7 +341,7 @@ namespace FZ_CustomControl
 
         private void ThumbnailRefresh()
         {
-            if ((ImageWindow != null) && (!Construlting))
+            if ((ImageWindow != null) && (!constructing))
             {
                 if (this.Site == null || this.Site.DesignMode == false)
                 {
@@ -1085,10 +1085,9 @@ namespace FZ_CustomControl
             // Screen coordinates are signed 16-bit values; the short casts keep negative positions
             // on monitors left of or above the primary one, so 0xFFF6 becomes -10.
             uint val = unchecked( IntPtr.Size == 8? (uint)xyLParam.ToInt64(): (uint)xyLParam.ToInt32() );
-            int x = (int)( (short)(val & 0xffff) );
-            int y = (int)( (short)(val >> 16) );
-            Point pos = new Point(x, y);
-            return pos;
+            int x = (short)(val & 0xffff);
+            int y = (short)(val >> 16);
+            return new Point(x, y);
         }
 
         #region AutoScroll methods

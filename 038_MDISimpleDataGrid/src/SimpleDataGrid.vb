@@ -275,14 +275,14 @@ Partial Public Class SimpleDataGrid
 
         Dim result As Integer
         Dim resultValue As Integer
-        Dim vName As String = "0"
+        Dim valueText As String = "0"
 
-        result = VariableManager.Variable.GetValue(stateVar, vName)
+        result = VariableManager.Variable.GetValue(stateVar, valueText)
         ' Only a zero result with numeric text is used, and only its sign matters. For example, 5
         ' brings the panel to the front, -2 sends it to the back, and "0.4" rounds to 0, which
         ' means no action.
-        If result = 0 AndAlso IsNumeric(vName) Then
-            resultValue = CInt(vName)
+        If result = 0 AndAlso IsNumeric(valueText) Then
+            resultValue = CInt(valueText)
             If resultValue < 0 Then
                 Return State_Zorder.SendToBack
             ElseIf resultValue > 0 Then
@@ -398,15 +398,15 @@ Partial Public Class SimpleDataGrid
             If obj.alignLine Is Nothing Then
                 '前のバージョンの配置設定[ver,1,5]までの対応
                 ReDim obj.alignLine(obj.rowCount - 1)
-                Dim temp As String = ""
+                Dim defaultRow As String = ""
                 For i As Integer = 0 To obj.columnCount - 1
-                    temp &= "16"
+                    defaultRow &= "16"
                     If i <> obj.columnCount - 1 Then
-                        temp &= ";"
+                        defaultRow &= ";"
                     End If
                 Next
                 For i As Integer = 0 To obj.rowCount - 1
-                    obj.alignLine(i) = temp
+                    obj.alignLine(i) = defaultRow
                 Next
             End If
             ' Older JSON without formatLine is filled in the same way, using tab as the separator.
@@ -414,15 +414,15 @@ Partial Public Class SimpleDataGrid
             If obj.formatLine Is Nothing Then
                 '前のバージョンのフォーマット設定[ver,1,5]までの対応
                 ReDim obj.formatLine(obj.rowCount - 1)
-                Dim temp As String = ""
+                Dim defaultRow As String = ""
                 For i As Integer = 0 To obj.columnCount - 1
-                    temp &= "{0}"
+                    defaultRow &= "{0}"
                     If i <> obj.columnCount - 1 Then
-                        temp &= vbTab
+                        defaultRow &= vbTab
                     End If
                 Next
                 For i As Integer = 0 To obj.rowCount - 1
-                    obj.formatLine(i) = temp
+                    obj.formatLine(i) = defaultRow
                 Next
             End If
 
