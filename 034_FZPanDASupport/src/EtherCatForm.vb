@@ -4,6 +4,11 @@ Imports FZ_CustomControl.SharedClass
 Public Class EtherCatForm
     Dim sysData As New EtherCAT_SystemData
     Dim sysDataReset As New EtherCAT_SystemData
+    ''' <summary>
+    ''' The values loaded at setup (handshake, cycle time, output time, timeout). sysDataReset shares
+    ''' SystemDataManager's one cache with sysData, which a save empties, so cancel gives it these.
+    ''' </summary>
+    Dim resetValues As Object()
     Dim ANDBIT As UInteger = &H1
 
     Private Sub EtherCatForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -84,10 +89,14 @@ Public Class EtherCatForm
     End Sub
 
     ''' <summary>
-    ''' sysDataReset still holds the values loaded at setup. Saving it undoes anything written by OK
-    ''' or by the tab switch.
+    ''' Writes back the values loaded at setup through sysDataReset, which undoes anything written
+    ''' by the tab switch.
     ''' </summary>
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        sysDataReset.handshake = resetValues(0)
+        sysDataReset.cycleTime = resetValues(1)
+        sysDataReset.outputTime = resetValues(2)
+        sysDataReset.timeout = resetValues(3)
         sysDataReset.Save()
         Me.Close()
     End Sub
@@ -125,12 +134,13 @@ Public Class EtherCatForm
     End Sub
 
     ''' <summary>
-    ''' The second copy is never edited and serves as the snapshot for cancel. The handshake value
+    ''' resetValues keeps the loaded values as the snapshot for cancel. The handshake value
     ''' must be a valid combo index (0 or 1), or setting SelectedIndex throws.
     ''' </summary>
     Friend Sub SetupEtherCatData()
         sysData.Load()
         sysDataReset.Load()
+        resetValues = New Object() {sysData.handshake, sysData.cycleTime, sysData.outputTime, sysData.timeout}
 
         cmbControl.SelectedIndex = sysData.handshake
         numPeriod.Measurement = sysData.cycleTime

@@ -3,9 +3,14 @@ Imports FZ_PanDAForm.FZ_PanDAForm
 Public Class EtherNetIPForm
     Private sysData As New EtherNetIP_SystemData
     ''' <summary>
-    ''' Loaded together with sysData and never edited, so Cancel can restore it.
+    ''' Shares SystemDataManager's one cache with sysData, which a save empties, so it holds no
+    ''' values of its own: Cancel gives it resetValues before it saves.
     ''' </summary>
     Private sysDataReset As New EtherNetIP_SystemData
+    ''' <summary>
+    ''' The values loaded at setup (handshake, cycle time, output time, timeout), for Cancel.
+    ''' </summary>
+    Private resetValues As Object()
     Private ANDBIT As UInt32 = 1
 
     ''' <summary>
@@ -84,6 +89,10 @@ Public Class EtherNetIPForm
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' Writes back the snapshot taken when the form opened, undoing any save already made by a
         ' tab switch.
+        sysDataReset.handshake = resetValues(0)
+        sysDataReset.cycleTime = resetValues(1)
+        sysDataReset.outputTime = resetValues(2)
+        sysDataReset.timeout = resetValues(3)
         sysDataReset.Save()
         Me.Close()
     End Sub
@@ -126,6 +135,7 @@ Public Class EtherNetIPForm
     Friend Sub SetupEtherNetIPData()
         sysData.Load()
         sysDataReset.Load()
+        resetValues = New Object() {sysData.handshake, sysData.cycleTime, sysData.outputTime, sysData.timeout}
 
         ' The items must already exist from SetupMenuLabel, and a stored value past the item count
         ' throws here, into the Load error handler. Setting the index also runs

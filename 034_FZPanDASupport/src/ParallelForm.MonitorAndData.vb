@@ -255,6 +255,15 @@ Partial Public Class ParallelForm
         Timer1.Enabled = False
 
         '--- Cancel ---
+        sysDataReset.polarity = resetValues(0)
+        sysDataReset.handshake = resetValues(1)
+        sysDataReset.cycleTime = resetValues(2)
+        sysDataReset.riseTime = resetValues(3)
+        sysDataReset.outputTime = resetValues(4)
+        sysDataReset.timeout = resetValues(5)
+        sysDataReset.delayCount = resetValues(6)
+        sysDataReset.orOutMode = resetValues(7)
+        sysDataReset.orOutputTime = resetValues(8)
         sysDataReset.Save()
         SetOutputAllOFF()
         Me.Close()
@@ -331,6 +340,8 @@ Partial Public Class ParallelForm
 
         sysData.Load()
         sysDataReset.Load()
+        resetValues = New Object() {sysData.polarity, sysData.handshake, sysData.cycleTime, sysData.riseTime, sysData.outputTime,
+                                    sysData.timeout, sysData.delayCount, sysData.orOutMode, sysData.orOutputTime}
 
         '--- Polarity ---
         cmbPolarity.SelectedIndex = sysData.polarity

@@ -16,9 +16,14 @@ Partial Public Class ParallelForm
     ''' <summary>
     ''' This is a second, separate Parallel_SystemData instance alongside sysData. In Visual Basic
     ''' both field initializers run before the constructor body, so both objects exist before
-    ''' InitializeComponent is called.
+    ''' InitializeComponent is called. Both share SystemDataManager's one cache, which a save
+    ''' empties, so it holds no values of its own: Cancel gives it resetValues before it saves.
     ''' </summary>
     Private sysDataReset As New Parallel_SystemData
+    ''' <summary>
+    ''' The values loaded at setup, in the order SetupParallelData reads them, for Cancel.
+    ''' </summary>
+    Private resetValues As Object()
 
     ''' <summary>
     ''' And bit.

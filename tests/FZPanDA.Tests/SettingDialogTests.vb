@@ -241,4 +241,24 @@ Public Class SettingDialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CancelInTheParallelDialogPutsBackAPeriodThatTheMonitorTabStored()
+        WithNewController(
+            Sub(root)
+                SystemDataManager.Instance.SetDefaultPanDASetting()
+                FZ_FormBase.FZ_FormBase.SetSystemData("ParallelIo", "cycleTime", "150")
+                Using dialog As New ParallelForm(),
+                      steps As DialogSteps = New DialogSteps().Add(Of ParallelForm)(
+                          Sub(f)
+                              Type(f, "numPeriod", "20")
+                              Find(Of TabControl)(f, "tabParallel").SelectedIndex = 1
+                              Press(f, "btnCancel")
+                          End Sub)
+                    dialog.ShowDialog()
+                    Assert.Empty(steps.Unexpected.Concat(steps.Left))
+                End Using
+                Assert.Equal("150", SystemData("ParallelIo", "cycleTime"))
+            End Sub)
+    End Sub
+
 End Class
