@@ -332,6 +332,7 @@ Partial Public Class MainWindow
 			End Try
 		Catch exp As Exception
 			'エラー処理
+			MessageDialog.Show(exp.Message, Me.GetText("ErrorTitle"))
 		End Try
 	End Sub
 

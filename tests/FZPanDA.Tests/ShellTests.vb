@@ -218,4 +218,16 @@ Public Class ShellTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AStartLayoutThatCannotBeBuiltIsReportedWhenTheWindowLoads()
+        WithNewController(
+            Sub(root)
+                ' layouts are 0 to 8: the window holds no settings for a ninth
+                FZ_FormBase.FZ_FormBase.SetSystemData("PanDA", "initialLayoutNo", "9")
+                Using steps As DialogSteps = New DialogSteps().Add(Of FZ_CustomControl.MessageDialog)(Answer(DialogResult.OK))
+                    WithMainWindow(Sub(main) Assert.Empty(steps.Unexpected.Concat(steps.Left)))
+                End Using
+            End Sub)
+    End Sub
+
 End Class
