@@ -39,8 +39,8 @@ Public Class UnitDataListView
 
     ''' <summary>
     ''' Cache of item lists keyed by unit identifier alone. Once a unit's list is built, later calls
-    ''' with that identifier reuse it unchanged, whatever the search type or symbol flag is at that
-    ''' time.
+    ''' with that identifier reuse it unchanged, whatever the symbol flag is at that time; a new
+    ''' search type empties it.
     ''' </summary>
     Private m_dataItemDic As New Dictionary(Of String, List(Of UnitDataControl.dataItem))
 
@@ -332,6 +332,7 @@ Public Class UnitDataListView
                     _searchType = Value
                     ' ユニット名をキーにユーザーデバイスリストを取得
                     ' リスト更新
+                    m_dataItemDic.Clear()
                     UnitChange(UnitIdent)
                 End If
             End If

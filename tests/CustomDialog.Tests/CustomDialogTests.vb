@@ -374,6 +374,24 @@ Public Class CustomDialogTests
         Assert.Equal({150.0, 10.0}, {upp, low})
     End Sub
 
+    <Fact>
+    Public Sub TheDataPickersListFollowsASearchTypeSetAfterItsUnit()
+        ' X can be set and read, Y only read: the plain search lists both, the settable one X alone.
+        Dim xml As String = Path.Combine(GetCoreRAPath(), "CdlgPick_UnitData.xml")
+        File.WriteAllText(xml, "<?xml version=""1.0"" encoding=""utf-8""?><Reference><UNITDATA>" &
+                          "<X no=""0"" ident=""X"" setEnable=""1"" getEnable=""1"" /><Y no=""1"" ident=""Y"" setEnable=""0"" getEnable=""1"" />" &
+                          "</UNITDATA></Reference>")
+        Try
+            Using view As New UnitDataControl.UnitDataListView("CdlgPick")
+                Assert.Equal(2, view.ItemsInfo.Count)
+                view.SearchType = UnitDataControl.UnitDataListView.SEARCH_TYPE.SETABLE
+                Assert.Equal({"X"}, view.ItemsInfo.Select(Function(i) i.Ident))
+            End Using
+        Finally
+            File.Delete(xml)
+        End Try
+    End Sub
+
     ''' <summary>A Classification and a ModelDictionary unit (11, 12) as a user adds them (no data of their own), and a dialog of each kind (C, M) on them.</summary>
     Private Sub WriteModelDialogs()
         Dim units As String = "[SceneGroup0.Scene0.Unit11]" & vbLf & "@item=Classification" & vbLf & "[SceneGroup0.Scene0.Unit12]" & vbLf & "@item=ModelDictionary" & vbLf
