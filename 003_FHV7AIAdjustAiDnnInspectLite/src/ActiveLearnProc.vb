@@ -3,8 +3,8 @@ Imports System.Runtime.InteropServices
 Public Class ActiveLearnProc
     Public Declare Ansi Function CreateFileMapping Lib "kernel32.dll" Alias "CreateFileMappingA" (ByVal hFile As IntPtr, ByVal lpFileMappingAttributes As IntPtr, ByVal flProtect As UInt32, ByVal dwMaximumSizeHigh As UInt32, ByVal dwMaximumSizeLow As UInt32, ByVal lpName As String) As IntPtr
     Public Declare Ansi Function OpenFileMapping Lib "kernel32.dll" Alias "OpenFileMappingA" (ByVal dwDesiredAccess As UInt32, ByVal bInheritHandle As Boolean, ByVal lpName As String) As UInt32
-    Public Declare Ansi Function MapViewOfFile Lib "kernel32.dll" Alias "MapViewOfFile" (ByVal hFileMappingObject As IntPtr, ByVal dwDesiredAccess As UInt32, ByVal dwFileOffsetHigh As UInt32, ByVal dwFileOffsetLow As UInt32, ByVal dwNumberOfBytesToMap As UInt32) As UInt32
-    Public Declare Auto Function UnmapViewOfFile Lib "kernel32.dll" (ByVal lpBaseAddress As UInt32) As UInt32
+    Public Declare Ansi Function MapViewOfFile Lib "kernel32.dll" Alias "MapViewOfFile" (ByVal hFileMappingObject As IntPtr, ByVal dwDesiredAccess As UInt32, ByVal dwFileOffsetHigh As UInt32, ByVal dwFileOffsetLow As UInt32, ByVal dwNumberOfBytesToMap As UInt32) As IntPtr
+    Public Declare Auto Function UnmapViewOfFile Lib "kernel32.dll" (ByVal lpBaseAddress As IntPtr) As UInt32
     Public Declare Auto Function CloseHandle Lib "kernel32.dll" (ByVal hObject As UInt32) As UInt32
 
     Structure TRAIN_RECOMMENDED_IMAGE
