@@ -416,17 +416,16 @@ Partial Public Class FunctionInputForm
 
                 For Each ref As RefValue In Me._refValue
                     length = ref.Name.Length
-                    ' The key is the name without its last character. For user references, dots
-                    ' become "-", while the full name is still kept in "name". An empty name
-                    ' throws and ends in the access-error dialog.
-                    val = ref.Name.Substring(0, length - 1)
+                    ' The key is the name without its last character, its dots (the path
+                    ' delimiter) become "-", while the full name is still kept in "name". An empty
+                    ' name throws and ends in the access-error dialog.
+                    val = ref.Name.Substring(0, length - 1).Replace(".", "-")
                     ident0 = ref.ident0
                     ident1 = ref.ident1
                     ' refIdent formats are "U<ident0>.<ident1>", "S.<ident0>.<ident1>" and
                     ' "G.<ident0>.<ident1>". Only "U" has no dot after the letter. References with
                     ' any other type are not written.
                     If ref.Type = RefValueTypeUnit Then 'ユーザー定義参照の場合
-                        val = val.Replace(".", "-")
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "name", GetType(String), ref.Name)
                         value.SetValue("RefVariable" & Serializer.Delimiter & val, "refIdent", GetType(String), "U" & ident0 & "." & ident1)
                     ElseIf ref.Type = RefValueTypeSystem Then 'システムからの参照している場合

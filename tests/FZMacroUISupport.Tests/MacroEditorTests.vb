@@ -207,6 +207,27 @@ Public Class MacroEditorTests
     End Sub
 
     <Fact>
+    Public Sub ReferencesOfEveryKindAndDottedNamesComeBackFromTheFileAsSaved()
+        Scene.SetSceneData("refVar:U.X@", "U0.X")
+        Scene.SetSceneData("refVar:S.Y@", "S.Configuration.operatingMode")
+        Scene.SetSceneData("refVar:G.Z@", "G.G1")
+        Dim saved As String = Nothing, read As String = Nothing
+        Edit(Sub(f)
+                 Dim list As ListView = Find(Of ListView)(f, "RefValueListView")
+                 Dim rows As Func(Of String) = Function() String.Join("|", list.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(c) c.Text))))
+                 saved = rows()
+                 OnDialog(Of FileExplorer)(Sub(d) Choose(d, "refs.xml"))
+                 Click(f, "btnParaSave")
+                 OnDialog(Of FileExplorer)(Sub(d) Choose(d, "refs.xml"))
+                 Click(f, "btnParaLoad")
+                 read = rows()
+                 Click(f, "btnCancel")
+             End Sub)
+        Assert.Equal(3, saved.Split("|"c).Length)
+        Assert.Equal(saved, read)
+    End Sub
+
+    <Fact>
     Public Sub AMacroOverTheLimitIsRefusedWithItsMessage()
         Dim message As String = Nothing
         Using form As New FunctionInputForm("MacroEditor")
