@@ -196,6 +196,10 @@ Partial Public Class FZ_SettingManagerForm
 
         ' 親TreeViewに追加
         tvReadSetting.Nodes.Add(rootNode)
+        ' The base-data group is shown only when the project holds base-data sets.
+        If baseDataNode.Nodes.Count > 0 Then
+            tvReadSetting.Nodes.Add(baseDataNode)
+        End If
 
         ' ツリーを全開にする
         tvReadSetting.ExpandAll()

@@ -110,6 +110,35 @@ Public Class SettingManagerTests
         Assert.Equal("Saved group", GetSceneGroupTitle(0))
     End Sub
 
+    ''' <summary>The read page lists every data set of a project, those of the base-data group too.</summary>
+    <Fact>
+    Public Sub TheReadTreeShowsTheBaseDataSetsOfAProject()
+        Dim project As String = Path.Combine(projects, "P4")
+        Dim idents() As String = {"DATAINFO.SystemData", "BASEDATA.SceneData"}
+        For i As Integer = 0 To idents.Length - 1
+            Directory.CreateDirectory(Path.Combine(project, "Data" & i))
+            IO.File.WriteAllText(Path.Combine(project, "Data" & i, "DataSetting.ini"), "[parameter]" & vbLf & "NameIdent=" & idents(i) & vbLf)
+        Next
+        IO.File.WriteAllText(Path.Combine(project, "ProjectInfo.ini"), "[parameter]" & vbLf & "ProjectName=P4" & vbLf)
+        Dim shown As New List(Of String)
+        Using form As New FZ_SettingManagerForm()
+            Dim asked As Boolean
+            OnDialog(Of StartUpComfirmForm)(Sub(d)
+                                               d.DialogResult = DialogResult.OK
+                                               asked = True
+                                           End Sub)
+            form.Show()
+            WaitUntil(Function() asked AndAlso Not Application.OpenForms.OfType(Of StartUpComfirmForm)().Any())
+            Dim folder = Find(Of FZ_CustomControl.FolderBrowser)(form, "fldReadFileName")
+            folder.FolderName = project
+            folder.OnValueChanged(EventArgs.Empty)
+            For Each top As TreeNode In Find(Of TreeView)(form, "tvReadSetting").Nodes
+                shown.AddRange(top.Nodes.Cast(Of TreeNode)().Select(Function(n) CStr(n.Tag)))
+            Next
+        End Using
+        Assert.Equal(idents.Select(Function(ident) ident.Split("."c)(1)), shown)
+    End Sub
+
     <Fact>
     Public Sub CopyingSettingsIntoTheirParentKeepsTheirValuesAndComments()
         Dim file As String = Path.Combine(root, "copy.xml")
