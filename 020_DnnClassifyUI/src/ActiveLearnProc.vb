@@ -292,8 +292,8 @@ Public Class ActiveLearnProc
     Public Declare Ansi Function MapViewOfFile Lib "kernel32.dll" (ByVal hFileMappingObject As IntPtr, _
         ByVal dwDesiredAccess As UInteger, ByVal dwFileOffsetHigh As UInteger, _
         ByVal dwFileOffsetLow As UInteger, _
-        ByVal dwNumberOfBytesToMap As UInteger) As UInteger
-    Public Declare Auto Function UnmapViewOfFile Lib "kernel32.dll" Alias "UnmapViewOfFile" (ByVal lpBaseAddress As UInteger) As UInteger
+        ByVal dwNumberOfBytesToMap As UInteger) As IntPtr
+    Public Declare Auto Function UnmapViewOfFile Lib "kernel32.dll" Alias "UnmapViewOfFile" (ByVal lpBaseAddress As IntPtr) As UInteger
     Public Declare Auto Function CloseHandle Lib "kernel32.dll" Alias "CloseHandle" (ByVal hObject As UInteger) As UInteger
 
 
