@@ -31,6 +31,7 @@ Public Class SerialForm
             ' This must come before SetSerialData, which reads every value under this module name.
             FZ_FormBase.FZ_FormBase.GetSystemData("IoModule", "ioIdent1", Me.IoModuleName)      '使用するIOモジュール名を読み込む。
 
+            sysDataReset.Load()         '元データ読込
             SetSerialData()
 
         Catch ex As OutOfMemoryException
@@ -138,8 +139,8 @@ Public Class SerialForm
     '=================================================
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Timer1.Enabled = False   'データ受信停止
-        ' This is the only use of sysDataReset. Cancel depends on it to overwrite whatever the
-        ' monitor tab has already saved.
+        ' sysDataReset holds the SerialNormal values loaded when the form opened. Cancel depends on
+        ' it to overwrite whatever the monitor tab has already saved.
         sysDataReset.Save()         '元データで保存
         Me.Close()
     End Sub

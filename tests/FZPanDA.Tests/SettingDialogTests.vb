@@ -242,22 +242,30 @@ Public Class SettingDialogTests
     End Sub
 
     <Fact>
-    Public Sub CancelInTheParallelDialogPutsBackAPeriodThatTheMonitorTabStored()
+    Public Sub CancelInTheParallelAndSerialDialogsPutsBackWhatTheMonitorTabStored()
         WithNewController(
             Sub(root)
                 SystemDataManager.Instance.SetDefaultPanDASetting()
                 FZ_FormBase.FZ_FormBase.SetSystemData("ParallelIo", "cycleTime", "150")
-                Using dialog As New ParallelForm(),
+                FZ_FormBase.FZ_FormBase.SetSystemData("IoModule", "ioIdent1", "SerialNormal")
+                FZ_FormBase.FZ_FormBase.SetSystemData("SerialNormal", "timeout", "7")
+                Using dialog As New ParallelForm(), serial As New SerialForm(),
                       steps As DialogSteps = New DialogSteps().Add(Of ParallelForm)(
                           Sub(f)
                               Type(f, "numPeriod", "20")
                               Find(Of TabControl)(f, "tabParallel").SelectedIndex = 1
                               Press(f, "btnCancel")
+                          End Sub).Add(Of SerialForm)(
+                          Sub(f)
+                              Type(f, "numTimeout", "9")
+                              Find(Of TabControl)(f, "tabSerial").SelectedIndex = 1
+                              Press(f, "btnCancel")
                           End Sub)
                     dialog.ShowDialog()
+                    serial.ShowDialog()
                     Assert.Empty(steps.Unexpected.Concat(steps.Left))
                 End Using
-                Assert.Equal("150", SystemData("ParallelIo", "cycleTime"))
+                Assert.Equal({"150", "7"}, {SystemData("ParallelIo", "cycleTime"), SystemData("SerialNormal", "timeout")})
             End Sub)
     End Sub
 
