@@ -357,8 +357,8 @@ Partial Public Class NormalForm
                     limGraphArea.LowValue = limGraphArea.LowValue + moveStep
                 Case BTNSTYLE.btnMoveDown
                     Dim moveStep As Double = numButton.Value
-                    limGraphArea.UppValue = limGraphArea.UppValue - moveStep
                     limGraphArea.LowValue = limGraphArea.LowValue - moveStep
+                    limGraphArea.UppValue = limGraphArea.UppValue - moveStep
                 ' Narrowing pulls both edges inward by one step, so the range shrinks by twice the
                 ' step. For example, 0 to 100 with a step of 10 becomes 10 to 90.
                 Case BTNSTYLE.btnSizeUp
