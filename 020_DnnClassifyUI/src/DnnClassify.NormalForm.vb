@@ -156,6 +156,7 @@ Partial Public Class NormalForm
             For i = 0 To ListViewNGImages.Items.Count - 1
                 ' Column 2 holds the file name, the same column used for sorting by file name.
                 If ListViewNGImages.Items(i).SubItems(2).Text = imgFileName Then
+                    ListViewNGImages.Items(i).Focused = True
                     ListViewNGImages.Items(i).Selected = True
                     lastSelectedImageN = i
                     Exit For

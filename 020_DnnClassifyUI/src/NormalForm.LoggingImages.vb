@@ -340,6 +340,7 @@ Partial Public Class NormalForm
             For i As Integer = 0 To ListViewNGImages.Items.Count - 1
                 If ListViewNGImages.Items(i).SubItems(2).Text = imgFileName Then
                     lastSelectedImageN = i
+                    ListViewNGImages.Items(i).Focused = True
                     ListViewNGImages.Items(i).Selected = True
                     Exit For
                 End If

@@ -29,4 +29,26 @@ Public Class NormalFormTests
         Assert.Equal(10.0, width)
     End Sub
 
+    ''' <summary>An image of the logging list given a class is the focused row of the labelled list, which shows it.</summary>
+    <Fact>
+    Public Sub DnnClassifyLabelledImageIsShown()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "dnnclassify-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(dir, "labeled"))
+        Using bmp As New Drawing.Bitmap(16, 16)
+            bmp.Save(Path.Combine(dir, "a.bmp"), Drawing.Imaging.ImageFormat.Bmp)
+        End Using
+        FZ_FormBase.FZ_FormBase.SetUnitData(6, "imageDirPath", dir)
+        SetDatum(6, "useLogFiles", 1)
+        Dim focused As String = Nothing
+        Edit(6, DialogResult.Cancel, Sub(f)
+                                         Named(f, "tcNormal").SelectedIndex = 3
+                                         Named(f, "tcNormal").SelectedIndex = 1
+                                         Named(f, "listLoggingImages").SelectedIndex = 0
+                                         Click(Named(f, "btnCls2"))
+                                         focused = DirectCast(Named(f, "ListViewNGImages"), ListView).FocusedItem?.SubItems(2).Text
+                                     End Sub)
+        Directory.Delete(dir, True)
+        Assert.Equal("a.bmp", focused)
+    End Sub
+
 End Class
