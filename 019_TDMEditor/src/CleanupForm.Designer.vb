@@ -160,7 +160,7 @@ Partial Class CleanupForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.AutoScroll = True
         Me.BackColor = System.Drawing.SystemColors.Window
-        Me.CancelButton = Me.btnNo
+        Me.CancelButton = Me.btnCancel
         Me.ClientSize = New System.Drawing.Size(458, 290)
         Me.ControlBox = False
         Me.Controls.Add(Me.pnlButtonArea)

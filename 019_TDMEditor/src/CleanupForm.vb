@@ -59,10 +59,11 @@ Public Class CleanupForm
 
         Me.btnCancel.Visible = useCancel
         ' With two buttons, Yes takes No's slot and No takes Cancel's (Yes moves from x 192 to
-        ' 280, No from 280 to 368), so the pair stays right-aligned.
+        ' 280, No from 280 to 368), so the pair stays right-aligned, and Escape presses No.
         If Not useCancel Then
             btnYes.Location = btnNo.Location
             btnNo.Location = btnCancel.Location
+            Me.CancelButton = btnNo
         End If
     End Sub
 
@@ -94,7 +95,7 @@ Public Class CleanupForm
 
     Private Sub btnYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnYes.Click
         ' btnYes has no designer DialogResult. btnNo's designer value Cancel is replaced in its
-        ' handler, so Escape, which clicks btnNo, returns No.
+        ' handler, so Escape, which clicks btnNo when there is no Cancel button, returns No.
         Me.DialogResult = System.Windows.Forms.DialogResult.Yes
         Me.Close()
     End Sub
