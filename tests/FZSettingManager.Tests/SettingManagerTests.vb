@@ -23,6 +23,17 @@ Public Class SettingManagerTests
         Directory.Delete(root, True)
     End Sub
 
+    ''' <summary>Shows the window and answers its start-up question: go on without saving.</summary>
+    Private Shared Sub ShowPastItsStartUpQuestion(ByVal form As FZ_SettingManagerForm)
+        Dim asked As Boolean
+        OnDialog(Of StartUpComfirmForm)(Sub(d)
+                                           d.DialogResult = DialogResult.OK
+                                           asked = True
+                                       End Sub)
+        form.Show()
+        WaitUntil(Function() asked AndAlso Not Application.OpenForms.OfType(Of StartUpComfirmForm)().Any())
+    End Sub
+
     <Fact>
     Public Sub ASavedProjectLoadsBackTheSystemDataAndScenesItHeld()
         FZ_FormBase.FZ_FormBase.SetSystemData("Test", "value", "saved")
@@ -85,14 +96,7 @@ Public Class SettingManagerTests
         Assert.Equal(0, SaveData())
         ' the window's save with the scene group data set alone ticked
         Using form As New FZ_SettingManagerForm()
-            ' its start-up question first: go on without saving
-            Dim asked As Boolean
-            OnDialog(Of StartUpComfirmForm)(Sub(d)
-                                               d.DialogResult = DialogResult.OK
-                                               asked = True
-                                           End Sub)
-            form.Show()
-            WaitUntil(Function() asked AndAlso Not Application.OpenForms.OfType(Of StartUpComfirmForm)().Any())
+            ShowPastItsStartUpQuestion(form)
             For Each node As TreeNode In Find(Of TreeView)(form, "tvSaveSetting").Nodes(0).Nodes
                 If CStr(node.Tag) <> "SettingData" Then node.Checked = False
             Next
@@ -122,13 +126,7 @@ Public Class SettingManagerTests
         IO.File.WriteAllText(Path.Combine(project, "ProjectInfo.ini"), "[parameter]" & vbLf & "ProjectName=P4" & vbLf)
         Dim shown As New List(Of String)
         Using form As New FZ_SettingManagerForm()
-            Dim asked As Boolean
-            OnDialog(Of StartUpComfirmForm)(Sub(d)
-                                               d.DialogResult = DialogResult.OK
-                                               asked = True
-                                           End Sub)
-            form.Show()
-            WaitUntil(Function() asked AndAlso Not Application.OpenForms.OfType(Of StartUpComfirmForm)().Any())
+            ShowPastItsStartUpQuestion(form)
             Dim folder = Find(Of FZ_CustomControl.FolderBrowser)(form, "fldReadFileName")
             folder.FolderName = project
             folder.OnValueChanged(EventArgs.Empty)
