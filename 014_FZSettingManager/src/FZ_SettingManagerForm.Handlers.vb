@@ -101,9 +101,10 @@ Partial Public Class FZ_SettingManagerForm
                 comment = CmdArgs(3)
             End If
             ' The save path loads the same template ini and XML definitions as the form does, in
-            ' the same order. If the template ini fails to load, nothing is saved and result is
-            ' returned, which is still 0.
-            If saveForm.LoadTmpDataIni() = 0 Then
+            ' the same order. If the template ini fails to load, nothing is saved and its failure
+            ' (-1) is returned.
+            result = saveForm.LoadTmpDataIni()
+            If result = 0 Then
                 Dim dataSerializer As New Serializer(saveForm.xmlFile, TITLE, m_isRemote)
                 saveForm.LoadXmlDataInfo(dataSerializer, ROOT)
                 Return saveForm.SaveProjectFile(projectName, CmdArgs(1), comment, True)

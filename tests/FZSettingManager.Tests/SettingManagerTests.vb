@@ -66,6 +66,19 @@ Public Class SettingManagerTests
         Assert.Equal("kept", value)
     End Sub
 
+    ''' <summary>A save from the command line whose template file holds no template saves nothing and says it failed.</summary>
+    <Fact>
+    Public Sub ASaveWhoseTemplatesFailToLoadFails()
+        Dim templates As String = Path.Combine(LocalCoreRAPath, "FZ-SettingManager_Template.ini")
+        Dim kept() As Byte = If(IO.File.Exists(templates), IO.File.ReadAllBytes(templates), Nothing)
+        IO.File.WriteAllText(templates, "")
+        Try
+            Assert.Equal(-1, FZ_SettingManagerForm.Main(New String() {"1", projects, "P5"}))
+        Finally
+            If kept Is Nothing Then IO.File.Delete(templates) Else IO.File.WriteAllBytes(templates, kept)
+        End Try
+    End Sub
+
     ''' <summary>The window's Save with a folder and no project name says so and removes nothing of the folder.</summary>
     <Fact>
     Public Sub ASaveWithNoNameInTheWindowRemovesNothing()
