@@ -556,9 +556,9 @@ Partial Public Class ClassificationModelForm
                 listModel.Items(modelNo).Selected = False
                 modelNo = 0
 
-                ' Because * binds tighter than Mod in Visual Basic, this evaluates as indexNo Mod
-                ' (36 * SELECTMODEL_DIVISION), then adds modelNo.
-                SetUnitData(m_unitNo, "indexNoInPage", indexNo Mod 36 * SELECTMODEL_DIVISION + modelNo)
+                ' The unit's slot is the entry's place in its page (36 a page) times
+                ' SELECTMODEL_DIVISION, plus modelNo.
+                SetUnitData(m_unitNo, "indexNoInPage", (indexNo Mod 36) * SELECTMODEL_DIVISION + modelNo)
                 ' The model image is not repainted while pageChangeFlg is set.
                 If pageChangeFlg = False Then
                     imgModel.Refresh()
@@ -596,7 +596,7 @@ Partial Public Class ClassificationModelForm
                 If listModel.SelectedIndices.Count <> 0 Then
                     modelNo = listModel.FocusedItem.Index
                 End If
-                SetUnitData(m_unitNo, "indexNoInPage", indexNo Mod 36 * SELECTMODEL_DIVISION + modelNo)
+                SetUnitData(m_unitNo, "indexNoInPage", (indexNo Mod 36) * SELECTMODEL_DIVISION + modelNo)
                 If pageChangeFlg = False Then
                     imgModel.Refresh()
                 End If
@@ -653,7 +653,7 @@ Partial Public Class ClassificationModelForm
         ' The entry's count in listIndex is kept in step with the model rows just rebuilt.
         listIndex.Items(index).SubItems(1).Text = cnt.ToString
 
-        SetUnitData(m_unitNo, "indexNoInPage", indexNo Mod 36 * SELECTMODEL_DIVISION + modelNo)
+        SetUnitData(m_unitNo, "indexNoInPage", (indexNo Mod 36) * SELECTMODEL_DIVISION + modelNo)
     End Sub
 
     Private Sub figsetSetting_FigureCanceled(ByVal sender As Object, ByVal e As System.EventArgs) Handles figsetSetting.FigureCanceled

@@ -442,6 +442,22 @@ Public Class CustomDialogTests
     End Sub
 
     <Fact>
+    Public Sub TheClassificationDialogTellsTheUnitTheInPageSlotOfTheEntryClicked()
+        WriteModelDialogs()
+        Using dialog As New ClassificationModelForm(XmlPath, "C")
+            dialog.Show()
+            ' A click on entry 1 (model 0): the unit's slot is the entry in its page times 100 plus the model.
+            Dim entries As ListView = Find(Of ListView)(dialog, "listIndex")
+            entries.Focus()
+            entries.Items(1).Focused = True
+            entries.Items(1).Selected = True
+            Dim slot As Double
+            GetUnitData(11, "indexNoInPage", slot)
+            Assert.Equal(100.0, slot)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheModelDialogsOfTheListEditorsPreviewPublishTheirWindowUnderTheirId()
         WriteModelDialogs()
         For Each dialog As Form In {DirectCast(New ClassificationModelForm(-1, 11, "", "C", "C"), Form), New ModelDictionaryForm(-1, 12, "", Nothing, "M", "M")}
