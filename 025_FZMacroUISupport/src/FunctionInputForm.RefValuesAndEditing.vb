@@ -637,9 +637,9 @@ Partial Public Class FunctionInputForm
                 GetSceneData("SceneMacro_unitLabel&", labelStr)
 
                 If labelStr <> "-1" And labelStr <> "" Then
-                    ' The key is the label value and the value is the label name. Dictionary.Add
-                    ' throws if two units return the same label.
-                    result.Add(labelStr, unitLabels(index))
+                    ' The key is the label value (the unit number) and the value is the label
+                    ' name. Where two labels name the same unit, the later one in the list is kept.
+                    result(labelStr) = unitLabels(index)
                 End If
             Next
         End If

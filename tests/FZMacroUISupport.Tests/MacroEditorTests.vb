@@ -142,6 +142,15 @@ Public Class MacroEditorTests
     End Sub
 
     <Fact>
+    Public Sub AUnitWithTwoLabelsIsListedByItsLaterOneAndMacroEnabledIsRestored()
+        Scene.SetSceneData("macroEnabled", "0")
+        Scene.SetSceneData("unitLabel:CAM", "1")
+        Scene.SetSceneData("unitLabel:HDR", "1")
+        Assert.Equal("HDR", FunctionInputForm.GetLabelList()("1"))
+        Assert.Equal("0", SceneData("macroEnabled"))
+    End Sub
+
+    <Fact>
     Public Sub CtrlRReplacesEveryMatch()
         Edit(Sub(f)
                  Editor(f).Text = "A& = 1" & vbCrLf & "A& = 2"
