@@ -149,9 +149,9 @@ namespace FZ_CustomControl
 			get { return imageEnabledOFF; }
 			set
 			{
-				// The previous image is disposed when replaced, so callers must not reuse an image
-				// after assigning a new one.
-				if ( imageEnabledOFF != null  )
+				// The previous image is disposed when another one replaces it (not when the same
+				// image is assigned again), so callers must not reuse an image after replacing it.
+				if ( imageEnabledOFF != null && imageEnabledOFF != value )
 				{
 					imageEnabledOFF.Dispose();
 					GC.Collect();
@@ -168,7 +168,7 @@ namespace FZ_CustomControl
 			get { return imageEnabledON; }
 			set
 			{
-				if ( imageEnabledON != null  )
+				if ( imageEnabledON != null && imageEnabledON != value )
 				{
 					imageEnabledON.Dispose();
 					GC.Collect();
@@ -185,7 +185,7 @@ namespace FZ_CustomControl
 			get { return imageDisabled; }
 			set
 			{
-				if ( imageDisabled != null  )
+				if ( imageDisabled != null && imageDisabled != value )
 				{
 					imageDisabled.Dispose();
 					GC.Collect();
@@ -202,7 +202,7 @@ namespace FZ_CustomControl
 			get { return imageIcon; }
 			set
 			{
-				if ( imageIcon != null  )
+				if ( imageIcon != null && imageIcon != value )
 				{
 					imageIcon.Dispose();
 					GC.Collect();
@@ -219,7 +219,7 @@ namespace FZ_CustomControl
 			get { return imageIconDisabled; }
 			set
 			{
-				if ( imageIconDisabled != null  )
+				if ( imageIconDisabled != null && imageIconDisabled != value )
 				{
 					imageIconDisabled.Dispose();
 					GC.Collect();

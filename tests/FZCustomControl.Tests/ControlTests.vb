@@ -68,6 +68,17 @@ Public Class ControlTests
     End Sub
 
     <Fact>
+    Public Sub ImageButtonPaintsAnImageAssignedToItAgain()
+        Dim btn As New ImageButton()
+        Dim img As New Bitmap(40, 40)
+        btn.ImageEnabledOFF = img
+        btn.ImageEnabledOFF = img
+        Using Host(btn)
+            btn.DrawToBitmap(New Bitmap(40, 40), New Rectangle(0, 0, 40, 40))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FigureSetControlKeepsAnAddedFigureInItsFigureData()
         Dim fs As New FigureSetControl()
         fs.FigureKind = FIGUREKIND.BOX
