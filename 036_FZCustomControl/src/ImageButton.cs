@@ -250,8 +250,9 @@ namespace FZ_CustomControl
 			}
 			set
 			{
-				// The old menu is disposed when replaced.
-				if ( dropDownMenu != null )
+				// The old menu is disposed when another one replaces it, not when the same menu is
+				// assigned again.
+				if ( dropDownMenu != null && dropDownMenu != value )
 				{
 					dropDownMenu.Dispose();
 					GC.Collect();
